@@ -1,0 +1,4 @@
+Partial Class frmSD3000_Calibracao
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmXM112_Calibracao
+    Inherits System.Windows.Forms.Form
+
+End Class
