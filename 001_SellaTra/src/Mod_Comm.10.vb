@@ -3,8 +3,6 @@ Imports Microsoft.VisualBasic.Compatibility
 
 Partial Module Mod_Comm
 
-    Public Const gcstAsyncOLSendDM310TrocaSerial As Int32 = 85
-    Public Const gcstAsyncOLDownloadOnlineXM210 As Int32 = 86
 
     Public Function ConverteBinarioTexto(ByVal pstrByteString As String) As String
 

@@ -1124,9 +1124,9 @@ Partial Module Mod_Comm
                                                                                             ' The loop spins on Timer, so the UI thread stays
                                                                                             ' busy for that second.
                                                                                             Dim tmpTimer As Single
-                                                                                            tmpTimer = Timer
+                                                                                            tmpTimer = DateAndTime.Timer
                                                                                             Do
-                                                                                            Loop Until Timer - tmpTimer > 1
+                                                                                            Loop Until DateAndTime.Timer - tmpTimer > 1
                                                                                             Exit For
                                                                                         End If
                                                                                     End If

@@ -73,7 +73,7 @@ Partial Module Mod_Comm
 
 
         LngMesAux = Month(datGravar)
-        lngDiaAux = Day(datGravar)
+        lngDiaAux = DateAndTime.Day(datGravar)
         LngHoraAux = Hour(datGravar)
         LngMinAux = Minute(datGravar)
         LngSegAux = Second(datGravar)

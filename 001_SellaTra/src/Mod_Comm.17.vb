@@ -6,7 +6,6 @@ Imports DAO
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Module Mod_Comm
 
-    Public Const gcstOLXM101_Meter As Integer = 256
 
     ''' <summary>
     ''' Returns True on every early exit and on a runtime error. It returns False only once the

@@ -10,9 +10,7 @@ Imports System.Net.Sockets
 Imports System.Text
 
 Partial Module Mod_Comm
-    Public Const gcstOLXM101_Meter As Integer = 256
 
-    Public glngTimeOutUser As Integer 'Timeout do usuario
 
     '---------------------------------------------------------
     'Forma Comunicação
@@ -608,11 +606,11 @@ Partial Module Mod_Comm
                 End If
 
                 'guarda tempo total
-                Dim varInterval As Single = Timer
+                Dim varInterval As Single = DateAndTime.Timer
                 Dim dRileTime As Date = TimeOfDay()
                 Dim intcounter As Integer = Second(Now)
                 'enquanto o número de bytes no serial for menor que o pretendido
-                Do Until .BytesToRead >= pintMinInBufferCount Or Timer - varInterval > (plngTimeOut / 1000)
+                Do Until .BytesToRead >= pintMinInBufferCount Or DateAndTime.Timer - varInterval > (plngTimeOut / 1000)
                     If gblnStopLooking Then
                         ' Leaves without a read, so the function returns Nothing.
                         Exit Function

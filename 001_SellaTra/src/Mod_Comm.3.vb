@@ -1,22 +1,8 @@
 Partial Module Mod_Comm
 
-    ''' <summary>
-    ''' Used as the byte base: 16-bit values are split into high and low bytes with \ and Mod 256,
-    ''' and rebuilt as high * 256 + low.
-    ''' </summary>
-    Public Const gcstOLXM101_Meter As Integer = 256
 
     'Constant tag base for command async
 
-    Public gstrParidade As String
-    Public gstrConfigPorta As String
-    Public gstrBaudRate As String
-    Public gbytTipoConexao As Byte 'Variavel que verifica qual tipo de conexao Serial ou TCP/IP
-    Public gbytID As Integer
-    Public gbytNumRetrans As Integer 'Define o número de retransmissões quando ocorre um erro de CRC
-    Public gblnErrorPortNumber As Boolean
-    Public gcstPrgExcp As String
-    Public gblnUpload As Boolean
 
     Public Sub MDC_SubSendCmd11()
         Dim bytBuffer As Long 'armazena o buffer a ser transmitido

@@ -8,7 +8,6 @@ Partial Module Mod_Comm
 
 #Region " Constants "
 
-	Public Const gcstOLXM101_Meter As Integer = 256
 
 	'Mnemotecnico
 

@@ -132,7 +132,7 @@ Partial Module Mod_Comm
         End Select
 
         ' The start time is kept so the cycle time can be stored at the end.
-        sngTime = Timer
+        sngTime = DateAndTime.Timer
         ' Index 0 is never written by the fills below, so it stays 0, which means "no decimal
         ' point" to the scaling code.
         ReDim intCanal(intN)
@@ -512,7 +512,7 @@ Partial Module Mod_Comm
         Funbln_UpdateTabelaModbusCmd03 = True
 
         ' The cycle time is stored only when every block succeeds.
-        gdblTimeCycle = Timer - sngTime
+        gdblTimeCycle = DateAndTime.Timer - sngTime
         System.Windows.Forms.Application.UseWaitCursor = False
         Exit Function
 

@@ -11,14 +11,6 @@ Imports VBChart
 Partial Module Mod_Comm
 
     'Estrutura de Comandos
-    ''' <summary>
-    ''' Byte multiplier: a 16-bit register is high byte * 256 + low byte.
-    ''' </summary>
-    Public Const gcstOLXM101_Meter As Integer = 256
-    ''' <summary>
-    ''' Bit 15 mask, used to test the sign of a 16-bit register.
-    ''' </summary>
-    Public Const gcstOLMonitAllXM152 As Int32 = 32768
 
     ''' <summary>
     ''' Polls every register listed in the equipment's _Modbus table with function 3 reads. It

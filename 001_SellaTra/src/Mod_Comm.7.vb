@@ -5,7 +5,6 @@ Partial Module Mod_Comm
     'global constant
 
     'Tipos de Comando
-    Public Const gcstOLXM101_Meter As Integer = &H100 '256
 
     'Variaveis globais
 
@@ -224,7 +223,7 @@ Partial Module Mod_Comm
         mTempBufferCCO = vbNullString
         For z = 1 To (gbytNumRetrans + 1)
             '
-            mTempo = Timer
+            mTempo = DateAndTime.Timer
             ' A failed send/receive aborts at once, without using the remaining retries.
             If Not MCO_FunboolEnvRecDado(CType(z, Byte), strDataOffSet, mTempBufferCCO, mbytLenDataSend, False, 500) Then
                 'Atualiza Estado Sistema
@@ -317,7 +316,7 @@ Partial Module Mod_Comm
                                 Loop
                             End If
                             rs.Close()
-                            gdblTimeCycle = Timer - mTempo
+                            gdblTimeCycle = DateAndTime.Timer - mTempo
                             ' A fully parsed reply ends the retry loop.
                             Exit For
                         Else

@@ -8,11 +8,6 @@ Imports System
 Partial Module Mod_Comm
 
 #Region "Constantes do Modulo"
-    ''' <summary>
-    ''' 256 is the byte base for 16-bit values: high = value \ 256, low = value Mod 256, and high *
-    ''' 256 + low when joining.
-    ''' </summary>
-    Public Const gcstOLXM101_Meter As Integer = 256
 #End Region
 
 #Region "Variáveis do Modulo"

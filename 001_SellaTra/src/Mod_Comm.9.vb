@@ -5,16 +5,7 @@ Partial Module Mod_Comm
 #End Region
 #Region "Variaveis PUBLICAS"
 
-    Public gblnStopLooking As Boolean
 
-    Public Const gcstOLXM101_Meter As Integer = 256
-    Public Const gcstAsyncOLSendSPLocal_PSM750 As Integer = &HA
-    Public Const gcstAsyncOLSendUploadDM310 As Integer = &HB
-    Public Const gcstAsyncOLSendCmdCalibrarZeroAD As Integer = &HC
-    Public Const gcstAsyncOLSendCmdCalibrarSpanAD As Integer = &HD
-    Public Const gcstAsyncOLSendCmdCalibrarZeroAD1 As Integer = &HE
-    Public Const gcstAsyncOLSendCmdCalibrarSpanAD1 As Integer = &HF
-    Public Const gcstAsyncOLSendCalibDM310Zero As Integer = &H11
 #End Region
 
 #Region "Funções para comunicação com o módulo DAC"
@@ -356,7 +347,7 @@ Error1:
         ' ********* FIM DAS INICIALIZAÇÕES ***************
 
         On Error GoTo error1
-        tmrAux = Timer()
+        tmrAux = DateAndTime.Timer()
 
         'configuração para o SPC 027 USB
         If gbytTipoConexao < 2 Then
@@ -661,7 +652,7 @@ Error1:
 
         ' Elapsed seconds for the exchange. It is set on success and in error1 only, not on the
         ' other failure exits.
-        gdblTimeCycle = Timer() - tmrAux
+        gdblTimeCycle = DateAndTime.Timer() - tmrAux
 
         Exit Function
 error1:
@@ -674,7 +665,7 @@ error1:
 
 
         pintTipoErro = 1
-        gdblTimeCycle = Timer() - tmrAux
+        gdblTimeCycle = DateAndTime.Timer() - tmrAux
         Exit Function
 
     End Function

@@ -76,7 +76,7 @@ Partial Public Class frmCommPrm
                 lblInformacao1.Text = GetStrings(203 + gintLanguage)
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then DoEvents()
+            If gbytTipoConexao < 2 Then Application.DoEvents()
             MCO_Sub_GeraCRC_TCP_Com(lstrReply)
 
             ' Replies of two bytes or fewer are not parsed and end at the message after this

@@ -1,15 +1,6 @@
 Partial Public Class frmCommPrm
     Inherits System.Windows.Forms.Form
 
-    Dim fblnFlagDoNothing As Boolean
-    Friend WithEvents cmbNovoBaudRateP1 As System.Windows.Forms.ComboBox
-    Friend WithEvents txtAtualBaudRateP1 As System.Windows.Forms.TextBox
-    Friend WithEvents cmbNovoBaudRateP2 As System.Windows.Forms.ComboBox
-    Friend WithEvents txtAtualBaudRateP2 As System.Windows.Forms.TextBox
-    Friend WithEvents nUDDelayRespostaP1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nUDDelayRespostaP2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents txtDR1Atual As System.Windows.Forms.TextBox
-    Friend WithEvents txtDR2Atual As System.Windows.Forms.TextBox
 
     Private Sub cmbNovoBaudRateP1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNovoBaudRateP1.SelectedIndexChanged
 

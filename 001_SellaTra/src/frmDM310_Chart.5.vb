@@ -12,22 +12,6 @@ Partial Public Class frmDM310_Chart
 
 #Region "Variáveis Globais dos Relatórios"
 
-    Private NlineCanal2 As NLineSeries
-    Private NlineCanal3 As NLineSeries
-    Private NlineCanal4 As NLineSeries
-    Private NlineCanal5 As NLineSeries
-    Private NlineCanal6 As NLineSeries
-    Private NlineCanal7 As NLineSeries
-    Private NlineCanal8 As NLineSeries
-    Private NlineCanal9 As NLineSeries
-    Private NlineCanal10 As NLineSeries
-    Private NlineCanal11 As NLineSeries
-    Private NlineCanal12 As NLineSeries
-    Private NlineCanal13 As NLineSeries
-    Private NlineCanal14 As NLineSeries
-    Private NlineCanal15 As NLineSeries
-    Private NlineCanal16 As NLineSeries
-    Private NlineTempAmb As NLineSeries
 
 #End Region
 

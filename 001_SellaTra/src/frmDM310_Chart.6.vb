@@ -12,8 +12,6 @@ Partial Public Class frmDM310_Chart
     Inherits System.Windows.Forms.Form
 
 #Region "Variaveis Globais"
-    Dim NlineCanal1, NlineCanal2, NlineCanal3, NlineCanal4, NlineCanal5, NlineCanal6, NlineCanal7, NlineCanal8, NlineCanal9, NlineCanal10, _
-    NlineCanal11, NlineCanal12, NlineCanal13, NlineCanal14, NlineCanal15, NlineCanal16 As NLineSeries
 #End Region
 
     ''' <summary>

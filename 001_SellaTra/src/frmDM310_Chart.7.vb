@@ -1,4 +1,5 @@
 Imports DevExpress.XtraEditors
+Imports Nevron
 Imports Nevron.Chart
 Imports Nevron.Chart.WinForm
 Imports Nevron.GraphicsCore

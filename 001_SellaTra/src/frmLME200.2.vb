@@ -1,4 +1,5 @@
 Option Explicit On
+Imports Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Friend Class frmLME200
     Inherits System.Windows.Forms.Form

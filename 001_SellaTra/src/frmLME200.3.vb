@@ -19,6 +19,7 @@ Partial Friend Class frmLME200
         Dim dadosRx As String = ""
 
         Dim i As Integer = 0
+        Dim l As Integer
 
         Dim achouID As Integer = 0
         Dim parando As Boolean = False

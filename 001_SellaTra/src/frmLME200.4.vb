@@ -8,10 +8,6 @@ Imports System.Net
 Partial Friend Class frmLME200
 	Inherits System.Windows.Forms.Form
 	
-	''' <summary>
-	''' The port that broadcast requests are sent to.
-	''' </summary>
-	Private Const ResponsePort As Integer = 4048
 	
 	' DEVICES - Render objects
 	

@@ -8,21 +8,6 @@ Imports Nevron.Chart
 Partial Public Class frmXM210_Chart
     Inherits System.Windows.Forms.Form
 
-    Private m_AxDarkBlue_C2 As NAxis
-    Private m_AxDarkCyan_C3 As NAxis
-    Private m_AxDarkGoldenrod_C4 As NAxis
-    Private m_AxDarkGray_C5 As NAxis
-    Private m_AxDarkGreen_C6 As NAxis
-    Private m_AxDarkKhaki_C7 As NAxis
-    Private m_AxDarkMagenta_C8 As NAxis
-    Private m_AxDarkOrange_C9 As NAxis
-    Private m_AxDarkRed_C10 As NAxis
-    Private m_AxDarkSalmon_C11 As NAxis
-    Private m_AxDarkSeaGreen_C12 As NAxis
-    Private m_AxDarkTurquoise_C13 As NAxis
-    Private m_AxDarkViolet_C14 As NAxis
-    Private m_AxDeepPink_C15 As NAxis
-    Private m_AxLightBlue_C16 As NAxis
 
 #Region "Scroll Control"
     ''' <summary>

@@ -1,4 +1,5 @@
 Imports System.Math
+Imports Nevron
 Imports Nevron.Chart
 Imports Nevron.Chart.WinForm
 
@@ -6,21 +7,6 @@ Partial Public Class frmXM210_Chart
     Inherits System.Windows.Forms.Form
 
 #Region "Variaveis"
-    Private NlineCanal2 As NLineSeries
-    Private NlineCanal3 As NLineSeries
-    Private NlineCanal4 As NLineSeries
-    Private NlineCanal5 As NLineSeries
-    Private NlineCanal6 As NLineSeries
-    Private NlineCanal7 As NLineSeries
-    Private NlineCanal8 As NLineSeries
-    Private NlineCanal9 As NLineSeries
-    Private NlineCanal10 As NLineSeries
-    Private NlineCanal11 As NLineSeries
-    Private NlineCanal12 As NLineSeries
-    Private NlineCanal13 As NLineSeries
-    Private NlineCanal14 As NLineSeries
-    Private NlineCanal15 As NLineSeries
-    Private NlineCanal16 As NLineSeries
 
 #End Region
 
