@@ -31,7 +31,7 @@ Public Class cls_Bussines_XM210
         Select Case lintId
             Case 1, 6
                 lintMax = 10
-            Case 2
+            Case 2, 26
                 lintMax = 16
             Case 5
                 lintMax = 16
@@ -185,6 +185,30 @@ Public Class cls_Bussines_XM210
         End Set
     End Property
 
+    Friend ReadOnly Property GetPDecimal(ByVal pintCanal As Integer) As Integer
+        Get
+            Dim lintPDecimal As Integer
+            Call Sub_GetIDandNomeEqui(m_sintId, m_sstrNome)
+            Dim qdfCanal As DAO.QueryDef = gdbTrab.CreateQueryDef("", "PARAMETERS pCanal Long; SELECT * FROM " & m_sstrNome & "_Config WHERE IndexCanal = pCanal;")
+            Dim rsAux As DAO.Recordset
+
+            qdfCanal.Parameters("pCanal").Value = pintCanal
+            rsAux = qdfCanal.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
+
+            With rsAux
+                ' As in the getters above: 0 when the channel has no row, -1 for a null PDecimal.
+                If Not .EOF Then
+                    If Not IsDBNull(.Fields("PDecimal").Value) Then
+                        lintPDecimal = .Fields("PDecimal").Value
+                    Else
+                        lintPDecimal = -1
+                    End If
+                End If
+            End With
+            rsAux.Close()
+            GetPDecimal = lintPDecimal
+        End Get
+    End Property
 
 #End Region
 

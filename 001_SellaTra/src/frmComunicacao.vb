@@ -274,14 +274,14 @@ Public Class frmComunicacao
             strComm = vbNullString
             Select Case bytNumEquip
                 Case 1, 5, 6
-                    strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256) & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidParity / 256)) & Chr$(intInvalidParity Mod 256)
+                    strComm = Chr(gbytID) & "" & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256) & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidParity / 256)) & Chr(intInvalidParity Mod 256)
 
                 Case 2
 
                 Case 3
 
                 Case 4
-                    strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256)
+                    strComm = Chr(gbytID) & "" & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256)
 
             End Select
 
@@ -314,14 +314,14 @@ Public Class frmComunicacao
                     Case 1
                         Select Case bytNumEquip
                             Case 1, 5, 6
-                                strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256) & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidParity / 256)) & Chr$(intInvalidParity Mod 256)
+                                strComm = Chr(gbytID) & "" & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256) & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidParity / 256)) & Chr(intInvalidParity Mod 256)
 
                             Case 2
 
                             Case 3
 
                             Case 4
-                                strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256)
+                                strComm = Chr(gbytID) & "" & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256)
 
                         End Select
 
@@ -330,10 +330,10 @@ Public Class frmComunicacao
                             Case 1, 5, 6
 
                             Case 2
-                                strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256)
+                                strComm = Chr(gbytID) & "" & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256)
 
                             Case 3
-                                strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256)
+                                strComm = Chr(gbytID) & "" & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256)
 
                             Case 4
 
@@ -346,7 +346,7 @@ Public Class frmComunicacao
                             Case 2
 
                             Case 3
-                                strComm = Chr$(gbytID) & "" & Chr$(Int(intInvalidID / 256)) & Chr$(intInvalidID Mod 256) & Chr$(Int(intInvalidBaudRate / 256)) & Chr$(intInvalidBaudRate Mod 256)
+                                strComm = Chr(gbytID) & "" & Chr(Int(intInvalidID / 256)) & Chr(intInvalidID Mod 256) & Chr(Int(intInvalidBaudRate / 256)) & Chr(intInvalidBaudRate Mod 256)
 
                             Case 4
 

@@ -236,7 +236,7 @@ Partial Public Class frmDL200_Comm
                         End If
                     End If
 
-                    dblTempoIni = Timer 'obtém hora atual no timer
+                    dblTempoIni = Microsoft.VisualBasic.Timer 'obtém hora atual no timer
 
 #Disable Warning BC42016 ' Conversão implícita de "Object" para "Integer".
                     If MCO_FunboolEnvRecDado(intTimesSend, strSendBuffer, strReceBuffer, shrFramesDL200, False, 60) = False Then
@@ -392,7 +392,7 @@ Partial Public Class frmDL200_Comm
                                     ' Elapsed time is added only for accepted packets that are not
                                     ' the last one. gdblTimeCycle is reset to zero at the start of
                                     ' every file.
-                                    dblCalcTime = Timer - dblTempoIni ' calcula tempo de comando
+                                    dblCalcTime = Microsoft.VisualBasic.Timer - dblTempoIni ' calcula tempo de comando
                                     gdblTimeCycle += dblCalcTime ' contador de tempo de comando
                                     gdblTimeCycle = System.Math.Round(gdblTimeCycle, 3)
                                 End If

@@ -111,7 +111,7 @@ Partial Public Class frmDL200_Comm
                     End If
 
 
-                    Dim dblTimeCycle As Double = Timer
+                    Dim dblTimeCycle As Double = Microsoft.VisualBasic.Timer
 
                     lintStage = 2
 
@@ -316,7 +316,7 @@ Partial Public Class frmDL200_Comm
 
                                 ' The time for this request/reply cycle is added to the global
                                 ' total, which is kept to three decimals for display.
-                                ldblTimeArch = (Timer - dblTimeCycle)
+                                ldblTimeArch = (Microsoft.VisualBasic.Timer - dblTimeCycle)
                                 gdblTimeCycle = gdblTimeCycle + ldblTimeArch
                                 gdblTimeCycle = Math.Round(gdblTimeCycle, 3)
 

@@ -105,9 +105,9 @@ Partial Public Class frmI200_Config
                         nUpDowIndMax.Value = MultiplicadorPontoDecimal
                     End If
                 ElseIf (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
-                    nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI200(fintCanal))
+                    nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI200.GetIndMax(fintCanal))
                 Else
-                    nUpDowIndMax.Value = sObjBussinesI200(fintCanal)
+                    nUpDowIndMax.Value = sObjBussinesI200.GetIndMax(fintCanal)
                 End If
 
                 nUpDowIndMax.DecimalPlaces = PontoDecimal

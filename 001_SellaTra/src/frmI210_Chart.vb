@@ -758,7 +758,7 @@ Public Class frmI210_Chart
             Sub_GetIDandNomeEqui(intDeviceID, strNomeEqui)
             rstDadosHistorico.Fields("Tipo_Equip").Value = intDeviceID
 
-            rstDadosHistorico.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            rstDadosHistorico.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             rstDadosHistorico.Close()
 
 
@@ -1348,7 +1348,7 @@ Errhandle:
                     While ldbDbRecordSet.EOF = False
                         ldbDbRecordSet.Edit()
                         ldbDbRecordSet.Fields("Date_Time_Text").Value = ldbDbRecordSet.Fields("Date_Time").Value
-                        ldbDbRecordSet.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+                        ldbDbRecordSet.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
                         ldbDbRecordSet.MoveNext()
                     End While
                     ldbDbRecordSet.MoveLast()

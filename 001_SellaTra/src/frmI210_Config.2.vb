@@ -9,7 +9,7 @@ Imports System.Data.OleDb
 Partial Public Class frmI210_Config
     Inherits System.Windows.Forms.Form
 
-    Dim fcmbCondAlarme(2) As ComboBox
+    Friend fcmbCondAlarme(2) As ComboBox
     Dim fUpDowHisterese(2) As NumericUpDown
     Dim fUpDowTEspera(2) As NumericUpDown
     Dim fUpDowSetPoint(2) As NumericUpDown

@@ -231,10 +231,10 @@ Partial Public Class frmI210_Config
                         nUpDowIndMax.Value = sngValor
                     End If
                 ElseIf (RstEquipDetail.Fields("ValorMaximo").Value And &H8000) = &H8000 Then
-                    nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI210(fintCanal))
+                    nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI210.GetIndMax(fintCanal))
 
                 Else
-                    nUpDowIndMax.Value = sObjBussinesI210(fintCanal)
+                    nUpDowIndMax.Value = sObjBussinesI210.GetIndMax(fintCanal)
                 End If
                 nUpDowIndMax.DecimalPlaces = intQtdeCasa
 

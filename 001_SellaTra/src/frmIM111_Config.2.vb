@@ -9,7 +9,7 @@ Partial Public Class frmIM111_Config
     ''' Index 0 of these arrays is never assigned; slots 1 and 2 hold the controls for alarm 1 and
     ''' alarm 2.
     ''' </summary>
-    Private fcmbCondAlarme(2) As System.Windows.Forms.ComboBox
+    Friend fcmbCondAlarme(2) As System.Windows.Forms.ComboBox
     Private fUpDowHisterese(2) As System.Windows.Forms.NumericUpDown
     Private fUpDowTEspera(2) As System.Windows.Forms.NumericUpDown
     Private fUpDowSetPoint(2) As System.Windows.Forms.NumericUpDown

@@ -105,7 +105,7 @@ Partial Public Class frmKM710Chart_teste
 
         Rs.Fields("Date_Time").Value = DateTime.Now()
 
-        Sub_GetIDandNomeEqui(EquiID:=varFunRet, EquiName:=strTipoEquip)   'Tipo defined by user into "Geral"
+        Sub_GetIDandNomeEqui(varFunRet, strTipoEquip)   'Tipo defined by user into "Geral"
         Rs.Fields("Tipo_Equip").Value = varFunRet
 
         ' Any error before this point jumps to L0 and skips the chart refresh and the form
@@ -702,7 +702,7 @@ L0:
         varFunRet = 0
         strTipoEquip = ""
 
-        Sub_GetIDandNomeEqui(EquiID:=varFunRet, EquiName:=strTipoEquip)   'Tipo defined by user into "Geral"
+        Sub_GetIDandNomeEqui(varFunRet, strTipoEquip)   'Tipo defined by user into "Geral"
 
         frmHistorico.Show()
     End Sub

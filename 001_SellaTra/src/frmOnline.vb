@@ -173,7 +173,7 @@ Public Class frmOnline
     Private Sub cmdSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSair.Click
         Me.Close()
         With frmMain
-            .sub_AjustaMenuToolBar(.MnuGoOnline, Nothing, Nothing, False, .tbToolBar_Online, Nothing, Nothing, False)
+            .sub_AjustaMenuToolBar(.MnuGoOnline, Nothing, Nothing, False, ._tbToolBar_Online, Nothing, Nothing, False)
         End With
         gblnIsCyclic = False
         gblnStopCyclicRead = False

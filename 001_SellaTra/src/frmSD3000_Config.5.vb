@@ -586,7 +586,6 @@ ExceptionHandler:
         Dim strLocCampoRI As String
         Dim strLocCampoRO As String
         Dim strSqlComand As String = ""
-        Dim sngValor As Single = 0
         Dim intValor As Integer = 0
         Dim strNome As String = ""
 

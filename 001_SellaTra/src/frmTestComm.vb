@@ -690,10 +690,10 @@ Friend Class frmTestComm
                     If plngTimeOut < 60 Then plngTimeOut = 60
                 End If
 
-                sngInitTimer = Timer
+                sngInitTimer = Microsoft.VisualBasic.Timer
                 dteActual = TimeOfDay
                 intSeconds = Second(System.DateTime.Now)
-                Do Until .BytesToRead >= pintMinInBufferCount Or Timer - sngInitTimer > plngTimeOut / 1000
+                Do Until .BytesToRead >= pintMinInBufferCount Or Microsoft.VisualBasic.Timer - sngInitTimer > plngTimeOut / 1000
 
                     ' Leaving here returns Nothing instead of a buffer.
                     If gblnStopLooking Then Exit Function

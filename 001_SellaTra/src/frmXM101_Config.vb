@@ -1111,7 +1111,7 @@ Public Class frmXM101_Config
         End Select
         ' The main form is told of a change only when the sensor differs from the value held for
         ' this channel and a file is open or saved.
-        If cmbTipoSensor.SelectedIndex <> sObjBussinesXM101(fintCanal) Then
+        If cmbTipoSensor.SelectedIndex <> sObjBussinesXM101.GetTipoSensor(fintCanal) Then
             If ((gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved)) Then
                 frmMain.Sub_IndicarMudanca(True)
             End If
@@ -1415,7 +1415,7 @@ Public Class frmXM101_Config
 
         ' The main form is told of a change only when the selection differs from the value held
         ' for this channel and a file is open or saved.
-        If cmbPontoDecimal.SelectedIndex <> sObjBussinesXM101(fintCanal) Then
+        If cmbPontoDecimal.SelectedIndex <> sObjBussinesXM101.GetTipoSensor(fintCanal) Then
             If ((gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved)) Then
                 frmMain.Sub_IndicarMudanca(True)
             End If

@@ -2,7 +2,6 @@ Imports System.Data.OleDb
 Imports VB = Microsoft.VisualBasic
 Imports Nevron.UI
 
-Imports DAO = Microsoft.Office.Interop.DAO
 Imports SellaTra.LANNETORSerial.GERAL
 Imports SellaTra.LANNETORSerial.XM112
 Imports Nevron.Chart

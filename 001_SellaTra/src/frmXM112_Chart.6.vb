@@ -515,7 +515,7 @@ Partial Public Class frmXM112_Chart
     End Sub
 
 
-    Private Sub dtpDataFinal_Validating(ByVal sender As Object, ByVal e As ComponentModel.CancelEventArgs) Handles dtpDataFinal.Validating
+    Private Sub dtpDataFinal_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpDataFinal.Validating
 
     End Sub
 

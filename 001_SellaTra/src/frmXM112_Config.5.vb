@@ -104,10 +104,10 @@ Partial Public Class frmXM112_Config
                 Else
 
                     If (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
-                        Me.nUpDowIndMax.Value = -1 * (65536 - sObjBussinesXM112(fintCanal))
+                        Me.nUpDowIndMax.Value = -1 * (65536 - sObjBussinesXM112.GetIndMax(fintCanal))
                     Else
 
-                        Me.nUpDowIndMax.Value = sObjBussinesXM112(fintCanal)
+                        Me.nUpDowIndMax.Value = sObjBussinesXM112.GetIndMax(fintCanal)
                     End If
                 End If
                 Me.nUpDowIndMax.DecimalPlaces = intPDecimal

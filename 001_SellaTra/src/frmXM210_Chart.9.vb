@@ -86,7 +86,7 @@ Partial Public Class frmXM210_Chart
 
             If Not MOD_FunBool_CampoExistente(DataBaseHistorico, "XM210_Grafico", "Date_Time_Text") Then
                 'Fields
-                Mod_SubAdicionaCampo(DataBaseHistorico, "XM210_Grafico", "Date_Time_Text", DAO.DataTypeEnum.dbText, 255)
+                Mod_SubAdicionaCampo(DataBaseHistorico, "XM210_Grafico", "Date_Time_Text", DAO.DataTypeEnum.dbText, 255, False, False, False)
 
 
                 Dim RecordSetHistorico As DAO.Recordset

@@ -918,7 +918,7 @@ AtualizaGridSaida_Error:
 
         ' The document is flagged changed when the new type differs from what a fresh
         ' cls_Bussines_XM210 gives for fintCanal, and only while a file is open or saved.
-        If intTipoSensor <> clsP(fintCanal) Then
+        If intTipoSensor <> clsP.GetTipoSensor(fintCanal) Then
             If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
                 Call frmMain.Sub_IndicarMudanca(True)
             End If
@@ -1469,7 +1469,7 @@ AtualizaGridSaida_Error:
 
         '----------------------------------------
 
-        If cmbPontoDecimal.SelectedIndex <> sObjBussinesXM210(fintCanal) Then
+        If cmbPontoDecimal.SelectedIndex <> sObjBussinesXM210.GetPDecimal(fintCanal) Then
             ' Reached when the decimal point differs from the channel value held by
             ' sObjBussinesXM210. A change is flagged only while a file is open or has been saved.
             If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then

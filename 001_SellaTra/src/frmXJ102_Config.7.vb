@@ -1,0 +1,9 @@
+' Row buffer of the linearisation grid (fdgvAuxLin in frmXJ102_Config.3), declared as the other Config forms declare it.
+Partial Public Class frmXJ102_Config
+
+    Public Structure LinAux
+        Dim sintLinIn As Integer
+        Dim sintLinOut As Integer
+    End Structure
+
+End Class
