@@ -541,6 +541,7 @@ Module Mod_General
         frmMain.Show()
         frmSplash.Show()
         frmSplash.Refresh()
+        Application.Run(frmMain)
     End Sub
 
     ''' <summary>

@@ -343,7 +343,7 @@ FindedDevice:
 #Region "Codigo de Comunicacao do Descritivos em Rede SD3000"
     '------------------
     'Gravacao do arquivo de Descritivos da SD3000
-    Private Sub mnuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSave.Click
+    Private Sub mnuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
 
         cmdFileSave()

@@ -455,7 +455,7 @@ Partial Public Class frmXM210Calibration
         End If
     End Sub
 
-    Private Sub txtCorrPT100mA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCorrPT100mA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCorrPT100_800_C6.TextChanged, txtCorrPT100_800_C7.TextChanged, txtCorrPT100_800_C10.TextChanged
 
     End Sub
 

@@ -620,11 +620,11 @@ Partial Public Class frmXM210Calibration
                         If Asc(Mid(strCmd, 2, 1)) <> intCmd + &H80 Then
 
                             If intCmd = &H41 Then
-                                lngTimeOut = Timer
+                                lngTimeOut = DateAndTime.Timer
                                 ' This busy-waits just over one second on the UI thread and never
                                 ' calls DoEvents. Control then falls through to the check below.
                                 Do
-                                Loop Until Timer - lngTimeOut > 1
+                                Loop Until DateAndTime.Timer - lngTimeOut > 1
                             Else
                                 Exit Do
                             End If

@@ -1,0 +1,298 @@
+Module Mod_Ofline_OnLine
+
+    ''' <summary>
+    ''' Runs one entry of gAsyncCmmdSend for frmMain.tmrOnLineComm_Tick (UI thread). Screens only
+    ''' queue a CommandIndex (Mod_Comm constants), a frame Buffer and a TimeOut; the exchange and the
+    ''' display of the reply are done here through the screens' own FunBln_* functions.
+    ''' </summary>
+    Public Sub MDOSub_OnlineCmdAssincrono(ByVal pintCommandIndex As Integer, ByVal pstrBuffer As String, ByVal plngTimeOut As Long)
+        Dim intEquip As Integer = 0
+        Dim strNome As String = ""
+        Dim strResp As String = ""
+        Dim intTimeOut As Integer = CInt(plngTimeOut)
+        Dim intValor As Integer = 0
+        Dim sngValor As Single = 0
+        Dim blnOK As Boolean = False
+
+        Try
+            Call Sub_GetIDandNomeEqui(intEquip, strNome)
+
+            ' The queued frames go out on the serial port the cyclic reads left open; open it if closed.
+            If gbytTipoConexao < 2 AndAlso Not SerialPort.IsOpen Then
+                Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
+            End If
+
+            Select Case pintCommandIndex
+                '--- Download: the queued frame is only a ping, the whole configuration is sent ---
+                Case 3, 5, 86, 200, 301, 421, 501, 701, 801, 1201, 1301, 1401, 1501, 1728
+                    Select Case pintCommandIndex
+                        Case 3 : MCM_FunBool_Download()
+                        Case 5 : FunBln_DownConfigPSM750A()
+                        Case 86, 1401 : MCM_FunBool_Download_XM210()
+                        Case 200 : FunBln_DownConfigKM710()
+                        Case 301 : FunBln_DownConfigXM101()
+                        Case 421 : FunBln_DownConfigI200()
+                        Case 501 : MCM_FunBool_Download_SD3000()
+                        Case 701 : FunBln_DownConfigC200()
+                        Case 801 : FunBln_DownConfigIM111()
+                        Case 1201 : FunBln_DownConfigXM112()
+                        Case 1301 : FunBln_DownConfigI210()
+                        Case 1501 : FunBln_DownConfigXJ102()
+                        Case 1728 : FunBln_DownConfigXM152()
+                    End Select
+                    ' MnuDownload_Click checks menu and toolbar while the download is pending.
+                    frmMain.sub_AjustaMenuToolBar(frmMain.MnuDownload, Nothing, Nothing, False, frmMain._tbToolBar_Download, Nothing, Nothing, False)
+
+                '--- Upload ---
+                Case 11 : frmConfigDM310.FunBlnUploadConfigDM310()
+                Case 87, 1402 : FunBlnUploadConfigXM210()
+                Case 201 : FunBlnUploadConfigKM710()
+                Case 302 : FunBlnUploadConfigXM101()
+                Case 422 : FunBlnUploadConfigI200()
+                Case 502 : FunBlnUploadConfigSD3000()
+                Case 702 : FunBlnUploadConfigC200()
+                Case 802 : FunBlnUploadConfigIM111()
+                Case 1202 : FunBlnUploadConfigXM112()
+                Case 1302 : FunBlnUploadConfigI210()
+                Case 1502 : FunBlnUploadConfigXJ102()
+                Case 1729 : FunBlnUploadConfigXM152()
+
+                '--- Communication parameters read by the *_Dwl_Up screens ---
+                Case 152 : frmXM210_Dwl_Up.Fun_BlnReadCommPrmXM210(strNome)
+                Case 503 : frmSD3000_Dwl_Up.Fun_BlnReadCommPrmSD3000(strNome)
+                Case 1403 : frmXM210ETH_Dwl_Up.Fun_BlnReadCommPrmXM210ETH(strNome)
+
+                '--- frmMain: Save (Buffer 1) / Save As (Buffer 2) and the online toggle ---
+                Case 901
+                    If pstrBuffer = "2" Then frmMain.CmdFileSaveAs() Else frmMain.cmdFileSave()
+                Case 902 : frmMain.Sub_GoOnOffLine()
+
+                '--- Monitoring "Ler", communication test and the 0x11 serial read ---
+                Case 1 : frmmonitoracao.FunBln_MonitoringRead()
+                Case 4 : frmTestComm.Sub_SendCmd()
+                Case 84
+                    If FunBlnSendCmd11ReportId(gbytID, intValor) Then Sub_AtualizaControleAberto("nUDSerial", intValor)
+
+                '--- PSM750 (its functions build their frames from PSM750A_Config) ---
+                Case 6 : frmPSM750.FunBln_TrocarSP_PSM750()
+                Case 7 : frmPSM750.FunBln_SendSenha_PSM750()
+                Case 8 : frmPSM750.FunBln_ChangeAutManual()
+                Case 9 : frmPSM750.FunBln_PSM_Reles()
+                Case 10 : frmPSM750.FunBln_SendSPLocal_PSM750()
+                Case 12 To 15 ' zero/span of AD and AD1: registers 29 to 32 (Zero_do_AD .. Span_do_AD1)
+                    frmPSM750.FunBln_PSM_Calibrar(pintCommandIndex + 17)
+                Case 42 ' function 03 of one register: the serial number
+                    If FunBlnSendGenericCmd03(CStr(Asc(Mid(pstrBuffer, 3, 1)) * 256 + Asc(Mid(pstrBuffer, 4, 1))), intValor) Then frmPSM750.nUDSerial.Value = intValor
+
+                '--- Calibration password: each function sends the queued entries of its own index ---
+                Case 16
+                    If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DM310_SendSenhaCalibrar() Else frmGeneralCalibration.FunBln_DM310_SendSenhaCalibrar()
+                Case 204 : frmKM710_Calibracao.FunBln_KM710_SendSenhaCalibrar()
+                Case 304 : frmXM101_Calibracao.FunBln_XM101_SendSenhaCalibrar()
+                Case 425 : frmI200_Calibracao.FunBln_I200_SendSenhaCalibrar()
+                Case 504 : frmSD3000_Calibracao.FunBln_SD3000_SendSenhaCalibrar()
+                Case 808 : frmIM111_Calibracao.FunBln_IM111_SendSenhaCalibrar()
+                Case 1205 : frmXM112_Calibracao.FunBln_XM112_SendSenhaCalibrar()
+                Case 1308 : frmI210_Calibracao.FunBln_I210_SendSenhaCalibrar()
+                Case 1505 : frmXJ102_Calibracao.FunBln_XJ102_SendSenhaCalibrar()
+                Case 1701 : frmXM152_Calibracao.FunBln_XM152_SendSenhaCalibrar()
+                Case 522 : frmSD3000_Calibracao.FunBln_SD300_HabilitaRegs()
+
+                '--- Calibration zeros, which read several inputs with their own frames ---
+                Case 17
+                    If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DM310_CalibrarZero(intTimeOut) Else frmGeneralCalibration.FunBln_DM310_CalibrarZero(intTimeOut)
+                Case 305 : frmXM101_Calibracao.FunBln_XM101_CalibrarZero(intTimeOut)
+                Case 318 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr20mA(intTimeOut)
+                Case 319 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVcc(intTimeOut)
+                Case 320 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr5Ac(intTimeOut)
+                Case 325 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVca(intTimeOut)
+                Case 427 : frmI200_Calibracao.FunBln_I200_CalibrarZero(intTimeOut)
+                Case 805 : frmIM111_Calibracao.FunBln_IM111_CalibrarZero(intTimeOut)
+                Case 807 : frmIM111_Calibracao.FunBln_IM111_CalibrarZero4mA(intTimeOut)
+                Case 1207 : frmXM112_Calibracao.FunBln_XM112_CalibrarZero(intTimeOut)
+                Case 1216 : frmXM112_Calibracao.FunBln_XM112_CalibrarZero4mA(intTimeOut)
+                Case 1305 : frmI210_Calibracao.FunBln_I210_CalibrarZero(intTimeOut)
+                Case 1307 : frmI210_Calibracao.FunBln_I210_CalibrarZero4mA(intTimeOut)
+                Case 1507 : frmXJ102_Calibracao.FunBln_XJ102_CalibrarZero(intTimeOut)
+
+                '--- Calibration file download (DM310 / XM210) ---
+                Case 60
+                    If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DwlDefaultFile() Else frmGeneralCalibration.FunBln_DwlDefaultFile()
+
+                '--- DL200: Buffer holds the rule number, or the text command ---
+                Case 601 To 604
+                    If FunBlnSendCmdIniciarRegra(CInt(pstrBuffer)) Then
+                        frmDL200_Comm.SubHabilitaCmdStartRegras(CInt(pstrBuffer), False)
+                        frmDL200_Comm.SubHabilitaCmdStopRegras(CInt(pstrBuffer), True)
+                    End If
+                Case 605 To 608
+                    If FunBlnSendCmdPararRegra(CInt(pstrBuffer)) Then
+                        frmDL200_Comm.SubHabilitaCmdStopRegras(CInt(pstrBuffer), False)
+                        frmDL200_Comm.SubHabilitaCmdStartRegras(CInt(pstrBuffer), True)
+                    End If
+                Case 609
+                    sngValor = FunsngSendCmdLerVoltsBateria()
+                    If sngValor >= 0 Then frmDL200_Comm.lblVoltsBat.Text = CStr(sngValor) & " V"
+                    frmPrgBar.Close()
+                    frmMain.sbStatusBar_Panel3.Visible = False
+                Case 610
+                    If FunblnSendCmdLerRelogio(strResp) Then frmDL200_Comm.lblDataHora.Text = strResp
+                Case 611
+                    strResp = FunStrSendCmdSyncRelogio(pstrBuffer)
+                    If strResp <> "" Then frmDL200_Comm.lblDataHora.Text = strResp
+                Case 612 : frmDL200_Comm.FunBlnDwlConfigRegras()
+                Case 613 : frmDL200_Comm.FunBlnUplConfigRegras()
+                Case 614 : frmDL200_Comm.FunBlnSendCmdExplorarMem()
+                Case 615 : frmDL200_Comm.FunBlnSendCmdFormatarMem()
+                Case 616 : frmDL200_Comm.FunBlnSendCmdBaixarArquivo(pstrBuffer)
+                Case 617 : frmDL200_Comm.FunBlnSendCmdApagarArquivo(pstrBuffer)
+                Case 618 : frmDL200_Comm.FunBlnBaixarTodosArquivos()
+
+                Case Else
+                    If FunInt_IndiceCalib(pintCommandIndex) > 0 Then
+                        ' Calibration step whose reading is shown on the calibration screen.
+                        Call Sub_CalibrarEAtualizar(intEquip, FunInt_IndiceCalib(pintCommandIndex), pstrBuffer, intTimeOut)
+                    Else
+                        ' Any other frame (relays, set/reset, setpoints, save, serial, default ...):
+                        ' send it with retries and check the reply's function code.
+                        Select Case Mid(pstrBuffer, 2, 1)
+                            Case Chr(6) : blnOK = FunBln_EscritaComando06(pstrBuffer, intTimeOut)
+                            Case Chr(16) : blnOK = FunBlnSendGenericCmd10(pstrBuffer)
+                            Case "@"
+                                If intEquip = 30 Then blnOK = frmXJ102_Calibracao.FunBln_XJ102_Calibrar(pstrBuffer, intTimeOut) Else blnOK = FunBlnSendCmdTrocaSerial(pstrBuffer)
+                        End Select
+                        ' The calibration screens load their "default sent" boxes in the error colour.
+                        If blnOK Then
+                            Select Case pintCommandIndex
+                                Case 560 : Sub_AtualizaControleAberto("txtDefaultSent", -1)
+                                Case 817, 1217, 1317, 1517, 1703 : Sub_AtualizaControleAberto("txtDefaultCalSent", -1)
+                                Case 818, 1218, 1318, 1518, 1706 : Sub_AtualizaControleAberto("txtDefaultModSent", -1)
+                            End Select
+                        End If
+                    End If
+            End Select
+
+        Catch ex As Exception
+            Application.UseWaitCursor = False
+            Mod_SubRegistraLogError("MDOSub_OnlineCmdAssincrono " & pintCommandIndex & ": " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Index that the calibration screen's SubAtualizaValorCalib gives the step queued as
+    ''' pintCommandIndex (0: the step shows no reading).
+    ''' </summary>
+    Private Function FunInt_IndiceCalib(ByVal pintCommandIndex As Integer) As Integer
+        Select Case pintCommandIndex
+            ' DM310 / XM210
+            Case 18, 20, 22, 24, 26 : Return (pintCommandIndex - 16) \ 2
+            Case 29, 31 : Return (pintCommandIndex - 17) \ 2
+            Case 32 To 34 : Return pintCommandIndex - 24
+            Case 36 : Return 12
+            Case 27 : Return 13
+            Case 61 To 76 : Return pintCommandIndex - 47
+            Case 78 To 81 : Return pintCommandIndex - 48
+            Case 88 To 135 : Return pintCommandIndex - 54
+            Case 155 To 157 : Return pintCommandIndex - 121
+            ' KM710
+            Case 207 To 213 : Return pintCommandIndex - 206
+            Case 206 : Return 8
+            Case 216 : Return 9
+            ' XM101
+            Case 306 : Return 1
+            Case 321 : Return 2
+            Case 309 : Return 3
+            Case 310 : Return 4
+            Case 307 : Return 5
+            Case 322 : Return 6
+            Case 315 : Return 7
+            Case 308 : Return 8
+            Case 326 : Return 9
+            Case 327 To 331 : Return pintCommandIndex - 317
+            Case 312 : Return 30
+            Case 313 : Return 31
+            Case 324 : Return 32
+            Case 314 : Return 33
+            ' I200
+            Case 430 : Return 1
+            Case 432 : Return 3
+            Case 433 : Return 4
+            Case 431 : Return 5
+            Case 434 : Return 7
+            Case 439 : Return 8
+            Case 441 : Return 9
+            Case 442 : Return 11
+            Case 443 : Return 12
+            Case 429 : Return 14
+            Case 435 : Return 30
+            Case 437 : Return 31
+            Case 436 : Return 32
+            ' SD3000
+            Case 505 : Return 1
+            Case 508 : Return 2
+            Case 509 To 517, 520, 521 : Return pintCommandIndex - 506
+            ' IM111 / XM112 / I210
+            Case 806, 1208, 1306 : Return 1
+            Case 816, 1210, 1316 : Return 3
+            Case 813, 1211, 1313 : Return 4
+            Case 810, 1209, 1310 : Return 5
+            Case 1219 : Return 7
+            Case 814, 1215, 1314 : Return 14
+            Case 811, 1213, 1311 : Return 30
+            Case 812, 1212, 1312 : Return 31
+            ' XM152
+            Case 1707 To 1726 : Return pintCommandIndex - 1706
+        End Select
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Sends the calibration frame through the model's FunBln_*_Calibrar and shows the reply with
+    ''' its SubAtualizaValorCalib(pintIndice, ...).
+    ''' </summary>
+    Private Sub Sub_CalibrarEAtualizar(ByVal pintEquip As Integer, ByVal pintIndice As Integer, ByVal pstrBuffer As String, ByVal pintTimeOut As Integer)
+        Dim intValor As Integer = 0
+        Dim intValorAD As Integer = 0
+        Dim sngValor As Single = 0
+
+        Select Case pintEquip
+            Case 1, 5, 6
+                If frmGeneralCalibration.FunBln_DM310_XM210_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmGeneralCalibration.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 2, 26
+                If frmXM210Calibration.FunBln_DM310_XM210_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmXM210Calibration.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 10
+                If frmI200_Calibracao.FunBln_I200_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmI200_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 11
+                If frmKM710_Calibracao.FunBln_KM710_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmKM710_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 12 To 15
+                If frmXM101_Calibracao.FunBln_XM101_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmXM101_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 19, 34
+                If frmSD3000_Calibracao.FunBln_SD3000_CalibrarFloat(pstrBuffer, sngValor, pintTimeOut) Then frmSD3000_Calibracao.SubAtualizaValorCalib(pintIndice, sngValor, 0)
+            Case 22
+                If frmIM111_Calibracao.FunBln_IM111_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmIM111_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 24, 25
+                If frmXM112_Calibracao.FunBln_XM112_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmXM112_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 27
+                If frmI210_Calibracao.FunBln_I210_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmI210_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+            Case 31
+                If frmXM152_Calibracao.FunBln_XM152_Calibrar(pstrBuffer, intValor, intValorAD, pintTimeOut) Then frmXM152_Calibracao.SubAtualizaValorCalib(pintIndice, intValor, intValorAD)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Sets the control named pstrControle on the open screens: a NumericUpDown gets pdecValor,
+    ''' and pdecValor -1 marks the control with DefColorOK.
+    ''' </summary>
+    Private Sub Sub_AtualizaControleAberto(ByVal pstrControle As String, ByVal pdecValor As Decimal)
+        For Each frmAberto As Form In Application.OpenForms
+            For Each ctlAchado As Control In frmAberto.Controls.Find(pstrControle, True)
+                If pdecValor < 0 Then
+                    ctlAchado.BackColor = DefColorOK
+                Else
+                    CType(ctlAchado, NumericUpDown).Value = pdecValor
+                End If
+            Next
+        Next
+    End Sub
+
+End Module
