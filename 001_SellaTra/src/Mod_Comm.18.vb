@@ -474,7 +474,7 @@ Partial Module Mod_Comm
                         intReadCont = 0
                         ReadLen2 = networkStream.Read(bytes, 0, bytes.Length)
 
-                        readbuffer2 = System.Text.Encoding.Default.GetString(bytes, 0, ReadLen2)
+                        readbuffer2 = System.Text.Encoding.GetEncoding(1252).GetString(bytes, 0, ReadLen2)
                         lgnCount += 1
 
                         ReceivedData &= readbuffer2
@@ -505,7 +505,7 @@ Partial Module Mod_Comm
                 tcpClient.Close()
                 Return Nothing
             End Try
-            returndata = System.Text.Encoding.Default().GetString(inStream, 0, numberOfBytesRead)
+            returndata = System.Text.Encoding.GetEncoding(1252).GetString(inStream, 0, numberOfBytesRead)
             networkStream.Close()
             'os dados não são voláteis ... logo o fechamento se faz aqui....
             tcpClient.Close()
@@ -651,7 +651,7 @@ Partial Module Mod_Comm
                 szc = buffer.Length
             End Try
 
-            MCO_FunStrBufferEntrada = System.Text.Encoding.Default.GetString(buffer, 0, szc)
+            MCO_FunStrBufferEntrada = System.Text.Encoding.GetEncoding(1252).GetString(buffer, 0, szc)
             strReadData = MCO_FunStrBufferEntrada
 
         End With
