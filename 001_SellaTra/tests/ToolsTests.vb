@@ -1,0 +1,111 @@
+Imports SellaTra.My
+
+''' <summary>Tools, View, Windows and Help menus of the main window (issue 14).</summary>
+<Collection("Program")>
+Public Class ToolsTests
+    Private ReadOnly P As ProgramFixture
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "w3tools")
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+        Directory.CreateDirectory(Dir)
+    End Sub
+
+    Friend Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    ''' <summary>Answers a file dialog with the path typed in its name box, else closes with OK.</summary>
+    Friend Shared Function PickFile(ByVal file As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim cb = All(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If cb Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                   cb.Text = file
+                   All(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>File › New, then the model named is chosen in frmSelecEquip and confirmed.</summary>
+    Friend Shared Sub NewFile(ByVal m As frmMain, ByVal model As String)
+        Ui.WithDialogs(Sub() m.mnuFileNew.PerformClick(), DialogResult.No)
+        Dim s As frmSelecEquip = MyProject.Forms.frmSelecEquip
+        For i As Integer = 0 To s.comboTest.Items.Count - 1
+            If s.comboTest.Items(i).Col1 = model Then s.comboTest.SelectedIndex = i
+        Next
+        Ui.WithDialogs(Sub() s.cmdFechar.PerformClick())
+        Ui.Pump(100)
+    End Sub
+
+    Private Sub CloseAll()
+        P.Main.CloseAllToolStripMenuItem.PerformClick()
+        Ui.Pump(100)
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesTakeEffectOnSair()
+        Dim keep As Integer = gintAjusteTCPDL200
+        P.Main.mnuPreferencia.PerformClick()
+        Dim f As frmPreferencia = MyProject.Forms.frmPreferencia
+        f.chkGeraArquivo.Checked = Not gblnGeraArqCaliDM
+        Assert.Equal(f.chkGeraArquivo.Checked, gblnGeraArqCaliDM)
+        f.chkGeraArquivo.Checked = False
+        f.nUDAjusteTCPDL200.Value = 42
+        f.cmdSair.PerformClick()
+        Assert.Equal(42, gintAjusteTCPDL200)
+        Assert.False(gblnGeraArqCaliDM)
+        ' Out of range: the up-down keeps the value inside 10..150.
+        P.Main.mnuPreferencia.PerformClick()
+        f = MyProject.Forms.frmPreferencia
+        f.nUDAjusteTCPDL200.Text = "500"
+        f.cmdSair.PerformClick()
+        Assert.Equal(150, gintAjusteTCPDL200)
+        gintAjusteTCPDL200 = keep
+    End Sub
+
+    <Fact>
+    Public Sub ViewWindowsAndAbout()
+        P.Main.ToolBarToolStripMenuItem.Checked = False
+        P.Main.ToolBarToolStripMenuItem.PerformClick()
+        Assert.Equal(P.Main.ToolBarToolStripMenuItem.Checked, P.Main.tbToolBar.Visible)
+        P.Main.StatusBarToolStripMenuItem.PerformClick()
+        Assert.Equal(P.Main.StatusBarToolStripMenuItem.Checked, P.Main.sbStatusBar.Visible)
+        If Not P.Main.tbToolBar.Visible Then P.Main.ToolBarToolStripMenuItem.PerformClick()
+        If Not P.Main.sbStatusBar.Visible Then P.Main.StatusBarToolStripMenuItem.PerformClick()
+        P.Main.AboutToolStripMenuItem.PerformClick()
+        P.Main.mnuPreferencia.PerformClick()
+        Ui.Pump(100)
+        Assert.Equal(2, P.Main.MdiChildren.Length)
+        P.Main.TileVerticalToolStripMenuItem.PerformClick()
+        Dim a = P.Main.MdiChildren
+        Assert.NotEqual(a(0).Left, a(1).Left)
+        P.Main.TileHorizontalToolStripMenuItem.PerformClick()
+        Assert.NotEqual(P.Main.MdiChildren(0).Top, P.Main.MdiChildren(1).Top)
+        P.Main.CascadeToolStripMenuItem.PerformClick()
+        CloseAll()
+        Assert.Empty(P.Main.MdiChildren)
+    End Sub
+
+    <Fact>
+    Public Sub LanguageSwitchWritesRegistryAndRelabels()
+        P.Main.mnuExport.PerformClick()
+        Dim x As frmExportToExcel = MyProject.Forms.frmExportToExcel
+        Ui.WithDialogs(Sub() P.Main.mnuLangEnglish.PerformClick())
+        Assert.Equal("2", My.Computer.Registry.LocalMachine.OpenSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem"))
+        Assert.Equal(10000, gintLanguage)
+        Assert.Equal(GetStrings(10011), P.Main.FileMenu.Text)
+        Assert.Equal(GetStrings(10111), x.cmbAbrir.Text)
+        Ui.WithDialogs(Sub() P.Main.mnuLangPortuguese.PerformClick())
+        Assert.Equal(0, gintLanguage)
+        Assert.Equal("&Arquivo", P.Main.FileMenu.Text)
+        Assert.Equal(GetStrings(111), x.cmbAbrir.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub WebSiteOpensAtTheAddressItsCodeNames()
+        Ui.WithDialogs(Sub() P.Main.mnuWebBrowser.PerformClick())
+        Ui.Pump(200)
+        Assert.Equal("http://www.vendor.example", MyProject.Forms.frmWebBrowser.Strip_txtURL.Text)
+        CloseAll()
+    End Sub
+End Class
