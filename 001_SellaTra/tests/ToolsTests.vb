@@ -108,4 +108,89 @@ Public Class ToolsTests
         Assert.Equal("http://www.vendor.example", MyProject.Forms.frmWebBrowser.Strip_txtURL.Text)
         CloseAll()
     End Sub
+    ''' <summary>A trend-history file with one table of two sequences, as the charts write it.</summary>
+    Friend Shared Function HisFile(ByVal name As String) As String
+        Dim f As String = Path.Combine(Dir, name)
+        If File.Exists(f) Then File.Delete(f)
+        Dim db As DAO.Database = DAODBEngine_definst.CreateDatabase(f, "")
+        db.Execute("CREATE TABLE [20240101120000_day] (Sequencia INTEGER, Canal1 DOUBLE)")
+        db.Execute("INSERT INTO [20240101120000_day] VALUES (1, 1.5)")
+        db.Execute("INSERT INTO [20240101120000_day] VALUES (2, 2.5)")
+        db.Execute("INSERT INTO [20240101120000_day] VALUES (2, 3.5)")
+        db.Close()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ExportHistoryWritesOneSheetPerSequence()
+        Dim his As String = HisFile("a.his"), xls As String = Path.Combine(Dir, "a.xls")
+        File.Delete(xls)
+        P.Main.mnuExport.PerformClick()
+        Dim f As frmExportToExcel = MyProject.Forms.frmExportToExcel
+        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=PickFile(his))
+        Assert.Equal(his, f.txtFileOpened.Text)
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(xls))
+        Assert.Equal(xls, f.txtFileExported.Text)
+        Dim t As String = File.ReadAllText(xls)
+        Assert.Contains("Sequencia_1", t) : Assert.Contains("Sequencia_2", t) : Assert.Contains("3.5", t)
+        ' A file with no table of the trend kind: message 269, nothing written.
+        Dim other As String = Path.Combine(Dir, "b.his") : File.Delete(other)
+        DAODBEngine_definst.CreateDatabase(other, "").Close()
+        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=PickFile(other))
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(Path.Combine(Dir, "b.xls")))
+        Assert.Equal(2, Ui.Shown.Count) ' the save dialog, then message 269
+        Assert.False(File.Exists(Path.Combine(Dir, "b.xls")))
+        f.cmdSair.PerformClick()
+        ' Online the menu is refused.
+        gintOnLineStatus = 1
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() P.Main.mnuExport.PerformClick())
+        gintOnLineStatus = 0
+        Assert.Single(Ui.Shown)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub ADLoggerRegistersAndRemovesUsersAndExportsLog()
+        Dim opened As Form = Nothing
+        Ui.WithDialogs(Sub() P.Main.mnuADLogger.PerformClick(), answer:=Sub(d)
+                                                                              opened = d : d.Close()
+                                                                          End Sub)
+        Assert.IsType(Of frmADLogger)(opened)
+        Dim f As New frmADLogger
+        f.Show()
+        f.txtSenhaADLogger.Text = "0000"
+        Ui.WithDialogs(Sub() f.btnConfirmar.PerformClick())
+        Assert.False(f.gbADLogger.Visible)
+        f.txtSenhaADLogger.Text = "1921681254"
+        f.btnConfirmar.PerformClick()
+        Assert.True(f.gbBancoADLog.Visible)
+        For Each u As String In {"ana", "rui"}
+            f.txtNome.Text = u : f.txtSobrenome.Text = "S" : f.txtUser.Text = u : f.txtSenha.Text = u & "1"
+            Ui.WithDialogs(Sub() f.btnCadastrar.PerformClick())
+        Next
+        f.txtNome.Text = "ana" : f.txtUser.Text = ""
+        Ui.Shown.Clear()
+        Dim n As Integer = f.lbUsers.Items.Count
+        Ui.WithDialogs(Sub() f.btnCadastrar.PerformClick())
+        Assert.Single(Ui.Shown) : Assert.Equal(n, f.lbUsers.Items.Count) ' a message, no row
+        Assert.Contains("ana S (ana)", f.lbUsers.Items.Cast(Of String))
+        f.lbUsers.SelectedItem = "ana S (ana)"
+        Ui.WithDialogs(Sub() f.btnRemover.PerformClick(), DialogResult.Yes)
+        Dim users = f.lbUsers.Items.Cast(Of String).ToList()
+        Assert.DoesNotContain("ana S (ana)", users) : Assert.Contains("rui S (rui)", users)
+        Dim log As String = Path.Combine(Dir, "ad.log"), xls As String = Path.Combine(Dir, "ad.xls")
+        File.Copy("ADLog.mdb", log, True) : File.Delete(xls)
+        Ui.WithDialogs(Sub() f.cmdAbrir.PerformClick(), answer:=PickFile(log))
+        Assert.Equal(log, strADLogDBPath)
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(xls))
+        Assert.Equal("Arquivo exportado!", f.lbInfo.Text)
+        Assert.True(File.Exists(xls))
+        f.cmdLimpar.PerformClick()
+        Assert.Equal("", strADLogDBPath)
+        f.lbUsers.SelectedItem = "rui S (rui)"
+        Ui.WithDialogs(Sub() f.btnRemover.PerformClick(), DialogResult.Yes)
+        f.Close()
+    End Sub
 End Class
