@@ -193,4 +193,32 @@ Public Class ToolsTests
         Ui.WithDialogs(Sub() f.btnRemover.PerformClick(), DialogResult.Yes)
         f.Close()
     End Sub
+    <Fact>
+    Public Sub WorkspaceAndChartOpenPerModelAndWaitWhileOnline()
+        For Each m As String() In {New String() {"KM710/V1", "frmKM710_Explorer", "frmKM710_Chart"}, New String() {"XM101/V1", "frmXM101_Explorer", "frmXM101_Chart"}}
+            NewFile(P.Main, m(0))
+            CloseAll()
+            P.Main.mnuConfiguracao.PerformClick()
+            P.Main.mnuGrafico.PerformClick()
+            Ui.Pump(100)
+            Dim names = P.Main.MdiChildren.Select(Function(f) f.Name).ToList()
+            Assert.Contains(m(1), names) : Assert.Contains(m(2), names)
+            CloseAll()
+        Next
+        gintOnLineStatus = 1
+        P.Main.mnuConfiguracao.PerformClick()
+        P.Main.mnuGrafico.PerformClick()
+        gintOnLineStatus = 0
+        Assert.Empty(P.Main.MdiChildren)
+        Assert.True(gblnShowfrmConfigXM101) : Assert.True(gblnShowFormGrafico)
+        gblnShowfrmConfigXM101 = False : gblnShowFormGrafico = False
+        ' DL200 has no chart: a message, and no window.
+        NewFile(P.Main, "DL200/V1")
+        CloseAll()
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() P.Main.mnuGrafico.PerformClick())
+        Assert.Single(Ui.Shown) : Assert.Empty(P.Main.MdiChildren)
+        Ui.WithDialogs(Sub() P.Main.mnuFileClose.PerformClick(), DialogResult.No)
+        Assert.False(P.Main.mnuGrafico.Enabled)
+    End Sub
 End Class
