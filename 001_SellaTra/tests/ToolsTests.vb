@@ -221,4 +221,35 @@ Public Class ToolsTests
         Ui.WithDialogs(Sub() P.Main.mnuFileClose.PerformClick(), DialogResult.No)
         Assert.False(P.Main.mnuGrafico.Enabled)
     End Sub
+    <Fact>
+    Public Sub HistoryFileNewExistingOpenAndClose()
+        NewFile(P.Main, "XM101/V1")
+        P.Main.mnuGrafico.PerformClick()
+        MyProject.Forms.frmXM101_Chart.cmdHistorico.PerformClick()
+        Dim h As frmHistorico = MyProject.Forms.frmHistorico
+        Dim f1 As String = Path.Combine(Dir, "t1.his")
+        If File.Exists(f1) Then File.Delete(f1)
+        Ui.WithDialogs(Sub() h.cmdNovo.PerformClick(), answer:=PickFile(f1))
+        Assert.Equal(f1, gstructDadosTrend.strPathFileHistoricoTrend)
+        Dim db As DAO.Database = DAODBEngine_definst.OpenDatabase(f1)
+        For Each r As String In {"1, 1, 20.5, '01/01/2024 10:00:00'", "1, 2, 21, '01/01/2024 10:00:01'", "2, 1, 30.25, '01/01/2024 11:00:00'"}
+            db.Execute("INSERT INTO XM101_Grafico (Sequencia, [Index], EAI1, Date_Time, Tipo_Equip) VALUES (" & r & ", 12)")
+        Next
+        db.Close()
+        ' A file without a trend table is refused, and the list stays empty.
+        Dim f2 As String = HisFile("t2.his")
+        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=PickFile(f2))
+        Assert.Equal(0, h.dgridHistorico.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=PickFile(f1))
+        Assert.Equal(2, h.dgridHistorico.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        db = DAODBEngine_definst.OpenDatabase(f1)
+        Assert.True(MOD_FunBool_CampoExistente(db, "XM101_Grafico", "TempAmbiente")) ' the missing field was added
+        db.Close()
+        h.dgridHistorico.CurrentCell = h.dgridHistorico.Rows(1).Cells(0)
+        Ui.WithDialogs(Sub() h.cmdOk.PerformClick())
+        Assert.Equal(2, CInt(gstructDadosTrend.sintHistoricoSequencia))
+        Ui.WithDialogs(Sub() h.cmdCancelar.PerformClick())
+        Assert.False(h.Visible)
+        CloseAll()
+    End Sub
 End Class
