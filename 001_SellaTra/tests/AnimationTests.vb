@@ -1,0 +1,73 @@
+Imports SellaTra.My
+Imports System.Reflection
+
+''' <summary>Animation screens of a file, from the KM710 Explorer's context menu (issue 14).</summary>
+<Collection("Program")>
+Public Class AnimationTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim v As Object = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+        Return v
+    End Function
+
+    Private Shared Function Rows(ByVal sql As String) As Integer
+        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        If Not rs.EOF Then rs.MoveLast()
+        Rows = rs.RecordCount
+        rs.Close()
+    End Function
+
+    Private Shared Function Props(ByVal name As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim sp = TryCast(f, frmScreenPropriedade)
+                   If sp Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                   sp.txtName.Text = name : sp.txtComentario.Text = name & " c"
+                   sp.cmdOk.PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub ScreenNewWidgetSavedEditRunStopDelete()
+        ToolsTests.NewFile(P.Main, "KM710/V1")
+        Dim ex As frmKM710_Explorer = MyProject.Forms.frmKM710_Explorer
+        Dim tree As TreeView = ex.trwKM710Config
+        Dim anim As TreeNode = tree.Nodes.Find("nAnimation", True)(0)
+        tree.SelectedNode = anim
+        Ui.WithDialogs(Sub() ex.MnuNovo.PerformClick(), answer:=Props("Sala A"))
+        Assert.Equal("Sala A", Scalar("SELECT Nome FROM TelasDef WHERE Indice = 0"))
+        Assert.Equal("Sala A", anim.Nodes(0).Text)
+        Dim scr As frmScreen = gstrucPropTela(0).frmTela
+        Assert.True(scr.Visible)
+        ' Two widgets from the image list: a thermometer and a gauge.
+        Dim add As MethodInfo = GetType(frmScreen).GetMethod("ImageListBoxControl1_DoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each i As Integer In {2, 3}
+            scr.ImageListBoxControl1.SelectedIndex = i
+            add.Invoke(scr, {scr.ImageListBoxControl1, EventArgs.Empty})
+        Next
+        Assert.Equal(2, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
+        Dim termo = scr.VbWidgetWin1.Widget.DeviceList.Cast(Of Object).First(Function(d) d.IsVisible)
+        termo.Location = New Drawing.Point(77, 55)
+        scr.Close()
+        Assert.Equal(77L, CLng(Scalar("SELECT X FROM TelaControleDef WHERE IndiceTela = 0 AND Tipo = 3")))
+        tree.SelectedNode = anim.Nodes(0)
+        Ui.WithDialogs(Sub() ex.MnuEditar.PerformClick(), answer:=Props("Sala B"))
+        Assert.Equal("Sala B", Scalar("SELECT Nome FROM TelasDef WHERE Indice = 0"))
+        tree.SelectedNode = anim.Nodes(0)
+        ex.MnuRun.PerformClick()
+        Assert.Equal(-1L, CLng(Scalar("SELECT Run FROM TelasDef WHERE Indice = 0")))
+        ex.mnuParar.PerformClick()
+        Assert.Equal(0L, CLng(Scalar("SELECT Run FROM TelasDef WHERE Indice = 0")))
+        tree.SelectedNode = anim.Nodes(0)
+        ex.MnuDeletar.PerformClick()
+        Assert.Null(Scalar("SELECT Nome FROM TelasDef"))
+        Assert.Equal(0, Rows("SELECT * FROM TelaControleDef"))
+        P.Main.CloseAllToolStripMenuItem.PerformClick()
+    End Sub
+End Class
