@@ -52,8 +52,24 @@ Public Class AnimationTests
             add.Invoke(scr, {scr.ImageListBoxControl1, EventArgs.Empty})
         Next
         Assert.Equal(2, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
-        Dim termo = scr.VbWidgetWin1.Widget.DeviceList.Cast(Of Object).First(Function(d) d.IsVisible)
-        termo.Location = New Drawing.Point(77, 55)
+        Dim shown = scr.VbWidgetWin1.Widget.DeviceList.Cast(Of Object).Where(Function(d) d.IsVisible).ToList()
+        shown(0).Location = New Drawing.Point(77, 55) : shown(1).Location = New Drawing.Point(300, 200)
+        ' Properties of the thermometer (a click selects it); a wrong maximum falls back to 100.
+        Dim down As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 80, 60, 0)})
+        Ui.WithDialogs(Sub() scr.MnuObjectPropriety.PerformClick(), answer:=Sub(f)
+                                                                                  Dim m = TryCast(f, frmScreenMenu)
+                                                                                  If m Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                                  m.chkAnimate.Checked = True : m.cmbGetVariable.SelectedIndex = 1
+                                                                                  m.txtLimMin.Text = "5" : m.txtLimMax.Text = "x" : m.txtTexto.Text = "T1"
+                                                                                  m.BeginInvoke(New Action(AddressOf m.cmdOk.PerformClick)) ' its own messages come next
+                                                                              End Sub)
+        Assert.Equal(5.0, CDbl(Scalar("SELECT Min FROM TelaControleDef WHERE Tipo = 3")))
+        Assert.Equal(100.0, CDbl(Scalar("SELECT Max FROM TelaControleDef WHERE Tipo = 3")))
+        ' Delete the gauge.
+        down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 305, 205, 0)})
+        scr.MnuDeletar.PerformClick()
+        Assert.Equal(1, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
         scr.Close()
         Assert.Equal(77L, CLng(Scalar("SELECT X FROM TelaControleDef WHERE IndiceTela = 0 AND Tipo = 3")))
         tree.SelectedNode = anim.Nodes(0)
