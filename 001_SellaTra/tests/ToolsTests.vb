@@ -252,4 +252,27 @@ Public Class ToolsTests
         Assert.False(h.Visible)
         CloseAll()
     End Sub
+    <Fact>
+    Public Sub UserScaleOfTheOlderTrendIsKeptOnOk()
+        NewFile(P.Main, "PSM750A/V1")
+        P.Main.mnuGrafico.PerformClick()
+        MyProject.Forms.frmVBChartPSM750A.cmdEscUser.PerformClick()
+        Dim u As frmEscalaUsuarioTrend = MyProject.Forms.frmEscalaUsuarioTrend
+        u.ndVMaxX.Value = 250 : u.ndVMinX.Value = -20 : u.optEscAuto.Checked = False
+        u.txtQtdPontos.Text = "1" : u.txtStartTrend.Text = ""
+        ' No start point: a message, and the window stays.
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() u.cmdOk.PerformClick())
+        Assert.Single(Ui.Shown) : Assert.True(u.Visible)
+        u.txtStartTrend.Text = "50" : u.txtPontoFinal.Text = "20"
+        Ui.WithDialogs(Sub() u.cmdCor.PerformClick())
+        Assert.Equal(u.picColor.BackColor, gstrucChart.CorFundo)
+        u.cmdOk.PerformClick()
+        Assert.Equal(250.0, CDbl(gstrucChart.EsUsVMaxY)) : Assert.Equal(-20.0, CDbl(gstrucChart.EsUsVMinY))
+        Assert.Equal(1, CInt(gstrucChart.TipoEscala)) : Assert.Equal(60, CInt(gstrucChart.PontosJanela))
+        Assert.Equal(20, CInt(gstrucChart.PlotPontoInicial)) : Assert.Equal(50, CInt(gstrucChart.PlotPontoFinal))
+        Assert.False(u.Visible)
+        CloseAll()
+        If MyProject.Forms.frmVBChartPSM750A.Visible Then MyProject.Forms.frmVBChartPSM750A.Close()
+    End Sub
 End Class
