@@ -84,6 +84,6 @@ Public Class AnimationTests
         ex.MnuDeletar.PerformClick()
         Assert.Null(Scalar("SELECT Nome FROM TelasDef"))
         Assert.Equal(0, Rows("SELECT * FROM TelaControleDef"))
-        P.Main.CloseAllToolStripMenuItem.PerformClick()
+        ToolsTests.CloseFile(P.Main)
     End Sub
 End Class

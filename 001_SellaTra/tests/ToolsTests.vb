@@ -41,6 +41,12 @@ Public Class ToolsTests
         Ui.Pump(100)
     End Sub
 
+    ''' <summary>File › Close, unsaved changes dropped.</summary>
+    Friend Shared Sub CloseFile(ByVal m As frmMain)
+        m.CloseAllToolStripMenuItem.PerformClick()
+        Ui.WithDialogs(Sub() m.mnuFileClose.PerformClick(), DialogResult.No)
+    End Sub
+
     <Fact>
     Public Sub PreferencesTakeEffectOnSair()
         Dim keep As Integer = gintAjusteTCPDL200
@@ -98,6 +104,12 @@ Public Class ToolsTests
         Assert.Equal(0, gintLanguage)
         Assert.Equal("&Arquivo", P.Main.FileMenu.Text)
         Assert.Equal(GetStrings(111), x.cmbAbrir.Text)
+        ' Refused while polling: a message, the language stays.
+        gblnIsCommPolling.IsCommPoll = True
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() P.Main.mnuLangEnglish.PerformClick())
+        gblnIsCommPolling.IsCommPoll = False
+        Assert.Single(Ui.Shown) : Assert.Equal(0, gintLanguage)
         CloseAll()
     End Sub
 
@@ -250,7 +262,7 @@ Public Class ToolsTests
         Assert.Equal(2, CInt(gstructDadosTrend.sintHistoricoSequencia))
         Ui.WithDialogs(Sub() h.cmdCancelar.PerformClick())
         Assert.False(h.Visible)
-        CloseAll()
+        CloseFile(P.Main)
     End Sub
     <Fact>
     Public Sub UserScaleOfTheOlderTrendIsKeptOnOk()
@@ -272,7 +284,7 @@ Public Class ToolsTests
         Assert.Equal(1, CInt(gstrucChart.TipoEscala)) : Assert.Equal(60, CInt(gstrucChart.PontosJanela))
         Assert.Equal(20, CInt(gstrucChart.PlotPontoInicial)) : Assert.Equal(50, CInt(gstrucChart.PlotPontoFinal))
         Assert.False(u.Visible)
-        CloseAll()
         If MyProject.Forms.frmVBChartPSM750A.Visible Then MyProject.Forms.frmVBChartPSM750A.Close()
+        CloseFile(P.Main)
     End Sub
 End Class
