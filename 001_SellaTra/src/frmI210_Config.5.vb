@@ -220,7 +220,8 @@ Partial Public Class frmI210_Config
                     ' Writing back to the cell raises CellValueChanged again. The rounded value is
                     ' already inside ±30000, so the second pass only rounds it again and shows no
                     ' message.
-                    dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Round(CurrVal, intCasasDecimais)
+                    ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                    If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Round(CurrVal, intCasasDecimais)) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Round(CurrVal, intCasasDecimais)
                 End If
 
             Else

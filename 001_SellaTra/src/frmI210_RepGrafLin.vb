@@ -222,7 +222,8 @@ Public Class frmI210_RepGrafLin
                 MsgBox("O Parâmetro da Linearização: " & dgViewLin.Rows(e.RowIndex).Cells(0).Value & " não esta dentro da faixa permitida.", vbCritical)
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = celValue
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, celValue) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = celValue
             End If
             ' Each accepted edit redraws the chart from the grid.
             ChangeData()

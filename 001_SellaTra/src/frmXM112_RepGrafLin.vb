@@ -253,7 +253,8 @@ Public Class frmXM112_RepGrafLin
                 MsgBox("O Parâmetro da Linearização: " & dgViewLin.Rows(e.RowIndex).Cells(0).Value & " não esta dentro da faixa permitida.", MsgBoxStyle.Critical)
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = val1
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, val1) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = val1
             End If
 
             ChangeData()
