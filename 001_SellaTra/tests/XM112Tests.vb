@@ -20,3 +20,15 @@ Public Class XM112Tests
         CloseFile()
     End Sub
 End Class
+<Collection("Program")>
+Public Class XM112Online
+    <Fact>
+    Public Sub ExploreOnline()
+        Using New Instrument(24)
+            Upload()
+            Console.WriteLine(String.Join(vbLf, Said))
+            Console.WriteLine(gintOnLineStatus & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
+            CloseFile()
+        End Using
+    End Sub
+End Class
