@@ -37,7 +37,6 @@ Friend Module ModelJobs
     Public Sub Answer(ByVal f As Form)
         Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
-        If Said.Last.StartsWith("Sem") Then Console.WriteLine(Environment.StackTrace) 'DBG
         f.DialogResult = DialogResult.OK
     End Sub
 
@@ -45,8 +44,8 @@ Friend Module ModelJobs
         Return Application.OpenForms.Cast(Of Form).Any(Function(x) x.Name = name AndAlso x.Visible)
     End Function
 
-    ''' <summary>Tools › Online over Ethernet to the instrument on 127.0.0.1:502: scan address 1, then Upload.</summary>
-    Public Sub Upload()
+    ''' <summary>Tools › Online over Ethernet to the instrument on 127.0.0.1:502: scan address 1, then Upload (or Download).</summary>
+    Public Sub Online(Optional ByVal download As Boolean = False)
         gbytTipoConexao = 2 : gstrENIP = "127.0.0.1" : gintENPort = 502
         Dim o As frmOnline = F.frmOnline
         Ui.WithDialogs(Sub()
@@ -55,10 +54,42 @@ Friend Module ModelJobs
                            o.nUpDownEndereco.Value = 1
                            o.cmdProcurar.PerformClick()
                            Ui.Pump(300)
-                           o.cmdUpl.PerformClick()
+                           If download Then o.cmdDwl.PerformClick() Else o.cmdUpl.PerformClick()
                            Ui.Pump(500)
                        End Sub, answer:=AddressOf Answer)
     End Sub
+
+    ''' <summary>Runs the online command queue (frmMain.tmrOnLineComm) until it is empty.</summary>
+    Public Sub RunQueue()
+        For i As Integer = 1 To 100
+            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
+            If gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1 Then Exit For
+        Next
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Modbus TCP to the instrument: reads n registers (function 3), or writes one (function 6) when v is given.</summary>
+    Public Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
+        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
+            Dim s = c.GetStream()
+            Dim q As Byte() = {0, 1, 0, 0, 0, 6, 1, CByte(If(v < 0, 3, 6)), CByte(addr >> 8), CByte(addr And 255), CByte(If(v < 0, n, v) >> 8), CByte(If(v < 0, n, v) And 255)}
+            s.Write(q, 0, q.Length)
+            s.ReadTimeout = 3000
+            Dim b(300) As Byte, k As Integer = 0
+            Do
+                k += s.Read(b, k, b.Length - k)
+            Loop Until k >= 9 AndAlso k >= 6 + b(5)
+            If v >= 0 Then Return {v}
+            Return Enumerable.Range(0, n).Select(Function(x) b(9 + 2 * x) * 256 + b(10 + 2 * x)).ToArray()
+        End Using
+    End Function
+
+    ''' <summary>Valor of a mnemonic in Trab's model table, or the Offset column.</summary>
+    Public Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor") As Double
+        Dim r = gdbTrab.OpenRecordset("SELECT * FROM [" & table & "] WHERE Mnemonico = '" & mn & "'")
+        Cfg = CDbl(r.Fields(col).Value)
+        r.Close()
+    End Function
 
     ''' <summary>Offline, File › Close without saving.</summary>
     Public Sub CloseFile()

@@ -1,5 +1,3 @@
-Imports SellaTra.My
-
 <Collection("Program")>
 Public Class XM112Tests
     Private ReadOnly P As ProgramFixture
@@ -9,25 +7,36 @@ Public Class XM112Tests
     End Sub
 
     <Fact>
-    Public Sub Explore()
+    Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
         NewFile("XM112/V1")
-        Assert.True(IsOpen("frmXM112_Explorer"))
         Dim tv = F.frmXM112_Explorer.trwXM112Config
-        For Each nm In {"nCConfig", "nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nCommunication", "nCConfig"}
-            Console.WriteLine(nm & ": " & String.Join(" | ", SelectNode(tv, nm, DialogResult.Cancel)))
-            Console.WriteLine(String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
+        SelectNode(tv, "nCConfig")
+        F.frmXM112_Config.nUDFiltroEntrada.Value = 27
+        For Each nm In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico"}
+            Assert.Empty(SelectNode(tv, nm))
         Next
+        Assert.Equal(27.0, Cfg("XM112_Config", "FLTIN"))
+        Assert.True(IsOpen("frmXM112_MonitoraStatus") And IsOpen("frmmonitoracao") And IsOpen("frmXM112_Chart"))
         CloseFile()
     End Sub
-End Class
-<Collection("Program")>
-Public Class XM112Online
+
     <Fact>
-    Public Sub ExploreOnline()
+    Public Sub DownloadThenUploadThroughTheInstrument()
         Using New Instrument(24)
-            Upload()
-            Console.WriteLine(String.Join(vbLf, Said))
-            Console.WriteLine(gintOnLineStatus & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
+            NewFile("XM112/V1")
+            SelectNode(F.frmXM112_Explorer.trwXM112Config, "nCConfig")
+            F.frmXM112_Config.nUDFiltroEntrada.Value = 35
+            Online(download:=True)
+            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
+            Dim off = CInt(Cfg("XM112_Modbus", "FLTIN", "Offset"))
+            Console.WriteLine(String.Join(",", Regs(0, 40)))
+            Assert.Equal(35, Regs(off)(0))
+            Regs(off, v:=45)
+            F.frmXM112_Dwl_Up.Show()
+            F.frmXM112_Dwl_Up.cmdUpload.PerformClick()
+            RunQueue()
+            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
+            Assert.Equal(45.0, Cfg("XM112_Config", "FLTIN"))
             CloseFile()
         End Using
     End Sub
