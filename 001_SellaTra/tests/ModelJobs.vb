@@ -91,6 +91,28 @@ Friend Module ModelJobs
         r.Close()
     End Function
 
+    ''' <summary>Registers a calibration user in the ADLogger screen (Tools › ADLogger) as a manager does.</summary>
+    Public Sub CalUser(ByVal internal As Boolean)
+        Dim a = F.frmADLogger
+        Ui.WithDialogs(Sub()
+                           a.Show()
+                           a.txtSenhaADLogger.Text = If(internal, "1921681254", "9999")
+                           a.btnConfirmar.PerformClick()
+                           a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "cal" & internal : a.txtSenha.Text = "cal1"
+                           a.btnCadastrar.PerformClick()
+                           a.Close()
+                       End Sub, answer:=AddressOf Answer)
+    End Sub
+
+    ''' <summary>Types user and password into a calibration screen and clicks its login button; runs the queue.</summary>
+    Public Sub Login(ByVal cal As Form, ByVal pwd As String, Optional ByVal internal As Boolean = True)
+        CalUser(internal)
+        cal.Controls.Find("txtUsuario", True)(0).Text = "cal" & internal
+        cal.Controls.Find("txtSenha", True)(0).Text = pwd
+        Ui.WithDialogs(Sub() CType(cal.Controls.Find("btnLogin", True)(0), Button).PerformClick(), answer:=AddressOf Answer)
+        RunQueue()
+    End Sub
+
     ''' <summary>Offline, File › Close without saving.</summary>
     Public Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()

@@ -41,3 +41,58 @@ Public Class XM112Tests
         End Using
     End Sub
 End Class
+
+<Collection("Program")>
+Public Class XM112OnlineTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub RelayForceAndResetWriteLDREL()
+        Using New Instrument(24)
+            NewFile("XM112/V1")
+            Online(download:=True)
+            SelectNode(F.frmXM112_Explorer.trwXM112Config, "nVizualizarStatus")
+            RunQueue()
+            Dim st = F.frmXM112_MonitoraStatus, off = CInt(Cfg("XM112_Modbus", "LDREL", "Offset"))
+            st.cmdForceRele1.PerformClick()
+            RunQueue()
+            Assert.Equal(4, Regs(off)(0))
+            st.cmdResetRele1.PerformClick()
+            RunQueue()
+            Assert.Equal(1, Regs(off)(0))
+            CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginSendsZeroAndWritesAndReadsSerial()
+        Using New Instrument(24)
+            NewFile("XM112/V1")
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = F.frmXM112_Calibracao
+            Login(c, "wrong")
+            Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
+            Assert.False(c.gbCalibracao.Visible)
+            Login(c, "cal1")
+            Assert.True(c.gbCalibracao.Visible)
+            c.tabCalibracao.SelectedTab = c.tabGeral
+            c.cmdZero.PerformClick()
+            RunQueue()
+            c.tabCalibracao.SelectedTab = c.TabTrocaSerial
+            c.nUDSerial.Value = 1234
+            c.cmdEnviarSerial.PerformClick()
+            RunQueue()
+            c.nUDSerial.Value = 0
+            c.cmdLerSerial.PerformClick()
+            RunQueue()
+            Assert.Equal(1234D, c.nUDSerial.Value)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+End Class
