@@ -41,7 +41,7 @@ Friend Module ModelJobs
     End Sub
 
     Public Function IsOpen(ByVal name As String) As Boolean
-        Return Application.OpenForms.Cast(Of Form).Any(Function(x) x.Name = name AndAlso x.Visible)
+        Return Application.OpenForms.Cast(Of Form).Any(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase) AndAlso x.Visible)
     End Function
 
     ''' <summary>Tools › Online over Ethernet to the instrument on 127.0.0.1:502: scan address 1, then Upload (or Download).</summary>
@@ -111,6 +111,54 @@ Friend Module ModelJobs
         cal.Controls.Find("txtSenha", True)(0).Text = pwd
         Ui.WithDialogs(Sub() CType(cal.Controls.Find("btnLogin", True)(0), Button).PerformClick(), answer:=AddressOf Answer)
         RunQueue()
+    End Sub
+
+    ''' <summary>Workspace job: New file, Config node, a filter value typed, other nodes selected (saves); asserts the Trab row and the screens.</summary>
+    Public Sub Workspace(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String)
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        filter().Value = 27
+        For Each nm In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico"}
+            Assert.Empty(SelectNode(tv(), nm))
+        Next
+        Assert.Equal(27.0, Cfg(m & "_Config", mn))
+        Assert.True(IsOpen("frm" & m & "_MonitoraStatus") And IsOpen("frmmonitoracao") And IsOpen("frm" & m & "_Chart"), String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
+        CloseFile()
+    End Sub
+
+    ''' <summary>Download job (frmOnline Download) then Upload job (the Dwl_Up screen's Upload) through the instrument.</summary>
+    Public Sub DownUp(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String, ByVal upload As Func(Of Button))
+        Using New Instrument(model)
+            NewFile(item)
+            SelectNode(tv(), "nCConfig")
+            filter().Value = 35
+            Online(download:=True)
+            Dim off = CInt(Cfg(m & "_Modbus", mn, "Offset"))
+            Assert.Equal(35, Regs(off)(0))
+            Regs(off, v:=45)
+            upload().FindForm().Show()
+            upload().PerformClick()
+            RunQueue()
+            Assert.Equal(45.0, Cfg(m & "_Config", mn))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Status job: online, Status node, each relay forced and reset; asserts the register the program looked up.</summary>
+    Public Sub Relays(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal mn As String, ParamArray ByVal steps() As Object)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            SelectNode(tv(), "nVizualizarStatus")
+            RunQueue()
+            Dim off = CInt(Cfg(m & "_Modbus", mn, "Offset"))
+            For i As Integer = 0 To steps.Length - 1 Step 2
+                CType(steps(i), Func(Of Button))().PerformClick()
+                RunQueue()
+                Assert.Equal(CInt(steps(i + 1)), Regs(off)(0))
+            Next
+            CloseFile()
+        End Using
     End Sub
 
     ''' <summary>Offline, File › Close without saving.</summary>

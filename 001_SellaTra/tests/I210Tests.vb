@@ -1,0 +1,27 @@
+<Collection("Program")>
+Public Class I210Tests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmI210_Explorer.trwI210Config
+    Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmI210_Config.nUDFiltroEntrada
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
+        Workspace("I210/V1", "I210", Tv, Flt, "FLTIN")
+    End Sub
+
+    <Fact>
+    Public Sub DownloadThenUploadThroughTheInstrument()
+        DownUp(27, "I210/V1", "I210", Tv, Flt, "FLTIN", Function() F.frmI210_Dwl_Up.cmdUpload)
+    End Sub
+
+    <Fact>
+    Public Sub RelaysForceAndResetWriteLDREL()
+        Dim s = Function() F.frmI210_MonitoraStatus
+        Relays(27, "I210/V1", "I210", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
+               CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
+    End Sub
+End Class
