@@ -1,0 +1,50 @@
+<Collection("Program")>
+Public Class XJ102Tests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmXJ102_Explorer.trwXJ102Config
+    Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmXJ102_Config.nUDFiltroEntrada
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
+        Workspace("XJ102/V1", "XJ102", Tv, Flt, "FLTIN")
+    End Sub
+
+    <Fact>
+    Public Sub DownloadThenUploadThroughTheInstrument()
+        DownUp(30, "XJ102/V1", "XJ102", Tv, Flt, "FLTIN", Function() F.frmXJ102_Dwl_Up.cmdUpload)
+    End Sub
+
+    <Fact>
+    Public Sub RelayForceAndResetWriteLDREL()
+        Dim s = Function() F.frmXJ102_MonitoraStatus
+        Relays(30, "XJ102/V1", "XJ102", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1)
+    End Sub
+
+    <Fact>
+    Public Sub TareAndWeightResetAreSentOnlineAndNothingOffline()
+        Using New Instrument(30)
+            NewFile("XJ102/V1")
+            SelectNode(Tv(), "nCConfig")
+            Dim c = F.frmXJ102_Config
+            c.tabXJ102.SelectedTab = c.tabTara
+            c.cmbTaraDestara.SelectedIndex = 1
+            c.cmdEnviarTara.PerformClick()
+            Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
+            Online(download:=True)
+            c = F.frmXJ102_Config
+            c.tabXJ102.SelectedTab = c.tabTara
+            c.cmbTaraDestara.SelectedIndex = 2
+            c.cmdEnviarTara.PerformClick()
+            c.cmbResetPeso.SelectedIndex = 3
+            c.cmdEnviarResetPeso.PerformClick()
+            RunQueue()
+            Assert.Equal(2, Regs(CInt(Cfg("XJ102_Modbus", "TARA", "Offset")))(0))
+            Assert.Equal(3, Regs(CInt(Cfg("XJ102_Modbus", "RSTPS", "Offset")))(0))
+            CloseFile()
+        End Using
+    End Sub
+End Class
