@@ -1,0 +1,27 @@
+<Collection("Program")>
+Public Class XM152Tests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmXM152_Explorer.trwXM152Config
+    Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmXM152_Config.nUDFiltroEntrada_C2
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
+        Workspace("XM152/V1", "XM152", Tv, Flt, "FLTIN1")
+    End Sub
+
+    <Fact>
+    Public Sub DownloadThenUploadThroughTheInstrument()
+        DownUp(31, "XM152/V1", "XM152", Tv, Flt, "FLTIN1", Function() F.frmXM152_Dwl_Up.cmdUpload)
+    End Sub
+
+    <Fact>
+    Public Sub RelaysForceAndResetWriteSRRL()
+        Dim s = Function() F.frmXM152_MonitoraStatus
+        Relays(31, "XM152/V1", "XM152", Tv, "SRRL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
+               CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
+    End Sub
+End Class
