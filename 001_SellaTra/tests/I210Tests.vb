@@ -24,4 +24,9 @@ Public Class I210Tests
         Relays(27, "I210/V1", "I210", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
                CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
     End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(27, "I210/V1", "cmdZero")
+    End Sub
 End Class

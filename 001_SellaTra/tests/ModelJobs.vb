@@ -161,6 +161,47 @@ Friend Module ModelJobs
         End Using
     End Sub
 
+    ''' <summary>Calibration job: Tools › Calibration online, a wrong then a right login, a zero button, serial written then read back.</summary>
+    Public Sub Calibrate(ByVal model As Integer, ByVal item As String, ByVal zero As String)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
+            Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+            Dim g = c.Controls.Find("gbCalibracao", True)(0)
+            Login(c, "wrong")
+            Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
+            Assert.False(g.Visible)
+            Login(c, "cal1")
+            Assert.True(g.Visible)
+            Dim tabs = CType(c.Controls.Find("tabCalibracao", True)(0), TabControl)
+            Dim k = Said.Count
+            tabs.SelectedTab = Page(b(zero))
+            b(zero).PerformClick()
+            RunQueue()
+            Assert.Equal(k, Said.Count)
+            Dim sn = CType(c.Controls.Find("nUDSerial", True)(0), NumericUpDown)
+            tabs.SelectedTab = Page(sn)
+            sn.Value = 1234 + model
+            b("cmdEnviarSerial").PerformClick()
+            RunQueue()
+            sn.Value = 0
+            b("cmdLerSerial").PerformClick()
+            RunQueue()
+            Assert.Equal(1234D + model, sn.Value)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    Private Function Page(ByVal c As Control) As TabPage
+        Do Until TypeOf c Is TabPage
+            c = c.Parent
+        Loop
+        Return CType(c, TabPage)
+    End Function
+
     ''' <summary>Offline, File › Close without saving.</summary>
     Public Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()

@@ -47,4 +47,9 @@ Public Class XJ102Tests
             CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(30, "XJ102/V1", "cmdZeroSensor")
+    End Sub
 End Class

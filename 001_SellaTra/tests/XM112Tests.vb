@@ -69,30 +69,7 @@ Public Class XM112OnlineTests
     End Sub
 
     <Fact>
-    Public Sub CalibrationLoginSendsZeroAndWritesAndReadsSerial()
-        Using New Instrument(24)
-            NewFile("XM112/V1")
-            Online(download:=True)
-            F.frmMain.MnuCalibracao.PerformClick()
-            Dim c = F.frmXM112_Calibracao
-            Login(c, "wrong")
-            Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
-            Assert.False(c.gbCalibracao.Visible)
-            Login(c, "cal1")
-            Assert.True(c.gbCalibracao.Visible)
-            c.tabCalibracao.SelectedTab = c.tabGeral
-            c.cmdZero.PerformClick()
-            RunQueue()
-            c.tabCalibracao.SelectedTab = c.TabTrocaSerial
-            c.nUDSerial.Value = 1234
-            c.cmdEnviarSerial.PerformClick()
-            RunQueue()
-            c.nUDSerial.Value = 0
-            c.cmdLerSerial.PerformClick()
-            RunQueue()
-            Assert.Equal(1234D, c.nUDSerial.Value)
-            c.Close()
-            CloseFile()
-        End Using
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(24, "XM112/V1", "cmdZero")
     End Sub
 End Class

@@ -24,4 +24,9 @@ Public Class XM152Tests
         Relays(31, "XM152/V1", "XM152", Tv, "SRRL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
                CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
     End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(31, "XM152/V1", "cmdZeroC0")
+    End Sub
 End Class
