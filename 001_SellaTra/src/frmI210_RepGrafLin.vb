@@ -188,6 +188,8 @@ Public Class frmI210_RepGrafLin
     End Sub
 
     Private Sub dgViewLin_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         Dim celValue As Single
         Dim celMaxVal As Single
         Dim celMinVal As Single

@@ -220,6 +220,8 @@ Public Class frmXM112_RepGrafLin
     End Sub
 
     Private Sub dgViewLin_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         Dim val1 As Single
         Dim max_Val As Single
         Dim max_Val0 As Single

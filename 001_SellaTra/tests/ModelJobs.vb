@@ -195,12 +195,44 @@ Friend Module ModelJobs
         End Using
     End Sub
 
-    Private Function Page(ByVal c As Control) As TabPage
+    Public Function Page(ByVal c As Control) As TabPage
         Do Until TypeOf c Is TabPage
             c = c.Parent
         Loop
         Return CType(c, TabPage)
     End Function
+
+    ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.</summary>
+    Public Function FileAnswer(ByVal path As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim cb = AllControls(f).OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).ToList()
+                   If cb.Count = 0 Then Answer(f) : Return
+                   cb.Last().Text = path
+                   AllControls(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") Like "Save*" OrElse x.Text.Replace("&", "") Like "Open*").PerformClick()
+               End Sub
+    End Function
+
+    Public Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Linearization graph job: Config "Gráfico" opens the graph of the Config table's points; "Cancelar" closes it.</summary>
+    Public Sub LinGraph(ByVal item As String, ByVal tv As Func(Of TreeView), ByVal cfg As Func(Of Form), ByVal graph As String)
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim grid = CType(cfg().Controls.Find("dgViewLin", True)(0), DataGridView)
+        grid.Rows(0).Cells(2).Value = "77"
+        Dim b = CType(cfg().Controls.Find("cmdLinAnaGrafico", True)(0), Button), seen As Object = Nothing
+        CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
+        Ui.WithDialogs(Sub() b.PerformClick(), answer:=Sub(f)
+                                                          If f.GetType().Name <> graph Then Answer(f) : Return
+                                                          seen = CType(f.Controls.Find("dgViewLin", True)(0), DataGridView).Rows(0).Cells(2).Value
+                                                          CType(f.Controls.Find("cmdCancelar", True)(0), Button).PerformClick()
+                                                      End Sub)
+        Assert.Equal("77", CStr(seen))
+        Assert.False(IsOpen(graph))
+        CloseFile()
+    End Sub
 
     ''' <summary>Offline, File › Close without saving.</summary>
     Public Sub CloseFile()
