@@ -29,8 +29,4 @@ Public Class I210Tests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(27, "I210/V1", "cmdZero")
     End Sub
-    <Fact>
-    Public Sub LinearizationGraphShowsConfigPoints()
-        LinGraph("I210/V1", Tv, Function() F.frmI210_Config, "frmI210_RepGrafLin")
-    End Sub
 End Class

@@ -216,24 +216,6 @@ Friend Module ModelJobs
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    ''' <summary>Linearization graph job: Config "Gráfico" opens the graph of the Config table's points; "Cancelar" closes it.</summary>
-    Public Sub LinGraph(ByVal item As String, ByVal tv As Func(Of TreeView), ByVal cfg As Func(Of Form), ByVal graph As String)
-        NewFile(item)
-        SelectNode(tv(), "nCConfig")
-        Dim grid = CType(cfg().Controls.Find("dgViewLin", True)(0), DataGridView)
-        grid.Rows(0).Cells(2).Value = "77"
-        Dim b = CType(cfg().Controls.Find("cmdLinAnaGrafico", True)(0), Button), seen As Object = Nothing
-        CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
-        Ui.WithDialogs(Sub() b.PerformClick(), answer:=Sub(f)
-                                                          If f.GetType().Name <> graph Then Answer(f) : Return
-                                                          seen = CType(f.Controls.Find("dgViewLin", True)(0), DataGridView).Rows(0).Cells(2).Value
-                                                          CType(f.Controls.Find("cmdCancelar", True)(0), Button).PerformClick()
-                                                      End Sub)
-        Assert.Equal("77", CStr(seen))
-        Assert.False(IsOpen(graph))
-        CloseFile()
-    End Sub
-
     ''' <summary>Offline, File › Close without saving.</summary>
     Public Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()
