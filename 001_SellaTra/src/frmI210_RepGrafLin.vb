@@ -188,6 +188,8 @@ Public Class frmI210_RepGrafLin
     End Sub
 
     Private Sub dgViewLin_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         Dim celValue As Single
         Dim celMaxVal As Single
         Dim celMinVal As Single
@@ -222,7 +224,8 @@ Public Class frmI210_RepGrafLin
                 MsgBox("O Parâmetro da Linearização: " & dgViewLin.Rows(e.RowIndex).Cells(0).Value & " não esta dentro da faixa permitida.", vbCritical)
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = celValue
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, celValue) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = celValue
             End If
             ' Each accepted edit redraws the chart from the grid.
             ChangeData()

@@ -220,6 +220,8 @@ Public Class frmXM112_RepGrafLin
     End Sub
 
     Private Sub dgViewLin_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         Dim val1 As Single
         Dim max_Val As Single
         Dim max_Val0 As Single
@@ -253,7 +255,8 @@ Public Class frmXM112_RepGrafLin
                 MsgBox("O Parâmetro da Linearização: " & dgViewLin.Rows(e.RowIndex).Cells(0).Value & " não esta dentro da faixa permitida.", MsgBoxStyle.Critical)
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = val1
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, val1) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = val1
             End If
 
             ChangeData()

@@ -1,0 +1,75 @@
+<Collection("Program")>
+Public Class XM112Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
+        NewFile("XM112/V1")
+        Dim tv = F.frmXM112_Explorer.trwXM112Config
+        SelectNode(tv, "nCConfig")
+        F.frmXM112_Config.nUDFiltroEntrada.Value = 27
+        For Each nm In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico"}
+            Assert.Empty(SelectNode(tv, nm))
+        Next
+        Assert.Equal(27.0, Cfg("XM112_Config", "FLTIN"))
+        Assert.True(IsOpen("frmXM112_MonitoraStatus") And IsOpen("frmmonitoracao") And IsOpen("frmXM112_Chart"))
+        CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub DownloadThenUploadThroughTheInstrument()
+        Using New Instrument(24)
+            NewFile("XM112/V1")
+            SelectNode(F.frmXM112_Explorer.trwXM112Config, "nCConfig")
+            F.frmXM112_Config.nUDFiltroEntrada.Value = 35
+            Online(download:=True)
+            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
+            Dim off = CInt(Cfg("XM112_Modbus", "FLTIN", "Offset"))
+            Console.WriteLine(String.Join(",", Regs(0, 40)))
+            Assert.Equal(35, Regs(off)(0))
+            Regs(off, v:=45)
+            F.frmXM112_Dwl_Up.Show()
+            F.frmXM112_Dwl_Up.cmdUpload.PerformClick()
+            RunQueue()
+            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
+            Assert.Equal(45.0, Cfg("XM112_Config", "FLTIN"))
+            CloseFile()
+        End Using
+    End Sub
+End Class
+
+<Collection("Program")>
+Public Class XM112OnlineTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    <Fact>
+    Public Sub RelayForceAndResetWriteLDREL()
+        Using New Instrument(24)
+            NewFile("XM112/V1")
+            Online(download:=True)
+            SelectNode(F.frmXM112_Explorer.trwXM112Config, "nVizualizarStatus")
+            RunQueue()
+            Dim st = F.frmXM112_MonitoraStatus, off = CInt(Cfg("XM112_Modbus", "LDREL", "Offset"))
+            st.cmdForceRele1.PerformClick()
+            RunQueue()
+            Assert.Equal(4, Regs(off)(0))
+            st.cmdResetRele1.PerformClick()
+            RunQueue()
+            Assert.Equal(1, Regs(off)(0))
+            CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(24, "XM112/V1", "cmdZero")
+    End Sub
+End Class
