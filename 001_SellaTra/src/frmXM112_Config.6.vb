@@ -143,7 +143,8 @@ Partial Public Class frmXM112_Config
                     dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
                 Else
                     ' Rounds to cmbPontoDecimal.SelectedIndex decimals, which must not be -1.
-                    dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngVal, intDecimal)
+                    ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                    If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(sngVal, intDecimal)) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngVal, intDecimal)
                 End If
             End If
         End If

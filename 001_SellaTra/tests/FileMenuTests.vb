@@ -1,0 +1,109 @@
+<Collection("Program")>
+Public Class FileMenuTests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "sellatra_files")
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+        Directory.CreateDirectory(Folder)
+    End Sub
+
+    ' Answers Mono's file dialog as a user does (types the name, presses Open/Save or Cancel);
+    ' any message box meanwhile is answered No.
+    Private Shared Function Typing(ByVal name As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim cs = f.Controls.Cast(Of Control)()
+                   Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                   If box Is Nothing Then f.DialogResult = DialogResult.No : Return
+                   box.Text = name
+                   cs.OfType(Of Button).First(Function(b) b.Text = If(name Is Nothing, "Cancel", "Open") OrElse (name IsNot Nothing AndAlso b.Text = "Save")).PerformClick()
+               End Sub
+    End Function
+
+    Private Sub Click(ByVal item As ToolStripItem, Optional ByVal file As String = Nothing)
+        Ui.WithDialogs(Sub() item.PerformClick(), answer:=Typing(file))
+        Ui.Pump(100)
+    End Sub
+
+    Private Shared Function Trab(ByVal sql As String) As Object
+        Dim rs = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim v = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+        Return v
+    End Function
+
+    Private Function Children() As String()
+        Return P.Main.MdiChildren.Select(Function(f) f.Name).ToArray()
+    End Function
+
+    ' File > New, then the model and tag chosen in frmSelecEquip and Ok.
+    Private Sub NewFile(ByVal model As String, ByVal tag As String)
+        Click(P.Main.mnuFileNew)
+        Dim sel = Application.OpenForms.OfType(Of frmSelecEquip)().Single()
+        sel.lUESelectDevice.EditValue = model
+        sel.txtTagEquip.Text = tag
+        Ui.WithDialogs(Sub() sel.cmdFechar.PerformClick())
+        Ui.Pump(200)
+    End Sub
+
+    <Theory>
+    <InlineData("I200/V1", 10, "frmI200_Explorer")>
+    <InlineData("XM112/V1", 24, "frmXM112_Explorer")>
+    Public Sub NewCopiesModelTablesStampsInformationAndOpensWorkspace(ByVal model As String, ByVal id As Integer, ByVal workspace As String)
+        NewFile(model, "T1")
+        Dim name = model.Split("/"c)(0)
+        Assert.Equal(id, CInt(Trab("SELECT EqId FROM Equipamento")))
+        Dim rs = gdbConst.OpenRecordset("SELECT COUNT(*) FROM " & name & "_Modbus", DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Assert.Equal(CInt(rs.Fields(0).Value), CInt(Trab("SELECT COUNT(*) FROM " & name & "_Modbus")))
+        rs.Close()
+        Assert.True(CInt(Trab("SELECT COUNT(*) FROM " & name & "_Config")) > 0)
+        Assert.Equal(1, CInt(Trab("SELECT COUNT(*) FROM Information")))
+        Assert.Contains(workspace, Children())
+        Assert.True(P.Main.mnuFileSaveAs.Enabled)
+        Click(P.Main.mnuFileClose)
+        Assert.Empty(Children())
+    End Sub
+
+    <Theory>
+    <InlineData("I200/V1", 10, "XM112/V1")>
+    <InlineData("XM112/V1", 24, "I200/V1")>
+    Public Sub SaveAsSaveOpenAndRecentGiveBackTheFile(ByVal model As String, ByVal id As Integer, ByVal other As String)
+        Dim file = Path.Combine(Folder, model.Split("/"c)(0) & Guid.NewGuid().ToString("N").Substring(0, 6) & ".lannetor")
+        NewFile(model, "TAG" & id)
+        Click(P.Main.mnuFileSaveAs, file)
+        Assert.True(IO.File.Exists(file))
+        gdbTrab.Execute("UPDATE Equipamento SET TagEquip = 'SAVED" & id & "'")
+        P.Main.Sub_IndicarMudanca() ' as a model screen does on an edit; it enables Save
+        Click(P.Main.mnuFileSave)
+        Assert.NotEqual(DBNull.Value, Trab("SELECT DataFinal FROM Equipamento"))
+        NewFile(other, "OTHER")
+        Click(P.Main.mnuFileOpen, file)
+        Assert.Equal(id, CInt(Trab("SELECT EqId FROM Equipamento")))
+        Assert.Equal("SAVED" & id, Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal(file, P.Main.mnuHistoryFilePath0.ToolTipText)
+        NewFile(other, "OTHER")
+        Click(P.Main.mnuHistoryFilePath0)
+        Assert.Equal("SAVED" & id, Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
+
+    <Fact>
+    Public Sub MistakesAreRefusedOrLeaveTheWorkAlone()
+        NewFile("I200/V1", "KEEP")
+        Ui.Shown.Clear()
+        Click(P.Main.mnuFilePrint)
+        Assert.Single(Ui.Shown) ' "Função não disponível"
+        Click(P.Main.mnuFileOpen, Nothing)
+        Assert.Equal("KEEP", Trab("SELECT TagEquip FROM Equipamento"))
+        gintOnLineStatus = 1
+        Try
+            Click(P.Main.mnuFileNew)
+        Finally
+            gintOnLineStatus = 0
+        End Try
+        Assert.Equal(4, Ui.Shown.Count) ' not available; save first?; the dialog, cancelled; disconnect first
+        Assert.Empty(Application.OpenForms.OfType(Of frmSelecEquip)())
+        Assert.Equal("KEEP", Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
+End Class
