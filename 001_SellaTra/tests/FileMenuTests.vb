@@ -88,6 +88,23 @@ Public Class FileMenuTests
     End Sub
 
     <Fact>
+    Public Sub OpenUpgradesAnOldFileAfterABackup()
+        ' An old DM310 file: no Information table, no Equipamento.TagEquip field.
+        Dim file = Path.Combine(Folder, "old" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".lannetor")
+        IO.File.Copy(gstrAppPathDB & "Branco.mdb", file)
+        Dim db = DAODBEngine_definst.OpenDatabase(file)
+        db.Execute("INSERT INTO Equipamento (EqIndex, EqId, Nome, Versao) VALUES (1, 1, 'DM310', 1)")
+        db.Execute("DROP TABLE Information")
+        db.Execute("ALTER TABLE Equipamento DROP COLUMN TagEquip")
+        db.Close()
+        Click(P.Main.mnuFileOpen, file)
+        Assert.True(IO.File.Exists(file & ".B01"))
+        Assert.Equal(2, CInt(Trab("SELECT COUNT(*) FROM Information"))) ' the upgrade's version 0 row, then this open's
+        Assert.Equal(DBNull.Value, Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
+
+    <Fact>
     Public Sub MistakesAreRefusedOrLeaveTheWorkAlone()
         NewFile("I200/V1", "KEEP")
         Ui.Shown.Clear()
