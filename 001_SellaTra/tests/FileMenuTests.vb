@@ -1,10 +1,11 @@
 <Collection("Program")>
 Public Class FileMenuTests
     Private ReadOnly P As ProgramFixture
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "sellatra_files")
+    Private ReadOnly Folder As String = Path.GetFullPath("Working") ' the dialogs' folder, beside the exe
 
     Public Sub New(ByVal p As ProgramFixture)
         Me.P = p
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
         Directory.CreateDirectory(Folder)
     End Sub
 
