@@ -101,7 +101,7 @@ Partial Public Class frmMain
                 strName = strSplit(intLevel)
                 ' Dir returns the bare file name only when the file exists, so a match, ignoring
                 ' case, means the target is already on disk.
-                If (StrComp(strTempName, strName, CompareMethod.Text) = 0) Then
+                If (StrComp(strTempName, IO.Path.GetFileName(strOldName), CompareMethod.Text) = 0) Then ' file names compared; strName is the whole path when it has no \ (Mono)
                     Kill(strOldName)
                 End If
                 gdbTrab.Close()

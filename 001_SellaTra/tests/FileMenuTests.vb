@@ -10,14 +10,15 @@ Public Class FileMenuTests
     End Sub
 
     ' Answers Mono's file dialog as a user does (types the name, presses Open/Save or Cancel);
-    ' any message box meanwhile is answered No.
+    ' any message box meanwhile is answered No (or OK when it has no No).
     Private Shared Function Typing(ByVal name As String) As Action(Of Form)
         Return Sub(f)
                    Dim cs = f.Controls.Cast(Of Control)()
                    Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                   If box Is Nothing Then f.DialogResult = DialogResult.No : Return
+                   If box Is Nothing Then f.DialogResult = If(AllText(f).Contains("No"), DialogResult.No, DialogResult.OK) : Return
                    box.Text = name
-                   cs.OfType(Of Button).First(Function(b) b.Text = If(name Is Nothing, "Cancel", "Open") OrElse (name IsNot Nothing AndAlso b.Text = "Save")).PerformClick()
+                   Dim press = cs.OfType(Of Button).First(Function(b) b.Text = If(name Is Nothing, "Cancel", "Open") OrElse (name IsNot Nothing AndAlso b.Text = "Save"))
+                   f.BeginInvoke(New Action(AddressOf press.PerformClick)) ' after this answer, so a prompt it raises is answered too
                End Sub
     End Function
 
@@ -102,6 +103,19 @@ Public Class FileMenuTests
         Assert.True(IO.File.Exists(file & ".B01"))
         Assert.Equal(2, CInt(Trab("SELECT COUNT(*) FROM Information"))) ' the upgrade's version 0 row, then this open's
         Assert.Equal(DBNull.Value, Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsOntoAnExistingFileReplacesIt()
+        Dim file = Path.Combine(Folder, "over.lannetor")
+        NewFile("I200/V1", "FIRST")
+        Click(P.Main.mnuFileSaveAs, file)
+        NewFile("I200/V1", "SECOND")
+        Click(P.Main.mnuFileSaveAs, file) ' the dialog's overwrite question is answered OK
+        NewFile("XM112/V1", "OTHER")
+        Click(P.Main.mnuFileOpen, file)
+        Assert.Equal("SECOND", Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
