@@ -120,6 +120,18 @@ Public Class FileMenuTests
     End Sub
 
     <Fact>
+    Public Sub ExitAsksToSaveAnUnsavedFileAndCancelKeepsTheProgram()
+        NewFile("XM112/V1", "STAY")
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() P.Main.mnuFileExit.PerformClick(), DialogResult.Cancel)
+        Assert.Single(Ui.Shown) ' save the changes?
+        Assert.True(P.Main.Visible)
+        Assert.Contains("frmXM112_Explorer", Children())
+        Assert.Equal("STAY", Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
+
+    <Fact>
     Public Sub MistakesAreRefusedOrLeaveTheWorkAlone()
         NewFile("I200/V1", "KEEP")
         Ui.Shown.Clear()
