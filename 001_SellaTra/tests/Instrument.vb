@@ -36,6 +36,29 @@ Public Class Instrument
         Next
     End Sub
 
+    ''' <summary>Sends one Modbus TCP request (unit, function, data) to 127.0.0.1:502; returns the reply without its header.</summary>
+    Public Shared Function Send(ParamArray q() As Byte) As Byte()
+        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502), s As Net.Sockets.NetworkStream = c.GetStream()
+            Dim b() As Byte = New Byte() {0, 0, 0, 0, 0, CByte(q.Length)}.Concat(q).ToArray(), r(299) As Byte, n As Integer
+            s.Write(b, 0, b.Length)
+            Do
+                Dim k As Integer = s.Read(r, n, r.Length - n)
+                If k <= 0 Then Exit Do
+                n += k
+            Loop
+            Return r.Skip(6).Take(n - 6).ToArray()
+        End Using
+    End Function
+
+    Public Shared Function Reg(ByVal id As Byte, ByVal a As Integer) As Integer
+        Dim r() As Byte = Send(id, 3, CByte(a >> 8), CByte(a And 255), 0, 1)
+        Return r(3) * 256 + r(4)
+    End Function
+
+    Public Shared Sub SetReg(ByVal id As Byte, ByVal a As Integer, ByVal v As Integer)
+        Send(id, 6, CByte(a >> 8), CByte(a And 255), CByte(v >> 8), CByte(v And 255))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each p As Process In Procs
             If Not p.HasExited Then p.Kill()

@@ -1,0 +1,86 @@
+Imports SellaTra.My
+
+<Collection("Program")>
+Public Class ConnectionTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ' Tools › Communication: Ethernet to 127.0.0.1 or serial COM1 at 19200, no parity.
+    Private Sub Settings(ByVal eth As Boolean, Optional ByVal id As Integer = 1)
+        P.Main.mnuComunicacao.PerformClick()
+        Dim c As frmComunicacao = MyProject.Forms.frmComunicacao
+        If eth Then c.optEthernet.Checked = True Else c.optRS232.Checked = True
+        c.cmbPort.SelectedIndex = 0
+        c.cmbBaudRate.Text = "19200"
+        c.cmbParity.Text = "None"
+        c.cmbID.Text = CStr(id)
+        Dim ip() As String = "127.0.0.1".Split("."c)
+        c.txtENIP_1.Text = ip(0) : c.txtENIP_2.Text = ip(1) : c.txtENIP_3.Text = ip(2) : c.txtENIP_4.Text = ip(3)
+        c.cmdClose.PerformClick()
+    End Sub
+
+    ' Tools › Online, Procurar over ids a..b, then act on the open frmOnline (default: Sair); returns the scan grid rows.
+    Private Function Scan(ByVal a As Integer, ByVal b As Integer, Optional ByVal act As Action(Of frmOnline) = Nothing) As List(Of String)
+        Dim rows As New List(Of String)
+        Ui.WithDialogs(Sub() P.Main.MnuGoOnline.PerformClick(), answer:=Sub(f)
+                Dim o = TryCast(f, frmOnline)
+                If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                o.optEspecificar.Checked = True
+                o.optChecarde.Checked = True : o.nUpDownStartID.Value = a : o.nUpDownEndID.Value = b
+                Ui.WithDialogs(Sub() o.cmdProcurar_Click(Nothing, Nothing))
+                For Each r As DataGridViewRow In o.dgViewScan.Rows
+                    rows.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.Value))))
+                Next
+                If act IsNot Nothing Then act(o) Else o.cmdSair.PerformClick()
+            End Sub)
+        Return rows
+    End Function
+
+    <Fact>
+    Public Sub OnlineFindsInstrumentOnEthernet()
+        Using New Instrument(30, False, "--tcp 502 --id 3 --sn 1234")
+            Settings(True)
+            Assert.Equal("127.0.0.1", gstrENIP)
+            Assert.Equal(2, CInt(gbytTipoConexao))
+            Dim rows = Scan(1, 4)
+            Assert.Equal(1, rows.Count)
+            Assert.StartsWith("3|XJ102/V1|LANNETOR|04.09.09|1234|", rows(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnlineFindsInstrumentOnSerial()
+        Using New Instrument(10, True, "--tcp 502 --id 2")
+            Settings(False)
+            Dim rows = Scan(1, 3)
+            Assert.Equal(1, rows.Count)
+            Assert.StartsWith("2|", rows(0))
+            Assert.Contains("|04.09.09|", rows(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScanWithNoInstrumentListsNothing()
+        Settings(True)
+        Assert.Empty(Scan(1, 2))
+    End Sub
+
+    <Fact>
+    Public Sub CommunicationTestShowsTheReply()
+        Using New Instrument(30, False, "--tcp 502 --id 3")
+            Instrument.SetReg(3, 5, &HDEAD)
+            Settings(True)
+            P.Main.mnuTestComm.PerformClick()
+            Dim t As frmTestComm = MyProject.Forms.frmTestComm
+            t.txtSend.Text = "03 03 00 05 00 01"
+            t.cmdSend.PerformClick()
+            Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
+            t.cmdClean.PerformClick()
+            Assert.Equal("", t.txtRec.Text)
+            t.Close()
+        End Using
+    End Sub
+End Class
