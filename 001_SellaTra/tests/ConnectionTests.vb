@@ -9,7 +9,7 @@ Public Class ConnectionTests
     End Sub
 
     ' Tools › Communication: Ethernet to 127.0.0.1 or serial COM1 at 19200, no parity.
-    Private Sub Settings(ByVal eth As Boolean, Optional ByVal id As Integer = 1)
+    Public Sub Settings(ByVal eth As Boolean, Optional ByVal id As Integer = 1)
         P.Main.mnuComunicacao.PerformClick()
         Dim c As frmComunicacao = MyProject.Forms.frmComunicacao
         If eth Then c.optEthernet.Checked = True Else c.optRS232.Checked = True
@@ -23,7 +23,7 @@ Public Class ConnectionTests
     End Sub
 
     ' Tools › Online, Procurar over ids a..b, then act on the open frmOnline (default: Sair); returns the scan grid rows.
-    Private Function Scan(ByVal a As Integer, ByVal b As Integer, Optional ByVal act As Action(Of frmOnline) = Nothing) As List(Of String)
+    Public Function Scan(ByVal a As Integer, ByVal b As Integer, Optional ByVal act As Action(Of frmOnline) = Nothing) As List(Of String)
         Dim rows As New List(Of String)
         Ui.WithDialogs(Sub() P.Main.MnuGoOnline.PerformClick(), answer:=Sub(f)
                 Dim o = TryCast(f, frmOnline)
@@ -81,6 +81,45 @@ Public Class ConnectionTests
             t.cmdClean.PerformClick()
             Assert.Equal("", t.txtRec.Text)
             t.Close()
+        End Using
+    End Sub
+    Public Shared Msgs As New List(Of String)
+    ' Answers a message box (OK) and keeps its text (Mono's message box draws it, so it is read from its field).
+    Public Shared Sub Note(ByVal f As Form)
+        Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Msgs.Add(If(fi IsNot Nothing, CStr(fi.GetValue(f)), f.Text))
+        f.DialogResult = If(f.Text = GetStrings(103 + gintLanguage), DialogResult.OK, DialogResult.Yes)
+    End Sub
+
+    ' Goes offline (Tools › Online, answered Yes) and closes the configuration windows without saving.
+    Public Sub Offline()
+        If gintOnLineStatus And 1 Then Ui.WithDialogs(Sub() P.Main.Sub_GoOnOffLine(), DialogResult.Yes)
+        Ui.WithDialogs(Sub() P.Main.CloseAllToolStripMenuItem.PerformClick(), DialogResult.No)
+        Ui.Pump(300)
+    End Sub
+
+    Private Shared Function Valor(ByVal tbl As String, ByVal off As Integer) As Double
+        Dim r As DAO.Recordset = gdbTrab.OpenRecordset("SELECT Valor FROM " & tbl & " WHERE Offset = " & off)
+        Valor = CDbl(r.Fields(0).Value)
+        r.Close()
+    End Function
+
+    <Fact>
+    Public Sub UploadFillsNewConfigurationAndGoesOnline()
+        Using New Instrument(12, False, "--tcp 502 --id 3")
+            Instrument.SetReg(3, 0, 1234) : Instrument.SetReg(3, 2, 7)
+            Settings(True)
+            Msgs.Clear()
+            Scan(3, 3, Sub(o) Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), answer:=AddressOf Note))
+            Try
+                Assert.Equal(1, gintOnLineStatus And 1)
+                Assert.Equal(1234, Valor("XM101_Modbus", 0))
+                Assert.Equal(7, Valor("XM101_Modbus", 2))
+                Assert.True(MGE_CheckIsFormOpened("frmXM101_Explorer"), String.Join(";", Msgs))
+            Finally
+                Offline()
+            End Try
+            Assert.Equal(0, gintOnLineStatus)
         End Using
     End Sub
 End Class
