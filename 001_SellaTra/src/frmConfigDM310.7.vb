@@ -589,8 +589,8 @@ Erro_nUpDwnLLow_Change:
         Call Sub_GetIDandNomeEqui(intIdEqui, strNomeEqui)
 
         ' The -200 lower limit is reapplied on every change for sensor type 8 when the device ID
-        ' is above 1. Unlike the other limit handlers, this one does not consult
-        ' fblnVemClickEvent.
+        ' is above 1. As in the other limit handlers, loading a channel (fblnVemClickEvent) stores nothing.
+        If fblnVemClickEvent Then Exit Sub
         If gStrParamCanal(shoCanal).TipoSensor = 8 And intIdEqui > 1 Then
             nUpDowOffSet.Minimum = -200
         End If

@@ -271,6 +271,8 @@ Partial Class frmConfigDM310
         Me.tabAlarm.Location = New System.Drawing.Point(388, 8)
         Me.tabAlarm.Name = "tabAlarm"
         Me.tabAlarm.OcxState = CType(resources.GetObject("tabAlarm.OcxState"), System.Windows.Forms.AxHost.State)
+        ' The tabs the OcxState held: alarms 1 and 2; channels 1 to 16.
+        Me.tabAlarm.TabPages.AddRange({New TabPage("1"), New TabPage("2")})
         Me.tabAlarm.Size = New System.Drawing.Size(195, 185)
         Me.tabAlarm.TabIndex = 6
         '
@@ -453,6 +455,7 @@ Partial Class frmConfigDM310
         Me.tabConfig.Location = New System.Drawing.Point(12, 12)
         Me.tabConfig.Name = "tabConfig"
         Me.tabConfig.OcxState = CType(resources.GetObject("tabConfig.OcxState"), System.Windows.Forms.AxHost.State)
+        For i As Integer = 1 To 16 : Me.tabConfig.TabPages.Add(CStr(i)) : Next
         Me.tabConfig.Size = New System.Drawing.Size(605, 240)
         Me.tabConfig.TabIndex = 1
         '

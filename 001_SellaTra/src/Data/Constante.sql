@@ -35,6 +35,12 @@ WITH s(TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar,
 (6,'Termopar K','Thermocouple K',1370,-50,0,1370,-50,'°C'))
 INSERT INTO Equip_Detail ("Index", TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar, IndMax, IndMin, Unidade)
   SELECT e.Id, s.* FROM Equipamento e, s WHERE e.Id NOT IN (16, 21) ORDER BY e.Id, s.TipoSensor;
+WITH s(TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar, IndMax, IndMin, Unidade) AS (VALUES
+(7,'Termopar T','Thermocouple T',400,-200,0,400,-200,'°C'), (8,'Termopar E','Thermocouple E',1000,-200,0,1000,-200,'°C'), (9,'Termopar N','Thermocouple N',1300,-200,0,1300,-200,'°C'),
+(10,'Termopar R','Thermocouple R',1760,0,0,1760,0,'°C'), (11,'Termopar S','Thermocouple S',1760,0,0,1760,0,'°C'), (12,'Termopar B','Thermocouple B',1820,0,0,1820,0,'°C'),
+(13,'0-50 mV','0-50 mV',50,0,-1,100,0,'mV'), (14,'1-5 V','1-5 V',5,1,-1,100,0,'V'), (15,'Desligado','Off',0,0,0,0,0,''))
+INSERT INTO Equip_Detail ("Index", TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar, IndMax, IndMin, Unidade)
+  SELECT e.Id, s.* FROM Equipamento e, s WHERE e.Id IN (1, 5, 6) ORDER BY e.Id, s.TipoSensor;
 CREATE TABLE BaudRate ("Index" INTEGER, Taxa INTEGER);
 INSERT INTO BaudRate VALUES (0,1200), (1,2400), (2,4800), (3,9600), (4,19200), (5,38400), (6,57600), (7,115200);
 CREATE TABLE Paridade ("Index" INTEGER, Paridade TEXT);
@@ -51,6 +57,7 @@ CREATE TABLE "SD3000_CAlarme" AS SELECT * FROM CAlarme;
 CREATE TABLE "XM152_CAlarme" AS SELECT * FROM CAlarme;
 CREATE TABLE "XJ102_CAlarme" AS SELECT * FROM CAlarme;
 CREATE TABLE "XM112_CAlarme" AS SELECT * FROM CAlarme;
+INSERT INTO CAlarme VALUES (3,'Desprezado','Ignored');
 CREATE TABLE KM710_IndexMenu ("Index" INTEGER, Tela TEXT);
 INSERT INTO KM710_IndexMenu VALUES (4353,'TE0'), (5121,'PDCI'), (5377,'ILCI'), (5633,'IHCI'), (8449,'TIS'), (8705,'FRA'), (9473,'PDCO'), (9729,'ILCO'), (9985,'IHCO'), (12545,'CAS'), (12801,'CED'), (13313,'CSC'), (17153,'STA');
 CREATE TABLE KM710_TEntrada ("Index" INTEGER, Tipo TEXT, IndMax REAL, IndMin REAL, VMax REAL, VMin REAL);

@@ -1,0 +1,61 @@
+Imports SellaTra.My
+
+''' <summary>DM310 (models 1, 5, 6) jobs from File › New: configuration, calibration, trend, alarm monitor.</summary>
+<Collection("Program")>
+Public Class DM310Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>File › New, picks "name/Vn" in frmSelecEquip and confirms.</summary>
+    Public Shared Sub NewFile(ByVal item As String)
+        Dim main As frmMain = MyProject.Forms.frmMain
+        Ui.WithDialogs(Sub() main.mnuFileNew.PerformClick(), DialogResult.No)
+        Ui.Pump()
+        Dim sel As frmSelecEquip = MyProject.Forms.frmSelecEquip
+        sel.lUESelectDevice.EditValue = item
+        Ui.WithDialogs(Sub() sel.cmdFechar.PerformClick())
+        Ui.Pump()
+    End Sub
+
+    Public Shared Sub CloseFile()
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
+        Ui.Pump()
+    End Sub
+
+    Public Shared Function TrabValue(ByVal sql As String) As Object
+        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim v As Object = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub ConfigEditsChannelsAndPastesToAllIntoTrab()
+        NewFile("DM310/V1")
+        Try
+            Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+            Ui.Pump()
+            f.tabConfig.SelectedIndex = 1
+            Assert.Equal(2, f.tabConfig.SelectedItem.Index)
+            f.cmbPontoDecimal.SelectedIndex = 1
+            f.nUpDowOffSet.Value = 7
+            f.tabConfig.SelectedIndex = 2
+            f.nUpDowOffSet.Value = 3
+            f.tabConfig.SelectedIndex = 1
+            f.CopiarToolStripMenuItem.PerformClick()
+            f.tabConfig.SelectedIndex = 4
+            f.ColarToolStripMenuItem.PerformClick()
+            f.Sub_AtualizaArrayEDataBaseDM310()
+            Assert.Equal(7.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 5")))
+            Assert.Equal(3.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 3")))
+            f.ColarTodosToolStripMenuItem.PerformClick()
+            f.Sub_AtualizaArrayEDataBaseDM310()
+            Assert.Equal(10, CInt(TrabValue("SELECT COUNT(*) FROM DM310_Config WHERE Offset = 7 AND PDecimal = 1")))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+End Class
