@@ -40,7 +40,9 @@ WITH s(TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar,
 (10,'Termopar R','Thermocouple R',1760,0,0,1760,0,'°C'), (11,'Termopar S','Thermocouple S',1760,0,0,1760,0,'°C'), (12,'Termopar B','Thermocouple B',1820,0,0,1820,0,'°C'),
 (13,'0-50 mV','0-50 mV',50,0,-1,100,0,'mV'), (14,'1-5 V','1-5 V',5,1,-1,100,0,'V'), (15,'Desligado','Off',0,0,0,0,0,''))
 INSERT INTO Equip_Detail ("Index", TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar, IndMax, IndMin, Unidade)
-  SELECT e.Id, s.* FROM Equipamento e, s WHERE e.Id IN (1, 5, 6) ORDER BY e.Id, s.TipoSensor;
+  SELECT e.Id, s.* FROM Equipamento e, s WHERE e.Id IN (1, 5, 6, 2, 26) ORDER BY e.Id, s.TipoSensor;
+INSERT INTO Equip_Detail ("Index", TipoSensor, NomeSensor, NomeSensor_EN, ValorMaximo, ValorMinimo, Alterar, IndMax, IndMin, Unidade, IsFrequence)
+  VALUES (2,16,'Frequência','Frequency',10000,0,-1,10000,0,'Hz',-1), (26,16,'Frequência','Frequency',10000,0,-1,10000,0,'Hz',-1);
 CREATE TABLE BaudRate ("Index" INTEGER, Taxa INTEGER);
 INSERT INTO BaudRate VALUES (0,1200), (1,2400), (2,4800), (3,9600), (4,19200), (5,38400), (6,57600), (7,115200);
 CREATE TABLE Paridade ("Index" INTEGER, Paridade TEXT);
