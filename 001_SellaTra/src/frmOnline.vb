@@ -960,6 +960,7 @@ Public Class frmOnline
 
                 If Not blnCorrectData Then
                     gblnUpload = True
+                    frmMain.Enabled = True
                     Me.Hide()
                     Application.DoEvents()
                     gobjFileStatus.FileOpened = True

@@ -42,4 +42,84 @@ Public Class XM210Tests
             DM310Tests.CloseFile()
         End Try
     End Sub
+
+    ''' <summary>Tools › Online over Ethernet to 127.0.0.1:502: Procurar, then Upload of the device found.</summary>
+    Public Shared Sub Upload()
+        gbytTipoConexao = 2
+        gstrENIP = "127.0.0.1"
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.MnuGoOnline.PerformClick(), answer:=Sub(f)
+                                                                                          Dim o = TryCast(f, frmOnline)
+                                                                                          If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                                          o.BeginInvoke(Sub()
+                                                                                                            o.cmdProcurar.PerformClick()
+                                                                                                            If o.cmdUpl.Enabled Then o.cmdUpl.PerformClick()
+                                                                                                            If o.Visible Then o.Close()
+                                                                                                        End Sub)
+                                                                                      End Sub)
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Pumps until the online queue is empty (or 5 s).</summary>
+    Public Shared Sub RunQueue()
+        For i = 1 To 50
+            Ui.Pump(100)
+            If gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1 Then Return
+        Next
+    End Sub
+
+    ''' <summary>Reads (or, with v, writes) holding register a of the instrument through Modbus TCP.</summary>
+    Public Shared Function Reg(ByVal a As Integer, Optional ByVal v As Integer = -1) As Integer
+        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
+            Dim q As Byte() = {0, 0, 0, 0, 0, 6, 1, If(v < 0, 3, 6), a >> 8, a And 255, If(v < 0, 0, v >> 8), If(v < 0, 1, v And 255)}
+            c.GetStream().Write(q, 0, q.Length)
+            Dim b(15) As Byte, n = 0
+            Do
+                Dim k = c.GetStream().Read(b, n, 16 - n)
+                If k <= 0 Then Exit Do
+                n += k
+            Loop
+            Return If(v < 0, b(9) * 256 + b(10), v)
+        End Using
+    End Function
+
+    Public Shared Function Addr(ByVal table As String, ByVal mn As String) As Integer
+        Dim rs = gdbConst.OpenRecordset("SELECT Offset FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Addr = CInt(rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    ''' <summary>Goes offline (answering Yes) and File › Close.</summary>
+    Public Shared Sub Offline()
+        Ui.WithDialogs(Sub()
+                           If gintOnLineStatus <> 0 Then MyProject.Forms.frmMain.MnuGoOnline.PerformClick()
+                           RunQueue()
+                       End Sub, DialogResult.Yes)
+        DM310Tests.CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub EthUploadOverEthernetAndDownloadWritesInstrument()
+        Using d As New Instrument(26)
+            Reg(Addr("XM210ETH_Modbus", "TS02"), 5)
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Upload()
+                RunQueue()
+                Assert.Equal(5, CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 2")))
+                Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
+                Dim cfg As TreeNode = Node(ex.trwXM210ETHConfig, "nCConfig")
+                ex.trwXM210ETHConfig.SelectedNode = cfg.Nodes(2)
+                Ui.Pump()
+                MyProject.Forms.frmXM210ETHAlarmeConfig.cmbTipoSensor.SelectedIndex = 6
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nCommunication")
+                Ui.Pump()
+                MyProject.Forms.frmXM210ETH_Dwl_Up.cmdDownload.PerformClick()
+                RunQueue()
+                Assert.Equal(6, Reg(Addr("XM210ETH_Modbus", "TS03")))
+                Assert.Equal(5, Reg(Addr("XM210ETH_Modbus", "TS02")))
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
 End Class
