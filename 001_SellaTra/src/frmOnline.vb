@@ -974,6 +974,7 @@ Public Class frmOnline
                     Select Case intApteID
                         Case 1, 5, 6   ' Parte do arquivo de config um conjunto de registros que serão utilizados para popular o DBtrab
                             frmConfigDM310.Show()
+                            frmConfigDM310.Enabled = True
                             Mod_Sub_AtualizarArrayConfigAlarm()
                         Case 2 ' XM210
                             frmXM210Explorer.Show()

@@ -58,4 +58,27 @@ Public Class DM310Tests
             CloseFile()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UploadAndOkDownloadWithInstrument()
+        Using d As New Instrument(1)
+            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02"), 12)
+            NewFile("DM310/V1")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                Assert.Equal(1, gintOnLineStatus And 1)
+                Assert.Equal(12.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2")))
+                Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+                f.tabConfig.SelectedIndex = 3
+                f.nUpDowOffSet.Value = 9
+                Ui.WithDialogs(Sub() f.cmdDownload.PerformClick(), DialogResult.Yes)
+                Ui.WithDialogs(Sub() XM210Tests.RunQueue())
+                Assert.Equal(9, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF04")))
+                Assert.Equal(12, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02")))
+            Finally
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
 End Class
