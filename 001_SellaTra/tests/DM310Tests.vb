@@ -81,4 +81,51 @@ Public Class DM310Tests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Registers a calibration user through frmADLogger (manager password typed as a user would), then logs in on the calibration screen.</summary>
+    Public Shared Sub CalibrationLogin(ByVal adLogger As Button, ByVal user As TextBox, ByVal pw As TextBox, ByVal login As Button)
+        Ui.WithDialogs(Sub() adLogger.PerformClick(), answer:=Sub(f)
+                                                                  Dim a = TryCast(f, frmADLogger)
+                                                                  If a Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                  a.BeginInvoke(Sub()
+                                                                                    a.txtSenhaADLogger.Text = "1921681254"
+                                                                                    a.btnConfirmar.PerformClick()
+                                                                                    a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Souza" : a.txtUser.Text = "ana" : a.txtSenha.Text = "k1"
+                                                                                    a.btnCadastrar.PerformClick()
+                                                                                    a.Close()
+                                                                                End Sub)
+                                                              End Sub)
+        user.Text = "ana" : pw.Text = "k1"
+        Ui.WithDialogs(Sub()
+                           login.PerformClick()
+                           XM210Tests.RunQueue()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginAndSerialWriteReadWithInstrument()
+        Using d As New Instrument(1)
+            NewFile("DM310/V1")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Assert.True(c.gbCalibracao.Visible, String.Join(";", Ui.Shown))
+                c.nUDSerial.Value = 4321
+                Ui.WithDialogs(Sub()
+                                   c.cmdEnviarSerial.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                c.nUDSerial.Value = 0
+                c.cmdLerSerial.PerformClick()
+                XM210Tests.RunQueue()
+                Assert.Equal(4321D, c.nUDSerial.Value)
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
 End Class
