@@ -128,4 +128,32 @@ Public Class DM310Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AlarmMonitorReadsStatusAndForcesRelay()
+        Using d As New Instrument(6)
+            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "MSA1"), 5)
+            NewFile("DM310/V2")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "MSA1"), 6)
+                P.Main.MnuMonitAlarms.PerformClick()
+                Ui.Pump(500)
+                Dim m As frmMonit_Alarmes = MyProject.Forms.frmMonit_Alarmes
+                m.cmdLeitura.PerformClick()
+                Ui.Pump(2500)
+                m.cmdLeitura.PerformClick()
+                Assert.Equal(6.0, CDbl(TrabValue("SELECT Valor FROM DM310_Modbus WHERE Mnemonico = 'MSA1'")))
+                Ui.WithDialogs(Sub()
+                                   m.cmdForceRele1.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                Assert.Equal(4, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
+                m.Close()
+            Finally
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
 End Class
