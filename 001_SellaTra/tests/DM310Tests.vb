@@ -156,4 +156,23 @@ Public Class DM310Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TrendStartWhileOfflineOnlySaysSo()
+        NewFile("DM310-16/V2")
+        Try
+            Assert.Equal(16, CInt(TrabValue("SELECT COUNT(*) FROM [DM310-16_Config]")))
+            P.Main.mnuGrafico.PerformClick()
+            Ui.Pump()
+            Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+            Ui.Shown.Clear()
+            Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick())
+            Assert.Equal(1, Ui.Shown.Count)
+            Assert.Equal(0, gintOnLineStatus)
+            Assert.True(c.cmdIniciar.Enabled)
+            c.Close()
+        Finally
+            CloseFile()
+        End Try
+    End Sub
 End Class

@@ -122,4 +122,19 @@ Public Class XM210Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DownloadWhileOfflineQueuesNothing()
+        DM310Tests.NewFile("XM210/V1")
+        Try
+            Dim dw As frmXM210_Dwl_Up = MyProject.Forms.frmXM210_Dwl_Up
+            dw.Show()
+            dw.cmdDownload.PerformClick()
+            dw.cmdUpload.PerformClick()
+            Assert.Equal(0, UBound(gAsyncCmmdSend))
+            dw.Close()
+        Finally
+            DM310Tests.CloseFile()
+        End Try
+    End Sub
 End Class
