@@ -137,4 +137,40 @@ Public Class XM210Tests
             DM310Tests.CloseFile()
         End Try
     End Sub
+
+    ''' <summary>Brings the tab pages holding b to the front, then clicks it.</summary>
+    Public Shared Sub Click(ByVal b As Button)
+        Dim c As Control = b
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
+        Ui.WithDialogs(Sub()
+                           b.PerformClick()
+                           RunQueue()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginAndSerialOverEthernet()
+        Using d As New Instrument(26)
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Upload()
+                RunQueue()
+                MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+                Dim c As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
+                DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Assert.True(c.gbCalibracao.Visible, String.Join(";", Ui.Shown))
+                c.nUDSerial.Value = 777
+                Click(c.cmdEnviarSerial)
+                c.nUDSerial.Value = 0
+                Click(c.cmdLerSerial)
+                Assert.Equal(777D, c.nUDSerial.Value)
+            Finally
+                If MGE_CheckIsFormOpened("frmXM210Calibration") Then MyProject.Forms.frmXM210Calibration.Close()
+                Offline()
+            End Try
+        End Using
+    End Sub
 End Class

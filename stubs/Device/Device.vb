@@ -94,7 +94,7 @@ Module Device
     ' The '@' subcode that sets the serial number on each model's calibration screen.
     Function SerialSubcode() As Integer
         Select Case Model
-            Case 1, 5, 6, 11, 12, 13, 14, 15 : Return &H18
+            Case 1, 2, 5, 6, 11, 12, 13, 14, 15, 26 : Return &H18
             Case 22, 24, 25, 27 : Return &HE
             Case 30 : Return 8
             Case 10 : Return 25
