@@ -173,4 +173,31 @@ Public Class XM210Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EthAlarmMonitorReadsStatusAndForcesRelay()
+        Using d As New Instrument(26)
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Upload()
+                RunQueue()
+                Reg(Addr("XM210ETH_Modbus", "MSA2"), 3)
+                MyProject.Forms.frmMain.MnuMonitAlarms.PerformClick()
+                Ui.Pump(500)
+                Dim m As frmMonit_Alarmes = MyProject.Forms.frmMonit_Alarmes
+                m.cmdLeitura.PerformClick()
+                Ui.Pump(2500)
+                m.cmdLeitura.PerformClick()
+                Assert.Equal(3.0, CDbl(DM310Tests.TrabValue("SELECT Valor FROM XM210ETH_Modbus WHERE Mnemonico = 'MSA2'")))
+                Ui.WithDialogs(Sub()
+                                   m.cmdForceRele1.PerformClick()
+                                   RunQueue()
+                               End Sub)
+                Assert.Equal(4, Reg(Addr("XM210ETH_Modbus", "R101")))
+                m.Close()
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
 End Class
