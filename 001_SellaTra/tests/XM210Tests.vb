@@ -200,4 +200,22 @@ Public Class XM210Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AlarmOutputMatrixSavedIntoTrab()
+        DM310Tests.NewFile("XM210/V1")
+        Try
+            Dim ex As frmXM210Explorer = MyProject.Forms.frmXM210Explorer
+            ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nAlarmeSaida")
+            Ui.Pump()
+            Dim g As DataGridView = MyProject.Forms.frmXm210AlarmeConfig.dgViewSaida
+            g.Rows(3).Cells(1).Value = GetStrings(90 + gintLanguage)
+            g.Rows(5).Cells(2).Value = GetStrings(91 + gintLanguage)
+            Assert.Equal(1, CInt(DM310Tests.TrabValue("SELECT Alarme_1 FROM XM210_Config WHERE IndexCanal = 4")))
+            Assert.Equal(2, CInt(DM310Tests.TrabValue("SELECT Alarme_2 FROM XM210_Config WHERE IndexCanal = 6")))
+            Assert.Equal(0, CInt(DM310Tests.TrabValue("SELECT Alarme_2 FROM XM210_Config WHERE IndexCanal = 4")))
+        Finally
+            DM310Tests.CloseFile()
+        End Try
+    End Sub
 End Class
