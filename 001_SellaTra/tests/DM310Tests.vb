@@ -1,0 +1,226 @@
+Imports SellaTra.My
+
+''' <summary>DM310 (models 1, 5, 6) jobs from File › New: configuration, calibration, trend, alarm monitor.</summary>
+<Collection("Program")>
+Public Class DM310Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>File › New, picks "name/Vn" in frmSelecEquip and confirms.</summary>
+    Public Shared Sub NewFile(ByVal item As String)
+        Dim main As frmMain = MyProject.Forms.frmMain
+        Ui.WithDialogs(Sub() main.mnuFileNew.PerformClick(), DialogResult.No)
+        Ui.Pump()
+        Dim sel As frmSelecEquip = MyProject.Forms.frmSelecEquip
+        sel.lUESelectDevice.EditValue = item
+        Ui.WithDialogs(Sub() sel.cmdFechar.PerformClick())
+        Ui.Pump()
+    End Sub
+
+    Public Shared Sub CloseFile()
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
+        Ui.Pump()
+    End Sub
+
+    Public Shared Function TrabValue(ByVal sql As String) As Object
+        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim v As Object = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub ConfigEditsChannelsAndPastesToAllIntoTrab()
+        NewFile("DM310/V1")
+        Try
+            Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+            Ui.Pump()
+            f.tabConfig.SelectedIndex = 1
+            Assert.Equal(2, f.tabConfig.SelectedItem.Index)
+            f.cmbPontoDecimal.SelectedIndex = 1
+            f.nUpDowOffSet.Value = 7
+            f.tabConfig.SelectedIndex = 2
+            f.nUpDowOffSet.Value = 3
+            f.tabConfig.SelectedIndex = 1
+            f.CopiarToolStripMenuItem.PerformClick()
+            f.tabConfig.SelectedIndex = 4
+            f.ColarToolStripMenuItem.PerformClick()
+            f.Sub_AtualizaArrayEDataBaseDM310()
+            Assert.Equal(7.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 5")))
+            Assert.Equal(3.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 3")))
+            f.ColarTodosToolStripMenuItem.PerformClick()
+            f.Sub_AtualizaArrayEDataBaseDM310()
+            Assert.Equal(10, CInt(TrabValue("SELECT COUNT(*) FROM DM310_Config WHERE Offset = 7 AND PDecimal = 1")))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UploadAndOkDownloadWithInstrument()
+        Using d As New Instrument(1)
+            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02"), 12)
+            NewFile("DM310/V1")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                Assert.Equal(1, gintOnLineStatus And 1)
+                Assert.Equal(12.0, CDbl(TrabValue("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2")))
+                Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+                f.tabConfig.SelectedIndex = 3
+                f.nUpDowOffSet.Value = 9
+                Ui.WithDialogs(Sub() f.cmdDownload.PerformClick(), DialogResult.Yes)
+                Ui.WithDialogs(Sub() XM210Tests.RunQueue())
+                Assert.Equal(9, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF04")))
+                Assert.Equal(12, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02")))
+            Finally
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Registers a calibration user through frmADLogger (manager password typed as a user would), then logs in on the calibration screen.</summary>
+    Public Shared Sub CalibrationLogin(ByVal adLogger As Button, ByVal user As TextBox, ByVal pw As TextBox, ByVal login As Button)
+        Ui.WithDialogs(Sub() adLogger.PerformClick(), answer:=Sub(f)
+                                                                  Dim a = TryCast(f, frmADLogger)
+                                                                  If a Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                  a.BeginInvoke(Sub()
+                                                                                    a.txtSenhaADLogger.Text = "1921681254"
+                                                                                    a.btnConfirmar.PerformClick()
+                                                                                    a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Souza" : a.txtUser.Text = "ana" : a.txtSenha.Text = "k1"
+                                                                                    a.btnCadastrar.PerformClick()
+                                                                                    a.Close()
+                                                                                End Sub)
+                                                              End Sub)
+        user.Text = "ana" : pw.Text = "k1"
+        Ui.WithDialogs(Sub()
+                           login.PerformClick()
+                           XM210Tests.RunQueue()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginAndSerialWriteReadWithInstrument()
+        Using d As New Instrument(1)
+            NewFile("DM310/V1")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Assert.True(c.gbCalibracao.Visible, String.Join(";", Ui.Shown))
+                c.nUDSerial.Value = 4321
+                Ui.WithDialogs(Sub()
+                                   c.cmdEnviarSerial.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                c.nUDSerial.Value = 0
+                c.cmdLerSerial.PerformClick()
+                XM210Tests.RunQueue()
+                Assert.Equal(4321D, c.nUDSerial.Value)
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlarmMonitorReadsStatusAndForcesRelay()
+        Using d As New Instrument(6)
+            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "MSA1"), 5)
+            NewFile("DM310/V2")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "MSA1"), 6)
+                P.Main.MnuMonitAlarms.PerformClick()
+                Ui.Pump(500)
+                Dim m As frmMonit_Alarmes = MyProject.Forms.frmMonit_Alarmes
+                m.cmdLeitura.PerformClick()
+                Ui.Pump(2500)
+                m.cmdLeitura.PerformClick()
+                Assert.Equal(6.0, CDbl(TrabValue("SELECT Valor FROM DM310_Modbus WHERE Mnemonico = 'MSA1'")))
+                Ui.WithDialogs(Sub()
+                                   m.cmdForceRele1.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                Assert.Equal(4, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
+                m.Close()
+            Finally
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrendStartWhileOfflineOnlySaysSo()
+        NewFile("DM310-16/V2")
+        Try
+            Assert.Equal(16, CInt(TrabValue("SELECT COUNT(*) FROM [DM310-16_Config]")))
+            P.Main.mnuGrafico.PerformClick()
+            Ui.Pump()
+            Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+            Ui.Shown.Clear()
+            Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick())
+            Assert.Equal(1, Ui.Shown.Count)
+            Assert.Equal(0, gintOnLineStatus)
+            Assert.True(c.cmdIniciar.Enabled)
+            c.Close()
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog (a modal form): types the name and presses Save/Open.</summary>
+    Public Shared Sub FileDialog(ByVal f As Form, ByVal file As String)
+        Dim all As New List(Of Control) From {f}
+        For i As Integer = 0 To Integer.MaxValue
+            If i >= all.Count Then Exit For
+            all.AddRange(all(i).Controls.Cast(Of Control))
+        Next
+        Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If name Is Nothing Then f.DialogResult = DialogResult.OK : Return
+        name.Text = file
+        all.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub TrendRecordsIntoHistoryFileAndSavesFigure()
+        Dim his As String = Path.GetFullPath("dm310trend.his"), jpg As String = Path.GetFullPath("dm310trend.jpg")
+        File.Delete(his) : File.Delete(jpg)
+        Using d As New Instrument(1)
+            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "EAI1"), 250)
+            NewFile("DM310/V1")
+            Try
+                XM210Tests.Upload()
+                XM210Tests.RunQueue()
+                P.Main.mnuGrafico.PerformClick()
+                Ui.Pump(500)
+                Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+                c.cmdHistorico.PerformClick()
+                Dim h As frmHistorico = MyProject.Forms.frmHistorico
+                Ui.WithDialogs(Sub() h.cmdNovo.PerformClick(), answer:=Sub(f) FileDialog(f, his))
+                h.cmdOk.PerformClick()
+                c.cmdIniciar.PerformClick()
+                Ui.Pump(3000)
+                c.cmdParar.PerformClick()
+                Ui.WithDialogs(Sub() CType(c.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=Sub(f) FileDialog(f, jpg))
+                Assert.True(File.Exists(jpg))
+                Dim db = DAODBEngine_definst.OpenDatabase(his)
+                Dim rs = db.OpenRecordset("SELECT COUNT(*), MAX(Canal_1) FROM DM310_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+                Dim n = CInt(rs.Fields(0).Value), v = rs.Fields(1).Value
+                rs.Close() : db.Close()
+                Assert.True(n > 1)
+                Assert.Equal(250.0, CDbl(v))
+                c.Close()
+            Finally
+                XM210Tests.Offline()
+            End Try
+        End Using
+    End Sub
+End Class
