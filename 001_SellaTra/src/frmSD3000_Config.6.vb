@@ -235,7 +235,7 @@ Partial Public Class frmSD3000_Config
 
                 ' Values are rounded to as many decimals as the selected decimal-point index. For
                 ' example, with index 2, 12.3456 becomes 12.35.
-                dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngValor, intPontoD)
+                If Not Object.Equals(dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(sngValor, intPontoD)) Then dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngValor, intPontoD)
 
             End If
 
@@ -283,7 +283,7 @@ Partial Public Class frmSD3000_Config
             Else
 
 
-                dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngValor, intPontoD)
+                If Not Object.Equals(dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(sngValor, intPontoD)) Then dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(sngValor, intPontoD)
 
             End If
 

@@ -542,7 +542,7 @@ Public Class frmSD3000_DataLog
                 dgLog.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
                 Exit Sub
             Else
-                dgLog.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sVal
+                If Not Object.Equals(dgLog.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, sVal) Then dgLog.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sVal
                 Call SubLogAtualizarValorIndex(e.RowIndex, e.ColumnIndex)
 
             End If

@@ -493,7 +493,7 @@ Public Class frmSD3000_RepGrafLin
             Else
                 ' Stores the parsed number, so the chart reads a numeric value rather than the
                 ' typed text.
-                dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sngValor
+                If Not Object.Equals(dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, sngValor) Then dgViewLinXS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sngValor
             End If
 
             ' The chart is redrawn after every accepted or replaced value, so it never lags the
@@ -546,7 +546,7 @@ Public Class frmSD3000_RepGrafLin
                 MsgBox("O Parâmetro da Linearização: " & dgViewLinRS.Rows(e.RowIndex).Cells(0).Value & " não esta dentro da faixa permitida.", MsgBoxStyle.Critical)
                 dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
-                dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sngValor
+                If Not Object.Equals(dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, sngValor) Then dgViewLinRS.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = sngValor
             End If
 
             ChangeData_RS()

@@ -4,12 +4,12 @@ Namespace My
     Partial Friend Class MyApplication
         Public ReadOnly Property OpenForms() As FormCollection
             Get
-                Return Application.OpenForms
+                Return Global.System.Windows.Forms.Application.OpenForms
             End Get
         End Property
 
         Public Sub DoEvents()
-            Application.DoEvents()
+            Global.System.Windows.Forms.Application.DoEvents()
         End Sub
     End Class
 End Namespace
