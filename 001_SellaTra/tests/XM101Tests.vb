@@ -1,0 +1,188 @@
+Imports SellaTra.My
+
+''' <summary>XM101 jobs (models 12-15), from File › New or Tools › Online › Upload.</summary>
+<Collection("Program")>
+Public Class XM101Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>File › New, picks the model's "Nome/Vn" in frmSelecEquip and confirms.</summary>
+    Public Shared Sub NewFile(ByVal item As String)
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
+        Dim f As frmSelecEquip = MyProject.Forms.frmSelecEquip
+        f.comboTest.SelectedIndex = f.comboTest.FindStringExact(item)
+        Ui.WithDialogs(Sub() f.cmdFechar.PerformClick())
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Goes offline (answering Yes) and File › Close.</summary>
+    Public Shared Sub CloseFile()
+        For Each s In Ui.Shown : Console.WriteLine("SHOWN " & s) : Next : Ui.Shown.Clear()
+        Ui.WithDialogs(Sub()
+                           If gintOnLineStatus <> 0 Then MyProject.Forms.frmMain.MnuGoOnline.PerformClick()
+                           Run(Function() gintOnLineStatus = 0)
+                       End Sub, DialogResult.Yes)
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
+        Ui.Pump(200)
+    End Sub
+
+    ''' <summary>Tools › Online over Ethernet 127.0.0.1:502: Procurar, then Upload of the device found.</summary>
+    Public Shared Sub Upload()
+        gbytTipoConexao = 2
+        gstrENIP = "127.0.0.1"
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.MnuGoOnline.PerformClick(), answer:=Sub(f)
+                                                                                          Dim o = TryCast(f, frmOnline)
+                                                                                          If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                                          o.BeginInvoke(Sub()
+                                                                                                            o.cmdProcurar.PerformClick()
+                                                                                                            If o.cmdUpl.Enabled Then o.cmdUpl.PerformClick()
+                                                                                                            If o.Visible Then o.Close()
+                                                                                                        End Sub)
+                                                                                      End Sub)
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Pumps until done holds (or 5 s) and the online queue is empty.</summary>
+    Public Shared Function Run(ByVal done As Func(Of Boolean)) As Boolean
+        For i = 1 To 50
+            Ui.Pump(100)
+            If done() AndAlso (gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Reads (or, with v, writes) holding register a of the instrument through Modbus TCP.</summary>
+    Public Shared Function Reg(ByVal a As Integer, Optional ByVal v As Integer = -1) As Integer
+        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
+            Dim q As Byte() = {0, 0, 0, 0, 0, 6, gbytID, If(v < 0, 3, 6), a >> 8, a And 255, If(v < 0, 0, v >> 8), If(v < 0, 1, v And 255)}
+            c.GetStream().Write(q, 0, q.Length)
+            Dim b(15) As Byte, n = 0
+            Do
+                Dim k = c.GetStream().Read(b, n, 16 - n)
+                If k <= 0 Then Exit Do
+                n += k
+            Loop
+            Return If(v < 0, b(9) * 256 + b(10), v)
+        End Using
+    End Function
+
+    ''' <summary>Valor of a Mnemonico in a table of the work database.</summary>
+    Public Shared Function Trab(ByVal table As String, ByVal mn As String, Optional ByVal db As DAO.Database = Nothing) As Double
+        Dim rs = If(db, gdbTrab).OpenRecordset("SELECT Valor FROM " & table & " WHERE Mnemonico = '" & mn & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Trab = CDbl(rs.Fields("Valor").Value)
+        rs.Close()
+    End Function
+
+    ''' <summary>A user's click on a button (PerformClick does nothing on a control Mono deems unselectable).</summary>
+    Public Shared Sub Click(ByVal b As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+        Ui.Pump(100)
+    End Sub
+
+    Private Shared Sub Pick(ByVal t As TreeView, ByVal node As String)
+        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
+        Ui.Pump(200)
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceNodesOpenScreensAndLeavingConfigSavesIt()
+        NewFile("XM101/V1")
+        Dim ex As frmXM101_Explorer = MyProject.Forms.frmXM101_Explorer
+        MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = -5
+        Pick(ex.trwXM101Config, "nVizualizarStatus")
+        Assert.Equal(65531, Trab("XM101_Config", "OF01"))
+        Pick(ex.trwXM101Config, "nMultimetro")
+        Pick(ex.trwXM101Config, "nGrafico")
+        For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
+            Assert.True(MGE_CheckIsFormOpened(n), n)
+        Next
+        CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub ConfigFecharWritesTrabAndSaveKeepsItInTheFile()
+        NewFile("XM101/V2")
+        Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
+        cfg.nUpDowIndMax.Value = 700
+        cfg.cmbPontoDecimal.SelectedIndex = 1
+        Click(cfg.cmdfechar)
+        Assert.Equal(700, Trab("XM101_Config", "IH01"))
+        Assert.Equal(1, Trab("XM101_Config", "PD01"))
+        Dim file As String = Path.GetFullPath("xm101-saved.mdb")
+        IO.File.WriteAllText(file, "")
+        gobjFileStatus.FileSaved = True
+        gobjFileStatus.FilePath = file
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain._tbToolBar_Save.PerformClick())
+        Dim db = DAODBEngine_definst.OpenDatabase(file)
+        Assert.Equal(700, Trab("XM101_Config", "IH01", db))
+        db.Close()
+        CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub DownloadSendsConfigAndUploadReadsItBack()
+        Using d As New Instrument(13)
+            Reg(15, 450)
+            Upload()
+            Assert.Equal(1, gintOnLineStatus And 1)
+            Assert.Equal(450, Trab("XM101_Config", "IH01"))
+            MyProject.Forms.frmXM101_Config.nUpDowIndMax.Value = 600
+            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
+            Ui.WithDialogs(Sub()
+                               Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
+                               Run(Function() Reg(15) = 600)
+                           End Sub)
+            Console.WriteLine(String.Join("|", Ui.Shown))
+            Assert.True(Run(Function() Reg(15) = 600))
+            Reg(15, 321)
+            Click(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
+            Assert.True(Run(Function() Trab("XM101_Config", "IH01") = 321))
+            CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RelaySetAndResetWriteR101AndNothingWhileOffline()
+        Using d As New Instrument(12)
+            Upload()
+            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
+            Ui.Pump(500)
+            Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
+            Click(st.cmdSetRele)
+            Assert.True(Run(Function() Reg(11) = 2))
+            Click(st.cmdResetRele)
+            Assert.True(Run(Function() Reg(11) = 1))
+            CloseFile()
+            Dim q = UBound(gAsyncCmmdSend)
+            st = MyProject.Forms.frmXM101_MonitoraStatus
+            st.Show()
+            Click(st.cmdSetRele)
+            Assert.Equal(q, UBound(gAsyncCmmdSend))
+            st.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MultimeterShowsReadingsAndScaleAdjustSetsLimits()
+        Using d As New Instrument(14)
+            Reg(2, 123)
+            Upload()
+            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
+            Dim m As frmXM101_MonitPot = MyProject.Forms.frmXM101_MonitPot
+            Click(m.cmdLiga)
+            Dim needle = DirectCast(DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
+            Assert.True(Run(Function() needle.Value = 123))
+            Click(m.cmdLiga)
+            Click(m.cmdConfigEscala)
+            Dim a As frmXM101_AjustEscalaMeter = MyProject.Forms.frmXM101_AjustEscalaMeter
+            a.nUDCorrenteMax.Value = 50
+            Click(a.cmdAtualizar)
+            Assert.Equal(50, DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).ScaleValueMax)
+            a.Close()
+            CloseFile()
+        End Using
+    End Sub
+End Class
