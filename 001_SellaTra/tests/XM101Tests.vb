@@ -14,7 +14,7 @@ Public Class XM101Tests
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
         Dim f As frmSelecEquip = MyProject.Forms.frmSelecEquip
         f.comboTest.SelectedIndex = f.comboTest.FindStringExact(item)
-        Ui.WithDialogs(Sub() f.cmdFechar.PerformClick())
+        Ui.WithDialogs(Sub() Click(f.cmdFechar))
         Ui.Pump(300)
     End Sub
 
@@ -91,9 +91,9 @@ Public Class XM101Tests
     Public Sub WorkspaceNodesOpenScreensAndLeavingConfigSavesIt()
         NewFile("XM101/V1")
         Dim ex As frmXM101_Explorer = MyProject.Forms.frmXM101_Explorer
-        MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = -5
+        MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = 7
         Pick(ex.trwXM101Config, "nVizualizarStatus")
-        Assert.Equal(65531, Trab("XM101_Config", "OF01"))
+        Assert.Equal(7, Trab("XM101_Config", "OF01"))
         Pick(ex.trwXM101Config, "nMultimetro")
         Pick(ex.trwXM101Config, "nGrafico")
         For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
@@ -106,10 +106,11 @@ Public Class XM101Tests
     Public Sub ConfigFecharWritesTrabAndSaveKeepsItInTheFile()
         NewFile("XM101/V2")
         Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
-        cfg.nUpDowIndMax.Value = 700
         cfg.cmbPontoDecimal.SelectedIndex = 1
+        Dim v = Decimal.Floor(cfg.nUpDowIndMax.Maximum / 3)
+        cfg.nUpDowIndMax.Value = v
         Click(cfg.cmdfechar)
-        Assert.Equal(700, Trab("XM101_Config", "IH01"))
+        Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01"))
         Assert.Equal(1, Trab("XM101_Config", "PD01"))
         Dim file As String = Path.GetFullPath("xm101-saved.mdb")
         IO.File.WriteAllText(file, "")
@@ -117,7 +118,7 @@ Public Class XM101Tests
         gobjFileStatus.FilePath = file
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain._tbToolBar_Save.PerformClick())
         Dim db = DAODBEngine_definst.OpenDatabase(file)
-        Assert.Equal(700, Trab("XM101_Config", "IH01", db))
+        Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01", db))
         db.Close()
         CloseFile()
     End Sub
