@@ -1,0 +1,93 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.XM101Tests
+
+''' <summary>SD3000 jobs (models 19, 34), from File › New or Tools › Online › Upload.</summary>
+<Collection("Program")>
+Public Class SD3000Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Sub Pick(ByVal node As String)
+        Dim t = MyProject.Forms.frmSD3000_Explorer.trwSD3000Config
+        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
+        Ui.Pump(300)
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceNodesOpenScreensIncludingDataLog()
+        Try
+            NewFile("SD3000/V1")
+            For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nDataLog"}
+                Pick(n)
+            Next
+            For Each f In {"frmSD3000_Config", "frmSD3000_MonitoraStatus", "frmmonitoracao", "frmSD3000_Chart", "frmSD3000_DataLog"}
+                Assert.True(MGE_CheckIsFormOpened(f), f)
+            Next
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConfigFieldsAndXSTableWrittenIntoTrab()
+        Try
+            NewFile("SD3000/V2")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
+            cfg.nUpDowOffSet.Value = -5
+            cfg.dgViewLinXS.Rows(0).Cells(1).Value = "12"
+            cfg.dgViewLinXS.Rows(0).Cells(2).Value = "abc"
+            Assert.True(cfg.FunBlnSalvarConfigDB_SD3000())
+            Assert.Equal(65531, Trab("SD3000_Config", "OSETMA"))
+            Assert.Equal(12, Trab("SD3000_Config", "LINIXS01"))
+            Assert.Equal(0, Trab("SD3000_Config", "LINOXS01"))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DownloadAndUploadThroughDwlUp()
+        Using d As New Instrument(19)
+            Try
+                Reg(15, 9)
+                Upload()
+                Assert.Equal(9, Trab("SD3000_Config", "OSETMA"))
+                MyProject.Forms.frmSD3000_Config.nUpDowOffSet.Value = 42
+                Pick("nCommunication")
+                Ui.WithDialogs(Sub()
+                                   Click(MyProject.Forms.frmSD3000_Dwl_Up.cmdDownload)
+                                   Run(Function() Reg(15) = 42)
+                               End Sub)
+                Assert.Equal(42, Reg(15))
+                Reg(15, 17)
+                Ui.WithDialogs(Sub()
+                                   Click(MyProject.Forms.frmSD3000_Dwl_Up.cmdUpload)
+                                   Run(Function() Trab("SD3000_Config", "OSETMA") = 17)
+                               End Sub)
+                Assert.Equal(17, Trab("SD3000_Config", "OSETMA"))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatusForceAndResetRelay1WriteRSA()
+        Using d As New Instrument(34)
+            Try
+                Upload()
+                Pick("nVizualizarStatus")
+                Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
+                Ui.WithDialogs(Sub() Click(st.cmdForceRele1))
+                Assert.True(Run(Function() Reg(45) = 4))
+                Ui.WithDialogs(Sub() Click(st.cmdResetRele1))
+                Assert.True(Run(Function() Reg(45) <> 4))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+End Class
