@@ -216,7 +216,7 @@ Partial Public Class frmIM111_Config
             If AD_Imp > InptHi Or AD_Imp < InptLo Then
                 MsgBox("O Parâmetro da Linearização: " & (dgViewLin.Rows(e.RowIndex).Cells(0).Value) & " não esta dentro da faixa permitida.", MsgBoxStyle.Critical)
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
-            Else
+            ElseIf Not Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(AD_Imp, valAux)) Then ' Mono raises CellValueChanged for an equal value too
                 dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(AD_Imp, valAux)
             End If
 
