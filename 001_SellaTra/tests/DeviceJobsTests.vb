@@ -35,6 +35,43 @@ Public Class DeviceJobsTests
         Me.P = p
     End Sub
 
+    Private Shared Function Node(ByVal tree As TreeView, ByVal name As String) As TreeNode
+        Return tree.Nodes.Find(name, True)(0)
+    End Function
+
+    Private Shared Function Cfg(ByVal mn As String) As Double
+        Return CDbl(Trab("SELECT Valor FROM IM111_Config WHERE Mnemonico = '" & mn & "'"))
+    End Function
+
+    <Fact>
+    Public Sub IM111ConfigIsSavedWhenLeavingConfigNodeAndOnFechar()
+        NewFile(22)
+        Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+        c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
+        Dim ex As frmIM111_Explorer = MyProject.Forms.frmIM111_Explorer
+        ex.trwIM111Config.SelectedNode = Node(ex.trwIM111Config, "nVizualizarStatus")
+        Ui.Pump()
+        Assert.Equal(250, Cfg("ENGHI"))
+        Assert.Equal(&H10000 - 50, Cfg("ENGLO"))
+        Assert.True(MGE_CheckIsFormOpened("frmIM111_MonitoraStatus"))
+        c.nUpDowIndMax.Value = 180
+        c.cmdfechar.PerformClick()
+        Assert.Equal(180, Cfg("ENGHI"))
+        Assert.False(MGE_CheckIsFormOpened("frmIM111_Config"))
+    End Sub
+
+    <Fact>
+    Public Sub IM111LinearizationPointOutOfRangeIsRefusedAndZeroed()
+        NewFile(22)
+        Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() c.dgViewLin.Rows(1).Cells(1).Value = 40000)
+        Assert.Equal(1, Ui.Shown.Count)
+        Assert.Equal(0.0, CDbl(c.dgViewLin.Rows(1).Cells(1).Value))
+        c.dgViewLin.Rows(2).Cells(2).Value = "12.5"
+        Assert.Equal(12.0, CDbl(c.dgViewLin.Rows(2).Cells(2).Value)) ' rounded to the 0 decimals of cmbPontoDecimal
+    End Sub
+
     <Fact>
     Public Sub Explore()
         For Each m In {22, 21}
