@@ -20,6 +20,16 @@ Friend Module W7
         Ui.Pump(300)
     End Sub
 
+    ''' <summary>Answers a dialog with result, keeping the text of a Mono message box in Texts.</summary>
+    Public ReadOnly Texts As New List(Of String)
+    Public Function Answer(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f)
+                   Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Texts.Add(If(fi Is Nothing, f.Name, CStr(fi.GetValue(f))))
+                   f.DialogResult = result
+               End Sub
+    End Function
+
     Public Function Trab(ByVal sql As String) As Object
         Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
         Trab = If(rs.EOF, Nothing, rs.Fields(0).Value)
@@ -70,6 +80,40 @@ Public Class DeviceJobsTests
         Assert.Equal(0.0, CDbl(c.dgViewLin.Rows(1).Cells(1).Value))
         c.dgViewLin.Rows(2).Cells(2).Value = "12.5"
         Assert.Equal(12.0, CDbl(c.dgViewLin.Rows(2).Cells(2).Value)) ' rounded to the 0 decimals of cmbPontoDecimal
+    End Sub
+
+    Private Shared Function Scan() As frmOnline
+        gbytTipoConexao = 2 : gstrENIP = "127.0.0.1"
+        Dim o As New frmOnline
+        o.Show()
+        o.optEndereco.Checked = True : o.nUpDownEndereco.Value = 1
+        Ui.WithDialogs(Sub() o.cmdProcurar.PerformClick())
+        Return o
+    End Function
+
+    <Fact>
+    Public Sub IM111DownloadThenUploadCarriesTheConfigThroughTheInstrument()
+        Using dev As New Instrument(22)
+            NewFile(22)
+            Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+            c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
+            c.cmdfechar.PerformClick()
+            Dim o = Scan()
+            Assert.Equal(1, o.dgViewScan.Rows.Count)
+            Ui.WithDialogs(Sub() o.cmdDwl.PerformClick(), , Answer(DialogResult.No))
+            Ui.Pump(2000)
+            Assert.Equal(1, gintOnLineStatus And 1)
+            P.Main.sub_GoOffline() : o.Close()
+            NewFile(22)
+            Assert.Equal(0.0, Cfg("ENGHI"))
+            o = Scan()
+            Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), , Answer(DialogResult.No))
+            Ui.Pump(2000)
+            Assert.Equal(250.0, Cfg("ENGHI"))
+            Assert.Equal(&H10000 - 50.0, Cfg("ENGLO"))
+            Assert.Equal(-50D, MyProject.Forms.frmIM111_Config.nUpDowIndMin.Value)
+            P.Main.sub_GoOffline() : o.Close()
+        End Using
     End Sub
 
     <Fact>
