@@ -116,6 +116,35 @@ Public Class DeviceJobsTests
         End Using
     End Sub
 
+    Private Shared Function Rule(ByVal r As Integer, ByVal col As String) As Object
+        Return Trab("SELECT " & col & " FROM DL200_Config WHERE Regra = " & r)
+    End Function
+
+    <Fact>
+    Public Sub DL200RulesAreSavedOnCloseAndAverageIsRefusedForCoils()
+        NewFile(21)
+        Dim c As frmDL200_Config = MyProject.Forms.frmDL200_Config
+        c.cmbFuncao.SelectedIndex = 2 : c.optMedia.Checked = True : c.nUDQtdeMedia.Value = 5 : c.cmbMaxMin.SelectedIndex = 1
+        c.cmdAgoraIni.PerformClick()
+        c.Close()
+        Assert.Equal(3, CInt(Rule(1, "Funcao")))
+        Assert.Equal(5, CInt(Rule(1, "Media")))
+        Assert.Equal(1, CInt(Rule(1, "Math")))
+        Assert.Equal(Date.Today, CDate(Rule(1, "Data_Inicial")).Date)
+        Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nConfigRegra2")
+        c = MyProject.Forms.frmDL200_Config
+        Assert.Equal("Regra: 2", c.Text)
+        c.cmbFuncao.SelectedIndex = 0 : c.nUDQtdeMedia.Value = 7
+        Texts.Clear()
+        Ui.WithDialogs(Sub() c.optMedia.Checked = True, , Answer(DialogResult.OK))
+        Assert.Contains("Read Coil", Texts(0))
+        Assert.True(c.optAmostragem.Checked)
+        c.Close()
+        Assert.Equal(1, CInt(Rule(2, "Funcao")))
+        Assert.Equal(0, CInt(Rule(2, "Media")))
+    End Sub
+
     <Fact>
     Public Sub Explore()
         For Each m In {22, 21}
