@@ -146,6 +146,26 @@ Public Class DeviceJobsTests
     End Sub
 
     <Fact>
+    Public Sub DL200IPSettingsAreStoredAndConnectionTestReachesTheLogger()
+        NewFile(21)
+        Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nCommunication")
+        Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
+        c.txtIPAddress.Text = "127.0.0.1" : c.txtMask.Text = "255.0.0.0"
+        c.cmdComSettApply.PerformClick()
+        Assert.Equal("127.0.0.1", Trab("SELECT IP FROM DL200_Comm"))
+        Assert.Equal("255.0.0.0", Trab("SELECT Mask FROM DL200_Comm"))
+        Assert.Equal("127.0.0.1", gstrENIP)
+        Texts.Clear()
+        Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+        Using dev As New Instrument(21, args:="--dl200 6342")
+            Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+        End Using
+        Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Texts)
+        c.Close()
+    End Sub
+
+    <Fact>
     Public Sub Explore()
         For Each m In {22, 21}
             Ui.Shown.Clear()
