@@ -166,6 +166,30 @@ Public Class DeviceJobsTests
     End Sub
 
     <Fact>
+    Public Sub LME200Explore()
+        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321")
+            P.Main.MnuGateway.PerformClick()
+            Dim g As frmLME200 = MyProject.Forms.frmLME200
+            Texts.Clear()
+            Try
+                Dim i As New frmLME200_Interfaces
+                Ui.WithDialogs(Sub() i.Show(), , Answer(DialogResult.OK))
+                Console.WriteLine("ifaces " & i.dgViewInterfaces.Rows.Count)
+                i.Close()
+            Catch e As Exception
+                Console.WriteLine("iface: " & e.ToString.Substring(0, 600))
+            End Try
+            gstrIP_InterfaceSel = "127.0.0.1"
+            Ui.WithDialogs(Sub()
+                               g.cmdLocalizar.PerformClick()
+                               Ui.Pump(4000)
+                           End Sub, , Answer(DialogResult.OK))
+            Console.WriteLine("tree " & g.trwGate.Nodes(0).Nodes.Count & " " & String.Join(" || ", Texts))
+            g.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Explore()
         For Each m In {22, 21}
             Ui.Shown.Clear()
