@@ -1,0 +1,200 @@
+Imports SellaTra.My
+
+''' <summary>Helpers for the IM111, DL200, LME200 jobs: a new file of a model picked in frmSelecEquip as a user does.</summary>
+Friend Module W7
+    Public Sub NewFile(ByVal model As Integer)
+        For Each f As Form In MyProject.Forms.frmMain.MdiChildren
+            f.Close()
+        Next
+        gobjFileStatus.Modified = False : gobjFileStatus.FileSaved = True
+        MyProject.Forms.frmMain.mnuFileNew.PerformClick()
+        Dim s As frmSelecEquip = MyProject.Forms.frmSelecEquip
+        Dim rs As DAO.Recordset = gdbConst.OpenRecordset("SELECT * FROM Equipamento WHERE Mostrar = -1 ORDER BY [Order] ASC ;", DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim i As Integer = 0
+        Do Until rs.Fields("Id").Value = model
+            i += 1 : rs.MoveNext()
+        Loop
+        rs.Close()
+        s.lUESelectDevice.ItemIndex = i
+        Ui.WithDialogs(Sub() s.cmdFechar.PerformClick())
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Answers a dialog with result, keeping the text of a Mono message box in Texts.</summary>
+    Public ReadOnly Texts As New List(Of String)
+    Public Function Answer(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f)
+                   Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Texts.Add(If(fi Is Nothing, f.Name, CStr(fi.GetValue(f))))
+                   f.DialogResult = result
+               End Sub
+    End Function
+
+    Public Function Trab(ByVal sql As String) As Object
+        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Trab = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+End Module
+
+<Collection("Program")>
+Public Class DeviceJobsTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Function Node(ByVal tree As TreeView, ByVal name As String) As TreeNode
+        Return tree.Nodes.Find(name, True)(0)
+    End Function
+
+    Private Shared Function Cfg(ByVal mn As String) As Double
+        Return CDbl(Trab("SELECT Valor FROM IM111_Config WHERE Mnemonico = '" & mn & "'"))
+    End Function
+
+    <Fact>
+    Public Sub IM111ConfigIsSavedWhenLeavingConfigNodeAndOnFechar()
+        NewFile(22)
+        Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+        c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
+        Dim ex As frmIM111_Explorer = MyProject.Forms.frmIM111_Explorer
+        ex.trwIM111Config.SelectedNode = Node(ex.trwIM111Config, "nVizualizarStatus")
+        Ui.Pump()
+        Assert.Equal(250, Cfg("ENGHI"))
+        Assert.Equal(&H10000 - 50, Cfg("ENGLO"))
+        Assert.True(MGE_CheckIsFormOpened("frmIM111_MonitoraStatus"))
+        c.nUpDowIndMax.Value = 180
+        c.cmdfechar.PerformClick()
+        Assert.Equal(180, Cfg("ENGHI"))
+        Assert.False(MGE_CheckIsFormOpened("frmIM111_Config"))
+    End Sub
+
+    <Fact>
+    Public Sub IM111LinearizationPointOutOfRangeIsRefusedAndZeroed()
+        NewFile(22)
+        Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() c.dgViewLin.Rows(1).Cells(1).Value = 40000)
+        Assert.Equal(1, Ui.Shown.Count)
+        Assert.Equal(0.0, CDbl(c.dgViewLin.Rows(1).Cells(1).Value))
+        c.dgViewLin.Rows(2).Cells(2).Value = "12.5"
+        Assert.Equal(12.0, CDbl(c.dgViewLin.Rows(2).Cells(2).Value)) ' rounded to the 0 decimals of cmbPontoDecimal
+    End Sub
+
+    Private Shared Function Scan() As frmOnline
+        gbytTipoConexao = 2 : gstrENIP = "127.0.0.1"
+        Dim o As New frmOnline
+        o.Show()
+        o.optEndereco.Checked = True : o.nUpDownEndereco.Value = 1
+        Ui.WithDialogs(Sub() o.cmdProcurar.PerformClick())
+        Return o
+    End Function
+
+    <Fact>
+    Public Sub IM111DownloadThenUploadCarriesTheConfigThroughTheInstrument()
+        Using dev As New Instrument(22)
+            NewFile(22)
+            Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
+            c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
+            c.cmdfechar.PerformClick()
+            Dim o = Scan()
+            Assert.Equal(1, o.dgViewScan.Rows.Count)
+            Ui.WithDialogs(Sub() o.cmdDwl.PerformClick(), , Answer(DialogResult.No))
+            Ui.Pump(2000)
+            Assert.Equal(1, gintOnLineStatus And 1)
+            P.Main.sub_GoOffline() : o.Close()
+            NewFile(22)
+            Assert.Equal(0.0, Cfg("ENGHI"))
+            o = Scan()
+            Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), , Answer(DialogResult.No))
+            Ui.Pump(2000)
+            Assert.Equal(250.0, Cfg("ENGHI"))
+            Assert.Equal(&H10000 - 50.0, Cfg("ENGLO"))
+            Assert.Equal(-50D, MyProject.Forms.frmIM111_Config.nUpDowIndMin.Value)
+            P.Main.sub_GoOffline() : o.Close()
+        End Using
+    End Sub
+
+    Private Shared Function Rule(ByVal r As Integer, ByVal col As String) As Object
+        Return Trab("SELECT " & col & " FROM DL200_Config WHERE Regra = " & r)
+    End Function
+
+    <Fact>
+    Public Sub DL200RulesAreSavedOnCloseAndAverageIsRefusedForCoils()
+        NewFile(21)
+        Dim c As frmDL200_Config = MyProject.Forms.frmDL200_Config
+        c.cmbFuncao.SelectedIndex = 2 : c.optMedia.Checked = True : c.nUDQtdeMedia.Value = 5 : c.cmbMaxMin.SelectedIndex = 1
+        c.cmdAgoraIni.PerformClick()
+        c.Close()
+        Assert.Equal(3, CInt(Rule(1, "Funcao")))
+        Assert.Equal(5, CInt(Rule(1, "Media")))
+        Assert.Equal(1, CInt(Rule(1, "Math")))
+        Assert.Equal(Date.Today, CDate(Rule(1, "Data_Inicial")).Date)
+        Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nConfigRegra2")
+        c = MyProject.Forms.frmDL200_Config
+        Assert.Equal("Regra: 2", c.Text)
+        c.cmbFuncao.SelectedIndex = 0 : c.nUDQtdeMedia.Value = 7
+        Texts.Clear()
+        Ui.WithDialogs(Sub() c.optMedia.Checked = True, , Answer(DialogResult.OK))
+        Assert.Contains("Read Coil", Texts(0))
+        Assert.True(c.optAmostragem.Checked)
+        c.Close()
+        Assert.Equal(1, CInt(Rule(2, "Funcao")))
+        Assert.Equal(0, CInt(Rule(2, "Media")))
+    End Sub
+
+    <Fact>
+    Public Sub DL200IPSettingsAreStoredAndConnectionTestReachesTheLogger()
+        NewFile(21)
+        Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nCommunication")
+        Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
+        c.txtIPAddress.Text = "127.0.0.1" : c.txtMask.Text = "255.0.0.0"
+        c.cmdComSettApply.PerformClick()
+        Assert.Equal("127.0.0.1", Trab("SELECT IP FROM DL200_Comm"))
+        Assert.Equal("255.0.0.0", Trab("SELECT Mask FROM DL200_Comm"))
+        Assert.Equal("127.0.0.1", gstrENIP)
+        Texts.Clear()
+        Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+        Using dev As New Instrument(21, args:="--dl200 6342")
+            Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+        End Using
+        Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Texts)
+        c.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LME200Explore()
+        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321")
+            P.Main.MnuGateway.PerformClick()
+            Dim g As frmLME200 = MyProject.Forms.frmLME200
+            Texts.Clear()
+            Try
+                Dim i As New frmLME200_Interfaces
+                Ui.WithDialogs(Sub() i.Show(), , Answer(DialogResult.OK))
+                Console.WriteLine("ifaces " & i.dgViewInterfaces.Rows.Count)
+                i.Close()
+            Catch e As Exception
+                Console.WriteLine("iface: " & e.ToString.Substring(0, 600))
+            End Try
+            gstrIP_InterfaceSel = "127.0.0.1"
+            Ui.WithDialogs(Sub()
+                               g.cmdLocalizar.PerformClick()
+                               Ui.Pump(4000)
+                           End Sub, , Answer(DialogResult.OK))
+            Console.WriteLine("tree " & g.trwGate.Nodes(0).Nodes.Count & " " & String.Join(" || ", Texts))
+            g.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Explore()
+        For Each m In {22, 21}
+            Ui.Shown.Clear()
+            NewFile(m)
+            Console.WriteLine("model " & m & ": " & String.Join(", ", P.Main.MdiChildren.Select(Function(f) f.Name)) & " | " & String.Join(" || ", Ui.Shown))
+        Next
+    End Sub
+End Class
