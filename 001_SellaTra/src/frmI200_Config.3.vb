@@ -66,6 +66,8 @@ Partial Public Class frmI200_Config
         ' Clearing the grid first stops repeated calls from appending duplicate rows. The code
         ' below relies on TU being row 0 and FCF row 1, so the add order must not change.
         dgTot.Rows.Clear()
+        ' Mono raises CellValueChanged while rows are added (.NET does not); the fill is not an edit.
+        RemoveHandler dgTot.CellValueChanged, AddressOf dgTot_CellValueChanged
 
         ' There are seven cells, one per grid column in order. colValorTot is filled only when the
         ' key exists, otherwise it is left empty.
@@ -92,6 +94,7 @@ Partial Public Class frmI200_Config
             obj_Row = dgTot.Rows(1)
             obj_Row.Cells("colValorTot").Value = TOTConfig
         End If
+        AddHandler dgTot.CellValueChanged, AddressOf dgTot_CellValueChanged
 
     End Sub
 

@@ -470,6 +470,8 @@ erro:
         'Identificando o ID e o Nome do Equipamento
         Sub_GetIDandNomeEqui(intIDEquip, StrNomeEqui)
         dgViewLin.Rows.Clear()
+        ' Mono raises CellValueChanged while rows are added (.NET does not); the fill is not an edit.
+        RemoveHandler dgViewLin.CellValueChanged, AddressOf dgViewLin_CellValueChanged1
 
         'Populando o GridLin
         For intContLinIn = 1 To 20
@@ -548,6 +550,7 @@ erro:
             dgViewLin.Rows.Add(objDatRowOut)
 
         Next
+        AddHandler dgViewLin.CellValueChanged, AddressOf dgViewLin_CellValueChanged1
 
         ' CRTLIN left unchanged if no value is found, otherwise any nonzero value checks the box.
         strQuery = "SELECT * FROM [" & CStr(StrNomeEqui) & "_Config] WHERE Mnemonico = 'CRTLIN' ;"

@@ -122,12 +122,13 @@ Partial Public Class frmI200_Config
                 End If
 
                 ' An out-of-range value is replaced by 0, not clamped to the nearest limit.
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
+                If Not Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, 0) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
 
                 ' The decimal places come from the decimal point combo index, so index 2 turns
                 ' 12.347 into 12.35. A combo with no selection gives -1, which Math.Round rejects.
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(CDbl(data), intDec)
+                ' Mono raises CellValueChanged even for an equal value, so only a change is written.
+                If Not Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(CDbl(data), intDec)) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(CDbl(data), intDec)
             End If
         End If
     End Sub

@@ -1201,6 +1201,7 @@ UPDATE "I200_Modbus" SET Offset = rowid - 1, Modbus_End = 40000 + rowid;
 UPDATE "I200_Modbus" SET Escrita = 0 WHERE Mnemonico IN ('EAI1', 'TAMB', 'STDIV', 'TOT_OUT1', 'TOT_OUT2', 'MSA1', 'SR01', 'R101');
 UPDATE "I200_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('EAI1');
 UPDATE "I200_Modbus" SET Valor = 10 WHERE Mnemonico IN ('IN_FIL');
+UPDATE "I200_Modbus" SET Valor = 1 WHERE Mnemonico IN ('RQ_CTN');
 CREATE TABLE "I200_Config" AS SELECT * FROM "I200_Modbus";
 
 -- KM710: 33 registers, Offset 0..32
