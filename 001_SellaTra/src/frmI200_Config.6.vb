@@ -127,8 +127,8 @@ Partial Public Class frmI200_Config
 
                 ' The decimal places come from the decimal point combo index, so index 2 turns
                 ' 12.347 into 12.35. A combo with no selection gives -1, which Math.Round rejects.
-                ' Mono raises CellValueChanged even for an equal value, so only a change is written.
-                If Not Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(CDbl(data), intDec)) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(CDbl(data), intDec)
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, Math.Round(CDbl(data), intDec)) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Round(CDbl(data), intDec)
             End If
         End If
     End Sub

@@ -788,9 +788,10 @@ Public Class frmOnline
                                     ' The newest row is scrolled to and selected, so CurrentRow,
                                     ' which Upload, Download and Com Prm act on, defaults to the
                                     ' last device found.
-                                    dgViewScan.FirstDisplayedScrollingRowIndex = dgViewScan.Rows.GetLastRow(DataGridViewElementStates.None)
-                                    dgViewScan.Rows(dgViewScan.Rows.GetLastRow(DataGridViewElementStates.None)).Selected = True
-                                    dgViewScan.Rows(dgViewScan.Rows.GetLastRow(DataGridViewElementStates.None)).Cells(1).Selected = True
+                                    ' Mono's GetLastRow(None) matches no row (-1); the last row is Count - 1.
+                                    dgViewScan.FirstDisplayedScrollingRowIndex = (dgViewScan.Rows.Count - 1)
+                                    dgViewScan.Rows((dgViewScan.Rows.Count - 1)).Selected = True
+                                    dgViewScan.Rows((dgViewScan.Rows.Count - 1)).Cells(1).Selected = True
                                     dgViewScan.Refresh()
                                     Exit For
                                 End If

@@ -1,53 +1,5 @@
 Imports SellaTra.My
-
-''' <summary>Opens a new file for one model through File › New and frmSelecEquip, as a user does.</summary>
-Public Module ModelFile
-    Public Function Msg(ByVal f As Form) As String
-        Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
-    End Function
-
-    Public ReadOnly Said As New List(Of String)
-
-    ''' <summary>Runs action, answering each modal window with result and keeping what message boxes said.</summary>
-    Public Sub Dlg(ByVal action As Action, Optional ByVal result As DialogResult = DialogResult.OK)
-        Ui.WithDialogs(action, result, Sub(f)
-                                           Said.Add(Msg(f))
-                                           f.DialogResult = result
-                                       End Sub)
-    End Sub
-
-    Public Sub NewFile(ByVal model As Integer)
-        Dim m = MyProject.Forms.frmMain
-        Dlg(Sub() m.mnuFileNew.PerformClick(), DialogResult.No)
-        Dim f = MyProject.Forms.frmSelecEquip
-        Dim name As String = CStr(gdbConst.OpenRecordset("SELECT Nome FROM Equipamento WHERE Id = " & model, DAO.RecordsetTypeEnum.dbOpenDynaset).Fields("Nome").Value)
-        Dlg(Sub()
-                           f.comboTest.SelectedIndex = f.comboTest.Items.Cast(Of Object).ToList().FindIndex(Function(i) CStr(i.Col1).StartsWith(name & "/"))
-                           f.cmdFechar.PerformClick()
-                       End Sub)
-        Ui.Pump(300)
-    End Sub
-
-    Public Sub CloseFile()
-        If gintOnLineStatus And 1 Then MyProject.Forms.frmMain.sub_GoOffline()
-        Dlg(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
-        Ui.Pump(200)
-    End Sub
-
-    Public Function Rows(ByVal sql As String) As List(Of Object())
-        Dim l As New List(Of Object())
-        Dim rs = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Do While Not rs.EOF
-            Dim r(rs.Fields.Count - 1) As Object
-            For i = 0 To r.Length - 1 : r(i) = rs.Fields(i).Value : Next
-            l.Add(r)
-            rs.MoveNext()
-        Loop
-        rs.Close()
-        Return l
-    End Function
-End Module
+Imports SellaTra.Tests.ModelRun
 
 <Collection("Program")>
 Public Class I200Tests
@@ -57,38 +9,100 @@ Public Class I200Tests
         Me.P = p
     End Sub
 
-    Private Shared Function Cfg(ByVal mn As String, Optional ByVal db As String = Nothing) As Single
-        Dim d = If(db Is Nothing, gdbTrab, DAODBEngine_definst.OpenDatabase(db))
-        Dim rs = d.OpenRecordset("SELECT Valor FROM I200_Config WHERE Mnemonico = '" & mn & "'", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Cfg = CSng(rs.Fields(0).Value)
-        rs.Close()
-        If db IsNot Nothing Then d.Close()
-    End Function
-
     Private Shared Sub Pick(ByVal node As String)
-        Dim ex = MyProject.Forms.frmI200_Explorer
-        Dlg(Sub() ex.trwI200Config.SelectedNode = ex.trwI200Config.Nodes.Find(node, True)(0))
-        Ui.Pump(100)
+        ModelRun.Pick(MyProject.Forms.frmI200_Explorer.trwI200Config, node)
     End Sub
 
     ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save keeps them.</summary>
     <Fact>
     Public Sub ConfigEditsGoToTrabAndSavedFile()
         Said.Clear()
-        ModelFile.NewFile(10)
+        NewFile(10)
         Pick("nCConfig")
         Dim c = MyProject.Forms.frmI200_Config
         c.nUpDowIndMax.Value = 500 : c.nUpDowIndMin.Value = -20 : c.cmbTipoSensor.SelectedIndex = 2
         Pick("nVizualizarStatus")
         Assert.Empty(Said)
-        Assert.Equal(500, Cfg("IH01"))
-        Assert.Equal(65516, Cfg("IL01"))
-        Assert.Equal(2, Cfg("TS01"))
+        Assert.Equal(500, Cfg("I200_Config", "IH01"))
+        Assert.Equal(65516, Cfg("I200_Config", "IL01"))
+        Assert.Equal(2, Cfg("I200_Config", "TS01"))
         Dim f = Path.GetFullPath("i200a.lannetor")
         File.WriteAllText(f, "")
         gobjFileStatus.FilePath = f : gobjFileStatus.FileSaved = True
         Dlg(Sub() MyProject.Forms.frmMain.mnuFileSave.PerformClick())
-        Assert.Equal(500, Cfg("IH01", f))
-        ModelFile.CloseFile()
+        Assert.Equal(500, Cfg("I200_Config", "IH01", f))
+        CloseFile()
+    End Sub
+
+    ''' <summary>Download sends the edited config to the instrument; frmI200_Dwl_Up "Upload" reads a changed register back into I200_Config.</summary>
+    <Fact>
+    Public Sub DownloadThenUpload()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            MyProject.Forms.frmI200_Config.nUpDowIndMax.Value = 700
+            Pick("nMonitoringModbus")
+            Online(download:=True)
+            Assert.Equal(700, Regs(11)(0))
+            Regs(11, v:=321)
+            Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.Show())
+            Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.cmdUpload.PerformClick())
+            RunQueue()
+            Assert.Equal(321, Cfg("I200_Config", "IH01"))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Force and reset of relay 1 and 2 write R101; offline the buttons queue nothing.</summary>
+    <Fact>
+    Public Sub RelaysForceAndReset()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Dim st = MyProject.Forms.frmI200_MonitoraStatus
+            st.Show()
+            Dim n = If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend))
+            st.cmdForceRele1.PerformClick()
+            Assert.Equal(n, If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend)))
+            st.Close()
+            Online(download:=True)
+            Pick("nVizualizarStatus")
+            RunQueue()
+            st = MyProject.Forms.frmI200_MonitoraStatus
+            Dim r As New List(Of Integer)
+            For Each b In {st.cmdForceRele1, st.cmdForceRele2, st.cmdResetRele1, st.cmdResetRele2}
+                b.PerformClick()
+                RunQueue()
+                r.Add(Regs(7)(0))
+            Next
+            Assert.Equal({4, 8, 1, 2}, r.ToArray())
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; serial number written and read back.</summary>
+    <Fact>
+    Public Sub CalibrationLoginAndSerial()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Online(download:=True)
+            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
+            Dim c = MyProject.Forms.frmI200_Calibracao
+            Login(c, "wrong")
+            Assert.False(c.gbCalibracao.Visible)
+            Login(c, "cal1", internal:=True)
+            Assert.True(c.gbCalibracao.Visible)
+            c.nUDSerial.Value = 4321
+            c.tabCalibracao.SelectedTab = c.TabTrocaSerial
+            Dlg(Sub() c.cmdEnviarSerial.PerformClick())
+            RunQueue()
+            c.nUDSerial.Value = 0
+            Dlg(Sub() c.cmdLerSerial.PerformClick())
+            RunQueue()
+            Assert.Equal(4321D, c.nUDSerial.Value)
+            c.Close()
+            CloseFile()
+        End Using
     End Sub
 End Class
