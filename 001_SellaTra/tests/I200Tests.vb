@@ -105,4 +105,24 @@ Public Class I200Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>"Limpar" writes TOT_CTRL with the clear bit into the instrument; offline it sends nothing.</summary>
+    <Fact>
+    Public Sub LimparClearsTotaliser()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Dim c = MyProject.Forms.frmI200_Config
+            Click(c.cmdLimparTot)
+            Assert.Equal(0.0, Cfg("I200_Config", "TOT_CTRL"))
+            Online(download:=True)
+            c = MyProject.Forms.frmI200_Config
+            c.optLigaTot.Checked = True : c.optAtuaTecDesab.Checked = True
+            Click(c.cmdLimparTot)
+            RunQueue()
+            Assert.Equal(7, Regs(35)(0))
+            Assert.Equal(7.0, Cfg("I200_Config", "TOT_CTRL"))
+            CloseFile()
+        End Using
+    End Sub
 End Class

@@ -83,6 +83,16 @@ Public NotInheritable Class ModelRun
         If file IsNot Nothing Then d.Close()
     End Function
 
+    ''' <summary>Brings the tab pages holding b to the front, as a user does, and clicks it.</summary>
+    Public Shared Sub Click(ByVal b As Button)
+        Dim c As Control = b
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage AndAlso TypeOf c.Parent Is TabControl Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+        Dlg(Sub() b.PerformClick())
+    End Sub
+
     ''' <summary>Selects a workspace node as a click does.</summary>
     Public Shared Sub Pick(ByVal tv As TreeView, ByVal node As String)
         Dlg(Sub() tv.SelectedNode = tv.Nodes.Find(node, True)(0))
