@@ -13,7 +13,7 @@ Public Class I200Tests
         ModelRun.Pick(MyProject.Forms.frmI200_Explorer.trwI200Config, node)
     End Sub
 
-    ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save keeps them.</summary>
+    ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save As keeps them.</summary>
     <Fact>
     Public Sub ConfigEditsGoToTrabAndSavedFile()
         Said.Clear()
@@ -27,9 +27,8 @@ Public Class I200Tests
         Assert.Equal(65516, Cfg("I200_Config", "IL01"))
         Assert.Equal(2, Cfg("I200_Config", "TS01"))
         Dim f = Path.GetFullPath("i200a.lannetor")
-        File.WriteAllText(f, "")
-        gobjFileStatus.FilePath = f : gobjFileStatus.FileSaved = True
-        Dlg(Sub() MyProject.Forms.frmMain.mnuFileSave.PerformClick())
+        File.Delete(f)
+        SaveAs(f)
         Assert.Equal(500, Cfg("I200_Config", "IH01", f))
         CloseFile()
     End Sub

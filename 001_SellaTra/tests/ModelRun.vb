@@ -49,6 +49,18 @@ Public NotInheritable Class ModelRun
             End Sub)
     End Sub
 
+    ''' <summary>File › Save As, typing the full file name into Mono's file dialog and pressing Save.</summary>
+    Public Shared Sub SaveAs(ByVal file As String)
+        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick(), answer:=Sub(f)
+                                                                                            Dim cs = f.Controls.Cast(Of Control)()
+                                                                                            Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                                                                            If box Is Nothing Then f.DialogResult = DialogResult.Yes : Return
+                                                                                            box.Text = file
+                                                                                            cs.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                                                                        End Sub)
+        Ui.Pump(100)
+    End Sub
+
     ''' <summary>Lets frmMain.tmrOnLineComm run the online command queue until it is empty.</summary>
     Public Shared Sub RunQueue()
         For i As Integer = 1 To 100
