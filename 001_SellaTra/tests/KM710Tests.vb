@@ -30,4 +30,61 @@ Public Class KM710Tests
         Assert.Equal(800, Cfg("KM710_Config", "IHCI", f))
         CloseFile()
     End Sub
+
+    ''' <summary>Download sends the config; on frmKM710_ConfigR manual mode and the analog-output value reach the instrument and "Upload" reads a changed register back.</summary>
+    <Fact>
+    Public Sub DownloadDirectCommandsAndUpload()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nCConfig")
+            Dim c = MyProject.Forms.frmKM710_ConfigR
+            c.nUpDowEnIndMax.Value = 900
+            Dlg(Sub() c.cmdSair.PerformClick())
+            Online(download:=True)
+            Assert.Equal(900, Regs(15)(0))
+            Pick("nVizualizarStatus")
+            Pick("nCConfig")
+            RunQueue()
+            c = MyProject.Forms.frmKM710_ConfigR
+            c.optManual.Checked = True
+            Click(c.cmdSendCmdAutoManual)
+            RunQueue()
+            Regs(3, v:=1) ' the instrument reports manual mode in STA; "Upload" reads it and enables the output group
+            Regs(15, v:=444)
+            Click(c.cmdAtualizaConfig)
+            RunQueue()
+            Assert.Equal(444, Cfg("KM710_Config", "IHCI"))
+            c.nUDValorSaidaAnalogica.Value = 250
+            Click(c.cmdEnviarVSaiAna)
+            RunQueue()
+            Assert.Equal({250, 1}, Regs(30, 2))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>SET and RESET write REL into KM710_Config and the instrument; offline they do nothing.</summary>
+    <Fact>
+    Public Sub StatusSetAndResetRelay()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nVizualizarStatus")
+            Dim st = MyProject.Forms.frmKM710_MonitoraStatus
+            Click(st.cmdSetRele)
+            Assert.Equal(0.0, Cfg("KM710_Config", "REL"))
+            Online(download:=True)
+            Pick("nVizualizarStatus")
+            RunQueue()
+            st = MyProject.Forms.frmKM710_MonitoraStatus
+            Click(st.cmdSetRele)
+            RunQueue()
+            Assert.Equal(1, Regs(9)(0))
+            Assert.Equal(1.0, Cfg("KM710_Config", "REL"))
+            Click(st.cmdResetRele)
+            RunQueue()
+            Assert.Equal(0, Regs(9)(0))
+            CloseFile()
+        End Using
+    End Sub
 End Class
