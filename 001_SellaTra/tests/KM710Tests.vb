@@ -87,4 +87,33 @@ Public Class KM710Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back.</summary>
+    <Fact>
+    Public Sub CalibrationSpan5VAndSerial()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Online(download:=True)
+            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
+            Dim c = MyProject.Forms.frmKM710_Calibracao
+            Login(c, "wrong")
+            Assert.False(c.gbCalibracao.Visible)
+            Login(c, "cal1", internal:=True)
+            Assert.True(c.gbCalibracao.Visible)
+            Regs(&HCA04, v:=500) : Regs(&HCA05, v:=1234)
+            Click(c.cmdSpan5V)
+            RunQueue()
+            Assert.Equal("5", c.txtSpan5V.Text)
+            c.nUDSerial.Value = 2468
+            Click(c.cmdEnviarSerial)
+            RunQueue()
+            c.nUDSerial.Value = 0
+            Click(c.cmdLerSerial)
+            RunQueue()
+            Assert.Equal(2468D, c.nUDSerial.Value)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
 End Class
