@@ -116,4 +116,27 @@ Public Class KM710Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>The workspace opens its screens offline; "KM Virtual" online shows the display the polling reads (menu index 2100: DIS).</summary>
+    <Fact>
+    Public Sub WorkspaceAndVirtualPanel()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            For Each n In {"nMonitoringModbus", "nGrafico", "nKMVirtual"}
+                Pick(n)
+            Next
+            Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
+            Assert.Contains("frmmonitoracao", open)
+            Assert.Contains("frmKM710_Chart", open)
+            MyProject.Forms.frmKM710_Config.Close()
+            Regs(6, v:=2100)
+            Online(download:=True)
+            Pick("nMonitoringModbus")
+            Pick("nKMVirtual")
+            Dlg(Sub() Ui.Pump(2500))
+            Assert.Equal("DIS", MyProject.Forms.frmKM710_Config.lblDisplay.Text)
+            CloseFile()
+        End Using
+    End Sub
 End Class
