@@ -35,4 +35,37 @@ Public Class PSM750Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>The password unlocks calibration; AD zero writes its register; the serial number is written and read back; offline the buttons queue nothing.</summary>
+    <Fact>
+    Public Sub AdZeroAndSerialNumber()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Dim f = MyProject.Forms.frmPSM750
+            Dim n = If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend))
+            Click(f.cmdSendZeroAD)
+            Assert.Equal(n, If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend)))
+            Online(download:=True)
+            f = MyProject.Forms.frmPSM750
+            Assert.False(f.gbCalibracao.Visible)
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Assert.Equal(1234, Regs(28)(0))
+            Assert.True(f.gbCalibracao.Visible)
+            Click(f.cmdSendZeroAD)
+            RunQueue()
+            Assert.Equal(1500, Regs(29)(0))
+            f.nUDSerial.Value = 777
+            Click(f.cmdEnviarSerial)
+            RunQueue()
+            Assert.Equal(777, Regs(&H56CE)(0))
+            f.nUDSerial.Value = 0
+            Click(f.cmdLerSerial)
+            RunQueue()
+            Assert.Equal(777D, f.nUDSerial.Value)
+            CloseFile()
+        End Using
+    End Sub
 End Class
