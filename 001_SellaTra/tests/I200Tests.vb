@@ -124,4 +124,27 @@ Public Class I200Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>The workspace opens status, Modbus monitor and chart offline, frmOnline for communication offline and frmI200_Dwl_Up online.</summary>
+    <Fact>
+    Public Sub WorkspaceOpensScreens()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nCommunication"}
+                Pick(n)
+            Next
+            Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
+            Assert.Contains("Procurar", Said) ' frmOnline, offline
+            For Each n In {"frmI200_MonitoraStatus", "frmmonitoracao", "frmI200_Chart"}
+                Assert.Contains(n, open)
+            Next
+            Online(download:=True)
+            Pick("nGrafico")
+            Pick("nCommunication")
+            Dlg(Sub() Ui.Pump(500))
+            Assert.True(MyProject.Forms.frmI200_Dwl_Up.Visible)
+            CloseFile()
+        End Using
+    End Sub
 End Class
