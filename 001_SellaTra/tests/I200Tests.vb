@@ -79,7 +79,7 @@ Public Class I200Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; serial number written and read back.</summary>
+    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back.</summary>
     <Fact>
     Public Sub CalibrationLoginAndSerial()
         Said.Clear()
@@ -92,6 +92,10 @@ Public Class I200Tests
             Assert.False(c.gbCalibracao.Visible)
             Login(c, "cal1", internal:=True)
             Assert.True(c.gbCalibracao.Visible)
+            Regs(&HCA10, v:=100) : Regs(&HCA11, v:=58000)
+            Click(c.cmdSpan10V)
+            RunQueue()
+            Assert.Equal("58000", c.txtSpanAD10V.Text)
             c.nUDSerial.Value = 4321
             c.tabCalibracao.SelectedTab = c.TabTrocaSerial
             Dlg(Sub() c.cmdEnviarSerial.PerformClick())
