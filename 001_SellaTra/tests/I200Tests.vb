@@ -151,4 +151,37 @@ Public Class I200Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to I200_Grafico; "Parar" stops.</summary>
+    <Fact>
+    Public Sub ChartWritesHistoryWhileStarted()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Pick("nGrafico")
+            Dim ch = MyProject.Forms.frmI200_Chart
+            Dlg(Sub() ch.cmdIniciar.PerformClick())
+            Assert.Equal(0, gintOnLineStatus And 4)
+            Online(download:=True)
+            Regs(0, v:=1234)
+            Pick("nMonitoringModbus")
+            Pick("nGrafico")
+            ch = MyProject.Forms.frmI200_Chart
+            Dlg(Sub() ch.cmdHistorico.PerformClick())
+            Dim his = Path.GetFullPath("i200a.his")
+            TypeFile(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), his)
+            Dlg(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick())
+            Dlg(Sub() ch.cmdIniciar.PerformClick())
+            Dlg(Sub() Ui.Pump(4000))
+            Dlg(Sub() ch.cmdParar.PerformClick())
+            Dim d = DAODBEngine_definst.OpenDatabase(his)
+            Dim r = d.OpenRecordset("SELECT COUNT(*), MAX(EAI1) FROM I200_Grafico", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Assert.True(CInt(r.Fields(0).Value) > 0)
+            Assert.Equal(1234.0, CDbl(r.Fields(1).Value))
+            Assert.DoesNotContain("Error internal!", Said)
+            r.Close() : d.Close()
+            Assert.Equal(0, gintOnLineStatus And 4)
+            CloseFile()
+        End Using
+    End Sub
 End Class

@@ -49,14 +49,19 @@ Public NotInheritable Class ModelRun
             End Sub)
     End Sub
 
-    ''' <summary>File › Save As, typing the full file name into Mono's file dialog and pressing Save.</summary>
+    ''' <summary>File › Save As with the given full file name.</summary>
     Public Shared Sub SaveAs(ByVal file As String)
-        Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick(), answer:=Sub(f)
+        TypeFile(Sub() MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick(), file)
+    End Sub
+
+    ''' <summary>Runs action, answering its file dialog with the full file name and Save (message boxes: Yes).</summary>
+    Public Shared Sub TypeFile(ByVal action As Action, ByVal file As String)
+        Ui.WithDialogs(action, answer:=Sub(f)
                                                                                             Dim cs = f.Controls.Cast(Of Control)()
                                                                                             Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
                                                                                             If box Is Nothing Then f.DialogResult = DialogResult.Yes : Return
                                                                                             box.Text = file
-                                                                                            cs.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                                                                            Dlg(Sub() cs.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick(), DialogResult.Yes)
                                                                                         End Sub)
         Ui.Pump(100)
     End Sub
