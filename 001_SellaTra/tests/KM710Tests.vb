@@ -139,4 +139,25 @@ Public Class KM710Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops.</summary>
+    <Fact>
+    Public Sub ChartWritesHistoryWhileStarted()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nGrafico")
+            Dlg(Sub() MyProject.Forms.frmKM710_Chart.cmdIniciar.PerformClick())
+            Assert.Equal(0, gintOnLineStatus And 4)
+            Online(download:=True)
+            Regs(0, v:=321)
+            Pick("nMonitoringModbus")
+            Pick("nGrafico")
+            Dim t = Trend(MyProject.Forms.frmKM710_Chart, Path.GetFullPath("km710a.his"), "KM710_Grafico", "Entrada")
+            Assert.True(t(0) > 0)
+            Assert.Equal(321.0, t(1))
+            Assert.Equal(0, gintOnLineStatus And 4)
+            CloseFile()
+        End Using
+    End Sub
 End Class

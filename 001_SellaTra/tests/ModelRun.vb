@@ -110,6 +110,21 @@ Public NotInheritable Class ModelRun
         Dlg(Sub() b.PerformClick())
     End Sub
 
+    ''' <summary>On an open trend screen: "Histórico" › new history file, Ok, "Iniciar", polling for a few seconds, "Parar"; returns the row count and the largest value of col in the file.</summary>
+    Public Shared Function Trend(ByVal ch As Form, ByVal his As String, ByVal table As String, ByVal col As String) As Double()
+        Dim b = Function(n As String) CType(ch.Controls.Find(n, True)(0), Button)
+        Dlg(Sub() b("cmdHistorico").PerformClick())
+        TypeFile(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), his)
+        Dlg(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick())
+        Dlg(Sub() b("cmdIniciar").PerformClick())
+        Dlg(Sub() Ui.Pump(4000))
+        Dlg(Sub() b("cmdParar").PerformClick())
+        Dim d = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = d.OpenRecordset("SELECT COUNT(*), MAX(" & col & ") FROM " & table, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Trend = {CDbl(r.Fields(0).Value), CDbl(If(IsDBNull(r.Fields(1).Value), -1, r.Fields(1).Value))}
+        r.Close() : d.Close()
+    End Function
+
     ''' <summary>Selects a workspace node as a click does.</summary>
     Public Shared Sub Pick(ByVal tv As TreeView, ByVal node As String)
         Dlg(Sub() tv.SelectedNode = tv.Nodes.Find(node, True)(0))
