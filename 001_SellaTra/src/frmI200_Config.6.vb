@@ -122,7 +122,7 @@ Partial Public Class frmI200_Config
                 End If
 
                 ' An out-of-range value is replaced by 0, not clamped to the nearest limit.
-                dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
+                If Not Equals(dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, 0) Then dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
 
                 ' The decimal places come from the decimal point combo index, so index 2 turns

@@ -1,0 +1,177 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.ModelRun
+
+<Collection("Program")>
+Public Class I200Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Sub Pick(ByVal node As String)
+        ModelRun.Pick(MyProject.Forms.frmI200_Explorer.trwI200Config, node)
+    End Sub
+
+    ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save As keeps them.</summary>
+    <Fact>
+    Public Sub ConfigEditsGoToTrabAndSavedFile()
+        Said.Clear()
+        NewFile(10)
+        Pick("nCConfig")
+        Dim c = MyProject.Forms.frmI200_Config
+        c.nUpDowIndMax.Value = 500 : c.nUpDowIndMin.Value = -20 : c.cmbTipoSensor.SelectedIndex = 2
+        Pick("nVizualizarStatus")
+        Assert.Empty(Said)
+        Assert.Equal(500, Cfg("I200_Config", "IH01"))
+        Assert.Equal(65516, Cfg("I200_Config", "IL01"))
+        Assert.Equal(2, Cfg("I200_Config", "TS01"))
+        Dim f = Path.GetFullPath("i200a.lannetor")
+        File.Delete(f)
+        SaveAs(f)
+        Assert.Equal(500, Cfg("I200_Config", "IH01", f))
+        CloseFile()
+    End Sub
+
+    ''' <summary>Download sends the edited config to the instrument; frmI200_Dwl_Up "Upload" reads a changed register back into I200_Config.</summary>
+    <Fact>
+    Public Sub DownloadThenUpload()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            MyProject.Forms.frmI200_Config.nUpDowIndMax.Value = 700
+            Pick("nMonitoringModbus")
+            Online(download:=True)
+            Assert.Equal(700, Regs(11)(0))
+            Regs(11, v:=321)
+            Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.Show())
+            Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.cmdUpload.PerformClick())
+            RunQueue()
+            Assert.Equal(321, Cfg("I200_Config", "IH01"))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Force and reset of relay 1 and 2 write R101; offline the buttons queue nothing.</summary>
+    <Fact>
+    Public Sub RelaysForceAndReset()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Dim st = MyProject.Forms.frmI200_MonitoraStatus
+            st.Show()
+            Dim n = If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend))
+            st.cmdForceRele1.PerformClick()
+            Assert.Equal(n, If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend)))
+            st.Close()
+            Online(download:=True)
+            Pick("nVizualizarStatus")
+            RunQueue()
+            st = MyProject.Forms.frmI200_MonitoraStatus
+            Dim r As New List(Of Integer)
+            For Each b In {st.cmdForceRele1, st.cmdForceRele2, st.cmdResetRele1, st.cmdResetRele2}
+                b.PerformClick()
+                RunQueue()
+                r.Add(Regs(7)(0))
+            Next
+            Assert.Equal({4, 8, 1, 2}, r.ToArray())
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back.</summary>
+    <Fact>
+    Public Sub CalibrationLoginAndSerial()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Online(download:=True)
+            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
+            Dim c = MyProject.Forms.frmI200_Calibracao
+            Login(c, "wrong")
+            Assert.False(c.gbCalibracao.Visible)
+            Login(c, "cal1", internal:=True)
+            Assert.True(c.gbCalibracao.Visible)
+            Regs(&HCA10, v:=100) : Regs(&HCA11, v:=58000)
+            Click(c.cmdSpan10V)
+            RunQueue()
+            Assert.Equal("58000", c.txtSpanAD10V.Text)
+            c.nUDSerial.Value = 4321
+            c.tabCalibracao.SelectedTab = c.TabTrocaSerial
+            Dlg(Sub() c.cmdEnviarSerial.PerformClick())
+            RunQueue()
+            c.nUDSerial.Value = 0
+            Dlg(Sub() c.cmdLerSerial.PerformClick())
+            RunQueue()
+            Assert.Equal(4321D, c.nUDSerial.Value)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>"Limpar" writes TOT_CTRL with the clear bit into the instrument; offline it sends nothing.</summary>
+    <Fact>
+    Public Sub LimparClearsTotaliser()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Dim c = MyProject.Forms.frmI200_Config
+            Click(c.cmdLimparTot)
+            Assert.Equal(0.0, Cfg("I200_Config", "TOT_CTRL"))
+            Online(download:=True)
+            c = MyProject.Forms.frmI200_Config
+            c.optLigaTot.Checked = True : c.optAtuaTecDesab.Checked = True
+            Click(c.cmdLimparTot)
+            RunQueue()
+            Assert.Equal(7, Regs(35)(0))
+            Assert.Equal(7.0, Cfg("I200_Config", "TOT_CTRL"))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>The workspace opens status, Modbus monitor and chart offline, frmOnline for communication offline and frmI200_Dwl_Up online.</summary>
+    <Fact>
+    Public Sub WorkspaceOpensScreens()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nCommunication"}
+                Pick(n)
+            Next
+            Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
+            Assert.Contains("Procurar", Said) ' frmOnline, offline
+            For Each n In {"frmI200_MonitoraStatus", "frmmonitoracao", "frmI200_Chart"}
+                Assert.Contains(n, open)
+            Next
+            Online(download:=True)
+            Pick("nGrafico")
+            Pick("nCommunication")
+            Dlg(Sub() Ui.Pump(500))
+            Assert.True(MyProject.Forms.frmI200_Dwl_Up.Visible)
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to I200_Grafico; "Parar" stops.</summary>
+    <Fact>
+    Public Sub ChartWritesHistoryWhileStarted()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Pick("nGrafico")
+            Dim ch = MyProject.Forms.frmI200_Chart
+            Dlg(Sub() ch.cmdIniciar.PerformClick())
+            Assert.Equal(0, gintOnLineStatus And 4)
+            Online(download:=True)
+            Regs(0, v:=1234)
+            Pick("nMonitoringModbus")
+            Pick("nGrafico")
+            Dim t = Trend(MyProject.Forms.frmI200_Chart, Path.GetFullPath("i200a.his"), "I200_Grafico", "EAI1")
+            Assert.True(t(0) > 0)
+            Assert.Equal(1234.0, t(1))
+            Assert.DoesNotContain("Error internal!", Said)
+            Assert.Equal(0, gintOnLineStatus And 4)
+            CloseFile()
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,163 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.ModelRun
+
+<Collection("Program")>
+Public Class KM710Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Sub Pick(ByVal node As String)
+        ModelRun.Pick(MyProject.Forms.frmKM710_Explorer.trwKM710Config, node)
+    End Sub
+
+    ''' <summary>frmKM710_ConfigR "Sair" writes its fields into KM710_Config; File › Save As keeps them.</summary>
+    <Fact>
+    Public Sub ConfigSairWritesTrabAndSavedFile()
+        Said.Clear()
+        NewFile(11)
+        Pick("nCConfig")
+        Dim c = MyProject.Forms.frmKM710_ConfigR
+        c.nUpDowEnIndMax.Value = 800 : c.nUpDowEnIndMin.Value = -50
+        Dlg(Sub() c.cmdSair.PerformClick())
+        Assert.Equal(800, Cfg("KM710_Config", "IHCI"))
+        Assert.Equal(65486, Cfg("KM710_Config", "ILCI"))
+        Dim f = Path.GetFullPath("km710a.lannetor")
+        File.Delete(f)
+        SaveAs(f)
+        Assert.Equal(800, Cfg("KM710_Config", "IHCI", f))
+        CloseFile()
+    End Sub
+
+    ''' <summary>Download sends the config; on frmKM710_ConfigR manual mode and the analog-output value reach the instrument and "Upload" reads a changed register back.</summary>
+    <Fact>
+    Public Sub DownloadDirectCommandsAndUpload()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nCConfig")
+            Dim c = MyProject.Forms.frmKM710_ConfigR
+            c.nUpDowEnIndMax.Value = 900
+            Dlg(Sub() c.cmdSair.PerformClick())
+            Online(download:=True)
+            Assert.Equal(900, Regs(15)(0))
+            Pick("nVizualizarStatus")
+            Pick("nCConfig")
+            RunQueue()
+            c = MyProject.Forms.frmKM710_ConfigR
+            c.optManual.Checked = True
+            Click(c.cmdSendCmdAutoManual)
+            RunQueue()
+            Regs(3, v:=1) ' the instrument reports manual mode in STA; "Upload" reads it and enables the output group
+            Regs(15, v:=444)
+            Click(c.cmdAtualizaConfig)
+            RunQueue()
+            Assert.Equal(444, Cfg("KM710_Config", "IHCI"))
+            c.nUDValorSaidaAnalogica.Value = 250
+            Click(c.cmdEnviarVSaiAna)
+            RunQueue()
+            Assert.Equal({250, 1}, Regs(30, 2))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>SET and RESET write REL into KM710_Config and the instrument; offline they do nothing.</summary>
+    <Fact>
+    Public Sub StatusSetAndResetRelay()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nVizualizarStatus")
+            Dim st = MyProject.Forms.frmKM710_MonitoraStatus
+            Click(st.cmdSetRele)
+            Assert.Equal(0.0, Cfg("KM710_Config", "REL"))
+            Online(download:=True)
+            Pick("nVizualizarStatus")
+            RunQueue()
+            st = MyProject.Forms.frmKM710_MonitoraStatus
+            Click(st.cmdSetRele)
+            RunQueue()
+            Assert.Equal(1, Regs(9)(0))
+            Assert.Equal(1.0, Cfg("KM710_Config", "REL"))
+            Click(st.cmdResetRele)
+            RunQueue()
+            Assert.Equal(0, Regs(9)(0))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back.</summary>
+    <Fact>
+    Public Sub CalibrationSpan5VAndSerial()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Online(download:=True)
+            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
+            Dim c = MyProject.Forms.frmKM710_Calibracao
+            Login(c, "wrong")
+            Assert.False(c.gbCalibracao.Visible)
+            Login(c, "cal1", internal:=True)
+            Assert.True(c.gbCalibracao.Visible)
+            Regs(&HCA04, v:=500) : Regs(&HCA05, v:=1234)
+            Click(c.cmdSpan5V)
+            RunQueue()
+            Assert.Equal("5", c.txtSpan5V.Text)
+            c.nUDSerial.Value = 2468
+            Click(c.cmdEnviarSerial)
+            RunQueue()
+            c.nUDSerial.Value = 0
+            Click(c.cmdLerSerial)
+            RunQueue()
+            Assert.Equal(2468D, c.nUDSerial.Value)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>The workspace opens its screens offline; "KM Virtual" online shows the display the polling reads (menu index 2100: DIS).</summary>
+    <Fact>
+    Public Sub WorkspaceAndVirtualPanel()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            For Each n In {"nMonitoringModbus", "nGrafico", "nKMVirtual"}
+                Pick(n)
+            Next
+            Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
+            Assert.Contains("frmmonitoracao", open)
+            Assert.Contains("frmKM710_Chart", open)
+            MyProject.Forms.frmKM710_Config.Close()
+            Regs(6, v:=2100)
+            Online(download:=True)
+            Pick("nMonitoringModbus")
+            Pick("nKMVirtual")
+            Dlg(Sub() Ui.Pump(2500))
+            Assert.Equal("DIS", MyProject.Forms.frmKM710_Config.lblDisplay.Text)
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops.</summary>
+    <Fact>
+    Public Sub ChartWritesHistoryWhileStarted()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Pick("nGrafico")
+            Dlg(Sub() MyProject.Forms.frmKM710_Chart.cmdIniciar.PerformClick())
+            Assert.Equal(0, gintOnLineStatus And 4)
+            Online(download:=True)
+            Regs(0, v:=321)
+            Pick("nMonitoringModbus")
+            Pick("nGrafico")
+            Dim t = Trend(MyProject.Forms.frmKM710_Chart, Path.GetFullPath("km710a.his"), "KM710_Grafico", "Entrada")
+            Assert.True(t(0) > 0)
+            Assert.Equal(321.0, t(1))
+            Assert.Equal(0, gintOnLineStatus And 4)
+            CloseFile()
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,71 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.ModelRun
+
+<Collection("Program")>
+Public Class PSM750Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Sub Type(ByVal t As TextBox, ByVal s As String)
+        t.Focus()
+        t.Text = s
+    End Sub
+
+    ''' <summary>An option typed on frmPSM750 goes to PSM750A_Config; Download sends it; the local setpoint is written to the instrument.</summary>
+    <Fact>
+    Public Sub OptionsDownloadAndSetpoint()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Dim f = MyProject.Forms.frmPSM750
+            Ui.Pump(200)
+            Type(f.txtRotMin, "150")
+            Assert.Equal(150.0, Cfg("PSM750A_Config", "ROTMIN"))
+            Online(download:=True)
+            Assert.Equal(150, Regs(7)(0))
+            f = MyProject.Forms.frmPSM750
+            f.optManualSP.Checked = True
+            Type(f.txtAterarParaSPLocal, "321")
+            Click(f.cmdAlterarSp)
+            RunQueue()
+            Assert.Equal(321, Regs(2)(0))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>The password unlocks calibration; AD zero writes its register; the serial number is written and read back; offline the buttons queue nothing.</summary>
+    <Fact>
+    Public Sub AdZeroAndSerialNumber()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Dim f = MyProject.Forms.frmPSM750
+            Dim n = If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend))
+            Click(f.cmdSendZeroAD)
+            Assert.Equal(n, If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend)))
+            Online(download:=True)
+            f = MyProject.Forms.frmPSM750
+            Assert.False(f.gbCalibracao.Visible)
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Assert.Equal(1234, Regs(28)(0))
+            Assert.True(f.gbCalibracao.Visible)
+            Click(f.cmdSendZeroAD)
+            RunQueue()
+            Assert.Equal(1500, Regs(29)(0))
+            f.nUDSerial.Value = 777
+            Click(f.cmdEnviarSerial)
+            RunQueue()
+            Assert.Equal(777, Regs(&H56CE)(0))
+            f.nUDSerial.Value = 0
+            Click(f.cmdLerSerial)
+            RunQueue()
+            Assert.Equal(777D, f.nUDSerial.Value)
+            CloseFile()
+        End Using
+    End Sub
+End Class
