@@ -1,8 +1,9 @@
 Imports SellaTra.My
+Imports SellaTra.Tests.W7
 
 ''' <summary>Helpers for the IM111, DL200, LME200 jobs: a new file of a model picked in frmSelecEquip as a user does.</summary>
-Friend Module W7
-    Public Sub NewFile(ByVal model As Integer)
+Friend NotInheritable Class W7
+    Public Shared Sub NewFile(ByVal model As Integer)
         For Each f As Form In MyProject.Forms.frmMain.MdiChildren
             f.Close()
         Next
@@ -21,8 +22,8 @@ Friend Module W7
     End Sub
 
     ''' <summary>Answers a dialog with result, keeping the text of a Mono message box in Texts.</summary>
-    Public ReadOnly Texts As New List(Of String)
-    Public Function Answer(ByVal result As DialogResult) As Action(Of Form)
+    Public Shared ReadOnly Texts As New List(Of String)
+    Public Shared Function Answer(ByVal result As DialogResult) As Action(Of Form)
         Return Sub(f)
                    Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                    Texts.Add(If(fi Is Nothing, f.Name, CStr(fi.GetValue(f))))
@@ -30,12 +31,12 @@ Friend Module W7
                End Sub
     End Function
 
-    Public Function Trab(ByVal sql As String) As Object
+    Public Shared Function Trab(ByVal sql As String) As Object
         Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
         Trab = If(rs.EOF, Nothing, rs.Fields(0).Value)
         rs.Close()
     End Function
-End Module
+End Class
 
 <Collection("Program")>
 Public Class DeviceJobsTests

@@ -1,3 +1,4 @@
+Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class I210Tests
     Private ReadOnly P As ProgramFixture

@@ -1,15 +1,15 @@
 Imports SellaTra.My
 
 ''' <summary>Steps the model-screen tests share: File › New with a model, the workspace tree, closing.</summary>
-Friend Module ModelJobs
-    Public ReadOnly Property F As MyProject.MyForms
+Friend NotInheritable Class ModelJobs
+    Public Shared ReadOnly Property F As MyProject.MyForms
         Get
             Return MyProject.Forms
         End Get
     End Property
 
     ''' <summary>File › New, picks "Nome/Vn" in frmSelecEquip and confirms.</summary>
-    Public Sub NewFile(ByVal item As String)
+    Public Shared Sub NewFile(ByVal item As String)
         Ui.WithDialogs(Sub() F.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
         Ui.Pump(100)
         F.frmSelecEquip.lUESelectDevice.EditValue = item
@@ -17,12 +17,12 @@ Friend Module ModelJobs
         Ui.Pump(200)
     End Sub
 
-    Public Function Node(ByVal tv As TreeView, ByVal name As String) As TreeNode
+    Public Shared Function Node(ByVal tv As TreeView, ByVal name As String) As TreeNode
         Return tv.Nodes.Find(name, True)(0)
     End Function
 
     ''' <summary>Selects a workspace node as a click does; returns the message boxes it showed.</summary>
-    Public Function SelectNode(ByVal tv As TreeView, ByVal name As String, Optional ByVal r As DialogResult = DialogResult.OK) As List(Of String)
+    Public Shared Function SelectNode(ByVal tv As TreeView, ByVal name As String, Optional ByVal r As DialogResult = DialogResult.OK) As List(Of String)
         Dim n As Integer = Ui.Shown.Count
         Ui.WithDialogs(Sub()
                            tv.SelectedNode = Node(tv, name)
@@ -31,21 +31,21 @@ Friend Module ModelJobs
         Return Ui.Shown.Skip(n).ToList()
     End Function
 
-    Public ReadOnly Said As New List(Of String)
+    Public Shared ReadOnly Said As New List(Of String)
 
     ''' <summary>Answers a message box with OK (Yes where it asks), keeping its text (Mono draws it, so it is read from the box).</summary>
-    Public Sub Answer(ByVal f As Form)
+    Public Shared Sub Answer(ByVal f As Form)
         Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
         f.DialogResult = DialogResult.OK
     End Sub
 
-    Public Function IsOpen(ByVal name As String) As Boolean
+    Public Shared Function IsOpen(ByVal name As String) As Boolean
         Return Application.OpenForms.Cast(Of Form).Any(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase) AndAlso x.Visible)
     End Function
 
     ''' <summary>Tools › Online over Ethernet to the instrument on 127.0.0.1:502: scan address 1, then Upload (or Download).</summary>
-    Public Sub Online(Optional ByVal download As Boolean = False)
+    Public Shared Sub Online(Optional ByVal download As Boolean = False)
         gbytTipoConexao = 2 : gstrENIP = "127.0.0.1" : gintENPort = 502
         Dim o As frmOnline = F.frmOnline
         Ui.WithDialogs(Sub()
@@ -60,7 +60,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Runs the online command queue (frmMain.tmrOnLineComm) until it is empty.</summary>
-    Public Sub RunQueue()
+    Public Shared Sub RunQueue()
         For i As Integer = 1 To 100
             Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
             If gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1 Then Exit For
@@ -69,7 +69,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Modbus TCP to the instrument: reads n registers (function 3), or writes one (function 6) when v is given.</summary>
-    Public Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
+    Public Shared Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
         Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
             Dim s = c.GetStream()
             Dim q As Byte() = {0, 1, 0, 0, 0, 6, 1, CByte(If(v < 0, 3, 6)), CByte(addr >> 8), CByte(addr And 255), CByte(If(v < 0, n, v) >> 8), CByte(If(v < 0, n, v) And 255)}
@@ -85,14 +85,14 @@ Friend Module ModelJobs
     End Function
 
     ''' <summary>Valor of a mnemonic in Trab's model table, or the Offset column.</summary>
-    Public Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor") As Double
+    Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor") As Double
         Dim r = gdbTrab.OpenRecordset("SELECT * FROM [" & table & "] WHERE Mnemonico = '" & mn & "'")
         Cfg = CDbl(r.Fields(col).Value)
         r.Close()
     End Function
 
     ''' <summary>Registers a calibration user in the ADLogger screen (Tools › ADLogger) as a manager does.</summary>
-    Public Sub CalUser(ByVal internal As Boolean)
+    Public Shared Sub CalUser(ByVal internal As Boolean)
         Dim a = F.frmADLogger
         Ui.WithDialogs(Sub()
                            a.Show()
@@ -105,7 +105,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Types user and password into a calibration screen and clicks its login button; runs the queue.</summary>
-    Public Sub Login(ByVal cal As Form, ByVal pwd As String, Optional ByVal internal As Boolean = True)
+    Public Shared Sub Login(ByVal cal As Form, ByVal pwd As String, Optional ByVal internal As Boolean = True)
         CalUser(internal)
         cal.Controls.Find("txtUsuario", True)(0).Text = "cal" & internal
         cal.Controls.Find("txtSenha", True)(0).Text = pwd
@@ -114,7 +114,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Workspace job: New file, Config node, a filter value typed, other nodes selected (saves); asserts the Trab row and the screens.</summary>
-    Public Sub Workspace(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String)
+    Public Shared Sub Workspace(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String)
         NewFile(item)
         SelectNode(tv(), "nCConfig")
         filter().Value = 27
@@ -127,7 +127,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Download job (frmOnline Download) then Upload job (the Dwl_Up screen's Upload) through the instrument.</summary>
-    Public Sub DownUp(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String, ByVal upload As Func(Of Button))
+    Public Shared Sub DownUp(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String, ByVal upload As Func(Of Button))
         Using New Instrument(model)
             NewFile(item)
             SelectNode(tv(), "nCConfig")
@@ -145,7 +145,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Status job: online, Status node, each relay forced and reset; asserts the register the program looked up.</summary>
-    Public Sub Relays(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal mn As String, ParamArray ByVal steps() As Object)
+    Public Shared Sub Relays(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal mn As String, ParamArray ByVal steps() As Object)
         Using New Instrument(model)
             NewFile(item)
             Online(download:=True)
@@ -162,7 +162,7 @@ Friend Module ModelJobs
     End Sub
 
     ''' <summary>Calibration job: Tools › Calibration online, a wrong then a right login, a zero button, serial written then read back.</summary>
-    Public Sub Calibrate(ByVal model As Integer, ByVal item As String, ByVal zero As String)
+    Public Shared Sub Calibrate(ByVal model As Integer, ByVal item As String, ByVal zero As String)
         Using New Instrument(model)
             NewFile(item)
             Online(download:=True)
@@ -195,7 +195,7 @@ Friend Module ModelJobs
         End Using
     End Sub
 
-    Public Function Page(ByVal c As Control) As TabPage
+    Public Shared Function Page(ByVal c As Control) As TabPage
         Do Until TypeOf c Is TabPage
             c = c.Parent
         Loop
@@ -203,7 +203,7 @@ Friend Module ModelJobs
     End Function
 
     ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.</summary>
-    Public Function FileAnswer(ByVal path As String) As Action(Of Form)
+    Public Shared Function FileAnswer(ByVal path As String) As Action(Of Form)
         Return Sub(f)
                    Dim cb = AllControls(f).OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).ToList()
                    If cb.Count = 0 Then Answer(f) : Return
@@ -212,14 +212,14 @@ Friend Module ModelJobs
                End Sub
     End Function
 
-    Public Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+    Public Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
     ''' <summary>Offline, File › Close without saving.</summary>
-    Public Sub CloseFile()
+    Public Shared Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()
         Ui.WithDialogs(Sub() F.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
         Ui.Pump(100)
     End Sub
-End Module
+End Class

@@ -1,3 +1,4 @@
+Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class XJ102Tests
     Private ReadOnly P As ProgramFixture

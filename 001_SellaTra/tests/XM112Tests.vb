@@ -1,3 +1,4 @@
+Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class XM112Tests
     Private ReadOnly P As ProgramFixture

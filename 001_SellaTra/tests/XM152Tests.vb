@@ -1,3 +1,4 @@
+Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class XM152Tests
     Private ReadOnly P As ProgramFixture
