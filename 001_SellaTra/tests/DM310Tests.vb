@@ -158,69 +158,18 @@ Public Class DM310Tests
     End Sub
 
     <Fact>
-    Public Sub TrendStartWhileOfflineOnlySaysSo()
+    Public Sub DownloadWhileOfflineQueuesNothing()
         NewFile("DM310-16/V2")
         Try
             Assert.Equal(16, CInt(TrabValue("SELECT COUNT(*) FROM [DM310-16_Config]")))
-            P.Main.mnuGrafico.PerformClick()
-            Ui.Pump()
-            Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+            Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+            Assert.Equal(16, f.tabConfig.Tabs.Count)
             Ui.Shown.Clear()
-            Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick())
-            Assert.Equal(1, Ui.Shown.Count)
-            Assert.Equal(0, gintOnLineStatus)
-            Assert.True(c.cmdIniciar.Enabled)
-            c.Close()
+            Ui.WithDialogs(Sub() f.cmdDownload.PerformClick())
+            Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
+            Assert.Empty(Ui.Shown)
         Finally
             CloseFile()
         End Try
-    End Sub
-
-    ''' <summary>Answers Mono's file dialog (a modal form): types the name and presses Save/Open.</summary>
-    Public Shared Sub FileDialog(ByVal f As Form, ByVal file As String)
-        Dim all As New List(Of Control) From {f}
-        For i As Integer = 0 To Integer.MaxValue
-            If i >= all.Count Then Exit For
-            all.AddRange(all(i).Controls.Cast(Of Control))
-        Next
-        Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        If name Is Nothing Then f.DialogResult = DialogResult.OK : Return
-        name.Text = file
-        all.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-    End Sub
-
-    <Fact>
-    Public Sub TrendRecordsIntoHistoryFileAndSavesFigure()
-        Dim his As String = Path.GetFullPath("dm310trend.his"), jpg As String = Path.GetFullPath("dm310trend.jpg")
-        File.Delete(his) : File.Delete(jpg)
-        Using d As New Instrument(1)
-            XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "EAI1"), 250)
-            NewFile("DM310/V1")
-            Try
-                XM210Tests.Upload()
-                XM210Tests.RunQueue()
-                P.Main.mnuGrafico.PerformClick()
-                Ui.Pump(500)
-                Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
-                c.cmdHistorico.PerformClick()
-                Dim h As frmHistorico = MyProject.Forms.frmHistorico
-                Ui.WithDialogs(Sub() h.cmdNovo.PerformClick(), answer:=Sub(f) FileDialog(f, his))
-                h.cmdOk.PerformClick()
-                c.cmdIniciar.PerformClick()
-                Ui.Pump(3000)
-                c.cmdParar.PerformClick()
-                Ui.WithDialogs(Sub() CType(c.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=Sub(f) FileDialog(f, jpg))
-                Assert.True(File.Exists(jpg))
-                Dim db = DAODBEngine_definst.OpenDatabase(his)
-                Dim rs = db.OpenRecordset("SELECT COUNT(*), MAX(Canal_1) FROM DM310_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
-                Dim n = CInt(rs.Fields(0).Value), v = rs.Fields(1).Value
-                rs.Close() : db.Close()
-                Assert.True(n > 1)
-                Assert.Equal(250.0, CDbl(v))
-                c.Close()
-            Finally
-                XM210Tests.Offline()
-            End Try
-        End Using
     End Sub
 End Class

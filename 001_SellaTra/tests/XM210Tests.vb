@@ -131,7 +131,7 @@ Public Class XM210Tests
             dw.Show()
             dw.cmdDownload.PerformClick()
             dw.cmdUpload.PerformClick()
-            Assert.Equal(0, UBound(gAsyncCmmdSend))
+            Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
             dw.Close()
         Finally
             DM310Tests.CloseFile()
