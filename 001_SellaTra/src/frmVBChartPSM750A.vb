@@ -453,7 +453,7 @@ Public Class frmVBChartPSM750A
         Me.VbChartWin1.Chart.RecalcLayout()
 
     End Sub
-    Private Sub frmVBChartPSM750A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmVBChartPSM750A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Sub_InitializefrmVBChartPSM750A()
     End Sub
     Private Sub optEscAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
