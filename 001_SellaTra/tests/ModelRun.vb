@@ -111,14 +111,14 @@ Public NotInheritable Class ModelRun
     End Sub
 
     ''' <summary>On an open trend screen: "Histórico" › new history file, Ok, "Iniciar", polling for a few seconds, "Parar"; returns the row count and the largest value of col in the file.</summary>
-    Public Shared Function Trend(ByVal ch As Form, ByVal his As String, ByVal table As String, ByVal col As String) As Double()
+    Public Shared Function Trend(ByVal ch As Form, ByVal his As String, ByVal table As String, ByVal col As String, Optional ByVal start As String = "cmdIniciar", Optional ByVal [stop] As String = "cmdParar") As Double()
         Dim b = Function(n As String) CType(ch.Controls.Find(n, True)(0), Button)
         Dlg(Sub() b("cmdHistorico").PerformClick())
         TypeFile(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), his)
         Dlg(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick())
-        Dlg(Sub() b("cmdIniciar").PerformClick())
+        Dlg(Sub() b(start).PerformClick())
         Dlg(Sub() Ui.Pump(4000))
-        Dlg(Sub() b("cmdParar").PerformClick())
+        Dlg(Sub() b([stop]).PerformClick())
         Dim d = DAODBEngine_definst.OpenDatabase(his)
         Dim r = d.OpenRecordset("SELECT COUNT(*), MAX(" & col & ") FROM " & table, DAO.RecordsetTypeEnum.dbOpenDynaset)
         Trend = {CDbl(r.Fields(0).Value), CDbl(If(IsDBNull(r.Fields(1).Value), -1, r.Fields(1).Value))}

@@ -68,4 +68,25 @@ Public Class PSM750Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Trend (Tools › Chart): "Iniciar" with a new history file online stores the polled PV in PSM750A_Grafico; "Parar" stops.</summary>
+    <Fact>
+    Public Sub TrendWritesHistory()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Online(download:=True)
+            Regs(0, v:=77)
+            Dlg(Sub()
+                    MyProject.Forms.frmMain.mnuGrafico.PerformClick()
+                    Ui.Pump(500)
+                End Sub)
+            MyProject.Forms.frmVBChartPSM750A.chkPV.Checked = True
+            Dim t = Trend(MyProject.Forms.frmVBChartPSM750A, Path.GetFullPath("psm750a.his"), "PSM750A_Grafico", "PV", "cmdStart", "cmdStop")
+            Assert.True(t(0) > 0)
+            Assert.Equal(77.0, t(1))
+            Assert.Equal(0, gintOnLineStatus And 4)
+            CloseFile()
+        End Using
+    End Sub
 End Class
