@@ -7,9 +7,9 @@ Public NotInheritable Class ModelRun
     ''' <summary>Runs action; every modal window is answered with result, keeping what message boxes said (Mono draws their text).</summary>
     Public Shared Sub Dlg(ByVal action As Action, Optional ByVal result As DialogResult = DialogResult.OK)
         Ui.WithDialogs(action, result, Sub(f)
-                                           Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
-                                           f.DialogResult = result
+                    Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
+                    f.DialogResult = result
                                        End Sub)
     End Sub
 
@@ -30,6 +30,7 @@ Public NotInheritable Class ModelRun
     ''' <summary>Offline, then File › Close without saving.</summary>
     Public Shared Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then MyProject.Forms.frmMain.sub_GoOffline()
+        For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() : o.Close() : Next
         Dlg(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
         Ui.Pump(100)
     End Sub
@@ -57,12 +58,12 @@ Public NotInheritable Class ModelRun
     ''' <summary>Runs action, answering its file dialog with the full file name and Save (message boxes: Yes).</summary>
     Public Shared Sub TypeFile(ByVal action As Action, ByVal file As String)
         Ui.WithDialogs(action, answer:=Sub(f)
-                                                                                            Dim cs = f.Controls.Cast(Of Control)()
-                                                                                            Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                                                                                            If box Is Nothing Then f.DialogResult = DialogResult.Yes : Return
-                                                                                            box.Text = file
-                                                                                            Dlg(Sub() cs.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick(), DialogResult.Yes)
-                                                                                        End Sub)
+                    Dim cs = f.Controls.Cast(Of Control)()
+                    Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                    If box Is Nothing Then f.DialogResult = DialogResult.Yes : Return
+                    box.Text = file
+                    Dlg(Sub() cs.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick(), DialogResult.Yes)
+                    End Sub)
         Ui.Pump(100)
     End Sub
 
@@ -135,14 +136,14 @@ Public NotInheritable Class ModelRun
     Public Shared Sub Login(ByVal cal As Form, ByVal pwd As String, Optional ByVal internal As Boolean = False)
         Dim user As String = If(internal, "rui", "ana")
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain.mnuADLogger.PerformClick(), answer:=Sub(f)
-                                                                                           Dim a = TryCast(f, frmADLogger)
-                                                                                           If a Is Nothing Then f.DialogResult = DialogResult.OK : Return
-                                                                                           a.txtSenhaADLogger.Text = If(internal, "1921681254", "9999")
-                                                                                           Dlg(Sub() a.btnConfirmar.PerformClick())
-                                                                                           a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = user : a.txtSenha.Text = "cal1"
-                                                                                           Dlg(Sub() a.btnCadastrar.PerformClick())
-                                                                                           a.Close()
-                                                                                       End Sub)
+                    Dim a = TryCast(f, frmADLogger)
+                    If a Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                    a.txtSenhaADLogger.Text = If(internal, "1921681254", "9999")
+                    Dlg(Sub() a.btnConfirmar.PerformClick())
+                    a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = user : a.txtSenha.Text = "cal1"
+                    Dlg(Sub() a.btnCadastrar.PerformClick())
+                    a.Close()
+                    End Sub)
         cal.Controls.Find("txtUsuario", True)(0).Text = user
         cal.Controls.Find("txtSenha", True)(0).Text = pwd
         Dlg(Sub() CType(cal.Controls.Find("btnLogin", True)(0), Button).PerformClick())
