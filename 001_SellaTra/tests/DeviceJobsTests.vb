@@ -165,36 +165,46 @@ Public Class DeviceJobsTests
         c.Close()
     End Sub
 
-    <Fact>
-    Public Sub LME200Explore()
-        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321")
-            P.Main.MnuGateway.PerformClick()
-            Dim g As frmLME200 = MyProject.Forms.frmLME200
-            Texts.Clear()
-            Try
-                Dim i As New frmLME200_Interfaces
-                Ui.WithDialogs(Sub() i.Show(), , Answer(DialogResult.OK))
-                Console.WriteLine("ifaces " & i.dgViewInterfaces.Rows.Count)
-                i.Close()
-            Catch e As Exception
-                Console.WriteLine("iface: " & e.ToString.Substring(0, 600))
-            End Try
-            gstrIP_InterfaceSel = "127.0.0.1"
-            Ui.WithDialogs(Sub()
-                               g.cmdLocalizar.PerformClick()
-                               Ui.Pump(4000)
-                           End Sub, , Answer(DialogResult.OK))
-            Console.WriteLine("tree " & g.trwGate.Nodes(0).Nodes.Count & " " & String.Join(" || ", Texts))
-            g.Close()
-        End Using
+    Private Shared Sub FindAndPick(ByVal g As frmLME200)
+        Ui.WithDialogs(Sub()
+                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
+                           Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
+                       End Sub, , Answer(DialogResult.OK))
+        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
+        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
     End Sub
 
     <Fact>
-    Public Sub Explore()
-        For Each m In {22, 21}
-            Ui.Shown.Clear()
-            NewFile(m)
-            Console.WriteLine("model " & m & ": " & String.Join(", ", P.Main.MdiChildren.Select(Function(f) f.Name)) & " | " & String.Join(" || ", Ui.Shown))
-        Next
+    Public Sub LME200FindOnLoopbackThenSendChangesTheGatewaySettings()
+        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321")
+            P.Main.MnuGateway.PerformClick()
+            Dim g As frmLME200 = MyProject.Forms.frmLME200
+            Dim i As New frmLME200_Interfaces
+            i.Show()
+            i.cmdLocalizar.PerformClick()
+            Assert.Equal("127.0.0.1", i.dgViewInterfaces.Rows(0).Cells(0).Value)
+            i.cmdCancel.PerformClick()
+            Assert.Equal("127.0.0.1", gstrIP_InterfaceSel)
+            FindAndPick(g)
+            Assert.Equal("4321", g.txtSerialShow.Text)
+            g.txtIPAddress.Text = "10.1.2.3" : g.txtMask.Text = "255.255.0.0"
+            Texts.Clear()
+            Ui.WithDialogs(Sub()
+                               g.cmdEnviar.PerformClick()
+                               Ui.Pump(2500)
+                           End Sub, , Answer(DialogResult.OK))
+            g.txtIPAddress.Text = ""
+            FindAndPick(g)
+            Assert.Equal("10.1.2.3", g.txtIPAddress.Text)
+            Assert.Equal("255.255.00.00", g.txtMask.Text) ' the code pads a byte below 16 with "0"
+            Texts.Clear()
+            g.txtIPAddress.Text = "230.1.2.3"
+            Ui.WithDialogs(Sub() g.cmdEnviar.PerformClick(), , Answer(DialogResult.OK))
+            Assert.Equal("Invalid values for: IP Address", Texts(0))
+            Assert.StartsWith("Wrong data!", Texts.Last())
+            Assert.Equal("10.1.2.3", g.txtIPAddress.Text)
+            Assert.Equal("Send", g.cmdEnviar.Text)
+            g.Close()
+        End Using
     End Sub
 End Class
