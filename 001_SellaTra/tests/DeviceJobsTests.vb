@@ -112,6 +112,19 @@ Public Class DeviceJobsTests
             Assert.Equal(250.0, Cfg("ENGHI"))
             Assert.Equal(&H10000 - 50.0, Cfg("ENGLO"))
             Assert.Equal(-50D, MyProject.Forms.frmIM111_Config.nUpDowIndMin.Value)
+            ' Online, frmIM111_Dwl_Up queues 801/802 for the executor: send 300, then read it back over a local 100.
+            Dim d As New frmIM111_Dwl_Up
+            d.Show()
+            c = MyProject.Forms.frmIM111_Config
+            c.nUpDowIndMax.Value = 300
+            Ui.WithDialogs(Sub()
+                               d.cmdDownload.PerformClick() : Ui.Pump(3000)
+                               c.nUpDowIndMax.Value = 100 : c.FunBlnSalvarConfigDB_IM111()
+                               Assert.Equal(100.0, Cfg("ENGHI"))
+                               d.cmdUpload.PerformClick() : Ui.Pump(3000)
+                           End Sub, , Answer(DialogResult.OK))
+            Assert.Equal(300.0, Cfg("ENGHI"))
+            d.Close()
             P.Main.sub_GoOffline() : o.Close()
         End Using
     End Sub
