@@ -201,7 +201,7 @@ Public Class DeviceJobsTests
             Assert.Equal("127.0.0.1", gstrIP_InterfaceSel)
             FindAndPick(g)
             Assert.Equal("4321", g.txtSerialShow.Text)
-            g.txtIPAddress.Text = "10.1.2.3" : g.txtMask.Text = "255.255.0.0"
+            g.txtIPAddress.Text = "127.1.2.3" : g.txtMask.Text = "255.255.0.0"
             Texts.Clear()
             Ui.WithDialogs(Sub()
                                g.cmdEnviar.PerformClick()
@@ -209,14 +209,14 @@ Public Class DeviceJobsTests
                            End Sub, , Answer(DialogResult.OK))
             g.txtIPAddress.Text = ""
             FindAndPick(g)
-            Assert.Equal("10.1.2.3", g.txtIPAddress.Text)
+            Assert.Equal("127.1.2.3", g.txtIPAddress.Text)
             Assert.Equal("255.255.00.00", g.txtMask.Text) ' the code pads a byte below 16 with "0"
             Texts.Clear()
             g.txtIPAddress.Text = "230.1.2.3"
             Ui.WithDialogs(Sub() g.cmdEnviar.PerformClick(), , Answer(DialogResult.OK))
             Assert.Equal("Invalid values for: IP Address", Texts(0))
             Assert.StartsWith("Wrong data!", Texts.Last())
-            Assert.Equal("10.1.2.3", g.txtIPAddress.Text)
+            Assert.Equal("127.1.2.3", g.txtIPAddress.Text)
             Assert.Equal("Send", g.cmdEnviar.Text)
             g.Close()
         End Using
