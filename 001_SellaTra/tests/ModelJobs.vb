@@ -208,7 +208,8 @@ Friend Module ModelJobs
                    Dim cb = AllControls(f).OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).ToList()
                    If cb.Count = 0 Then Answer(f) : Return
                    cb.Last().Text = path
-                   AllControls(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") Like "Save*" OrElse x.Text.Replace("&", "") Like "Open*").PerformClick()
+                   Dim b = AllControls(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") Like "Save*" OrElse x.Text.Replace("&", "") Like "Open*")
+                   f.BeginInvoke(New Action(AddressOf b.PerformClick)) ' a box it opens comes after this tick
                End Sub
     End Function
 

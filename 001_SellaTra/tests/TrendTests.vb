@@ -1,0 +1,56 @@
+''' <summary>Live trend screens (issues 25-28): a history file made through frmHistorico Novo, Iniciar while online, Parar, Salvar figura.</summary>
+<Collection("Program")>
+Public Class TrendTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    Private Shared Function Count(ByVal his As String, ByVal table As String) As Integer
+        Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT * FROM [" & table & "]", DAO.RecordsetTypeEnum.dbOpenDynaset)
+        If Not r.EOF Then r.MoveLast()
+        Count = r.RecordCount
+        r.Close() : db.Close()
+    End Function
+
+    ''' <summary>Online, Gráfico node, Histórico › Novo (file dialog answered), Iniciar, polling, Parar; returns the chart form.</summary>
+    Private Shared Function Trend(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView)) As Form
+        Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & ".his")
+        If IO.File.Exists(his) Then IO.File.Delete(his)
+        NewFile(item)
+        Online(download:=True)
+        SelectNode(tv(), "nGrafico")
+        RunQueue()
+        Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
+        Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)
+        b("cmdHistorico").PerformClick()
+        Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & ".his"))
+        F.frmHistorico.Close()
+        Assert.True(IO.File.Exists(his), String.Join("|", Said))
+        b("cmdIniciar").PerformClick()
+        For i = 1 To 30
+            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
+        Next
+        b("cmdParar").PerformClick()
+        Dim n = Count(his, m & "_Grafico")
+        Assert.True(n > 0, String.Join("|", Said))
+        Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf Answer)
+        Assert.Equal(n, Count(his, m & "_Grafico"))
+        Return c
+    End Function
+
+    <Fact>
+    Public Sub XM112StartAppendsPointsStopAndSaveFigure()
+        Using New Instrument(24)
+            Dim c = Trend(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config)
+            Dim jpg = IO.Path.Combine(gstrAppPath & "Working", "xm112.jpg")
+            If IO.File.Exists(jpg) Then IO.File.Delete(jpg)
+            Ui.WithDialogs(Sub() CType(c.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=FileAnswer("xm112.jpg"))
+            Assert.True(IO.File.Exists(jpg) AndAlso New IO.FileInfo(jpg).Length > 0, String.Join("|", Said.Distinct()))
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+End Class
