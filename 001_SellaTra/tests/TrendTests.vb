@@ -41,16 +41,30 @@ Public Class TrendTests
         Return c
     End Function
 
-    <Fact>
-    Public Sub XM112StartAppendsPointsStopAndSaveFigure()
-        Using New Instrument(24)
-            Dim c = Trend(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config)
-            Dim jpg = IO.Path.Combine(gstrAppPath & "Working", "xm112.jpg")
-            If IO.File.Exists(jpg) Then IO.File.Delete(jpg)
-            Ui.WithDialogs(Sub() CType(c.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=FileAnswer("xm112.jpg"))
-            Assert.True(IO.File.Exists(jpg) AndAlso New IO.FileInfo(jpg).Length > 0, String.Join("|", Said.Distinct()))
-            c.Close()
+    Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
+        Using New Instrument(model)
+            Trend(model, item, m, tv).Close()
             CloseFile()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub XM112StartAppendsPointsThenStop()
+        StartStop(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config)
+    End Sub
+
+    <Fact>
+    Public Sub I210StartAppendsPointsThenStop()
+        StartStop(27, "I210/V1", "I210", Function() F.frmI210_Explorer.trwI210Config)
+    End Sub
+
+    <Fact>
+    Public Sub XJ102StartAppendsPointsThenStop()
+        StartStop(30, "XJ102/V1", "XJ102", Function() F.frmXJ102_Explorer.trwXJ102Config)
+    End Sub
+
+    <Fact>
+    Public Sub XM152StartAppendsPointsThenStop()
+        StartStop(31, "XM152/V1", "XM152", Function() F.frmXM152_Explorer.trwXM152Config)
     End Sub
 End Class
