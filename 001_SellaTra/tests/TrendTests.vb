@@ -29,13 +29,14 @@ Public Class TrendTests
         Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & ".his"))
         F.frmHistorico.Close()
         Assert.True(IO.File.Exists(his), String.Join("|", Said))
+        Dim k = Said.Count
         b("cmdIniciar").PerformClick()
         For i = 1 To 30
             Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
         Next
         b("cmdParar").PerformClick()
         Dim n = Count(his, m & "_Grafico")
-        Assert.True(n > 0, String.Join("|", Said))
+        Assert.True(n > 0 AndAlso Not Said.Skip(k).Contains("Error internal!"), String.Join("|", Said))
         Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf Answer)
         Assert.Equal(n, Count(his, m & "_Grafico"))
         Return c
