@@ -24,7 +24,6 @@ Public Class Instrument
     Private Sub Start(ByVal exe As String, ByVal args As String)
         Dim si As New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Dim p As Process = Process.Start(si)
-        AddHandler p.OutputDataReceived, Sub(o, e) IO.File.AppendAllText("/tmp/w2/dev.log", e.Data & vbLf)
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
         Procs.Add(p)
