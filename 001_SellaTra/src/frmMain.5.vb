@@ -166,18 +166,19 @@ Partial Public Class frmMain
                     If Len(mnuHistoryFilePath1.Text) <= 0 Then
                         Exit For
                     End If
-                    PrintLine(intFileNum, "File History Path " & intIndex & " = " & gstrFileHistoryPath(intIndex))
-                    PrintLine(intFileNum, "File History Name " & intIndex & " = " & gstrFileHistoryName(intIndex))
+                    PrintLine(intFileNum, "File History Path " & intIndex + 1 & " = " & gstrFileHistoryPath(intIndex + 1))
+                    PrintLine(intFileNum, "File History Name " & intIndex + 1 & " = " & gstrFileHistoryName(intIndex + 1))
                     If Len(mnuHistoryFilePath2.Text) <= 0 Then
                         Exit For
                     End If
-                    PrintLine(intFileNum, "File History Path " & intIndex & " = " & gstrFileHistoryPath(intIndex))
-                    PrintLine(intFileNum, "File History Name " & intIndex & " = " & gstrFileHistoryName(intIndex))
+                    PrintLine(intFileNum, "File History Path " & intIndex + 2 & " = " & gstrFileHistoryPath(intIndex + 2))
+                    PrintLine(intFileNum, "File History Name " & intIndex + 2 & " = " & gstrFileHistoryName(intIndex + 2))
                     If Len(mnuHistoryFilePath3.Text) <= 0 Then
                         Exit For
                     End If
-                    PrintLine(intFileNum, "File History Path " & intIndex & " = " & gstrFileHistoryPath(intIndex))
-                    PrintLine(intFileNum, "File History Name " & intIndex & " = " & gstrFileHistoryName(intIndex))
+                    PrintLine(intFileNum, "File History Path " & intIndex + 3 & " = " & gstrFileHistoryPath(intIndex + 3))
+                    PrintLine(intFileNum, "File History Name " & intIndex + 3 & " = " & gstrFileHistoryName(intIndex + 3))
+                    Exit For ' entries 0 to 3 are written once
                 Next intIndex
             End If
             FileClose(intFileNum)

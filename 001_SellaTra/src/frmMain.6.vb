@@ -141,7 +141,7 @@ Partial Public Class frmMain
                             ' label is skipped.
                             If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
                                 gstrFileHistoryName(0) = Trim(Mid(CStr(strLine), lngTam + 1))
-                                If Len(gstrFileHistoryPath(0)) <> 0 And Len(gstrFileHistoryName(0)) <> 0 Then
+                                If Len(gstrFileHistoryPath(0) & gstrFileHistoryName(0)) <> 0 Then ' the path part is empty where paths have no \ (Mono)
                                     ' Up to 23 characters are shown in full. Longer entries show
                                     ' the first 3 characters of the path, "..." and the last 20 of
                                     ' path plus name, for 26 characters in total.
@@ -160,7 +160,7 @@ Partial Public Class frmMain
                         Case "File History Name 1"
                             If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
                                 gstrFileHistoryName(1) = Trim(Mid(CStr(strLine), lngTam + 1))
-                                If Len(gstrFileHistoryPath(1)) <> 0 And Len(gstrFileHistoryName(1)) <> 0 Then
+                                If Len(gstrFileHistoryPath(1) & gstrFileHistoryName(1)) <> 0 Then
                                     If Len(gstrFileHistoryPath(1) & gstrFileHistoryName(1)) <= 23 Then
                                         mnuHistoryFilePath1.Text = CStr(gstrFileHistoryPath(1) & gstrFileHistoryName(1))
                                     Else
@@ -176,7 +176,7 @@ Partial Public Class frmMain
                         Case "File History Name 2"
                             If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
                                 gstrFileHistoryName(2) = Trim(Mid(CStr(strLine), lngTam + 1))
-                                If Len(gstrFileHistoryPath(2)) <> 0 And Len(gstrFileHistoryName(2)) <> 0 Then
+                                If Len(gstrFileHistoryPath(2) & gstrFileHistoryName(2)) <> 0 Then
                                     If Len(gstrFileHistoryPath(2) & gstrFileHistoryName(2)) <= 23 Then
                                         mnuHistoryFilePath2.Text = gstrFileHistoryPath(2) & gstrFileHistoryName(2)
                                     Else
@@ -192,7 +192,7 @@ Partial Public Class frmMain
                         Case "File History Name 3"
                             If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
                                 gstrFileHistoryName(3) = CStr(Trim(Mid(CStr(strLine), lngTam + 1)))
-                                If Len(gstrFileHistoryPath(3)) <> 0 And Len(gstrFileHistoryName(3)) <> 0 Then
+                                If Len(gstrFileHistoryPath(3) & gstrFileHistoryName(3)) <> 0 Then
                                     If Len(gstrFileHistoryPath(3) & gstrFileHistoryName(3)) <= 23 Then
                                         mnuHistoryFilePath3.Text = CStr(gstrFileHistoryPath(3) & gstrFileHistoryName(3))
                                     Else

@@ -150,4 +150,34 @@ Public Class FileMenuTests
         Assert.Equal("KEEP", Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
+
+    <Fact>
+    Public Sub RecentListIsKeptInTheIniAndEntry2OpensItsFile()
+        Dim files = Enumerable.Range(0, 4).Select(Function(i) Path.Combine(Folder, "r" & i & ".lannetor")).ToArray()
+        NewFile("I200/V1", "R")
+        Click(P.Main.mnuFileSaveAs, files(0))
+        Click(P.Main.mnuFileClose)
+        For i = 3 To 0 Step -1
+            If i > 0 Then IO.File.Copy(files(0), files(i))
+            Dim db = DAODBEngine_definst.OpenDatabase(files(i))
+            db.Execute("UPDATE Equipamento SET TagEquip = 'R" & i & "'")
+            db.Close()
+            Click(P.Main.mnuFileOpen, files(i))
+        Next
+        Click(P.Main.mnuFileClose)
+        P.Main.Sub_INISave(False)
+        Dim ini = IO.File.ReadAllLines(gstrAppPath & gcstINIAppName & ".INI").Where(Function(l) l.Contains(" = ")).ToDictionary(Function(l) l.Split("="c)(0).Trim(), Function(l) l.Substring(l.IndexOf("=") + 1).Trim())
+        Assert.Equal(files, Enumerable.Range(0, 4).Select(Function(i) ini("File History Path " & i) & ini("File History Name " & i)))
+        Dim items = {P.Main.mnuHistoryFilePath0, P.Main.mnuHistoryFilePath1, P.Main.mnuHistoryFilePath2, P.Main.mnuHistoryFilePath3}
+        For i = 0 To 3 ' as at a restart
+            gstrFileHistoryPath(i) = Nothing : gstrFileHistoryName(i) = Nothing : items(i).Text = ""
+        Next
+        P.Main.Sub_INISetup()
+        Assert.Equal(files, items.Select(Function(m) m.ToolTipText))
+        Assert.Equal(Enumerable.Range(1, 4).Select(Function(i) i & ". "), items.Select(Function(m) m.Text.Substring(0, 3)))
+        Assert.All(items, Sub(m) Assert.Contains(".lannetor", m.Text))
+        Click(P.Main.mnuHistoryFilePath2)
+        Assert.Equal("R2", Trab("SELECT TagEquip FROM Equipamento"))
+        Click(P.Main.mnuFileClose)
+    End Sub
 End Class
