@@ -511,6 +511,7 @@ Partial Public Class frmMain
             sub_AjustaMenuToolBar(MnuGoOnline, , Nothing, True, _tbToolBar_Online, , , True)
 
             frmOnline.ShowDialog()
+            Me.Enabled = True ' Mono leaves this window disabled when the dialog ends by Hide (Com Prm)
 
         End If
 

@@ -122,4 +122,53 @@ Public Class ConnectionTests
             Assert.Equal(0, gintOnLineStatus)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DownloadFromOnlineToolsAndToolbarWritesTheScreen()
+        Using New Instrument(27)
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.SelectNode(MyProject.Forms.frmI210_Explorer.trwI210Config, "nCConfig")
+            MyProject.Forms.frmI210_Config.nUDFiltroEntrada.Value = 35
+            ModelJobs.Online(download:=True)
+            Dim off = CInt(ModelJobs.Cfg("I210_Modbus", "FLTIN", "Offset"))
+            Try
+                Assert.Equal(35, ModelJobs.Regs(off)(0))
+                For Each d In {New With {.Item = CType(P.Main.MnuDownload, ToolStripItem), .V = 40}, New With {.Item = CType(P.Main._tbToolBar_Download, ToolStripItem), .V = 45}}
+                    MyProject.Forms.frmI210_Config.nUDFiltroEntrada.Value = d.V
+                    Ui.WithDialogs(Sub() d.Item.PerformClick(), DialogResult.Yes)
+                    ModelJobs.RunQueue()
+                    Assert.Equal(d.V, ModelJobs.Regs(off)(0))
+                Next
+            Finally
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    ' frmOnline Com Prm: frmCommPrm reads the device's port settings; Enviar writes ID 5 (the generic, XM210 and SD3000
+    ' senders); the device answers at its new address.
+    <Theory>
+    <InlineData(30, 13, "57600")>
+    <InlineData(2, 0, "9600")>
+    <InlineData(19, 0, "9600")>
+    Public Sub ComPrmReadsAndSendsTheDevicePortSettings(ByVal model As Integer, ByVal off As Integer, ByVal baud As String)
+        Using New Instrument(model, False, "--tcp 502 --id 3")
+            For Each r In {3, 3, 0, 10, 3, 0, 10}.Select(Function(v, i) New With {v, i})
+                Instrument.SetReg(3, off + r.i, r.v) ' ID, then baud index, parity, reply delay of port 1 (and 2)
+            Next
+            Settings(True)
+            Msgs.Clear()
+            Scan(3, 3, Sub(s) Ui.WithDialogs(Sub() s.cmdCommPrm.PerformClick(), answer:=AddressOf Note))
+            Dim c As frmCommPrm = MyProject.Forms.frmCommPrm
+            Assert.Equal({"3", baud}, {c.txtAtualIDP1.Text, c.txtAtualBaudRateP1.Text})
+            c.cmbNovoIDP1.SelectedIndex = 4
+            Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
+            Assert.Equal(5, Instrument.Reg(5, off))
+            c.Close() ' (Fechar shows the scan window modally again, and Mono leaves it disabled: no click reaches it)
+            XM101Tests.Click(MyProject.Forms.frmOnline.cmdSair)
+            Assert.Empty(Msgs)
+            Assert.False(c.Visible Or MyProject.Forms.frmOnline.Visible)
+            Assert.True(P.Main.Enabled)
+        End Using
+    End Sub
 End Class

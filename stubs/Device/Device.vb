@@ -2,7 +2,7 @@
 '
 ' mono Device.exe --model N [--id N] [--sn N] [--serial PATH] [--tcp PORT] [--dl200 PORT] [--udp PORT] [--bind ADDR]
 '   --model  Equipamento Id it plays (1,2,4,5,6,10-15,19,21-27,30,31,34): the type in the 0x11 and 0x51 replies.
-'   --id     Modbus address (default 1). Com Prm changes it: the short 0x10, or the ID register of models 4/10/11/30/31.
+'   --id     Modbus address (default 1). Com Prm changes it: the short 0x10, or the ID register of models 2/4/10/11/19/26/30/31/34.
 '   --sn     serial number reported by 0x11 and LME200 (default 0); the model's '@' serial command changes it.
 '   --serial Modbus RTU on this tty (our end of `socat -d -d pty,raw,echo=0,link=./COM1 pty,raw,echo=0,link=PATH`).
 '   --tcp    Modbus TCP with the program's 6-byte header (502).   --dl200  DL200 text protocol (6342).
@@ -87,6 +87,7 @@ Module Device
             Case 11 : Return 12
             Case 30 : Return 13
             Case 31 : Return 10
+            Case 2, 19, 26, 34 : Return 0
         End Select
         Return -1
     End Function
