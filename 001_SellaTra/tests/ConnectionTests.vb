@@ -171,4 +171,36 @@ Public Class ConnectionTests
             Assert.True(P.Main.Enabled)
         End Using
     End Sub
+
+    ' Tools › Monitoring online: Cíclico reads the model's registers until pressed again; Limpar zeroes the counters;
+    ' Exportar MS Excel writes the table to the file typed.
+    <Fact>
+    Public Sub MonitorCyclicReadClearAndExport()
+        Using New Instrument(27)
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.Online(download:=True)
+            Dim off = CInt(ModelJobs.Cfg("I210_Modbus", "FLTIN", "Offset")), xls = Path.GetFullPath("mon" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xls")
+            Try
+                P.Main.mnuMonitoracao.PerformClick()
+                Ui.Pump(500) ' while online the window opens through tmrFormShow
+                Dim m As frmmonitoracao = MyProject.Forms.frmmonitoracao
+                m.cmdCyclic.PerformClick()
+                For Each v In {61, 62}
+                    ModelJobs.Regs(off, v:=v)
+                    Ui.WithDialogs(Sub() Ui.Pump(2500), answer:=AddressOf Note)
+                    Assert.Equal(CStr(v), m.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "FLTIN").Cells(1).Value.ToString())
+                Next
+                m.cmdCyclic.PerformClick()
+                Assert.Equal(0, gintOnLineStatus And 2)
+                Assert.NotEqual("0", m.txtTx.Text)
+                m.cmdClear.PerformClick()
+                Assert.Equal({"0", "0"}, {m.txtErros.Text, m.txtTx.Text})
+                Ui.WithDialogs(Sub() m.cmbExportToExcel.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
+                Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
+                m.Close()
+            Finally
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
