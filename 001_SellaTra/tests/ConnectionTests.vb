@@ -78,7 +78,22 @@ Public Class ConnectionTests
             t.txtSend.Text = "03 03 00 05 00 01"
             t.cmdSend.PerformClick()
             Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
+            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms (clearing txtRec) until pressed again
+            Ui.WithDialogs(Sub()
+                               t.cmdCyclic.PerformClick()
+                               Ui.Pump(1000)
+                           End Sub)
+            Assert.Equal({"Parar", ""}, {t.cmdCyclic.Text, t.txtRec.Text})
+            t.cmdCyclic.PerformClick()
+            Assert.False(t.tmrProfibus.Enabled)
+            t.chkProfibus.Checked = False
+            t.cmdSend.PerformClick()
             t.cmdClean.PerformClick()
+            Assert.Equal("", t.txtRec.Text)
+            t.txtSend.Text = "03 1FF" ' a mistake: a byte above FF is refused, nothing is sent
+            Msgs.Clear()
+            Ui.WithDialogs(Sub() t.cmdSend.PerformClick(), answer:=AddressOf Note)
+            Assert.Equal(1, Msgs.Count)
             Assert.Equal("", t.txtRec.Text)
             t.Close()
         End Using
@@ -202,5 +217,47 @@ Public Class ConnectionTests
                 ModelJobs.CloseFile()
             End Try
         End Using
+    End Sub
+
+    ' frmOnline Parar during a scan of ids 1-200: it stops before id 200, where the instrument answers.
+    <Fact>
+    Public Sub PararStopsTheScan()
+        Using New Instrument(27, False, "--tcp 502 --id 200")
+            Settings(True)
+            Dim o As frmOnline = MyProject.Forms.frmOnline, tm As New Timer With {.Interval = 300}, t = Date.Now
+            AddHandler tm.Tick, Sub()
+                                    tm.Stop()
+                                    o.cmdParar.PerformClick()
+                                End Sub
+            tm.Start()
+            Assert.Empty(Scan(1, 200))
+            Assert.InRange((Date.Now - t).TotalSeconds, 0.3, 10)
+        End Using
+    End Sub
+
+    ' The instrument stops answering while online: frmMessageError comes up; Fechar closes it, Ir Offline goes offline.
+    <Fact>
+    Public Sub LostInstrumentShowsErrorThenIrOfflineGoesOffline()
+        Dim dev As New Instrument(27)
+        Try
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.Online(download:=True)
+            dev.Dispose()
+            Dim e As frmMessageError = Nothing
+            For Each act In {"cmdOk", "cmdOffline"}
+                For i = 1 To 100
+                    Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Note)
+                    e = Application.OpenForms.OfType(Of frmMessageError).FirstOrDefault()
+                    If e IsNot Nothing Then Exit For
+                Next
+                CType(e.Controls.Find(act, True)(0), Button).PerformClick()
+                Ui.Pump(300)
+                Assert.False(e.Visible)
+            Next
+            Assert.Equal(0, gintOnLineStatus)
+        Finally
+            dev.Dispose()
+            ModelJobs.CloseFile()
+        End Try
     End Sub
 End Class
