@@ -155,7 +155,7 @@ Public Class ConnectionTests
                     Assert.Equal(d.V, ModelJobs.Regs(off)(0))
                 Next
             Finally
-                ModelJobs.CloseFile()
+                ModelRun.CloseFile() ' (closes frmOnline too)
             End Try
         End Using
     End Sub
@@ -214,7 +214,7 @@ Public Class ConnectionTests
                 Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
                 m.Close()
             Finally
-                ModelJobs.CloseFile()
+                ModelRun.CloseFile() ' (closes frmOnline too)
             End Try
         End Using
     End Sub
@@ -257,7 +257,7 @@ Public Class ConnectionTests
             Assert.Equal(0, gintOnLineStatus)
         Finally
             dev.Dispose()
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile() ' (closes frmOnline too)
         End Try
     End Sub
 End Class
