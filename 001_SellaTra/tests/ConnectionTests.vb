@@ -78,7 +78,22 @@ Public Class ConnectionTests
             t.txtSend.Text = "03 03 00 05 00 01"
             t.cmdSend.PerformClick()
             Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
+            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms (clearing txtRec) until pressed again
+            Ui.WithDialogs(Sub()
+                               t.cmdCyclic.PerformClick()
+                               Ui.Pump(1000)
+                           End Sub)
+            Assert.Equal({"Parar", ""}, {t.cmdCyclic.Text, t.txtRec.Text})
+            t.cmdCyclic.PerformClick()
+            Assert.False(t.tmrProfibus.Enabled)
+            t.chkProfibus.Checked = False
+            t.cmdSend.PerformClick()
             t.cmdClean.PerformClick()
+            Assert.Equal("", t.txtRec.Text)
+            t.txtSend.Text = "03 1FF" ' a mistake: a byte above FF is refused, nothing is sent
+            Msgs.Clear()
+            Ui.WithDialogs(Sub() t.cmdSend.PerformClick(), answer:=AddressOf Note)
+            Assert.Equal(1, Msgs.Count)
             Assert.Equal("", t.txtRec.Text)
             t.Close()
         End Using
@@ -121,5 +136,128 @@ Public Class ConnectionTests
             End Try
             Assert.Equal(0, gintOnLineStatus)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DownloadFromOnlineToolsAndToolbarWritesTheScreen()
+        Using New Instrument(27)
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.SelectNode(MyProject.Forms.frmI210_Explorer.trwI210Config, "nCConfig")
+            MyProject.Forms.frmI210_Config.nUDFiltroEntrada.Value = 35
+            ModelJobs.Online(download:=True)
+            Dim off = CInt(ModelJobs.Cfg("I210_Modbus", "FLTIN", "Offset"))
+            Try
+                Assert.Equal(35, ModelJobs.Regs(off)(0))
+                For Each d In {New With {.Item = CType(P.Main.MnuDownload, ToolStripItem), .V = 40}, New With {.Item = CType(P.Main._tbToolBar_Download, ToolStripItem), .V = 45}}
+                    MyProject.Forms.frmI210_Config.nUDFiltroEntrada.Value = d.V
+                    Ui.WithDialogs(Sub() d.Item.PerformClick(), DialogResult.Yes)
+                    ModelJobs.RunQueue()
+                    Assert.Equal(d.V, ModelJobs.Regs(off)(0))
+                Next
+            Finally
+                ModelRun.CloseFile() ' (closes frmOnline too)
+            End Try
+        End Using
+    End Sub
+
+    ' frmOnline Com Prm: frmCommPrm reads the device's port settings; Enviar writes ID 5 (the generic, XM210 and SD3000
+    ' senders); the device answers at its new address.
+    <Theory>
+    <InlineData(30, 13, "57600")>
+    <InlineData(2, 0, "9600")>
+    <InlineData(19, 0, "9600")>
+    Public Sub ComPrmReadsAndSendsTheDevicePortSettings(ByVal model As Integer, ByVal off As Integer, ByVal baud As String)
+        Using New Instrument(model, False, "--tcp 502 --id 3")
+            For Each r In {3, 3, 0, 10, 3, 0, 10}.Select(Function(v, i) New With {v, i})
+                Instrument.SetReg(3, off + r.i, r.v) ' ID, then baud index, parity, reply delay of port 1 (and 2)
+            Next
+            Settings(True)
+            Msgs.Clear()
+            Scan(3, 3, Sub(s) Ui.WithDialogs(Sub() s.cmdCommPrm.PerformClick(), answer:=AddressOf Note))
+            Dim c As frmCommPrm = MyProject.Forms.frmCommPrm
+            Assert.Equal({"3", baud}, {c.txtAtualIDP1.Text, c.txtAtualBaudRateP1.Text})
+            c.cmbNovoIDP1.SelectedIndex = 4
+            Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
+            Assert.Equal(5, Instrument.Reg(5, off))
+            c.Close() ' (Fechar shows the scan window modally again, and Mono leaves it disabled: no click reaches it)
+            XM101Tests.Click(MyProject.Forms.frmOnline.cmdSair)
+            Assert.Empty(Msgs)
+            Assert.False(c.Visible Or MyProject.Forms.frmOnline.Visible)
+            Assert.True(P.Main.Enabled)
+        End Using
+    End Sub
+
+    ' Tools › Monitoring online: Cíclico reads the model's registers until pressed again; Limpar zeroes the counters;
+    ' Exportar MS Excel writes the table to the file typed.
+    <Fact>
+    Public Sub MonitorCyclicReadClearAndExport()
+        Using New Instrument(27)
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.Online(download:=True)
+            Dim off = CInt(ModelJobs.Cfg("I210_Modbus", "FLTIN", "Offset")), xls = Path.GetFullPath("mon" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xls")
+            Try
+                P.Main.mnuMonitoracao.PerformClick()
+                Ui.Pump(500) ' while online the window opens through tmrFormShow
+                Dim m As frmmonitoracao = MyProject.Forms.frmmonitoracao
+                m.cmdCyclic.PerformClick()
+                For Each v In {61, 62}
+                    ModelJobs.Regs(off, v:=v)
+                    Ui.WithDialogs(Sub() Ui.Pump(2500), answer:=AddressOf Note)
+                    Assert.Equal(CStr(v), m.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "FLTIN").Cells(1).Value.ToString())
+                Next
+                m.cmdCyclic.PerformClick()
+                Assert.Equal(0, gintOnLineStatus And 2)
+                Assert.NotEqual("0", m.txtTx.Text)
+                m.cmdClear.PerformClick()
+                Assert.Equal({"0", "0"}, {m.txtErros.Text, m.txtTx.Text})
+                Ui.WithDialogs(Sub() m.cmbExportToExcel.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
+                Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
+                m.Close()
+            Finally
+                ModelRun.CloseFile() ' (closes frmOnline too)
+            End Try
+        End Using
+    End Sub
+
+    ' frmOnline Parar during a scan of ids 1-200: it stops before id 200, where the instrument answers.
+    <Fact>
+    Public Sub PararStopsTheScan()
+        Using New Instrument(27, False, "--tcp 502 --id 200")
+            Settings(True)
+            Dim o As frmOnline = MyProject.Forms.frmOnline, tm As New Timer With {.Interval = 300}, t = Date.Now
+            AddHandler tm.Tick, Sub()
+                                    tm.Stop()
+                                    o.cmdParar.PerformClick()
+                                End Sub
+            tm.Start()
+            Assert.Empty(Scan(1, 200))
+            Assert.InRange((Date.Now - t).TotalSeconds, 0.3, 10)
+        End Using
+    End Sub
+
+    ' The instrument stops answering while online: frmMessageError comes up; Fechar closes it, Ir Offline goes offline.
+    <Fact>
+    Public Sub LostInstrumentShowsErrorThenIrOfflineGoesOffline()
+        Dim dev As New Instrument(27)
+        Try
+            ModelJobs.NewFile("I210/V1")
+            ModelJobs.Online(download:=True)
+            dev.Dispose()
+            Dim e As frmMessageError = Nothing
+            For Each act In {"cmdOk", "cmdOffline"}
+                For i = 1 To 100
+                    Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Note)
+                    e = Application.OpenForms.OfType(Of frmMessageError).FirstOrDefault()
+                    If e IsNot Nothing Then Exit For
+                Next
+                CType(e.Controls.Find(act, True)(0), Button).PerformClick()
+                Ui.Pump(300)
+                Assert.False(e.Visible)
+            Next
+            Assert.Equal(0, gintOnLineStatus)
+        Finally
+            dev.Dispose()
+            ModelRun.CloseFile() ' (closes frmOnline too)
+        End Try
     End Sub
 End Class
