@@ -163,7 +163,7 @@ Public Class ToolsTests
         CloseAll()
     End Sub
 
-    <Fact(Skip:="Fails after the model suites, which leave their calibration users in Users.mdb; open")>
+    <Fact>
     Public Sub ADLoggerRegistersAndRemovesUsersAndExportsLog()
         Dim opened As Form = Nothing
         Ui.WithDialogs(Sub() P.Main.mnuADLogger.PerformClick(), answer:=Sub(d)
@@ -178,20 +178,23 @@ Public Class ToolsTests
         f.txtSenhaADLogger.Text = "1921681254"
         f.btnConfirmar.PerformClick()
         Assert.True(f.gbBancoADLog.Visible)
-        For Each u As String In {"ana", "rui"}
+        ' Users of its own (others may have registered theirs in Users.mdb).
+        Dim a As String = "w14ana", b As String = "w14rui", ra As String = a & " S (" & a & ")", rb As String = b & " S (" & b & ")"
+        For Each u As String In {a, b}
             f.txtNome.Text = u : f.txtSobrenome.Text = "S" : f.txtUser.Text = u : f.txtSenha.Text = u & "1"
             Ui.WithDialogs(Sub() f.btnCadastrar.PerformClick())
         Next
-        f.txtNome.Text = "ana" : f.txtUser.Text = ""
+        f.txtNome.Text = a : f.txtUser.Text = ""
         Ui.Shown.Clear()
         Dim n As Integer = f.lbUsers.Items.Count
         Ui.WithDialogs(Sub() f.btnCadastrar.PerformClick())
         Assert.Single(Ui.Shown) : Assert.Equal(n, f.lbUsers.Items.Count) ' a message, no row
-        Assert.Contains("ana S (ana)", f.lbUsers.Items.Cast(Of String))
-        f.lbUsers.SelectedItem = "ana S (ana)"
+        Assert.Contains(ra, f.lbUsers.Items.Cast(Of String))
+        Assert.True(f.verificarCadastro(b, b & "1"))
+        f.lbUsers.SelectedItem = ra
         Ui.WithDialogs(Sub() f.btnRemover.PerformClick(), DialogResult.Yes)
         Dim users = f.lbUsers.Items.Cast(Of String).ToList()
-        Assert.DoesNotContain("ana S (ana)", users) : Assert.Contains("rui S (rui)", users)
+        Assert.DoesNotContain(ra, users) : Assert.Contains(rb, users)
         Dim log As String = Path.Combine(Dir, "ad.log"), xls As String = Path.Combine(Dir, "ad.xls")
         File.Copy("ADLog.mdb", log, True) : File.Delete(xls)
         Ui.WithDialogs(Sub() f.cmdAbrir.PerformClick(), answer:=PickFile(log))
@@ -201,8 +204,9 @@ Public Class ToolsTests
         Assert.True(File.Exists(xls))
         f.cmdLimpar.PerformClick()
         Assert.Equal("", strADLogDBPath)
-        f.lbUsers.SelectedItem = "rui S (rui)"
+        f.lbUsers.SelectedItem = rb
         Ui.WithDialogs(Sub() f.btnRemover.PerformClick(), DialogResult.Yes)
+        Assert.DoesNotContain(rb, f.lbUsers.Items.Cast(Of String))
         f.Close()
     End Sub
     <Fact>
