@@ -1,0 +1,102 @@
+Imports SellaTra.Tests.ModelJobs
+
+''' <summary>Commands frmMain queues while online (issue 9: Save 901, Online/Offline 902) and the SD3000 Brix screen (issue 8).</summary>
+<Collection("Program")>
+Public Class OnlineTests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Work As String = IO.Directory.CreateDirectory("Working").FullName
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>Runs the online queue (frmMain.tmrOnLineComm) until it is empty, the boxes it opens answered by answer.</summary>
+    Private Shared Sub Queue(ByVal answer As Action(Of Form))
+        For i As Integer = 1 To 50
+            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=answer)
+            If UBound(gAsyncCmmdSend) < 1 Then Exit For
+        Next
+    End Sub
+
+    Private Shared Function Queued() As Integer
+        Return gAsyncCmmdSend(UBound(gAsyncCmmdSend)).CommandIndex
+    End Function
+
+    <Fact>
+    Public Sub SaveWhileOnlineIsQueuedThenSavesTheScreenIntoTheFile()
+        Dim file As String = IO.Path.Combine(Work, "online901.lannetor")
+        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Using New Instrument(27)
+            Try
+                NewFile("I210/V1")
+                SelectNode(F.frmI210_Explorer.trwI210Config, "nCConfig")
+                Online(download:=True)
+                ' A new file: Save As (Buffer 2), then an edit and Save (Buffer 1), each run by the queue.
+                P.Main.mnuFileSaveAs.PerformClick()
+                Assert.Equal(901, Queued())
+                Assert.False(IO.File.Exists(file))
+                Queue(FileAnswer(file))
+                Assert.Equal(file, gobjFileStatus.FilePath)
+                F.frmI210_Config.cmbTipoSensor.SelectedIndex = 3 ' an edit the file keeps
+                P.Main.mnuFileSave.PerformClick()
+                Assert.Equal(901, Queued())
+                Queue(AddressOf Answer)
+                Dim db = DAODBEngine_definst.OpenDatabase(file)
+                Dim r = db.OpenRecordset("SELECT Valor FROM I210_Config WHERE Mnemonico = 'TYPIN'")
+                Assert.Equal(3.0, CDbl(r.Fields(0).Value))
+                r.Close() : db.Close()
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnlineToggleIsQueuedAndGoesOfflineOnlyWhenConfirmed()
+        Using New Instrument(27)
+            Try
+                NewFile("I210/V1")
+                Online(download:=True)
+                Assert.Equal(1, gintOnLineStatus And 1)
+                ' Answered No: stays online.
+                P.Main.MnuGoOnline.PerformClick()
+                Assert.Equal(902, Queued())
+                Queue(Sub(f) f.DialogResult = DialogResult.No)
+                Assert.Equal(1, gintOnLineStatus And 1)
+                P.Main.MnuGoOnline.PerformClick()
+                Queue(Sub(f) f.DialogResult = DialogResult.Yes)
+                Assert.Equal(0, gintOnLineStatus)
+                Assert.False(P.Main.MnuGoOnline.Checked)
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SD3000BrixChartPlotsTheSelectedLogRecordsByXS()
+        Dim log As String = IO.Path.Combine(Work, "brix.Log")
+        Try
+            NewFile("SD3000/V1")
+            SelectNode(F.frmSD3000_Explorer.trwSD3000Config, "nDataLog", DialogResult.Cancel)
+            Dim d As frmSD3000_DataLog = F.frmSD3000_DataLog
+            Ui.WithDialogs(Sub() d.cmdNovo.PerformClick(), answer:=FileAnswer(log))
+            Assert.Equal(log, gstrFilePathLOG)
+            Dim db = DAODBEngine_definst.OpenDatabase(log)
+            ' Two selected records, one not selected, one selected without lab Brix: the last two are left out.
+            For Each v As String In {"'A', 20, 4.5, -1", "'B', 12, 1.5, -1", "'C', 30, 9, 0", "'D', NULL, 2, -1"}
+                db.Execute("INSERT INTO SD3000_Log (TAG, BrixMassa, XS, Selecionado) VALUES (" & v & ")")
+            Next
+            db.Close()
+            d.cmdGraficoBrixXS.PerformClick()
+            Ui.Pump(200)
+            Dim s As Object = F.frmSD3000_GrafBRIX.m_ChartControlBrix.Charts(0).Series(0)
+            Assert.Equal({1.5, 4.5}, Enumerable.Cast(Of Double)(s.XValues).ToArray())
+            Assert.Equal({12.0, 20.0}, Enumerable.Cast(Of Double)(s.Values).ToArray())
+            Assert.Equal({"B", "A"}, Enumerable.Cast(Of String)(s.Labels).ToArray())
+            F.frmSD3000_GrafBRIX.Close()
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+End Class
