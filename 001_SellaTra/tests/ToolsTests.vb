@@ -291,4 +291,20 @@ Public Class ToolsTests
         If MyProject.Forms.frmVBChartPSM750A.Visible Then MyProject.Forms.frmVBChartPSM750A.Close()
         CloseFile(P.Main)
     End Sub
+    <Fact>
+    Public Sub ChartFigureIsSavedAsJpegInTheWorkingFolder()
+        Dim jpg As String = Path.Combine(Directory.CreateDirectory("Working").FullName, "fig112.jpg")
+        File.Delete(jpg)
+        NewFile(P.Main, "XM112/V1")
+        P.Main.mnuGrafico.PerformClick()
+        Dim c As frmXM112_Chart = MyProject.Forms.frmXM112_Chart, b = CType(c.Controls.Find("cmdSaveChart", True)(0), Button)
+        ' Cancelled: no file, no message.
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() b.PerformClick(), DialogResult.Cancel)
+        Assert.Single(Ui.Shown) : Assert.False(File.Exists(jpg))
+        Ui.WithDialogs(Sub() b.PerformClick(), answer:=ModelJobs.FileAnswer("fig112.jpg"))
+        Assert.Equal({&HFF, &HD8}, File.ReadAllBytes(jpg).Take(2).Select(Function(x) CInt(x)))
+        c.Close()
+        CloseFile(P.Main)
+    End Sub
 End Class

@@ -61,8 +61,9 @@ Namespace Nevron.Chart.WinForm
         End Function
 
         Public Sub SaveToFile(ByVal fileName As String, ByVal size As NSize, ByVal resolution As NResolution, ByVal format As NJpegImageFormat)
-            Using bmp As Bitmap = Draw(size.Width, size.Height)
-                bmp.Save(fileName, ImageFormat.Jpeg)
+            ' Written through a managed stream: GDI+ opens a file name itself, past Mono's mapping of the code's "\" paths.
+            Using bmp As Bitmap = Draw(size.Width, size.Height), fs As New IO.FileStream(fileName, IO.FileMode.Create)
+                bmp.Save(fs, ImageFormat.Jpeg)
             End Using
         End Sub
 
