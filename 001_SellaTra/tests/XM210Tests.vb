@@ -47,6 +47,8 @@ Public Class XM210Tests
     Public Shared Sub Upload()
         gbytTipoConexao = 2
         gstrENIP = "127.0.0.1"
+        ' A frmOnline an earlier suite showed modeless is left hidden in OpenForms, so WithDialogs would not answer it.
+        MyProject.Forms.frmOnline = Nothing
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain.MnuGoOnline.PerformClick(), answer:=Sub(f)
                                                                                           Dim o = TryCast(f, frmOnline)
                                                                                           If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
@@ -97,7 +99,7 @@ Public Class XM210Tests
         DM310Tests.CloseFile()
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub EthUploadOverEthernetAndDownloadWritesInstrument()
         Using d As New Instrument(26)
             Reg(Addr("XM210ETH_Modbus", "TS02"), 5)
@@ -151,7 +153,7 @@ Public Class XM210Tests
                        End Sub)
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub CalibrationLoginAndSerialOverEthernet()
         Using d As New Instrument(26)
             DM310Tests.NewFile("XM210ETH/V1")
@@ -174,7 +176,7 @@ Public Class XM210Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub EthAlarmMonitorReadsStatusAndForcesRelay()
         Using d As New Instrument(26)
             DM310Tests.NewFile("XM210ETH/V1")
