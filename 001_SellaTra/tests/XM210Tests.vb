@@ -220,4 +220,79 @@ Public Class XM210Tests
             DM310Tests.CloseFile()
         End Try
     End Sub
+    ''' <summary>Calibration steps online: channel 1's 20 mA zero and span and PT100 zero (A/D count folded to signed) show the readings the instrument holds.</summary>
+    <Fact>
+    Public Sub CalibrationZeroAndSpanShowInstrumentReadings()
+        Using d As New Instrument(26)
+            Reg(&HCA22, 12) : Reg(&HCA23, 170) : Reg(&HCA24, 2004) : Reg(&HCA25, 31700) : Reg(&HCA1B, 65531) ' '@' code s reads &HCA00 + 2s, +1
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Upload()
+                RunQueue()
+                MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+                Dim c As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
+                DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Click(c.cmdZeroCorrente_20mA_C1)
+                Click(c.cmdSpanCorrente_20mA_C1)
+                Assert.Equal({CStr(0.12), "170", CStr(20.04), "31700"}, {c.txtZeroCorrente_20mA_C1.Text, c.txtZeroCorrenteAD_20mA_C1.Text, c.txtSpanCorrente_20mA_C1.Text, c.txtSpanCorrenteAD_20mA_C1.Text})
+                Click(c.cmdZeroPT100_C1)
+                Assert.Equal("-5", c.txtZeroPT100AD_C1.Text)
+            Finally
+                If MGE_CheckIsFormOpened("frmXM210Calibration") Then MyProject.Forms.frmXM210Calibration.Close()
+                Offline()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Btn(ByVal f As Form, ByVal name As String) As Button
+        Return CType(f.Controls.Find(name, True)(0), Button)
+    End Function
+
+    Private Shared Function Points(ByVal his As String) As Integer
+        Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM XM210ETH_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Points = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
+
+    ''' <summary>Trend: offline Iniciar is refused, Salvar figura writes the image; online with a history file (Histórico › Novo) Iniciar appends points to XM210ETH_Grafico and Parar stops them.</summary>
+    <Fact>
+    Public Sub EthTrendStartStopAndSaveFigure()
+        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM210ETH.his"), jpg = Path.GetFullPath("xm210eth.jpg")
+        File.Delete(his) : File.Delete(jpg)
+        Using d As New Instrument(26)
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
+                Ui.Pump()
+                Dim c As frmXM210ETH_Chart = MyProject.Forms.frmXM210ETH_Chart
+                Dim k = ModelJobs.Said.Count
+                Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick(), answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal(k + 1, ModelJobs.Said.Count)
+                Ui.WithDialogs(Sub() Btn(c, "cmdSaveChart").PerformClick(), answer:=ModelJobs.FileAnswer(jpg))
+                Assert.True(File.Exists(jpg))
+                c.Close()
+                Upload()
+                RunQueue()
+                ex = MyProject.Forms.frmXM210ETHExplorer
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
+                ModelJobs.RunQueue() ' online, frmMain's poll shows the chart
+                c = MyProject.Forms.frmXM210ETH_Chart
+                c.cmdHistorico.PerformClick()
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("XM210ETH.his"))
+                MyProject.Forms.frmHistorico.Close()
+                c.cmdIniciar.PerformClick()
+                Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf ModelJobs.Answer)
+                c.cmdParar.PerformClick()
+                Dim n = Points(his)
+                Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+                Assert.True(n > 0 And n = Points(his), String.Join("|", ModelJobs.Said.Skip(k)))
+                c.Close()
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
 End Class
