@@ -289,7 +289,43 @@ Public Class XM210Tests
                 Dim n = Points(his)
                 Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
                 Assert.True(n > 0 And n = Points(his), String.Join("|", ModelJobs.Said.Skip(k)))
+                Ui.WithDialogs(Sub() Btn(c, "ResetAxesButton").PerformClick(), answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal(k + 1, ModelJobs.Said.Count)
                 c.Close()
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
+    ''' <summary>XM210 (model 2): the workspace opens alarm status, Modbus monitor and chart offline; Upload reads channel 4's sensor from the instrument; Communication's Download writes channel 5's.</summary>
+    <Fact>
+    Public Sub WorkspaceScreensUploadAndDownloadWithInstrument()
+        Dim forms = {"frmMonit_Alarmes", "frmmonitoracao", "frmXM210_Chart"}
+        Using d As New Instrument(2)
+            Reg(Addr("XM210_Modbus", "TS04"), 7)
+            DM310Tests.NewFile("XM210/V1")
+            Try
+                Dim ex As frmXM210Explorer = MyProject.Forms.frmXM210Explorer
+                For Each nm In {"nAlarmeStatus", "nMonitoringModbus", "nGrafico"}
+                    ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, nm)
+                    Ui.Pump()
+                Next
+                Assert.All(forms, Sub(f) Assert.True(ModelJobs.IsOpen(f), f))
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) forms.Contains(x.Name)).ToList()
+                    f.Close()
+                Next
+                Upload()
+                RunQueue()
+                Assert.Equal(7, CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 4")))
+                ex = MyProject.Forms.frmXM210Explorer
+                ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCConfig").Nodes(4)
+                Ui.Pump()
+                MyProject.Forms.frmXm210AlarmeConfig.cmbTipoSensor.SelectedIndex = 3
+                ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCommunication")
+                RunQueue()
+                MyProject.Forms.frmXM210_Dwl_Up.cmdDownload.PerformClick()
+                RunQueue()
+                Assert.Equal({3, 7}, {Reg(Addr("XM210_Modbus", "TS05")), Reg(Addr("XM210_Modbus", "TS04"))})
             Finally
                 Offline()
             End Try
