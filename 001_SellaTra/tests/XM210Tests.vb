@@ -220,7 +220,7 @@ Public Class XM210Tests
             DM310Tests.CloseFile()
         End Try
     End Sub
-    ''' <summary>Calibration steps online: channel 1's 20 mA zero and span and PT100 zero (A/D count folded to signed) show the readings the instrument holds.</summary>
+    ''' <summary>Calibration online: a wrong password keeps the steps hidden; channel 1's 20 mA zero and span and PT100 zero (A/D count folded to signed) show the readings the instrument holds.</summary>
     <Fact>
     Public Sub CalibrationZeroAndSpanShowInstrumentReadings()
         Using d As New Instrument(26)
@@ -231,6 +231,9 @@ Public Class XM210Tests
                 RunQueue()
                 MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
                 Dim c As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
+                c.txtUsuario.Text = "ana" : c.txtSenha.Text = "wrong"
+                Ui.WithDialogs(Sub() c.btnLogin.PerformClick())
+                Assert.False(c.gbCalibracao.Visible)
                 DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
                 Click(c.cmdZeroCorrente_20mA_C1)
                 Click(c.cmdSpanCorrente_20mA_C1)
@@ -330,5 +333,32 @@ Public Class XM210Tests
                 Offline()
             End Try
         End Using
+    End Sub
+    ''' <summary>XM210ETH channel matrix: channel 4's sensor and decimal point saved when the screen closes, the output grid's alarm 1 of channel 8, channel 4 pasted to all.</summary>
+    <Fact>
+    Public Sub EthChannelSavedOnCloseOutputsAndPasteToAll()
+        DM310Tests.NewFile("XM210ETH/V1")
+        Try
+            Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
+            Dim cfg As TreeNode = Node(ex.trwXM210ETHConfig, "nCConfig")
+            ex.trwXM210ETHConfig.SelectedNode = cfg.Nodes(3)
+            Ui.Pump()
+            Dim f As frmXM210ETHAlarmeConfig = MyProject.Forms.frmXM210ETHAlarmeConfig
+            f.cmbTipoSensor.SelectedIndex = 2
+            f.cmbPontoDecimal.SelectedIndex = 2
+            f.Close()
+            Assert.Equal({2, 2}, {CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 4")), CInt(DM310Tests.TrabValue("SELECT PDecimal FROM XM210ETH_Config WHERE IndexCanal = 4"))})
+            ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
+            Ui.Pump()
+            MyProject.Forms.frmXM210ETHAlarmeConfig.dgViewSaida.Rows(7).Cells(1).Value = GetStrings(90 + gintLanguage)
+            Assert.Equal(1, CInt(DM310Tests.TrabValue("SELECT Alarme_1 FROM XM210ETH_Config WHERE IndexCanal = 8")))
+            ex.trwXM210ETHConfig.SelectedNode = cfg.Nodes(3)
+            Ui.Pump()
+            ex.MnuCopiar.PerformClick()
+            Ui.WithDialogs(Sub() ex.MnuColarTodos.PerformClick())
+            Assert.Equal(16, CInt(DM310Tests.TrabValue("SELECT COUNT(*) FROM XM210ETH_Config WHERE TipoSensor = 2 AND PDecimal = 2")))
+        Finally
+            DM310Tests.CloseFile()
+        End Try
     End Sub
 End Class
