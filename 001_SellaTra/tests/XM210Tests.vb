@@ -96,6 +96,10 @@ Public Class XM210Tests
                            If gintOnLineStatus <> 0 Then MyProject.Forms.frmMain.MnuGoOnline.PerformClick()
                            RunQueue()
                        End Sub, DialogResult.Yes)
+        ' Under Mono the workspace windows stay disabled after Tools › Online's modal run, and Close ignores a disabled form.
+        For Each f In MyProject.Forms.frmMain.MdiChildren
+            f.Enabled = True
+        Next
         DM310Tests.CloseFile()
     End Sub
 
