@@ -962,7 +962,8 @@ Public Class frmOnline
                 If Not blnCorrectData Then
                     gblnUpload = True
                     frmMain.Enabled = True
-                    Me.Hide()
+                    ' Mono re-enables the other windows only when a dialog ends through DialogResult, not Hide.
+                    If Me.Modal Then Me.DialogResult = DialogResult.OK Else Me.Hide()
                     Application.DoEvents()
                     gobjFileStatus.FileOpened = True
                     gobjFileStatus.FileSaved = False
@@ -1355,7 +1356,7 @@ Public Class frmOnline
                     frmXM152_Explorer.Show()
             End Select
             frmMain.Enabled = True
-            Me.Hide()
+            If Me.Modal Then Me.DialogResult = DialogResult.OK Else Me.Hide()
             gintOnLineStatus = gintOnLineStatus Or 1
 
             ' gAsyncCmmdSend is cut back to a single element before going online.

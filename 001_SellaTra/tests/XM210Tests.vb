@@ -96,10 +96,6 @@ Public Class XM210Tests
                            If gintOnLineStatus <> 0 Then MyProject.Forms.frmMain.MnuGoOnline.PerformClick()
                            RunQueue()
                        End Sub, DialogResult.Yes)
-        ' Under Mono the workspace windows stay disabled after Tools › Online's modal run, and Close ignores a disabled form.
-        For Each f In MyProject.Forms.frmMain.MdiChildren
-            f.Enabled = True
-        Next
         DM310Tests.CloseFile()
     End Sub
 
@@ -304,7 +300,7 @@ Public Class XM210Tests
             End Try
         End Using
     End Sub
-    ''' <summary>XM210 (model 2): the workspace opens alarm status, Modbus monitor and chart offline; Upload reads channel 4's sensor from the instrument; Communication's Download writes channel 5's.</summary>
+    ''' <summary>XM210 (model 2): the workspace opens alarm status, Modbus monitor and chart offline; Upload reads channel 4's sensor from the instrument and leaves the workspace usable; Communication's Download writes channel 5's.</summary>
     <Fact>
     Public Sub WorkspaceScreensUploadAndDownloadWithInstrument()
         Dim forms = {"frmMonit_Alarmes", "frmmonitoracao", "frmXM210_Chart"}
@@ -325,6 +321,7 @@ Public Class XM210Tests
                 RunQueue()
                 Assert.Equal(7, CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 4")))
                 ex = MyProject.Forms.frmXM210Explorer
+                Assert.True(ex.Enabled And MyProject.Forms.frmXm210AlarmeConfig.Enabled)
                 ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCConfig").Nodes(4)
                 Ui.Pump()
                 MyProject.Forms.frmXm210AlarmeConfig.cmbTipoSensor.SelectedIndex = 3
