@@ -220,11 +220,11 @@ Public Class XM210Tests
             DM310Tests.CloseFile()
         End Try
     End Sub
-    ''' <summary>Calibration online: a wrong password keeps the steps hidden; channel 1's 20 mA zero and span and PT100 zero (A/D count folded to signed) show the readings the instrument holds.</summary>
+    ''' <summary>Calibration online: a wrong password keeps the steps hidden; channel 1's 20 mA zero and span, PT100 zero (A/D count folded to signed) and PT100 span show the readings the instrument holds.</summary>
     <Fact>
     Public Sub CalibrationZeroAndSpanShowInstrumentReadings()
         Using d As New Instrument(26)
-            Reg(&HCA22, 12) : Reg(&HCA23, 170) : Reg(&HCA24, 2004) : Reg(&HCA25, 31700) : Reg(&HCA1B, 65531) ' '@' code s reads &HCA00 + 2s, +1
+            Reg(&HCA22, 12) : Reg(&HCA23, 170) : Reg(&HCA24, 2004) : Reg(&HCA25, 31700) : Reg(&HCA1B, 65531) : Reg(&HCA1C, 62) : Reg(&HCA1D, 17850) ' '@' code s reads &HCA00 + 2s, +1
             DM310Tests.NewFile("XM210ETH/V1")
             Try
                 Upload()
@@ -239,7 +239,8 @@ Public Class XM210Tests
                 Click(c.cmdSpanCorrente_20mA_C1)
                 Assert.Equal({CStr(0.12), "170", CStr(20.04), "31700"}, {c.txtZeroCorrente_20mA_C1.Text, c.txtZeroCorrenteAD_20mA_C1.Text, c.txtSpanCorrente_20mA_C1.Text, c.txtSpanCorrenteAD_20mA_C1.Text})
                 Click(c.cmdZeroPT100_C1)
-                Assert.Equal("-5", c.txtZeroPT100AD_C1.Text)
+                Click(c.cmdSpanPT100_620mV)
+                Assert.Equal({"-5", CStr(0.62), "17850"}, {c.txtZeroPT100AD_C1.Text, c.txtSpanPT100_620mV.Text, c.txtSpanPT100_AD620mV.Text})
             Finally
                 If MGE_CheckIsFormOpened("frmXM210Calibration") Then MyProject.Forms.frmXM210Calibration.Close()
                 Offline()
