@@ -47,6 +47,8 @@ Public Class XM210Tests
     Public Shared Sub Upload()
         gbytTipoConexao = 2
         gstrENIP = "127.0.0.1"
+        ' A frmOnline an earlier suite showed modeless is left hidden in OpenForms, so WithDialogs would not answer it.
+        MyProject.Forms.frmOnline = Nothing
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain.MnuGoOnline.PerformClick(), answer:=Sub(f)
                                                                                           Dim o = TryCast(f, frmOnline)
                                                                                           If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
@@ -97,7 +99,7 @@ Public Class XM210Tests
         DM310Tests.CloseFile()
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub EthUploadOverEthernetAndDownloadWritesInstrument()
         Using d As New Instrument(26)
             Reg(Addr("XM210ETH_Modbus", "TS02"), 5)
@@ -151,7 +153,7 @@ Public Class XM210Tests
                        End Sub)
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub CalibrationLoginAndSerialOverEthernet()
         Using d As New Instrument(26)
             DM310Tests.NewFile("XM210ETH/V1")
@@ -174,7 +176,7 @@ Public Class XM210Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub EthAlarmMonitorReadsStatusAndForcesRelay()
         Using d As New Instrument(26)
             DM310Tests.NewFile("XM210ETH/V1")
@@ -214,6 +216,149 @@ Public Class XM210Tests
             Assert.Equal(1, CInt(DM310Tests.TrabValue("SELECT Alarme_1 FROM XM210_Config WHERE IndexCanal = 4")))
             Assert.Equal(2, CInt(DM310Tests.TrabValue("SELECT Alarme_2 FROM XM210_Config WHERE IndexCanal = 6")))
             Assert.Equal(0, CInt(DM310Tests.TrabValue("SELECT Alarme_2 FROM XM210_Config WHERE IndexCanal = 4")))
+        Finally
+            DM310Tests.CloseFile()
+        End Try
+    End Sub
+    ''' <summary>Calibration online: a wrong password keeps the steps hidden; channel 1's 20 mA zero and span, PT100 zero (A/D count folded to signed) and PT100 span show the readings the instrument holds.</summary>
+    <Fact>
+    Public Sub CalibrationZeroAndSpanShowInstrumentReadings()
+        Using d As New Instrument(26)
+            Reg(&HCA22, 12) : Reg(&HCA23, 170) : Reg(&HCA24, 2004) : Reg(&HCA25, 31700) : Reg(&HCA1B, 65531) : Reg(&HCA1C, 62) : Reg(&HCA1D, 17850) ' '@' code s reads &HCA00 + 2s, +1
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Upload()
+                RunQueue()
+                MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+                Dim c As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
+                c.txtUsuario.Text = "ana" : c.txtSenha.Text = "wrong"
+                Ui.WithDialogs(Sub() c.btnLogin.PerformClick())
+                Assert.False(c.gbCalibracao.Visible)
+                DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Click(c.cmdZeroCorrente_20mA_C1)
+                Click(c.cmdSpanCorrente_20mA_C1)
+                Assert.Equal({CStr(0.12), "170", CStr(20.04), "31700"}, {c.txtZeroCorrente_20mA_C1.Text, c.txtZeroCorrenteAD_20mA_C1.Text, c.txtSpanCorrente_20mA_C1.Text, c.txtSpanCorrenteAD_20mA_C1.Text})
+                Click(c.cmdZeroPT100_C1)
+                Click(c.cmdSpanPT100_620mV)
+                Assert.Equal({"-5", CStr(0.62), "17850"}, {c.txtZeroPT100AD_C1.Text, c.txtSpanPT100_620mV.Text, c.txtSpanPT100_AD620mV.Text})
+            Finally
+                If MGE_CheckIsFormOpened("frmXM210Calibration") Then MyProject.Forms.frmXM210Calibration.Close()
+                Offline()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Btn(ByVal f As Form, ByVal name As String) As Button
+        Return CType(f.Controls.Find(name, True)(0), Button)
+    End Function
+
+    Private Shared Function Points(ByVal his As String) As Integer
+        Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM XM210ETH_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Points = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
+
+    ''' <summary>Trend: offline Iniciar is refused, Salvar figura writes the image; online with a history file (Histórico › Novo) Iniciar appends points to XM210ETH_Grafico and Parar stops them.</summary>
+    <Fact>
+    Public Sub EthTrendStartStopAndSaveFigure()
+        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM210ETH.his"), jpg = Path.GetFullPath("xm210eth.jpg")
+        File.Delete(his) : File.Delete(jpg)
+        Using d As New Instrument(26)
+            DM310Tests.NewFile("XM210ETH/V1")
+            Try
+                Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
+                Ui.Pump()
+                Dim c As frmXM210ETH_Chart = MyProject.Forms.frmXM210ETH_Chart
+                Dim k = ModelJobs.Said.Count
+                Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick(), answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal(k + 1, ModelJobs.Said.Count)
+                Ui.WithDialogs(Sub() Btn(c, "cmdSaveChart").PerformClick(), answer:=ModelJobs.FileAnswer(jpg))
+                Assert.True(File.Exists(jpg))
+                c.Close()
+                Upload()
+                RunQueue()
+                ex = MyProject.Forms.frmXM210ETHExplorer
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
+                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
+                ModelJobs.RunQueue() ' online, frmMain's poll shows the chart
+                c = MyProject.Forms.frmXM210ETH_Chart
+                c.cmdHistorico.PerformClick()
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("XM210ETH.his"))
+                MyProject.Forms.frmHistorico.Close()
+                c.cmdIniciar.PerformClick()
+                Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf ModelJobs.Answer)
+                c.cmdParar.PerformClick()
+                Dim n = Points(his)
+                Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+                Assert.True(n > 0 And n = Points(his), String.Join("|", ModelJobs.Said.Skip(k)))
+                Ui.WithDialogs(Sub() Btn(c, "ResetAxesButton").PerformClick(), answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal(k + 1, ModelJobs.Said.Count)
+                c.Close()
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
+    ''' <summary>XM210 (model 2): the workspace opens alarm status, Modbus monitor and chart offline; Upload reads channel 4's sensor from the instrument and leaves the workspace usable; Communication's Download writes channel 5's.</summary>
+    <Fact>
+    Public Sub WorkspaceScreensUploadAndDownloadWithInstrument()
+        Dim forms = {"frmMonit_Alarmes", "frmmonitoracao", "frmXM210_Chart"}
+        Using d As New Instrument(2)
+            Reg(Addr("XM210_Modbus", "TS04"), 7)
+            DM310Tests.NewFile("XM210/V1")
+            Try
+                Dim ex As frmXM210Explorer = MyProject.Forms.frmXM210Explorer
+                For Each nm In {"nAlarmeStatus", "nMonitoringModbus", "nGrafico"}
+                    ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, nm)
+                    Ui.Pump()
+                Next
+                Assert.All(forms, Sub(f) Assert.True(ModelJobs.IsOpen(f), f))
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) forms.Contains(x.Name)).ToList()
+                    f.Close()
+                Next
+                Upload()
+                RunQueue()
+                Assert.Equal(7, CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 4")))
+                ex = MyProject.Forms.frmXM210Explorer
+                Assert.True(ex.Enabled And MyProject.Forms.frmXm210AlarmeConfig.Enabled)
+                ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCConfig").Nodes(4)
+                Ui.Pump()
+                MyProject.Forms.frmXm210AlarmeConfig.cmbTipoSensor.SelectedIndex = 3
+                ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCommunication")
+                RunQueue()
+                MyProject.Forms.frmXM210_Dwl_Up.cmdDownload.PerformClick()
+                RunQueue()
+                Assert.Equal({3, 7}, {Reg(Addr("XM210_Modbus", "TS05")), Reg(Addr("XM210_Modbus", "TS04"))})
+            Finally
+                Offline()
+            End Try
+        End Using
+    End Sub
+    ''' <summary>XM210ETH channel matrix: channel 4's sensor and decimal point saved when the screen closes, the output grid's alarm 1 of channel 8, channel 4 pasted to all.</summary>
+    <Fact>
+    Public Sub EthChannelSavedOnCloseOutputsAndPasteToAll()
+        DM310Tests.NewFile("XM210ETH/V1")
+        Try
+            Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
+            Dim cfg As TreeNode = Node(ex.trwXM210ETHConfig, "nCConfig")
+            ex.trwXM210ETHConfig.SelectedNode = cfg.Nodes(3)
+            Ui.Pump()
+            Dim f As frmXM210ETHAlarmeConfig = MyProject.Forms.frmXM210ETHAlarmeConfig
+            f.cmbTipoSensor.SelectedIndex = 2
+            f.cmbPontoDecimal.SelectedIndex = 2
+            f.Close()
+            Assert.Equal({2, 2}, {CInt(DM310Tests.TrabValue("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 4")), CInt(DM310Tests.TrabValue("SELECT PDecimal FROM XM210ETH_Config WHERE IndexCanal = 4"))})
+            ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
+            Ui.Pump()
+            MyProject.Forms.frmXM210ETHAlarmeConfig.dgViewSaida.Rows(7).Cells(1).Value = GetStrings(90 + gintLanguage)
+            Assert.Equal(1, CInt(DM310Tests.TrabValue("SELECT Alarme_1 FROM XM210ETH_Config WHERE IndexCanal = 8")))
+            ex.trwXM210ETHConfig.SelectedNode = cfg.Nodes(3)
+            Ui.Pump()
+            ex.MnuCopiar.PerformClick()
+            Ui.WithDialogs(Sub() ex.MnuColarTodos.PerformClick())
+            Assert.Equal(16, CInt(DM310Tests.TrabValue("SELECT COUNT(*) FROM XM210ETH_Config WHERE TipoSensor = 2 AND PDecimal = 2")))
         Finally
             DM310Tests.CloseFile()
         End Try
