@@ -152,6 +152,18 @@ Public Class I200Tests
         End Using
     End Sub
 
+    ''' <summary>"Resetar eixos" sets the Y axis to the history's range; "Salvar figura" writes the JPEG named in its dialog.</summary>
+    Friend Shared Sub Chart(ByVal ch As Form, ByVal max As Double)
+        Dim b = Function(n As String) CType(ch.Controls.Find(n, True)(0), Button)
+        Click(b("ResetAxesButton"))
+        Dim c = CType(ch.Controls.Find("chartControl", True)(0), Nevron.Chart.WinForm.NChartControl)
+        Assert.Equal(max, c.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange.End)
+        Dim jpg = Path.GetFullPath(ch.Name & ".jpg")
+        File.Delete(jpg)
+        TypeFile(Sub() b("cmdSaveChart").PerformClick(), jpg)
+        Assert.True(New FileInfo(jpg).Length > 0)
+    End Sub
+
     ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to I200_Grafico; "Parar" stops.</summary>
     <Fact>
     Public Sub ChartWritesHistoryWhileStarted()
@@ -171,6 +183,22 @@ Public Class I200Tests
             Assert.Equal(1234.0, t(1))
             Assert.DoesNotContain("Error internal!", Said)
             Assert.Equal(0, gintOnLineStatus And 4)
+            Chart(MyProject.Forms.frmI200_Chart, 1234.0)
+            CloseFile()
+        End Using
+    End Sub
+    ''' <summary>After a download, Tools › Online › Upload with no file open reads the instrument's changed register into a new I200 workspace.</summary>
+    <Fact>
+    Public Sub OnlineUploadReadsConfig()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Online(download:=True)
+            CloseFile()
+            Regs(11, v:=612)
+            Online()
+            Assert.Equal(612.0, Cfg("I200_Config", "IH01"))
+            Assert.True(MyProject.Forms.frmI200_Explorer.Visible)
             CloseFile()
         End Using
     End Sub
