@@ -43,11 +43,21 @@ Public Class TrendTests
         Return c
     End Function
 
-    Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
+    Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), Optional ByVal extras As Boolean = False)
         Using New Instrument(model)
-            Trend(model, item, m, tv).Close()
+            Dim c = Trend(model, item, m, tv)
+            If extras Then ResetAxes(c)
+            c.Close()
             CloseFile()
         End Using
+    End Sub
+
+    ''' <summary>"Resetar eixos": the history read (the instrument held 0) gives a flat range, widened by 10.</summary>
+    Private Shared Sub ResetAxes(ByVal c As Form)
+        Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)
+        Ui.WithDialogs(Sub() b("ResetAxesButton").PerformClick(), answer:=AddressOf Answer)
+        Dim v = CType(c.Controls.Find("chartControl", True)(0), Nevron.Chart.WinForm.NChartControl).Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange
+        Assert.Equal({0.0, 10.0}, {v.Begin, v.End})
     End Sub
 
     <Fact>
@@ -61,12 +71,12 @@ Public Class TrendTests
     End Sub
 
     <Fact>
-    Public Sub XJ102StartAppendsPointsThenStop()
-        StartStop(30, "XJ102/V1", "XJ102", Function() F.frmXJ102_Explorer.trwXJ102Config)
+    Public Sub XJ102StartAppendsPointsThenStopResetAxes()
+        StartStop(30, "XJ102/V1", "XJ102", Function() F.frmXJ102_Explorer.trwXJ102Config, extras:=True)
     End Sub
 
     <Fact>
-    Public Sub XM152StartAppendsPointsThenStop()
-        StartStop(31, "XM152/V1", "XM152", Function() F.frmXM152_Explorer.trwXM152Config)
+    Public Sub XM152StartAppendsPointsThenStopResetAxes()
+        StartStop(31, "XM152/V1", "XM152", Function() F.frmXM152_Explorer.trwXM152Config, extras:=True)
     End Sub
 End Class
