@@ -30,4 +30,19 @@ Public Class XM152Tests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(31, "XM152/V1", "cmdZeroC0")
     End Sub
+
+    ''' <summary>After a download, Tools › Online › Upload with no file open reads a changed register into a new XM152 workspace.</summary>
+    <Fact>
+    Public Sub OnlineUploadReadsConfig()
+        Using New Instrument(31)
+            NewFile("XM152/V1")
+            Online(download:=True)
+            CloseFile()
+            Regs(CInt(Cfg("XM152_Modbus", "FLTIN1", "Offset")), v:=19)
+            Online()
+            Assert.Equal(19.0, Cfg("XM152_Config", "FLTIN1"))
+            Assert.True(IsOpen("frmXM152_Explorer"), String.Join("|", Said))
+            CloseFile()
+        End Using
+    End Sub
 End Class
