@@ -160,4 +160,31 @@ Public Class KM710Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Workspace "Comunicação" online opens frmKM710_Dwl_Up: "Download" sends the edited config, "Upload" reads a changed register into KM710_Config; offline it opens frmOnline instead.</summary>
+    <Fact>
+    Public Sub DwlUpDownloadAndUpload()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Dlg(Sub() Pick("nCommunication"))
+            Assert.False(Application.OpenForms.OfType(Of frmKM710_Dwl_Up).Any())
+            Online(download:=True)
+            Pick("nMonitoringModbus")
+            Pick("nCommunication")
+            Dlg(Sub() Ui.Pump(800))
+            Dim d = MyProject.Forms.frmKM710_Dwl_Up
+            Assert.True(d.Visible)
+            Pick("nCConfig")
+            MyProject.Forms.frmKM710_ConfigR.nUpDowEnIndMax.Value = 650
+            Click(d.cmdDownload)
+            RunQueue()
+            Assert.Equal(650, Regs(15)(0))
+            Regs(15, v:=333)
+            Click(d.cmdUpload)
+            RunQueue()
+            Assert.Equal(333.0, Cfg("KM710_Config", "IHCI"))
+            CloseFile()
+        End Using
+    End Sub
 End Class
