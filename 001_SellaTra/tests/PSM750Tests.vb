@@ -89,4 +89,43 @@ Public Class PSM750Tests
             CloseFile()
         End Using
     End Sub
+
+    Private Shared Function Reg(ByVal offset As Integer) As Double
+        Dim r = gdbTrab.OpenRecordset("SELECT Valor FROM PSM750A_Config WHERE Offset = " & offset, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Reg = CDbl(r.Fields(0).Value)
+        r.Close()
+    End Function
+
+    ''' <summary>"Ler" starts the periodic read (the polled PV lands in PSM750A_Config) and stops it; Manual, Up and Stop write register 3; span AD of both inputs writes 1500 to registers 30 and 32.</summary>
+    <Fact>
+    Public Sub ReadModesAndSpan()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Online(download:=True)
+            Dim f = MyProject.Forms.frmPSM750
+            Regs(0, v:=88)
+            Click(f.cmdLeitura)
+            Assert.Equal(16, gintOnLineStatus And 16)
+            Dlg(Sub() Ui.Pump(2500))
+            Assert.Equal(88.0, Reg(0))
+            Click(f.cmdLeitura)
+            Assert.Equal(0, gintOnLineStatus And 16)
+            Dim r As New List(Of Integer)
+            For Each o In {f.optManual, f.optUp, f.optParar}
+                Dlg(Sub() o.PerformClick())
+                RunQueue()
+                r.Add(Regs(3)(0))
+            Next
+            Assert.Equal({1, 17, 1}, r.ToArray())
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Click(f.cmdSendSpanAD)
+            Click(f.cmdSendSpanAD1)
+            RunQueue()
+            Assert.Equal({1500, 0, 1500}, Regs(30, 3))
+            CloseFile()
+        End Using
+    End Sub
 End Class
