@@ -79,7 +79,17 @@ Public Class I200Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back.</summary>
+    ''' <summary>Clicks a calibration screen's "Gerenciador"; returns the name of the modal form it opened.</summary>
+    Friend Shared Function Manager(ByVal b As Button) As String
+        Dim n As String = ""
+        Ui.WithDialogs(Sub() b.PerformClick(), answer:=Sub(f)
+                                                          n = f.Name
+                                                          f.DialogResult = DialogResult.Cancel
+                                                      End Sub)
+        Return n
+    End Function
+
+    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back; an empty analog-output zero is refused, a typed one is sent; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationLoginAndSerial()
         Said.Clear()
@@ -104,6 +114,14 @@ Public Class I200Tests
             Dlg(Sub() c.cmdLerSerial.PerformClick())
             RunQueue()
             Assert.Equal(4321D, c.nUDSerial.Value)
+            c.txtZeroSaidaAna.Text = ""
+            Click(c.cmdZeroSaidaAnalogica)
+            Assert.Contains(GetStrings(250 + gintLanguage), Said)
+            c.txtZeroSaidaAna.Text = "1000"
+            Click(c.cmdZeroSaidaAnalogica)
+            RunQueue()
+            Assert.Equal(1000, Regs(&HCA28)(0))
+            Assert.Equal("frmADLogger", Manager(c.btnADLogger))
             c.Close()
             CloseFile()
         End Using

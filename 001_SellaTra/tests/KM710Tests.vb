@@ -88,7 +88,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back.</summary>
+    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back; voltage and current output steps sent; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationSpan5VAndSerial()
         Said.Clear()
@@ -112,6 +112,11 @@ Public Class KM710Tests
             Click(c.cmdLerSerial)
             RunQueue()
             Assert.Equal(2468D, c.nUDSerial.Value)
+            Click(c.cmdCalibrarSaidaTensao)
+            Click(c.cmdCaliSaidaCorrente)
+            RunQueue()
+            Assert.Equal({256, 256}, {Regs(&HCA0E)(0), Regs(&HCA10)(0)})
+            Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
             c.Close()
             CloseFile()
         End Using

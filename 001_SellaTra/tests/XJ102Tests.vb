@@ -53,4 +53,27 @@ Public Class XJ102Tests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(30, "XJ102/V1", "cmdZeroSensor")
     End Sub
+
+    ''' <summary>Calibration online: cell span and standard weight send the values typed (the instrument keeps them); Gerenciador opens the user manager.</summary>
+    <Fact>
+    Public Sub CalibrationSpanAndStandardWeight()
+        Using New Instrument(30)
+            NewFile("XJ102/V1")
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = F.frmXJ102_Calibracao
+            Login(c, "cal1")
+            c.nUDSpamCelula.Value = 2500
+            c.nUDCalPesoPadrao.Value = 1200
+            For Each b In {c.cmdSpamCelula, c.cmdPesoPadrao}
+                CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
+                b.PerformClick()
+            Next
+            RunQueue()
+            Assert.Equal({2500, 0, 1200}, Regs(&HCA04, 3))
+            Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
 End Class

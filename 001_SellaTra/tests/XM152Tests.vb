@@ -45,4 +45,27 @@ Public Class XM152Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Calibration online, per channel in mV: zero and span of channel 0 and the LED test are answered by the instrument with no error box; Gerenciador opens the user manager.</summary>
+    <Fact>
+    Public Sub CalibrationMilliVoltAndLedTest()
+        Using New Instrument(31)
+            NewFile("XM152/V1")
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = F.frmXM152_Calibracao
+            Login(c, "cal1")
+            Dim k = Said.Count
+            For Each b In {c.cmdZeroMV_C0, c.cmdSpanMV_C0, c.cmdTesteLedFrontal}
+                CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
+                b.PerformClick()
+            Next
+            Assert.Equal(3, UBound(gAsyncCmmdSend))
+            RunQueue()
+            Assert.Equal(k, Said.Count)
+            Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
 End Class
