@@ -128,4 +128,29 @@ Public Class PSM750Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>Trend offline: "Prm" (frmEscalaUsuarioTrend) refuses an empty start point, then Ok keeps the user scale and window, swapping start and end; "Zoom Out" goes back to 60 points, auto scale.</summary>
+    <Fact>
+    Public Sub TrendPrmAndZoomOut()
+        Said.Clear()
+        NewFile(4)
+        Dlg(Sub() MyProject.Forms.frmMain.mnuGrafico.PerformClick())
+        Dim ch = MyProject.Forms.frmVBChartPSM750A
+        Click(ch.cmdEscUser)
+        Dim e = MyProject.Forms.frmEscalaUsuarioTrend
+        e.optEscAuto.Checked = False
+        e.ndVMaxX.Value = 500 : e.ndVMinX.Value = 10 : e.txtQtdPontos.Text = "30"
+        e.txtStartTrend.Text = ""
+        Click(e.cmdOk)
+        Assert.Contains(GetStrings(266 + gintLanguage), Said)
+        Assert.True(e.Visible)
+        e.txtStartTrend.Text = "5" : e.txtPontoFinal.Text = "2"
+        Click(e.cmdOk)
+        Assert.False(e.Visible)
+        Assert.Equal({1.0, 500, 30, 2, 5}, {gstrucChart.TipoEscala, gstrucChart.EsUsVMaxY, gstrucChart.PontosJanela, gstrucChart.PlotPontoInicial, gstrucChart.PlotPontoFinal})
+        Click(ch.cmdZoomOut)
+        Assert.Equal({0.0, 60}, {gstrucChart.TipoEscala, gstrucChart.PontosJanela})
+        ch.Close()
+        CloseFile()
+    End Sub
 End Class

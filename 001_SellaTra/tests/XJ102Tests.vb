@@ -76,4 +76,18 @@ Public Class XJ102Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>A value typed offline is saved on leaving the Config node and kept by File › Save As in the saved file.</summary>
+    <Fact>
+    Public Sub ConfigKeptInSavedFile()
+        NewFile("XJ102/V1")
+        SelectNode(Tv(), "nCConfig")
+        Flt().Value = 33
+        SelectNode(Tv(), "nMonitoringModbus")
+        Dim f = IO.Path.GetFullPath("xj102a.lannetor")
+        IO.File.Delete(f)
+        ModelRun.SaveAs(f)
+        Assert.Equal(33.0, ModelRun.Cfg("XJ102_Config", "FLTIN", f))
+        CloseFile()
+    End Sub
 End Class

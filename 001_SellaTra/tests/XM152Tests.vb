@@ -68,4 +68,18 @@ Public Class XM152Tests
             CloseFile()
         End Using
     End Sub
+
+    ''' <summary>A value typed offline is saved on leaving the Config node and kept by File › Save As in the saved file.</summary>
+    <Fact>
+    Public Sub ConfigKeptInSavedFile()
+        NewFile("XM152/V1")
+        SelectNode(Tv(), "nCConfig")
+        Flt().Value = 33
+        SelectNode(Tv(), "nMonitoringModbus")
+        Dim f = IO.Path.GetFullPath("xm152a.lannetor")
+        IO.File.Delete(f)
+        ModelRun.SaveAs(f)
+        Assert.Equal(33.0, ModelRun.Cfg("XM152_Config", "FLTIN1", f))
+        CloseFile()
+    End Sub
 End Class
