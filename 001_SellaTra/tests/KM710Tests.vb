@@ -145,7 +145,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops.</summary>
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops; "Salvar figura" writes the JPEG named in its dialog.</summary>
     <Fact>
     Public Sub ChartWritesHistoryWhileStarted()
         Said.Clear()
@@ -162,6 +162,10 @@ Public Class KM710Tests
             Assert.True(t(0) > 0)
             Assert.Equal(321.0, t(1))
             Assert.Equal(0, gintOnLineStatus And 4)
+            Dim jpg = Path.GetFullPath("km710.jpg")
+            File.Delete(jpg)
+            TypeFile(Sub() MyProject.Forms.frmKM710_Chart.cmdSaveChart.PerformClick(), jpg)
+            Assert.True(New FileInfo(jpg).Length > 0)
             CloseFile()
         End Using
     End Sub

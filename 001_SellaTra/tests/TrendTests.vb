@@ -46,18 +46,22 @@ Public Class TrendTests
     Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), Optional ByVal extras As Boolean = False)
         Using New Instrument(model)
             Dim c = Trend(model, item, m, tv)
-            If extras Then ResetAxes(c)
+            If extras Then ResetAxesSaveFigure(c)
             c.Close()
             CloseFile()
         End Using
     End Sub
 
-    ''' <summary>"Resetar eixos": the history read (the instrument held 0) gives a flat range, widened by 10.</summary>
-    Private Shared Sub ResetAxes(ByVal c As Form)
+    ''' <summary>"Resetar eixos": the history read (the instrument held 0) gives a flat range, widened by 10; "Salvar figura" writes the JPEG named in its dialog.</summary>
+    Private Shared Sub ResetAxesSaveFigure(ByVal c As Form)
         Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)
         Ui.WithDialogs(Sub() b("ResetAxesButton").PerformClick(), answer:=AddressOf Answer)
         Dim v = CType(c.Controls.Find("chartControl", True)(0), Nevron.Chart.WinForm.NChartControl).Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange
         Assert.Equal({0.0, 10.0}, {v.Begin, v.End})
+        Dim jpg = IO.Path.GetFullPath(c.Name & ".jpg")
+        IO.File.Delete(jpg)
+        ModelRun.TypeFile(Sub() b("cmdSaveChart").PerformClick(), jpg)
+        Assert.True(New IO.FileInfo(jpg).Length > 0)
     End Sub
 
     <Fact>
@@ -71,12 +75,12 @@ Public Class TrendTests
     End Sub
 
     <Fact>
-    Public Sub XJ102StartAppendsPointsThenStopResetAxes()
+    Public Sub XJ102StartAppendsPointsThenStopResetAxesSaveFigure()
         StartStop(30, "XJ102/V1", "XJ102", Function() F.frmXJ102_Explorer.trwXJ102Config, extras:=True)
     End Sub
 
     <Fact>
-    Public Sub XM152StartAppendsPointsThenStopResetAxes()
+    Public Sub XM152StartAppendsPointsThenStopResetAxesSaveFigure()
         StartStop(31, "XM152/V1", "XM152", Function() F.frmXM152_Explorer.trwXM152Config, extras:=True)
     End Sub
 End Class
