@@ -79,7 +79,17 @@ Public Class I200Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back.</summary>
+    ''' <summary>Clicks a calibration screen's "Gerenciador"; returns the name of the modal form it opened.</summary>
+    Friend Shared Function Manager(ByVal b As Button) As String
+        Dim n As String = ""
+        Ui.WithDialogs(Sub() b.PerformClick(), answer:=Sub(f)
+                                                          n = f.Name
+                                                          f.DialogResult = DialogResult.Cancel
+                                                      End Sub)
+        Return n
+    End Function
+
+    ''' <summary>Calibration: a wrong password keeps the commands hidden; a registered user gets them; the 10 V span shows the instrument's AD; serial number written and read back; an empty analog-output zero is refused, a typed one is sent; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationLoginAndSerial()
         Said.Clear()
@@ -104,6 +114,14 @@ Public Class I200Tests
             Dlg(Sub() c.cmdLerSerial.PerformClick())
             RunQueue()
             Assert.Equal(4321D, c.nUDSerial.Value)
+            c.txtZeroSaidaAna.Text = ""
+            Click(c.cmdZeroSaidaAnalogica)
+            Assert.Contains(GetStrings(250 + gintLanguage), Said)
+            c.txtZeroSaidaAna.Text = "1000"
+            Click(c.cmdZeroSaidaAnalogica)
+            RunQueue()
+            Assert.Equal(1000, Regs(&HCA28)(0))
+            Assert.Equal("frmADLogger", Manager(c.btnADLogger))
             c.Close()
             CloseFile()
         End Using
@@ -152,6 +170,18 @@ Public Class I200Tests
         End Using
     End Sub
 
+    ''' <summary>"Resetar eixos" sets the Y axis to the history's range; "Salvar figura" writes the JPEG named in its dialog.</summary>
+    Friend Shared Sub Chart(ByVal ch As Form, ByVal max As Double)
+        Dim b = Function(n As String) CType(ch.Controls.Find(n, True)(0), Button)
+        Click(b("ResetAxesButton"))
+        Dim c = CType(ch.Controls.Find("chartControl", True)(0), Nevron.Chart.WinForm.NChartControl)
+        Assert.Equal(max, c.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange.End)
+        Dim jpg = Path.GetFullPath(ch.Name & ".jpg")
+        File.Delete(jpg)
+        TypeFile(Sub() b("cmdSaveChart").PerformClick(), jpg)
+        Assert.True(New FileInfo(jpg).Length > 0)
+    End Sub
+
     ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to I200_Grafico; "Parar" stops.</summary>
     <Fact>
     Public Sub ChartWritesHistoryWhileStarted()
@@ -171,6 +201,22 @@ Public Class I200Tests
             Assert.Equal(1234.0, t(1))
             Assert.DoesNotContain("Error internal!", Said)
             Assert.Equal(0, gintOnLineStatus And 4)
+            Chart(MyProject.Forms.frmI200_Chart, 1234.0)
+            CloseFile()
+        End Using
+    End Sub
+    ''' <summary>After a download, Tools › Online › Upload with no file open reads the instrument's changed register into a new I200 workspace.</summary>
+    <Fact>
+    Public Sub OnlineUploadReadsConfig()
+        Said.Clear()
+        Using New Instrument(10)
+            NewFile(10)
+            Online(download:=True)
+            CloseFile()
+            Regs(11, v:=612)
+            Online()
+            Assert.Equal(612.0, Cfg("I200_Config", "IH01"))
+            Assert.True(MyProject.Forms.frmI200_Explorer.Visible)
             CloseFile()
         End Using
     End Sub

@@ -88,7 +88,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back.</summary>
+    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back; voltage and current output steps sent; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationSpan5VAndSerial()
         Said.Clear()
@@ -112,6 +112,11 @@ Public Class KM710Tests
             Click(c.cmdLerSerial)
             RunQueue()
             Assert.Equal(2468D, c.nUDSerial.Value)
+            Click(c.cmdCalibrarSaidaTensao)
+            Click(c.cmdCaliSaidaCorrente)
+            RunQueue()
+            Assert.Equal({256, 256}, {Regs(&HCA0E)(0), Regs(&HCA10)(0)})
+            Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
             c.Close()
             CloseFile()
         End Using
@@ -140,7 +145,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops.</summary>
+    ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to KM710_Grafico; "Parar" stops; "Salvar figura" writes the JPEG named in its dialog.</summary>
     <Fact>
     Public Sub ChartWritesHistoryWhileStarted()
         Said.Clear()
@@ -157,6 +162,37 @@ Public Class KM710Tests
             Assert.True(t(0) > 0)
             Assert.Equal(321.0, t(1))
             Assert.Equal(0, gintOnLineStatus And 4)
+            Dim jpg = Path.GetFullPath("km710.jpg")
+            File.Delete(jpg)
+            TypeFile(Sub() MyProject.Forms.frmKM710_Chart.cmdSaveChart.PerformClick(), jpg)
+            Assert.True(New FileInfo(jpg).Length > 0)
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Workspace "Comunicação" online opens frmKM710_Dwl_Up: "Download" sends the edited config, "Upload" reads a changed register into KM710_Config; offline it opens frmOnline instead.</summary>
+    <Fact>
+    Public Sub DwlUpDownloadAndUpload()
+        Said.Clear()
+        Using New Instrument(11)
+            NewFile(11)
+            Dlg(Sub() Pick("nCommunication"))
+            Assert.False(Application.OpenForms.OfType(Of frmKM710_Dwl_Up).Any())
+            Online(download:=True)
+            Pick("nMonitoringModbus")
+            Pick("nCommunication")
+            Dlg(Sub() Ui.Pump(800))
+            Dim d = MyProject.Forms.frmKM710_Dwl_Up
+            Assert.True(d.Visible)
+            Pick("nCConfig")
+            MyProject.Forms.frmKM710_ConfigR.nUpDowEnIndMax.Value = 650
+            Click(d.cmdDownload)
+            RunQueue()
+            Assert.Equal(650, Regs(15)(0))
+            Regs(15, v:=333)
+            Click(d.cmdUpload)
+            RunQueue()
+            Assert.Equal(333.0, Cfg("KM710_Config", "IHCI"))
             CloseFile()
         End Using
     End Sub

@@ -89,4 +89,68 @@ Public Class PSM750Tests
             CloseFile()
         End Using
     End Sub
+
+    Private Shared Function Reg(ByVal offset As Integer) As Double
+        Dim r = gdbTrab.OpenRecordset("SELECT Valor FROM PSM750A_Config WHERE Offset = " & offset, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Reg = CDbl(r.Fields(0).Value)
+        r.Close()
+    End Function
+
+    ''' <summary>"Ler" starts the periodic read (the polled PV lands in PSM750A_Config) and stops it; Manual, Up and Stop write register 3; span AD of both inputs writes 1500 to registers 30 and 32.</summary>
+    <Fact>
+    Public Sub ReadModesAndSpan()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Online(download:=True)
+            Dim f = MyProject.Forms.frmPSM750
+            Regs(0, v:=88)
+            Click(f.cmdLeitura)
+            Assert.Equal(16, gintOnLineStatus And 16)
+            Dlg(Sub() Ui.Pump(2500))
+            Assert.Equal(88.0, Reg(0))
+            Click(f.cmdLeitura)
+            Assert.Equal(0, gintOnLineStatus And 16)
+            Dim r As New List(Of Integer)
+            For Each o In {f.optManual, f.optUp, f.optParar}
+                Dlg(Sub() o.PerformClick())
+                RunQueue()
+                r.Add(Regs(3)(0))
+            Next
+            Assert.Equal({1, 17, 1}, r.ToArray())
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Click(f.cmdSendSpanAD)
+            Click(f.cmdSendSpanAD1)
+            RunQueue()
+            Assert.Equal({1500, 0, 1500}, Regs(30, 3))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Trend offline: "Prm" (frmEscalaUsuarioTrend) refuses an empty start point, then Ok keeps the user scale and window, swapping start and end; "Zoom Out" goes back to 60 points, auto scale.</summary>
+    <Fact>
+    Public Sub TrendPrmAndZoomOut()
+        Said.Clear()
+        NewFile(4)
+        Dlg(Sub() MyProject.Forms.frmMain.mnuGrafico.PerformClick())
+        Dim ch = MyProject.Forms.frmVBChartPSM750A
+        Click(ch.cmdEscUser)
+        Dim e = MyProject.Forms.frmEscalaUsuarioTrend
+        e.optEscAuto.Checked = False
+        e.ndVMaxX.Value = 500 : e.ndVMinX.Value = 10 : e.txtQtdPontos.Text = "30"
+        e.txtStartTrend.Text = ""
+        Click(e.cmdOk)
+        Assert.Contains(GetStrings(266 + gintLanguage), Said)
+        Assert.True(e.Visible)
+        e.txtStartTrend.Text = "5" : e.txtPontoFinal.Text = "2"
+        Click(e.cmdOk)
+        Assert.False(e.Visible)
+        Assert.Equal({1.0, 500, 30, 2, 5}, {gstrucChart.TipoEscala, gstrucChart.EsUsVMaxY, gstrucChart.PontosJanela, gstrucChart.PlotPontoInicial, gstrucChart.PlotPontoFinal})
+        Click(ch.cmdZoomOut)
+        Assert.Equal({0.0, 60}, {gstrucChart.TipoEscala, gstrucChart.PontosJanela})
+        ch.Close()
+        CloseFile()
+    End Sub
 End Class
