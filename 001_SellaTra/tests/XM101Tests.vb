@@ -123,40 +123,41 @@ Public Class XM101Tests
         CloseFile()
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub DownloadSendsConfigAndUploadReadsItBack()
-        Using d As New Instrument(13)
-            Reg(15, 450)
-            Upload()
-            Assert.Equal(1, gintOnLineStatus And 1)
-            Assert.Equal(450, Trab("XM101_Config", "IH01"))
+        Using New Instrument(13)
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Regs(15, v:=450)
+            ModelJobs.Online()
+            Assert.Equal(450.0, Trab("XM101_Config", "IH01"))
             MyProject.Forms.frmXM101_Config.nUpDowIndMax.Value = 600
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
-            Ui.WithDialogs(Sub()
-                               Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
-                               Run(Function() Reg(15) = 600)
-                           End Sub)
-            Console.WriteLine(String.Join("|", Ui.Shown))
-            Assert.True(Run(Function() Reg(15) = 600))
-            Reg(15, 321)
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
+            Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
+            ModelJobs.RunQueue()
+            Assert.Equal(600, ModelJobs.Regs(15)(0))
+            ModelJobs.Regs(15, v:=321)
             Click(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
-            Assert.True(Run(Function() Trab("XM101_Config", "IH01") = 321))
-            CloseFile()
+            ModelJobs.RunQueue()
+            Assert.Equal(321.0, Trab("XM101_Config", "IH01"))
+            ModelJobs.CloseFile()
         End Using
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub RelaySetAndResetWriteR101AndNothingWhileOffline()
-        Using d As New Instrument(12)
-            Upload()
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
-            Ui.Pump(500)
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
+            ModelJobs.RunQueue()
             Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
             Click(st.cmdSetRele)
-            Assert.True(Run(Function() Reg(11) = 2))
+            ModelJobs.RunQueue()
+            Assert.Equal(2, ModelJobs.Regs(11)(0))
             Click(st.cmdResetRele)
-            Assert.True(Run(Function() Reg(11) = 1))
-            CloseFile()
+            ModelJobs.RunQueue()
+            Assert.Equal(1, ModelJobs.Regs(11)(0))
+            ModelJobs.CloseFile()
             Dim q = UBound(gAsyncCmmdSend)
             st = MyProject.Forms.frmXM101_MonitoraStatus
             st.Show()
@@ -166,24 +167,26 @@ Public Class XM101Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites (the workspace does not open after the upload); open")>
+    <Fact>
     Public Sub MultimeterShowsReadingsAndScaleAdjustSetsLimits()
-        Using d As New Instrument(14)
-            Reg(2, 123)
-            Upload()
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
+        Using New Instrument(13) ' models 14 and 15 have no multimeter
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Regs(2, v:=123)
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
             Dim m As frmXM101_MonitPot = MyProject.Forms.frmXM101_MonitPot
             Click(m.cmdLiga)
-            Dim needle = DirectCast(DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
+            Dim meter = Function() DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter)
+            Dim needle = DirectCast(meter().NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
             Assert.True(Run(Function() needle.Value = 123))
             Click(m.cmdLiga)
             Click(m.cmdConfigEscala)
             Dim a As frmXM101_AjustEscalaMeter = MyProject.Forms.frmXM101_AjustEscalaMeter
             a.nUDCorrenteMax.Value = 50
             Click(a.cmdAtualizar)
-            Assert.Equal(50, DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).ScaleValueMax)
+            Assert.Equal(50, meter().ScaleValueMax)
             a.Close()
-            CloseFile()
+            ModelJobs.CloseFile()
         End Using
     End Sub
 End Class
