@@ -189,4 +189,34 @@ Public Class XM101Tests
             ModelJobs.CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CalibrationZeroTrocaAndSerialAfterGerenciadorLogin()
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+            Dim c As frmXM101_Calibracao = MyProject.Forms.frmXM101_Calibracao
+            DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+            Assert.True(c.gbCalibracao.Visible)
+            ModelJobs.Regs(&HCA03, v:=65486) ' the 10 V zero AD the instrument reports (-50)
+            ModelJobs.Regs(&HCA05, v:=30)
+            Click(c.cmdZero)
+            ModelJobs.RunQueue()
+            Assert.Equal({"-50", "30"}, {c.txtZero10V.Text, c.txtZero5V.Text})
+            c.optXM101_BI.Checked = True
+            Click(c.cmdSendCmdTrocaXM101)
+            ModelJobs.RunQueue()
+            Assert.Equal(14 * 256, ModelJobs.Regs(&HCA33)(0)) ' subcode 25 with 0, 0, 14: the BI code in the instrument
+            c.nUDSerial.Value = 2345
+            Click(c.cmdEnviarSerial)
+            ModelJobs.RunQueue()
+            c.nUDSerial.Value = 0
+            Click(c.cmdLerSerial)
+            ModelJobs.RunQueue()
+            Assert.Equal(2345D, c.nUDSerial.Value)
+            c.Close()
+            ModelJobs.CloseFile()
+        End Using
+    End Sub
 End Class
