@@ -219,4 +219,37 @@ Public Class XM101Tests
             ModelJobs.CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TrendStartWithHistoryFileAppendsPointsUntilStop()
+        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM101.his")
+        If File.Exists(his) Then File.Delete(his)
+        Using New Instrument(15)
+            ModelJobs.NewFile("XM101/V4")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nGrafico")
+            ModelJobs.RunQueue()
+            Dim c As frmXM101_Chart = MyProject.Forms.frmXM101_Chart
+            Click(c.cmdHistorico)
+            Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("XM101.his"))
+            MyProject.Forms.frmHistorico.Close()
+            Ui.WithDialogs(Sub()
+                               Click(c.cmdIniciar)
+                               Ui.Pump(3000)
+                           End Sub, answer:=AddressOf ModelJobs.Answer)
+            Click(c.cmdParar)
+            Dim n = Points(his)
+            Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+            Assert.True(n > 0 AndAlso n = Points(his), n & " " & String.Join("|", ModelJobs.Said))
+            c.Close()
+            ModelJobs.CloseFile()
+        End Using
+    End Sub
+
+    Private Shared Function Points(ByVal his As String) As Integer
+        Dim db = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM XM101_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Points = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
 End Class
