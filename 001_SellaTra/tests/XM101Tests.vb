@@ -82,29 +82,24 @@ Public Class XM101Tests
         Ui.Pump(100)
     End Sub
 
-    Private Shared Sub Pick(ByVal t As TreeView, ByVal node As String)
-        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
-        Ui.Pump(200)
-    End Sub
-
     <Fact>
     Public Sub WorkspaceNodesOpenScreensAndLeavingConfigSavesIt()
-        NewFile("XM101/V1")
+        ModelJobs.NewFile("XM101/V1")
         Dim ex As frmXM101_Explorer = MyProject.Forms.frmXM101_Explorer
         MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = 7
-        Pick(ex.trwXM101Config, "nVizualizarStatus")
+        ModelJobs.SelectNode(ex.trwXM101Config, "nVizualizarStatus", DialogResult.Cancel)
         Assert.Equal(7, Trab("XM101_Config", "OF01"))
-        Pick(ex.trwXM101Config, "nMultimetro")
-        Pick(ex.trwXM101Config, "nGrafico")
+        ModelJobs.SelectNode(ex.trwXM101Config, "nMultimetro", DialogResult.Cancel)
+        ModelJobs.SelectNode(ex.trwXM101Config, "nGrafico", DialogResult.Cancel)
         For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
             Assert.True(MGE_CheckIsFormOpened(n), n)
         Next
-        CloseFile()
+        ModelJobs.CloseFile()
     End Sub
 
     <Fact>
     Public Sub ConfigFecharWritesTrabAndSaveKeepsItInTheFile()
-        NewFile("XM101/V2")
+        ModelJobs.NewFile("XM101/V2")
         Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
         cfg.cmbPontoDecimal.SelectedIndex = 1
         Dim v = Decimal.Floor(cfg.nUpDowIndMax.Maximum / 3)
@@ -120,7 +115,7 @@ Public Class XM101Tests
         Dim db = DAODBEngine_definst.OpenDatabase(file)
         Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01", db))
         db.Close()
-        CloseFile()
+        ModelJobs.CloseFile()
     End Sub
 
     <Fact>
