@@ -172,4 +172,30 @@ Public Class DM310Tests
             CloseFile()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CalibrationZeroShowsInputReadingsAndTrocaSendsType()
+        Using d As New Instrument(5)
+            Try
+                ModelJobs.Online()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                ModelJobs.Regs(&HCA03, v:=65436) ' 10 V zero AD: -100
+                ModelJobs.Regs(&HCA05, v:=42)
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdZero)
+                                   ModelJobs.RunQueue()
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal({"-100", "42"}, {c.txtZero10V.Text, c.txtZero5V.Text})
+                c.optDM310_10.Checked = True
+                XM101Tests.Click(c.cmdSendCmdTrocaDM310)
+                ModelJobs.RunQueue()
+                Assert.Equal(6 * 256, ModelJobs.Regs(&HCA2D)(0)) ' subcode &H16 with 0, 0, 6
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
