@@ -198,4 +198,46 @@ Public Class DM310Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TrendAppendsPointsUntilStopThenResetAxesAndSaveFigure()
+        Dim w = Directory.CreateDirectory(gstrAppPath & "Working").FullName
+        Dim his = Path.Combine(w, "DM310.his"), jpg = Path.Combine(w, "dm310.jpg")
+        For Each f In {his, jpg}
+            If File.Exists(f) Then File.Delete(f)
+        Next
+        Using d As New Instrument(6)
+            Try
+                ModelJobs.Online()
+                P.Main.mnuGrafico.PerformClick()
+                ModelJobs.RunQueue()
+                Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+                XM101Tests.Click(c.cmdHistorico)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("DM310.his"))
+                MyProject.Forms.frmHistorico.Close()
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdIniciar)
+                                   Ui.Pump(3000)
+                                   XM101Tests.Click(c.cmdParar)
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Dim n = Count(his)
+                Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+                Assert.True(n > 0 AndAlso n = Count(his), n & " " & String.Join("|", ModelJobs.Said))
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.Controls.Find("ResetAxesButton", True)(0)), answer:=AddressOf ModelJobs.Answer)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer("dm310.jpg"))
+                Ui.Pump(300)
+                Assert.True(File.Exists(jpg))
+                c.Close()
+            Finally
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Count(ByVal his As String) As Integer
+        Dim db = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM DM310_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Count = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
 End Class

@@ -62,7 +62,7 @@ Namespace Nevron.Chart.WinForm
 
         Public Sub SaveToFile(ByVal fileName As String, ByVal size As NSize, ByVal resolution As NResolution, ByVal format As NJpegImageFormat)
             Using bmp As Bitmap = Draw(size.Width, size.Height)
-                bmp.Save(fileName, ImageFormat.Jpeg)
+                bmp.Save(fileName.Replace("\"c, IO.Path.DirectorySeparatorChar), ImageFormat.Jpeg)
             End Using
         End Sub
 
