@@ -150,6 +150,11 @@ Public Class DM310Tests
                                    XM210Tests.RunQueue()
                                End Sub)
                 Assert.Equal(4, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
+                Ui.WithDialogs(Sub()
+                                   m.cmdResetRele1.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                Assert.Equal(1, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
                 m.Close()
             Finally
                 XM210Tests.Offline()
@@ -240,4 +245,28 @@ Public Class DM310Tests
         Count = CInt(r.Fields(0).Value)
         r.Close() : db.Close()
     End Function
+
+    <Fact>
+    Public Sub CalibrationFileOpenedAndDownloadedWritesItsFrames()
+        File.WriteAllLines(Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "cal.dmc"), {"01100064000102002A", "0110006500010200C8"})
+        Using d As New Instrument(1)
+            Try
+                ModelJobs.Online()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdAbrir), answer:=ModelJobs.FileAnswer("cal.dmc"))
+                Ui.Pump(300)
+                Assert.EndsWith("cal.dmc", c.txtPathArquivoCal.Text)
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdDownload)
+                                   ModelJobs.RunQueue()
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal({42, 200}, ModelJobs.Regs(100, 2))
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
