@@ -199,7 +199,7 @@ Public Class DM310Tests
                 Assert.Equal(6 * 256, ModelJobs.Regs(&HCA2D)(0)) ' subcode &H16 with 0, 0, 6
             Finally
                 If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
-                ModelJobs.CloseFile()
+                ModelRun.CloseFile()
             End Try
         End Using
     End Sub
@@ -234,7 +234,7 @@ Public Class DM310Tests
                 Assert.True(File.Exists(jpg))
                 c.Close()
             Finally
-                ModelJobs.CloseFile()
+                ModelRun.CloseFile()
             End Try
         End Using
     End Sub
@@ -265,7 +265,7 @@ Public Class DM310Tests
                 Assert.Equal({42, 200}, ModelJobs.Regs(100, 2))
             Finally
                 If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
-                ModelJobs.CloseFile()
+                ModelRun.CloseFile()
             End Try
         End Using
     End Sub

@@ -94,7 +94,7 @@ Public Class XM101Tests
         For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
             Assert.True(MGE_CheckIsFormOpened(n), n)
         Next
-        ModelJobs.CloseFile()
+        ModelRun.CloseFile()
     End Sub
 
     <Fact>
@@ -115,7 +115,7 @@ Public Class XM101Tests
         Dim db = DAODBEngine_definst.OpenDatabase(file)
         Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01", db))
         db.Close()
-        ModelJobs.CloseFile()
+        ModelRun.CloseFile()
     End Sub
 
     <Fact>
@@ -134,7 +134,7 @@ Public Class XM101Tests
             Click(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
             ModelJobs.RunQueue()
             Assert.Equal(321.0, Trab("XM101_Config", "IH01"))
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile()
         End Using
     End Sub
 
@@ -152,7 +152,7 @@ Public Class XM101Tests
             Click(st.cmdResetRele)
             ModelJobs.RunQueue()
             Assert.Equal(1, ModelJobs.Regs(11)(0))
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile()
             Dim q = UBound(gAsyncCmmdSend)
             st = MyProject.Forms.frmXM101_MonitoraStatus
             st.Show()
@@ -181,7 +181,7 @@ Public Class XM101Tests
             Click(a.cmdAtualizar)
             Assert.Equal(50, meter().ScaleValueMax)
             a.Close()
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile()
         End Using
     End Sub
 
@@ -211,7 +211,7 @@ Public Class XM101Tests
             ModelJobs.RunQueue()
             Assert.Equal(2345D, c.nUDSerial.Value)
             c.Close()
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile()
         End Using
     End Sub
 
@@ -237,7 +237,7 @@ Public Class XM101Tests
             Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
             Assert.True(n > 0 AndAlso n = Points(his), n & " " & String.Join("|", ModelJobs.Said))
             c.Close()
-            ModelJobs.CloseFile()
+            ModelRun.CloseFile()
         End Using
     End Sub
 
