@@ -193,6 +193,10 @@ Public Class DM310Tests
                                    ModelJobs.RunQueue()
                                End Sub, answer:=AddressOf ModelJobs.Answer)
                 Assert.Equal({"-100", "42"}, {c.txtZero10V.Text, c.txtZero5V.Text})
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdResetCalib), DialogResult.No)
+                Assert.Equal("-100", c.txtZero10V.Text)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdResetCalib), DialogResult.Yes)
+                Assert.Equal("", c.txtZero10V.Text & c.txtZero5V.Text)
                 c.optDM310_10.Checked = True
                 XM101Tests.Click(c.cmdSendCmdTrocaDM310)
                 ModelJobs.RunQueue()
