@@ -150,6 +150,11 @@ Public Class DM310Tests
                                    XM210Tests.RunQueue()
                                End Sub)
                 Assert.Equal(4, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
+                Ui.WithDialogs(Sub()
+                                   m.cmdResetRele1.PerformClick()
+                                   XM210Tests.RunQueue()
+                               End Sub)
+                Assert.Equal(1, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "R101")))
                 m.Close()
             Finally
                 XM210Tests.Offline()
@@ -171,5 +176,101 @@ Public Class DM310Tests
         Finally
             CloseFile()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationZeroShowsInputReadingsAndTrocaSendsType()
+        Using d As New Instrument(5)
+            Try
+                ModelJobs.Online()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                ModelJobs.Regs(&HCA03, v:=65436) ' 10 V zero AD: -100
+                ModelJobs.Regs(&HCA05, v:=42)
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdZero)
+                                   ModelJobs.RunQueue()
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal({"-100", "42"}, {c.txtZero10V.Text, c.txtZero5V.Text})
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdResetCalib), DialogResult.No)
+                Assert.Equal("-100", c.txtZero10V.Text)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdResetCalib), DialogResult.Yes)
+                Assert.Equal("", c.txtZero10V.Text & c.txtZero5V.Text)
+                c.optDM310_10.Checked = True
+                XM101Tests.Click(c.cmdSendCmdTrocaDM310)
+                ModelJobs.RunQueue()
+                Assert.Equal(6 * 256, ModelJobs.Regs(&HCA2D)(0)) ' subcode &H16 with 0, 0, 6
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                ModelRun.CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrendAppendsPointsUntilStopThenResetAxesAndSaveFigure()
+        Dim w = Directory.CreateDirectory(gstrAppPath & "Working").FullName
+        Dim his = Path.Combine(w, "DM310.his"), jpg = Path.Combine(w, "dm310.jpg")
+        For Each f In {his, jpg}
+            If File.Exists(f) Then File.Delete(f)
+        Next
+        Using d As New Instrument(6)
+            Try
+                ModelJobs.Online()
+                P.Main.mnuGrafico.PerformClick()
+                ModelJobs.RunQueue()
+                Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
+                XM101Tests.Click(c.cmdHistorico)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("DM310.his"))
+                MyProject.Forms.frmHistorico.Close()
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdIniciar)
+                                   Ui.Pump(3000)
+                                   XM101Tests.Click(c.cmdParar)
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Dim n = Count(his)
+                Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+                Assert.True(n > 0 AndAlso n = Count(his), n & " " & String.Join("|", ModelJobs.Said))
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.Controls.Find("ResetAxesButton", True)(0)), answer:=AddressOf ModelJobs.Answer)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer("dm310.jpg"))
+                Ui.Pump(300)
+                Assert.True(File.Exists(jpg))
+                c.Close()
+            Finally
+                ModelRun.CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Count(ByVal his As String) As Integer
+        Dim db = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM DM310_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Count = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
+
+    <Fact>
+    Public Sub CalibrationFileOpenedAndDownloadedWritesItsFrames()
+        File.WriteAllLines(Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "cal.dmc"), {"01100064000102002A", "0110006500010200C8"})
+        Using d As New Instrument(1)
+            Try
+                ModelJobs.Online()
+                P.Main.MnuCalibracao.PerformClick()
+                Dim c As frmGeneralCalibration = MyProject.Forms.frmGeneralCalibration
+                CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+                Ui.WithDialogs(Sub() XM101Tests.Click(c.cmdAbrir), answer:=ModelJobs.FileAnswer("cal.dmc"))
+                Ui.Pump(300)
+                Assert.EndsWith("cal.dmc", c.txtPathArquivoCal.Text)
+                Ui.WithDialogs(Sub()
+                                   XM101Tests.Click(c.cmdDownload)
+                                   ModelJobs.RunQueue()
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal({42, 200}, ModelJobs.Regs(100, 2))
+            Finally
+                If MGE_CheckIsFormOpened("frmGeneralCalibration") Then MyProject.Forms.frmGeneralCalibration.Close()
+                ModelRun.CloseFile()
+            End Try
+        End Using
     End Sub
 End Class

@@ -82,29 +82,24 @@ Public Class XM101Tests
         Ui.Pump(100)
     End Sub
 
-    Private Shared Sub Pick(ByVal t As TreeView, ByVal node As String)
-        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
-        Ui.Pump(200)
-    End Sub
-
     <Fact>
     Public Sub WorkspaceNodesOpenScreensAndLeavingConfigSavesIt()
-        NewFile("XM101/V1")
+        ModelJobs.NewFile("XM101/V1")
         Dim ex As frmXM101_Explorer = MyProject.Forms.frmXM101_Explorer
         MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = 7
-        Pick(ex.trwXM101Config, "nVizualizarStatus")
+        ModelJobs.SelectNode(ex.trwXM101Config, "nVizualizarStatus", DialogResult.Cancel)
         Assert.Equal(7, Trab("XM101_Config", "OF01"))
-        Pick(ex.trwXM101Config, "nMultimetro")
-        Pick(ex.trwXM101Config, "nGrafico")
+        ModelJobs.SelectNode(ex.trwXM101Config, "nMultimetro", DialogResult.Cancel)
+        ModelJobs.SelectNode(ex.trwXM101Config, "nGrafico", DialogResult.Cancel)
         For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
             Assert.True(MGE_CheckIsFormOpened(n), n)
         Next
-        CloseFile()
+        ModelRun.CloseFile()
     End Sub
 
     <Fact>
     Public Sub ConfigFecharWritesTrabAndSaveKeepsItInTheFile()
-        NewFile("XM101/V2")
+        ModelJobs.NewFile("XM101/V2")
         Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
         cfg.cmbPontoDecimal.SelectedIndex = 1
         Dim v = Decimal.Floor(cfg.nUpDowIndMax.Maximum / 3)
@@ -120,43 +115,44 @@ Public Class XM101Tests
         Dim db = DAODBEngine_definst.OpenDatabase(file)
         Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01", db))
         db.Close()
-        CloseFile()
+        ModelRun.CloseFile()
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub DownloadSendsConfigAndUploadReadsItBack()
-        Using d As New Instrument(13)
-            Reg(15, 450)
-            Upload()
-            Assert.Equal(1, gintOnLineStatus And 1)
-            Assert.Equal(450, Trab("XM101_Config", "IH01"))
+        Using New Instrument(13)
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Regs(15, v:=450)
+            ModelJobs.Online()
+            Assert.Equal(450.0, Trab("XM101_Config", "IH01"))
             MyProject.Forms.frmXM101_Config.nUpDowIndMax.Value = 600
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
-            Ui.WithDialogs(Sub()
-                               Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
-                               Run(Function() Reg(15) = 600)
-                           End Sub)
-            Console.WriteLine(String.Join("|", Ui.Shown))
-            Assert.True(Run(Function() Reg(15) = 600))
-            Reg(15, 321)
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
+            Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
+            ModelJobs.RunQueue()
+            Assert.Equal(600, ModelJobs.Regs(15)(0))
+            ModelJobs.Regs(15, v:=321)
             Click(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
-            Assert.True(Run(Function() Trab("XM101_Config", "IH01") = 321))
-            CloseFile()
+            ModelJobs.RunQueue()
+            Assert.Equal(321.0, Trab("XM101_Config", "IH01"))
+            ModelRun.CloseFile()
         End Using
     End Sub
 
-    <Fact(Skip:="Hangs when run after the other suites; open")>
+    <Fact>
     Public Sub RelaySetAndResetWriteR101AndNothingWhileOffline()
-        Using d As New Instrument(12)
-            Upload()
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
-            Ui.Pump(500)
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
+            ModelJobs.RunQueue()
             Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
             Click(st.cmdSetRele)
-            Assert.True(Run(Function() Reg(11) = 2))
+            ModelJobs.RunQueue()
+            Assert.Equal(2, ModelJobs.Regs(11)(0))
             Click(st.cmdResetRele)
-            Assert.True(Run(Function() Reg(11) = 1))
-            CloseFile()
+            ModelJobs.RunQueue()
+            Assert.Equal(1, ModelJobs.Regs(11)(0))
+            ModelRun.CloseFile()
             Dim q = UBound(gAsyncCmmdSend)
             st = MyProject.Forms.frmXM101_MonitoraStatus
             st.Show()
@@ -166,24 +162,89 @@ Public Class XM101Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites (the workspace does not open after the upload); open")>
+    <Fact>
     Public Sub MultimeterShowsReadingsAndScaleAdjustSetsLimits()
-        Using d As New Instrument(14)
-            Reg(2, 123)
-            Upload()
-            Pick(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
+        Using New Instrument(13) ' models 14 and 15 have no multimeter
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Regs(2, v:=123)
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
             Dim m As frmXM101_MonitPot = MyProject.Forms.frmXM101_MonitPot
             Click(m.cmdLiga)
-            Dim needle = DirectCast(DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
+            Dim meter = Function() DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter)
+            Dim needle = DirectCast(meter().NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
             Assert.True(Run(Function() needle.Value = 123))
             Click(m.cmdLiga)
             Click(m.cmdConfigEscala)
             Dim a As frmXM101_AjustEscalaMeter = MyProject.Forms.frmXM101_AjustEscalaMeter
             a.nUDCorrenteMax.Value = 50
             Click(a.cmdAtualizar)
-            Assert.Equal(50, DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter).ScaleValueMax)
+            Assert.Equal(50, meter().ScaleValueMax)
             a.Close()
-            CloseFile()
+            ModelRun.CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CalibrationZeroTrocaAndSerialAfterGerenciadorLogin()
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+            Dim c As frmXM101_Calibracao = MyProject.Forms.frmXM101_Calibracao
+            DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+            Assert.True(c.gbCalibracao.Visible)
+            ModelJobs.Regs(&HCA03, v:=65486) ' the 10 V zero AD the instrument reports (-50)
+            ModelJobs.Regs(&HCA05, v:=30)
+            Click(c.cmdZero)
+            ModelJobs.RunQueue()
+            Assert.Equal({"-50", "30"}, {c.txtZero10V.Text, c.txtZero5V.Text})
+            c.optXM101_BI.Checked = True
+            Click(c.cmdSendCmdTrocaXM101)
+            ModelJobs.RunQueue()
+            Assert.Equal(14 * 256, ModelJobs.Regs(&HCA33)(0)) ' subcode 25 with 0, 0, 14: the BI code in the instrument
+            c.nUDSerial.Value = 2345
+            Click(c.cmdEnviarSerial)
+            ModelJobs.RunQueue()
+            c.nUDSerial.Value = 0
+            Click(c.cmdLerSerial)
+            ModelJobs.RunQueue()
+            Assert.Equal(2345D, c.nUDSerial.Value)
+            c.Close()
+            ModelRun.CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrendStartWithHistoryFileAppendsPointsUntilStop()
+        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM101.his")
+        If File.Exists(his) Then File.Delete(his)
+        Using New Instrument(15)
+            ModelJobs.NewFile("XM101/V4")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nGrafico")
+            ModelJobs.RunQueue()
+            Dim c As frmXM101_Chart = MyProject.Forms.frmXM101_Chart
+            Click(c.cmdHistorico)
+            Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("XM101.his"))
+            MyProject.Forms.frmHistorico.Close()
+            Ui.WithDialogs(Sub()
+                               Click(c.cmdIniciar)
+                               Ui.Pump(3000)
+                           End Sub, answer:=AddressOf ModelJobs.Answer)
+            Click(c.cmdParar)
+            Dim n = Points(his)
+            Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf ModelJobs.Answer)
+            Assert.True(n > 0 AndAlso n = Points(his), n & " " & String.Join("|", ModelJobs.Said))
+            c.Close()
+            ModelRun.CloseFile()
+        End Using
+    End Sub
+
+    Private Shared Function Points(ByVal his As String) As Integer
+        Dim db = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = db.OpenRecordset("SELECT COUNT(*) FROM XM101_Grafico", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Points = CInt(r.Fields(0).Value)
+        r.Close() : db.Close()
+    End Function
 End Class
