@@ -164,7 +164,7 @@ Public Class KM710Tests
             Assert.Equal(0, gintOnLineStatus And 4)
             Dim jpg = Path.GetFullPath("km710.jpg")
             File.Delete(jpg)
-            TypeFile(Sub() MyProject.Forms.frmKM710_Chart.cmdSaveChart.PerformClick(), jpg)
+            TypeFile(Sub() CType(MyProject.Forms.frmKM710_Chart.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), jpg)
             Assert.True(New FileInfo(jpg).Length > 0)
             CloseFile()
         End Using
