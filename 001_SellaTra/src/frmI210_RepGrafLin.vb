@@ -235,7 +235,6 @@ Public Class frmI210_RepGrafLin
 
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Dispose()
         Me.Close()
     End Sub
 
@@ -251,7 +250,6 @@ Public Class frmI210_RepGrafLin
                 frmI210_Config.dgViewLin.Rows(.Rows(i).Cells(0).Value - 1).Cells(2).Value = .Rows(i).Cells(2).Value
             Next
         End With
-        Dispose()
         Me.Close()
     End Sub
 

@@ -215,6 +215,8 @@ Public Class frmIM111_RepGrafLin
     End Sub
 
     Private Sub dgViewLin_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
 
         Dim valor As Single
         Dim valorMax As Single
@@ -253,7 +255,8 @@ Public Class frmIM111_RepGrafLin
                 Me.dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 0
             Else
                 ' Stores the number rather than the typed text.
-                Me.dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = valor
+                ' Mono raises CellValueChanged for an equal value too; only a change is written, as .NET raises it.
+                If Not Object.Equals(Me.dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, valor) Then Me.dgViewLin.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = valor
 
             End If
             ChangeData()
@@ -261,7 +264,6 @@ Public Class frmIM111_RepGrafLin
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Dispose()
         Close()
     End Sub
 
@@ -279,7 +281,6 @@ Public Class frmIM111_RepGrafLin
             frmIM111_Config.dgViewLin.Rows(CInt(Me.dgViewLin.Rows(i).Cells(0).Value - 1)).Cells(1).Value = Me.dgViewLin.Rows(i).Cells(1).Value
             frmIM111_Config.dgViewLin.Rows(CInt(Me.dgViewLin.Rows(i).Cells(0).Value - 1)).Cells(2).Value = Me.dgViewLin.Rows(i).Cells(2).Value
         Next i
-        Me.Dispose()
         Me.Close()
 
     End Sub

@@ -266,7 +266,6 @@ Public Class frmXM112_RepGrafLin
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Me.Dispose()
         Me.Close()
     End Sub
 
@@ -285,7 +284,6 @@ Public Class frmXM112_RepGrafLin
             Next
         End With
 
-        Me.Dispose()
         Me.Close()
     End Sub
 

@@ -30,4 +30,14 @@ Public Class I210Tests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(27, "I210/V1", "cmdZero")
     End Sub
+
+    <Fact>
+    Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
+        IM111Tests.Table("I210/V1", "I210", Tv, Function() F.frmI210_Config)
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarAndCancelar()
+        IM111Tests.Graph("I210/V1", Tv, Function() F.frmI210_Config)
+    End Sub
 End Class

@@ -41,6 +41,16 @@ Public Class XM112Tests
             CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
+        IM111Tests.Table("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarAndCancelar()
+        IM111Tests.Graph("XM112/V1", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
+    End Sub
 End Class
 
 <Collection("Program")>
