@@ -82,8 +82,109 @@ Public Class IM111Tests
         Table("IM111/V1", "IM111", Tv, Function() F.frmIM111_Config)
     End Sub
 
+    ''' <summary>Trend job: EAI1 set in the instrument, Gráfico node online, Histórico › Novo, Iniciar, polling, Parar; Histórico › Existente lists the sequence and Ok loads it; Reset axes shows the logged range; Save figure writes the JPEG (print preview needs an installed printer: none here).</summary>
+    Friend Shared Sub Chart(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
+        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, his = IO.Path.Combine(dir, m & "w7.his"), jpg = IO.Path.Combine(dir, m & "w7.jpg")
+        For Each x In {his, jpg}
+            IO.File.Delete(x)
+        Next
+        Using New Instrument(model)
+            NewFile(item)
+            Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123)
+            Online(download:=True)
+            SelectNode(tv(), "nGrafico")
+            RunQueue()
+            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
+            Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+            b("cmdHistorico").PerformClick()
+            Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & "w7.his"))
+            F.frmHistorico.Close()
+            Press(b("cmdIniciar"))
+            Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf Answer)
+            Press(b("cmdParar"))
+            Dim db = DAODBEngine_definst.OpenDatabase(his), r = db.OpenRecordset("SELECT COUNT(*), MIN(Entrada), MAX(Entrada) FROM " & m & "_Grafico", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Dim v = {CDbl(r.Fields(0).Value), CDbl(r.Fields(1).Value), CDbl(r.Fields(2).Value)}
+            r.Close() : db.Close()
+            Assert.True(v(0) > 0 And v(2) > 0, String.Join(",", v))
+            b("cmdHistorico").PerformClick()
+            Dim h = F.frmHistorico
+            Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=FileAnswer(m & "w7.his"))
+            Assert.Equal({"1", CStr(v(0))}, {h.dgridHistorico.Rows(0).Cells(0).Value, h.dgridHistorico.Rows(0).Cells(3).Value})
+            h.dgridHistorico.CurrentCell = h.dgridHistorico.Rows(0).Cells(0)
+            Press(h.cmdOk)
+            h.Close()
+            Press(b("ResetAxesButton"))
+            Dim rg As Object = CObj(c.Controls.Find("chartControl", True)(0)).Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).View
+            rg = rg.GetType().GetField("Range", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(rg)
+            Assert.True(rg.Begin <= v(1) And rg.End >= v(2) And rg.End > rg.Begin, rg.Begin & ".." & rg.End & " " & String.Join(",", v))
+            Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
+            Assert.True(IO.File.Exists(jpg))
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Calibration steps: a calibration user registered through the screen's "Gerenciador" button, login, then "Span 10V" twice with the readings the instrument holds (hundredths of a volt, A/D count) shown and judged.</summary>
+    Friend Shared Sub Span(ByVal model As Integer, ByVal item As String)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
+            Dim t = Function(n As String) c.Controls.Find(n, True)(0)
+            Press(CType(t("btnADLogger"), Button), answer:=Sub(f)
+                    Dim a = TryCast(f, frmADLogger)
+                    If a Is Nothing Then Answer(f) : Return
+                    a.BeginInvoke(New Action(Sub()
+                                                 a.txtSenhaADLogger.Text = "1921681254"
+                                                 a.btnConfirmar.PerformClick()
+                                                 a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "calTrue" : a.txtSenha.Text = "cal1"
+                                                 a.btnCadastrar.PerformClick()
+                                                 a.Close()
+                                             End Sub))
+                                                           End Sub)
+            t("txtUsuario").Text = "calTrue" : t("txtSenha").Text = "cal1"
+            Press(CType(t("btnLogin"), Button))
+            RunQueue()
+            Assert.True(t("gbCalibracao").Visible)
+            For Each v In {1003, 1010}
+                Regs(&HCA0E, v:=v) : Regs(&HCA0F, v:=50000) ' the reply to subcode 7 (Span 10V): reading, A/D
+                Press(CType(t("cmdSpan10V"), Button))
+                RunQueue()
+                Assert.Equal(v / 100, CDbl(t("txtSpan10V").Text))
+                Assert.Equal(If(v = 1003, DefColorOK, DefColorError), t("txtSpan10V").BackColor)
+            Next
+            Assert.Equal("50000", t("txtSpanAD10V").Text)
+            Assert.Equal(DefColorError, t("txtSpanAD10V").BackColor)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        Chart(22, "IM111/V1", "IM111", Tv)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        Span(22, "IM111/V1")
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(22, "IM111/V1", "cmdZero")
+    End Sub
+
+    <Fact>
+    Public Sub RelaysForceAndResetWriteLDREL()
+        Dim s = Function() F.frmIM111_MonitoraStatus
+        Relays(22, "IM111/V1", "IM111", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
+               CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
     End Sub
 End Class
