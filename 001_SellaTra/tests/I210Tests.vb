@@ -40,4 +40,14 @@ Public Class I210Tests
     Public Sub LinearizationGraphValidarAndCancelar()
         IM111Tests.Graph("I210/V1", Tv, Function() F.frmI210_Config)
     End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        IM111Tests.Span(27, "I210/V1")
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        IM111Tests.Chart(27, "I210/V1", "I210", Tv)
+    End Sub
 End Class

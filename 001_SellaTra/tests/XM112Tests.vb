@@ -83,4 +83,14 @@ Public Class XM112OnlineTests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(24, "XM112/V1", "cmdZero")
     End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        IM111Tests.Span(24, "XM112/V1")
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        IM111Tests.Chart(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config)
+    End Sub
 End Class
