@@ -50,4 +50,9 @@ Public Class I210Tests
     Public Sub TrendHistoryResetAxesSaveFigure()
         IM111Tests.Chart(27, "I210/V1", "I210", Tv)
     End Sub
+
+    <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        IM111Tests.OnlineUpload(27, "I210/V1", "I210", "FLTIN", 42)
+    End Sub
 End Class

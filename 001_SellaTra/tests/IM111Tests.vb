@@ -161,6 +161,22 @@ Public Class IM111Tests
         End Using
     End Sub
 
+    ''' <summary>Tools › Online › Upload: the instrument holds a configuration (a download from a first file, one register then changed); a new file uploads it into Trab.</summary>
+    Friend Shared Sub OnlineUpload(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal mn As String, ByVal v As Integer)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            CloseFile()
+            NewFile(item)
+            Regs(CInt(Cfg(m & "_Modbus", mn, "Offset")), v:=v)
+            Dim k = Said.Count
+            Online()
+            Assert.True((gintOnLineStatus And 1) = 1, String.Join(" | ", Said.Skip(k)))
+            Assert.Equal(CDbl(v), Cfg(m & "_Config", mn))
+            CloseFile()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
@@ -186,5 +202,10 @@ Public Class IM111Tests
         Dim s = Function() F.frmIM111_MonitoraStatus
         Relays(22, "IM111/V1", "IM111", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
                CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
+    End Sub
+
+    <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        OnlineUpload(22, "IM111/V1", "IM111", "ENGHI", 321)
     End Sub
 End Class

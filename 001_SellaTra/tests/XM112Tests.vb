@@ -85,6 +85,11 @@ Public Class XM112OnlineTests
     End Sub
 
     <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        IM111Tests.OnlineUpload(24, "XM112/V1", "XM112", "FLTIN", 41)
+    End Sub
+
+    <Fact>
     Public Sub CalibrationGerenciadorLoginAndSpan10V()
         IM111Tests.Span(24, "XM112/V1")
     End Sub
