@@ -55,4 +55,9 @@ Public Class I210Tests
     Public Sub OnlineUploadBringsTheInstrumentConfig()
         IM111Tests.OnlineUpload(27, "I210/V1", "I210", "FLTIN", 42)
     End Sub
+
+    <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        IM111Tests.Screens(27, "I210/V1", "I210", Tv, Function() F.frmI210_Explorer.MnuNovo)
+    End Sub
 End Class

@@ -177,6 +177,34 @@ Public Class IM111Tests
         End Using
     End Sub
 
+    ''' <summary>Workspace screens: Modbus monitor and chart nodes open their screens; Comunicação offline opens frmOnline (closed), online the Dwl_Up screen; Animação › Novo adds a screen kept in TelasDef.</summary>
+    Friend Shared Sub Screens(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal novo As Func(Of ToolStripMenuItem))
+        Using New Instrument(model)
+            NewFile(item)
+            For Each nm In {"nMonitoringModbus", "nGrafico"}
+                Assert.Empty(SelectNode(tv(), nm))
+            Next
+            Assert.True(IsOpen("frmmonitoracao") And IsOpen("frm" & m & "_Chart"))
+            Assert.Single(SelectNode(tv(), "nCommunication", DialogResult.Cancel), Function(x) x.StartsWith(F.frmOnline.Text))
+            tv().SelectedNode = Node(tv(), "nAnimation")
+            Ui.WithDialogs(Sub() novo().PerformClick(), answer:=Sub(f)
+                                                                                     Dim sp = TryCast(f, frmScreenPropriedade)
+                                                                                     If sp Is Nothing Then Answer(f) : Return
+                                                                                     sp.txtName.Text = m & " sala" : sp.txtComentario.Text = "w7"
+                                                                                     sp.cmdOk.PerformClick()
+                                                                                 End Sub)
+            Assert.Equal(m & " sala", Node(tv(), "nAnimation").Nodes(0).Text)
+            Dim r = gdbTrab.OpenRecordset("SELECT Nome FROM TelasDef WHERE Indice = 0", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Assert.Equal(m & " sala", r.Fields(0).Value) : r.Close()
+            gstrucPropTela(0).frmTela.Close()
+            Online(download:=True)
+            SelectNode(tv(), "nCommunication")
+            RunQueue()
+            Assert.True(IsOpen("frm" & m & "_Dwl_Up"))
+            CloseFile()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
@@ -207,5 +235,10 @@ Public Class IM111Tests
     <Fact>
     Public Sub OnlineUploadBringsTheInstrumentConfig()
         OnlineUpload(22, "IM111/V1", "IM111", "ENGHI", 321)
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        Screens(22, "IM111/V1", "IM111", Tv, Function() F.frmIM111_Explorer.MnuNovo)
     End Sub
 End Class

@@ -43,6 +43,11 @@ Public Class XM112Tests
     End Sub
 
     <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        IM111Tests.Screens(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Explorer.MnuNovo)
+    End Sub
+
+    <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         IM111Tests.Table("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
     End Sub
