@@ -60,4 +60,9 @@ Public Class I210Tests
     Public Sub WorkspaceMonitorChartCommunicationAnimation()
         IM111Tests.Screens(27, "I210/V1", "I210", Tv, Function() F.frmI210_Explorer.MnuNovo)
     End Sub
+
+    <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        IM111Tests.Config("I210/V1", "I210", Tv, "nUpDwnLHigh", "RTMAX")
+    End Sub
 End Class

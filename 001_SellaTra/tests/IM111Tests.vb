@@ -205,6 +205,22 @@ Public Class IM111Tests
         End Using
     End Sub
 
+    ''' <summary>Configuration job: range top, alarm 1 set point and retransmission top typed; leaving the node writes them into Trab; File › Save As keeps them in the file.</summary>
+    Friend Shared Sub Config(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal rtHigh As String, ByVal rtMn As String)
+        Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & "w7.lannetor"), mns = {"ENGHI", "SPAL1", rtMn}
+        IO.File.Delete(file)
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Config")
+        Dim n = Function(x As String) CType(c.Controls.Find(x, True)(0), NumericUpDown)
+        n("nUpDowIndMax").Value = 80 : n("nUpDowSetPoint1").Value = 40 : n(rtHigh).Value = 15
+        SelectNode(tv(), "nVizualizarStatus")
+        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) Cfg(m & "_Config", x)))
+        ModelRun.SaveAs(file)
+        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) ModelRun.Cfg(m & "_Config", x, file)))
+        CloseFile()
+    End Sub
+
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
@@ -240,5 +256,10 @@ Public Class IM111Tests
     <Fact>
     Public Sub WorkspaceMonitorChartCommunicationAnimation()
         Screens(22, "IM111/V1", "IM111", Tv, Function() F.frmIM111_Explorer.MnuNovo)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        Config("IM111/V1", "IM111", Tv, "nUpDwnLHigh", "RTMAX")
     End Sub
 End Class

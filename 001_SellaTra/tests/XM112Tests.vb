@@ -48,6 +48,11 @@ Public Class XM112Tests
     End Sub
 
     <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        IM111Tests.Config("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, "nUpDwnLHigh1", "RTMAX1")
+    End Sub
+
+    <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         IM111Tests.Table("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
     End Sub
