@@ -185,6 +185,9 @@ Public Class IM111Tests
                 Assert.Empty(SelectNode(tv(), nm))
             Next
             Assert.True(IsOpen("frmmonitoracao") And IsOpen("frm" & m & "_Chart"))
+            For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() ' one left hidden by an earlier upload is no new dialog
+                o.Close()
+            Next
             Assert.Single(SelectNode(tv(), "nCommunication", DialogResult.Cancel), Function(x) x.StartsWith(F.frmOnline.Text))
             tv().SelectedNode = Node(tv(), "nAnimation")
             Ui.WithDialogs(Sub() novo().PerformClick(), answer:=Sub(f)
