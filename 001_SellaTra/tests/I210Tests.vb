@@ -30,4 +30,39 @@ Public Class I210Tests
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(27, "I210/V1", "cmdZero")
     End Sub
+
+    <Fact>
+    Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
+        IM111Tests.Table("I210/V1", "I210", Tv, Function() F.frmI210_Config)
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarAndCancelar()
+        IM111Tests.Graph("I210/V1", Tv, Function() F.frmI210_Config)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        IM111Tests.Span(27, "I210/V1")
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        IM111Tests.Chart(27, "I210/V1", "I210", Tv)
+    End Sub
+
+    <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        IM111Tests.OnlineUpload(27, "I210/V1", "I210", "FLTIN", 42)
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        IM111Tests.Screens(27, "I210/V1", "I210", Tv, Function() F.frmI210_Explorer.MnuNovo)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        IM111Tests.Config("I210/V1", "I210", Tv, "nUpDwnLHigh", "RTMAX")
+    End Sub
 End Class

@@ -41,6 +41,26 @@ Public Class XM112Tests
             CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        IM111Tests.Screens(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Explorer.MnuNovo)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        IM111Tests.Config("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, "nUpDwnLHigh1", "RTMAX1")
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
+        IM111Tests.Table("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarAndCancelar()
+        IM111Tests.Graph("XM112/V1", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
+    End Sub
 End Class
 
 <Collection("Program")>
@@ -72,5 +92,20 @@ Public Class XM112OnlineTests
     <Fact>
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(24, "XM112/V1", "cmdZero")
+    End Sub
+
+    <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        IM111Tests.OnlineUpload(24, "XM112/V1", "XM112", "FLTIN", 41)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        IM111Tests.Span(24, "XM112/V1")
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        IM111Tests.Chart(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config)
     End Sub
 End Class

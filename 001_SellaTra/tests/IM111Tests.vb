@@ -1,0 +1,268 @@
+Imports SellaTra.Tests.ModelJobs
+<Collection("Program")>
+Public Class IM111Tests
+    Private ReadOnly P As ProgramFixture
+    Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmIM111_Explorer.trwIM111Config
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>Clicks a button of a form on its tab page, as a user does; dialogs get answer (an input box gets text).</summary>
+    Friend Shared Sub Press(ByVal b As Button, Optional ByVal text As String = Nothing, Optional ByVal answer As Action(Of Form) = Nothing)
+        Dim c As Control = b
+        Do Until c Is Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+        Ui.WithDialogs(Sub() b.PerformClick(), answer:=If(answer, Sub(f)
+                                                           Dim t = AllControls(f).OfType(Of TextBox).FirstOrDefault()
+                                                           If t IsNot Nothing AndAlso text IsNot Nothing Then t.Text = text
+                                                           ModelJobs.Answer(f)
+                                                       End Sub))
+    End Sub
+
+    ''' <summary>Linearization table job: three points typed, sorted (input box: 3 points), LIN_IN × 2, a row deleted, one added, one moved up; leaving the node saves LIN_IN/LIN_OUT into Trab.</summary>
+    Friend Shared Sub Table(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal form As Func(Of Form))
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim c = form(), g = CType(c.Controls.Find("dgViewLin", True)(0), DataGridView)
+        Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+        For Each r In {({0, 30, 300}), ({1, 10, 100}), ({2, 20, 200})}
+            g.Rows(r(0)).Cells(1).Value = r(1) : g.Rows(r(0)).Cells(2).Value = r(2)
+        Next
+        Press(b("cmdOrdenarCrescenteLININ"), "3")
+        CType(c.Controls.Find("radioFatorMulLINI", True)(0), RadioButton).Checked = True
+        c.Controls.Find("txtFatorMulLINI", True)(0).Text = "2"
+        Press(b("cmdFatorMulLINI"))
+        Dim rows = Function() Enumerable.Range(0, 4).Select(Function(i) CInt(g.Rows(i).Cells(1).Value) & "/" & CInt(g.Rows(i).Cells(2).Value))
+        Assert.Equal({"20/100", "40/200", "60/300", "0/0"}, rows())
+        g.CurrentCell = g.Rows(0).Cells(1)
+        Press(b("cmdDelLine"))
+        g.CurrentCell = g.Rows(1).Cells(1)
+        Press(b("cmdAddLineDown"))
+        g.CurrentCell = g.Rows(2).Cells(1)
+        Press(b("cmd_MoveUPLine"))
+        Assert.Equal({"40/200", "60/300", "0/0", "0/0"}, rows())
+        SelectNode(tv(), "nVizualizarStatus")
+        Assert.Equal({40.0, 60.0, 200.0, 300.0}, {Cfg(m & "_Config", "LIN_IN_01"), Cfg(m & "_Config", "LIN_IN_02"), Cfg(m & "_Config", "LIN_OUT_01"), Cfg(m & "_Config", "LIN_OUT_02")})
+        CloseFile()
+    End Sub
+
+    ''' <summary>Linearization graph job: from the table, the graph (points 1-5 plotted), a wrong entry zeroed, an edit "Validar"-ed back; an edit "Cancelar"-ed is dropped, and a later Yes/No box still answers No.</summary>
+    Friend Shared Sub Graph(ByVal item As String, ByVal tv As Func(Of TreeView), ByVal form As Func(Of Form))
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim c = form(), cg = CType(c.Controls.Find("dgViewLin", True)(0), DataGridView), n = 0, k = Said.Count
+        cg.Rows(0).Cells(2).Value = 100 : cg.Rows(1).Cells(2).Value = 200
+        For Each v In {"abc", "999"}
+            Dim val = v
+            Press(CType(c.Controls.Find("cmdLinAnaGrafico", True)(0), Button), answer:=Sub(f) f.BeginInvoke(New Action(Sub()
+                    Dim g = CType(f.Controls.Find("dgViewLin", True)(0), DataGridView)
+                    For i = 9 To 5 Step -1 ' one step per arrow click
+                        CType(f.Controls.Find("nUDNumFinalReg", True)(0), NumericUpDown).Value = i
+                    Next
+                    n = g.Rows.Count
+                    Ui.WithDialogs(Sub() g.Rows(0).Cells(2).Value = val, answer:=AddressOf Answer)
+                    g.Rows(1).Cells(2).Value = 250
+                    CType(f.Controls.Find(If(val = "abc", "cmdValidar", "cmdCancelar"), True)(0), Button).PerformClick()
+                                                                                                    End Sub)))
+            Assert.Equal(5, n)
+        Next
+        Assert.Equal({"Valor não válido."}, Said.Skip(k))
+        Assert.Equal({0, 250}, {CInt(cg.Rows(0).Cells(2).Value), CInt(cg.Rows(1).Cells(2).Value)})
+        cg.CurrentCell = cg.Rows(0).Cells(1)
+        Ui.WithDialogs(Sub() CType(c.Controls.Find("cmdDelLine", True)(0), Button).PerformClick(), DialogResult.No)
+        Assert.Equal(250, CInt(cg.Rows(1).Cells(2).Value))
+        CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
+        Table("IM111/V1", "IM111", Tv, Function() F.frmIM111_Config)
+    End Sub
+
+    ''' <summary>Trend job: EAI1 set in the instrument, Gráfico node online, Histórico › Novo, Iniciar, polling, Parar; Histórico › Existente lists the sequence and Ok loads it; Reset axes shows the logged range; Save figure writes the JPEG (print preview needs an installed printer: none here).</summary>
+    Friend Shared Sub Chart(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
+        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, his = IO.Path.Combine(dir, m & "w7.his"), jpg = IO.Path.Combine(dir, m & "w7.jpg")
+        For Each x In {his, jpg}
+            IO.File.Delete(x)
+        Next
+        Using New Instrument(model)
+            NewFile(item)
+            Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123)
+            Online(download:=True)
+            SelectNode(tv(), "nGrafico")
+            RunQueue()
+            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
+            Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+            b("cmdHistorico").PerformClick()
+            Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & "w7.his"))
+            F.frmHistorico.Close()
+            Press(b("cmdIniciar"))
+            Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf Answer)
+            Press(b("cmdParar"))
+            Dim db = DAODBEngine_definst.OpenDatabase(his), r = db.OpenRecordset("SELECT COUNT(*), MIN(Entrada), MAX(Entrada) FROM " & m & "_Grafico", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Dim v = {CDbl(r.Fields(0).Value), CDbl(r.Fields(1).Value), CDbl(r.Fields(2).Value)}
+            r.Close() : db.Close()
+            Assert.True(v(0) > 0 And v(2) > 0, String.Join(",", v))
+            b("cmdHistorico").PerformClick()
+            Dim h = F.frmHistorico
+            Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=FileAnswer(m & "w7.his"))
+            Assert.Equal({"1", CStr(v(0))}, {h.dgridHistorico.Rows(0).Cells(0).Value, h.dgridHistorico.Rows(0).Cells(3).Value})
+            h.dgridHistorico.CurrentCell = h.dgridHistorico.Rows(0).Cells(0)
+            Press(h.cmdOk)
+            h.Close()
+            Press(b("ResetAxesButton"))
+            Dim rg As Object = CObj(c.Controls.Find("chartControl", True)(0)).Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).View
+            rg = rg.GetType().GetField("Range", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(rg)
+            Assert.True(rg.Begin <= v(1) And rg.End >= v(2) And rg.End > rg.Begin, rg.Begin & ".." & rg.End & " " & String.Join(",", v))
+            Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
+            Assert.True(IO.File.Exists(jpg))
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Calibration steps: a calibration user registered through the screen's "Gerenciador" button, login, then "Span 10V" twice with the readings the instrument holds (hundredths of a volt, A/D count) shown and judged.</summary>
+    Friend Shared Sub Span(ByVal model As Integer, ByVal item As String)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            F.frmMain.MnuCalibracao.PerformClick()
+            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
+            Dim t = Function(n As String) c.Controls.Find(n, True)(0)
+            Press(CType(t("btnADLogger"), Button), answer:=Sub(f)
+                    Dim a = TryCast(f, frmADLogger)
+                    If a Is Nothing Then Answer(f) : Return
+                    a.BeginInvoke(New Action(Sub()
+                                                 a.txtSenhaADLogger.Text = "1921681254"
+                                                 a.btnConfirmar.PerformClick()
+                                                 a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "calTrue" : a.txtSenha.Text = "cal1"
+                                                 a.btnCadastrar.PerformClick()
+                                                 a.Close()
+                                             End Sub))
+                                                           End Sub)
+            t("txtUsuario").Text = "calTrue" : t("txtSenha").Text = "cal1"
+            Press(CType(t("btnLogin"), Button))
+            RunQueue()
+            Assert.True(t("gbCalibracao").Visible)
+            For Each v In {1003, 1010}
+                Regs(&HCA0E, v:=v) : Regs(&HCA0F, v:=50000) ' the reply to subcode 7 (Span 10V): reading, A/D
+                Press(CType(t("cmdSpan10V"), Button))
+                RunQueue()
+                Assert.Equal(v / 100, CDbl(t("txtSpan10V").Text))
+                Assert.Equal(If(v = 1003, DefColorOK, DefColorError), t("txtSpan10V").BackColor)
+            Next
+            Assert.Equal("50000", t("txtSpanAD10V").Text)
+            Assert.Equal(DefColorError, t("txtSpanAD10V").BackColor)
+            c.Close()
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Tools › Online › Upload: the instrument holds a configuration (a download from a first file, one register then changed); a new file uploads it into Trab.</summary>
+    Friend Shared Sub OnlineUpload(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal mn As String, ByVal v As Integer)
+        Using New Instrument(model)
+            NewFile(item)
+            Online(download:=True)
+            CloseFile()
+            NewFile(item)
+            Regs(CInt(Cfg(m & "_Modbus", mn, "Offset")), v:=v)
+            Dim k = Said.Count
+            Online()
+            Assert.True((gintOnLineStatus And 1) = 1, String.Join(" | ", Said.Skip(k)))
+            Assert.Equal(CDbl(v), Cfg(m & "_Config", mn))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Workspace screens: Modbus monitor and chart nodes open their screens; Comunicação offline opens frmOnline (closed), online the Dwl_Up screen; Animação › Novo adds a screen kept in TelasDef.</summary>
+    Friend Shared Sub Screens(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal novo As Func(Of ToolStripMenuItem))
+        Using New Instrument(model)
+            NewFile(item)
+            For Each nm In {"nMonitoringModbus", "nGrafico"}
+                Assert.Empty(SelectNode(tv(), nm))
+            Next
+            Assert.True(IsOpen("frmmonitoracao") And IsOpen("frm" & m & "_Chart"))
+            For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() ' one left hidden by an earlier upload is no new dialog
+                o.Close()
+            Next
+            Assert.Single(SelectNode(tv(), "nCommunication", DialogResult.Cancel), Function(x) x.StartsWith(F.frmOnline.Text))
+            tv().SelectedNode = Node(tv(), "nAnimation")
+            Ui.WithDialogs(Sub() novo().PerformClick(), answer:=Sub(f)
+                                                                                     Dim sp = TryCast(f, frmScreenPropriedade)
+                                                                                     If sp Is Nothing Then Answer(f) : Return
+                                                                                     sp.txtName.Text = m & " sala" : sp.txtComentario.Text = "w7"
+                                                                                     sp.cmdOk.PerformClick()
+                                                                                 End Sub)
+            Assert.Equal(m & " sala", Node(tv(), "nAnimation").Nodes(0).Text)
+            Dim r = gdbTrab.OpenRecordset("SELECT Nome FROM TelasDef WHERE Indice = 0", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Assert.Equal(m & " sala", r.Fields(0).Value) : r.Close()
+            gstrucPropTela(0).frmTela.Close()
+            Online(download:=True)
+            SelectNode(tv(), "nCommunication")
+            RunQueue()
+            Assert.True(IsOpen("frm" & m & "_Dwl_Up"))
+            CloseFile()
+        End Using
+    End Sub
+
+    ''' <summary>Configuration job: range top, alarm 1 set point and retransmission top typed; leaving the node writes them into Trab; File › Save As keeps them in the file.</summary>
+    Friend Shared Sub Config(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal rtHigh As String, ByVal rtMn As String)
+        Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & "w7.lannetor"), mns = {"ENGHI", "SPAL1", rtMn}
+        IO.File.Delete(file)
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Config")
+        Dim n = Function(x As String) CType(c.Controls.Find(x, True)(0), NumericUpDown)
+        n("nUpDowIndMax").Value = 80 : n("nUpDowSetPoint1").Value = 40 : n(rtHigh).Value = 15
+        SelectNode(tv(), "nVizualizarStatus")
+        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) Cfg(m & "_Config", x)))
+        ModelRun.SaveAs(file)
+        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) ModelRun.Cfg(m & "_Config", x, file)))
+        CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarAndCancelar()
+        Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
+    End Sub
+
+    <Fact>
+    Public Sub TrendHistoryResetAxesSaveFigure()
+        Chart(22, "IM111/V1", "IM111", Tv)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationGerenciadorLoginAndSpan10V()
+        Span(22, "IM111/V1")
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        Calibrate(22, "IM111/V1", "cmdZero")
+    End Sub
+
+    <Fact>
+    Public Sub RelaysForceAndResetWriteLDREL()
+        Dim s = Function() F.frmIM111_MonitoraStatus
+        Relays(22, "IM111/V1", "IM111", Tv, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
+               CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
+    End Sub
+
+    <Fact>
+    Public Sub OnlineUploadBringsTheInstrumentConfig()
+        OnlineUpload(22, "IM111/V1", "IM111", "ENGHI", 321)
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceMonitorChartCommunicationAnimation()
+        Screens(22, "IM111/V1", "IM111", Tv, Function() F.frmIM111_Explorer.MnuNovo)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
+        Config("IM111/V1", "IM111", Tv, "nUpDwnLHigh", "RTMAX")
+    End Sub
+End Class
