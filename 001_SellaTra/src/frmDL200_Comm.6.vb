@@ -485,14 +485,13 @@ Partial Public Class frmDL200_Comm
                     ' Clears any earlier cancel request before the new transfer starts.
                     gblnCancelTransfData = False
 
+                    fstrCmdBaixarDados = "DL200 DWL " & NomeArquivo ' set before the worker starts: it sends this first
                     If (Not bgwThread_Comm_Baixar_DL200.IsBusy) Or (Not frmMain.bgwThread_Comm_Status_DL200.IsBusy) Then
                         Me.bgwThread_Comm_Baixar_DL200.RunWorkerAsync()
                     Else
                         frmMain.bgwThread_Comm_Status_DL200.CancelAsync()
                         Me.bgwThread_Comm_Baixar_DL200.RunWorkerAsync()
                     End If
-
-                    fstrCmdBaixarDados = "DL200 DWL " & NomeArquivo
 
                     ' Publishes the selected row index outside this form.
                     MDL200_ProIntIndexArquivo = fintIndexArquivo

@@ -44,31 +44,126 @@ Public Class DL200Tests
         ModelJobs.CloseFile()
     End Sub
 
+    ''' <summary>With the logger stand-in running: a new file, rules sent (which puts the screen online), then steps; offline and closed after.</summary>
+    Private Sub Online(ByVal steps As Action(Of frmDL200_Comm), Optional ByVal tcp As String = "")
+        Using New Instrument(21, args:="--dl200 6342" & tcp)
+            Try
+                Dim c = Comm(3)
+                Click(c.cmdDownload)
+                steps(c)
+            Finally
+                Done()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a button of the logger screen, then runs the online queue.</summary>
+    Private Shared Sub Run(ByVal b As Button)
+        Click(b)
+        ModelJobs.RunQueue()
+    End Sub
+
+    Private Shared Function Status() As String
+        Return Ask("DL200 STATUS").Substring(32)
+    End Function
+
     <Fact>
     Public Sub DL200RulesAreSentThenReadBackFromTheLogger()
-        Using New Instrument(21, args:="--dl200 6342")
-            Dim c = Comm(3)
-            Texts.Clear()
-            Click(c.cmdDownload)
-            Console.WriteLine("DBG " & c.cmdDownload.Enabled & c.cmdDownload.Visible & c.Visible & String.Join("|", Ui.Shown) & gintOnLineStatus & c.lblMsgDwlRegras.Text)
-            Assert.Empty(Texts)
-            Assert.Equal(1, gintOnLineStatus And 1)
-            Console.WriteLine("DBG ask")
-            Console.WriteLine("DBG " & Ask("DL200 UPLOAD1"))
-            Assert.StartsWith("DL200 UPLOAD1,1,001,003,005,001", Ask("DL200 UPLOAD1"))
-            Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
-            Ui.WithDialogs(Sub()
-                               r.nUDREndIni.Value = 4 : r.Close()
-                           End Sub, , Answer(DialogResult.OK))
-            Console.WriteLine("DBG " & String.Join("|", Texts))
-            Assert.Equal(4, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
-            Click(c.cmdUploadRegras)
-            Console.WriteLine("DBG q")
-            ModelJobs.RunQueue()
-            Console.WriteLine("DBG q2")
-            Assert.Equal(3, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
-            Assert.Equal(5, CInt(Trab("SELECT EndFinal FROM DL200_Config WHERE Regra = 1")))
-            Done()
-        End Using
+        Texts.Clear()
+        Online(Sub(c)
+                   Assert.Empty(Texts)
+                   Assert.Equal(1, gintOnLineStatus And 1)
+                   Assert.StartsWith("DL200 UPLOAD1,1,001,003,005,001", Ask("DL200 UPLOAD1"))
+                   Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
+                   r.nUDREndIni.Value = 4 : r.Close()
+                   Assert.Equal(4, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
+                   Run(c.cmdUploadRegras)
+                   Assert.Equal(3, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
+                   Assert.Equal(5, CInt(Trab("SELECT EndFinal FROM DL200_Config WHERE Regra = 1")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200RulesStartAndStopAndTheStatusScreenShowsThem()
+        Online(Sub(c)
+                   Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
+                   Assert.Equal(",1,1,0,0", Status())
+                   Assert.False(c.cmdAquiR1Iniciar.Enabled)
+                   Run(c.cmdAquiR1Parar)
+                   Assert.Equal(",0,1,0,0", Status())
+                   ModelJobs.SelectNode(MyProject.Forms.frmDL200_Explorer.trwDL200Config, "nAlarmeStatus")
+                   Ui.Pump(3000)
+                   Dim st As frmDL200_MonitoraStatus = MyProject.Forms.frmDL200_MonitoraStatus
+                   Assert.Equal({"Não Logando", "Logando"}, {st.lblStatusRegra1.Text, st.lblStatusRegra2.Text})
+                   st.Close()
+                   Run(c.cmdAquiR2Parar)
+                   Assert.Equal(",0,0,0,0", Status())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200ClockIsSetFromThePcOrTypedAndReadBackAndBatteryRead()
+        Online(Sub(c)
+                   Click(c.cmdRelogioPC)
+                   Run(c.cmdEnviarRelogio)
+                   Assert.StartsWith("Time: " & Date.Today.ToString("yyyy/MM/dd"), c.lblDataHora.Text)
+                   c.dtpDataRelogioPC.Value = #5/6/2030# : c.dtpTimeRelogioPC.Value = #5/6/2030 10:20:30 AM#
+                   Run(c.cmdEnviarRelogio)
+                   Assert.Equal("Time: 2030/05/06 10:20:30", c.lblDataHora.Text)
+                   c.lblDataHora.Text = ""
+                   Run(c.cmdLerDataHora)
+                   Assert.StartsWith("Time: 2030/05/06 10:2", c.lblDataHora.Text)
+                   Run(c.cmdLerVoltBat)
+                   Assert.Equal("0 V", c.lblVoltsBat.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200FilesAreListedDownloadedDeletedAndTheCardFormatted()
+        Dim dir = Path.Combine(Path.GetTempPath(), "w6dl200" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(dir)
+        Online(Sub(c)
+                   Instrument.SetReg(1, 3, 7) : Instrument.SetReg(1, 5, 9)
+                   Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
+                   Ui.Pump(2500)
+                   Click(c.cmdAquiR1Parar) : Run(c.cmdAquiR2Parar)
+                   Run(c.cmdExplorarMem)
+                   Assert.Equal(2, c.ListView1.Items.Count)
+                   Dim f1 = c.ListView1.Items(0).Text, f2 = c.ListView1.Items(1).Text
+                   c.txtFileOpened.Text = dir
+                   c.ListView1.Items(0).Selected = True
+                   Texts.Clear()
+                   Ui.WithDialogs(Sub()
+                                      c.MnuBaixarFile.PerformClick()
+                                      Ui.Pump(500)
+                                      Do While c.bgwThread_Comm_Baixar_DL200.IsBusy
+                                          Ui.Pump(100)
+                                      Loop
+                                  End Sub, , Answer(DialogResult.OK))
+                   Assert.Contains(",7,0,9" & vbLf, File.ReadAllText(Path.Combine(dir, f1)))
+                   File.Delete(Path.Combine(dir, f1))
+                   c.MnuBaixarTodos.PerformClick()
+                   ModelJobs.RunQueue()
+                   Assert.Contains(",7,0,9,0,0", File.ReadAllText(Path.Combine(dir, f2)))
+                   c.ListView1.Items(1).Selected = True
+                   c.MnuDeletar.PerformClick()
+                   ModelJobs.RunQueue()
+                   Assert.DoesNotContain(f2, Ask("DL200 DIR"))
+                   Assert.Contains(f1, Ask("DL200 DIR"))
+                   Run(c.cmdFormatarMem)
+                   Assert.Equal("No files.", Ask("DL200 DIR"))
+               End Sub, " --tcp 502")
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub DL200CommandWhileOfflineIsRefusedAndQueuesNothing()
+        Dim c = Comm(3)
+        Texts.Clear()
+        Click(c.cmdAquiR1Iniciar)
+        Click(c.cmdExplorarMem)
+        Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Texts)
+        Assert.Equal(0, UBound(gAsyncCmmdSend))
+        Done()
     End Sub
 End Class
