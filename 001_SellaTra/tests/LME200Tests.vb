@@ -1,0 +1,72 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.W7
+
+''' <summary>LME200 gateway tool (Tools › Gateway): password unlock, and Upload Config of a DL200 found behind it.</summary>
+<Collection("Program")>
+Public Class LME200Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>Tools › Gateway on the loopback interface (frmLME200_Interfaces), Find, then the first device picked in the tree.</summary>
+    Private Function Gateway() As frmLME200
+        P.Main.MnuGateway.PerformClick()
+        Dim i As New frmLME200_Interfaces
+        i.Show() : i.cmdLocalizar.PerformClick() : i.cmdCancel.PerformClick()
+        Dim g As frmLME200 = MyProject.Forms.frmLME200
+        Pick(g)
+        Return g
+    End Function
+
+    Private Shared Sub Pick(ByVal g As frmLME200)
+        Ui.WithDialogs(Sub()
+                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick()
+                           Ui.Pump(4000)
+                       End Sub, , Answer(DialogResult.OK))
+        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0)
+        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
+    End Sub
+
+    ''' <summary>Clicks a password button and types pwd into the InputBox it shows, then OK; other boxes get OK.</summary>
+    Private Shared Sub Password(ByVal b As Button, ByVal pwd As String)
+        Dim g As frmLME200 = CType(b.FindForm(), frmLME200)
+        g.tabGeneral.SelectedTabPage = If(b Is g.cmdPwSerial, g.tabSystem, g.tabNetwork)
+        Ui.WithDialogs(Sub() b.PerformClick(), , Sub(f)
+                                                     Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
+                                                     If t Is Nothing Then Answer(DialogResult.OK)(f) : Return
+                                                     t.Text = pwd
+                                                     Dim ok = ModelJobs.AllControls(f).OfType(Of Button)().First()
+                                                     f.BeginInvoke(New Action(AddressOf ok.PerformClick))
+                                                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LME200PasswordUnlocksTheSerialThenSendChangesIt()
+        Using New Instrument(16, args:="--udp 4048 --sn 4321")
+            Dim g = Gateway()
+            Try
+                Texts.Clear()
+                Password(g.cmdPwSerial, "wrong")
+                Assert.Equal({"Wrong password!"}, Texts)
+                Assert.True(g.txtSerialShow.ReadOnly)
+                Password(g.cmdPwSerial, "002EML")
+                Assert.False(g.txtSerialShow.ReadOnly)
+                Assert.False(g.cmdPwSerial.Enabled)
+                Password(g.cmdPasswordNet, "002eml")
+                Assert.False(g.txtMacAddress.ReadOnly)
+                g.txtSerialShow.Text = "5678"
+                Ui.WithDialogs(Sub()
+                                   g.cmdEnviar.PerformClick()
+                                   Ui.Pump(2500)
+                               End Sub, , Answer(DialogResult.OK))
+                g.txtSerialShow.Text = ""
+                Pick(g)
+                Assert.Equal("5678", g.txtSerialShow.Text)
+            Finally
+                g.Close()
+            End Try
+        End Using
+    End Sub
+End Class
