@@ -11,7 +11,7 @@ Public Class DL200Tests
     End Sub
 
     ''' <summary>One request to the stand-in's text protocol; its reply.</summary>
-    Private Shared Function Ask(ByVal cmd As String) As String
+    Friend Shared Function Ask(ByVal cmd As String) As String
         Using c As New Net.Sockets.TcpClient("127.0.0.1", 6342), s = c.GetStream()
             Dim b = Text.Encoding.ASCII.GetBytes(cmd), r(2047) As Byte
             s.Write(b, 0, b.Length)

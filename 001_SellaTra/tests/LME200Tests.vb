@@ -69,4 +69,25 @@ Public Class LME200Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LME200UploadConfigOfALoggerOpensANewFileWithItsRules()
+        Using New Instrument(21, args:="--udp 4048 --dl200 6342")
+            DL200Tests.Ask("DL200 CONF1 002 011 013 005 10 30 06 05 2030 3 0 0 1 09 15 06 05 2030 04 LOGA")
+            DL200Tests.Ask("DL200 CONF2 001 020 025 010 11 00 07 05 2030 1 0 0 0 08 00 07 05 2030 00 LOGB")
+            ModelJobs.CloseFile()
+            Dim g = Gateway()
+            Try
+                Ui.WithDialogs(Sub() g.cmdUploadConfig.PerformClick(), , Answer(DialogResult.OK))
+                Assert.Equal({11, 13, 5, 3, 4}, {"EndInicial", "EndFinal", "Intervalo", "Funcao", "Media"}.Select(Function(k) CInt(Trab("SELECT " & k & " FROM DL200_Config WHERE Regra = 1"))))
+                Assert.Equal(20, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 2")))
+                Assert.Equal(#5/6/2030#, CDate(Trab("SELECT Data_Inicial FROM DL200_Config WHERE Regra = 1")))
+                Assert.True(ModelJobs.IsOpen("frmDL200_Explorer") And ModelJobs.IsOpen("frmDL200_Comm"))
+                Assert.Equal(1, gintOnLineStatus And 1)
+            Finally
+                g.Close()
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
