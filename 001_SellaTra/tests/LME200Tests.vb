@@ -90,4 +90,24 @@ Public Class LME200Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LME200UploadConfigOfAnXM210ETHOpensItsWorkspace()
+        Using New Instrument(26, args:="--udp 4048 --tcp 502")
+            Instrument.SetReg(1, XM210Tests.Addr("XM210ETH_Modbus", "TS02"), 5)
+            ModelJobs.CloseFile()
+            Dim g = Gateway()
+            Try
+                Ui.WithDialogs(Sub()
+                                   g.cmdUploadConfig.PerformClick()
+                                   ModelJobs.RunQueue()
+                               End Sub, , Answer(DialogResult.OK))
+                Assert.Equal(5, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 2")))
+                Assert.True(ModelJobs.IsOpen("frmXM210ETHExplorer"))
+            Finally
+                g.Close()
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
