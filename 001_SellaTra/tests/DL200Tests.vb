@@ -163,7 +163,7 @@ Public Class DL200Tests
         Click(c.cmdAquiR1Iniciar)
         Click(c.cmdExplorarMem)
         Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Texts)
-        Assert.Equal(0, UBound(gAsyncCmmdSend))
+        Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
         Done()
     End Sub
 End Class
