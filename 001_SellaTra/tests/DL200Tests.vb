@@ -1,0 +1,169 @@
+Imports SellaTra.My
+Imports SellaTra.Tests.W7
+
+''' <summary>DL200 (model 21): the logger screen frmDL200_Comm online against the stand-in's text protocol on 6342.</summary>
+<Collection("Program")>
+Public Class DL200Tests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>One request to the stand-in's text protocol; its reply.</summary>
+    Friend Shared Function Ask(ByVal cmd As String) As String
+        Using c As New Net.Sockets.TcpClient("127.0.0.1", 6342), s = c.GetStream()
+            Dim b = Text.Encoding.ASCII.GetBytes(cmd), r(2047) As Byte
+            s.Write(b, 0, b.Length)
+            Return Text.Encoding.ASCII.GetString(r, 0, s.Read(r, 0, r.Length))
+        End Using
+    End Function
+
+    ''' <summary>New DL200 file; rule 1 logs registers 3..5 every second; logger screen pointed at 127.0.0.1.</summary>
+    Private Function Comm(ByVal first As Integer) As frmDL200_Comm
+        NewFile(21)
+        Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
+        r.nUDREndIni.Value = first : r.nUDREndFinal.Value = first + 2 : r.nUDRIntervalo.Value = 1
+        Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+        ex.trwDL200Config.SelectedNode = ex.trwDL200Config.Nodes.Find("nCommunication", True)(0)
+        Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
+        c.txtIPAddress.Text = "127.0.0.1"
+        c.cmdComSettApply.PerformClick()
+        Return c
+    End Function
+
+    ''' <summary>Clicks a button on its tab of the logger screen (a hidden button does not click), answering boxes with OK.</summary>
+    Private Shared Sub Click(ByVal b As Button)
+        Dim c As frmDL200_Comm = CType(b.FindForm(), frmDL200_Comm)
+        c.tabComm.SelectedTab = ModelJobs.Page(b)
+        Ui.WithDialogs(Sub() b.PerformClick(), , Answer(DialogResult.OK))
+    End Sub
+
+    Private Sub Done()
+        If (gintOnLineStatus And 1) <> 0 Then P.Main.sub_GoOffline()
+        ModelJobs.CloseFile()
+    End Sub
+
+    ''' <summary>With the logger stand-in running: a new file, rules sent (which puts the screen online), then steps; offline and closed after.</summary>
+    Private Sub Online(ByVal steps As Action(Of frmDL200_Comm), Optional ByVal tcp As String = "")
+        Using New Instrument(21, args:="--dl200 6342" & tcp)
+            Try
+                Dim c = Comm(3)
+                Click(c.cmdDownload)
+                steps(c)
+            Finally
+                Done()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a button of the logger screen, then runs the online queue.</summary>
+    Private Shared Sub Run(ByVal b As Button)
+        Click(b)
+        ModelJobs.RunQueue()
+    End Sub
+
+    Private Shared Function Status() As String
+        Return Ask("DL200 STATUS").Substring(32)
+    End Function
+
+    <Fact>
+    Public Sub DL200RulesAreSentThenReadBackFromTheLogger()
+        Texts.Clear()
+        Online(Sub(c)
+                   Assert.Empty(Texts)
+                   Assert.Equal(1, gintOnLineStatus And 1)
+                   Assert.StartsWith("DL200 UPLOAD1,1,001,003,005,001", Ask("DL200 UPLOAD1"))
+                   Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
+                   r.nUDREndIni.Value = 4 : r.Close()
+                   Assert.Equal(4, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
+                   Run(c.cmdUploadRegras)
+                   Assert.Equal(3, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
+                   Assert.Equal(5, CInt(Trab("SELECT EndFinal FROM DL200_Config WHERE Regra = 1")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200RulesStartAndStopAndTheStatusScreenShowsThem()
+        Online(Sub(c)
+                   Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
+                   Assert.Equal(",1,1,0,0", Status())
+                   Assert.False(c.cmdAquiR1Iniciar.Enabled)
+                   Run(c.cmdAquiR1Parar)
+                   Assert.Equal(",0,1,0,0", Status())
+                   ModelJobs.SelectNode(MyProject.Forms.frmDL200_Explorer.trwDL200Config, "nAlarmeStatus")
+                   Ui.Pump(3000)
+                   Dim st As frmDL200_MonitoraStatus = MyProject.Forms.frmDL200_MonitoraStatus
+                   Assert.Equal({"Não Logando", "Logando"}, {st.lblStatusRegra1.Text, st.lblStatusRegra2.Text})
+                   st.Close()
+                   Run(c.cmdAquiR2Parar)
+                   Assert.Equal(",0,0,0,0", Status())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200ClockIsSetFromThePcOrTypedAndReadBackAndBatteryRead()
+        Online(Sub(c)
+                   Click(c.cmdRelogioPC)
+                   Run(c.cmdEnviarRelogio)
+                   Assert.StartsWith("Time: " & Date.Today.ToString("yyyy/MM/dd"), c.lblDataHora.Text)
+                   c.dtpDataRelogioPC.Value = #5/6/2030# : c.dtpTimeRelogioPC.Value = #5/6/2030 10:20:30 AM#
+                   Run(c.cmdEnviarRelogio)
+                   Assert.Equal("Time: 2030/05/06 10:20:30", c.lblDataHora.Text)
+                   c.lblDataHora.Text = ""
+                   Run(c.cmdLerDataHora)
+                   Assert.StartsWith("Time: 2030/05/06 10:2", c.lblDataHora.Text)
+                   Run(c.cmdLerVoltBat)
+                   Assert.Equal("0 V", c.lblVoltsBat.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DL200FilesAreListedDownloadedDeletedAndTheCardFormatted()
+        Dim dir = Path.Combine(Path.GetTempPath(), "w6dl200" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(dir)
+        Online(Sub(c)
+                   Instrument.SetReg(1, 3, 7) : Instrument.SetReg(1, 5, 9)
+                   Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
+                   Ui.Pump(2500)
+                   Click(c.cmdAquiR1Parar) : Run(c.cmdAquiR2Parar)
+                   Run(c.cmdExplorarMem)
+                   Assert.Equal(2, c.ListView1.Items.Count)
+                   Dim f1 = c.ListView1.Items(0).Text, f2 = c.ListView1.Items(1).Text
+                   c.txtFileOpened.Text = dir
+                   c.ListView1.Items(0).Selected = True
+                   Texts.Clear()
+                   Ui.WithDialogs(Sub()
+                                      c.MnuBaixarFile.PerformClick()
+                                      Ui.Pump(500)
+                                      Do While c.bgwThread_Comm_Baixar_DL200.IsBusy
+                                          Ui.Pump(100)
+                                      Loop
+                                  End Sub, , Answer(DialogResult.OK))
+                   Assert.Contains(",7,0,9" & vbLf, File.ReadAllText(Path.Combine(dir, f1)))
+                   File.Delete(Path.Combine(dir, f1))
+                   c.MnuBaixarTodos.PerformClick()
+                   ModelJobs.RunQueue()
+                   Assert.Contains(",7,0,9,0,0", File.ReadAllText(Path.Combine(dir, f2)))
+                   c.ListView1.Items(1).Selected = True
+                   c.MnuDeletar.PerformClick()
+                   ModelJobs.RunQueue()
+                   Assert.DoesNotContain(f2, Ask("DL200 DIR"))
+                   Assert.Contains(f1, Ask("DL200 DIR"))
+                   Run(c.cmdFormatarMem)
+                   Assert.Equal("No files.", Ask("DL200 DIR"))
+               End Sub, " --tcp 502")
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub DL200CommandWhileOfflineIsRefusedAndQueuesNothing()
+        Dim c = Comm(3)
+        Texts.Clear()
+        Click(c.cmdAquiR1Iniciar)
+        Click(c.cmdExplorarMem)
+        Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Texts)
+        Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
+        Done()
+    End Sub
+End Class
