@@ -16,8 +16,18 @@ Public Class SD3000Tests
         Ui.Pump(300)
     End Sub
 
+    ''' <summary>
+    ''' Completions of the program's BackgroundWorkers (the cyclic poll started by frmMain's timers) are posted to
+    ''' the context current when they start; xunit's per-test context runs them on a pool thread, where My.Forms
+    ''' builds a second frmMain (whose Load recreates Trab). The WinForms context keeps them on this thread.
+    ''' </summary>
+    Private Shared Sub OnUiThread()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+    End Sub
+
     <Fact>
     Public Sub WorkspaceNodesOpenScreensIncludingDataLog()
+        OnUiThread()
         Try
             NewFile("SD3000/V1")
             For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nDataLog"}
@@ -31,15 +41,21 @@ Public Class SD3000Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Hangs in a dialog when run after the other suites; open")>
+    <Fact>
     Public Sub ConfigFieldsAndXSTableWrittenIntoTrab()
+        OnUiThread()
         Try
             NewFile("SD3000/V2")
             Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
             cfg.nUpDowOffSet.Value = -5
-            cfg.dgViewLinXS.Rows(0).Cells(1).Value = "12"
-            cfg.dgViewLinXS.Rows(0).Cells(2).Value = "abc"
-            Assert.True(cfg.FunBlnSalvarConfigDB_SD3000())
+            Dim ok As Boolean, n = ModelJobs.Said.Count
+            Ui.WithDialogs(Sub()
+                               cfg.dgViewLinXS.Rows(0).Cells(1).Value = "12"
+                               cfg.dgViewLinXS.Rows(0).Cells(2).Value = "abc"
+                               ok = cfg.FunBlnSalvarConfigDB_SD3000()
+                           End Sub, answer:=AddressOf ModelJobs.Answer)
+            Assert.True(ok)
+            Assert.Equal({"Valor não numérico."}, ModelJobs.Said.Skip(n))
             Assert.Equal(65531, Trab("SD3000_Config", "OSETMA"))
             Assert.Equal(12, Trab("SD3000_Config", "LINIXS01"))
             Assert.Equal(0, Trab("SD3000_Config", "LINOXS01"))
@@ -48,8 +64,9 @@ Public Class SD3000Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites; open")>
+    <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
+        OnUiThread()
         Using d As New Instrument(19)
             Try
                 Reg(15, 9)
@@ -74,10 +91,12 @@ Public Class SD3000Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites; open")>
+    <Fact>
     Public Sub StatusForceAndResetRelay1WriteRSA()
+        OnUiThread()
         Using d As New Instrument(34)
             Try
+                For Each a In {22, 24, 26} : Reg(a, 5) : Next ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
                 Upload()
                 Pick("nVizualizarStatus")
                 Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
