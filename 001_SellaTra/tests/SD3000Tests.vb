@@ -98,12 +98,75 @@ Public Class SD3000Tests
             Try
                 For Each a In {22, 24, 26} : Reg(a, 5) : Next ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
                 Upload()
+                Assert.Equal(5, Trab("SD3000_Config", "TMDESC")) ' model 34's upload kept
                 Pick("nVizualizarStatus")
                 Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
                 Ui.WithDialogs(Sub() Click(st.cmdForceRele1))
                 Assert.True(Run(Function() Reg(45) = 4))
                 Ui.WithDialogs(Sub() Click(st.cmdResetRele1))
                 Assert.True(Run(Function() Reg(45) <> 4))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XSTableSortedAscendingAndMultipliedThenWrittenIntoTrab()
+        OnUiThread()
+        Try
+            NewFile("SD3000/V1")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, g = cfg.dgViewLinXS, n = ModelJobs.Said.Count
+            For Each r In {({0, 30, 3}), ({1, 10, 1}), ({2, 20, 2})}
+                g.Rows(r(0)).Cells(1).Value = r(1) : g.Rows(r(0)).Cells(2).Value = r(2)
+            Next
+            Ui.WithDialogs(Sub() Click(cfg.cmdOrdenarCrescenteLIN_XS), answer:=Sub(f)
+                                                                                  Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
+                                                                                  If t IsNot Nothing Then t.Text = "3"
+                                                                                  f.DialogResult = DialogResult.OK
+                                                                              End Sub)
+            cfg.radioFatorMulXS.Checked = True
+            For Each fator In {"x", "2"}
+                cfg.txtFatorMulXS.Text = fator
+                Ui.WithDialogs(Sub() Click(cfg.cmdFatorMulXS), answer:=AddressOf ModelJobs.Answer)
+            Next
+            Assert.Equal(1, ModelJobs.Said.Count - n) ' the non-numeric factor is refused
+            Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
+            Assert.Equal({10.0, 2, 20, 4, 30, 6}, {"LINIXS01", "LINOXS01", "LINIXS02", "LINOXS02", "LINIXS03", "LINOXS03"}.Select(Function(m) Trab("SD3000_Config", m)))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroXSAndSerialThroughTheInstrument()
+        OnUiThread()
+        ModelJobs.Calibrate(19, "SD3000/V1", "cmdZeroEscalaXS")
+    End Sub
+
+    <Fact>
+    Public Sub DataLogNewFileRegistersReadingsTwice()
+        OnUiThread()
+        Dim log = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "sd.Log")
+        If IO.File.Exists(log) Then IO.File.Delete(log)
+        Using d As New Instrument(19)
+            Try
+                Reg(9, 321)
+                Upload()
+                Pick("nDataLog")
+                Assert.True(Run(Function() MGE_CheckIsFormOpened("frmSD3000_DataLog")))
+                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
+                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd.Log"))
+                Ui.Pump(300)
+                For i = 1 To 2
+                    Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+                Next
+                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(log)
+                Dim rs = db.OpenRecordset("SELECT [Index], TAG, XS FROM SD3000_Log ORDER BY [Index]")
+                Dim rows As New List(Of String)
+                Do Until rs.EOF : rows.Add(rs.Fields(0).Value & rs.Fields(1).Value & rs.Fields(2).Value) : rs.MoveNext() : Loop
+                rs.Close() : db.Close()
+                Assert.Equal({"0P0321", "1P1321"}, rows)
             Finally
                 CloseFile()
             End Try
