@@ -172,4 +172,36 @@ Public Class SD3000Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TrendStartRecordsReadingsIntoTheHistoryThenStop()
+        OnUiThread()
+        Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "SD3000.his")
+        If IO.File.Exists(his) Then IO.File.Delete(his)
+        Using d As New Instrument(19)
+            Try
+                Reg(9, 250)
+                Upload()
+                Pick("nGrafico")
+                Assert.True(Run(Function() MGE_CheckIsFormOpened("frmSD3000_Chart")))
+                Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
+                Click(c.cmdHistorico)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
+                MyProject.Forms.frmHistorico.Close()
+                Ui.WithDialogs(Sub()
+                                   Click(c.cmdIniciar)
+                                   Ui.Pump(2000)
+                                   Click(c.cmdParar)
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
+                Dim rs = db.OpenRecordset("SELECT CXSV FROM SD3000_Grafico")
+                Dim v As New List(Of Double)
+                Do Until rs.EOF : v.Add(rs.Fields(0).Value) : rs.MoveNext() : Loop
+                rs.Close() : db.Close()
+                Assert.Contains(250.0, v)
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
