@@ -204,4 +204,25 @@ Public Class SD3000Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LigaDesligaAndSRETWriteTheInstrument()
+        OnUiThread()
+        Using d As New Instrument(34)
+            Try
+                For Each a In {22, 24, 26} : Reg(a, 5) : Next
+                Upload()
+                Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
+                For Each st In {({cfg.btnLiga, 8}), ({cfg.btnDesliga, 2})}
+                    Ui.WithDialogs(Sub() Click(st(0)))
+                    Assert.True(Run(Function() Reg(45) = CInt(st(1))), CStr(st(1)))
+                Next
+                cfg.trbRetVal.Value = 30
+                Ui.WithDialogs(Sub() Click(cfg.dwlSRET))
+                Assert.True(Run(Function() Reg(46) = 30))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
 End Class
