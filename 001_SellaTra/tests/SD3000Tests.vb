@@ -25,6 +25,13 @@ Public Class SD3000Tests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
 
+    ''' <summary>Waits while frmMain's timer opens a screen asked for online; a box it shows (e.g. a history file of another model left by an earlier test) is answered.</summary>
+    Private Shared Function Opens(ByVal name As String) As Boolean
+        Dim ok As Boolean
+        Ui.WithDialogs(Sub() ok = Run(Function() MGE_CheckIsFormOpened(name)), answer:=AddressOf ModelJobs.Answer)
+        Return ok
+    End Function
+
     <Fact>
     Public Sub WorkspaceNodesOpenScreensIncludingDataLog()
         OnUiThread()
@@ -154,7 +161,7 @@ Public Class SD3000Tests
                 Reg(9, 321)
                 Upload()
                 Pick("nDataLog")
-                Assert.True(Run(Function() MGE_CheckIsFormOpened("frmSD3000_DataLog")))
+                Assert.True(Opens("frmSD3000_DataLog"))
                 Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
                 Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd.Log"))
                 Ui.Pump(300)
@@ -183,7 +190,7 @@ Public Class SD3000Tests
                 Reg(9, 250)
                 Upload()
                 Pick("nGrafico")
-                Assert.True(Run(Function() MGE_CheckIsFormOpened("frmSD3000_Chart")))
+                Assert.True(Opens("frmSD3000_Chart"))
                 Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
                 Click(c.cmdHistorico)
                 Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
