@@ -12,8 +12,10 @@ Public Class SD3000Tests
 
     Private Shared Sub Pick(ByVal node As String)
         Dim t = MyProject.Forms.frmSD3000_Explorer.trwSD3000Config
-        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
-        Ui.Pump(300)
+        Ui.WithDialogs(Sub()
+                           t.SelectedNode = t.Nodes.Find(node, True)(0)
+                           Ui.Pump(300)
+                       End Sub, DialogResult.Cancel)
     End Sub
 
     ''' <summary>
@@ -192,7 +194,7 @@ Public Class SD3000Tests
                 Pick("nGrafico")
                 Assert.True(Opens("frmSD3000_Chart"))
                 Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
-                Click(c.cmdHistorico)
+                Ui.WithDialogs(Sub() Click(c.cmdHistorico), answer:=AddressOf ModelJobs.Answer) ' a history file of another model is refused
                 Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
                 MyProject.Forms.frmHistorico.Close()
                 Ui.WithDialogs(Sub()
