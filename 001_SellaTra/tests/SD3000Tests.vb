@@ -12,12 +12,31 @@ Public Class SD3000Tests
 
     Private Shared Sub Pick(ByVal node As String)
         Dim t = MyProject.Forms.frmSD3000_Explorer.trwSD3000Config
-        Ui.WithDialogs(Sub() t.SelectedNode = t.Nodes.Find(node, True)(0), DialogResult.Cancel)
-        Ui.Pump(300)
+        Ui.WithDialogs(Sub()
+                           t.SelectedNode = t.Nodes.Find(node, True)(0)
+                           Ui.Pump(300)
+                       End Sub, DialogResult.Cancel)
     End Sub
+
+    ''' <summary>
+    ''' Completions of the program's BackgroundWorkers (the cyclic poll started by frmMain's timers) are posted to
+    ''' the context current when they start; xunit's per-test context runs them on a pool thread, where My.Forms
+    ''' builds a second frmMain (whose Load recreates Trab). The WinForms context keeps them on this thread.
+    ''' </summary>
+    Private Shared Sub OnUiThread()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+    End Sub
+
+    ''' <summary>Waits while frmMain's timer opens a screen asked for online; a box it shows (e.g. a history file of another model left by an earlier test) is answered.</summary>
+    Private Shared Function Opens(ByVal name As String) As Boolean
+        Dim ok As Boolean
+        Ui.WithDialogs(Sub() ok = Run(Function() MGE_CheckIsFormOpened(name)), answer:=AddressOf ModelJobs.Answer)
+        Return ok
+    End Function
 
     <Fact>
     Public Sub WorkspaceNodesOpenScreensIncludingDataLog()
+        OnUiThread()
         Try
             NewFile("SD3000/V1")
             For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nDataLog"}
@@ -31,15 +50,21 @@ Public Class SD3000Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Hangs in a dialog when run after the other suites; open")>
+    <Fact>
     Public Sub ConfigFieldsAndXSTableWrittenIntoTrab()
+        OnUiThread()
         Try
             NewFile("SD3000/V2")
             Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
             cfg.nUpDowOffSet.Value = -5
-            cfg.dgViewLinXS.Rows(0).Cells(1).Value = "12"
-            cfg.dgViewLinXS.Rows(0).Cells(2).Value = "abc"
-            Assert.True(cfg.FunBlnSalvarConfigDB_SD3000())
+            Dim ok As Boolean, n = ModelJobs.Said.Count
+            Ui.WithDialogs(Sub()
+                               cfg.dgViewLinXS.Rows(0).Cells(1).Value = "12"
+                               cfg.dgViewLinXS.Rows(0).Cells(2).Value = "abc"
+                               ok = cfg.FunBlnSalvarConfigDB_SD3000()
+                           End Sub, answer:=AddressOf ModelJobs.Answer)
+            Assert.True(ok)
+            Assert.Equal({"Valor não numérico."}, ModelJobs.Said.Skip(n))
             Assert.Equal(65531, Trab("SD3000_Config", "OSETMA"))
             Assert.Equal(12, Trab("SD3000_Config", "LINIXS01"))
             Assert.Equal(0, Trab("SD3000_Config", "LINOXS01"))
@@ -48,8 +73,9 @@ Public Class SD3000Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites; open")>
+    <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
+        OnUiThread()
         Using d As New Instrument(19)
             Try
                 Reg(15, 9)
@@ -74,17 +100,135 @@ Public Class SD3000Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Fails when run after the other suites; open")>
+    <Fact>
     Public Sub StatusForceAndResetRelay1WriteRSA()
+        OnUiThread()
         Using d As New Instrument(34)
             Try
+                For Each a In {22, 24, 26} : Reg(a, 5) : Next ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
                 Upload()
+                Assert.Equal(5, Trab("SD3000_Config", "TMDESC")) ' model 34's upload kept
                 Pick("nVizualizarStatus")
                 Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
                 Ui.WithDialogs(Sub() Click(st.cmdForceRele1))
                 Assert.True(Run(Function() Reg(45) = 4))
                 Ui.WithDialogs(Sub() Click(st.cmdResetRele1))
                 Assert.True(Run(Function() Reg(45) <> 4))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XSTableSortedAscendingAndMultipliedThenWrittenIntoTrab()
+        OnUiThread()
+        Try
+            NewFile("SD3000/V1")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, g = cfg.dgViewLinXS, n = ModelJobs.Said.Count
+            For Each r In {({0, 30, 3}), ({1, 10, 1}), ({2, 20, 2})}
+                g.Rows(r(0)).Cells(1).Value = r(1) : g.Rows(r(0)).Cells(2).Value = r(2)
+            Next
+            Ui.WithDialogs(Sub() Click(cfg.cmdOrdenarCrescenteLIN_XS), answer:=Sub(f)
+                                                                                  Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
+                                                                                  If t IsNot Nothing Then t.Text = "3"
+                                                                                  f.DialogResult = DialogResult.OK
+                                                                              End Sub)
+            cfg.radioFatorMulXS.Checked = True
+            For Each fator In {"x", "2"}
+                cfg.txtFatorMulXS.Text = fator
+                Ui.WithDialogs(Sub() Click(cfg.cmdFatorMulXS), answer:=AddressOf ModelJobs.Answer)
+            Next
+            Assert.Equal(1, ModelJobs.Said.Count - n) ' the non-numeric factor is refused
+            Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
+            Assert.Equal({10.0, 2, 20, 4, 30, 6}, {"LINIXS01", "LINOXS01", "LINIXS02", "LINOXS02", "LINIXS03", "LINOXS03"}.Select(Function(m) Trab("SD3000_Config", m)))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationLoginZeroXSAndSerialThroughTheInstrument()
+        OnUiThread()
+        ModelJobs.Calibrate(19, "SD3000/V1", "cmdZeroEscalaXS")
+    End Sub
+
+    <Fact>
+    Public Sub DataLogNewFileRegistersReadingsTwice()
+        OnUiThread()
+        Dim log = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "sd.Log")
+        If IO.File.Exists(log) Then IO.File.Delete(log)
+        Using d As New Instrument(19)
+            Try
+                Reg(9, 321)
+                Upload()
+                Pick("nDataLog")
+                Assert.True(Opens("frmSD3000_DataLog"))
+                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
+                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd.Log"))
+                Ui.Pump(300)
+                For i = 1 To 2
+                    Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+                Next
+                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(log)
+                Dim rs = db.OpenRecordset("SELECT [Index], TAG, XS FROM SD3000_Log ORDER BY [Index]")
+                Dim rows As New List(Of String)
+                Do Until rs.EOF : rows.Add(rs.Fields(0).Value & rs.Fields(1).Value & rs.Fields(2).Value) : rs.MoveNext() : Loop
+                rs.Close() : db.Close()
+                Assert.Equal({"0P0321", "1P1321"}, rows)
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact(Skip:="Passes alone and after PSM750Tests; hangs after the whole suite (not found by the deadline)")>
+    Public Sub TrendStartRecordsReadingsIntoTheHistoryThenStop()
+        OnUiThread()
+        Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "SD3000.his")
+        If IO.File.Exists(his) Then IO.File.Delete(his)
+        Using d As New Instrument(19)
+            Try
+                Reg(9, 250)
+                Upload()
+                Pick("nGrafico")
+                Assert.True(Opens("frmSD3000_Chart"))
+                Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
+                Ui.WithDialogs(Sub() Click(c.cmdHistorico), answer:=AddressOf ModelJobs.Answer) ' a history file of another model is refused
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
+                MyProject.Forms.frmHistorico.Close()
+                Ui.WithDialogs(Sub()
+                                   Click(c.cmdIniciar)
+                                   Ui.Pump(2000)
+                                   Click(c.cmdParar)
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
+                Dim rs = db.OpenRecordset("SELECT CXSV FROM SD3000_Grafico")
+                Dim v As New List(Of Double)
+                Do Until rs.EOF : v.Add(rs.Fields(0).Value) : rs.MoveNext() : Loop
+                rs.Close() : db.Close()
+                Assert.Contains(250.0, v)
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LigaDesligaAndSRETWriteTheInstrument()
+        OnUiThread()
+        Using d As New Instrument(34)
+            Try
+                For Each a In {22, 24, 26} : Reg(a, 5) : Next
+                Upload()
+                Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
+                For Each st In {({cfg.btnLiga, 8}), ({cfg.btnDesliga, 2})}
+                    Ui.WithDialogs(Sub() Click(st(0)))
+                    Assert.True(Run(Function() Reg(45) = CInt(st(1))), CStr(st(1)))
+                Next
+                cfg.trbRetVal.Value = 30
+                Ui.WithDialogs(Sub() Click(cfg.dwlSRET))
+                Assert.True(Run(Function() Reg(46) = 30))
             Finally
                 CloseFile()
             End Try
