@@ -153,4 +153,23 @@ Public Class PSM750Tests
         ch.Close()
         CloseFile()
     End Sub
+
+    ''' <summary>Remote setpoint puts 0 in PSM750A_Config offset 5 and register 5 and locks the local setpoint entry; local writes 1 and opens it again.</summary>
+    <Fact>
+    Public Sub SetpointRemoteAndLocal()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Online(download:=True)
+            Dim f = MyProject.Forms.frmPSM750
+            Regs(5, v:=7)
+            Dlg(Sub() f.optSPRemoto.PerformClick())
+            RunQueue()
+            Assert.Equal({0, 0, 1}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
+            Dlg(Sub() f.optSPLocal.PerformClick())
+            RunQueue()
+            Assert.Equal({1, 1, 0}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
+            CloseFile()
+        End Using
+    End Sub
 End Class

@@ -247,4 +247,28 @@ Public Class XM101Tests
         Points = CInt(r.Fields(0).Value)
         r.Close() : db.Close()
     End Function
+
+    <Fact>
+    Public Sub AnalogOutputSpanS1S2ShowCalibRegistersInGrid()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+            Dim c As frmXM101_Calibracao = MyProject.Forms.frmXM101_Calibracao
+            DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+            Dim g = c.dgCalibSaidas
+            For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
+                Click(b)
+                Assert.Equal(64, gintOnLineStatus And 64)
+                Ui.Pump(2000)
+                Dim s = If(b Is c.cmdSpanS1AnaTensao, "S1_Tensão", "S2_Corrente")
+                Assert.True(Run(Function() g.Rows.Count > 0 AndAlso CStr(g.Rows(0).Cells(2).Value) = s), s)
+            Next
+            c.Close()
+            GC.Collect() : GC.WaitForPendingFinalizers()
+            Assert.Equal(0, gintOnLineStatus And 64)
+            ModelRun.CloseFile()
+        End Using
+    End Sub
 End Class
