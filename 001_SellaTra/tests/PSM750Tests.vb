@@ -154,7 +154,7 @@ Public Class PSM750Tests
         CloseFile()
     End Sub
 
-    ''' <summary>Remote setpoint puts 0 in PSM750A_Config offset 5 and register 5 and locks the local setpoint entry; local writes 1 and opens it again.</summary>
+    ''' <summary>Remote setpoint puts 0 in PSM750A_Config offset 5 and register 5 and locks the local setpoint entry; local writes 1 and opens it again. Down and Automatic write register 3; zero AD of input 2 writes register 31.</summary>
     <Fact>
     Public Sub SetpointRemoteAndLocal()
         Said.Clear()
@@ -169,6 +169,18 @@ Public Class PSM750Tests
             Dlg(Sub() f.optSPLocal.PerformClick())
             RunQueue()
             Assert.Equal({1, 1, 0}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
+            Dim r As New List(Of Integer)
+            For Each o In {f.optDown, f.optAutomatico}
+                Dlg(Sub() o.PerformClick())
+                RunQueue()
+                r.Add(Regs(3)(0))
+            Next
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Click(f.cmdSendZeroAD1)
+            RunQueue()
+            Assert.Equal({32, 32, 1500}, {r(0), r(1), Regs(31)(0)})
             CloseFile()
         End Using
     End Sub

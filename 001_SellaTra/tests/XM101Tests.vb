@@ -271,4 +271,18 @@ Public Class XM101Tests
             ModelRun.CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WorkspaceModbusMonitorOfflineCommunicationAndAnimationNodes()
+        ModelJobs.NewFile("XM101/V3")
+        Dim tv = MyProject.Forms.frmXM101_Explorer.trwXM101Config
+        ModelJobs.SelectNode(tv, "nMonitoringModbus", DialogResult.Cancel)
+        Assert.True(MGE_CheckIsFormOpened("frmmonitoracao"))
+        Dim s = ModelJobs.SelectNode(tv, "nCommunication", DialogResult.Cancel)
+        Assert.Single(s) ' frmOnline, as offline
+        Assert.False(MGE_CheckIsFormOpened("frmXM101_Dwl_Up"))
+        ModelJobs.SelectNode(tv, "nAnimation", DialogResult.Cancel)
+        Assert.True(MyProject.Forms.frmXM101_Explorer.MnuNovo.Enabled)
+        ModelRun.CloseFile()
+    End Sub
 End Class
