@@ -285,4 +285,25 @@ Public Class XM101Tests
         Assert.True(MyProject.Forms.frmXM101_Explorer.MnuNovo.Enabled)
         ModelRun.CloseFile()
     End Sub
+
+    <Fact>
+    Public Sub StatusReadShowsAlarmAndSetResetUntilStopped()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using New Instrument(13)
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
+            ModelJobs.RunQueue()
+            Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
+            ModelJobs.Regs(MDBFunInt_GetOffsetXM101("MSA1"), v:=2)
+            ModelJobs.Regs(MDBFunInt_GetOffsetXM101("SR01"), v:=1)
+            Click(st.cmdLeitura)
+            Assert.Equal(32, gintOnLineStatus And 32)
+            Assert.True(Run(Function() st.lblStatusAlarme2.Text = "Ativado" AndAlso st.lblSetReset.Text = "Set"), st.lblStatusAlarme2.Text & st.lblSetReset.Text)
+            Assert.Equal("Desativado", st.lblStatusAlarme1.Text)
+            Click(st.cmdLeitura)
+            Assert.Equal(0, gintOnLineStatus And 32)
+            ModelRun.CloseFile()
+        End Using
+    End Sub
 End Class
