@@ -306,4 +306,17 @@ Public Class XM101Tests
             ModelRun.CloseFile()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ConfigAlarmsAndRetransmissionGoToTrab()
+        ModelJobs.NewFile("XM101/V2")
+        Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
+        Dim sp = cfg.nUpDowSetPoint1.Maximum ' the indication range bounds the setpoint
+        cfg.nUpDowSetPoint1.Value = sp : cfg.nUpDowHisterese2.Value = 3 : cfg.nUpDwnLHighS1.Value = -5
+        cfg.cmbTRFaixaS1.SelectedIndex = 1 : cfg.cmbTRReferenciaS1.SelectedIndex = 1
+        cfg.cmbTRFaixaS2.SelectedIndex = 0 : cfg.cmbTRReferenciaS2.SelectedIndex = 1
+        Click(cfg.cmdfechar)
+        Assert.Equal({CDbl(sp), 3, 65531, 3 Or 16}, {"S101", "H201", "RM01", "TR01"}.Select(Function(m) Trab("XM101_Config", m)).ToArray())
+        ModelRun.CloseFile()
+    End Sub
 End Class
