@@ -249,7 +249,7 @@ Public Class XM101Tests
     End Function
 
     <Fact>
-    Public Sub AnalogOutputSpanS1S2ShowCalibRegistersInGrid()
+    Public Sub Span10VAndAnalogOutputSpanS1S2ShowCalibRegistersInGrid()
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Using New Instrument(12)
             ModelJobs.NewFile("XM101/V1")
@@ -257,6 +257,11 @@ Public Class XM101Tests
             MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
             Dim c As frmXM101_Calibracao = MyProject.Forms.frmXM101_Calibracao
             DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+            ModelJobs.Regs(&HCA0E, v:=1000) ' the 10 V span reading (hundredths) and its AD
+            ModelJobs.Regs(&HCA0F, v:=61000)
+            Click(c.cmdSpan10V)
+            ModelJobs.RunQueue()
+            Assert.Equal({"10", "61000"}, {c.txtSpan10V.Text, c.txtSpanAD10V.Text})
             Dim g = c.dgCalibSaidas
             For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
                 Click(b)
