@@ -153,4 +153,35 @@ Public Class PSM750Tests
         ch.Close()
         CloseFile()
     End Sub
+
+    ''' <summary>Remote setpoint puts 0 in PSM750A_Config offset 5 and register 5 and locks the local setpoint entry; local writes 1 and opens it again. Down and Automatic write register 3; zero AD of input 2 writes register 31.</summary>
+    <Fact>
+    Public Sub SetpointRemoteAndLocal()
+        Said.Clear()
+        Using New Instrument(4)
+            NewFile(4)
+            Online(download:=True)
+            Dim f = MyProject.Forms.frmPSM750
+            Regs(5, v:=7)
+            Dlg(Sub() f.optSPRemoto.PerformClick())
+            RunQueue()
+            Assert.Equal({0, 0, 1}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
+            Dlg(Sub() f.optSPLocal.PerformClick())
+            RunQueue()
+            Assert.Equal({1, 1, 0}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
+            Dim r As New List(Of Integer)
+            For Each o In {f.optDown, f.optAutomatico}
+                Dlg(Sub() o.PerformClick())
+                RunQueue()
+                r.Add(Regs(3)(0))
+            Next
+            f.txtSenha.Text = "1234"
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Click(f.cmdSendZeroAD1)
+            RunQueue()
+            Assert.Equal({32, 32, 1500}, {r(0), r(1), Regs(31)(0)})
+            CloseFile()
+        End Using
+    End Sub
 End Class

@@ -247,4 +247,81 @@ Public Class XM101Tests
         Points = CInt(r.Fields(0).Value)
         r.Close() : db.Close()
     End Function
+
+    <Fact>
+    Public Sub Span10VAndAnalogOutputSpanS1S2ShowCalibRegistersInGrid()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using New Instrument(12)
+            ModelJobs.NewFile("XM101/V1")
+            ModelJobs.Online()
+            MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+            Dim c As frmXM101_Calibracao = MyProject.Forms.frmXM101_Calibracao
+            DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
+            ModelJobs.Regs(&HCA0E, v:=1000) ' the 10 V span reading (hundredths) and its AD
+            ModelJobs.Regs(&HCA0F, v:=61000)
+            Click(c.cmdSpan10V)
+            ModelJobs.RunQueue()
+            Assert.Equal({"10", "61000"}, {c.txtSpan10V.Text, c.txtSpanAD10V.Text})
+            Dim g = c.dgCalibSaidas
+            For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
+                Click(b)
+                Assert.Equal(64, gintOnLineStatus And 64)
+                Ui.Pump(2000)
+                Dim s = If(b Is c.cmdSpanS1AnaTensao, "S1_Tensão", "S2_Corrente")
+                Assert.True(Run(Function() g.Rows.Count > 0 AndAlso CStr(g.Rows(0).Cells(2).Value) = s), s)
+            Next
+            c.Close()
+            GC.Collect() : GC.WaitForPendingFinalizers()
+            Assert.Equal(0, gintOnLineStatus And 64)
+            ModelRun.CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkspaceModbusMonitorOfflineCommunicationAndAnimationNodes()
+        ModelJobs.NewFile("XM101/V3")
+        Dim tv = MyProject.Forms.frmXM101_Explorer.trwXM101Config
+        ModelJobs.SelectNode(tv, "nMonitoringModbus", DialogResult.Cancel)
+        Assert.True(MGE_CheckIsFormOpened("frmmonitoracao"))
+        Dim s = ModelJobs.SelectNode(tv, "nCommunication", DialogResult.Cancel)
+        Assert.Single(s) ' frmOnline, as offline
+        Assert.False(MGE_CheckIsFormOpened("frmXM101_Dwl_Up"))
+        ModelJobs.SelectNode(tv, "nAnimation", DialogResult.Cancel)
+        Assert.True(MyProject.Forms.frmXM101_Explorer.MnuNovo.Enabled)
+        ModelRun.CloseFile()
+    End Sub
+
+    <Fact>
+    Public Sub StatusReadShowsAlarmAndSetResetUntilStopped()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using New Instrument(13)
+            ModelJobs.NewFile("XM101/V2")
+            ModelJobs.Online()
+            ModelJobs.SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
+            ModelJobs.RunQueue()
+            Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
+            ModelJobs.Regs(MDBFunInt_GetOffsetXM101("MSA1"), v:=2)
+            ModelJobs.Regs(MDBFunInt_GetOffsetXM101("SR01"), v:=1)
+            Click(st.cmdLeitura)
+            Assert.Equal(32, gintOnLineStatus And 32)
+            Assert.True(Run(Function() st.lblStatusAlarme2.Text = "Ativado" AndAlso st.lblSetReset.Text = "Set"), st.lblStatusAlarme2.Text & st.lblSetReset.Text)
+            Assert.Equal("Desativado", st.lblStatusAlarme1.Text)
+            Click(st.cmdLeitura)
+            Assert.Equal(0, gintOnLineStatus And 32)
+            ModelRun.CloseFile()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfigAlarmsAndRetransmissionGoToTrab()
+        ModelJobs.NewFile("XM101/V2")
+        Dim cfg As frmXM101_Config = MyProject.Forms.frmXM101_Config
+        Dim sp = cfg.nUpDowSetPoint1.Maximum ' the indication range bounds the setpoint
+        cfg.nUpDowSetPoint1.Value = sp : cfg.nUpDowHisterese2.Value = 3 : cfg.nUpDwnLHighS1.Value = -5
+        cfg.cmbTRFaixaS1.SelectedIndex = 1 : cfg.cmbTRReferenciaS1.SelectedIndex = 1
+        cfg.cmbTRFaixaS2.SelectedIndex = 0 : cfg.cmbTRReferenciaS2.SelectedIndex = 1
+        Click(cfg.cmdfechar)
+        Assert.Equal({CDbl(sp), 3, 65531, 3 Or 16}, {"S101", "H201", "RM01", "TR01"}.Select(Function(m) Trab("XM101_Config", m)).ToArray())
+        ModelRun.CloseFile()
+    End Sub
 End Class
