@@ -511,7 +511,6 @@ Partial Public Class frmMain
             sub_AjustaMenuToolBar(MnuGoOnline, , Nothing, True, _tbToolBar_Online, , , True)
 
             frmOnline.ShowDialog()
-            Me.Enabled = True ' Mono leaves this window disabled when the dialog ends by Hide (Com Prm)
 
         End If
 

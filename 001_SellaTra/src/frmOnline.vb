@@ -151,8 +151,8 @@ Public Class frmOnline
         Me.dgViewScan.Columns(6).HeaderText = GetStrings(288 + gintLanguage)
     End Sub
 
-    Private Sub frmOnline_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-
+    Private Sub frmOnline_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        If Me.Modal Then Me.Enabled = True ' Mono's ShowDialog disables every open form, this one too when it was shown before (Com Prm Fechar)
     End Sub
     Private Sub frmOnline_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -1467,7 +1467,7 @@ Public Class frmOnline
         gbytID = gArrayScan(0)
         frmCommPrm.Show()
         frmCommPrm.ReadDevice()
-        Me.Hide()
+        If Me.Modal Then Me.DialogResult = DialogResult.OK Else Me.Hide() ' (Mono re-enables the other windows only when a dialog closes)
     End Sub
 
     Private Sub optEspecificar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optEspecificar.CheckedChanged

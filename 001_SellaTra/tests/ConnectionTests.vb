@@ -179,8 +179,18 @@ Public Class ConnectionTests
             c.cmbNovoIDP1.SelectedIndex = 4
             Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
             Assert.Equal(5, Instrument.Reg(5, off))
-            c.Close() ' (Fechar shows the scan window modally again, and Mono leaves it disabled: no click reaches it)
-            XM101Tests.Click(MyProject.Forms.frmOnline.cmdSair)
+            ' Fechar scans again and shows frmOnline modally: it lists the device at ID 5 and is left through Sair.
+            Dim o As frmOnline = MyProject.Forms.frmOnline, seen As String = Nothing, tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    If Not o.Modal Then Return
+                                    tm.Stop()
+                                    seen = o.dgViewScan.Rows(0).Cells(0).Value & "|" & o.cmdSair.CanSelect
+                                    If o.cmdSair.CanSelect Then o.cmdSair.PerformClick() Else o.DialogResult = DialogResult.Cancel
+                                End Sub
+            tm.Start()
+            c.cmdFechar.PerformClick()
+            tm.Dispose()
+            Assert.Equal("5|True", seen)
             Assert.Empty(Msgs)
             Assert.False(c.Visible Or MyProject.Forms.frmOnline.Visible)
             Assert.True(P.Main.Enabled)
@@ -259,5 +269,47 @@ Public Class ConnectionTests
             dev.Dispose()
             ModelRun.CloseFile() ' (closes frmOnline too)
         End Try
+    End Sub
+
+    ' frmPrgBar Cancelar during the logger's Baixar Todos (two files): ABORT is sent, the file being fetched ends with the
+    ' cancel mark, and the next file is not fetched.
+    <Fact>
+    Public Sub PrgBarCancelarAbortsTheLoggerDownload()
+        Dim dir = Path.Combine(Path.GetTempPath(), "p2dl" & Process.GetCurrentProcess().Id), tm As New Timer With {.Interval = 1}
+        Directory.CreateDirectory(dir)
+        Using New Instrument(21, args:="--dl200 6342 --tcp 502")
+            Try
+                W7.NewFile(21)
+                Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
+                ex.trwDL200Config.SelectedNode = ex.trwDL200Config.Nodes.Find("nCommunication", True)(0)
+                Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
+                c.txtIPAddress.Text = "127.0.0.1"
+                c.cmdComSettApply.PerformClick()
+                For Each b In {c.cmdDownload, c.cmdAquiR1Iniciar, c.cmdAquiR2Iniciar, c.cmdExplorarMem}
+                    c.tabComm.SelectedTab = ModelJobs.Page(b)
+                    Ui.WithDialogs(Sub() b.PerformClick(), answer:=AddressOf Note)
+                    ModelJobs.RunQueue()
+                Next
+                Assert.Equal(2, c.ListView1.Items.Count)
+                c.txtFileOpened.Text = dir
+                AddHandler tm.Tick, Sub()
+                                        Dim g = Application.OpenForms.OfType(Of frmPrgBar).FirstOrDefault()
+                                        If gblnBaixarArquivoDL200 AndAlso g IsNot Nothing AndAlso g.cmdCancelar.CanSelect Then tm.Stop() : g.cmdCancelar.PerformClick()
+                                    End Sub
+                tm.Start()
+                ModelJobs.Said.Clear()
+                c.MnuBaixarTodos.PerformClick()
+                ModelJobs.RunQueue()
+                Assert.Equal({"Cancelado transferência de dados do arquivo!"}, ModelJobs.Said)
+                Dim got = Directory.GetFiles(dir)
+                Assert.Equal(1, got.Length)
+                Assert.Contains("Tranfer Cancelled!", File.ReadAllText(got(0)))
+            Finally
+                tm.Dispose()
+                If (gintOnLineStatus And 1) <> 0 Then P.Main.sub_GoOffline()
+                ModelJobs.CloseFile()
+                Directory.Delete(dir, True)
+            End Try
+        End Using
     End Sub
 End Class
