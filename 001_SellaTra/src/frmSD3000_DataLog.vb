@@ -202,7 +202,10 @@ Public Class frmSD3000_DataLog
                      rsTrab.Fields("CanalCorrente").Value, rsTrab.Fields("TempInterna").Value,
                      strBrixMel, strBrixMassa,
                      strBrixEstimado, strPol, strNivel, strPureza, strXSLin, strRSLin}
+                    ' Mono raises CellValueChanged for an added row (.NET does not), which would write the half-filled row back.
+                    RemoveHandler dgLog.CellValueChanged, AddressOf dgLog_CellValueChanged
                     dgLog.Rows.Add(row)
+                    AddHandler dgLog.CellValueChanged, AddressOf dgLog_CellValueChanged
 
                     rsTrab.MoveNext()
 

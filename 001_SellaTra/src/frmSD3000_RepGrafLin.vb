@@ -449,6 +449,8 @@ Public Class frmSD3000_RepGrafLin
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgViewLinXS_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLinXS.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         ' Column 0 holds the read-only point number, so only edits to the reading or Brix columns
         ' are checked.
         If e.RowIndex > -1 And e.ColumnIndex > 0 Then
@@ -510,6 +512,8 @@ Public Class frmSD3000_RepGrafLin
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub dgViewLinRS_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLinRS.CellValueChanged
+        ' Mono raises CellValueChanged for rows added while the form is built (.NET does not); edits count from Load on.
+        If Not m_bInitOk Then Exit Sub
         ' Same checks as the XS table: numeric, and within -30000 to 30000 for both columns.
         If e.RowIndex > -1 And e.ColumnIndex > 0 Then
             dgViewLinRS.Refresh()
@@ -563,7 +567,7 @@ Public Class frmSD3000_RepGrafLin
     ''' Last Update: 12.06.2009
     ''' </remarks>
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Me.Dispose()
+        ' FormClosed disposes the form; disposing it first leaves Mono's modal loop running.
         Me.Close()
     End Sub
 
@@ -608,7 +612,7 @@ Public Class frmSD3000_RepGrafLin
         End With
 
 
-        Me.Dispose()
+        ' FormClosed disposes the form; disposing it first leaves Mono's modal loop running.
         Me.Close()
 
     End Sub

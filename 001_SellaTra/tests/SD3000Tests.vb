@@ -182,7 +182,7 @@ Public Class SD3000Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Passes alone and after PSM750Tests; hangs after the whole suite (not found by the deadline)")>
+    <Fact>
     Public Sub TrendStartRecordsReadingsIntoTheHistoryThenStop()
         OnUiThread()
         Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "SD3000.his")
@@ -200,7 +200,10 @@ Public Class SD3000Tests
                 Ui.WithDialogs(Sub()
                                    Click(c.cmdIniciar)
                                    Ui.Pump(2000)
+                                   Click(c.cmdPausarTrend) ' pause: rows still stored, the chart not redrawn
+                                   Assert.Equal("Continuar", c.cmdPausarTrend.Text)
                                    Click(c.cmdParar)
+                                   Assert.Equal("Pausar", c.cmdPausarTrend.Text) ' stop clears the pause
                                End Sub, answer:=AddressOf ModelJobs.Answer)
                 Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
                 Dim rs = db.OpenRecordset("SELECT CXSV FROM SD3000_Grafico")
@@ -229,6 +232,110 @@ Public Class SD3000Tests
                 cfg.trbRetVal.Value = 30
                 Ui.WithDialogs(Sub() Click(cfg.dwlSRET))
                 Assert.True(Run(Function() Reg(46) = 30))
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+    ''' <summary>Opens the linearization graph from the configuration; edit runs on it, then Validar or Cancelar.</summary>
+    Private Shared Sub Graph(ByVal edit As Action(Of frmSD3000_RepGrafLin), ByVal validar As Boolean)
+        Ui.WithDialogs(Sub() Click(MyProject.Forms.frmSD3000_Config.cmdLinAnaGrafico), answer:=Sub(f)
+                                                                                             Dim g = TryCast(f, frmSD3000_RepGrafLin)
+                                                                                             If g Is Nothing Then ModelJobs.Answer(f) : Return
+                                                                                             g.BeginInvoke(Sub()
+                                                                                                               edit(g)
+                                                                                                               CType(If(validar, g.cmdValidar, g.cmdCancelar), Button).PerformClick()
+                                                                                                           End Sub)
+                                                                                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinearizationGraphValidarCopiesBackXSAndRSAndCancelarKeepsThem()
+        OnUiThread()
+        Try
+            NewFile("SD3000/V1")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
+            Graph(Sub(g)
+                      g.dgViewLinXS.Rows(0).Cells(2).Value = "40000" ' out of range: refused, 0
+                      g.dgViewLinXS.Rows(1).Cells(2).Value = "33"
+                      g.dgViewLinRS.Rows(1).Cells(1).Value = "44"
+                  End Sub, True)
+            Assert.Equal(1, ModelJobs.Said.Count - n)
+            Graph(Sub(g) g.dgViewLinXS.Rows(1).Cells(2).Value = "99", False)
+            Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
+            Assert.Equal({0.0, 33, 44}, {"LINOXS01", "LINOXS02", "LINIRS02"}.Select(Function(m) Trab("SD3000_Config", m)))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HabilitaAjustesPasswordThenDACommandsWriteTheInstrument()
+        OnUiThread()
+        Using d As New Instrument(19)
+            Try
+                Upload()
+                Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
+                For Each pw In {"1", "9999"}
+                    Ui.WithDialogs(Sub()
+                                       Click(cfg.cmdPassword)
+                                       Run(Function() True)
+                                   End Sub, answer:=Sub(f)
+                                                        Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
+                                                        If t Is Nothing Then ModelJobs.Answer(f) Else t.Text = pw : f.DialogResult = DialogResult.OK
+                                                    End Sub)
+                Next
+                Assert.Equal({"Wrong password!"}, ModelJobs.Said.Skip(n))
+                Assert.True(Run(Function() cfg.cmdPassword.Text = "Desabilita Ajustes")) ' the instrument's bit 512 (register 17) clear: adjustments shown
+                cfg.nDUDA1.Value = 100 : cfg.nDUDA2.Value = 7 : cfg.nDUDA4.Value = 9
+                Ui.WithDialogs(Sub() Click(cfg.cmdSendCmdDAs))
+                Assert.True(Run(Function() Reg(30) = 100))
+                Assert.Equal({7, 0, 9}, {Reg(31), Reg(32), Reg(33)})
+                Assert.Equal(9, Trab("SD3000_Config", "DA4"))
+            Finally
+                MyProject.Forms.frmSD3000_Calibracao = Nothing
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+    <Fact>
+    Public Sub DataLogAtualizarLinXSExportarDeleteAndGraficoFt()
+        OnUiThread()
+        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, log = IO.Path.Combine(dir, "sd2.Log"), xls = IO.Path.Combine(dir, "sd2.xls")
+        For Each f In {log, xls} : IO.File.Delete(f) : Next
+        Using d As New Instrument(19)
+            Try
+                Reg(9, 321)
+                Upload()
+                Pick("nDataLog")
+                Assert.True(Opens("frmSD3000_DataLog"))
+                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog, g = dl.dgLog
+                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd2.Log"))
+                Ui.Pump(300)
+                For i = 1 To 2
+                    Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+                Next
+                Dim n = ModelJobs.Said.Count
+                Ui.WithDialogs(Sub() g.Rows(0).Cells("colBrixMel").Value = "x", answer:=AddressOf ModelJobs.Answer) ' refused: 0
+                Assert.Equal(1, ModelJobs.Said.Count - n)
+                g.Rows(0).Cells("colBrixMassa").Value = "55" : g.Rows(1).Cells("colBrixMassa").Value = "66" : g.Rows(1).Cells("ColSelect").Value = False
+                Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
+                Assert.Equal(1, ModelJobs.Said.Count - n)
+                Ui.WithDialogs(Sub() Click(dl.cmbTransfLinXS), DialogResult.Yes)
+                Assert.Equal({321.0, 55, 0}, {"LINIXS01", "LINOXS01", "LINIXS02"}.Select(Function(m) Trab("SD3000_Config", m)))
+                Ui.WithDialogs(Sub() Click(dl.cmdExportar), answer:=ModelJobs.FileAnswer(xls))
+                Assert.Contains("66", IO.File.ReadAllText(xls))
+                g.CurrentCell = g.Rows(0).Cells(1)
+                GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                Ui.WithDialogs(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dl.MnuApagarReg, {EventArgs.Empty}), DialogResult.Yes)
+                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(log), rs = db.OpenRecordset("SELECT [Index], BrixMassa FROM SD3000_Log")
+                Dim rows As New List(Of String)
+                Do Until rs.EOF : rows.Add(rs.Fields(0).Value & ":" & rs.Fields(1).Value) : rs.MoveNext() : Loop
+                rs.Close() : db.Close()
+                Assert.Equal({"0:66"}, rows)
+                Ui.WithDialogs(Sub() Click(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
+                Assert.True(MGE_CheckIsFormOpened("frmSD3000_Chart_Log"))
+                MyProject.Forms.frmSD3000_Chart_Log.Close()
             Finally
                 CloseFile()
             End Try
