@@ -10,13 +10,6 @@ Public Class AnimationTests
         Me.P = p
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Dim v As Object = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-        Return v
-    End Function
-
     Private Shared Function Rows(ByVal sql As String) As Integer
         Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
         If Not rs.EOF Then rs.MoveLast()
@@ -35,13 +28,13 @@ Public Class AnimationTests
 
     <Fact>
     Public Sub ScreenNewWidgetSavedEditRunStopDelete()
-        ToolsTests.NewFile(P.Main, "KM710/V1")
+        ModelJobs.NewFile("KM710/V1")
         Dim ex As frmKM710_Explorer = MyProject.Forms.frmKM710_Explorer
         Dim tree As TreeView = ex.trwKM710Config
         Dim anim As TreeNode = tree.Nodes.Find("nAnimation", True)(0)
         tree.SelectedNode = anim
         Ui.WithDialogs(Sub() ex.MnuNovo.PerformClick(), answer:=Props("Sala A"))
-        Assert.Equal("Sala A", Scalar("SELECT Nome FROM TelasDef WHERE Indice = 0"))
+        Assert.Equal("Sala A", ModelJobs.Trab("SELECT Nome FROM TelasDef WHERE Indice = 0"))
         Assert.Equal("Sala A", anim.Nodes(0).Text)
         Dim scr As frmScreen = gstrucPropTela(0).frmTela
         Assert.True(scr.Visible)
@@ -64,25 +57,25 @@ Public Class AnimationTests
                                                                                   m.txtLimMin.Text = "5" : m.txtLimMax.Text = "x" : m.txtTexto.Text = "T1"
                                                                                   m.BeginInvoke(New Action(AddressOf m.cmdOk.PerformClick)) ' its own messages come next
                                                                               End Sub)
-        Assert.Equal(5.0, CDbl(Scalar("SELECT Min FROM TelaControleDef WHERE Tipo = 3")))
-        Assert.Equal(100.0, CDbl(Scalar("SELECT Max FROM TelaControleDef WHERE Tipo = 3")))
+        Assert.Equal(5.0, CDbl(ModelJobs.Trab("SELECT Min FROM TelaControleDef WHERE Tipo = 3")))
+        Assert.Equal(100.0, CDbl(ModelJobs.Trab("SELECT Max FROM TelaControleDef WHERE Tipo = 3")))
         ' Delete the gauge.
         down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 305, 205, 0)})
         scr.MnuDeletar.PerformClick()
         Assert.Equal(1, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
         scr.Close()
-        Assert.Equal(77L, CLng(Scalar("SELECT X FROM TelaControleDef WHERE IndiceTela = 0 AND Tipo = 3")))
+        Assert.Equal(77L, CLng(ModelJobs.Trab("SELECT X FROM TelaControleDef WHERE IndiceTela = 0 AND Tipo = 3")))
         tree.SelectedNode = anim.Nodes(0)
         Ui.WithDialogs(Sub() ex.MnuEditar.PerformClick(), answer:=Props("Sala B"))
-        Assert.Equal("Sala B", Scalar("SELECT Nome FROM TelasDef WHERE Indice = 0"))
+        Assert.Equal("Sala B", ModelJobs.Trab("SELECT Nome FROM TelasDef WHERE Indice = 0"))
         tree.SelectedNode = anim.Nodes(0)
         ex.MnuRun.PerformClick()
-        Assert.Equal(-1L, CLng(Scalar("SELECT Run FROM TelasDef WHERE Indice = 0")))
+        Assert.Equal(-1L, CLng(ModelJobs.Trab("SELECT Run FROM TelasDef WHERE Indice = 0")))
         ex.mnuParar.PerformClick()
-        Assert.Equal(0L, CLng(Scalar("SELECT Run FROM TelasDef WHERE Indice = 0")))
+        Assert.Equal(0L, CLng(ModelJobs.Trab("SELECT Run FROM TelasDef WHERE Indice = 0")))
         tree.SelectedNode = anim.Nodes(0)
         ex.MnuDeletar.PerformClick()
-        Assert.Null(Scalar("SELECT Nome FROM TelasDef"))
+        Assert.Null(ModelJobs.Trab("SELECT Nome FROM TelasDef"))
         Assert.Equal(0, Rows("SELECT * FROM TelaControleDef"))
         ToolsTests.CloseFile(P.Main)
     End Sub

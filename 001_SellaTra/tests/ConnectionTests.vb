@@ -101,9 +101,7 @@ Public Class ConnectionTests
     Public Shared Msgs As New List(Of String)
     ' Answers a message box (OK) and keeps its text (Mono's message box draws it, so it is read from its field).
     Public Shared Sub Note(ByVal f As Form)
-        Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Msgs.Add(If(fi IsNot Nothing, CStr(fi.GetValue(f)), f.Text))
-        f.DialogResult = If(f.Text = GetStrings(103 + gintLanguage), DialogResult.OK, DialogResult.Yes)
+        Ui.Answerer(Msgs, If(f.Text = GetStrings(103 + gintLanguage), DialogResult.OK, DialogResult.Yes))(f)
     End Sub
 
     ' Goes offline (Tools › Online, answered Yes) and closes the configuration windows without saving.
@@ -155,7 +153,7 @@ Public Class ConnectionTests
                     Assert.Equal(d.V, ModelJobs.Regs(off)(0))
                 Next
             Finally
-                ModelRun.CloseFile() ' (closes frmOnline too)
+                ModelJobs.CloseFile()
             End Try
         End Using
     End Sub
@@ -201,32 +199,26 @@ Public Class ConnectionTests
     ' Exportar MS Excel writes the table to the file typed.
     <Fact>
     Public Sub MonitorCyclicReadClearAndExport()
-        Using New Instrument(27)
-            ModelJobs.NewFile("I210/V1")
-            ModelJobs.Online(download:=True)
+        ModelJobs.Connected(27, "I210/V1", Sub()
             Dim off = CInt(ModelJobs.Cfg("I210_Modbus", "FLTIN", "Offset")), xls = Path.GetFullPath("mon" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xls")
-            Try
-                P.Main.mnuMonitoracao.PerformClick()
-                Ui.Pump(500) ' while online the window opens through tmrFormShow
-                Dim m As frmmonitoracao = MyProject.Forms.frmmonitoracao
-                m.cmdCyclic.PerformClick()
-                For Each v In {61, 62}
-                    ModelJobs.Regs(off, v:=v)
-                    Ui.WithDialogs(Sub() Ui.Pump(2500), answer:=AddressOf Note)
-                    Assert.Equal(CStr(v), m.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "FLTIN").Cells(1).Value.ToString())
-                Next
-                m.cmdCyclic.PerformClick()
-                Assert.Equal(0, gintOnLineStatus And 2)
-                Assert.NotEqual("0", m.txtTx.Text)
-                m.cmdClear.PerformClick()
-                Assert.Equal({"0", "0"}, {m.txtErros.Text, m.txtTx.Text})
-                Ui.WithDialogs(Sub() m.cmbExportToExcel.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
-                Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
-                m.Close()
-            Finally
-                ModelRun.CloseFile() ' (closes frmOnline too)
-            End Try
-        End Using
+            P.Main.mnuMonitoracao.PerformClick()
+            Ui.Pump(500) ' while online the window opens through tmrFormShow
+            Dim m As frmmonitoracao = MyProject.Forms.frmmonitoracao
+            m.cmdCyclic.PerformClick()
+            For Each v In {61, 62}
+                ModelJobs.Regs(off, v:=v)
+                Ui.WithDialogs(Sub() Ui.Pump(2500), answer:=AddressOf Note)
+                Assert.Equal(CStr(v), m.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "FLTIN").Cells(1).Value.ToString())
+            Next
+            m.cmdCyclic.PerformClick()
+            Assert.Equal(0, gintOnLineStatus And 2)
+            Assert.NotEqual("0", m.txtTx.Text)
+            m.cmdClear.PerformClick()
+            Assert.Equal({"0", "0"}, {m.txtErros.Text, m.txtTx.Text})
+            Ui.WithDialogs(Sub() m.cmbExportToExcel.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
+            Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
+            m.Close()
+        End Sub)
     End Sub
 
     ' frmOnline Parar during a scan of ids 1-200: it stops before id 200, where the instrument answers.
@@ -267,7 +259,7 @@ Public Class ConnectionTests
             Assert.Equal(0, gintOnLineStatus)
         Finally
             dev.Dispose()
-            ModelRun.CloseFile() ' (closes frmOnline too)
+            ModelJobs.CloseFile()
         End Try
     End Sub
 

@@ -8,33 +8,27 @@ Friend NotInheritable Class W7
             f.Close()
         Next
         gobjFileStatus.Modified = False : gobjFileStatus.FileSaved = True
-        MyProject.Forms.frmMain.mnuFileNew.PerformClick()
-        Dim s As frmSelecEquip = MyProject.Forms.frmSelecEquip
-        Dim rs As DAO.Recordset = gdbConst.OpenRecordset("SELECT * FROM Equipamento WHERE Mostrar = -1 ORDER BY [Order] ASC ;", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Dim i As Integer = 0
-        Do Until rs.Fields("Id").Value = model
-            i += 1 : rs.MoveNext()
-        Loop
-        rs.Close()
-        s.lUESelectDevice.ItemIndex = i
-        Ui.WithDialogs(Sub() s.cmdFechar.PerformClick())
-        Ui.Pump(300)
+        ModelJobs.NewFile(model)
     End Sub
 
     ''' <summary>Answers a dialog with result, keeping the text of a Mono message box in Texts.</summary>
     Public Shared ReadOnly Texts As New List(Of String)
     Public Shared Function Answer(ByVal result As DialogResult) As Action(Of Form)
-        Return Sub(f)
-                   Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   Texts.Add(If(fi Is Nothing, f.Name, CStr(fi.GetValue(f))))
-                   f.DialogResult = result
-               End Sub
+        Return Ui.Answerer(Texts, result, byName:=True)
     End Function
 
+    ''' <summary>LME200 Find on the loopback, then the first device found picked in the tree.</summary>
+    Public Shared Sub FindAndPick(ByVal g As frmLME200)
+        Ui.WithDialogs(Sub()
+                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
+                           Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
+                       End Sub, , Answer(DialogResult.OK))
+        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
+        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
+    End Sub
+
     Public Shared Function Trab(ByVal sql As String) As Object
-        Dim rs As DAO.Recordset = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Trab = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
+        Return ModelJobs.Trab(sql)
     End Function
 End Class
 
@@ -46,12 +40,8 @@ Public Class DeviceJobsTests
         Me.P = p
     End Sub
 
-    Private Shared Function Node(ByVal tree As TreeView, ByVal name As String) As TreeNode
-        Return tree.Nodes.Find(name, True)(0)
-    End Function
-
     Private Shared Function Cfg(ByVal mn As String) As Double
-        Return CDbl(Trab("SELECT Valor FROM IM111_Config WHERE Mnemonico = '" & mn & "'"))
+        Return ModelJobs.Cfg("IM111_Config", mn)
     End Function
 
     <Fact>
@@ -60,7 +50,7 @@ Public Class DeviceJobsTests
         Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
         c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
         Dim ex As frmIM111_Explorer = MyProject.Forms.frmIM111_Explorer
-        ex.trwIM111Config.SelectedNode = Node(ex.trwIM111Config, "nVizualizarStatus")
+        ex.trwIM111Config.SelectedNode = ModelJobs.Node(ex.trwIM111Config, "nVizualizarStatus")
         Ui.Pump()
         Assert.Equal(250, Cfg("ENGHI"))
         Assert.Equal(&H10000 - 50, Cfg("ENGLO"))
@@ -146,7 +136,7 @@ Public Class DeviceJobsTests
         Assert.Equal(1, CInt(Rule(1, "Math")))
         Assert.Equal(Date.Today, CDate(Rule(1, "Data_Inicial")).Date)
         Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
-        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nConfigRegra2")
+        ex.trwDL200Config.SelectedNode = ModelJobs.Node(ex.trwDL200Config, "nConfigRegra2")
         c = MyProject.Forms.frmDL200_Config
         Assert.Equal("Regra: 2", c.Text)
         c.cmbFuncao.SelectedIndex = 0 : c.nUDQtdeMedia.Value = 7
@@ -163,7 +153,7 @@ Public Class DeviceJobsTests
     Public Sub DL200IPSettingsAreStoredAndConnectionTestReachesTheLogger()
         NewFile(21)
         Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
-        ex.trwDL200Config.SelectedNode = Node(ex.trwDL200Config, "nCommunication")
+        ex.trwDL200Config.SelectedNode = ModelJobs.Node(ex.trwDL200Config, "nCommunication")
         Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
         c.txtIPAddress.Text = "127.0.0.1" : c.txtMask.Text = "255.0.0.0"
         c.cmdComSettApply.PerformClick()
@@ -177,15 +167,6 @@ Public Class DeviceJobsTests
         End Using
         Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Texts)
         c.Close()
-    End Sub
-
-    Private Shared Sub FindAndPick(ByVal g As frmLME200)
-        Ui.WithDialogs(Sub()
-                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
-                           Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
-                       End Sub, , Answer(DialogResult.OK))
-        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
-        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
     End Sub
 
     <Fact>

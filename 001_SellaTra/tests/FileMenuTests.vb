@@ -27,13 +27,6 @@ Public Class FileMenuTests
         Ui.Pump(100)
     End Sub
 
-    Private Shared Function Trab(ByVal sql As String) As Object
-        Dim rs = gdbTrab.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Dim v = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-        Return v
-    End Function
-
     Private Function Children() As String()
         Return P.Main.MdiChildren.Select(Function(f) f.Name).ToArray()
     End Function
@@ -54,12 +47,12 @@ Public Class FileMenuTests
     Public Sub NewCopiesModelTablesStampsInformationAndOpensWorkspace(ByVal model As String, ByVal id As Integer, ByVal workspace As String)
         NewFile(model, "T1")
         Dim name = model.Split("/"c)(0)
-        Assert.Equal(id, CInt(Trab("SELECT EqId FROM Equipamento")))
+        Assert.Equal(id, CInt(ModelJobs.Trab("SELECT EqId FROM Equipamento")))
         Dim rs = gdbConst.OpenRecordset("SELECT COUNT(*) FROM " & name & "_Modbus", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Assert.Equal(CInt(rs.Fields(0).Value), CInt(Trab("SELECT COUNT(*) FROM " & name & "_Modbus")))
+        Assert.Equal(CInt(rs.Fields(0).Value), CInt(ModelJobs.Trab("SELECT COUNT(*) FROM " & name & "_Modbus")))
         rs.Close()
-        Assert.True(CInt(Trab("SELECT COUNT(*) FROM " & name & "_Config")) > 0)
-        Assert.Equal(1, CInt(Trab("SELECT COUNT(*) FROM Information")))
+        Assert.True(CInt(ModelJobs.Trab("SELECT COUNT(*) FROM " & name & "_Config")) > 0)
+        Assert.Equal(1, CInt(ModelJobs.Trab("SELECT COUNT(*) FROM Information")))
         Assert.Contains(workspace, Children())
         Assert.True(P.Main.mnuFileSaveAs.Enabled)
         Click(P.Main.mnuFileClose)
@@ -77,15 +70,15 @@ Public Class FileMenuTests
         gdbTrab.Execute("UPDATE Equipamento SET TagEquip = 'SAVED" & id & "'")
         P.Main.Sub_IndicarMudanca() ' as a model screen does on an edit; it enables Save
         Click(P.Main.mnuFileSave)
-        Assert.NotEqual(DBNull.Value, Trab("SELECT DataFinal FROM Equipamento"))
+        Assert.NotEqual(DBNull.Value, ModelJobs.Trab("SELECT DataFinal FROM Equipamento"))
         NewFile(other, "OTHER")
         Click(P.Main.mnuFileOpen, file)
-        Assert.Equal(id, CInt(Trab("SELECT EqId FROM Equipamento")))
-        Assert.Equal("SAVED" & id, Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal(id, CInt(ModelJobs.Trab("SELECT EqId FROM Equipamento")))
+        Assert.Equal("SAVED" & id, ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Assert.Equal(file, P.Main.mnuHistoryFilePath0.ToolTipText)
         NewFile(other, "OTHER")
         Click(P.Main.mnuHistoryFilePath0)
-        Assert.Equal("SAVED" & id, Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("SAVED" & id, ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
@@ -101,8 +94,8 @@ Public Class FileMenuTests
         db.Close()
         Click(P.Main.mnuFileOpen, file)
         Assert.True(IO.File.Exists(file & ".B01"))
-        Assert.Equal(2, CInt(Trab("SELECT COUNT(*) FROM Information"))) ' the upgrade's version 0 row, then this open's
-        Assert.Equal(DBNull.Value, Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal(2, CInt(ModelJobs.Trab("SELECT COUNT(*) FROM Information"))) ' the upgrade's version 0 row, then this open's
+        Assert.Equal(DBNull.Value, ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
@@ -115,7 +108,7 @@ Public Class FileMenuTests
         Click(P.Main.mnuFileSaveAs, file) ' the dialog's overwrite question is answered OK
         NewFile("XM112/V1", "OTHER")
         Click(P.Main.mnuFileOpen, file)
-        Assert.Equal("SECOND", Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("SECOND", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
@@ -127,7 +120,7 @@ Public Class FileMenuTests
         Assert.Single(Ui.Shown) ' save the changes?
         Assert.True(P.Main.Visible)
         Assert.Contains("frmXM112_Explorer", Children())
-        Assert.Equal("STAY", Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("STAY", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
@@ -138,7 +131,7 @@ Public Class FileMenuTests
         Click(P.Main.mnuFilePrint)
         Assert.Single(Ui.Shown) ' "Função não disponível"
         Click(P.Main.mnuFileOpen, Nothing)
-        Assert.Equal("KEEP", Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("KEEP", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         gintOnLineStatus = 1
         Try
             Click(P.Main.mnuFileNew)
@@ -147,7 +140,7 @@ Public Class FileMenuTests
         End Try
         Assert.Equal(4, Ui.Shown.Count) ' not available; save first?; the dialog, cancelled; disconnect first
         Assert.Empty(Application.OpenForms.OfType(Of frmSelecEquip)())
-        Assert.Equal("KEEP", Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("KEEP", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 
@@ -177,7 +170,7 @@ Public Class FileMenuTests
         Assert.Equal(Enumerable.Range(1, 4).Select(Function(i) i & ". "), items.Select(Function(m) m.Text.Substring(0, 3)))
         Assert.All(items, Sub(m) Assert.Contains(".lannetor", m.Text))
         Click(P.Main.mnuHistoryFilePath2)
-        Assert.Equal("R2", Trab("SELECT TagEquip FROM Equipamento"))
+        Assert.Equal("R2", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
     End Sub
 End Class

@@ -93,15 +93,8 @@ Public Class I200Tests
     <Fact>
     Public Sub CalibrationLoginAndSerial()
         Said.Clear()
-        Using New Instrument(10)
-            NewFile(10)
-            Online(download:=True)
-            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
-            Dim c = MyProject.Forms.frmI200_Calibracao
-            Login(c, "wrong")
-            Assert.False(c.gbCalibracao.Visible)
-            Login(c, "cal1", internal:=True)
-            Assert.True(c.gbCalibracao.Visible)
+        ModelJobs.Calibration(Of frmI200_Calibracao)(10, "I200/V1", Sub(c)
+            Logins(c)
             Regs(&HCA10, v:=100) : Regs(&HCA11, v:=58000)
             Click(c.cmdSpan10V)
             RunQueue()
@@ -122,9 +115,7 @@ Public Class I200Tests
             RunQueue()
             Assert.Equal(1000, Regs(&HCA28)(0))
             Assert.Equal("frmADLogger", Manager(c.btnADLogger))
-            c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>"Limpar" writes TOT_CTRL with the clear bit into the instrument; offline it sends nothing.</summary>
@@ -209,15 +200,6 @@ Public Class I200Tests
     <Fact>
     Public Sub OnlineUploadReadsConfig()
         Said.Clear()
-        Using New Instrument(10)
-            NewFile(10)
-            Online(download:=True)
-            CloseFile()
-            Regs(11, v:=612)
-            Online()
-            Assert.Equal(612.0, Cfg("I200_Config", "IH01"))
-            Assert.True(MyProject.Forms.frmI200_Explorer.Visible)
-            CloseFile()
-        End Using
+        ModelJobs.UploadNew(10, "I200/V1", "I200", "IH01", 612)
     End Sub
 End Class

@@ -10,11 +10,7 @@ Public Class IM111Tests
 
     ''' <summary>Clicks a button of a form on its tab page, as a user does; dialogs get answer (an input box gets text).</summary>
     Friend Shared Sub Press(ByVal b As Button, Optional ByVal text As String = Nothing, Optional ByVal answer As Action(Of Form) = Nothing)
-        Dim c As Control = b
-        Do Until c Is Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
+        Front(b)
         Ui.WithDialogs(Sub() b.PerformClick(), answer:=If(answer, Sub(f)
                                                            Dim t = AllControls(f).OfType(Of TextBox).FirstOrDefault()
                                                            If t IsNot Nothing AndAlso text IsNot Nothing Then t.Text = text
@@ -88,17 +84,10 @@ Public Class IM111Tests
         For Each x In {his, jpg}
             IO.File.Delete(x)
         Next
-        Using New Instrument(model)
-            NewFile(item)
-            Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123)
-            Online(download:=True)
-            SelectNode(tv(), "nGrafico")
-            RunQueue()
-            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
+        Connected(model, item, Sub()
+            Dim c = ChartOf(tv, m)
             Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
-            b("cmdHistorico").PerformClick()
-            Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & "w7.his"))
-            F.frmHistorico.Close()
+            NewHistory(c, m & "w7.his")
             Press(b("cmdIniciar"))
             Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf Answer)
             Press(b("cmdParar"))
@@ -120,17 +109,12 @@ Public Class IM111Tests
             Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(IO.File.Exists(jpg))
             c.Close()
-            CloseFile()
-        End Using
+        End Sub, before:=Sub() Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123))
     End Sub
 
     ''' <summary>Calibration steps: a calibration user registered through the screen's "Gerenciador" button, login, then "Span 10V" twice with the readings the instrument holds (hundredths of a volt, A/D count) shown and judged.</summary>
     Friend Shared Sub Span(ByVal model As Integer, ByVal item As String)
-        Using New Instrument(model)
-            NewFile(item)
-            Online(download:=True)
-            F.frmMain.MnuCalibracao.PerformClick()
-            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
+        Calibration(Of Form)(model, item, Sub(c)
             Dim t = Function(n As String) c.Controls.Find(n, True)(0)
             Press(CType(t("btnADLogger"), Button), answer:=Sub(f)
                     Dim a = TryCast(f, frmADLogger)
@@ -156,16 +140,12 @@ Public Class IM111Tests
             Next
             Assert.Equal("50000", t("txtSpanAD10V").Text)
             Assert.Equal(DefColorError, t("txtSpanAD10V").BackColor)
-            c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>Tools › Online › Upload: the instrument holds a configuration (a download from a first file, one register then changed); a new file uploads it into Trab.</summary>
     Friend Shared Sub OnlineUpload(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal mn As String, ByVal v As Integer)
-        Using New Instrument(model)
-            NewFile(item)
-            Online(download:=True)
+        Connected(model, item, Sub()
             CloseFile()
             NewFile(item)
             Regs(CInt(Cfg(m & "_Modbus", mn, "Offset")), v:=v)
@@ -173,8 +153,7 @@ Public Class IM111Tests
             Online()
             Assert.True((gintOnLineStatus And 1) = 1, String.Join(" | ", Said.Skip(k)))
             Assert.Equal(CDbl(v), Cfg(m & "_Config", mn))
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>Workspace screens: Modbus monitor and chart nodes open their screens; Comunicação offline opens frmOnline (closed), online the Dwl_Up screen; Animação › Novo adds a screen kept in TelasDef.</summary>

@@ -92,15 +92,8 @@ Public Class KM710Tests
     <Fact>
     Public Sub CalibrationSpan5VAndSerial()
         Said.Clear()
-        Using New Instrument(11)
-            NewFile(11)
-            Online(download:=True)
-            Dlg(Sub() MyProject.Forms.frmMain.MnuCalibracao.PerformClick())
-            Dim c = MyProject.Forms.frmKM710_Calibracao
-            Login(c, "wrong")
-            Assert.False(c.gbCalibracao.Visible)
-            Login(c, "cal1", internal:=True)
-            Assert.True(c.gbCalibracao.Visible)
+        ModelJobs.Calibration(Of frmKM710_Calibracao)(11, "KM710/V1", Sub(c)
+            Logins(c)
             Regs(&HCA04, v:=500) : Regs(&HCA05, v:=1234)
             Click(c.cmdSpan5V)
             RunQueue()
@@ -117,9 +110,7 @@ Public Class KM710Tests
             RunQueue()
             Assert.Equal({256, 256}, {Regs(&HCA0E)(0), Regs(&HCA10)(0)})
             Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
-            c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>The workspace opens its screens offline; "KM Virtual" online shows the display the polling reads (menu index 2100: DIS).</summary>

@@ -16,18 +16,9 @@ Public Class LME200Tests
         Dim i As New frmLME200_Interfaces
         i.Show() : i.cmdLocalizar.PerformClick() : i.cmdCancel.PerformClick()
         Dim g As frmLME200 = MyProject.Forms.frmLME200
-        Pick(g)
+        FindAndPick(g)
         Return g
     End Function
-
-    Private Shared Sub Pick(ByVal g As frmLME200)
-        Ui.WithDialogs(Sub()
-                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick()
-                           Ui.Pump(4000)
-                       End Sub, , Answer(DialogResult.OK))
-        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0)
-        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
-    End Sub
 
     ''' <summary>Clicks a password button and types pwd into the InputBox it shows, then OK; other boxes get OK.</summary>
     Private Shared Sub Password(ByVal b As Button, ByVal pwd As String)
@@ -62,7 +53,7 @@ Public Class LME200Tests
                                    Ui.Pump(2500)
                                End Sub, , Answer(DialogResult.OK))
                 g.txtSerialShow.Text = ""
-                Pick(g)
+                FindAndPick(g)
                 Assert.Equal("5678", g.txtSerialShow.Text)
             Finally
                 g.Close()

@@ -11,10 +11,18 @@ Friend NotInheritable Class ModelJobs
     ''' <summary>File › New, picks "Nome/Vn" in frmSelecEquip and confirms.</summary>
     Public Shared Sub NewFile(ByVal item As String)
         Ui.WithDialogs(Sub() F.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
-        Ui.Pump(100)
+        Ui.Pump(200)
         F.frmSelecEquip.lUESelectDevice.EditValue = item
         Ui.WithDialogs(Sub() F.frmSelecEquip.cmdFechar.PerformClick())
-        Ui.Pump(200)
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>File › New of the model with this Id in Equipamento.</summary>
+    Public Shared Sub NewFile(ByVal model As Integer)
+        Dim r = gdbConst.OpenRecordset("SELECT Nome, Versao FROM Equipamento WHERE Id = " & model, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Dim item As String = r.Fields("Nome").Value & "/V" & r.Fields("Versao").Value
+        r.Close()
+        NewFile(item)
     End Sub
 
     Public Shared Function Node(ByVal tv As TreeView, ByVal name As String) As TreeNode
@@ -35,9 +43,7 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Answers a message box with OK (Yes where it asks), keeping its text (Mono draws it, so it is read from the box).</summary>
     Public Shared Sub Answer(ByVal f As Form)
-        Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
-        f.DialogResult = DialogResult.OK
+        Ui.Answerer(Said, DialogResult.OK)(f)
     End Sub
 
     Public Shared Function IsOpen(ByVal name As String) As Boolean
@@ -59,10 +65,10 @@ Friend NotInheritable Class ModelJobs
                        End Sub, answer:=AddressOf Answer)
     End Sub
 
-    ''' <summary>Runs the online command queue (frmMain.tmrOnLineComm) until it is empty.</summary>
-    Public Shared Sub RunQueue()
+    ''' <summary>Runs the online command queue (frmMain.tmrOnLineComm) until it is empty; the boxes it opens get answer (default Answer).</summary>
+    Public Shared Sub RunQueue(Optional ByVal answer As Action(Of Form) = Nothing)
         For i As Integer = 1 To 100
-            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
+            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=If(answer, AddressOf ModelJobs.Answer))
             If gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1 Then Exit For
         Next
         Ui.Pump(300)
@@ -70,25 +76,28 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Modbus TCP to the instrument: reads n registers (function 3), or writes one (function 6) when v is given.</summary>
     Public Shared Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
-        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
-            Dim s = c.GetStream()
-            Dim q As Byte() = {0, 1, 0, 0, 0, 6, 1, CByte(If(v < 0, 3, 6)), CByte(addr >> 8), CByte(addr And 255), CByte(If(v < 0, n, v) >> 8), CByte(If(v < 0, n, v) And 255)}
-            s.Write(q, 0, q.Length)
-            s.ReadTimeout = 3000
-            Dim b(300) As Byte, k As Integer = 0
-            Do
-                k += s.Read(b, k, b.Length - k)
-            Loop Until k >= 9 AndAlso k >= 6 + b(5)
-            If v >= 0 Then Return {v}
-            Return Enumerable.Range(0, n).Select(Function(x) b(9 + 2 * x) * 256 + b(10 + 2 * x)).ToArray()
-        End Using
+        If v >= 0 Then Instrument.SetReg(1, addr, v) : Return {v}
+        Dim r = Instrument.Send(1, 3, CByte(addr >> 8), CByte(addr And 255), 0, CByte(n))
+        Return Enumerable.Range(0, n).Select(Function(x) r(3 + 2 * x) * 256 + r(4 + 2 * x)).ToArray()
     End Function
 
-    ''' <summary>Valor of a mnemonic in Trab's model table, or the Offset column.</summary>
-    Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor") As Double
-        Dim r = gdbTrab.OpenRecordset("SELECT * FROM [" & table & "] WHERE Mnemonico = '" & mn & "'")
-        Cfg = CDbl(r.Fields(col).Value)
+    ''' <summary>The first field of the first row a query of Trab (or of db) gives; Nothing when none.</summary>
+    Public Shared Function Trab(ByVal sql As String, Optional ByVal db As DAO.Database = Nothing) As Object
+        Dim r = If(db, gdbTrab).OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Trab = If(r.EOF, Nothing, r.Fields(0).Value)
         r.Close()
+    End Function
+
+    ''' <summary>The number of rows in a table of a history (or other) file.</summary>
+    Public Shared Function HisRows(ByVal file As String, ByVal table As String) As Integer
+        Dim db = DAODBEngine_definst.OpenDatabase(file)
+        HisRows = CInt(Trab("SELECT COUNT(*) FROM [" & table & "]", db))
+        db.Close()
+    End Function
+
+    ''' <summary>Valor of a mnemonic in a table of Trab (or of db), or another column, e.g. Offset.</summary>
+    Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor", Optional ByVal db As DAO.Database = Nothing) As Double
+        Return CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", db))
     End Function
 
     ''' <summary>Registers a calibration user in the ADLogger screen (Tools › ADLogger) as a manager does.</summary>
@@ -126,6 +135,30 @@ Friend NotInheritable Class ModelJobs
         CloseFile()
     End Sub
 
+    ''' <summary>A value typed offline is saved on leaving the Config node and kept by File › Save As in the saved file.</summary>
+    Public Shared Sub SavedFile(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String)
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        filter().Value = 33
+        SelectNode(tv(), "nMonitoringModbus")
+        Dim f = IO.Path.GetFullPath(m.ToLower() & "a.lannetor")
+        IO.File.Delete(f)
+        ModelRun.SaveAs(f)
+        Assert.Equal(33.0, ModelRun.Cfg(m & "_Config", mn, f))
+        CloseFile()
+    End Sub
+
+    ''' <summary>After a download, Tools › Online › Upload with no file open reads the instrument's changed register into a new workspace of the model.</summary>
+    Public Shared Sub UploadNew(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal mn As String, ByVal v As Integer)
+        Connected(model, item, Sub()
+                                   CloseFile()
+                                   Regs(CInt(Cfg(m & "_Modbus", mn, "Offset")), v:=v)
+                                   Online()
+                                   Assert.Equal(CDbl(v), Cfg(m & "_Config", mn))
+                                   Assert.True(IsOpen("frm" & m & "_Explorer"), String.Join("|", Said))
+                               End Sub)
+    End Sub
+
     ''' <summary>Download job (frmOnline Download) then Upload job (the Dwl_Up screen's Upload) through the instrument.</summary>
     Public Shared Sub DownUp(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal filter As Func(Of NumericUpDown), ByVal mn As String, ByVal upload As Func(Of Button))
         Using New Instrument(model)
@@ -146,53 +179,43 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Status job: online, Status node, each relay forced and reset; asserts the register the program looked up.</summary>
     Public Shared Sub Relays(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal mn As String, ParamArray ByVal steps() As Object)
-        Using New Instrument(model)
-            NewFile(item)
-            Online(download:=True)
-            SelectNode(tv(), "nVizualizarStatus")
-            RunQueue()
-            Dim off = CInt(Cfg(m & "_Modbus", mn, "Offset"))
-            For i As Integer = 0 To steps.Length - 1 Step 2
-                CType(steps(i), Func(Of Button))().PerformClick()
-                RunQueue()
-                Assert.Equal(CInt(steps(i + 1)), Regs(off)(0))
-            Next
-            CloseFile()
-        End Using
+        Connected(model, item, Sub()
+                                   SelectNode(tv(), "nVizualizarStatus")
+                                   RunQueue()
+                                   Dim off = CInt(Cfg(m & "_Modbus", mn, "Offset"))
+                                   For i As Integer = 0 To steps.Length - 1 Step 2
+                                       CType(steps(i), Func(Of Button))().PerformClick()
+                                       RunQueue()
+                                       Assert.Equal(CInt(steps(i + 1)), Regs(off)(0))
+                                   Next
+                               End Sub)
     End Sub
 
     ''' <summary>Calibration job: Tools › Calibration online, a wrong then a right login, a zero button, serial written then read back.</summary>
     Public Shared Sub Calibrate(ByVal model As Integer, ByVal item As String, ByVal zero As String)
-        Using New Instrument(model)
-            NewFile(item)
-            Online(download:=True)
-            F.frmMain.MnuCalibracao.PerformClick()
-            Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
-            Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
-            Dim g = c.Controls.Find("gbCalibracao", True)(0)
-            Login(c, "wrong")
-            Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
-            Assert.False(g.Visible)
-            Login(c, "cal1")
-            Assert.True(g.Visible)
-            Dim tabs = CType(c.Controls.Find("tabCalibracao", True)(0), TabControl)
-            Dim k = Said.Count
-            tabs.SelectedTab = Page(b(zero))
-            b(zero).PerformClick()
-            RunQueue()
-            Assert.Equal(k, Said.Count)
-            Dim sn = CType(c.Controls.Find("nUDSerial", True)(0), NumericUpDown)
-            tabs.SelectedTab = Page(sn)
-            sn.Value = 1234 + model
-            b("cmdEnviarSerial").PerformClick()
-            RunQueue()
-            sn.Value = 0
-            b("cmdLerSerial").PerformClick()
-            RunQueue()
-            Assert.Equal(1234D + model, sn.Value)
-            c.Close()
-            CloseFile()
-        End Using
+        Calibration(Of Form)(model, item, Sub(c)
+                                              Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+                                              Dim g = c.Controls.Find("gbCalibracao", True)(0)
+                                              Login(c, "wrong")
+                                              Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
+                                              Assert.False(g.Visible)
+                                              Login(c, "cal1")
+                                              Assert.True(g.Visible)
+                                              Dim k = Said.Count
+                                              Front(b(zero))
+                                              b(zero).PerformClick()
+                                              RunQueue()
+                                              Assert.Equal(k, Said.Count)
+                                              Dim sn = CType(c.Controls.Find("nUDSerial", True)(0), NumericUpDown)
+                                              Front(sn)
+                                              sn.Value = 1234 + model
+                                              b("cmdEnviarSerial").PerformClick()
+                                              RunQueue()
+                                              sn.Value = 0
+                                              b("cmdLerSerial").PerformClick()
+                                              RunQueue()
+                                              Assert.Equal(1234D + model, sn.Value)
+                                          End Sub)
     End Sub
 
     Public Shared Function Page(ByVal c As Control) As TabPage
@@ -201,6 +224,48 @@ Friend NotInheritable Class ModelJobs
         Loop
         Return CType(c, TabPage)
     End Function
+
+    ''' <summary>Brings the tab pages holding c to the front, as a user does.</summary>
+    Public Shared Sub Front(ByVal c As Control)
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage AndAlso TypeOf c.Parent Is TabControl Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+    End Sub
+
+    ''' <summary>A user's click on a button (PerformClick does nothing on a control Mono deems unselectable).</summary>
+    Public Shared Sub Tap(ByVal b As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+        Ui.Pump(100)
+    End Sub
+
+    ''' <summary>The workspace's Gráfico node selected (online: the poll opens it); returns m's trend screen.</summary>
+    Public Shared Function ChartOf(ByVal tv As Func(Of TreeView), ByVal m As String) As Form
+        SelectNode(tv(), "nGrafico")
+        RunQueue()
+        Return Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
+    End Function
+
+    ''' <summary>On a trend screen: Histórico › Novo, the history file named in its dialog.</summary>
+    Public Shared Sub NewHistory(ByVal c As Form, ByVal name As String)
+        Tap(c.Controls.Find("cmdHistorico", True)(0))
+        Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(name))
+        F.frmHistorico.Close()
+    End Sub
+
+    ''' <summary>On a trend screen online: Histórico › Novo (the history file his), Iniciar, polling, Parar; asserts points went into table, and none after Parar.</summary>
+    Public Shared Sub Logs(ByVal c As Form, ByVal his As String, ByVal table As String)
+        Dim b = Function(s As String) c.Controls.Find(s, True)(0)
+        NewHistory(c, IO.Path.GetFileName(his))
+        Ui.WithDialogs(Sub()
+                           Tap(b("cmdIniciar"))
+                           Ui.Pump(3000)
+                           Tap(b("cmdParar"))
+                       End Sub, answer:=AddressOf Answer)
+        Dim n = HisRows(his, table)
+        Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf Answer)
+        Assert.True(n > 0 AndAlso n = HisRows(his, table), n & " " & String.Join("|", Said))
+    End Sub
 
     ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.</summary>
     Public Shared Function FileAnswer(ByVal path As String) As Action(Of Form)
@@ -217,10 +282,86 @@ Friend NotInheritable Class ModelJobs
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    ''' <summary>Offline, File › Close without saving.</summary>
+    ''' <summary>Tools › Online over Ethernet 127.0.0.1:502, answered as a user does: Procurar, then Upload of the device found.</summary>
+    Public Shared Sub Upload()
+        gbytTipoConexao = 2
+        gstrENIP = "127.0.0.1"
+        ' A frmOnline an earlier suite showed modeless is left hidden in OpenForms, so WithDialogs would not answer it.
+        F.frmOnline = Nothing
+        Ui.WithDialogs(Sub() F.frmMain.MnuGoOnline.PerformClick(), answer:=Sub(f)
+                                                                         Dim o = TryCast(f, frmOnline)
+                                                                         If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                         o.BeginInvoke(Sub()
+                                                                                           o.cmdProcurar.PerformClick()
+                                                                                           If o.cmdUpl.Enabled Then o.cmdUpl.PerformClick()
+                                                                                           If o.Visible Then o.Close()
+                                                                                       End Sub)
+                                                                     End Sub)
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>Pumps until done holds (or 5 s) and the online queue is empty.</summary>
+    Public Shared Function Run(ByVal done As Func(Of Boolean)) As Boolean
+        For i = 1 To 50
+            Ui.Pump(100)
+            If done() AndAlso (gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Tools › Online again, answered Yes, until offline.</summary>
+    Public Shared Sub GoOffline()
+        Ui.WithDialogs(Sub()
+                           If gintOnLineStatus <> 0 Then F.frmMain.MnuGoOnline.PerformClick()
+                           Run(Function() gintOnLineStatus = 0)
+                       End Sub, DialogResult.Yes)
+    End Sub
+
+    ''' <summary>With the model's instrument running: File › New of item (if any), before, online (Download, or Upload), body, then offline and File › Close.</summary>
+    Public Shared Sub Connected(ByVal model As Integer, ByVal item As String, ByVal body As Action, Optional ByVal download As Boolean = True, Optional ByVal before As Action = Nothing)
+        Using New Instrument(model)
+            Try
+                If item IsNot Nothing Then NewFile(item)
+                If before IsNot Nothing Then before()
+                Online(download)
+                body()
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>With the model's instrument running (before sets its registers): File › New of item, Tools › Online › Upload, body, then offline (Yes) and File › Close.</summary>
+    Public Shared Sub Uploaded(ByVal model As Integer, ByVal item As String, ByVal body As Action, Optional ByVal before As Action = Nothing)
+        Using New Instrument(model)
+            If before IsNot Nothing Then before()
+            NewFile(item)
+            Try
+                Upload()
+                Run(Function() True)
+                body()
+            Finally
+                GoOffline()
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Connected (Download), then Tools › Calibration: body gets the calibration screen, closed after.</summary>
+    Public Shared Sub Calibration(Of T As Form)(ByVal model As Integer, ByVal item As String, ByVal body As Action(Of T))
+        Connected(model, item, Sub()
+                                   Ui.WithDialogs(Sub() F.frmMain.MnuCalibracao.PerformClick(), answer:=AddressOf Answer)
+                                   Dim c = Application.OpenForms.OfType(Of T).Last(Function(x) x.Name.EndsWith("_Calibracao", StringComparison.OrdinalIgnoreCase))
+                                   body(c)
+                                   c.Close()
+                               End Sub)
+    End Sub
+
+    ''' <summary>Offline, File › Close without saving (a frmOnline left open is closed).</summary>
     Public Shared Sub CloseFile()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()
+        For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() : o.Close() : Next
         Ui.WithDialogs(Sub() F.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
-        Ui.Pump(100)
+        Ui.Pump(200)
     End Sub
 End Class

@@ -1,53 +1,24 @@
 Imports SellaTra.My
 
-''' <summary>Steps the I200/KM710/PSM750 tests share: File › New with a model, going online to the instrument, the command queue.</summary>
+''' <summary>Steps the I200/KM710/PSM750 tests share; the common ones are ModelJobs' (their message boxes kept in the same Said).</summary>
 Public NotInheritable Class ModelRun
-    Public Shared ReadOnly Said As New List(Of String)
+    Public Shared ReadOnly Said As List(Of String) = ModelJobs.Said
 
-    ''' <summary>Runs action; every modal window is answered with result, keeping what message boxes said (Mono draws their text).</summary>
+    ''' <summary>Runs action; every modal window is answered with result, keeping what message boxes said.</summary>
     Public Shared Sub Dlg(ByVal action As Action, Optional ByVal result As DialogResult = DialogResult.OK)
-        Ui.WithDialogs(action, result, Sub(f)
-                    Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Said.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))
-                    f.DialogResult = result
-                                       End Sub)
+        Ui.WithDialogs(action, result, Ui.Answerer(Said, result))
     End Sub
 
-    ''' <summary>File › New, picks the model in frmSelecEquip and confirms.</summary>
     Public Shared Sub NewFile(ByVal model As Integer)
-        Dlg(Sub() MyProject.Forms.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
-        Dim f = MyProject.Forms.frmSelecEquip
-        Dim rs = gdbConst.OpenRecordset("SELECT Nome FROM Equipamento WHERE Id = " & model, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Dim name As String = CStr(rs.Fields("Nome").Value) & "/"
-        rs.Close()
-        Dlg(Sub()
-                f.comboTest.SelectedIndex = f.comboTest.Items.Cast(Of Object).ToList().FindIndex(Function(i) CStr(i.Col1).StartsWith(name))
-                f.cmdFechar.PerformClick()
-            End Sub)
-        Ui.Pump(300)
+        ModelJobs.NewFile(model)
     End Sub
 
-    ''' <summary>Offline, then File › Close without saving.</summary>
     Public Shared Sub CloseFile()
-        If (gintOnLineStatus And 1) <> 0 Then MyProject.Forms.frmMain.sub_GoOffline()
-        For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() : o.Close() : Next
-        Dlg(Sub() MyProject.Forms.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
-        Ui.Pump(100)
+        ModelJobs.CloseFile()
     End Sub
 
-    ''' <summary>Tools › Online over Ethernet to 127.0.0.1:502: scan address 1, then Upload (or Download).</summary>
     Public Shared Sub Online(Optional ByVal download As Boolean = False)
-        gbytTipoConexao = 2 : gstrENIP = "127.0.0.1" : gintENPort = 502
-        Dim o As frmOnline = MyProject.Forms.frmOnline
-        Dlg(Sub()
-                o.Show()
-                o.optEndereco.Checked = True
-                o.nUpDownEndereco.Value = 1
-                o.cmdProcurar.PerformClick()
-                Ui.Pump(300)
-                If download Then o.cmdDwl.PerformClick() Else o.cmdUpl.PerformClick()
-                Ui.Pump(500)
-            End Sub)
+        ModelJobs.Online(download)
     End Sub
 
     ''' <summary>File › Save As with the given full file name.</summary>
@@ -67,47 +38,24 @@ Public NotInheritable Class ModelRun
         Ui.Pump(100)
     End Sub
 
-    ''' <summary>Lets frmMain.tmrOnLineComm run the online command queue until it is empty.</summary>
     Public Shared Sub RunQueue()
-        For i As Integer = 1 To 100
-            Dlg(Sub() Ui.Pump(100))
-            If gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) < 1 Then Exit For
-        Next
-        Ui.Pump(300)
+        ModelJobs.RunQueue()
     End Sub
 
-    ''' <summary>Modbus TCP to the instrument: reads n registers from addr (function 3), or writes one (function 6) when v is given.</summary>
     Public Shared Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
-        Using c As New Net.Sockets.TcpClient("127.0.0.1", 502)
-            Dim s = c.GetStream()
-            Dim q As Byte() = {0, 1, 0, 0, 0, 6, 1, CByte(If(v < 0, 3, 6)), CByte(addr >> 8), CByte(addr And 255), CByte(If(v < 0, n, v) >> 8), CByte(If(v < 0, n, v) And 255)}
-            s.Write(q, 0, q.Length)
-            s.ReadTimeout = 3000
-            Dim b(300) As Byte, k As Integer = 0
-            Do
-                k += s.Read(b, k, b.Length - k)
-            Loop Until k >= 9 AndAlso k >= 6 + b(5)
-            If v >= 0 Then Return {v}
-            Return Enumerable.Range(0, n).Select(Function(x) b(9 + 2 * x) * 256 + b(10 + 2 * x)).ToArray()
-        End Using
+        Return ModelJobs.Regs(addr, n, v)
     End Function
 
     ''' <summary>Valor of a mnemonic in a table of Trab (or of the given file).</summary>
     Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal file As String = Nothing) As Double
-        Dim d = If(file Is Nothing, gdbTrab, DAODBEngine_definst.OpenDatabase(file))
-        Dim r = d.OpenRecordset("SELECT Valor FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Cfg = CDbl(r.Fields(0).Value)
-        r.Close()
+        Dim d = If(file Is Nothing, Nothing, DAODBEngine_definst.OpenDatabase(file))
+        Cfg = ModelJobs.Cfg(table, mn, db:=d)
         If file IsNot Nothing Then d.Close()
     End Function
 
     ''' <summary>Brings the tab pages holding b to the front, as a user does, and clicks it.</summary>
     Public Shared Sub Click(ByVal b As Button)
-        Dim c As Control = b
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage AndAlso TypeOf c.Parent Is TabControl Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
+        ModelJobs.Front(b)
         Dlg(Sub() b.PerformClick())
     End Sub
 
@@ -128,7 +76,7 @@ Public NotInheritable Class ModelRun
 
     ''' <summary>Selects a workspace node as a click does.</summary>
     Public Shared Sub Pick(ByVal tv As TreeView, ByVal node As String)
-        Dlg(Sub() tv.SelectedNode = tv.Nodes.Find(node, True)(0))
+        Dlg(Sub() tv.SelectedNode = ModelJobs.Node(tv, node))
         Ui.Pump(100)
     End Sub
 
@@ -148,5 +96,14 @@ Public NotInheritable Class ModelRun
         cal.Controls.Find("txtSenha", True)(0).Text = pwd
         Dlg(Sub() CType(cal.Controls.Find("btnLogin", True)(0), Button).PerformClick())
         RunQueue()
+    End Sub
+
+    ''' <summary>On a calibration screen: a wrong password keeps the commands hidden; a registered factory user gets them.</summary>
+    Public Shared Sub Logins(ByVal cal As Form)
+        Dim g = cal.Controls.Find("gbCalibracao", True)(0)
+        Login(cal, "wrong")
+        Assert.False(g.Visible)
+        Login(cal, "cal1", internal:=True)
+        Assert.True(g.Visible)
     End Sub
 End Class

@@ -10,14 +10,6 @@ Public Class OnlineTests
         Me.P = p
     End Sub
 
-    ''' <summary>Runs the online queue (frmMain.tmrOnLineComm) until it is empty, the boxes it opens answered by answer.</summary>
-    Private Shared Sub Queue(ByVal answer As Action(Of Form))
-        For i As Integer = 1 To 50
-            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=answer)
-            If UBound(gAsyncCmmdSend) < 1 Then Exit For
-        Next
-    End Sub
-
     Private Shared Function Queued() As Integer
         Return gAsyncCmmdSend(UBound(gAsyncCmmdSend)).CommandIndex
     End Function
@@ -26,51 +18,38 @@ Public Class OnlineTests
     Public Sub SaveWhileOnlineIsQueuedThenSavesTheScreenIntoTheFile()
         Dim file As String = IO.Path.Combine(Work, "online901.lannetor")
         If IO.File.Exists(file) Then IO.File.Delete(file)
-        Using New Instrument(27)
-            Try
-                NewFile("I210/V1")
-                SelectNode(F.frmI210_Explorer.trwI210Config, "nCConfig")
-                Online(download:=True)
-                ' A new file: Save As (Buffer 2), then an edit and Save (Buffer 1), each run by the queue.
-                P.Main.mnuFileSaveAs.PerformClick()
-                Assert.Equal(901, Queued())
-                Assert.False(IO.File.Exists(file))
-                Queue(FileAnswer(file))
-                Assert.Equal(file, gobjFileStatus.FilePath)
-                F.frmI210_Config.cmbTipoSensor.SelectedIndex = 3 ' an edit the file keeps
-                P.Main.mnuFileSave.PerformClick()
-                Assert.Equal(901, Queued())
-                Queue(AddressOf Answer)
-                Dim db = DAODBEngine_definst.OpenDatabase(file)
-                Dim r = db.OpenRecordset("SELECT Valor FROM I210_Config WHERE Mnemonico = 'TYPIN'")
-                Assert.Equal(3.0, CDbl(r.Fields(0).Value))
-                r.Close() : db.Close()
-            Finally
-                CloseFile()
-            End Try
-        End Using
+        Connected(27, "I210/V1", Sub()
+            ' A new file: Save As (Buffer 2), then an edit and Save (Buffer 1), each run by the queue.
+            P.Main.mnuFileSaveAs.PerformClick()
+            Assert.Equal(901, Queued())
+            Assert.False(IO.File.Exists(file))
+            RunQueue(FileAnswer(file))
+            Assert.Equal(file, gobjFileStatus.FilePath)
+            F.frmI210_Config.cmbTipoSensor.SelectedIndex = 3 ' an edit the file keeps
+            P.Main.mnuFileSave.PerformClick()
+            Assert.Equal(901, Queued())
+            RunQueue(AddressOf Answer)
+            Dim db = DAODBEngine_definst.OpenDatabase(file)
+            Dim r = db.OpenRecordset("SELECT Valor FROM I210_Config WHERE Mnemonico = 'TYPIN'")
+            Assert.Equal(3.0, CDbl(r.Fields(0).Value))
+            r.Close() : db.Close()
+        End Sub, before:=Sub() SelectNode(F.frmI210_Explorer.trwI210Config, "nCConfig"))
     End Sub
 
     <Fact>
     Public Sub OnlineToggleIsQueuedAndGoesOfflineOnlyWhenConfirmed()
-        Using New Instrument(27)
-            Try
-                NewFile("I210/V1")
-                Online(download:=True)
-                Assert.Equal(1, gintOnLineStatus And 1)
-                ' Answered No: stays online.
-                P.Main.MnuGoOnline.PerformClick()
-                Assert.Equal(902, Queued())
-                Queue(Sub(f) f.DialogResult = DialogResult.No)
-                Assert.Equal(1, gintOnLineStatus And 1)
-                P.Main.MnuGoOnline.PerformClick()
-                Queue(Sub(f) f.DialogResult = DialogResult.Yes)
-                Assert.Equal(0, gintOnLineStatus)
-                Assert.False(P.Main.MnuGoOnline.Checked)
-            Finally
-                CloseFile()
-            End Try
-        End Using
+        Connected(27, "I210/V1", Sub()
+            Assert.Equal(1, gintOnLineStatus And 1)
+            ' Answered No: stays online.
+            P.Main.MnuGoOnline.PerformClick()
+            Assert.Equal(902, Queued())
+            RunQueue(Sub(f) f.DialogResult = DialogResult.No)
+            Assert.Equal(1, gintOnLineStatus And 1)
+            P.Main.MnuGoOnline.PerformClick()
+            RunQueue(Sub(f) f.DialogResult = DialogResult.Yes)
+            Assert.Equal(0, gintOnLineStatus)
+            Assert.False(P.Main.MnuGoOnline.Checked)
+        End Sub)
     End Sub
 
     <Fact>

@@ -49,9 +49,7 @@ Public Class PSM750Tests
             Online(download:=True)
             f = MyProject.Forms.frmPSM750
             Assert.False(f.gbCalibracao.Visible)
-            f.txtSenha.Text = "1234"
-            Click(f.cmdConfSenha)
-            RunQueue()
+            Unlock(f)
             Assert.Equal(1234, Regs(28)(0))
             Assert.True(f.gbCalibracao.Visible)
             Click(f.cmdSendZeroAD)
@@ -73,9 +71,7 @@ Public Class PSM750Tests
     <Fact>
     Public Sub TrendWritesHistory()
         Said.Clear()
-        Using New Instrument(4)
-            NewFile(4)
-            Online(download:=True)
+        ModelJobs.Connected(4, "PSM750A/V1", Sub()
             Regs(0, v:=77)
             Dlg(Sub()
                     MyProject.Forms.frmMain.mnuGrafico.PerformClick()
@@ -86,23 +82,34 @@ Public Class PSM750Tests
             Assert.True(t(0) > 0)
             Assert.Equal(77.0, t(1))
             Assert.Equal(0, gintOnLineStatus And 4)
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     Private Shared Function Reg(ByVal offset As Integer) As Double
-        Dim r = gdbTrab.OpenRecordset("SELECT Valor FROM PSM750A_Config WHERE Offset = " & offset, DAO.RecordsetTypeEnum.dbOpenDynaset)
-        Reg = CDbl(r.Fields(0).Value)
-        r.Close()
+        Return CDbl(ModelJobs.Trab("SELECT Valor FROM PSM750A_Config WHERE Offset = " & offset))
     End Function
+
+    ''' <summary>Picks each option as a user does, the queue run; returns register 3 after each.</summary>
+    Private Shared Function Modes(ParamArray ByVal o() As RadioButton) As Integer()
+        Return o.Select(Function(x)
+                            Dlg(Sub() x.PerformClick())
+                            RunQueue()
+                            Return Regs(3)(0)
+                        End Function).ToArray()
+    End Function
+
+    ''' <summary>The password typed and confirmed unlocks calibration.</summary>
+    Private Shared Sub Unlock(ByVal f As frmPSM750)
+        f.txtSenha.Text = "1234"
+        Click(f.cmdConfSenha)
+        RunQueue()
+    End Sub
 
     ''' <summary>"Ler" starts the periodic read (the polled PV lands in PSM750A_Config) and stops it; Manual, Up and Stop write register 3; span AD of both inputs writes 1500 to registers 30 and 32.</summary>
     <Fact>
     Public Sub ReadModesAndSpan()
         Said.Clear()
-        Using New Instrument(4)
-            NewFile(4)
-            Online(download:=True)
+        ModelJobs.Connected(4, "PSM750A/V1", Sub()
             Dim f = MyProject.Forms.frmPSM750
             Regs(0, v:=88)
             Click(f.cmdLeitura)
@@ -111,22 +118,13 @@ Public Class PSM750Tests
             Assert.Equal(88.0, Reg(0))
             Click(f.cmdLeitura)
             Assert.Equal(0, gintOnLineStatus And 16)
-            Dim r As New List(Of Integer)
-            For Each o In {f.optManual, f.optUp, f.optParar}
-                Dlg(Sub() o.PerformClick())
-                RunQueue()
-                r.Add(Regs(3)(0))
-            Next
-            Assert.Equal({1, 17, 1}, r.ToArray())
-            f.txtSenha.Text = "1234"
-            Click(f.cmdConfSenha)
-            RunQueue()
+            Assert.Equal({1, 17, 1}, Modes(f.optManual, f.optUp, f.optParar))
+            Unlock(f)
             Click(f.cmdSendSpanAD)
             Click(f.cmdSendSpanAD1)
             RunQueue()
             Assert.Equal({1500, 0, 1500}, Regs(30, 3))
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>Trend offline: "Prm" (frmEscalaUsuarioTrend) refuses an empty start point, then Ok keeps the user scale and window, swapping start and end; "Zoom Out" goes back to 60 points, auto scale.</summary>
@@ -158,9 +156,7 @@ Public Class PSM750Tests
     <Fact>
     Public Sub SetpointRemoteAndLocal()
         Said.Clear()
-        Using New Instrument(4)
-            NewFile(4)
-            Online(download:=True)
+        ModelJobs.Connected(4, "PSM750A/V1", Sub()
             Dim f = MyProject.Forms.frmPSM750
             Regs(5, v:=7)
             Dlg(Sub() f.optSPRemoto.PerformClick())
@@ -169,19 +165,11 @@ Public Class PSM750Tests
             Dlg(Sub() f.optSPLocal.PerformClick())
             RunQueue()
             Assert.Equal({1, 1, 0}, {CInt(Reg(5)), Regs(5)(0), If(f.txtAterarParaSPLocal.ReadOnly, 1, 0)})
-            Dim r As New List(Of Integer)
-            For Each o In {f.optDown, f.optAutomatico}
-                Dlg(Sub() o.PerformClick())
-                RunQueue()
-                r.Add(Regs(3)(0))
-            Next
-            f.txtSenha.Text = "1234"
-            Click(f.cmdConfSenha)
-            RunQueue()
+            Dim r = Modes(f.optDown, f.optAutomatico)
+            Unlock(f)
             Click(f.cmdSendZeroAD1)
             RunQueue()
             Assert.Equal({32, 32, 1500}, {r(0), r(1), Regs(31)(0)})
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 End Class

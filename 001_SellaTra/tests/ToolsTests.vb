@@ -11,30 +11,15 @@ Public Class ToolsTests
         Directory.CreateDirectory(Dir)
     End Sub
 
-    Friend Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
-    End Function
-
     ''' <summary>Answers a file dialog with the path typed in its name box, else closes with OK.</summary>
     Friend Shared Function PickFile(ByVal file As String) As Action(Of Form)
         Return Sub(f)
-                   Dim cb = All(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   Dim cb = ModelJobs.AllControls(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    If cb Is Nothing Then f.DialogResult = DialogResult.OK : Return
                    cb.Text = file
-                   All(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
+                   ModelJobs.AllControls(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
                End Sub
     End Function
-
-    ''' <summary>File › New, then the model named is chosen in frmSelecEquip and confirmed.</summary>
-    Friend Shared Sub NewFile(ByVal m As frmMain, ByVal model As String)
-        Ui.WithDialogs(Sub() m.mnuFileNew.PerformClick(), DialogResult.No)
-        Dim s As frmSelecEquip = MyProject.Forms.frmSelecEquip
-        For i As Integer = 0 To s.comboTest.Items.Count - 1
-            If s.comboTest.Items(i).Col1 = model Then s.comboTest.SelectedIndex = i
-        Next
-        Ui.WithDialogs(Sub() s.cmdFechar.PerformClick())
-        Ui.Pump(100)
-    End Sub
 
     Private Sub CloseAll()
         P.Main.CloseAllToolStripMenuItem.PerformClick()
@@ -44,7 +29,7 @@ Public Class ToolsTests
     ''' <summary>File › Close, unsaved changes dropped.</summary>
     Friend Shared Sub CloseFile(ByVal m As frmMain)
         m.CloseAllToolStripMenuItem.PerformClick()
-        Ui.WithDialogs(Sub() m.mnuFileClose.PerformClick(), DialogResult.No)
+        ModelJobs.CloseFile()
     End Sub
 
     <Fact>
@@ -212,7 +197,7 @@ Public Class ToolsTests
     <Fact>
     Public Sub WorkspaceAndChartOpenPerModelAndWaitWhileOnline()
         For Each m As String() In {New String() {"KM710/V1", "frmKM710_Explorer", "frmKM710_Chart"}, New String() {"XM101/V1", "frmXM101_Explorer", "frmXM101_Chart"}}
-            NewFile(P.Main, m(0))
+            ModelJobs.NewFile(m(0))
             CloseAll()
             P.Main.mnuConfiguracao.PerformClick()
             P.Main.mnuGrafico.PerformClick()
@@ -229,7 +214,7 @@ Public Class ToolsTests
         Assert.True(gblnShowfrmConfigXM101) : Assert.True(gblnShowFormGrafico)
         gblnShowfrmConfigXM101 = False : gblnShowFormGrafico = False
         ' DL200 has no chart: a message, and no window.
-        NewFile(P.Main, "DL200/V1")
+        ModelJobs.NewFile("DL200/V1")
         CloseAll()
         Ui.Shown.Clear()
         Ui.WithDialogs(Sub() P.Main.mnuGrafico.PerformClick())
@@ -239,7 +224,7 @@ Public Class ToolsTests
     End Sub
     <Fact>
     Public Sub HistoryFileNewExistingOpenAndClose()
-        NewFile(P.Main, "XM101/V1")
+        ModelJobs.NewFile("XM101/V1")
         P.Main.mnuGrafico.PerformClick()
         MyProject.Forms.frmXM101_Chart.cmdHistorico.PerformClick()
         Dim h As frmHistorico = MyProject.Forms.frmHistorico
@@ -270,7 +255,7 @@ Public Class ToolsTests
     End Sub
     <Fact>
     Public Sub UserScaleOfTheOlderTrendIsKeptOnOk()
-        NewFile(P.Main, "PSM750A/V1")
+        ModelJobs.NewFile("PSM750A/V1")
         P.Main.mnuGrafico.PerformClick()
         MyProject.Forms.frmVBChartPSM750A.cmdEscUser.PerformClick()
         Dim u As frmEscalaUsuarioTrend = MyProject.Forms.frmEscalaUsuarioTrend
@@ -295,7 +280,7 @@ Public Class ToolsTests
     Public Sub ChartFigureIsSavedAsJpegInTheWorkingFolder()
         Dim jpg As String = Path.Combine(Directory.CreateDirectory("Working").FullName, "fig112.jpg")
         File.Delete(jpg)
-        NewFile(P.Main, "XM112/V1")
+        ModelJobs.NewFile("XM112/V1")
         P.Main.mnuGrafico.PerformClick()
         Dim c As frmXM112_Chart = MyProject.Forms.frmXM112_Chart, b = CType(c.Controls.Find("cmdSaveChart", True)(0), Button)
         ' Cancelled: no file, no message.

@@ -8,48 +8,28 @@ Public Class TrendTests
         Me.P = p
     End Sub
 
-    Private Shared Function Count(ByVal his As String, ByVal table As String) As Integer
-        Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
-        Dim r = db.OpenRecordset("SELECT * FROM [" & table & "]", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        If Not r.EOF Then r.MoveLast()
-        Count = r.RecordCount
-        r.Close() : db.Close()
-    End Function
-
-    ''' <summary>Online, Gráfico node, Histórico › Novo (file dialog answered), Iniciar, polling, Parar; returns the chart form.</summary>
-    Private Shared Function Trend(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView)) As Form
+    ''' <summary>Online, Gráfico node, Histórico › Novo (file dialog answered), Iniciar, polling, Parar; with extras Resetar eixos and Salvar figura.</summary>
+    Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), Optional ByVal extras As Boolean = False)
         Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & ".his")
         If IO.File.Exists(his) Then IO.File.Delete(his)
-        NewFile(item)
-        Online(download:=True)
-        SelectNode(tv(), "nGrafico")
-        RunQueue()
-        Dim c = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Name = "frm" & m & "_Chart")
-        Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)
-        b("cmdHistorico").PerformClick()
-        Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(m & ".his"))
-        F.frmHistorico.Close()
-        Assert.True(IO.File.Exists(his), String.Join("|", Said))
-        Dim k = Said.Count
-        b("cmdIniciar").PerformClick()
-        For i = 1 To 30
-            Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
-        Next
-        b("cmdParar").PerformClick()
-        Dim n = Count(his, m & "_Grafico")
-        Assert.True(n > 0 AndAlso Not Said.Skip(k).Contains("Error internal!"), String.Join("|", Said))
-        Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf Answer)
-        Assert.Equal(n, Count(his, m & "_Grafico"))
-        Return c
-    End Function
-
-    Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), Optional ByVal extras As Boolean = False)
-        Using New Instrument(model)
-            Dim c = Trend(model, item, m, tv)
+        Connected(model, item, Sub()
+            Dim c = ChartOf(tv, m)
+            Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)
+            NewHistory(c, m & ".his")
+            Assert.True(IO.File.Exists(his), String.Join("|", Said))
+            Dim k = Said.Count
+            b("cmdIniciar").PerformClick()
+            For i = 1 To 30
+                Ui.WithDialogs(Sub() Ui.Pump(100), answer:=AddressOf Answer)
+            Next
+            b("cmdParar").PerformClick()
+            Dim n = HisRows(his, m & "_Grafico")
+            Assert.True(n > 0 AndAlso Not Said.Skip(k).Contains("Error internal!"), String.Join("|", Said))
+            Ui.WithDialogs(Sub() Ui.Pump(1500), answer:=AddressOf Answer)
+            Assert.Equal(n, HisRows(his, m & "_Grafico"))
             If extras Then ResetAxesSaveFigure(c)
             c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
     ''' <summary>"Resetar eixos": the history read (the instrument held 0) gives a flat range, widened by 10; "Salvar figura" writes the JPEG named in its dialog.</summary>

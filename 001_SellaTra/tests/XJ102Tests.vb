@@ -57,37 +57,22 @@ Public Class XJ102Tests
     ''' <summary>Calibration online: cell span and standard weight send the values typed (the instrument keeps them); Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationSpanAndStandardWeight()
-        Using New Instrument(30)
-            NewFile("XJ102/V1")
-            Online(download:=True)
-            F.frmMain.MnuCalibracao.PerformClick()
-            Dim c = F.frmXJ102_Calibracao
+        Calibration(Of frmXJ102_Calibracao)(30, "XJ102/V1", Sub(c)
             Login(c, "cal1")
             c.nUDSpamCelula.Value = 2500
             c.nUDCalPesoPadrao.Value = 1200
             For Each b In {c.cmdSpamCelula, c.cmdPesoPadrao}
-                CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
+                Front(b)
                 b.PerformClick()
             Next
             RunQueue()
             Assert.Equal({2500, 0, 1200}, Regs(&HCA04, 3))
             Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
-            c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
-    ''' <summary>A value typed offline is saved on leaving the Config node and kept by File › Save As in the saved file.</summary>
     <Fact>
     Public Sub ConfigKeptInSavedFile()
-        NewFile("XJ102/V1")
-        SelectNode(Tv(), "nCConfig")
-        Flt().Value = 33
-        SelectNode(Tv(), "nMonitoringModbus")
-        Dim f = IO.Path.GetFullPath("xj102a.lannetor")
-        IO.File.Delete(f)
-        ModelRun.SaveAs(f)
-        Assert.Equal(33.0, ModelRun.Cfg("XJ102_Config", "FLTIN", f))
-        CloseFile()
+        SavedFile("XJ102/V1", "XJ102", Tv, Flt, "FLTIN")
     End Sub
 End Class

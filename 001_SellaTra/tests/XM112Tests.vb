@@ -73,20 +73,8 @@ Public Class XM112OnlineTests
 
     <Fact>
     Public Sub RelayForceAndResetWriteLDREL()
-        Using New Instrument(24)
-            NewFile("XM112/V1")
-            Online(download:=True)
-            SelectNode(F.frmXM112_Explorer.trwXM112Config, "nVizualizarStatus")
-            RunQueue()
-            Dim st = F.frmXM112_MonitoraStatus, off = CInt(Cfg("XM112_Modbus", "LDREL", "Offset"))
-            st.cmdForceRele1.PerformClick()
-            RunQueue()
-            Assert.Equal(4, Regs(off)(0))
-            st.cmdResetRele1.PerformClick()
-            RunQueue()
-            Assert.Equal(1, Regs(off)(0))
-            CloseFile()
-        End Using
+        Dim s = Function() F.frmXM112_MonitoraStatus
+        Relays(24, "XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, "LDREL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1)
     End Sub
 
     <Fact>

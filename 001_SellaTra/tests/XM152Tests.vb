@@ -34,52 +34,28 @@ Public Class XM152Tests
     ''' <summary>After a download, Tools › Online › Upload with no file open reads a changed register into a new XM152 workspace.</summary>
     <Fact>
     Public Sub OnlineUploadReadsConfig()
-        Using New Instrument(31)
-            NewFile("XM152/V1")
-            Online(download:=True)
-            CloseFile()
-            Regs(CInt(Cfg("XM152_Modbus", "FLTIN1", "Offset")), v:=19)
-            Online()
-            Assert.Equal(19.0, Cfg("XM152_Config", "FLTIN1"))
-            Assert.True(IsOpen("frmXM152_Explorer"), String.Join("|", Said))
-            CloseFile()
-        End Using
+        UploadNew(31, "XM152/V1", "XM152", "FLTIN1", 19)
     End Sub
 
     ''' <summary>Calibration online, per channel in mV: zero and span of channel 0 and the LED test are answered by the instrument with no error box; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationMilliVoltAndLedTest()
-        Using New Instrument(31)
-            NewFile("XM152/V1")
-            Online(download:=True)
-            F.frmMain.MnuCalibracao.PerformClick()
-            Dim c = F.frmXM152_Calibracao
+        Calibration(Of frmXM152_Calibracao)(31, "XM152/V1", Sub(c)
             Login(c, "cal1")
             Dim k = Said.Count
             For Each b In {c.cmdZeroMV_C0, c.cmdSpanMV_C0, c.cmdTesteLedFrontal}
-                CType(Page(b).Parent, TabControl).SelectedTab = Page(b)
+                Front(b)
                 b.PerformClick()
             Next
             Assert.Equal(3, UBound(gAsyncCmmdSend))
             RunQueue()
             Assert.Equal(k, Said.Count)
             Assert.Equal("frmADLogger", I200Tests.Manager(c.btnADLogger))
-            c.Close()
-            CloseFile()
-        End Using
+        End Sub)
     End Sub
 
-    ''' <summary>A value typed offline is saved on leaving the Config node and kept by File › Save As in the saved file.</summary>
     <Fact>
     Public Sub ConfigKeptInSavedFile()
-        NewFile("XM152/V1")
-        SelectNode(Tv(), "nCConfig")
-        Flt().Value = 33
-        SelectNode(Tv(), "nMonitoringModbus")
-        Dim f = IO.Path.GetFullPath("xm152a.lannetor")
-        IO.File.Delete(f)
-        ModelRun.SaveAs(f)
-        Assert.Equal(33.0, ModelRun.Cfg("XM152_Config", "FLTIN1", f))
-        CloseFile()
+        SavedFile("XM152/V1", "XM152", Tv, Flt, "FLTIN1")
     End Sub
 End Class
