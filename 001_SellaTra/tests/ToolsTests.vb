@@ -11,16 +11,6 @@ Public Class ToolsTests
         Directory.CreateDirectory(Dir)
     End Sub
 
-    ''' <summary>Answers a file dialog with the path typed in its name box, else closes with OK.</summary>
-    Friend Shared Function PickFile(ByVal file As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim cb = ModelJobs.AllControls(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                   If cb Is Nothing Then f.DialogResult = DialogResult.OK : Return
-                   cb.Text = file
-                   ModelJobs.AllControls(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
-               End Sub
-    End Function
-
     Private Sub CloseAll()
         P.Main.CloseAllToolStripMenuItem.PerformClick()
         Ui.Pump(100)
@@ -124,18 +114,18 @@ Public Class ToolsTests
         File.Delete(xls)
         P.Main.mnuExport.PerformClick()
         Dim f As frmExportToExcel = MyProject.Forms.frmExportToExcel
-        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=PickFile(his))
+        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=ModelJobs.FileAnswer(his))
         Assert.Equal(his, f.txtFileOpened.Text)
-        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(xls))
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
         Assert.Equal(xls, f.txtFileExported.Text)
         Dim t As String = File.ReadAllText(xls)
         Assert.Contains("Sequencia_1", t) : Assert.Contains("Sequencia_2", t) : Assert.Contains("3.5", t)
         ' A file with no table of the trend kind: message 269, nothing written.
         Dim other As String = Path.Combine(Dir, "b.his") : File.Delete(other)
         DAODBEngine_definst.CreateDatabase(other, "").Close()
-        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=PickFile(other))
+        Ui.WithDialogs(Sub() f.cmbAbrir.PerformClick(), answer:=ModelJobs.FileAnswer(other))
         Ui.Shown.Clear()
-        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(Path.Combine(Dir, "b.xls")))
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=ModelJobs.FileAnswer(Path.Combine(Dir, "b.xls")))
         Assert.Equal(2, Ui.Shown.Count) ' the save dialog, then message 269
         Assert.False(File.Exists(Path.Combine(Dir, "b.xls")))
         f.cmdSair.PerformClick()
@@ -182,9 +172,9 @@ Public Class ToolsTests
         Assert.DoesNotContain(ra, users) : Assert.Contains(rb, users)
         Dim log As String = Path.Combine(Dir, "ad.log"), xls As String = Path.Combine(Dir, "ad.xls")
         File.Copy("ADLog.mdb", log, True) : File.Delete(xls)
-        Ui.WithDialogs(Sub() f.cmdAbrir.PerformClick(), answer:=PickFile(log))
+        Ui.WithDialogs(Sub() f.cmdAbrir.PerformClick(), answer:=ModelJobs.FileAnswer(log))
         Assert.Equal(log, strADLogDBPath)
-        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=PickFile(xls))
+        Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
         Assert.Equal("Arquivo exportado!", f.lbInfo.Text)
         Assert.True(File.Exists(xls))
         f.cmdLimpar.PerformClick()
@@ -230,7 +220,7 @@ Public Class ToolsTests
         Dim h As frmHistorico = MyProject.Forms.frmHistorico
         Dim f1 As String = Path.Combine(Dir, "t1.his")
         If File.Exists(f1) Then File.Delete(f1)
-        Ui.WithDialogs(Sub() h.cmdNovo.PerformClick(), answer:=PickFile(f1))
+        Ui.WithDialogs(Sub() h.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer(f1))
         Assert.Equal(f1, gstructDadosTrend.strPathFileHistoricoTrend)
         Dim db As DAO.Database = DAODBEngine_definst.OpenDatabase(f1)
         For Each r As String In {"1, 1, 20.5, '01/01/2024 10:00:00'", "1, 2, 21, '01/01/2024 10:00:01'", "2, 1, 30.25, '01/01/2024 11:00:00'"}
@@ -239,9 +229,9 @@ Public Class ToolsTests
         db.Close()
         ' A file without a trend table is refused, and the list stays empty.
         Dim f2 As String = HisFile("t2.his")
-        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=PickFile(f2))
+        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=ModelJobs.FileAnswer(f2))
         Assert.Equal(0, h.dgridHistorico.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=PickFile(f1))
+        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=ModelJobs.FileAnswer(f1))
         Assert.Equal(2, h.dgridHistorico.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         db = DAODBEngine_definst.OpenDatabase(f1)
         Assert.True(MOD_FunBool_CampoExistente(db, "XM101_Grafico", "TempAmbiente")) ' the missing field was added
