@@ -96,7 +96,9 @@ Public Class DL200Tests
                    Dim st As frmDL200_MonitoraStatus = MyProject.Forms.frmDL200_MonitoraStatus
                    Assert.Equal({"Não Logando", "Logando"}, {st.lblStatusRegra1.Text, st.lblStatusRegra2.Text})
                    st.Close()
-                   Run(c.cmdAquiR2Parar)
+                   Click(c.cmdAquiR3Iniciar) : Run(c.cmdAquiR4Iniciar)
+                   Assert.Equal(",0,1,1,1", Status())
+                   Click(c.cmdAquiR3Parar) : Click(c.cmdAquiR4Parar) : Run(c.cmdAquiR2Parar)
                    Assert.Equal(",0,0,0,0", Status())
                End Sub)
     End Sub
@@ -141,6 +143,11 @@ Public Class DL200Tests
                                       Loop
                                   End Sub, , Answer(DialogResult.OK))
                    Assert.Contains(",7,0,9" & vbLf, File.ReadAllText(Path.Combine(dir, f1)))
+                   Texts.Clear()
+                   Ui.WithDialogs(Sub() c.MnuAbrirArqNotePad.PerformClick(), , Answer(DialogResult.OK))
+                   c.ListView1.Items(1).Selected = True
+                   Ui.WithDialogs(Sub() c.MnuAbrirArqNotePad.PerformClick(), , Answer(DialogResult.OK))
+                   Assert.Equal({"Cannot find the specified file", "O arquivo " & dir & "\" & f2 & " não existe."}, Texts)
                    File.Delete(Path.Combine(dir, f1))
                    c.MnuBaixarTodos.PerformClick()
                    ModelJobs.RunQueue()
@@ -164,6 +171,23 @@ Public Class DL200Tests
         Click(c.cmdExplorarMem)
         Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Texts)
         Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
+        Done()
+    End Sub
+
+    ''' <summary>IP settings Ok: an out-of-range address is refused (screen stays open, nothing saved), then a good one is saved and the screen closes.</summary>
+    <Fact>
+    Public Sub DL200IPSettingsOkRefusesAnOutOfRangeAddressThenSavesAndCloses()
+        Dim c = Comm(3)
+        c.txtIPAddress.Text = "10.0.0.300" : c.txtMask.Text = "255.255.0.0"
+        Texts.Clear()
+        Ui.WithDialogs(Sub() c.cmdOk.PerformClick(), , Answer(DialogResult.OK))
+        Assert.Equal({"Invalid values for: IP Address", "Wrong data! It is not possible to continue."}, Texts)
+        Assert.Equal("127.0.0.1", Trab("SELECT IP FROM DL200_Comm"))
+        Assert.True(ModelJobs.IsOpen("frmDL200_Comm"))
+        c.txtIPAddress.Text = "10.0.0.30"
+        Ui.WithDialogs(Sub() c.cmdOk.PerformClick(), , Answer(DialogResult.OK))
+        Assert.Equal({"10.0.0.30", "255.255.0.0"}, {Trab("SELECT IP FROM DL200_Comm"), Trab("SELECT Mask FROM DL200_Comm")})
+        Assert.False(ModelJobs.IsOpen("frmDL200_Comm"))
         Done()
     End Sub
 End Class
