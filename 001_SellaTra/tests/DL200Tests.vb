@@ -174,6 +174,24 @@ Public Class DL200Tests
         Done()
     End Sub
 
+    ''' <summary>Rule 3's end: a day before the start is refused and set back to the start date; "Agora" sets it to now; saved into Trab on close.</summary>
+    <Fact>
+    Public Sub DL200RuleEndBeforeStartIsRefusedAndAgoraEndIsSavedOnClose()
+        NewFile(21)
+        ModelJobs.SelectNode(MyProject.Forms.frmDL200_Explorer.trwDL200Config, "nConfigRegra3")
+        Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
+        r.cmdAgoraIni.PerformClick()
+        Texts.Clear()
+        Ui.WithDialogs(Sub() r.dtpRDataTermino.Value = Date.Today.AddDays(-1), , Answer(DialogResult.OK))
+        Assert.Equal({"A data/hora final deve ser maior ou igual a data inicial."}, Texts)
+        Assert.Equal(Date.Today, r.dtpRDataTermino.Value.Date)
+        r.cmdAgoraFin.PerformClick()
+        r.Close()
+        Assert.Equal(Date.Today, CDate(Trab("SELECT Data_Final FROM DL200_Config WHERE Regra = 3")).Date)
+        Assert.InRange(Now - CDate(Trab("SELECT Hora_Final FROM DL200_Config WHERE Regra = 3")), TimeSpan.Zero, TimeSpan.FromMinutes(1))
+        Done()
+    End Sub
+
     ''' <summary>IP settings Ok: an out-of-range address is refused (screen stays open, nothing saved), then a good one is saved and the screen closes.</summary>
     <Fact>
     Public Sub DL200IPSettingsOkRefusesAnOutOfRangeAddressThenSavesAndCloses()
