@@ -1,0 +1,82 @@
+Imports SellaTra.My
+
+''' <summary>SD3000 calibration jobs (frmSD3000_Calibracao, Tools › Calibration online) after a registered calibration user's login.</summary>
+<Collection("Program")>
+Public Class SD3000CalibrationTests
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.P = p
+    End Sub
+
+    ''' <summary>New file of the model, online (Download) to the instrument, Tools › Calibration, login; job runs on the screen; then closed, offline, File › Close.</summary>
+    Private Shared Sub Calibrate(ByVal model As Integer, ByVal job As Action(Of frmSD3000_Calibracao))
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext()) ' as SD3000Tests.OnUiThread
+        Using New Instrument(model)
+            Try
+                ModelRun.NewFile(model)
+                ModelJobs.Online(download:=True)
+                MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
+                Dim c As frmSD3000_Calibracao = MyProject.Forms.frmSD3000_Calibracao
+                ModelJobs.Login(c, "cal1")
+                Assert.True(c.gbCalibracao.Visible)
+                job(c)
+            Finally
+                If MGE_CheckIsFormOpened("frmSD3000_Calibracao") Then MyProject.Forms.frmSD3000_Calibracao.Close()
+                ModelJobs.CloseFile()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Types v into the box and clicks the button (on its tab); runs the queue.</summary>
+    Private Shared Sub Send(ByVal box As NumericUpDown, ByVal v As Decimal, ByVal b As Button)
+        box.Value = v
+        ModelRun.Click(b)
+        ModelJobs.RunQueue()
+    End Sub
+
+    ''' <summary>The float an '@' calibration step stored in the instrument's two registers at a (high word first).</summary>
+    Private Shared Function Flt(ByVal a As Integer) As Single
+        Dim r = ModelJobs.Regs(a, 2)
+        Return BitConverter.ToSingle(BitConverter.GetBytes(r(0) << 16 Or r(1)), 0)
+    End Function
+
+    <Fact>
+    Public Sub XSSpanAndRSZeroAndSpanSendTheirValuesAndShowTheReply()
+        Calibrate(19, Sub(c)
+                          Send(c.nUDSpanEscalaXS, 40, c.cmdSpanEscalaXS)
+                          Send(c.nUDZeroEscalaRS, 12.5D, c.cmdZeroEscalaRS)
+                          Send(c.nUDSpanEscalaRS, -3.25D, c.cmdSpanEscalaRS)
+                          Assert.Equal({40.0F, 12.5F, -3.25F}, {Flt(&HCA04), Flt(&HCA06), Flt(&HCA08)}) ' '@' codes 2, 3 and 4
+                          Assert.Equal({40.0F, 12.5F, -3.25F}, {CSng(c.txtSpanEscalaXS.Text), CSng(c.txtZeroEscalaRS.Text), CSng(c.txtSpanEscalaRS.Text)})
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DAChannels1And2And4WriteTheirRegisters()
+        Calibrate(34, Sub(c)
+                          Send(c.nDUCanal1DA1, 100, c.cmdEnviarCanal1DA1)
+                          Send(c.nDU_DA2, 200, c.cmdEnviarDA2)
+                          Send(c.nDUCanal4DA1, 300, c.cmdEnviarCanal4DA1)
+                          Assert.Equal({100, 200, 0, 300}, ModelJobs.Regs(30, 4)) ' DA1..DA4
+                          Assert.True(XM101Tests.Run(Function() c.txtCanal1DA1.Text & c.txt_DA2.Text & c.txtCanal4DA1.Text = "100200300")) ' polled back
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FilterAndErrorDefaultsWriteTheirRegistersAndDefaultAsksFirst()
+        Calibrate(19, Sub(c)
+                          Send(c.nDUFiltroDefa, 7, c.cmdEnviarFiltDef)
+                          Send(c.nDUErroDefa, 9, c.cmdEnviarErrDef)
+                          Assert.Equal({7, 9}, ModelJobs.Regs(34, 2))
+                          Assert.True(XM101Tests.Run(Function() c.txtFiltroDefa.Text = "7" AndAlso c.txtErroDefa.Text = "9")) ' polled back
+                          Dim err = c.txtDefaultSent.BackColor
+                          c.tabCalibracao.SelectedTab = c.tabGeral
+                          For Each r In {DialogResult.No, DialogResult.Yes} ' asked first: No sends nothing
+                              ModelRun.Dlg(Sub() c.cmdDefault.PerformClick(), r)
+                              ModelJobs.RunQueue()
+                              Assert.Equal(r = DialogResult.No, c.txtDefaultSent.BackColor = err)
+                          Next
+                      End Sub)
+    End Sub
+End Class
