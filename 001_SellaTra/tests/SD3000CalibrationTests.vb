@@ -35,6 +35,15 @@ Public Class SD3000CalibrationTests
         ModelJobs.RunQueue()
     End Sub
 
+    ''' <summary>Sends each value from its box and button of the Controle tab; asserts the instrument's registers and the boxes the poll refreshes from them.</summary>
+    Private Shared Sub Controle(ByVal regs() As Integer, ByVal vals() As Integer, ByVal box() As NumericUpDown, ByVal b() As Button, ByVal shown() As TextBox)
+        For i = 0 To vals.Length - 1
+            Send(box(i), vals(i), b(i))
+        Next
+        Assert.Equal(vals, regs.Select(Function(a) ModelJobs.Regs(a)(0)))
+        Assert.True(XM101Tests.Run(Function() shown.Select(Function(t) t.Text).SequenceEqual(vals.Select(Function(v) CStr(v)))))
+    End Sub
+
     ''' <summary>The float an '@' calibration step stored in the instrument's two registers at a (high word first).</summary>
     Private Shared Function Flt(ByVal a As Integer) As Single
         Dim r = ModelJobs.Regs(a, 2)
@@ -55,21 +64,14 @@ Public Class SD3000CalibrationTests
     <Fact>
     Public Sub DAChannels1And2And4WriteTheirRegisters()
         Calibrate(34, Sub(c)
-                          Send(c.nDUCanal1DA1, 100, c.cmdEnviarCanal1DA1)
-                          Send(c.nDU_DA2, 200, c.cmdEnviarDA2)
-                          Send(c.nDUCanal4DA1, 300, c.cmdEnviarCanal4DA1)
-                          Assert.Equal({100, 200, 0, 300}, ModelJobs.Regs(30, 4)) ' DA1..DA4
-                          Assert.True(XM101Tests.Run(Function() c.txtCanal1DA1.Text & c.txt_DA2.Text & c.txtCanal4DA1.Text = "100200300")) ' polled back
+                          Controle({30, 31, 33}, {100, 200, 300}, {c.nDUCanal1DA1, c.nDU_DA2, c.nDUCanal4DA1}, {c.cmdEnviarCanal1DA1, c.cmdEnviarDA2, c.cmdEnviarCanal4DA1}, {c.txtCanal1DA1, c.txt_DA2, c.txtCanal4DA1})
                       End Sub)
     End Sub
 
     <Fact>
     Public Sub FilterAndErrorDefaultsWriteTheirRegistersAndDefaultAsksFirst()
         Calibrate(19, Sub(c)
-                          Send(c.nDUFiltroDefa, 7, c.cmdEnviarFiltDef)
-                          Send(c.nDUErroDefa, 9, c.cmdEnviarErrDef)
-                          Assert.Equal({7, 9}, ModelJobs.Regs(34, 2))
-                          Assert.True(XM101Tests.Run(Function() c.txtFiltroDefa.Text = "7" AndAlso c.txtErroDefa.Text = "9")) ' polled back
+                          Controle({34, 35}, {7, 9}, {c.nDUFiltroDefa, c.nDUErroDefa}, {c.cmdEnviarFiltDef, c.cmdEnviarErrDef}, {c.txtFiltroDefa, c.txtErroDefa})
                           Dim err = c.txtDefaultSent.BackColor
                           c.tabCalibracao.SelectedTab = c.tabGeral
                           For Each r In {DialogResult.No, DialogResult.Yes} ' asked first: No sends nothing
