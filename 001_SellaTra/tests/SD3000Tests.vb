@@ -27,6 +27,12 @@ Public Class SD3000Tests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
 
+    ''' <summary>Upload as XM101Tests.Upload; a frmOnline an earlier test showed modeless and left hidden is closed first (WithDialogs answers only dialogs new to it).</summary>
+    Private Shared Sub Upload()
+        For Each o In Application.OpenForms.OfType(Of frmOnline)().ToList() : o.Close() : Next
+        XM101Tests.Upload()
+    End Sub
+
     ''' <summary>Waits while frmMain's timer opens a screen asked for online; a box it shows (e.g. a history file of another model left by an earlier test) is answered.</summary>
     Private Shared Function Opens(ByVal name As String) As Boolean
         Dim ok As Boolean
@@ -269,7 +275,7 @@ Public Class SD3000Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Passes alone; hangs in the whole suite after CalibrationLoginZeroXSAndSerialThroughTheInstrument (not found by the deadline)")>
+    <Fact>
     Public Sub HabilitaAjustesPasswordThenDACommandsWriteTheInstrument()
         OnUiThread()
         Using d As New Instrument(19)
