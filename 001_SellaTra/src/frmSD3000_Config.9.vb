@@ -98,6 +98,11 @@ Partial Public Class frmSD3000_Config
         Dim lintSegCount As Integer = 0
         Dim lintALM_Byte As Integer = 0
         Dim lintALM_Bit As Integer = 0
+        ' The linearization tab's monitoring boxes show the channel readings of the Modbus table, which "Adicionar valor" copies into the tables.
+        Dim sngXS As Single = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", "SELECT * FROM [SD3000_Modbus] WHERE Mnemonico = 'CXSV' ;", "Mnemonico")
+        Dim sngRS As Single = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", "SELECT * FROM [SD3000_Modbus] WHERE Mnemonico = 'CRSV' ;", "Mnemonico")
+        If sngXS <> -1 Then txtCalReg40003XS.Text = CStr(sngXS)
+        If sngRS <> -1 Then txtCalReg40004RS.Text = CStr(sngRS)
 
         Try
             ' Any exception while reading or displaying the alarm is reported as False rather than
