@@ -33,6 +33,20 @@ Public Class SD3000Tests
         XM101Tests.Upload()
     End Sub
 
+    ''' <summary>Online to the instrument playing model (registers a=v of regs set first, then Upload); job runs; offline and File › Close after.</summary>
+    Private Shared Sub Online(ByVal model As Integer, ByVal regs As Integer(), ByVal job As Action)
+        OnUiThread()
+        Using d As New Instrument(model)
+            Try
+                For i = 0 To regs.Length - 1 Step 2 : Reg(regs(i), regs(i + 1)) : Next
+                Upload()
+                job()
+            Finally
+                CloseFile()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Waits while frmMain's timer opens a screen asked for online; a box it shows (e.g. a history file of another model left by an earlier test) is answered.</summary>
     Private Shared Function Opens(ByVal name As String) As Boolean
         Dim ok As Boolean
@@ -359,73 +373,59 @@ Public Class SD3000Tests
 
     <Fact>
     Public Sub LinTablesXSAndRSRowAddedBelowDeletedMovedSortedDescendingAndModbusValueAdded()
-        OnUiThread()
-        Using d As New Instrument(19)
-            Try
-                Reg(9, 7) : Reg(148, 8) ' CXSV, CRSV: the readings the monitoring boxes show
-                Upload()
-                Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
-                For Each t In {"XS", "RS"}
-                    Dim g = CType(cfg.Controls.Find("dgViewLin" & t, True)(0), DataGridView), c As Control = g
-                    Do Until c Is cfg
-                        If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-                        c = c.Parent
-                    Loop
-                    Dim b = Sub(name As String, s As String) Ui.WithDialogs(Sub() Click(cfg.Controls.Find(name.Replace("?", t), True)(0)), answer:=Typing(s))
-                    Dim rows = Function() String.Join(" ", Enumerable.Range(0, 4).Select(Function(i) CInt(g.Rows(i).Cells(1).Value) & "/" & CInt(g.Rows(i).Cells(2).Value)))
-                    For i = 0 To 2 : g.Rows(i).Cells(1).Value = 10 * i + 10 : g.Rows(i).Cells(2).Value = i + 1 : Next
-                    g.CurrentCell = g.Rows(1).Cells(1)
-                    b("cmdAddLineDown?", "")
-                    Assert.Equal("10/1 0/0 20/2 30/3", rows())
-                    b("cmdDelLine?", "")
-                    Assert.Equal("10/1 20/2 30/3 0/0", rows())
-                    b("cmd?_MoveDownLine", "")
-                    Assert.Equal("10/1 30/3 20/2 0/0", rows())
-                    For Each s In {"x", "3"} : b("cmdOrdenarDecrescenteLIN_?", s) : Next ' a non-numeric end point is refused
-                    Assert.Equal("30/3 20/2 10/1 0/0", rows())
-                    Dim v = If(t = "XS", "7", "8")
-                    Assert.True(Run(Function() cfg.Controls.Find("txtCalReg4000" & If(t = "XS", "3XS", "4RS"), True)(0).Text = v))
-                    g.CurrentCell = g.Rows(3).Cells(1)
-                    b("cmdAddValor?", "")
-                    Assert.Equal("30/3 20/2 10/1 " & v & "/0", rows())
-                Next
-                Assert.Equal(2, ModelJobs.Said.Skip(n).Count(Function(s) s.StartsWith("Valor não válido")))
-                Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
-                Assert.Equal({30.0, 7, 30, 8}, {"LINIXS01", "LINIXS04", "LINIRS01", "LINIRS04"}.Select(Function(m) Trab("SD3000_Config", m)))
-            Finally
-                CloseFile()
-            End Try
-        End Using
+        Online(19, {9, 7, 148, 8}, Sub() ' CXSV, CRSV: the readings the monitoring boxes show
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
+            For Each t In {"XS", "RS"}
+                Dim g = CType(cfg.Controls.Find("dgViewLin" & t, True)(0), DataGridView), c As Control = g
+                Do Until c Is cfg
+                    If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+                    c = c.Parent
+                Loop
+                Dim b = Sub(name As String, s As String) Ui.WithDialogs(Sub() Click(cfg.Controls.Find(name.Replace("?", t), True)(0)), answer:=Typing(s))
+                Dim rows = Function() String.Join(" ", Enumerable.Range(0, 4).Select(Function(i) CInt(g.Rows(i).Cells(1).Value) & "/" & CInt(g.Rows(i).Cells(2).Value)))
+                For i = 0 To 2 : g.Rows(i).Cells(1).Value = 10 * i + 10 : g.Rows(i).Cells(2).Value = i + 1 : Next
+                g.CurrentCell = g.Rows(1).Cells(1)
+                b("cmdAddLineDown?", "")
+                Assert.Equal("10/1 0/0 20/2 30/3", rows())
+                b("cmdDelLine?", "")
+                Assert.Equal("10/1 20/2 30/3 0/0", rows())
+                b("cmd?_MoveDownLine", "")
+                Assert.Equal("10/1 30/3 20/2 0/0", rows())
+                For Each s In {"x", "3"} : b("cmdOrdenarDecrescenteLIN_?", s) : Next ' a non-numeric end point is refused
+                Assert.Equal("30/3 20/2 10/1 0/0", rows())
+                Dim v = If(t = "XS", "7", "8")
+                Assert.True(Run(Function() cfg.Controls.Find("txtCalReg4000" & If(t = "XS", "3XS", "4RS"), True)(0).Text = v))
+                g.CurrentCell = g.Rows(3).Cells(1)
+                b("cmdAddValor?", "")
+                Assert.Equal("30/3 20/2 10/1 " & v & "/0", rows())
+            Next
+            Assert.Equal(2, ModelJobs.Said.Skip(n).Count(Function(s) s.StartsWith("Valor não válido")))
+            Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
+            Assert.Equal({30.0, 7, 30, 8}, {"LINIXS01", "LINIXS04", "LINIRS01", "LINIRS04"}.Select(Function(m) Trab("SD3000_Config", m)))
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub DataLogExistingFileOpenedThenLinRSIntoTheRSTable()
-        OnUiThread()
         Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName
         For Each f In {"sd3.Log", "sd4.Log"} : IO.File.Delete(IO.Path.Combine(dir, f)) : Next
-        Using d As New Instrument(19)
-            Try
-                Reg(9, 111) : Reg(148, 222)
-                Upload()
-                Pick("nDataLog")
-                Assert.True(Opens("frmSD3000_DataLog"))
-                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
-                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd3.Log"))
-                Ui.Pump(300)
-                Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
-                dl.dgLog.Rows(0).Cells("colBrixMassa").Value = "45"
-                Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
-                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd4.Log"))
-                Ui.Pump(300)
-                Assert.Equal(0, dl.dgLog.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-                Ui.WithDialogs(Sub() Click(dl.cmdExistente), answer:=ModelJobs.FileAnswer("sd3.Log"))
-                Ui.Pump(300)
-                Assert.EndsWith("sd3.Log", dl.txtFilePath.Text)
-                Ui.WithDialogs(Sub() Click(dl.cmbTransfLinRS), DialogResult.Yes)
-                Assert.Equal({222.0, 45, 0}, {"LINIRS01", "LINORS01", "LINIRS02"}.Select(Function(m) Trab("SD3000_Config", m)))
-            Finally
-                CloseFile()
-            End Try
-        End Using
+        Online(19, {9, 111, 148, 222}, Sub()
+            Pick("nDataLog")
+            Assert.True(Opens("frmSD3000_DataLog"))
+            Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
+            Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd3.Log"))
+            Ui.Pump(300)
+            Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+            dl.dgLog.Rows(0).Cells("colBrixMassa").Value = "45"
+            Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
+            Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd4.Log"))
+            Ui.Pump(300)
+            Assert.Equal(0, dl.dgLog.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Ui.WithDialogs(Sub() Click(dl.cmdExistente), answer:=ModelJobs.FileAnswer("sd3.Log"))
+            Ui.Pump(300)
+            Assert.EndsWith("sd3.Log", dl.txtFilePath.Text)
+            Ui.WithDialogs(Sub() Click(dl.cmbTransfLinRS), DialogResult.Yes)
+            Assert.Equal({222.0, 45, 0}, {"LINIRS01", "LINORS01", "LINIRS02"}.Select(Function(m) Trab("SD3000_Config", m)))
+        End Sub)
     End Sub
 End Class
