@@ -196,8 +196,7 @@ Public Class XM210Tests
             NewFile("XM210ETH/V1")
             Try
                 Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
-                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
-                Ui.Pump()
+                SelectNode(ex.trwXM210ETHConfig, "nGrafico")
                 Dim c As frmXM210ETH_Chart = MyProject.Forms.frmXM210ETH_Chart
                 Dim k = Said.Count
                 Ui.WithDialogs(Sub() c.cmdIniciar.PerformClick(), answer:=AddressOf Answer)
@@ -208,9 +207,9 @@ Public Class XM210Tests
                 Upload()
                 RunQueue()
                 ex = MyProject.Forms.frmXM210ETHExplorer
-                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
-                ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nGrafico")
-                ModelJobs.RunQueue() ' online, frmMain's poll shows the chart
+                SelectNode(ex.trwXM210ETHConfig, "nAlarmeSaida")
+                SelectNode(ex.trwXM210ETHConfig, "nGrafico")
+                Assert.True(Run(Function() IsOpen("frmXM210ETH_Chart"))) ' online, frmMain's poll shows the chart
                 c = MyProject.Forms.frmXM210ETH_Chart
                 Logs(c, his, "XM210ETH_Grafico")
                 Ui.WithDialogs(Sub() Btn(c, "ResetAxesButton").PerformClick(), answer:=AddressOf Answer)
