@@ -23,7 +23,7 @@ Public Class SD3000CalibrationTests
                 job(c)
             Finally
                 If MGE_CheckIsFormOpened("frmSD3000_Calibracao") Then MyProject.Forms.frmSD3000_Calibracao.Close()
-                ModelRun.CloseFile() ' also closes frmOnline, which ModelJobs.Online leaves shown (a later modal Tools › Online would go unanswered)
+                ModelRun.CloseFile()
             End Try
         End Using
     End Sub

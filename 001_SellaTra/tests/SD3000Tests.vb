@@ -27,12 +27,6 @@ Public Class SD3000Tests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
 
-    ''' <summary>Upload as XM101Tests.Upload; a frmOnline an earlier test showed modeless and left hidden is closed first (WithDialogs answers only dialogs new to it).</summary>
-    Private Shared Sub Upload()
-        For Each o In Application.OpenForms.OfType(Of frmOnline)().ToList() : o.Close() : Next
-        XM101Tests.Upload()
-    End Sub
-
     ''' <summary>Online to the instrument playing model (registers a=v of regs set first, then Upload); job runs; offline and File › Close after.</summary>
     Private Shared Sub Online(ByVal model As Integer, ByVal regs As Integer(), ByVal job As Action)
         OnUiThread()
