@@ -97,11 +97,7 @@ Public Class SD3000Tests
 
     <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
-        OnUiThread()
-        Using d As New Instrument(19)
-            Try
-                Reg(15, 9)
-                Upload()
+        Online(19, {15, 9}, Sub()
                 Assert.Equal(9, Trab("SD3000_Config", "OSETMA"))
                 MyProject.Forms.frmSD3000_Config.nUpDowOffSet.Value = 42
                 Pick("nCommunication")
@@ -116,19 +112,12 @@ Public Class SD3000Tests
                                    Run(Function() Trab("SD3000_Config", "OSETMA") = 17)
                                End Sub)
                 Assert.Equal(17, Trab("SD3000_Config", "OSETMA"))
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub StatusForceAndResetRelay1WriteRSA()
-        OnUiThread()
-        Using d As New Instrument(34)
-            Try
-                For Each a In {22, 24, 26} : Reg(a, 5) : Next ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
-                Upload()
+        Online(34, {22, 5, 24, 5, 26, 5}, Sub() ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
                 Assert.Equal(5, Trab("SD3000_Config", "TMDESC")) ' model 34's upload kept
                 Pick("nVizualizarStatus")
                 Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
@@ -136,10 +125,7 @@ Public Class SD3000Tests
                 Assert.True(Run(Function() Reg(45) = 4))
                 Ui.WithDialogs(Sub() Click(st.cmdResetRele1))
                 Assert.True(Run(Function() Reg(45) <> 4))
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
 
     <Fact>
@@ -177,13 +163,9 @@ Public Class SD3000Tests
 
     <Fact>
     Public Sub DataLogNewFileRegistersReadingsTwice()
-        OnUiThread()
         Dim log = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "sd.Log")
         If IO.File.Exists(log) Then IO.File.Delete(log)
-        Using d As New Instrument(19)
-            Try
-                Reg(9, 321)
-                Upload()
+        Online(19, {9, 321}, Sub()
                 Pick("nDataLog")
                 Assert.True(Opens("frmSD3000_DataLog"))
                 Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
@@ -198,21 +180,14 @@ Public Class SD3000Tests
                 Do Until rs.EOF : rows.Add(rs.Fields(0).Value & rs.Fields(1).Value & rs.Fields(2).Value) : rs.MoveNext() : Loop
                 rs.Close() : db.Close()
                 Assert.Equal({"0P0321", "1P1321"}, rows)
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub TrendStartRecordsReadingsIntoTheHistoryThenStop()
-        OnUiThread()
         Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "SD3000.his")
         If IO.File.Exists(his) Then IO.File.Delete(his)
-        Using d As New Instrument(19)
-            Try
-                Reg(9, 250)
-                Upload()
+        Online(19, {9, 250}, Sub()
                 Pick("nGrafico")
                 Assert.True(Opens("frmSD3000_Chart"))
                 Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
@@ -237,19 +212,12 @@ Public Class SD3000Tests
                 Do Until rs.EOF : v.Add(rs.Fields(0).Value) : rs.MoveNext() : Loop
                 rs.Close() : db.Close()
                 Assert.Contains(250.0, v)
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub LigaDesligaAndSRETWriteTheInstrument()
-        OnUiThread()
-        Using d As New Instrument(34)
-            Try
-                For Each a In {22, 24, 26} : Reg(a, 5) : Next
-                Upload()
+        Online(34, {22, 5, 24, 5, 26, 5}, Sub()
                 Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
                 For Each st In {({cfg.btnLiga, 8}), ({cfg.btnDesliga, 2})}
                     Ui.WithDialogs(Sub() Click(st(0)))
@@ -258,10 +226,7 @@ Public Class SD3000Tests
                 cfg.trbRetVal.Value = 30
                 Ui.WithDialogs(Sub() Click(cfg.dwlSRET))
                 Assert.True(Run(Function() Reg(46) = 30))
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
     ''' <summary>Opens the linearization graph from the configuration; edit runs on it, then Validar or Cancelar.</summary>
     Private Shared Sub Graph(ByVal edit As Action(Of frmSD3000_RepGrafLin), ByVal validar As Boolean)
@@ -323,13 +288,9 @@ Public Class SD3000Tests
     End Sub
     <Fact>
     Public Sub DataLogAtualizarLinXSExportarDeleteAndGraficoFt()
-        OnUiThread()
         Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, log = IO.Path.Combine(dir, "sd2.Log"), xls = IO.Path.Combine(dir, "sd2.xls")
         For Each f In {log, xls} : IO.File.Delete(f) : Next
-        Using d As New Instrument(19)
-            Try
-                Reg(9, 321)
-                Upload()
+        Online(19, {9, 321}, Sub()
                 Pick("nDataLog")
                 Assert.True(Opens("frmSD3000_DataLog"))
                 Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog, g = dl.dgLog
@@ -359,10 +320,7 @@ Public Class SD3000Tests
                 Ui.WithDialogs(Sub() Click(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
                 Assert.True(MGE_CheckIsFormOpened("frmSD3000_Chart_Log"))
                 MyProject.Forms.frmSD3000_Chart_Log.Close()
-            Finally
-                CloseFile()
-            End Try
-        End Using
+                        End Sub)
     End Sub
 
     <Fact>
