@@ -144,11 +144,7 @@ Public Class DM310Tests
 
     <Fact>
     Public Sub TrendAppendsPointsUntilStopThenResetAxesAndSaveFigure()
-        Dim w = Directory.CreateDirectory(gstrAppPath & "Working").FullName
-        Dim his = Path.Combine(w, "DM310.his"), jpg = Path.Combine(w, "dm310.jpg")
-        For Each x In {his, jpg}
-            If File.Exists(x) Then File.Delete(x)
-        Next
+        Dim w = WorkingFiles("DM310.his", "dm310.jpg"), his = w(0), jpg = w(1)
         Connected(6, Nothing, Sub()
             P.Main.mnuGrafico.PerformClick()
             RunQueue()

@@ -80,10 +80,7 @@ Public Class IM111Tests
 
     ''' <summary>Trend job: EAI1 set in the instrument, Gráfico node online, Histórico › Novo, Iniciar, polling, Parar; Histórico › Existente lists the sequence and Ok loads it; Reset axes shows the logged range; Save figure writes the JPEG (print preview needs an installed printer: none here).</summary>
     Friend Shared Sub Chart(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
-        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, his = IO.Path.Combine(dir, m & "w7.his"), jpg = IO.Path.Combine(dir, m & "w7.jpg")
-        For Each x In {his, jpg}
-            IO.File.Delete(x)
-        Next
+        Dim w = WorkingFiles(m & "w7.his", m & "w7.jpg"), his = w(0), jpg = w(1)
         Connected(model, item, Sub()
             Dim c = ChartOf(tv, m)
             Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)

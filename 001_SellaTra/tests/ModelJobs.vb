@@ -95,6 +95,13 @@ Friend NotInheritable Class ModelJobs
         db.Close()
     End Function
 
+    ''' <summary>Full paths of files in the Working folder beside the exe (where the file dialogs start), earlier copies deleted.</summary>
+    Public Shared Function WorkingFiles(ByVal ParamArray names As String()) As String()
+        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName
+        WorkingFiles = names.Select(Function(n) IO.Path.Combine(dir, n)).ToArray()
+        For Each p In WorkingFiles : IO.File.Delete(p) : Next
+    End Function
+
     ''' <summary>Valor of a mnemonic in a table of Trab (or of db), or another column, e.g. Offset.</summary>
     Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor", Optional ByVal db As DAO.Database = Nothing) As Double
         Return CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", db))

@@ -48,6 +48,27 @@ Public Class SD3000Tests
         Return ok
     End Function
 
+    ''' <summary>Opens the data log from the workspace, makes a new log file name and registers the reading times times.</summary>
+    Private Shared Function NewLog(ByVal name As String, ByVal times As Integer) As frmSD3000_DataLog
+        Pick("nDataLog")
+        Assert.True(Opens("frmSD3000_DataLog"))
+        Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
+        Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer(name))
+        Ui.Pump(300)
+        For i = 1 To times
+            Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+        Next
+        Return dl
+    End Function
+
+    ''' <summary>The rows sql reads from a log or history file, each its fields joined by sep.</summary>
+    Private Shared Function Rows(ByVal file As String, ByVal sql As String, Optional ByVal sep As String = "") As List(Of String)
+        Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(file), rs = db.OpenRecordset(sql)
+        Rows = New List(Of String)
+        Do Until rs.EOF : Rows.Add(String.Join(sep, rs.Fields.Cast(Of DAO.Field)().Select(Function(x) CStr(x.Value)))) : rs.MoveNext() : Loop
+        rs.Close() : db.Close()
+    End Function
+
     ''' <summary>Answers an InputBox with s; a message box is answered by ModelJobs.Answer.</summary>
     Private Shared Function Typing(ByVal s As String) As Action(Of Form)
         Return Sub(f)
@@ -163,30 +184,16 @@ Public Class SD3000Tests
 
     <Fact>
     Public Sub DataLogNewFileRegistersReadingsTwice()
-        Dim log = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "sd.Log")
-        If IO.File.Exists(log) Then IO.File.Delete(log)
+        Dim log = ModelJobs.WorkingFiles("sd.Log")(0)
         Online(19, {9, 321}, Sub()
-                Pick("nDataLog")
-                Assert.True(Opens("frmSD3000_DataLog"))
-                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
-                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd.Log"))
-                Ui.Pump(300)
-                For i = 1 To 2
-                    Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
-                Next
-                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(log)
-                Dim rs = db.OpenRecordset("SELECT [Index], TAG, XS FROM SD3000_Log ORDER BY [Index]")
-                Dim rows As New List(Of String)
-                Do Until rs.EOF : rows.Add(rs.Fields(0).Value & rs.Fields(1).Value & rs.Fields(2).Value) : rs.MoveNext() : Loop
-                rs.Close() : db.Close()
-                Assert.Equal({"0P0321", "1P1321"}, rows)
+                NewLog("sd.Log", 2)
+                Assert.Equal({"0P0321", "1P1321"}, Rows(log, "SELECT [Index], TAG, XS FROM SD3000_Log ORDER BY [Index]"))
                         End Sub)
     End Sub
 
     <Fact>
     Public Sub TrendStartRecordsReadingsIntoTheHistoryThenStop()
-        Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, "SD3000.his")
-        If IO.File.Exists(his) Then IO.File.Delete(his)
+        Dim his = ModelJobs.WorkingFiles("SD3000.his")(0)
         Online(19, {9, 250}, Sub()
                 Pick("nGrafico")
                 Assert.True(Opens("frmSD3000_Chart"))
@@ -206,12 +213,7 @@ Public Class SD3000Tests
                 IO.File.Delete(jpg)
                 Ui.WithDialogs(Sub() Click(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer(jpg))
                 Assert.True(New IO.FileInfo(jpg).Length > 0)
-                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(his)
-                Dim rs = db.OpenRecordset("SELECT CXSV FROM SD3000_Grafico")
-                Dim v As New List(Of Double)
-                Do Until rs.EOF : v.Add(rs.Fields(0).Value) : rs.MoveNext() : Loop
-                rs.Close() : db.Close()
-                Assert.Contains(250.0, v)
+                Assert.Contains("250", Rows(his, "SELECT CXSV FROM SD3000_Grafico"))
                         End Sub)
     End Sub
 
@@ -288,17 +290,9 @@ Public Class SD3000Tests
     End Sub
     <Fact>
     Public Sub DataLogAtualizarLinXSExportarDeleteAndGraficoFt()
-        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, log = IO.Path.Combine(dir, "sd2.Log"), xls = IO.Path.Combine(dir, "sd2.xls")
-        For Each f In {log, xls} : IO.File.Delete(f) : Next
+        Dim w = ModelJobs.WorkingFiles("sd2.Log", "sd2.xls"), log = w(0), xls = w(1)
         Online(19, {9, 321}, Sub()
-                Pick("nDataLog")
-                Assert.True(Opens("frmSD3000_DataLog"))
-                Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog, g = dl.dgLog
-                Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd2.Log"))
-                Ui.Pump(300)
-                For i = 1 To 2
-                    Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
-                Next
+                Dim dl = NewLog("sd2.Log", 2), g = dl.dgLog
                 Dim n = ModelJobs.Said.Count
                 Ui.WithDialogs(Sub() g.Rows(0).Cells("colBrixMel").Value = "x", answer:=AddressOf ModelJobs.Answer) ' refused: 0
                 Assert.Equal(1, ModelJobs.Said.Count - n)
@@ -312,11 +306,7 @@ Public Class SD3000Tests
                 g.CurrentCell = g.Rows(0).Cells(1)
                 GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
                 Ui.WithDialogs(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dl.MnuApagarReg, {EventArgs.Empty}), DialogResult.Yes)
-                Dim db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(log), rs = db.OpenRecordset("SELECT [Index], BrixMassa FROM SD3000_Log")
-                Dim rows As New List(Of String)
-                Do Until rs.EOF : rows.Add(rs.Fields(0).Value & ":" & rs.Fields(1).Value) : rs.MoveNext() : Loop
-                rs.Close() : db.Close()
-                Assert.Equal({"0:66"}, rows)
+                Assert.Equal({"0:66"}, Rows(log, "SELECT [Index], BrixMassa FROM SD3000_Log", ":"))
                 Ui.WithDialogs(Sub() Click(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
                 Assert.True(MGE_CheckIsFormOpened("frmSD3000_Chart_Log"))
                 MyProject.Forms.frmSD3000_Chart_Log.Close()
@@ -359,15 +349,9 @@ Public Class SD3000Tests
 
     <Fact>
     Public Sub DataLogExistingFileOpenedThenLinRSIntoTheRSTable()
-        Dim dir = IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName
-        For Each f In {"sd3.Log", "sd4.Log"} : IO.File.Delete(IO.Path.Combine(dir, f)) : Next
+        ModelJobs.WorkingFiles("sd3.Log", "sd4.Log")
         Online(19, {9, 111, 148, 222}, Sub()
-            Pick("nDataLog")
-            Assert.True(Opens("frmSD3000_DataLog"))
-            Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
-            Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd3.Log"))
-            Ui.Pump(300)
-            Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+            Dim dl = NewLog("sd3.Log", 1)
             dl.dgLog.Rows(0).Cells("colBrixMassa").Value = "45"
             Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
             Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd4.Log"))

@@ -10,8 +10,7 @@ Public Class TrendTests
 
     ''' <summary>Online, Gráfico node, Histórico › Novo (file dialog answered), Iniciar, polling, Parar; with extras Resetar eixos and Salvar figura.</summary>
     Private Shared Sub StartStop(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), Optional ByVal extras As Boolean = False)
-        Dim his = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & ".his")
-        If IO.File.Exists(his) Then IO.File.Delete(his)
+        Dim his = WorkingFiles(m & ".his")(0)
         Connected(model, item, Sub()
             Dim c = ChartOf(tv, m)
             Dim b = Function(s As String) CType(c.Controls.Find(s, True)(0), Button)

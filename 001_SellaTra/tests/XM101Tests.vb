@@ -164,8 +164,7 @@ Public Class XM101Tests
 
     <Fact>
     Public Sub TrendStartWithHistoryFileAppendsPointsUntilStop()
-        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM101.his")
-        If File.Exists(his) Then File.Delete(his)
+        Dim his = WorkingFiles("XM101.his")(0)
         Connected(15, "XM101/V4", Sub()
             SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nGrafico")
             RunQueue()

@@ -190,8 +190,8 @@ Public Class XM210Tests
     ''' <summary>Trend: offline Iniciar is refused, Salvar figura writes the image; online with a history file (Histórico › Novo) Iniciar appends points to XM210ETH_Grafico and Parar stops them.</summary>
     <Fact>
     Public Sub EthTrendStartStopAndSaveFigure()
-        Dim his = Path.Combine(Directory.CreateDirectory(gstrAppPath & "Working").FullName, "XM210ETH.his"), jpg = Path.GetFullPath("xm210eth.jpg")
-        File.Delete(his) : File.Delete(jpg)
+        Dim his = WorkingFiles("XM210ETH.his")(0), jpg = Path.GetFullPath("xm210eth.jpg")
+        File.Delete(jpg)
         Using d As New Instrument(26)
             NewFile("XM210ETH/V1")
             Try
