@@ -267,7 +267,7 @@ Public Class ConnectionTests
     ' cancel mark, and the next file is not fetched.
     <Fact>
     Public Sub PrgBarCancelarAbortsTheLoggerDownload()
-        Dim dir = Path.Combine(Path.GetTempPath(), "p2dl" & Process.GetCurrentProcess().Id), tm As New Timer With {.Interval = 1}
+        Dim dir = Path.Combine(Path.GetTempPath(), "p2dl" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(dir)
         Using New Instrument(21, args:="--dl200 6342 --tcp 502")
             Try
@@ -284,11 +284,9 @@ Public Class ConnectionTests
                 Next
                 Assert.Equal(2, c.ListView1.Items.Count)
                 c.txtFileOpened.Text = dir
-                AddHandler tm.Tick, Sub()
-                                        Dim g = Application.OpenForms.OfType(Of frmPrgBar).FirstOrDefault()
-                                        If gblnBaixarArquivoDL200 AndAlso g IsNot Nothing AndAlso g.cmdCancelar.CanSelect Then tm.Stop() : g.cmdCancelar.PerformClick()
-                                    End Sub
-                tm.Start()
+                ' Cancelar is clicked as soon as the download shows it (the first file is tiny: a timer could miss it).
+                Dim g = MyProject.Forms.frmPrgBar
+                AddHandler g.cmdCancelar.VisibleChanged, Sub() If gblnBaixarArquivoDL200 AndAlso g.cmdCancelar.CanSelect Then g.cmdCancelar.PerformClick()
                 ModelJobs.Said.Clear()
                 c.MnuBaixarTodos.PerformClick()
                 ModelJobs.RunQueue()
@@ -297,7 +295,6 @@ Public Class ConnectionTests
                 Assert.Equal(1, got.Length)
                 Assert.Contains("Tranfer Cancelled!", File.ReadAllText(got(0)))
             Finally
-                tm.Dispose()
                 If (gintOnLineStatus And 1) <> 0 Then P.Main.sub_GoOffline()
                 ModelJobs.CloseFile()
                 Directory.Delete(dir, True)
