@@ -461,6 +461,8 @@ ErrTrap:
                         frmSelecEquip.Show()
                     Case 12, 13, 14, 15 'XM101 / XM134 / XM132 / XM102
                         frmSelecEquip.Show()
+                    Case 19, 34, 21, 22, 24, 25, 27, 30, 31 'SD3000 / DL200 / IM111 / XM112 / I210 / XJ102 / XM152
+                        frmSelecEquip.Show()
                 End Select
 
                 Call Sub_AjustaMenuToolBar(mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)

@@ -147,7 +147,7 @@ Public Class FileMenuTests
     <Fact>
     Public Sub RecentListIsKeptInTheIniAndEntry2OpensItsFile()
         Dim files = Enumerable.Range(0, 4).Select(Function(i) Path.Combine(Folder, "r" & i & ".lannetor")).ToArray()
-        NewFile("I200/V1", "R")
+        NewFile("IM111/V1", "R")
         Click(P.Main.mnuFileSaveAs, files(0))
         Click(P.Main.mnuFileClose)
         For i = 3 To 0 Step -1
@@ -171,6 +171,8 @@ Public Class FileMenuTests
         Assert.All(items, Sub(m) Assert.Contains(".lannetor", m.Text))
         Click(P.Main.mnuHistoryFilePath2)
         Assert.Equal("R2", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
+        Ui.WithDialogs(Sub() Application.OpenForms.OfType(Of frmSelecEquip)().Single().cmdFechar.PerformClick()) ' the equipment selection, then the workspace, as File > Open shows them
+        Assert.Contains("frmIM111_Explorer", Children())
         Click(P.Main.mnuFileClose)
     End Sub
 End Class
