@@ -209,7 +209,7 @@ Partial Public Class frmVBChart
 
     End Sub
 
-    Private Sub frmVBChart_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmVBChart_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Closing ends communication polling and clears the history trend path, so the next open
         ' starts fresh.
@@ -226,7 +226,7 @@ Partial Public Class frmVBChart
 
     End Sub
 
-    Private Sub frmVBChart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmVBChart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Bit value 4 of gintOnLineStatus blocks closing; the user gets a message and the form
         ' stays open.

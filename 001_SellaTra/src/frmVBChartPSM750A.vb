@@ -345,7 +345,7 @@ Public Class frmVBChartPSM750A
         Me.curHoverDataPoint = -1
         objChart.RecalcLayout()
     End Sub
-    Private Sub frmVBChartPSM750A_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmVBChartPSM750A_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The history path is cleared, so the next start needs a file to be chosen again.
         Call frmMain.sub_AjustaMenuToolBar(frmMain.mnuGrafico, Nothing, True, False, frmMain._tbToolBar_Grafico, Nothing, True, False)
@@ -357,7 +357,7 @@ Public Class frmVBChartPSM750A
         End If
 
     End Sub
-    Private Sub frmVBChartPSM750A_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmVBChartPSM750A_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Bit 4 is set by cmdStart and cleared by cmdStop. The form cannot close while a recording
         ' runs.
         If (gintOnLineStatus And 4) = 4 Then

@@ -6,7 +6,7 @@ Imports System.IO.Ports
 Partial Public Class frmXM152_Calibracao
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmXM152_Calibracao_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmXM152_Calibracao_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'AJUSTA BARRA DE BOTÕES
         Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True)
 

@@ -63,7 +63,7 @@ Partial Public Class frmXM210Calibration
         End If
     End Sub
 
-    Private Sub frmGeneralCalibration_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmGeneralCalibration_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Re-enables the calibration menu entry that this screen occupied.
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
 

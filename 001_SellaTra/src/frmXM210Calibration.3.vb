@@ -231,7 +231,7 @@ Partial Public Class frmXM210Calibration
     ''' <summary>
     ''' Save and reset start out disabled, and the window opens at a fixed size of 891 by 646.
     ''' </summary>
-    Private Sub frmGeneralCalibration_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGeneralCalibration_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdSalvar.Enabled = False
         cmdResetCalib.Enabled = False
         Me.Size = New Size(891, 646)

@@ -127,7 +127,7 @@ Public Class PSM750Tests
         End Sub)
     End Sub
 
-    ''' <summary>Trend offline: "Prm" (frmEscalaUsuarioTrend) refuses an empty start point, then Ok keeps the user scale and window, swapping start and end; "Zoom Out" goes back to 60 points, auto scale.</summary>
+    ''' <summary>Trend offline: "Prm" (frmEscalaUsuarioTrend) refuses an empty start point, then Ok keeps the user scale and window, swapping start and end; "Zoom Out" goes back to 60 points, auto scale; after "Sair" Tools › Chart opens it again.</summary>
     <Fact>
     Public Sub TrendPrmAndZoomOut()
         Said.Clear()
@@ -148,7 +148,10 @@ Public Class PSM750Tests
         Assert.Equal({1.0, 500, 30, 2, 5}, {gstrucChart.TipoEscala, gstrucChart.EsUsVMaxY, gstrucChart.PontosJanela, gstrucChart.PlotPontoInicial, gstrucChart.PlotPontoFinal})
         Click(ch.cmdZoomOut)
         Assert.Equal({0.0, 60}, {gstrucChart.TipoEscala, gstrucChart.PontosJanela})
-        ch.Close()
+        Click(ch.cmdClose)
+        Dlg(Sub() MyProject.Forms.frmMain.mnuGrafico.PerformClick())
+        Assert.True(MyProject.Forms.frmVBChartPSM750A.Visible)
+        MyProject.Forms.frmVBChartPSM750A.Close()
         CloseFile()
     End Sub
 
