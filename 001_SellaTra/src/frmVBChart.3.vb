@@ -241,7 +241,7 @@ Partial Public Class frmVBChart
 
     End Sub
 
-    Private Sub frmVBChart_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmVBChart_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call Sub_InitializefrmVBChart()
         Call sub_UpdateLanguage_frmVBChart()
