@@ -791,7 +791,7 @@ LocalError:
 
         l_strOutBuffer = ""
 
-        l_strOutBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(1) & Chr(0) & Chr(0)
+        l_strOutBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0)
         l_sngPesoPadrao = 0
         l_flagRetorno = Me.FunBln_XJ102_CalibrarFloat(l_strOutBuffer, l_sngPesoPadrao, pintTimeOut)
 

@@ -9,8 +9,11 @@ Public Class Instrument
 
     Private ReadOnly Procs As New List(Of Process)
     Public Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Instrument).Assembly.Location), "../../../../.."))
+    ''' <summary>What the stand-ins printed since the last Instrument started: each request and reply, e.g. "tcp < 01 40 27 0F 01 00 00".</summary>
+    Public Shared ReadOnly Heard As New List(Of String)
 
     Public Sub New(ByVal model As Integer, Optional ByVal serial As Boolean = False, Optional ByVal args As String = "--tcp 502")
+        SyncLock Heard : Heard.Clear() : End SyncLock
         If serial Then
             Dim pty As String = Path.Combine(Path.GetTempPath(), "sellatra-dev" & Process.GetCurrentProcess().Id)
             Start("socat", "pty,raw,echo=0,link=" & Path.GetFullPath("COM1") & " pty,raw,echo=0,link=" & pty)
@@ -24,6 +27,11 @@ Public Class Instrument
     Private Sub Start(ByVal exe As String, ByVal args As String)
         Dim si As New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Dim p As Process = Process.Start(si)
+        AddHandler p.OutputDataReceived, Sub(o, e)
+                                             SyncLock Heard
+                                                 If e.Data IsNot Nothing Then Heard.Add(e.Data)
+                                             End SyncLock
+                                         End Sub
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
         Procs.Add(p)

@@ -52,6 +52,7 @@ Public Class XJ102Tests
     <Fact>
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
         Calibrate(30, "XJ102/V1", "cmdZeroSensor")
+        Assert.Contains("tcp < 01 40 27 0F 01 00 00", Instrument.Heard) ' the zero (code 1) carries 9999, the password the login sent
     End Sub
 
     ''' <summary>Calibration online: cell span and standard weight send the values typed (the instrument keeps them); Gerenciador opens the user manager.</summary>
