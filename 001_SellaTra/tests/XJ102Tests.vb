@@ -14,9 +14,25 @@ Public Class XJ102Tests
         Workspace("XJ102/V1", "XJ102", Tv, Flt, "FLTIN")
     End Sub
 
+    ''' <summary>Download with decimal point 1: set point 1 = 100.5 reaches the instrument as 1005; after 7 is saved, the Dwl_Up screen's Upload brings 100.5 back.</summary>
     <Fact>
     Public Sub DownloadThenUploadThroughTheInstrument()
-        DownUp(30, "XJ102/V1", "XJ102", Tv, Flt, "FLTIN", Function() F.frmXJ102_Dwl_Up.cmdUpload)
+        Using New Instrument(30)
+            NewFile("XJ102/V1")
+            SelectNode(Tv(), "nCConfig")
+            Dim c = F.frmXJ102_Config
+            c.cmbPontoDecimal.SelectedIndex = 1
+            c.nUpDowA1SetPoint.Value = 100.5D
+            Online(download:=True)
+            Assert.Equal(1005, Regs(CInt(Cfg("XJ102_Modbus", "SPAL1", "Offset")))(0))
+            c = F.frmXJ102_Config
+            c.nUpDowA1SetPoint.Value = 7 : c.FunBlnSalvarConfigDB_XJ102()
+            F.frmXJ102_Dwl_Up.Show()
+            F.frmXJ102_Dwl_Up.cmdUpload.PerformClick()
+            RunQueue()
+            Assert.Equal(100.5, Cfg("XJ102_Config", "SPAL1"))
+            CloseFile()
+        End Using
     End Sub
 
     <Fact>

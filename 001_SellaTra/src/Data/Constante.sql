@@ -1253,6 +1253,7 @@ UPDATE "KM710_Modbus" SET Offset = rowid - 1, Modbus_End = 40000 + rowid;
 UPDATE "KM710_Modbus" SET Escrita = 0 WHERE Mnemonico IN ('EAI', 'OUT', 'TAMB', 'STA', 'STR', 'STS', 'INDEX', 'SED', 'SRA', 'REL');
 UPDATE "KM710_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('EAI', 'OUT');
 CREATE TABLE "KM710_Config" AS SELECT * FROM "KM710_Modbus";
+UPDATE "KM710_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('OFS', 'IHCI', 'ILCI', 'IHCO', 'ILCO');
 
 -- XM101: 32 registers, Offset 0..31
 CREATE TABLE "XM101_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
@@ -1555,6 +1556,7 @@ UPDATE "SD3000_Modbus" SET Escrita = 0 WHERE Mnemonico IN ('END', 'BRP1', 'PARP1
 UPDATE "SD3000_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('CM', 'CCOR', 'CXSV', 'CXSL', 'CRSV', 'CRSL');
 UPDATE "SD3000_Modbus" SET Valor = 1 WHERE Mnemonico IN ('DAL2', 'SPAL2', 'TMDESC');
 CREATE TABLE "SD3000_Config" AS SELECT * FROM "SD3000_Modbus";
+UPDATE "SD3000_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('ENGH', 'ENGL');
 
 -- IM111: 79 registers, Offset 0..78
 CREATE TABLE "IM111_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
@@ -1644,6 +1646,7 @@ UPDATE "IM111_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('EAI1');
 UPDATE "IM111_Modbus" SET Valor = 10 WHERE Mnemonico IN ('FLTIN');
 UPDATE "IM111_Modbus" SET Valor = 10000 WHERE Mnemonico IN ('OUTSPADJ');
 CREATE TABLE "IM111_Config" AS SELECT * FROM "IM111_Modbus";
+UPDATE "IM111_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('OFSIN', 'ENGHI', 'ENGLO', 'RTMAX', 'RTMIN', 'HTAL1', 'HTAL2', 'SPAL1', 'SPAL2');
 
 -- I210: 79 registers, Offset 0..78
 CREATE TABLE "I210_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
@@ -1733,6 +1736,7 @@ UPDATE "I210_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('EAI1');
 UPDATE "I210_Modbus" SET Valor = 10 WHERE Mnemonico IN ('FLTIN');
 UPDATE "I210_Modbus" SET Valor = 10000 WHERE Mnemonico IN ('OUTSPADJ');
 CREATE TABLE "I210_Config" AS SELECT * FROM "I210_Modbus";
+UPDATE "I210_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('OFSIN', 'ENGHI', 'ENGLO', 'BURVAL', 'RTMAX', 'RTMIN', 'HTAL1', 'HTAL2', 'SPAL1', 'SPAL2');
 
 -- XM112: 85 registers, Offset 0..84
 CREATE TABLE "XM112_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
@@ -1828,6 +1832,7 @@ UPDATE "XM112_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('EAI1');
 UPDATE "XM112_Modbus" SET Valor = 10 WHERE Mnemonico IN ('FLTIN');
 UPDATE "XM112_Modbus" SET Valor = 10000 WHERE Mnemonico IN ('OUTSPADJ1', 'OUTSPADJ2');
 CREATE TABLE "XM112_Config" AS SELECT * FROM "XM112_Modbus";
+UPDATE "XM112_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('OFSIN', 'ENGHI', 'ENGLO', 'RTMAX1', 'RTMIN1', 'RTMAX2', 'RTMIN2', 'HTAL1', 'SPAL1', 'SPAL2');
 
 -- XJ102: 119 registers, Offset 0..118
 CREATE TABLE "XJ102_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
@@ -1957,6 +1962,7 @@ UPDATE "XJ102_Modbus" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('PBRU', 'PLIQ
 UPDATE "XJ102_Modbus" SET Escrita = 0 WHERE Mnemonico IN ('TARA', 'RSTPS');
 UPDATE "XJ102_Modbus" SET Valor = 10 WHERE Mnemonico IN ('FLTIN');
 CREATE TABLE "XJ102_Config" AS SELECT * FROM "XJ102_Modbus";
+UPDATE "XJ102_Config" SET TemPontoDecimal = -1 WHERE Mnemonico IN ('PINST', 'HTAL1', 'HTAL2', 'HTAL3', 'HTAL4', 'HTAL5', 'HTAL6', 'HTAL7', 'HTAL8', 'HTAL9', 'HTAL10', 'HTAL11', 'HTAL12', 'HTAL13', 'HTAL14', 'HTAL15', 'HTAL16', 'SPAL1', 'SPAL2', 'SPAL3', 'SPAL4', 'SPAL5', 'SPAL6', 'SPAL7', 'SPAL8', 'SPAL9', 'SPAL10', 'SPAL11', 'SPAL12', 'SPAL13', 'SPAL14', 'SPAL15', 'SPAL16', 'PMAL1', 'PMAL2', 'PMAL3', 'PMAL4', 'PMAL5', 'PMAL6', 'PMAL7', 'PMAL8', 'PMAL9', 'PMAL10', 'PMAL11', 'PMAL12', 'PMAL13', 'PMAL14', 'PMAL15', 'PMAL16', 'RTMAX1', 'RTMIN1');
 
 -- XM152: 125 registers, Offset 0..124
 CREATE TABLE "XM152_Modbus" (Mnemonico TEXT, Offset INTEGER, Modbus_End INTEGER, Valor REAL DEFAULT 0, "Timestamp" TEXT, Pertence INTEGER DEFAULT -1, Mostrar INTEGER DEFAULT -1, Escrita INTEGER DEFAULT -1, TemPontoDecimal INTEGER DEFAULT 0, Canal INTEGER DEFAULT 0, Descricao TEXT, Descricao_EN TEXT);
