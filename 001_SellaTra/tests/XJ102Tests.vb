@@ -67,6 +67,7 @@ Public Class XJ102Tests
 
     <Fact>
     Public Sub CalibrationLoginZeroAndSerialWriteRead()
+        gintSenhaCalibXM112 = 0 ' an XM112 login earlier in the run would leave 9999 there too
         Calibrate(30, "XJ102/V1", "cmdZeroSensor")
         Assert.Contains("tcp < 01 40 27 0F 01 00 00", Instrument.Heard) ' the zero (code 1) carries 9999, the password the login sent
     End Sub
