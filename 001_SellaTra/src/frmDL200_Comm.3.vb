@@ -630,15 +630,15 @@ Partial Public Class frmDL200_Comm
 
             Case 2
 
-                cmdAquiR1Parar.Enabled = pbln
+                cmdAquiR2Parar.Enabled = pbln
 
             Case 3
 
-                cmdAquiR1Parar.Enabled = pbln
+                cmdAquiR3Parar.Enabled = pbln
 
             Case 4
 
-                cmdAquiR1Parar.Enabled = pbln
+                cmdAquiR4Parar.Enabled = pbln
 
         End Select
 
