@@ -213,6 +213,16 @@ Friend Class frmDL200_Config
                     lstrNomeArquivo = rs.Fields("NomeArquivo").Value
                 End If
 
+                'Deve ser setada pois numericupdown filtra apenas numero inteiros dentro do intervalo
+                'estabelecido
+                Me.fblnFlagNaoChecarRegistros = True
+                ' Ini and Final are set one at a time; without the flag, an intermediate Final
+                ' below Ini would reset both to 0 and 9.
+                Me.nUDREndIni.Value = lintEndInicial
+                Me.nUDREndFinal.Value = lintEndFinal
+                Me.nUDRIntervalo.Value = lintIntervalo
+                Me.fblnFlagNaoChecarRegistros = False
+
                 ' Mutes the Read Coil / Read Discrete Inputs statistics checks while stored values
                 ' are applied, so a saved combination is shown as stored instead of being reset.
                 fblnFlagCtrlAtualizar = True
@@ -242,16 +252,6 @@ Friend Class frmDL200_Config
                 fblnFlagCtrlAtualizar = False
 
                 Me.nUDRID.Value = lintID
-
-                'Deve ser setada pois numericupdown filtra apenas numero inteiros dentro do intervalo
-                'estabelecido
-                Me.fblnFlagNaoChecarRegistros = True
-                ' Ini and Final are set one at a time; without the flag, an intermediate Final
-                ' below Ini would reset both to 0 and 9.
-                Me.nUDREndIni.Value = lintEndInicial
-                Me.nUDREndFinal.Value = lintEndFinal
-                Me.nUDRIntervalo.Value = lintIntervalo
-                Me.fblnFlagNaoChecarRegistros = False
 
                 ' The four pickers are set one at a time; with the checks on, an intermediate
                 ' state would clamp the end to the start.

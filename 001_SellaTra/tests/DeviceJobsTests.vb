@@ -144,9 +144,13 @@ Public Class DeviceJobsTests
         Ui.WithDialogs(Sub() c.optMedia.Checked = True, , Answer(DialogResult.OK))
         Assert.Contains("Read Coil", Texts(0))
         Assert.True(c.optAmostragem.Checked)
+        c.nUDREndFinal.Value = 120 : c.nUDREndIni.Value = 60
+        Assert.Empty(ModelJobs.SelectNode(ex.trwDL200Config, "nConfigRegra1"))
+        Assert.Equal({True, 1}, {c.optMedia.Checked, c.cmbMaxMin.SelectedIndex})
         c.Close()
         Assert.Equal(1, CInt(Rule(2, "Funcao")))
         Assert.Equal(0, CInt(Rule(2, "Media")))
+        Assert.Equal(5, CInt(Rule(1, "Media")))
     End Sub
 
     <Fact>
