@@ -80,6 +80,10 @@ Public Class DL200Tests
                    Run(c.cmdUploadRegras)
                    Assert.Equal(3, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
                    Assert.Equal(5, CInt(Trab("SELECT EndFinal FROM DL200_Config WHERE Regra = 1")))
+                   Dim u = Ask("DL200 UPLOAD1").Split(","c), tv = MyProject.Forms.frmDL200_Explorer.trwDL200Config
+                   Assert.Empty(ModelJobs.SelectNode(tv, "nConfigRegra2").Concat(ModelJobs.SelectNode(tv, "nConfigRegra1")))
+                   r = MyProject.Forms.frmDL200_Config
+                   Assert.Equal({u(6), u(7), u(21)}, {r.dtpRTimeTermino.Value.ToString("HH"), r.dtpRTimeTermino.Value.ToString("mm"), r.txtRNomeArquivo.Text})
                End Sub)
     End Sub
 

@@ -108,7 +108,8 @@ Namespace DAO
             Dim isText As Boolean = d.Contains("CHAR") OrElse d.Contains("TEXT") OrElse d.Contains("MEMO") OrElse d.Contains("STRING")
             If d.StartsWith("BOOL") OrElse d.StartsWith("BIT") OrElse d.StartsWith("YESNO") OrElse d.StartsWith("LOGICAL") OrElse (TypeOf v Is Boolean AndAlso Not isText) Then Return If(CBool(v), -1, 0)
             If (d.Contains("DATE") OrElse d.Contains("TIME")) AndAlso IsDate(v) Then v = CDate(v)
-            If TypeOf v Is Date AndAlso Not isText Then Return CDate(v).ToString(Iso, CultureInfo.InvariantCulture)
+            ' Jet holds a date as days from 30 Dec 1899, so a value with no date part is that time on that day.
+            If TypeOf v Is Date AndAlso Not isText Then Return Date.FromOADate(CDate(v).ToOADate()).ToString(Iso, CultureInfo.InvariantCulture)
             If d.Contains("INT") AndAlso IsNumeric(v) Then Return CLng(v)
             If (d.Contains("REAL") OrElse d.Contains("DOUB") OrElse d.Contains("FLOA") OrElse d.Contains("SINGLE") OrElse d.Contains("NUM") OrElse d.Contains("DEC")) AndAlso IsNumeric(v) Then Return CDbl(v)
             If isText AndAlso Not TypeOf v Is String Then Return CStr(v)

@@ -72,7 +72,7 @@ CREATE TABLE TelaControleDef (IndiceTela INTEGER, Tipo INTEGER, Instancia INTEGE
 -- DL200 (Id 21): rule table and network settings, copied by File>New.
 CREATE TABLE DL200_Comm (IP TEXT, Mask TEXT);
 INSERT INTO DL200_Comm VALUES ('127.0.0.1', '255.255.255.0');
-CREATE TABLE DL200_Config (Regra INTEGER, NomeArquivo TEXT, ID INTEGER, Funcao INTEGER, Formatacao INTEGER, Fifo INTEGER, Media INTEGER, Math INTEGER, EndInicial INTEGER, EndFinal INTEGER, Intervalo INTEGER, Data_Inicial TEXT, Hora_Inicial TEXT, Data_Final TEXT, Hora_Final TEXT);
+CREATE TABLE DL200_Config (Regra INTEGER, NomeArquivo TEXT, ID INTEGER, Funcao INTEGER, Formatacao INTEGER, Fifo INTEGER, Media INTEGER, Math INTEGER, EndInicial INTEGER, EndFinal INTEGER, Intervalo INTEGER, Data_Inicial DATETIME, Hora_Inicial DATETIME, Data_Final DATETIME, Hora_Final DATETIME);
 INSERT INTO DL200_Config VALUES (1,'REGRA1.CSV',1,1,0,0,0,0,0,9,1,NULL,NULL,NULL,NULL), (2,'REGRA2.CSV',1,1,0,0,0,0,0,9,1,NULL,NULL,NULL,NULL), (3,'REGRA3.CSV',1,1,0,0,0,0,0,9,1,NULL,NULL,NULL,NULL), (4,'REGRA4.CSV',1,1,0,0,0,0,0,9,1,NULL,NULL,NULL,NULL);
 -- I200 linearization template (only copied) and the alarm report tables of the channel models (only copied).
 CREATE TABLE I200_LIN (LININ REAL, LINOUT REAL);
