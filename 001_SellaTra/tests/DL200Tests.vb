@@ -80,6 +80,10 @@ Public Class DL200Tests
                    Run(c.cmdUploadRegras)
                    Assert.Equal(3, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 1")))
                    Assert.Equal(5, CInt(Trab("SELECT EndFinal FROM DL200_Config WHERE Regra = 1")))
+                   Dim u = Ask("DL200 UPLOAD1").Split(","c), tv = MyProject.Forms.frmDL200_Explorer.trwDL200Config
+                   Assert.Empty(ModelJobs.SelectNode(tv, "nConfigRegra2").Concat(ModelJobs.SelectNode(tv, "nConfigRegra1")))
+                   r = MyProject.Forms.frmDL200_Config
+                   Assert.Equal({u(6), u(7), u(21)}, {r.dtpRTimeTermino.Value.ToString("HH"), r.dtpRTimeTermino.Value.ToString("mm"), r.txtRNomeArquivo.Text})
                End Sub)
     End Sub
 
@@ -89,16 +93,16 @@ Public Class DL200Tests
                    Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
                    Assert.Equal(",1,1,0,0", Status())
                    Assert.False(c.cmdAquiR1Iniciar.Enabled)
-                   Run(c.cmdAquiR1Parar)
-                   Assert.Equal(",0,1,0,0", Status())
+                   Run(c.cmdAquiR2Parar)
+                   Assert.Equal(",1,0,0,0", Status())
                    ModelJobs.SelectNode(MyProject.Forms.frmDL200_Explorer.trwDL200Config, "nAlarmeStatus")
                    Ui.Pump(3000)
                    Dim st As frmDL200_MonitoraStatus = MyProject.Forms.frmDL200_MonitoraStatus
-                   Assert.Equal({"Não Logando", "Logando"}, {st.lblStatusRegra1.Text, st.lblStatusRegra2.Text})
+                   Assert.Equal({"Logando", "Não Logando"}, {st.lblStatusRegra1.Text, st.lblStatusRegra2.Text})
                    st.Close()
                    Click(c.cmdAquiR3Iniciar) : Run(c.cmdAquiR4Iniciar)
-                   Assert.Equal(",0,1,1,1", Status())
-                   Click(c.cmdAquiR3Parar) : Click(c.cmdAquiR4Parar) : Run(c.cmdAquiR2Parar)
+                   Assert.Equal(",1,0,1,1", Status())
+                   Run(c.cmdAquiR3Parar) : Run(c.cmdAquiR4Parar) : Run(c.cmdAquiR1Parar)
                    Assert.Equal(",0,0,0,0", Status())
                End Sub)
     End Sub
