@@ -46,6 +46,10 @@ Public Class frmScreenPropriedade
             trwTempConfig = frmI210_Explorer.trwI210Config
         ElseIf ModelID = 26 Then
             trwTempConfig = frmXM210ETHExplorer.trwXM210ETHConfig
+        ElseIf ModelID = 30 Then
+            trwTempConfig = frmXJ102_Explorer.trwXJ102Config
+        ElseIf ModelID = 31 Then
+            trwTempConfig = frmXM152_Explorer.trwXM152Config
         End If
 
         ' Searches every level of the tree, and only the first node named "nAnimation" is used.

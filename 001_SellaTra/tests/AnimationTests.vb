@@ -79,4 +79,16 @@ Public Class AnimationTests
         Assert.Equal(0, Rows("SELECT * FROM TelaControleDef"))
         ToolsTests.CloseFile(P.Main)
     End Sub
+
+    <Fact>
+    Public Sub NewScreenFromTheXJ102Workspace()
+        ModelJobs.NewFile("XJ102/V1")
+        Dim ex As frmXJ102_Explorer = MyProject.Forms.frmXJ102_Explorer
+        Dim anim As TreeNode = ModelJobs.Node(ex.trwXJ102Config, "nAnimation")
+        ex.trwXJ102Config.SelectedNode = anim
+        Ui.WithDialogs(Sub() ex.MnuNovo.PerformClick(), answer:=Props("Balança"))
+        Assert.Equal("Balança", ModelJobs.Trab("SELECT Nome FROM TelasDef WHERE Indice = 0"))
+        Assert.Equal("Balança", anim.Nodes(0).Text)
+        ToolsTests.CloseFile(P.Main)
+    End Sub
 End Class
