@@ -29,6 +29,8 @@ Partial Class frmScreen
                     Case 1, 2
                         Dim lMeter As New GraphicsServer.GSNet.Widgets.Meter With {.DeviceName = IIf(lintTipo = 1, "Meter_S_", "Meter_I_") & lintInst, .Size = New Size(232, 170)}
                         lMeter.NeedleList.Add(New GraphicsServer.GSNet.Widgets.MeterNeedle With {.NeedleName = "needle1"})
+                        'Medidor S: a fill zone and a coloured zone over its scale (frmScreenMenu sets both to the limits).
+                        If lintTipo = 1 Then lMeter.MeterZoneList.AddRange({New GraphicsServer.GSNet.Widgets.MeterZone With {.Name = "Fill", .ValueStart = 100}, New GraphicsServer.GSNet.Widgets.MeterZone With {.Name = "Zone 1", .ValueEnd = 100}})
                         lDevice = lMeter
                     Case 3
                         lDevice = New GraphicsServer.GSNet.Widgets.Thermometer With {.DeviceName = "Termo_" & lintInst, .Size = New Size(143, 264)}

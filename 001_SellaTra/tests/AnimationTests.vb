@@ -1,7 +1,7 @@
 Imports SellaTra.My
 Imports System.Reflection
 
-''' <summary>Animation screens of a file, from the KM710 Explorer's context menu (issue 14).</summary>
+''' <summary>Animation screens of a file, from the KM710 and XJ102 Explorers' context menus (issues 14, 34, 40).</summary>
 <Collection("Program")>
 Public Class AnimationTests
     Private ReadOnly P As ProgramFixture
@@ -26,6 +26,21 @@ Public Class AnimationTests
                End Sub
     End Function
 
+    Private Shared ReadOnly Down As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+    Private Shared ReadOnly Add As MethodInfo = GetType(frmScreen).GetMethod("ImageListBoxControl1_DoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    ''' <summary>Object properties of the widget under (x, y), a click selecting it: animated on variable 1, the limits and the label.</summary>
+    Private Shared Sub Properties(ByVal scr As frmScreen, ByVal x As Integer, ByVal y As Integer, ByVal min As String, ByVal max As String)
+        Down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        Ui.WithDialogs(Sub() scr.MnuObjectPropriety.PerformClick(), answer:=Sub(f)
+                                                                                  Dim m = TryCast(f, frmScreenMenu)
+                                                                                  If m Is Nothing Then f.DialogResult = DialogResult.OK : Return
+                                                                                  m.chkAnimate.Checked = True : m.cmbGetVariable.SelectedIndex = 1
+                                                                                  m.txtLimMin.Text = min : m.txtLimMax.Text = max : m.txtTexto.Text = "T1"
+                                                                                  m.BeginInvoke(New Action(AddressOf m.cmdOk.PerformClick)) ' its own messages come next
+                                                                              End Sub)
+    End Sub
+
     <Fact>
     Public Sub ScreenNewWidgetSavedEditRunStopDelete()
         ModelJobs.NewFile("KM710/V1")
@@ -39,28 +54,19 @@ Public Class AnimationTests
         Dim scr As frmScreen = gstrucPropTela(0).frmTela
         Assert.True(scr.Visible)
         ' Two widgets from the image list: a thermometer and a gauge.
-        Dim add As MethodInfo = GetType(frmScreen).GetMethod("ImageListBoxControl1_DoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each i As Integer In {2, 3}
             scr.ImageListBoxControl1.SelectedIndex = i
-            add.Invoke(scr, {scr.ImageListBoxControl1, EventArgs.Empty})
+            Add.Invoke(scr, {scr.ImageListBoxControl1, EventArgs.Empty})
         Next
         Assert.Equal(2, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
         Dim shown = scr.VbWidgetWin1.Widget.DeviceList.Cast(Of Object).Where(Function(d) d.IsVisible).ToList()
         shown(0).Location = New Drawing.Point(77, 55) : shown(1).Location = New Drawing.Point(300, 200)
-        ' Properties of the thermometer (a click selects it); a wrong maximum falls back to 100.
-        Dim down As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 80, 60, 0)})
-        Ui.WithDialogs(Sub() scr.MnuObjectPropriety.PerformClick(), answer:=Sub(f)
-                                                                                  Dim m = TryCast(f, frmScreenMenu)
-                                                                                  If m Is Nothing Then f.DialogResult = DialogResult.OK : Return
-                                                                                  m.chkAnimate.Checked = True : m.cmbGetVariable.SelectedIndex = 1
-                                                                                  m.txtLimMin.Text = "5" : m.txtLimMax.Text = "x" : m.txtTexto.Text = "T1"
-                                                                                  m.BeginInvoke(New Action(AddressOf m.cmdOk.PerformClick)) ' its own messages come next
-                                                                              End Sub)
+        ' Properties of the thermometer; a wrong maximum falls back to 100.
+        Properties(scr, 80, 60, "5", "x")
         Assert.Equal(5.0, CDbl(ModelJobs.Trab("SELECT Min FROM TelaControleDef WHERE Tipo = 3")))
         Assert.Equal(100.0, CDbl(ModelJobs.Trab("SELECT Max FROM TelaControleDef WHERE Tipo = 3")))
         ' Delete the gauge.
-        down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 305, 205, 0)})
+        Down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 305, 205, 0)})
         scr.MnuDeletar.PerformClick()
         Assert.Equal(1, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
         scr.Close()
@@ -81,7 +87,7 @@ Public Class AnimationTests
     End Sub
 
     <Fact>
-    Public Sub NewScreenFromTheXJ102Workspace()
+    Public Sub XJ102ScreenWithAMeterSReopensNeverRun()
         ModelJobs.NewFile("XJ102/V1")
         Dim ex As frmXJ102_Explorer = MyProject.Forms.frmXJ102_Explorer
         Dim anim As TreeNode = ModelJobs.Node(ex.trwXJ102Config, "nAnimation")
@@ -89,6 +95,26 @@ Public Class AnimationTests
         Ui.WithDialogs(Sub() ex.MnuNovo.PerformClick(), answer:=Props("Balança"))
         Assert.Equal("Balança", ModelJobs.Trab("SELECT Nome FROM TelasDef WHERE Indice = 0"))
         Assert.Equal("Balança", anim.Nodes(0).Text)
+        Assert.Equal(0L, CLng(ModelJobs.Trab("SELECT Run FROM TelasDef WHERE Indice = 0"))) ' not run
+        ' A Medidor S takes the scale set in its properties.
+        Dim scr As frmScreen = gstrucPropTela(0).frmTela
+        scr.ImageListBoxControl1.SelectedIndex = 0
+        Add.Invoke(scr, {scr.ImageListBoxControl1, EventArgs.Empty})
+        Properties(scr, 15, 15, "0", "500")
+        Dim meter As Object = scr.VbWidgetWin1.Widget.DeviceList(0)
+        Assert.Equal(500.0, CDbl(meter.ScaleValueMax))
+        ' Saved never run, the file reopens with the screen and its meter.
+        Dim file As String = ModelJobs.WorkingFiles("anim.lannetor")(0)
+        ModelRun.SaveAs(file)
+        ToolsTests.CloseFile(P.Main)
+        Ui.WithDialogs(Sub() P.Main.mnuFileOpen.PerformClick(), answer:=FileMenuTests.Typing(file))
+        Ui.WithDialogs(Sub() MyProject.Forms.frmSelecEquip.cmdFechar.PerformClick())
+        ex = MyProject.Forms.frmXJ102_Explorer
+        ex.trwXJ102Config.SelectedNode = ModelJobs.Node(ex.trwXJ102Config, "Tela_0")
+        Ui.WithDialogs(Sub() ex.MnuEditar.PerformClick(), answer:=Props("Balança"))
+        meter = CType(gstrucPropTela(0).frmTela, frmScreen).VbWidgetWin1.Widget.DeviceList(0)
+        Assert.True(meter.IsVisible)
+        Assert.Equal(500.0, CDbl(meter.ScaleValueMax))
         ToolsTests.CloseFile(P.Main)
     End Sub
 End Class

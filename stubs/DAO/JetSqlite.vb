@@ -224,7 +224,8 @@ Namespace DAO
                     For i As Integer = 0 To r.FieldCount - 1
                         Dim decl As String = r.GetDataTypeName(i)
                         Dim txt As Boolean = Regex.IsMatch(decl, "CHAR|TEXT|MEMO|STRING", RegexOptions.IgnoreCase)
-                        cols.Add(Quote(r.GetName(i)) & " " & decl & If(txt, " COLLATE NOCASE", ""))
+                        ' As in Jet, a Yes/No field left out of an insert holds No.
+                        cols.Add(Quote(r.GetName(i)) & " " & decl & If(txt, " COLLATE NOCASE", "") & If(Field.TypeOf(decl) = DataTypeEnum.dbBoolean, " DEFAULT 0", ""))
                     Next
                 End Using
                 NonQuery(cn, "CREATE TABLE " & target & " (" & String.Join(", ", cols) & ")")
