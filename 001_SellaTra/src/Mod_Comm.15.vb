@@ -153,8 +153,10 @@ Partial Module Mod_Comm
 
         'fecha os forms
 
+        frmMain.Enabled = True ' Mono's ShowDialog (Tools › Online) disabled every open form, and Mono's Close ignores a disabled form
         For Each form In frmMain.MdiChildren
 
+            form.Enabled = True
             form.Close()
 
         Next form

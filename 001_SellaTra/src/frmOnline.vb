@@ -1296,6 +1296,7 @@ Public Class frmOnline
                 blnCorrectData = FunBln_DownConfigXM101()
             Case 19, 34 ' SD3000-SD3500
                 frmSD3000_Config.disableSRETDwl()
+                frmMain.Enabled = True : frmSD3000_Explorer.Enabled = True ' Mono's ShowDialog disabled every open form, and Mono's Close ignores a disabled form
                 frmSD3000_Explorer.Close() ' Segurança... SRet não pode acessar outros TOA enquanto upando/descarregando
                 Mod_AtualizaDBCanalSD3000()
                 blnCorrectData = MCM_FunBool_Download_SD3000()

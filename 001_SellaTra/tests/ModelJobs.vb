@@ -289,8 +289,8 @@ Friend NotInheritable Class ModelJobs
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    ''' <summary>Tools › Online over Ethernet 127.0.0.1:502, answered as a user does: Procurar, then Upload of the device found.</summary>
-    Public Shared Sub Upload()
+    ''' <summary>Tools › Online over Ethernet 127.0.0.1:502, answered as a user does: Procurar, then Upload (or Download) of the device found.</summary>
+    Public Shared Sub Upload(Optional ByVal download As Boolean = False)
         gbytTipoConexao = 2
         gstrENIP = "127.0.0.1"
         ' A frmOnline an earlier suite showed modeless is left hidden in OpenForms, so WithDialogs would not answer it.
@@ -300,7 +300,7 @@ Friend NotInheritable Class ModelJobs
                                                                          If o Is Nothing Then f.DialogResult = DialogResult.OK : Return
                                                                          o.BeginInvoke(Sub()
                                                                                            o.cmdProcurar.PerformClick()
-                                                                                           If o.cmdUpl.Enabled Then o.cmdUpl.PerformClick()
+                                                                                           If o.cmdUpl.Enabled Then Call If(download, o.cmdDwl, o.cmdUpl).PerformClick()
                                                                                            If o.Visible Then o.Close()
                                                                                        End Sub)
                                                                      End Sub)

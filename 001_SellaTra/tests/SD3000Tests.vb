@@ -27,13 +27,14 @@ Public Class SD3000Tests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
 
-    ''' <summary>Online to the instrument playing model (registers a=v of regs set first, then Upload); job runs; offline and File › Close after.</summary>
-    Private Shared Sub Online(ByVal model As Integer, ByVal regs As Integer(), ByVal job As Action)
+    ''' <summary>Online to the instrument playing model (registers a=v of regs set first, then Upload, or File › New of the model and Download or Upload); job runs; offline and File › Close after.</summary>
+    Private Shared Sub Online(ByVal model As Integer, ByVal regs As Integer(), ByVal job As Action, Optional ByVal opened As Boolean = False, Optional ByVal download As Boolean = False)
         OnUiThread()
         Using d As New Instrument(model)
             Try
                 For i = 0 To regs.Length - 1 Step 2 : Reg(regs(i), regs(i + 1)) : Next
-                Upload()
+                If opened Then ModelJobs.NewFile(model)
+                ModelJobs.Upload(download)
                 job()
             Finally
                 CloseFile()
@@ -134,6 +135,16 @@ Public Class SD3000Tests
                                End Sub)
                 Assert.Equal(17, Trab("SD3000_Config", "OSETMA"))
                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ToolsOnlineDownloadAndUploadOverTheOpenWorkspaceThenReadingsReachTheConfiguration()
+        For Each dwl In {True, False}
+            Online(19, {}, Sub()
+                    Reg(9, 321) ' CXSV, read only by the cyclic poll
+                    Assert.True(Run(Function() MyProject.Forms.frmSD3000_Config.txtCalReg40003XS.Text = "321"), "Download " & dwl)
+                            End Sub, True, dwl)
+        Next
     End Sub
 
     <Fact>

@@ -246,7 +246,7 @@ Public Class XM210Tests
                 Ui.Pump()
                 MyProject.Forms.frmXm210AlarmeConfig.cmbTipoSensor.SelectedIndex = 3
                 ex.trwXM210Config.SelectedNode = Node(ex.trwXM210Config, "nCommunication")
-                RunQueue()
+                Run(Function() IsOpen("frmXM210_Dwl_Up")) ' online, the poll's timer opens it
                 MyProject.Forms.frmXM210_Dwl_Up.cmdDownload.PerformClick()
                 RunQueue()
                 Assert.Equal({3, 7}, {Reg(Addr("XM210_Modbus", "TS05")), Reg(Addr("XM210_Modbus", "TS04"))})
