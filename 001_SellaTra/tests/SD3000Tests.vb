@@ -212,16 +212,21 @@ Public Class SD3000Tests
                 Ui.WithDialogs(Sub() Click(c.cmdHistorico), answer:=AddressOf ModelJobs.Answer) ' a history file of another model is refused
                 Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
                 MyProject.Forms.frmHistorico.Close()
+                Dim n = ModelJobs.Said.Count
                 Ui.WithDialogs(Sub()
                                    Click(c.cmdIniciar)
                                    Ui.Pump(2000)
-                                   Click(c.cmdPausarTrend) ' pause: rows still stored, the chart not redrawn
-                                   Assert.Equal("Continuar", c.cmdPausarTrend.Text)
+                                   For Each t In {"Continuar", "Pausar", "Continuar"} ' pause: rows still stored, the chart not redrawn
+                                       Click(c.cmdPausarTrend)
+                                       Assert.Equal(t, c.cmdPausarTrend.Text)
+                                       Ui.Pump(1000)
+                                   Next
                                    Click(c.cmdParar)
                                    Assert.Equal("Pausar", c.cmdPausarTrend.Text) ' stop clears the pause
                                End Sub, answer:=AddressOf ModelJobs.Answer)
                 Dim jpg = IO.Path.ChangeExtension(his, "jpg")
                 IO.File.Delete(jpg)
+                Assert.Empty(ModelJobs.Said.Skip(n)) ' no error box from the chart's updates
                 Ui.WithDialogs(Sub() Click(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer(jpg))
                 Assert.True(New IO.FileInfo(jpg).Length > 0)
                 Assert.Contains("250", Rows(his, "SELECT CXSV FROM SD3000_Grafico"))
@@ -318,8 +323,12 @@ Public Class SD3000Tests
                 GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
                 Ui.WithDialogs(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dl.MnuApagarReg, {EventArgs.Empty}), DialogResult.Yes)
                 Assert.Equal({"0:66"}, Rows(log, "SELECT [Index], BrixMassa FROM SD3000_Log", ":"))
+                n = ModelJobs.Said.Count
                 Ui.WithDialogs(Sub() Click(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
-                Assert.True(MGE_CheckIsFormOpened("frmSD3000_Chart_Log"))
+                Assert.Empty(ModelJobs.Said.Skip(n))
+                Dim s As Object = MyProject.Forms.frmSD3000_Chart_Log.chartControl.Charts(0).Series(0) ' XS against Date_Time
+                Assert.Equal({321.0}, Enumerable.Cast(Of Double)(s.Values))
+                Assert.InRange(CDbl(s.XValues(0)), Now.AddHours(-1).ToOADate(), Now.ToOADate())
                 MyProject.Forms.frmSD3000_Chart_Log.Close()
                         End Sub)
     End Sub
