@@ -108,6 +108,9 @@ Partial Module Mod_Comm
             If MGE_CheckIsFormOpened("frmXm210AlarmeConfig") Then
                 frmXm210AlarmeConfig.Close()
             End If
+            If MGE_CheckIsFormOpened("frmXM210ETHAlarmeConfig") Then
+                frmXM210ETHAlarmeConfig.Close()
+            End If
 
             'set comm control
             sub_EnableImg(True)

@@ -77,6 +77,20 @@ Public Class XM210Tests
             RunQueue()
             Assert.Equal(6, Reg(Addr("XM210ETH_Modbus", "TS03")))
             Assert.Equal(5, Reg(Addr("XM210ETH_Modbus", "TS02")))
+            ' An edit left on the open channel screen, then the Comunicação screen's Upload: the screen and a save hold the instrument's 6.
+            SelectNode(ex.trwXM210ETHConfig, "nConfigCanal3")
+            MyProject.Forms.frmXM210ETHAlarmeConfig.cmbTipoSensor.SelectedIndex = 7
+            SelectNode(ex.trwXM210ETHConfig, "nCommunication")
+            MyProject.Forms.frmXM210ETH_Dwl_Up.cmdUpload.PerformClick()
+            RunQueue()
+            SelectNode(ex.trwXM210ETHConfig, "nConfigCanal3")
+            Assert.Equal(6, MyProject.Forms.frmXM210ETHAlarmeConfig.cmbTipoSensor.SelectedIndex)
+            Dim s = WorkingFiles("eth210.lannetor")(0)
+            MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick()
+            ModelJobs.RunQueue(FileAnswer(s))
+            Dim db = DAODBEngine_definst.OpenDatabase(s)
+            Assert.Equal(6, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 3", db)))
+            db.Close()
         End Sub, Sub() Reg(Addr("XM210ETH_Modbus", "TS02"), 5))
     End Sub
 
