@@ -354,6 +354,8 @@ Partial Friend Class frmConfigDM310
         frmMain.sbStatusBar_Panel3.Visible = False
         gblnIsCommPolling.IsCommPoll = False
         Me.Show()
+        ' Mono raises no Activated when it shows again the MDI child that stayed frmMain's active one, so the refresh is called.
+        frmConfigDM310_Activated(Me, EventArgs.Empty)
 
         vBlnUpload = True
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)

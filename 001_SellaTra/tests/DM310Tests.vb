@@ -37,19 +37,32 @@ Public Class DM310Tests
         End Try
     End Sub
 
+    ''' <summary>Tools › Online › Upload, then the screen's Upload while channel 2 is shown: channel 2 shows the instrument's offset, which a tab change, Download and Save As keep.</summary>
     <Fact>
     Public Sub UploadAndOkDownloadWithInstrument()
+        Dim of02 = XM210Tests.Addr("DM310_Modbus", "OF02"), s = WorkingFiles("dm310up.lannetor")(0)
         Uploaded(1, "DM310/V1", Sub()
             Assert.Equal(1, gintOnLineStatus And 1)
             Assert.Equal(12.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2")))
             Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+            f.tabConfig.SelectedIndex = 1
+            Assert.Equal(12D, f.nUpDowOffSet.Value)
+            XM210Tests.Reg(of02, 15)
+            Ui.WithDialogs(Sub() f.cmdUpload.PerformClick())
+            RunQueue()
+            f.tabConfig.SelectedIndex = 1
+            Assert.Equal(15D, f.nUpDowOffSet.Value)
             f.tabConfig.SelectedIndex = 3
             f.nUpDowOffSet.Value = 9
             Ui.WithDialogs(Sub() f.cmdDownload.PerformClick(), DialogResult.Yes)
             Ui.WithDialogs(Sub() XM210Tests.RunQueue())
-            Assert.Equal(9, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF04")))
-            Assert.Equal(12, XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02")))
-        End Sub, Sub() XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF02"), 12))
+            Assert.Equal({9, 15}, {XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF04")), XM210Tests.Reg(of02)})
+            P.Main.mnuFileSaveAs.PerformClick()
+            RunQueue(FileAnswer(s))
+            Dim db = DAODBEngine_definst.OpenDatabase(s)
+            Assert.Equal(15.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2", db)))
+            db.Close()
+        End Sub, Sub() XM210Tests.Reg(of02, 12))
     End Sub
 
     ''' <summary>Registers a calibration user through frmADLogger (manager password typed as a user would), then logs in on the calibration screen.</summary>
