@@ -29,6 +29,7 @@ Public Class DM310Tests
             f.Sub_AtualizaArrayEDataBaseDM310()
             Assert.Equal(7.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 5")))
             Assert.Equal(3.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 3")))
+            Assert.Equal(13, CInt(Trab("SELECT TipoSensor FROM DM310_Config WHERE IndexCanal = 1"))) ' the first tab change keeps channel 1's
             f.ColarTodosToolStripMenuItem.PerformClick()
             f.Sub_AtualizaArrayEDataBaseDM310()
             Assert.Equal(10, CInt(Trab("SELECT COUNT(*) FROM DM310_Config WHERE Offset = 7 AND PDecimal = 1")))
@@ -37,7 +38,7 @@ Public Class DM310Tests
         End Try
     End Sub
 
-    ''' <summary>Tools › Online › Upload, then the screen's Upload while channel 2 is shown: channel 2 shows the instrument's offset, which a tab change, Download and Save As keep.</summary>
+    ''' <summary>Tools › Online › Upload (the new screen shows channel 1's), then the screen's Upload while channel 2 is shown: channel 2 shows the instrument's offset, which a tab change, Download and Save As keep.</summary>
     <Fact>
     Public Sub UploadAndOkDownloadWithInstrument()
         Dim of02 = XM210Tests.Addr("DM310_Modbus", "OF02"), s = WorkingFiles("dm310up.lannetor")(0)
@@ -45,6 +46,7 @@ Public Class DM310Tests
             Assert.Equal(1, gintOnLineStatus And 1)
             Assert.Equal(12.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2")))
             Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
+            Assert.Equal(0, f.cmbTipoSensor.SelectedIndex)
             f.tabConfig.SelectedIndex = 1
             Assert.Equal(12D, f.nUpDowOffSet.Value)
             XM210Tests.Reg(of02, 15)

@@ -50,6 +50,12 @@ Namespace AxMSComctlLib
             RaiseEvent ClickEvent(Me, EventArgs.Empty)
         End Sub
 
+        Friend Sub ClickSelected()
+            Dim args As New ITabStripEvents_BeforeClickEvent(False)
+            RaiseEvent BeforeClick(Me, args)
+            If Not args.cancel Then RaiseEvent ClickEvent(Me, EventArgs.Empty)
+        End Sub
+
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             ' VB6 button codes: 1 left, 2 right, 4 middle.
@@ -151,7 +157,9 @@ Namespace MSComctlLib
                 Return strip.SelectedTab Is page
             End Get
             Set(ByVal value As Boolean)
-                If value Then strip.SelectedTab = page
+                If Not value Then Exit Property
+                ' Selecting the tab already selected clicks it again, as the VB6 control does.
+                If strip.SelectedTab Is page Then DirectCast(strip, AxMSComctlLib.AxTabStrip).ClickSelected() Else strip.SelectedTab = page
             End Set
         End Property
 
