@@ -83,7 +83,7 @@ Public Class AnimationTests
         ex.MnuDeletar.PerformClick()
         Assert.Null(ModelJobs.Trab("SELECT Nome FROM TelasDef"))
         Assert.Equal(0, Rows("SELECT * FROM TelaControleDef"))
-        ToolsTests.CloseFile(P.Main)
+        ModelJobs.CloseFile()
     End Sub
 
     <Fact>
@@ -105,8 +105,8 @@ Public Class AnimationTests
         Assert.Equal(500.0, CDbl(meter.ScaleValueMax))
         ' Saved never run, the file reopens with the screen and its meter.
         Dim file As String = ModelJobs.WorkingFiles("anim.lannetor")(0)
-        ModelRun.SaveAs(file)
-        ToolsTests.CloseFile(P.Main)
+        ModelJobs.SaveAs(file)
+        ModelJobs.CloseFile()
         Ui.WithDialogs(Sub() P.Main.mnuFileOpen.PerformClick(), answer:=FileMenuTests.Typing(file))
         Ui.WithDialogs(Sub() MyProject.Forms.frmSelecEquip.cmdFechar.PerformClick())
         ex = MyProject.Forms.frmXJ102_Explorer
@@ -115,6 +115,6 @@ Public Class AnimationTests
         meter = CType(gstrucPropTela(0).frmTela, frmScreen).VbWidgetWin1.Widget.DeviceList(0)
         Assert.True(meter.IsVisible)
         Assert.Equal(500.0, CDbl(meter.ScaleValueMax))
-        ToolsTests.CloseFile(P.Main)
+        ModelJobs.CloseFile()
     End Sub
 End Class

@@ -1,27 +1,17 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.ModelRun
+Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class I200Tests
-    Private ReadOnly P As ProgramFixture
-
-    Public Sub New(ByVal p As ProgramFixture)
-        Me.P = p
-    End Sub
-
-    Private Shared Sub Pick(ByVal node As String)
-        ModelRun.Pick(MyProject.Forms.frmI200_Explorer.trwI200Config, node)
-    End Sub
-
     ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save As keeps them.</summary>
     <Fact>
     Public Sub ConfigEditsGoToTrabAndSavedFile()
         Said.Clear()
         NewFile(10)
-        Pick("nCConfig")
+        SelectNode("nCConfig")
         Dim c = MyProject.Forms.frmI200_Config
         c.nUpDowIndMax.Value = 500 : c.nUpDowIndMin.Value = -20 : c.cmbTipoSensor.SelectedIndex = 2
-        Pick("nVizualizarStatus")
+        SelectNode("nVizualizarStatus")
         Assert.Empty(Said)
         Assert.Equal(500, Cfg("I200_Config", "IH01"))
         Assert.Equal(65516, Cfg("I200_Config", "IL01"))
@@ -29,7 +19,7 @@ Public Class I200Tests
         Dim f = Path.GetFullPath("i200a.lannetor")
         File.Delete(f)
         SaveAs(f)
-        Assert.Equal(500, Cfg("I200_Config", "IH01", f))
+        Assert.Equal(500, Cfg("I200_Config", "IH01", file:=f))
         CloseFile()
     End Sub
 
@@ -40,7 +30,7 @@ Public Class I200Tests
         Using New Instrument(10)
             NewFile(10)
             MyProject.Forms.frmI200_Config.nUpDowIndMax.Value = 700
-            Pick("nMonitoringModbus")
+            SelectNode("nMonitoringModbus")
             Online(download:=True)
             Assert.Equal(700, Regs(11)(0))
             Regs(11, v:=321)
@@ -65,7 +55,7 @@ Public Class I200Tests
             Assert.Equal(n, If(gAsyncCmmdSend Is Nothing, -1, UBound(gAsyncCmmdSend)))
             st.Close()
             Online(download:=True)
-            Pick("nVizualizarStatus")
+            SelectNode("nVizualizarStatus")
             RunQueue()
             st = MyProject.Forms.frmI200_MonitoraStatus
             Dim r As New List(Of Integer)
@@ -145,7 +135,7 @@ Public Class I200Tests
         Using New Instrument(10)
             NewFile(10)
             For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nCommunication"}
-                Pick(n)
+                SelectNode(n)
             Next
             Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
             Assert.Contains("Procurar", Said) ' frmOnline, offline
@@ -153,8 +143,8 @@ Public Class I200Tests
                 Assert.Contains(n, open)
             Next
             Online(download:=True)
-            Pick("nGrafico")
-            Pick("nCommunication")
+            SelectNode("nGrafico")
+            SelectNode("nCommunication")
             Dlg(Sub() Ui.Pump(500))
             Assert.True(MyProject.Forms.frmI200_Dwl_Up.Visible)
             CloseFile()
@@ -169,7 +159,7 @@ Public Class I200Tests
         Assert.Equal(max, c.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange.End)
         Dim jpg = Path.GetFullPath(ch.Name & ".jpg")
         File.Delete(jpg)
-        TypeFile(Sub() b("cmdSaveChart").PerformClick(), jpg)
+        Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
         Assert.True(New FileInfo(jpg).Length > 0)
     End Sub
 
@@ -179,14 +169,14 @@ Public Class I200Tests
         Said.Clear()
         Using New Instrument(10)
             NewFile(10)
-            Pick("nGrafico")
+            SelectNode("nGrafico")
             Dim ch = MyProject.Forms.frmI200_Chart
             Dlg(Sub() ch.cmdIniciar.PerformClick())
             Assert.Equal(0, gintOnLineStatus And 4)
             Online(download:=True)
             Regs(0, v:=1234)
-            Pick("nMonitoringModbus")
-            Pick("nGrafico")
+            SelectNode("nMonitoringModbus")
+            SelectNode("nGrafico")
             Dim t = Trend(MyProject.Forms.frmI200_Chart, Path.GetFullPath("i200a.his"), "I200_Grafico", "EAI1")
             Assert.True(t(0) > 0)
             Assert.Equal(1234.0, t(1))

@@ -1,13 +1,8 @@
 Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class I210Tests
-    Private ReadOnly P As ProgramFixture
     Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmI210_Explorer.trwI210Config
     Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmI210_Config.nUDFiltroEntrada
-
-    Public Sub New(ByVal p As ProgramFixture)
-        Me.P = p
-    End Sub
 
     <Fact>
     Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()

@@ -113,20 +113,7 @@ Public Class IM111Tests
     Friend Shared Sub Span(ByVal model As Integer, ByVal item As String)
         Calibration(Of Form)(model, item, Sub(c)
             Dim t = Function(n As String) c.Controls.Find(n, True)(0)
-            Press(CType(t("btnADLogger"), Button), answer:=Sub(f)
-                    Dim a = TryCast(f, frmADLogger)
-                    If a Is Nothing Then Answer(f) : Return
-                    a.BeginInvoke(New Action(Sub()
-                                                 a.txtSenhaADLogger.Text = "1921681254"
-                                                 a.btnConfirmar.PerformClick()
-                                                 a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "calTrue" : a.txtSenha.Text = "cal1"
-                                                 a.btnCadastrar.PerformClick()
-                                                 a.Close()
-                                             End Sub))
-                                                           End Sub)
-            t("txtUsuario").Text = "calTrue" : t("txtSenha").Text = "cal1"
-            Press(CType(t("btnLogin"), Button))
-            RunQueue()
+            Login(c, "cal1")
             Assert.True(t("gbCalibracao").Visible)
             For Each v In {1003, 1010}
                 Regs(&HCA0E, v:=v) : Regs(&HCA0F, v:=50000) ' the reply to subcode 7 (Span 10V): reading, A/D
@@ -195,8 +182,8 @@ Public Class IM111Tests
         n("nUpDowIndMax").Value = 80 : n("nUpDowSetPoint1").Value = 40 : n(rtHigh).Value = 15
         SelectNode(tv(), "nVizualizarStatus")
         Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) Cfg(m & "_Config", x)))
-        ModelRun.SaveAs(file)
-        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) ModelRun.Cfg(m & "_Config", x, file)))
+        SaveAs(file)
+        Assert.Equal({80.0, 40.0, 15.0}, mns.Select(Function(x) Cfg(m & "_Config", x, file:=file)))
         CloseFile()
     End Sub
 

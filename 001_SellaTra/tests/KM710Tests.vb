@@ -1,24 +1,14 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.ModelRun
+Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class KM710Tests
-    Private ReadOnly P As ProgramFixture
-
-    Public Sub New(ByVal p As ProgramFixture)
-        Me.P = p
-    End Sub
-
-    Private Shared Sub Pick(ByVal node As String)
-        ModelRun.Pick(MyProject.Forms.frmKM710_Explorer.trwKM710Config, node)
-    End Sub
-
     ''' <summary>frmKM710_ConfigR "Sair" writes its fields into KM710_Config; File › Save As keeps them.</summary>
     <Fact>
     Public Sub ConfigSairWritesTrabAndSavedFile()
         Said.Clear()
         NewFile(11)
-        Pick("nCConfig")
+        SelectNode("nCConfig")
         Dim c = MyProject.Forms.frmKM710_ConfigR
         c.nUpDowEnIndMax.Value = 800 : c.nUpDowEnIndMin.Value = -50
         Dlg(Sub() c.cmdSair.PerformClick())
@@ -27,7 +17,7 @@ Public Class KM710Tests
         Dim f = Path.GetFullPath("km710a.lannetor")
         File.Delete(f)
         SaveAs(f)
-        Assert.Equal(800, Cfg("KM710_Config", "IHCI", f))
+        Assert.Equal(800, Cfg("KM710_Config", "IHCI", file:=f))
         CloseFile()
     End Sub
 
@@ -37,14 +27,14 @@ Public Class KM710Tests
         Said.Clear()
         Using New Instrument(11)
             NewFile(11)
-            Pick("nCConfig")
+            SelectNode("nCConfig")
             Dim c = MyProject.Forms.frmKM710_ConfigR
             c.nUpDowEnIndMax.Value = 900
             Dlg(Sub() c.cmdSair.PerformClick())
             Online(download:=True)
             Assert.Equal(900, Regs(15)(0))
-            Pick("nVizualizarStatus")
-            Pick("nCConfig")
+            SelectNode("nVizualizarStatus")
+            SelectNode("nCConfig")
             RunQueue()
             c = MyProject.Forms.frmKM710_ConfigR
             c.optManual.Checked = True
@@ -69,12 +59,12 @@ Public Class KM710Tests
         Said.Clear()
         Using New Instrument(11)
             NewFile(11)
-            Pick("nVizualizarStatus")
+            SelectNode("nVizualizarStatus")
             Dim st = MyProject.Forms.frmKM710_MonitoraStatus
             Click(st.cmdSetRele)
             Assert.Equal(0.0, Cfg("KM710_Config", "REL"))
             Online(download:=True)
-            Pick("nVizualizarStatus")
+            SelectNode("nVizualizarStatus")
             RunQueue()
             st = MyProject.Forms.frmKM710_MonitoraStatus
             Click(st.cmdSetRele)
@@ -120,7 +110,7 @@ Public Class KM710Tests
         Using New Instrument(11)
             NewFile(11)
             For Each n In {"nMonitoringModbus", "nGrafico", "nKMVirtual"}
-                Pick(n)
+                SelectNode(n)
             Next
             Dim open = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToList()
             Assert.Contains("frmmonitoracao", open)
@@ -128,8 +118,8 @@ Public Class KM710Tests
             MyProject.Forms.frmKM710_Config.Close()
             Regs(6, v:=2100)
             Online(download:=True)
-            Pick("nMonitoringModbus")
-            Pick("nKMVirtual")
+            SelectNode("nMonitoringModbus")
+            SelectNode("nKMVirtual")
             Dlg(Sub() Ui.Pump(2500))
             Assert.Equal("DIS", MyProject.Forms.frmKM710_Config.lblDisplay.Text)
             CloseFile()
@@ -142,20 +132,20 @@ Public Class KM710Tests
         Said.Clear()
         Using New Instrument(11)
             NewFile(11)
-            Pick("nGrafico")
+            SelectNode("nGrafico")
             Dlg(Sub() MyProject.Forms.frmKM710_Chart.cmdIniciar.PerformClick())
             Assert.Equal(0, gintOnLineStatus And 4)
             Online(download:=True)
             Regs(0, v:=321)
-            Pick("nMonitoringModbus")
-            Pick("nGrafico")
+            SelectNode("nMonitoringModbus")
+            SelectNode("nGrafico")
             Dim t = Trend(MyProject.Forms.frmKM710_Chart, Path.GetFullPath("km710a.his"), "KM710_Grafico", "Entrada")
             Assert.True(t(0) > 0)
             Assert.Equal(321.0, t(1))
             Assert.Equal(0, gintOnLineStatus And 4)
             Dim jpg = Path.GetFullPath("km710.jpg")
             File.Delete(jpg)
-            TypeFile(Sub() CType(MyProject.Forms.frmKM710_Chart.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), jpg)
+            Ui.WithDialogs(Sub() CType(MyProject.Forms.frmKM710_Chart.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(New FileInfo(jpg).Length > 0)
             CloseFile()
         End Using
@@ -167,15 +157,15 @@ Public Class KM710Tests
         Said.Clear()
         Using New Instrument(11)
             NewFile(11)
-            Dlg(Sub() Pick("nCommunication"))
+            Dlg(Sub() SelectNode("nCommunication"))
             Assert.False(Application.OpenForms.OfType(Of frmKM710_Dwl_Up).Any())
             Online(download:=True)
-            Pick("nMonitoringModbus")
-            Pick("nCommunication")
+            SelectNode("nMonitoringModbus")
+            SelectNode("nCommunication")
             Dlg(Sub() Ui.Pump(800))
             Dim d = MyProject.Forms.frmKM710_Dwl_Up
             Assert.True(d.Visible)
-            Pick("nCConfig")
+            SelectNode("nCConfig")
             MyProject.Forms.frmKM710_ConfigR.nUpDowEnIndMax.Value = 650
             Click(d.cmdDownload)
             RunQueue()

@@ -8,11 +8,12 @@ Friend NotInheritable Class ModelJobs
         End Get
     End Property
 
-    ''' <summary>File › New, picks "Nome/Vn" in frmSelecEquip and confirms.</summary>
-    Public Shared Sub NewFile(ByVal item As String)
+    ''' <summary>File › New, picks "Nome/Vn" in frmSelecEquip (the tag typed, if given) and confirms.</summary>
+    Public Shared Sub NewFile(ByVal item As String, Optional ByVal tag As String = Nothing)
         Ui.WithDialogs(Sub() F.frmMain.mnuFileNew.PerformClick(), DialogResult.No)
         Ui.Pump(200)
         F.frmSelecEquip.lUESelectDevice.EditValue = item
+        If tag IsNot Nothing Then F.frmSelecEquip.txtTagEquip.Text = tag
         Ui.WithDialogs(Sub() F.frmSelecEquip.cmdFechar.PerformClick())
         Ui.Pump(300)
     End Sub
@@ -29,14 +30,19 @@ Friend NotInheritable Class ModelJobs
         Return tv.Nodes.Find(name, True)(0)
     End Function
 
-    ''' <summary>Selects a workspace node as a click does; returns the message boxes it showed.</summary>
+    ''' <summary>Selects a workspace node as a click does; returns the message boxes it showed (kept in Said too).</summary>
     Public Shared Function SelectNode(ByVal tv As TreeView, ByVal name As String, Optional ByVal r As DialogResult = DialogResult.OK) As List(Of String)
         Dim n As Integer = Ui.Shown.Count
         Ui.WithDialogs(Sub()
                            tv.SelectedNode = Node(tv, name)
                            Ui.Pump(100)
-                       End Sub, r)
+                       End Sub, r, Ui.Answerer(Said, r))
         Return Ui.Shown.Skip(n).ToList()
+    End Function
+
+    ''' <summary>SelectNode in the open workspace tree that holds the node.</summary>
+    Public Shared Function SelectNode(ByVal name As String, Optional ByVal r As DialogResult = DialogResult.OK) As List(Of String)
+        Return SelectNode(Application.OpenForms.Cast(Of Form).SelectMany(Function(x) AllControls(x)).OfType(Of TreeView).First(Function(t) t.Nodes.Find(name, True).Length > 0), name, r)
     End Function
 
     Public Shared ReadOnly Said As New List(Of String)
@@ -44,6 +50,11 @@ Friend NotInheritable Class ModelJobs
     ''' <summary>Answers a message box with OK (Yes where it asks), keeping its text (Mono draws it, so it is read from the box).</summary>
     Public Shared Sub Answer(ByVal f As Form)
         Ui.Answerer(Said, DialogResult.OK)(f)
+    End Sub
+
+    ''' <summary>Runs action; every modal window is answered with result, keeping what message boxes said.</summary>
+    Public Shared Sub Dlg(ByVal action As Action, Optional ByVal result As DialogResult = DialogResult.OK)
+        Ui.WithDialogs(action, result, Ui.Answerer(Said, result))
     End Sub
 
     Public Shared Function IsOpen(ByVal name As String) As Boolean
@@ -74,10 +85,10 @@ Friend NotInheritable Class ModelJobs
         Ui.Pump(300)
     End Sub
 
-    ''' <summary>Modbus TCP to the instrument: reads n registers (function 3), or writes one (function 6) when v is given.</summary>
-    Public Shared Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1) As Integer()
-        If v >= 0 Then Instrument.SetReg(1, addr, v) : Return {v}
-        Dim r = Instrument.Send(1, 3, CByte(addr >> 8), CByte(addr And 255), 0, CByte(n))
+    ''' <summary>Modbus TCP to the instrument at address id: reads n registers (function 3), or writes one (function 6) when v is given.</summary>
+    Public Shared Function Regs(ByVal addr As Integer, Optional ByVal n As Integer = 1, Optional ByVal v As Integer = -1, Optional ByVal id As Byte = 1) As Integer()
+        If v >= 0 Then Instrument.Send(id, 6, CByte(addr >> 8), CByte(addr And 255), CByte(v >> 8), CByte(v And 255)) : Return {v}
+        Dim r = Instrument.Send(id, 3, CByte(addr >> 8), CByte(addr And 255), 0, CByte(n))
         Return Enumerable.Range(0, n).Select(Function(x) r(3 + 2 * x) * 256 + r(4 + 2 * x)).ToArray()
     End Function
 
@@ -102,31 +113,47 @@ Friend NotInheritable Class ModelJobs
         For Each p In WorkingFiles : IO.File.Delete(p) : Next
     End Function
 
-    ''' <summary>Valor of a mnemonic in a table of Trab (or of db), or another column, e.g. Offset.</summary>
-    Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor", Optional ByVal db As DAO.Database = Nothing) As Double
-        Return CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", db))
+    ''' <summary>Valor of a mnemonic in a table of Trab (or of a saved file), or another column, e.g. Offset.</summary>
+    Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor", Optional ByVal file As String = Nothing) As Double
+        Dim db = If(file Is Nothing, Nothing, DAODBEngine_definst.OpenDatabase(file))
+        Cfg = CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", db))
+        If db IsNot Nothing Then db.Close()
     End Function
 
-    ''' <summary>Registers a calibration user in the ADLogger screen (Tools › ADLogger) as a manager does.</summary>
-    Public Shared Sub CalUser(ByVal internal As Boolean)
-        Dim a = F.frmADLogger
-        Ui.WithDialogs(Sub()
-                           a.Show()
-                           a.txtSenhaADLogger.Text = If(internal, "1921681254", "9999")
-                           a.btnConfirmar.PerformClick()
-                           a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "cal" & internal : a.txtSenha.Text = "cal1"
-                           a.btnCadastrar.PerformClick()
-                           a.Close()
-                       End Sub, answer:=AddressOf Answer)
+    ''' <summary>Registers a factory-level calibration user through the calibration screen's "Gerenciador" (frmADLogger) as a manager does, then types the user and pwd and clicks its login button; runs the queue.</summary>
+    Public Shared Sub Login(ByVal cal As Form, ByVal pwd As String)
+        Dim c = Function(n As String) cal.Controls.Find(n, True)(0)
+        Front(c("btnADLogger"))
+        Ui.WithDialogs(Sub() CType(c("btnADLogger"), Button).PerformClick(), answer:=Sub(f)
+                                                                                 Dim a = TryCast(f, frmADLogger)
+                                                                                 If a Is Nothing Then Answer(f) : Return
+                                                                                 a.BeginInvoke(New Action(Sub()
+                                                                                                              a.txtSenhaADLogger.Text = "1921681254"
+                                                                                                              a.btnConfirmar.PerformClick()
+                                                                                                              a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Lima" : a.txtUser.Text = "cal" : a.txtSenha.Text = "cal1"
+                                                                                                              a.btnCadastrar.PerformClick()
+                                                                                                              a.Close()
+                                                                                                          End Sub))
+                                                                             End Sub)
+        c("txtUsuario").Text = "cal" : c("txtSenha").Text = pwd
+        Ui.WithDialogs(Sub() CType(c("btnLogin"), Button).PerformClick(), answer:=AddressOf Answer)
+        RunQueue()
     End Sub
 
-    ''' <summary>Types user and password into a calibration screen and clicks its login button; runs the queue.</summary>
-    Public Shared Sub Login(ByVal cal As Form, ByVal pwd As String, Optional ByVal internal As Boolean = True)
-        CalUser(internal)
-        cal.Controls.Find("txtUsuario", True)(0).Text = "cal" & internal
-        cal.Controls.Find("txtSenha", True)(0).Text = pwd
-        Ui.WithDialogs(Sub() CType(cal.Controls.Find("btnLogin", True)(0), Button).PerformClick(), answer:=AddressOf Answer)
-        RunQueue()
+    ''' <summary>Tools › Calibration, then Login on the screen it opens.</summary>
+    Public Shared Function LoggedIn(Of T As Form)() As T
+        F.frmMain.MnuCalibracao.PerformClick()
+        LoggedIn = Application.OpenForms.OfType(Of T).Last()
+        Login(LoggedIn, "cal1")
+    End Function
+
+    ''' <summary>On a calibration screen: a wrong password keeps the commands hidden; a registered factory user gets them.</summary>
+    Public Shared Sub Logins(ByVal cal As Form)
+        Dim g = cal.Controls.Find("gbCalibracao", True)(0)
+        Login(cal, "wrong")
+        Assert.False(g.Visible)
+        Login(cal, "cal1")
+        Assert.True(g.Visible)
     End Sub
 
     ''' <summary>Workspace job: New file, Config node, a filter value typed, other nodes selected (saves); asserts the Trab row and the screens.</summary>
@@ -150,8 +177,8 @@ Friend NotInheritable Class ModelJobs
         SelectNode(tv(), "nMonitoringModbus")
         Dim f = IO.Path.GetFullPath(m.ToLower() & "a.lannetor")
         IO.File.Delete(f)
-        ModelRun.SaveAs(f)
-        Assert.Equal(33.0, ModelRun.Cfg(m & "_Config", mn, f))
+        SaveAs(f)
+        Assert.Equal(33.0, Cfg(m & "_Config", mn, file:=f))
         CloseFile()
     End Sub
 
@@ -202,12 +229,8 @@ Friend NotInheritable Class ModelJobs
     Public Shared Sub Calibrate(ByVal model As Integer, ByVal item As String, ByVal zero As String)
         Calibration(Of Form)(model, item, Sub(c)
                                               Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
-                                              Dim g = c.Controls.Find("gbCalibracao", True)(0)
-                                              Login(c, "wrong")
+                                              Logins(c)
                                               Assert.Contains("Senha incorreta ou usuário inexistente!", Said)
-                                              Assert.False(g.Visible)
-                                              Login(c, "cal1")
-                                              Assert.True(g.Visible)
                                               Dim k = Said.Count
                                               Front(b(zero))
                                               b(zero).PerformClick()
@@ -246,6 +269,12 @@ Friend NotInheritable Class ModelJobs
         Ui.Pump(100)
     End Sub
 
+    ''' <summary>Brings the tab pages holding b to the front, as a user does, and clicks it.</summary>
+    Public Shared Sub Click(ByVal b As Button)
+        Front(b)
+        Dlg(Sub() b.PerformClick())
+    End Sub
+
     ''' <summary>The workspace's Gráfico node selected (online: the poll opens it); returns m's trend screen.</summary>
     Public Shared Function ChartOf(ByVal tv As Func(Of TreeView), ByVal m As String) As Form
         SelectNode(tv(), "nGrafico")
@@ -274,6 +303,21 @@ Friend NotInheritable Class ModelJobs
         Assert.True(n > 0 AndAlso n = HisRows(his, table), n & " " & String.Join("|", Said))
     End Sub
 
+    ''' <summary>On an open trend screen: "Histórico" › new history file, Ok, "Iniciar", polling for a few seconds, "Parar"; returns the row count and the largest value of col in the file.</summary>
+    Public Shared Function Trend(ByVal ch As Form, ByVal his As String, ByVal table As String, ByVal col As String, Optional ByVal start As String = "cmdIniciar", Optional ByVal [stop] As String = "cmdParar") As Double()
+        Dim b = Function(n As String) CType(ch.Controls.Find(n, True)(0), Button)
+        Dlg(Sub() b("cmdHistorico").PerformClick())
+        Ui.WithDialogs(Sub() F.frmHistorico.cmdNovo.PerformClick(), answer:=FileAnswer(his))
+        Dlg(Sub() F.frmHistorico.cmdOk.PerformClick())
+        Dlg(Sub() b(start).PerformClick())
+        Dlg(Sub() Ui.Pump(4000))
+        Dlg(Sub() b([stop]).PerformClick())
+        Dim d = DAODBEngine_definst.OpenDatabase(his)
+        Dim r = d.OpenRecordset("SELECT COUNT(*), MAX(" & col & ") FROM " & table, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Trend = {CDbl(r.Fields(0).Value), CDbl(If(IsDBNull(r.Fields(1).Value), -1, r.Fields(1).Value))}
+        r.Close() : d.Close()
+    End Function
+
     ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.</summary>
     Public Shared Function FileAnswer(ByVal path As String) As Action(Of Form)
         Return Sub(f)
@@ -288,6 +332,11 @@ Friend NotInheritable Class ModelJobs
     Public Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
+
+    ''' <summary>File › Save As, its dialog answered with the full file name.</summary>
+    Public Shared Sub SaveAs(ByVal file As String)
+        Ui.WithDialogs(Sub() F.frmMain.mnuFileSaveAs.PerformClick(), answer:=FileAnswer(file))
+    End Sub
 
     ''' <summary>Tools › Online over Ethernet 127.0.0.1:502, answered as a user does: Procurar, then Upload (or Download) of the device found.</summary>
     Public Shared Sub Upload(Optional ByVal download As Boolean = False)
@@ -338,7 +387,7 @@ Friend NotInheritable Class ModelJobs
         End Using
     End Sub
 
-    ''' <summary>With the model's instrument running (before sets its registers): File › New of item, Tools › Online › Upload, body, then offline (Yes) and File › Close.</summary>
+    ''' <summary>With the model's instrument running (before sets its registers): File › New of item, Tools › Online › Upload, body, then offline and File › Close.</summary>
     Public Shared Sub Uploaded(ByVal model As Integer, ByVal item As String, ByVal body As Action, Optional ByVal before As Action = Nothing)
         Using New Instrument(model)
             If before IsNot Nothing Then before()
@@ -348,7 +397,6 @@ Friend NotInheritable Class ModelJobs
                 Run(Function() True)
                 body()
             Finally
-                GoOffline()
                 CloseFile()
             End Try
         End Using
@@ -364,10 +412,12 @@ Friend NotInheritable Class ModelJobs
                                End Sub)
     End Sub
 
-    ''' <summary>Offline, File › Close without saving (a frmOnline left open is closed).</summary>
+    ''' <summary>Offline (Tools › Online answered Yes; forced where that is refused), the windows closed (a frmOnline left open too), File › Close without saving.</summary>
     Public Shared Sub CloseFile()
+        GoOffline()
         If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()
         For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() : o.Close() : Next
+        Ui.WithDialogs(Sub() F.frmMain.CloseAllToolStripMenuItem.PerformClick(), DialogResult.No)
         Ui.WithDialogs(Sub() F.frmMain.mnuFileClose.PerformClick(), DialogResult.No)
         Ui.Pump(200)
     End Sub

@@ -1,5 +1,5 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.ModelRun
+Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class PSM750Tests

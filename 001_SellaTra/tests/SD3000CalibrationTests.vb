@@ -9,29 +9,20 @@ Public Class SD3000CalibrationTests
         Me.P = p
     End Sub
 
-    ''' <summary>New file of the model, online (Download) to the instrument, Tools › Calibration, login; job runs on the screen; then closed, offline, File › Close.</summary>
+    ''' <summary>New file of the model (19: SD3000/V1, 34: SD3000/V2), online (Download) to the instrument, Tools › Calibration, login; job runs on the screen; then closed, offline, File › Close.</summary>
     Private Shared Sub Calibrate(ByVal model As Integer, ByVal job As Action(Of frmSD3000_Calibracao))
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext()) ' as SD3000Tests.OnUiThread
-        Using New Instrument(model)
-            Try
-                ModelRun.NewFile(model)
-                ModelJobs.Online(download:=True)
-                MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
-                Dim c As frmSD3000_Calibracao = MyProject.Forms.frmSD3000_Calibracao
-                ModelJobs.Login(c, "cal1")
-                Assert.True(c.gbCalibracao.Visible)
-                job(c)
-            Finally
-                If MGE_CheckIsFormOpened("frmSD3000_Calibracao") Then MyProject.Forms.frmSD3000_Calibracao.Close()
-                ModelRun.CloseFile()
-            End Try
-        End Using
+        ModelJobs.Calibration(Of frmSD3000_Calibracao)(model, If(model = 19, "SD3000/V1", "SD3000/V2"), Sub(c)
+                                                                                                          ModelJobs.Login(c, "cal1")
+                                                                                                          Assert.True(c.gbCalibracao.Visible)
+                                                                                                          job(c)
+                                                                                                      End Sub)
     End Sub
 
     ''' <summary>Types v into the box and clicks the button (on its tab); runs the queue.</summary>
     Private Shared Sub Send(ByVal box As NumericUpDown, ByVal v As Decimal, ByVal b As Button)
         box.Value = v
-        ModelRun.Click(b)
+        ModelJobs.Click(b)
         ModelJobs.RunQueue()
     End Sub
 
@@ -41,7 +32,7 @@ Public Class SD3000CalibrationTests
             Send(box(i), vals(i), b(i))
         Next
         Assert.Equal(vals, regs.Select(Function(a) ModelJobs.Regs(a)(0)))
-        Assert.True(XM101Tests.Run(Function() shown.Select(Function(t) t.Text).SequenceEqual(vals.Select(Function(v) CStr(v)))))
+        Assert.True(ModelJobs.Run(Function() shown.Select(Function(t) t.Text).SequenceEqual(vals.Select(Function(v) CStr(v)))))
     End Sub
 
     ''' <summary>The float an '@' calibration step stored in the instrument's two registers at a (high word first).</summary>
@@ -75,7 +66,7 @@ Public Class SD3000CalibrationTests
                           Dim err = c.txtDefaultSent.BackColor
                           c.tabCalibracao.SelectedTab = c.tabGeral
                           For Each r In {DialogResult.No, DialogResult.Yes} ' asked first: No sends nothing
-                              ModelRun.Dlg(Sub() c.cmdDefault.PerformClick(), r)
+                              ModelJobs.Dlg(Sub() c.cmdDefault.PerformClick(), r)
                               ModelJobs.RunQueue()
                               Assert.Equal(r = DialogResult.No, c.txtDefaultSent.BackColor = err)
                           Next

@@ -1,5 +1,5 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.XM101Tests
+Imports SellaTra.Tests.ModelJobs
 
 ''' <summary>SD3000 jobs (models 19, 34), from File › New or Tools › Online › Upload.</summary>
 <Collection("Program")>
@@ -11,11 +11,8 @@ Public Class SD3000Tests
     End Sub
 
     Private Shared Sub Pick(ByVal node As String)
-        Dim t = MyProject.Forms.frmSD3000_Explorer.trwSD3000Config
-        Ui.WithDialogs(Sub()
-                           t.SelectedNode = t.Nodes.Find(node, True)(0)
-                           Ui.Pump(300)
-                       End Sub, DialogResult.Cancel)
+        SelectNode(MyProject.Forms.frmSD3000_Explorer.trwSD3000Config, node, DialogResult.Cancel)
+        Ui.Pump(200)
     End Sub
 
     ''' <summary>
@@ -32,7 +29,7 @@ Public Class SD3000Tests
         OnUiThread()
         Using d As New Instrument(model)
             Try
-                For i = 0 To regs.Length - 1 Step 2 : Reg(regs(i), regs(i + 1)) : Next
+                For i = 0 To regs.Length - 1 Step 2 : ModelJobs.Regs(regs(i), v:=regs(i + 1)) : Next
                 If opened Then ModelJobs.NewFile(model)
                 ModelJobs.Upload(download)
                 job()
@@ -54,10 +51,10 @@ Public Class SD3000Tests
         Pick("nDataLog")
         Assert.True(Opens("frmSD3000_DataLog"))
         Dim dl As frmSD3000_DataLog = MyProject.Forms.frmSD3000_DataLog
-        Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer(name))
+        Ui.WithDialogs(Sub() Tap(dl.cmdNovo), answer:=ModelJobs.FileAnswer(name))
         Ui.Pump(300)
         For i = 1 To times
-            Ui.WithDialogs(Sub() Click(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
+            Ui.WithDialogs(Sub() Tap(dl.cmbLog), answer:=AddressOf ModelJobs.Answer)
         Next
         Return dl
     End Function
@@ -86,8 +83,8 @@ Public Class SD3000Tests
             For Each n In {"nVizualizarStatus", "nMonitoringModbus", "nGrafico", "nDataLog"}
                 Pick(n)
             Next
-            For Each f In {"frmSD3000_Config", "frmSD3000_MonitoraStatus", "frmmonitoracao", "frmSD3000_Chart", "frmSD3000_DataLog"}
-                Assert.True(MGE_CheckIsFormOpened(f), f)
+            For Each frm In {"frmSD3000_Config", "frmSD3000_MonitoraStatus", "frmmonitoracao", "frmSD3000_Chart", "frmSD3000_DataLog"}
+                Assert.True(MGE_CheckIsFormOpened(frm), frm)
             Next
         Finally
             CloseFile()
@@ -109,9 +106,9 @@ Public Class SD3000Tests
                            End Sub, answer:=AddressOf ModelJobs.Answer)
             Assert.True(ok)
             Assert.Equal({"Valor não numérico."}, ModelJobs.Said.Skip(n))
-            Assert.Equal(65531, Trab("SD3000_Config", "OSETMA"))
-            Assert.Equal(12, Trab("SD3000_Config", "LINIXS01"))
-            Assert.Equal(0, Trab("SD3000_Config", "LINOXS01"))
+            Assert.Equal(65531, ModelJobs.Cfg("SD3000_Config", "OSETMA"))
+            Assert.Equal(12, ModelJobs.Cfg("SD3000_Config", "LINIXS01"))
+            Assert.Equal(0, ModelJobs.Cfg("SD3000_Config", "LINOXS01"))
         Finally
             CloseFile()
         End Try
@@ -120,20 +117,20 @@ Public Class SD3000Tests
     <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
         Online(19, {15, 9}, Sub()
-                Assert.Equal(9, Trab("SD3000_Config", "OSETMA"))
+                Assert.Equal(9, ModelJobs.Cfg("SD3000_Config", "OSETMA"))
                 MyProject.Forms.frmSD3000_Config.nUpDowOffSet.Value = 42
                 Pick("nCommunication")
                 Ui.WithDialogs(Sub()
-                                   Click(MyProject.Forms.frmSD3000_Dwl_Up.cmdDownload)
-                                   Run(Function() Reg(15) = 42)
+                                   Tap(MyProject.Forms.frmSD3000_Dwl_Up.cmdDownload)
+                                   Run(Function() Regs(15)(0) = 42)
                                End Sub)
-                Assert.Equal(42, Reg(15))
-                Reg(15, 17)
+                Assert.Equal(42, Regs(15)(0))
+                Regs(15, v:=17)
                 Ui.WithDialogs(Sub()
-                                   Click(MyProject.Forms.frmSD3000_Dwl_Up.cmdUpload)
-                                   Run(Function() Trab("SD3000_Config", "OSETMA") = 17)
+                                   Tap(MyProject.Forms.frmSD3000_Dwl_Up.cmdUpload)
+                                   Run(Function() ModelJobs.Cfg("SD3000_Config", "OSETMA") = 17)
                                End Sub)
-                Assert.Equal(17, Trab("SD3000_Config", "OSETMA"))
+                Assert.Equal(17, ModelJobs.Cfg("SD3000_Config", "OSETMA"))
                         End Sub)
     End Sub
 
@@ -141,7 +138,7 @@ Public Class SD3000Tests
     Public Sub ToolsOnlineDownloadAndUploadOverTheOpenWorkspaceThenReadingsReachTheConfiguration()
         For Each dwl In {True, False}
             Online(19, {}, Sub()
-                    Reg(9, 321) ' CXSV, read only by the cyclic poll
+                    Regs(9, v:=321) ' CXSV, read only by the cyclic poll
                     Assert.True(Run(Function() MyProject.Forms.frmSD3000_Config.txtCalReg40003XS.Text = "321"), "Download " & dwl)
                             End Sub, True, dwl)
         Next
@@ -150,13 +147,13 @@ Public Class SD3000Tests
     <Fact>
     Public Sub StatusForceAndResetRelay1WriteRSA()
         Online(34, {22, 5, 24, 5, 26, 5}, Sub() ' DAL2, SPAL2, TMDESC: model 34's screen takes 1 and up
-                Assert.Equal(5, Trab("SD3000_Config", "TMDESC")) ' model 34's upload kept
+                Assert.Equal(5, ModelJobs.Cfg("SD3000_Config", "TMDESC")) ' model 34's upload kept
                 Pick("nVizualizarStatus")
                 Dim st As frmSD3000_MonitoraStatus = MyProject.Forms.frmSD3000_MonitoraStatus
-                Ui.WithDialogs(Sub() Click(st.cmdForceRele1))
-                Assert.True(Run(Function() Reg(45) = 4))
-                Ui.WithDialogs(Sub() Click(st.cmdResetRele1))
-                Assert.True(Run(Function() Reg(45) <> 4))
+                Ui.WithDialogs(Sub() Tap(st.cmdForceRele1))
+                Assert.True(Run(Function() Regs(45)(0) = 4))
+                Ui.WithDialogs(Sub() Tap(st.cmdResetRele1))
+                Assert.True(Run(Function() Regs(45)(0) <> 4))
                         End Sub)
     End Sub
 
@@ -169,7 +166,7 @@ Public Class SD3000Tests
             For Each r In {({0, 30, 3}), ({1, 10, 1}), ({2, 20, 2})}
                 g.Rows(r(0)).Cells(1).Value = r(1) : g.Rows(r(0)).Cells(2).Value = r(2)
             Next
-            Ui.WithDialogs(Sub() Click(cfg.cmdOrdenarCrescenteLIN_XS), answer:=Sub(f)
+            Ui.WithDialogs(Sub() Tap(cfg.cmdOrdenarCrescenteLIN_XS), answer:=Sub(f)
                                                                                   Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
                                                                                   If t IsNot Nothing Then t.Text = "3"
                                                                                   f.DialogResult = DialogResult.OK
@@ -177,11 +174,11 @@ Public Class SD3000Tests
             cfg.radioFatorMulXS.Checked = True
             For Each fator In {"x", "2"}
                 cfg.txtFatorMulXS.Text = fator
-                Ui.WithDialogs(Sub() Click(cfg.cmdFatorMulXS), answer:=AddressOf ModelJobs.Answer)
+                Ui.WithDialogs(Sub() Tap(cfg.cmdFatorMulXS), answer:=AddressOf ModelJobs.Answer)
             Next
             Assert.Equal(1, ModelJobs.Said.Count - n) ' the non-numeric factor is refused
             Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
-            Assert.Equal({10.0, 2, 20, 4, 30, 6}, {"LINIXS01", "LINOXS01", "LINIXS02", "LINOXS02", "LINIXS03", "LINOXS03"}.Select(Function(m) Trab("SD3000_Config", m)))
+            Assert.Equal({10.0, 2, 20, 4, 30, 6}, {"LINIXS01", "LINOXS01", "LINIXS02", "LINOXS02", "LINIXS03", "LINOXS03"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
         Finally
             CloseFile()
         End Try
@@ -209,25 +206,25 @@ Public Class SD3000Tests
                 Pick("nGrafico")
                 Assert.True(Opens("frmSD3000_Chart"))
                 Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
-                Ui.WithDialogs(Sub() Click(c.cmdHistorico), answer:=AddressOf ModelJobs.Answer) ' a history file of another model is refused
+                Ui.WithDialogs(Sub() Tap(c.cmdHistorico), answer:=AddressOf ModelJobs.Answer) ' a history file of another model is refused
                 Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdNovo.PerformClick(), answer:=ModelJobs.FileAnswer("SD3000.his"))
                 MyProject.Forms.frmHistorico.Close()
                 Dim n = ModelJobs.Said.Count
                 Ui.WithDialogs(Sub()
-                                   Click(c.cmdIniciar)
+                                   Tap(c.cmdIniciar)
                                    Ui.Pump(2000)
                                    For Each t In {"Continuar", "Pausar", "Continuar"} ' pause: rows still stored, the chart not redrawn
-                                       Click(c.cmdPausarTrend)
+                                       Tap(c.cmdPausarTrend)
                                        Assert.Equal(t, c.cmdPausarTrend.Text)
                                        Ui.Pump(1000)
                                    Next
-                                   Click(c.cmdParar)
+                                   Tap(c.cmdParar)
                                    Assert.Equal("Pausar", c.cmdPausarTrend.Text) ' stop clears the pause
                                End Sub, answer:=AddressOf ModelJobs.Answer)
                 Dim jpg = IO.Path.ChangeExtension(his, "jpg")
                 IO.File.Delete(jpg)
                 Assert.Empty(ModelJobs.Said.Skip(n)) ' no error box from the chart's updates
-                Ui.WithDialogs(Sub() Click(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer(jpg))
+                Ui.WithDialogs(Sub() Tap(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer(jpg))
                 Assert.True(New IO.FileInfo(jpg).Length > 0)
                 Assert.Contains("250", Rows(his, "SELECT CXSV FROM SD3000_Grafico"))
                         End Sub)
@@ -238,17 +235,17 @@ Public Class SD3000Tests
         Online(34, {22, 5, 24, 5, 26, 5}, Sub()
                 Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
                 For Each st In {({cfg.btnLiga, 8}), ({cfg.btnDesliga, 2})}
-                    Ui.WithDialogs(Sub() Click(st(0)))
-                    Assert.True(Run(Function() Reg(45) = CInt(st(1))), CStr(st(1)))
+                    Ui.WithDialogs(Sub() Tap(st(0)))
+                    Assert.True(Run(Function() Regs(45)(0) = CInt(st(1))), CStr(st(1)))
                 Next
                 cfg.trbRetVal.Value = 30
-                Ui.WithDialogs(Sub() Click(cfg.dwlSRET))
-                Assert.True(Run(Function() Reg(46) = 30))
+                Ui.WithDialogs(Sub() Tap(cfg.dwlSRET))
+                Assert.True(Run(Function() Regs(46)(0) = 30))
                         End Sub)
     End Sub
     ''' <summary>Opens the linearization graph from the configuration; edit runs on it, then Validar or Cancelar.</summary>
     Private Shared Sub Graph(ByVal edit As Action(Of frmSD3000_RepGrafLin), ByVal validar As Boolean)
-        Ui.WithDialogs(Sub() Click(MyProject.Forms.frmSD3000_Config.cmdLinAnaGrafico), answer:=Sub(f)
+        Ui.WithDialogs(Sub() Tap(MyProject.Forms.frmSD3000_Config.cmdLinAnaGrafico), answer:=Sub(f)
                                                                                              Dim g = TryCast(f, frmSD3000_RepGrafLin)
                                                                                              If g Is Nothing Then ModelJobs.Answer(f) : Return
                                                                                              g.BeginInvoke(Sub()
@@ -272,7 +269,7 @@ Public Class SD3000Tests
             Assert.Equal(1, ModelJobs.Said.Count - n)
             Graph(Sub(g) g.dgViewLinXS.Rows(1).Cells(2).Value = "99", False)
             Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
-            Assert.Equal({0.0, 33, 44}, {"LINOXS01", "LINOXS02", "LINIRS02"}.Select(Function(m) Trab("SD3000_Config", m)))
+            Assert.Equal({0.0, 33, 44}, {"LINOXS01", "LINOXS02", "LINIRS02"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
         Finally
             CloseFile()
         End Try
@@ -287,17 +284,17 @@ Public Class SD3000Tests
                 Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
                 For Each pw In {"1", "9999"}
                     Ui.WithDialogs(Sub()
-                                       Click(cfg.cmdPassword)
+                                       Tap(cfg.cmdPassword)
                                        Run(Function() True)
                                    End Sub, answer:=Typing(pw))
                 Next
                 Assert.Equal({"Wrong password!"}, ModelJobs.Said.Skip(n))
                 Assert.True(Run(Function() cfg.cmdPassword.Text = "Desabilita Ajustes")) ' the instrument's bit 512 (register 17) clear: adjustments shown
                 cfg.nDUDA1.Value = 100 : cfg.nDUDA2.Value = 7 : cfg.nDUDA4.Value = 9
-                Ui.WithDialogs(Sub() Click(cfg.cmdSendCmdDAs))
-                Assert.True(Run(Function() Reg(30) = 100))
-                Assert.Equal({7, 0, 9}, {Reg(31), Reg(32), Reg(33)})
-                Assert.Equal(9, Trab("SD3000_Config", "DA4"))
+                Ui.WithDialogs(Sub() Tap(cfg.cmdSendCmdDAs))
+                Assert.True(Run(Function() Regs(30)(0) = 100))
+                Assert.Equal({7, 0, 9}, {Regs(31)(0), Regs(32)(0), Regs(33)(0)})
+                Assert.Equal(9, ModelJobs.Cfg("SD3000_Config", "DA4"))
             Finally
                 MyProject.Forms.frmSD3000_Calibracao = Nothing
                 CloseFile()
@@ -313,18 +310,18 @@ Public Class SD3000Tests
                 Ui.WithDialogs(Sub() g.Rows(0).Cells("colBrixMel").Value = "x", answer:=AddressOf ModelJobs.Answer) ' refused: 0
                 Assert.Equal(1, ModelJobs.Said.Count - n)
                 g.Rows(0).Cells("colBrixMassa").Value = "55" : g.Rows(1).Cells("colBrixMassa").Value = "66" : g.Rows(1).Cells("ColSelect").Value = False
-                Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
+                Ui.WithDialogs(Sub() Tap(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
                 Assert.Equal(1, ModelJobs.Said.Count - n)
-                Ui.WithDialogs(Sub() Click(dl.cmbTransfLinXS), DialogResult.Yes)
-                Assert.Equal({321.0, 55, 0}, {"LINIXS01", "LINOXS01", "LINIXS02"}.Select(Function(m) Trab("SD3000_Config", m)))
-                Ui.WithDialogs(Sub() Click(dl.cmdExportar), answer:=ModelJobs.FileAnswer(xls))
+                Ui.WithDialogs(Sub() Tap(dl.cmbTransfLinXS), DialogResult.Yes)
+                Assert.Equal({321.0, 55, 0}, {"LINIXS01", "LINOXS01", "LINIXS02"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
+                Ui.WithDialogs(Sub() Tap(dl.cmdExportar), answer:=ModelJobs.FileAnswer(xls))
                 Assert.Contains("66", IO.File.ReadAllText(xls))
                 g.CurrentCell = g.Rows(0).Cells(1)
                 GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
                 Ui.WithDialogs(Sub() GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dl.MnuApagarReg, {EventArgs.Empty}), DialogResult.Yes)
                 Assert.Equal({"0:66"}, Rows(log, "SELECT [Index], BrixMassa FROM SD3000_Log", ":"))
                 n = ModelJobs.Said.Count
-                Ui.WithDialogs(Sub() Click(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
+                Ui.WithDialogs(Sub() Tap(dl.cmdGraficoRSxT), answer:=AddressOf ModelJobs.Answer)
                 Assert.Empty(ModelJobs.Said.Skip(n))
                 Dim s As Object = MyProject.Forms.frmSD3000_Chart_Log.chartControl.Charts(0).Series(0) ' XS against Date_Time
                 Assert.Equal({321.0}, Enumerable.Cast(Of Double)(s.Values))
@@ -343,7 +340,7 @@ Public Class SD3000Tests
                     If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
                     c = c.Parent
                 Loop
-                Dim b = Sub(name As String, s As String) Ui.WithDialogs(Sub() Click(cfg.Controls.Find(name.Replace("?", t), True)(0)), answer:=Typing(s))
+                Dim b = Sub(name As String, s As String) Ui.WithDialogs(Sub() Tap(cfg.Controls.Find(name.Replace("?", t), True)(0)), answer:=Typing(s))
                 Dim rows = Function() String.Join(" ", Enumerable.Range(0, 4).Select(Function(i) CInt(g.Rows(i).Cells(1).Value) & "/" & CInt(g.Rows(i).Cells(2).Value)))
                 For i = 0 To 2 : g.Rows(i).Cells(1).Value = 10 * i + 10 : g.Rows(i).Cells(2).Value = i + 1 : Next
                 g.CurrentCell = g.Rows(1).Cells(1)
@@ -363,7 +360,7 @@ Public Class SD3000Tests
             Next
             Assert.Equal(2, ModelJobs.Said.Skip(n).Count(Function(s) s.StartsWith("Valor não válido")))
             Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
-            Assert.Equal({30.0, 7, 30, 8}, {"LINIXS01", "LINIXS04", "LINIRS01", "LINIRS04"}.Select(Function(m) Trab("SD3000_Config", m)))
+            Assert.Equal({30.0, 7, 30, 8}, {"LINIXS01", "LINIXS04", "LINIRS01", "LINIRS04"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
         End Sub)
     End Sub
 
@@ -373,15 +370,15 @@ Public Class SD3000Tests
         Online(19, {9, 111, 148, 222}, Sub()
             Dim dl = NewLog("sd3.Log", 1)
             dl.dgLog.Rows(0).Cells("colBrixMassa").Value = "45"
-            Ui.WithDialogs(Sub() Click(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
-            Ui.WithDialogs(Sub() Click(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd4.Log"))
+            Ui.WithDialogs(Sub() Tap(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
+            Ui.WithDialogs(Sub() Tap(dl.cmdNovo), answer:=ModelJobs.FileAnswer("sd4.Log"))
             Ui.Pump(300)
             Assert.Equal(0, dl.dgLog.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-            Ui.WithDialogs(Sub() Click(dl.cmdExistente), answer:=ModelJobs.FileAnswer("sd3.Log"))
+            Ui.WithDialogs(Sub() Tap(dl.cmdExistente), answer:=ModelJobs.FileAnswer("sd3.Log"))
             Ui.Pump(300)
             Assert.EndsWith("sd3.Log", dl.txtFilePath.Text)
-            Ui.WithDialogs(Sub() Click(dl.cmbTransfLinRS), DialogResult.Yes)
-            Assert.Equal({222.0, 45, 0}, {"LINIRS01", "LINORS01", "LINIRS02"}.Select(Function(m) Trab("SD3000_Config", m)))
+            Ui.WithDialogs(Sub() Tap(dl.cmbTransfLinRS), DialogResult.Yes)
+            Assert.Equal({222.0, 45, 0}, {"LINIRS01", "LINORS01", "LINIRS02"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
         End Sub)
     End Sub
 End Class

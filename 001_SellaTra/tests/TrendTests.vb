@@ -39,7 +39,7 @@ Public Class TrendTests
         Assert.Equal({0.0, 10.0}, {v.Begin, v.End})
         Dim jpg = IO.Path.GetFullPath(c.Name & ".jpg")
         IO.File.Delete(jpg)
-        ModelRun.TypeFile(Sub() b("cmdSaveChart").PerformClick(), jpg)
+        Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
         Assert.True(New IO.FileInfo(jpg).Length > 0)
     End Sub
 

@@ -1,13 +1,8 @@
 Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class XJ102Tests
-    Private ReadOnly P As ProgramFixture
     Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmXJ102_Explorer.trwXJ102Config
     Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmXJ102_Config.nUDFiltroEntrada
-
-    Public Sub New(ByVal p As ProgramFixture)
-        Me.P = p
-    End Sub
 
     <Fact>
     Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()

@@ -10,54 +10,19 @@ Public Class XM101Tests
         Me.P = p
     End Sub
 
-    Public Shared Sub NewFile(ByVal item As String)
-        ModelJobs.NewFile(item)
-    End Sub
-
-    ''' <summary>Goes offline (answering Yes) and File › Close.</summary>
-    Public Shared Sub CloseFile()
-        For Each s In Ui.Shown : Console.WriteLine("SHOWN " & s) : Next : Ui.Shown.Clear()
-        ModelJobs.GoOffline()
-        ModelJobs.CloseFile()
-    End Sub
-
-    Public Shared Sub Upload()
-        ModelJobs.Upload()
-    End Sub
-
-    Public Shared Function Run(ByVal done As Func(Of Boolean)) As Boolean
-        Return ModelJobs.Run(done)
-    End Function
-
-    ''' <summary>Reads (or, with v, writes) holding register a of the instrument through Modbus TCP.</summary>
-    Public Shared Function Reg(ByVal a As Integer, Optional ByVal v As Integer = -1) As Integer
-        If v < 0 Then Return Instrument.Reg(gbytID, a)
-        Instrument.SetReg(gbytID, a, v)
-        Return v
-    End Function
-
-    Public Shared Function Trab(ByVal table As String, ByVal mn As String, Optional ByVal db As DAO.Database = Nothing) As Double
-        Return ModelJobs.Cfg(table, mn, db:=db)
-    End Function
-
-    ''' <summary>A user's click on a button (PerformClick does nothing on a control Mono deems unselectable).</summary>
-    Public Shared Sub Click(ByVal b As Control)
-        Tap(b)
-    End Sub
-
     <Fact>
     Public Sub WorkspaceNodesOpenScreensAndLeavingConfigSavesIt()
         NewFile("XM101/V1")
         Dim ex As frmXM101_Explorer = MyProject.Forms.frmXM101_Explorer
         MyProject.Forms.frmXM101_Config.nUpDowOffSet.Value = 7
         SelectNode(ex.trwXM101Config, "nVizualizarStatus", DialogResult.Cancel)
-        Assert.Equal(7, Trab("XM101_Config", "OF01"))
+        Assert.Equal(7, Cfg("XM101_Config", "OF01"))
         SelectNode(ex.trwXM101Config, "nMultimetro", DialogResult.Cancel)
         SelectNode(ex.trwXM101Config, "nGrafico", DialogResult.Cancel)
         For Each n In {"frmXM101_MonitoraStatus", "frmXM101_MonitPot", "frmXM101_Chart"}
             Assert.True(MGE_CheckIsFormOpened(n), n)
         Next
-        ModelRun.CloseFile()
+        CloseFile()
     End Sub
 
     <Fact>
@@ -67,33 +32,31 @@ Public Class XM101Tests
         cfg.cmbPontoDecimal.SelectedIndex = 1
         Dim v = Decimal.Floor(cfg.nUpDowIndMax.Maximum / 3)
         cfg.nUpDowIndMax.Value = v
-        Click(cfg.cmdfechar)
-        Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01"))
-        Assert.Equal(1, Trab("XM101_Config", "PD01"))
+        Tap(cfg.cmdfechar)
+        Assert.Equal(CDbl(v), ModelJobs.Cfg("XM101_Config", "IH01"))
+        Assert.Equal(1, ModelJobs.Cfg("XM101_Config", "PD01"))
         Dim file As String = Path.GetFullPath("xm101-saved.mdb")
         IO.File.WriteAllText(file, "")
         gobjFileStatus.FileSaved = True
         gobjFileStatus.FilePath = file
         Ui.WithDialogs(Sub() MyProject.Forms.frmMain._tbToolBar_Save.PerformClick())
-        Dim db = DAODBEngine_definst.OpenDatabase(file)
-        Assert.Equal(CDbl(v), Trab("XM101_Config", "IH01", db))
-        db.Close()
-        ModelRun.CloseFile()
+        Assert.Equal(CDbl(v), ModelJobs.Cfg("XM101_Config", "IH01", file:=file))
+        CloseFile()
     End Sub
 
     <Fact>
     Public Sub DownloadSendsConfigAndUploadReadsItBack()
         Connected(13, "XM101/V2", Sub()
-            Assert.Equal(450.0, Trab("XM101_Config", "IH01"))
+            Assert.Equal(450.0, Cfg("XM101_Config", "IH01"))
             MyProject.Forms.frmXM101_Config.nUpDowIndMax.Value = 600
             SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nCommunication")
-            Click(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
+            Tap(MyProject.Forms.frmXM101_Dwl_Up.cmdDownload)
             RunQueue()
             Assert.Equal(600, Regs(15)(0))
             Regs(15, v:=321)
-            Click(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
+            Tap(MyProject.Forms.frmXM101_Dwl_Up.cmdUpload)
             RunQueue()
-            Assert.Equal(321.0, Trab("XM101_Config", "IH01"))
+            Assert.Equal(321.0, Cfg("XM101_Config", "IH01"))
         End Sub, False, Sub() Regs(15, v:=450))
     End Sub
 
@@ -103,17 +66,17 @@ Public Class XM101Tests
             SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nVizualizarStatus")
             RunQueue()
             Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
-            Click(st.cmdSetRele)
+            Tap(st.cmdSetRele)
             RunQueue()
             Assert.Equal(2, Regs(11)(0))
-            Click(st.cmdResetRele)
+            Tap(st.cmdResetRele)
             RunQueue()
             Assert.Equal(1, Regs(11)(0))
         End Sub, False)
         Dim q = UBound(gAsyncCmmdSend)
         Dim s = MyProject.Forms.frmXM101_MonitoraStatus
         s.Show()
-        Click(s.cmdSetRele)
+        Tap(s.cmdSetRele)
         Assert.Equal(q, UBound(gAsyncCmmdSend))
         s.Close()
     End Sub
@@ -123,15 +86,15 @@ Public Class XM101Tests
         Connected(13, "XM101/V2", Sub()
             SelectNode(MyProject.Forms.frmXM101_Explorer.trwXM101Config, "nMultimetro")
             Dim m As frmXM101_MonitPot = MyProject.Forms.frmXM101_MonitPot
-            Click(m.cmdLiga)
+            Tap(m.cmdLiga)
             Dim meter = Function() DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter)
             Dim needle = DirectCast(meter().NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
             Assert.True(Run(Function() needle.Value = 123))
-            Click(m.cmdLiga)
-            Click(m.cmdConfigEscala)
+            Tap(m.cmdLiga)
+            Tap(m.cmdConfigEscala)
             Dim a As frmXM101_AjustEscalaMeter = MyProject.Forms.frmXM101_AjustEscalaMeter
             a.nUDCorrenteMax.Value = 50
-            Click(a.cmdAtualizar)
+            Tap(a.cmdAtualizar)
             Assert.Equal(50, meter().ScaleValueMax)
             a.Close()
         End Sub, False, Sub() Regs(2, v:=123))
@@ -140,22 +103,22 @@ Public Class XM101Tests
     <Fact>
     Public Sub CalibrationZeroTrocaAndSerialAfterGerenciadorLogin()
         Connected(12, "XM101/V1", Sub()
-            Dim c = DM310Tests.LoggedIn(Of frmXM101_Calibracao)()
+            Dim c = LoggedIn(Of frmXM101_Calibracao)()
             Assert.True(c.gbCalibracao.Visible)
             Regs(&HCA03, v:=65486) ' the 10 V zero AD the instrument reports (-50)
             Regs(&HCA05, v:=30)
-            Click(c.cmdZero)
+            Tap(c.cmdZero)
             RunQueue()
             Assert.Equal({"-50", "30"}, {c.txtZero10V.Text, c.txtZero5V.Text})
             c.optXM101_BI.Checked = True
-            Click(c.cmdSendCmdTrocaXM101)
+            Tap(c.cmdSendCmdTrocaXM101)
             RunQueue()
             Assert.Equal(14 * 256, Regs(&HCA33)(0)) ' subcode 25 with 0, 0, 14: the BI code in the instrument
             c.nUDSerial.Value = 2345
-            Click(c.cmdEnviarSerial)
+            Tap(c.cmdEnviarSerial)
             RunQueue()
             c.nUDSerial.Value = 0
-            Click(c.cmdLerSerial)
+            Tap(c.cmdLerSerial)
             RunQueue()
             Assert.Equal(2345D, c.nUDSerial.Value)
             c.Close()
@@ -178,15 +141,15 @@ Public Class XM101Tests
     Public Sub Span10VAndAnalogOutputSpanS1S2ShowCalibRegistersInGrid()
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Connected(12, "XM101/V1", Sub()
-            Dim c = DM310Tests.LoggedIn(Of frmXM101_Calibracao)()
+            Dim c = LoggedIn(Of frmXM101_Calibracao)()
             Regs(&HCA0E, v:=1000) ' the 10 V span reading (hundredths) and its AD
             Regs(&HCA0F, v:=61000)
-            Click(c.cmdSpan10V)
+            Tap(c.cmdSpan10V)
             RunQueue()
             Assert.Equal({"10", "61000"}, {c.txtSpan10V.Text, c.txtSpanAD10V.Text})
             Dim g = c.dgCalibSaidas
             For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
-                Click(b)
+                Tap(b)
                 Assert.Equal(64, gintOnLineStatus And 64)
                 Ui.Pump(2000)
                 Dim s = If(b Is c.cmdSpanS1AnaTensao, "S1_Tensão", "S2_Corrente")
@@ -209,7 +172,7 @@ Public Class XM101Tests
         Assert.False(MGE_CheckIsFormOpened("frmXM101_Dwl_Up"))
         SelectNode(tv, "nAnimation", DialogResult.Cancel)
         Assert.True(MyProject.Forms.frmXM101_Explorer.MnuNovo.Enabled)
-        ModelRun.CloseFile()
+        CloseFile()
     End Sub
 
     <Fact>
@@ -221,11 +184,11 @@ Public Class XM101Tests
             Dim st As frmXM101_MonitoraStatus = MyProject.Forms.frmXM101_MonitoraStatus
             Regs(MDBFunInt_GetOffsetXM101("MSA1"), v:=2)
             Regs(MDBFunInt_GetOffsetXM101("SR01"), v:=1)
-            Click(st.cmdLeitura)
+            Tap(st.cmdLeitura)
             Assert.Equal(32, gintOnLineStatus And 32)
             Assert.True(Run(Function() st.lblStatusAlarme2.Text = "Ativado" AndAlso st.lblSetReset.Text = "Set"), st.lblStatusAlarme2.Text & st.lblSetReset.Text)
             Assert.Equal("Desativado", st.lblStatusAlarme1.Text)
-            Click(st.cmdLeitura)
+            Tap(st.cmdLeitura)
             Assert.Equal(0, gintOnLineStatus And 32)
         End Sub, download:=False)
     End Sub
@@ -238,8 +201,8 @@ Public Class XM101Tests
         cfg.nUpDowSetPoint1.Value = sp : cfg.nUpDowHisterese2.Value = 3 : cfg.nUpDwnLHighS1.Value = -5
         cfg.cmbTRFaixaS1.SelectedIndex = 1 : cfg.cmbTRReferenciaS1.SelectedIndex = 1
         cfg.cmbTRFaixaS2.SelectedIndex = 0 : cfg.cmbTRReferenciaS2.SelectedIndex = 1
-        Click(cfg.cmdfechar)
-        Assert.Equal({CDbl(sp), 3, 65531, 3 Or 16}, {"S101", "H201", "RM01", "TR01"}.Select(Function(m) Trab("XM101_Config", m)).ToArray())
-        ModelRun.CloseFile()
+        Tap(cfg.cmdfechar)
+        Assert.Equal({CDbl(sp), 3, 65531, 3 Or 16}, {"S101", "H201", "RM01", "TR01"}.Select(Function(m) ModelJobs.Cfg("XM101_Config", m)).ToArray())
+        CloseFile()
     End Sub
 End Class

@@ -1,13 +1,8 @@
 Imports SellaTra.Tests.ModelJobs
 <Collection("Program")>
 Public Class XM152Tests
-    Private ReadOnly P As ProgramFixture
     Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmXM152_Explorer.trwXM152Config
     Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmXM152_Config.nUDFiltroEntrada_C2
-
-    Public Sub New(ByVal p As ProgramFixture)
-        Me.P = p
-    End Sub
 
     <Fact>
     Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
