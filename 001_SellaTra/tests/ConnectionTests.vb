@@ -71,7 +71,7 @@ Public Class ConnectionTests
     <Fact>
     Public Sub CommunicationTestShowsTheReply()
         Using New Instrument(30, False, "--tcp 502 --id 3")
-            Instrument.SetReg(3, 5, &HDEAD)
+            ModelJobs.Regs(5, v:=&HDEAD, id:=3)
             Settings(True)
             P.Main.mnuTestComm.PerformClick()
             Dim t As frmTestComm = MyProject.Forms.frmTestComm
@@ -120,7 +120,7 @@ Public Class ConnectionTests
     <Fact>
     Public Sub UploadFillsNewConfigurationAndGoesOnline()
         Using New Instrument(12, False, "--tcp 502 --id 3")
-            Instrument.SetReg(3, 0, 1234) : Instrument.SetReg(3, 2, 7)
+            ModelJobs.Regs(0, v:=1234, id:=3) : ModelJobs.Regs(2, v:=7, id:=3)
             Settings(True)
             Msgs.Clear()
             Scan(3, 3, Sub(o) Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), answer:=AddressOf Note))
@@ -167,7 +167,7 @@ Public Class ConnectionTests
     Public Sub ComPrmReadsAndSendsTheDevicePortSettings(ByVal model As Integer, ByVal off As Integer, ByVal baud As String)
         Using New Instrument(model, False, "--tcp 502 --id 3")
             For Each r In {3, 3, 0, 10, 3, 0, 10}.Select(Function(v, i) New With {v, i})
-                Instrument.SetReg(3, off + r.i, r.v) ' ID, then baud index, parity, reply delay of port 1 (and 2)
+                ModelJobs.Regs(off + r.i, v:=r.v, id:=3) ' ID, then baud index, parity, reply delay of port 1 (and 2)
             Next
             Settings(True)
             Msgs.Clear()
@@ -176,7 +176,7 @@ Public Class ConnectionTests
             Assert.Equal({"3", baud}, {c.txtAtualIDP1.Text, c.txtAtualBaudRateP1.Text})
             c.cmbNovoIDP1.SelectedIndex = 4
             Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
-            Assert.Equal(5, Instrument.Reg(5, off))
+            Assert.Equal(5, ModelJobs.Regs(off, id:=5)(0))
             ' Fechar scans again and shows frmOnline modally: it lists the device at ID 5 and is left through Sair.
             Dim o As frmOnline = MyProject.Forms.frmOnline, seen As String = Nothing, tm As New Timer With {.Interval = 100}
             AddHandler tm.Tick, Sub()
@@ -271,7 +271,7 @@ Public Class ConnectionTests
         Directory.CreateDirectory(dir)
         Using New Instrument(21, args:="--dl200 6342 --tcp 502")
             Try
-                W7.NewFile(21)
+                ModelJobs.NewFile(21)
                 Dim ex As frmDL200_Explorer = MyProject.Forms.frmDL200_Explorer
                 ex.trwDL200Config.SelectedNode = ex.trwDL200Config.Nodes.Find("nCommunication", True)(0)
                 Dim c As frmDL200_Comm = MyProject.Forms.frmDL200_Comm
@@ -295,7 +295,6 @@ Public Class ConnectionTests
                 Assert.Equal(1, got.Length)
                 Assert.Contains("Tranfer Cancelled!", File.ReadAllText(got(0)))
             Finally
-                If (gintOnLineStatus And 1) <> 0 Then P.Main.sub_GoOffline()
                 ModelJobs.CloseFile()
                 Directory.Delete(dir, True)
             End Try

@@ -1,5 +1,5 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.W7
+Imports SellaTra.Tests.ModelJobs
 
 ''' <summary>DL200 (model 21): the logger screen frmDL200_Comm online against the stand-in's text protocol on 6342.</summary>
 <Collection("Program")>
@@ -36,12 +36,7 @@ Public Class DL200Tests
     Private Shared Sub Click(ByVal b As Button)
         Dim c As frmDL200_Comm = CType(b.FindForm(), frmDL200_Comm)
         c.tabComm.SelectedTab = ModelJobs.Page(b)
-        Ui.WithDialogs(Sub() b.PerformClick(), , Answer(DialogResult.OK))
-    End Sub
-
-    Private Sub Done()
-        If (gintOnLineStatus And 1) <> 0 Then P.Main.sub_GoOffline()
-        ModelJobs.CloseFile()
+        Dlg(Sub() b.PerformClick())
     End Sub
 
     ''' <summary>With the logger stand-in running: a new file, rules sent (which puts the screen online), then steps; offline and closed after.</summary>
@@ -52,7 +47,7 @@ Public Class DL200Tests
                 Click(c.cmdDownload)
                 steps(c)
             Finally
-                Done()
+                CloseFile()
             End Try
         End Using
     End Sub
@@ -69,9 +64,9 @@ Public Class DL200Tests
 
     <Fact>
     Public Sub DL200RulesAreSentThenReadBackFromTheLogger()
-        Texts.Clear()
+        Said.Clear()
         Online(Sub(c)
-                   Assert.Empty(Texts)
+                   Assert.Empty(Said)
                    Assert.Equal(1, gintOnLineStatus And 1)
                    Assert.StartsWith("DL200 UPLOAD1,1,001,003,005,001", Ask("DL200 UPLOAD1"))
                    Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
@@ -129,7 +124,7 @@ Public Class DL200Tests
         Dim dir = Path.Combine(Path.GetTempPath(), "w6dl200" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(dir)
         Online(Sub(c)
-                   Instrument.SetReg(1, 3, 7) : Instrument.SetReg(1, 5, 9)
+                   Regs(3, v:=7) : Regs(5, v:=9)
                    Click(c.cmdAquiR1Iniciar) : Run(c.cmdAquiR2Iniciar)
                    Ui.Pump(2500)
                    Click(c.cmdAquiR1Parar) : Run(c.cmdAquiR2Parar)
@@ -138,20 +133,20 @@ Public Class DL200Tests
                    Dim f1 = c.ListView1.Items(0).Text, f2 = c.ListView1.Items(1).Text
                    c.txtFileOpened.Text = dir
                    c.ListView1.Items(0).Selected = True
-                   Texts.Clear()
-                   Ui.WithDialogs(Sub()
-                                      c.MnuBaixarFile.PerformClick()
-                                      Ui.Pump(500)
-                                      Do While c.bgwThread_Comm_Baixar_DL200.IsBusy
-                                          Ui.Pump(100)
-                                      Loop
-                                  End Sub, , Answer(DialogResult.OK))
+                   Said.Clear()
+                   Dlg(Sub()
+                           c.MnuBaixarFile.PerformClick()
+                           Ui.Pump(500)
+                           Do While c.bgwThread_Comm_Baixar_DL200.IsBusy
+                               Ui.Pump(100)
+                           Loop
+                       End Sub)
                    Assert.Contains(",7,0,9" & vbLf, File.ReadAllText(Path.Combine(dir, f1)))
-                   Texts.Clear()
-                   Ui.WithDialogs(Sub() c.MnuAbrirArqNotePad.PerformClick(), , Answer(DialogResult.OK))
+                   Said.Clear()
+                   Dlg(Sub() c.MnuAbrirArqNotePad.PerformClick())
                    c.ListView1.Items(1).Selected = True
-                   Ui.WithDialogs(Sub() c.MnuAbrirArqNotePad.PerformClick(), , Answer(DialogResult.OK))
-                   Assert.Equal({"Cannot find the specified file", "O arquivo " & dir & "\" & f2 & " não existe."}, Texts)
+                   Dlg(Sub() c.MnuAbrirArqNotePad.PerformClick())
+                   Assert.Equal({"Cannot find the specified file", "O arquivo " & dir & "\" & f2 & " não existe."}, Said)
                    File.Delete(Path.Combine(dir, f1))
                    c.MnuBaixarTodos.PerformClick()
                    ModelJobs.RunQueue()
@@ -170,12 +165,12 @@ Public Class DL200Tests
     <Fact>
     Public Sub DL200CommandWhileOfflineIsRefusedAndQueuesNothing()
         Dim c = Comm(3)
-        Texts.Clear()
+        Said.Clear()
         Click(c.cmdAquiR1Iniciar)
         Click(c.cmdExplorarMem)
-        Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Texts)
+        Assert.Equal({"É necessário estar em modo ONLINE para concluir esta operação.", "É necessário estar em modo ONLINE para concluir esta operação."}, Said)
         Assert.True(gAsyncCmmdSend Is Nothing OrElse UBound(gAsyncCmmdSend) = 0)
-        Done()
+        CloseFile()
     End Sub
 
     ''' <summary>Rule 3's end: a day before the start is refused and set back to the start date; "Agora" sets it to now; saved into Trab on close.</summary>
@@ -185,15 +180,15 @@ Public Class DL200Tests
         ModelJobs.SelectNode(MyProject.Forms.frmDL200_Explorer.trwDL200Config, "nConfigRegra3")
         Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
         r.cmdAgoraIni.PerformClick()
-        Texts.Clear()
-        Ui.WithDialogs(Sub() r.dtpRDataTermino.Value = Date.Today.AddDays(-1), , Answer(DialogResult.OK))
-        Assert.Equal({"A data/hora final deve ser maior ou igual a data inicial."}, Texts)
+        Said.Clear()
+        Dlg(Sub() r.dtpRDataTermino.Value = Date.Today.AddDays(-1))
+        Assert.Equal({"A data/hora final deve ser maior ou igual a data inicial."}, Said)
         Assert.Equal(Date.Today, r.dtpRDataTermino.Value.Date)
         r.cmdAgoraFin.PerformClick()
         r.Close()
         Assert.Equal(Date.Today, CDate(Trab("SELECT Data_Final FROM DL200_Config WHERE Regra = 3")).Date)
         Assert.InRange(Now - CDate(Trab("SELECT Hora_Final FROM DL200_Config WHERE Regra = 3")), TimeSpan.Zero, TimeSpan.FromMinutes(1))
-        Done()
+        CloseFile()
     End Sub
 
     ''' <summary>IP settings Ok: an out-of-range address is refused (screen stays open, nothing saved), then a good one is saved and the screen closes.</summary>
@@ -201,15 +196,15 @@ Public Class DL200Tests
     Public Sub DL200IPSettingsOkRefusesAnOutOfRangeAddressThenSavesAndCloses()
         Dim c = Comm(3)
         c.txtIPAddress.Text = "10.0.0.300" : c.txtMask.Text = "255.255.0.0"
-        Texts.Clear()
-        Ui.WithDialogs(Sub() c.cmdOk.PerformClick(), , Answer(DialogResult.OK))
-        Assert.Equal({"Invalid values for: IP Address", "Wrong data! It is not possible to continue."}, Texts)
+        Said.Clear()
+        Dlg(Sub() c.cmdOk.PerformClick())
+        Assert.Equal({"Invalid values for: IP Address", "Wrong data! It is not possible to continue."}, Said)
         Assert.Equal("127.0.0.1", Trab("SELECT IP FROM DL200_Comm"))
         Assert.True(ModelJobs.IsOpen("frmDL200_Comm"))
         c.txtIPAddress.Text = "10.0.0.30"
-        Ui.WithDialogs(Sub() c.cmdOk.PerformClick(), , Answer(DialogResult.OK))
+        Dlg(Sub() c.cmdOk.PerformClick())
         Assert.Equal({"10.0.0.30", "255.255.0.0"}, {Trab("SELECT IP FROM DL200_Comm"), Trab("SELECT Mask FROM DL200_Comm")})
         Assert.False(ModelJobs.IsOpen("frmDL200_Comm"))
-        Done()
+        CloseFile()
     End Sub
 End Class

@@ -1,36 +1,5 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.W7
-
-''' <summary>Helpers for the IM111, DL200, LME200 jobs: a new file of a model picked in frmSelecEquip as a user does.</summary>
-Friend NotInheritable Class W7
-    Public Shared Sub NewFile(ByVal model As Integer)
-        For Each f As Form In MyProject.Forms.frmMain.MdiChildren
-            f.Close()
-        Next
-        gobjFileStatus.Modified = False : gobjFileStatus.FileSaved = True
-        ModelJobs.NewFile(model)
-    End Sub
-
-    ''' <summary>Answers a dialog with result, keeping the text of a Mono message box in Texts.</summary>
-    Public Shared ReadOnly Texts As New List(Of String)
-    Public Shared Function Answer(ByVal result As DialogResult) As Action(Of Form)
-        Return Ui.Answerer(Texts, result, byName:=True)
-    End Function
-
-    ''' <summary>LME200 Find on the loopback, then the first device found picked in the tree.</summary>
-    Public Shared Sub FindAndPick(ByVal g As frmLME200)
-        Ui.WithDialogs(Sub()
-                           If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
-                           Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
-                       End Sub, , Answer(DialogResult.OK))
-        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
-        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
-    End Sub
-
-    Public Shared Function Trab(ByVal sql As String) As Object
-        Return ModelJobs.Trab(sql)
-    End Function
-End Class
+Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class DeviceJobsTests
@@ -91,14 +60,14 @@ Public Class DeviceJobsTests
             c.cmdfechar.PerformClick()
             Dim o = Scan()
             Assert.Equal(1, o.dgViewScan.Rows.Count)
-            Ui.WithDialogs(Sub() o.cmdDwl.PerformClick(), , Answer(DialogResult.No))
+            Ui.WithDialogs(Sub() o.cmdDwl.PerformClick(), DialogResult.No)
             Ui.Pump(2000)
             Assert.Equal(1, gintOnLineStatus And 1)
             P.Main.sub_GoOffline() : o.Close()
             NewFile(22)
             Assert.Equal(0.0, Cfg("ENGHI"))
             o = Scan()
-            Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), , Answer(DialogResult.No))
+            Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), DialogResult.No)
             Ui.Pump(2000)
             Assert.Equal(250.0, Cfg("ENGHI"))
             Assert.Equal(&H10000 - 50.0, Cfg("ENGLO"))
@@ -108,12 +77,12 @@ Public Class DeviceJobsTests
             d.Show()
             c = MyProject.Forms.frmIM111_Config
             c.nUpDowIndMax.Value = 300
-            Ui.WithDialogs(Sub()
-                               d.cmdDownload.PerformClick() : Ui.Pump(3000)
-                               c.nUpDowIndMax.Value = 100 : c.FunBlnSalvarConfigDB_IM111()
-                               Assert.Equal(100.0, Cfg("ENGHI"))
-                               d.cmdUpload.PerformClick() : Ui.Pump(3000)
-                           End Sub, , Answer(DialogResult.OK))
+            Dlg(Sub()
+                    d.cmdDownload.PerformClick() : Ui.Pump(3000)
+                    c.nUpDowIndMax.Value = 100 : c.FunBlnSalvarConfigDB_IM111()
+                    Assert.Equal(100.0, Cfg("ENGHI"))
+                    d.cmdUpload.PerformClick() : Ui.Pump(3000)
+                End Sub)
             Assert.Equal(300.0, Cfg("ENGHI"))
             d.Close()
             P.Main.sub_GoOffline() : o.Close()
@@ -140,9 +109,9 @@ Public Class DeviceJobsTests
         c = MyProject.Forms.frmDL200_Config
         Assert.Equal("Regra: 2", c.Text)
         c.cmbFuncao.SelectedIndex = 0 : c.nUDQtdeMedia.Value = 7
-        Texts.Clear()
-        Ui.WithDialogs(Sub() c.optMedia.Checked = True, , Answer(DialogResult.OK))
-        Assert.Contains("Read Coil", Texts(0))
+        Said.Clear()
+        Dlg(Sub() c.optMedia.Checked = True)
+        Assert.Contains("Read Coil", Said(0))
         Assert.True(c.optAmostragem.Checked)
         c.nUDREndFinal.Value = 120 : c.nUDREndIni.Value = 60
         Assert.Empty(ModelJobs.SelectNode(ex.trwDL200Config, "nConfigRegra1"))
@@ -164,12 +133,12 @@ Public Class DeviceJobsTests
         Assert.Equal("127.0.0.1", Trab("SELECT IP FROM DL200_Comm"))
         Assert.Equal("255.0.0.0", Trab("SELECT Mask FROM DL200_Comm"))
         Assert.Equal("127.0.0.1", gstrENIP)
-        Texts.Clear()
-        Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+        Said.Clear()
+        Dlg(Sub() c.cmdTesteConexao.PerformClick())
         Using dev As New Instrument(21, args:="--dl200 6342")
-            Ui.WithDialogs(Sub() c.cmdTesteConexao.PerformClick(), , Answer(DialogResult.OK))
+            Dlg(Sub() c.cmdTesteConexao.PerformClick())
         End Using
-        Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Texts)
+        Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Said)
         c.Close()
     End Sub
 
@@ -184,23 +153,23 @@ Public Class DeviceJobsTests
             Assert.Equal("127.0.0.1", i.dgViewInterfaces.Rows(0).Cells(0).Value)
             i.cmdCancel.PerformClick()
             Assert.Equal("127.0.0.1", gstrIP_InterfaceSel)
-            FindAndPick(g)
+            LME200Tests.FindAndPick(g)
             Assert.Equal("4321", g.txtSerialShow.Text)
             g.txtIPAddress.Text = "127.1.2.3" : g.txtMask.Text = "255.255.0.0"
-            Texts.Clear()
-            Ui.WithDialogs(Sub()
-                               g.cmdEnviar.PerformClick()
-                               Ui.Pump(2500)
-                           End Sub, , Answer(DialogResult.OK))
+            Said.Clear()
+            Dlg(Sub()
+                    g.cmdEnviar.PerformClick()
+                    Ui.Pump(2500)
+                End Sub)
             g.txtIPAddress.Text = ""
-            FindAndPick(g)
+            LME200Tests.FindAndPick(g)
             Assert.Equal("127.1.2.3", g.txtIPAddress.Text)
             Assert.Equal("255.255.00.00", g.txtMask.Text) ' the code pads a byte below 16 with "0"
-            Texts.Clear()
+            Said.Clear()
             g.txtIPAddress.Text = "230.1.2.3"
-            Ui.WithDialogs(Sub() g.cmdEnviar.PerformClick(), , Answer(DialogResult.OK))
-            Assert.Equal("Invalid values for: IP Address", Texts(0))
-            Assert.StartsWith("Wrong data!", Texts.Last())
+            Dlg(Sub() g.cmdEnviar.PerformClick())
+            Assert.Equal("Invalid values for: IP Address", Said(0))
+            Assert.StartsWith("Wrong data!", Said.Last())
             Assert.Equal("127.1.2.3", g.txtIPAddress.Text)
             Assert.Equal("Send", g.cmdEnviar.Text)
             g.Close()

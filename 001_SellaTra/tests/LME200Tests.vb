@@ -1,5 +1,5 @@
 Imports SellaTra.My
-Imports SellaTra.Tests.W7
+Imports SellaTra.Tests.ModelJobs
 
 ''' <summary>LME200 gateway tool (Tools › Gateway): password unlock, and Upload Config of a DL200 found behind it.</summary>
 <Collection("Program")>
@@ -8,6 +8,16 @@ Public Class LME200Tests
 
     Public Sub New(ByVal p As ProgramFixture)
         Me.P = p
+    End Sub
+
+    ''' <summary>LME200 Find on the loopback, then the first device found picked in the tree.</summary>
+    Friend Shared Sub FindAndPick(ByVal g As frmLME200)
+        Dlg(Sub()
+                If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
+                Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
+            End Sub)
+        Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
+        g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
     End Sub
 
     ''' <summary>Tools › Gateway on the loopback interface (frmLME200_Interfaces), Find, then the first device picked in the tree.</summary>
@@ -26,7 +36,7 @@ Public Class LME200Tests
         g.tabGeneral.SelectedTabPage = If(b Is g.cmdPwSerial, g.tabSystem, g.tabNetwork)
         Ui.WithDialogs(Sub() b.PerformClick(), , Sub(f)
                                                      Dim t = ModelJobs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
-                                                     If t Is Nothing Then Answer(DialogResult.OK)(f) : Return
+                                                     If t Is Nothing Then Answer(f) : Return
                                                      t.Text = pwd
                                                      Dim ok = ModelJobs.AllControls(f).OfType(Of Button)().First()
                                                      f.BeginInvoke(New Action(AddressOf ok.PerformClick))
@@ -38,9 +48,9 @@ Public Class LME200Tests
         Using New Instrument(16, args:="--udp 4048 --sn 4321")
             Dim g = Gateway()
             Try
-                Texts.Clear()
+                Said.Clear()
                 Password(g.cmdPwSerial, "wrong")
-                Assert.Equal({"Wrong password!"}, Texts)
+                Assert.Equal({"Wrong password!"}, Said)
                 Assert.True(g.txtSerialShow.ReadOnly)
                 Password(g.cmdPwSerial, "002EML")
                 Assert.False(g.txtSerialShow.ReadOnly)
@@ -48,10 +58,10 @@ Public Class LME200Tests
                 Password(g.cmdPasswordNet, "002eml")
                 Assert.False(g.txtMacAddress.ReadOnly)
                 g.txtSerialShow.Text = "5678"
-                Ui.WithDialogs(Sub()
-                                   g.cmdEnviar.PerformClick()
-                                   Ui.Pump(2500)
-                               End Sub, , Answer(DialogResult.OK))
+                Dlg(Sub()
+                        g.cmdEnviar.PerformClick()
+                        Ui.Pump(2500)
+                    End Sub)
                 g.txtSerialShow.Text = ""
                 FindAndPick(g)
                 Assert.Equal("5678", g.txtSerialShow.Text)
@@ -69,7 +79,7 @@ Public Class LME200Tests
             ModelJobs.CloseFile()
             Dim g = Gateway()
             Try
-                Ui.WithDialogs(Sub() g.cmdUploadConfig.PerformClick(), , Answer(DialogResult.OK))
+                Dlg(Sub() g.cmdUploadConfig.PerformClick())
                 Assert.Equal({11, 13, 5, 3, 4}, {"EndInicial", "EndFinal", "Intervalo", "Funcao", "Media"}.Select(Function(k) CInt(Trab("SELECT " & k & " FROM DL200_Config WHERE Regra = 1"))))
                 Assert.Equal(20, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 2")))
                 Assert.Equal(#5/6/2030#, CDate(Trab("SELECT Data_Inicial FROM DL200_Config WHERE Regra = 1")))
@@ -85,14 +95,14 @@ Public Class LME200Tests
     <Fact>
     Public Sub LME200UploadConfigOfAnXM210ETHOpensItsWorkspace()
         Using New Instrument(26, args:="--udp 4048 --tcp 502")
-            Instrument.SetReg(1, XM210Tests.Addr("XM210ETH_Modbus", "TS02"), 5)
+            Regs(XM210Tests.Addr("XM210ETH_Modbus", "TS02"), v:=5)
             ModelJobs.CloseFile()
             Dim g = Gateway()
             Try
-                Ui.WithDialogs(Sub()
-                                   g.cmdUploadConfig.PerformClick()
-                                   ModelJobs.RunQueue()
-                               End Sub, , Answer(DialogResult.OK))
+                Dlg(Sub()
+                        g.cmdUploadConfig.PerformClick()
+                        ModelJobs.RunQueue()
+                    End Sub)
                 Assert.Equal(5, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 2")))
                 Assert.True(ModelJobs.IsOpen("frmXM210ETHExplorer"))
             Finally

@@ -50,11 +50,11 @@ Public Module Ui
         Next
         Return l.Where(Function(s) s <> "")
     End Function
-    ''' <summary>An answer that closes a window with result, keeping in said what a message box says (Mono draws it, so it is read from the box), else the window's text (or name).</summary>
-    Public Function Answerer(ByVal said As List(Of String), ByVal result As DialogResult, Optional ByVal byName As Boolean = False) As Action(Of Form)
+    ''' <summary>An answer that closes a window with result, keeping in said what a message box says (Mono draws it, so it is read from the box), else the window's text.</summary>
+    Public Function Answerer(ByVal said As List(Of String), ByVal result As DialogResult) As Action(Of Form)
         Return Sub(f)
                    Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   said.Add(If(t IsNot Nothing, CStr(t.GetValue(f)), If(byName, f.Name, f.Text)))
+                   said.Add(If(t IsNot Nothing, CStr(t.GetValue(f)), f.Text))
                    f.DialogResult = result
                End Sub
     End Function
