@@ -49,7 +49,7 @@ Public Class DM310Tests
             Assert.Equal(0, f.cmbTipoSensor.SelectedIndex)
             f.tabConfig.SelectedIndex = 1
             Assert.Equal(12D, f.nUpDowOffSet.Value)
-            XM210Tests.Reg(of02, 15)
+            Regs(of02, v:=15)
             Ui.WithDialogs(Sub() f.cmdUpload.PerformClick())
             RunQueue()
             f.tabConfig.SelectedIndex = 1
@@ -57,43 +57,15 @@ Public Class DM310Tests
             f.tabConfig.SelectedIndex = 3
             f.nUpDowOffSet.Value = 9
             Ui.WithDialogs(Sub() f.cmdDownload.PerformClick(), DialogResult.Yes)
-            Ui.WithDialogs(Sub() XM210Tests.RunQueue())
-            Assert.Equal({9, 15}, {XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "OF04")), XM210Tests.Reg(of02)})
+            RunQueue()
+            Assert.Equal({9, 15}, {Regs(XM210Tests.Addr("DM310_Modbus", "OF04"))(0), Regs(of02)(0)})
             P.Main.mnuFileSaveAs.PerformClick()
             RunQueue(FileAnswer(s))
             Dim db = DAODBEngine_definst.OpenDatabase(s)
             Assert.Equal(15.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2", db)))
             db.Close()
-        End Sub, Sub() XM210Tests.Reg(of02, 12))
+        End Sub, Sub() Regs(of02, v:=12))
     End Sub
-
-    ''' <summary>Registers a calibration user through frmADLogger (manager password typed as a user would), then logs in on the calibration screen.</summary>
-    Public Shared Sub CalibrationLogin(ByVal adLogger As Button, ByVal user As TextBox, ByVal pw As TextBox, ByVal login As Button)
-        Ui.WithDialogs(Sub() adLogger.PerformClick(), answer:=Sub(f)
-                                                                  Dim a = TryCast(f, frmADLogger)
-                                                                  If a Is Nothing Then f.DialogResult = DialogResult.OK : Return
-                                                                  a.BeginInvoke(Sub()
-                                                                                    a.txtSenhaADLogger.Text = "1921681254"
-                                                                                    a.btnConfirmar.PerformClick()
-                                                                                    a.txtNome.Text = "Ana" : a.txtSobrenome.Text = "Souza" : a.txtUser.Text = "ana" : a.txtSenha.Text = "k1"
-                                                                                    a.btnCadastrar.PerformClick()
-                                                                                    a.Close()
-                                                                                End Sub)
-                                                              End Sub)
-        user.Text = "ana" : pw.Text = "k1"
-        Ui.WithDialogs(Sub()
-                           login.PerformClick()
-                           XM210Tests.RunQueue()
-                       End Sub)
-    End Sub
-
-    ''' <summary>Tools › Calibration, then CalibrationLogin on the screen it opens.</summary>
-    Public Shared Function LoggedIn(Of T As Form)() As T
-        MyProject.Forms.frmMain.MnuCalibracao.PerformClick()
-        Dim c = Application.OpenForms.OfType(Of T).Last(), n = Function(s As String) c.Controls.Find(s, True)(0)
-        CalibrationLogin(n("btnADLogger"), n("txtUsuario"), n("txtSenha"), n("btnLogin"))
-        Return c
-    End Function
 
     <Fact>
     Public Sub CalibrationLoginAndSerialWriteReadWithInstrument()
@@ -103,11 +75,11 @@ Public Class DM310Tests
             c.nUDSerial.Value = 4321
             Ui.WithDialogs(Sub()
                                c.cmdEnviarSerial.PerformClick()
-                               XM210Tests.RunQueue()
+                               RunQueue()
                            End Sub)
             c.nUDSerial.Value = 0
             c.cmdLerSerial.PerformClick()
-            XM210Tests.RunQueue()
+            RunQueue()
             Assert.Equal(4321D, c.nUDSerial.Value)
             c.Close()
         End Sub)
@@ -115,7 +87,7 @@ Public Class DM310Tests
 
     <Fact>
     Public Sub AlarmMonitorReadsStatusAndForcesRelay()
-        Uploaded(6, "DM310/V2", Sub() XM210Tests.Alarms("DM310", "MSA1", 6, 4, 1), Sub() XM210Tests.Reg(XM210Tests.Addr("DM310_Modbus", "MSA1"), 5))
+        Uploaded(6, "DM310/V2", Sub() XM210Tests.Alarms("DM310", "MSA1", 6, 4, 1), Sub() Regs(XM210Tests.Addr("DM310_Modbus", "MSA1"), v:=5))
     End Sub
 
     <Fact>

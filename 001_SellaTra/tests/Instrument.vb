@@ -58,15 +58,6 @@ Public Class Instrument
         End Using
     End Function
 
-    Public Shared Function Reg(ByVal id As Byte, ByVal a As Integer) As Integer
-        Dim r() As Byte = Send(id, 3, CByte(a >> 8), CByte(a And 255), 0, 1)
-        Return r(3) * 256 + r(4)
-    End Function
-
-    Public Shared Sub SetReg(ByVal id As Byte, ByVal a As Integer, ByVal v As Integer)
-        Send(id, 6, CByte(a >> 8), CByte(a And 255), CByte(v >> 8), CByte(v And 255))
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each p As Process In Procs
             If Not p.HasExited Then p.Kill()

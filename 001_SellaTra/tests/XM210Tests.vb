@@ -40,27 +40,11 @@ Public Class XM210Tests
         End Try
     End Sub
 
-    ''' <summary>Pumps until the online queue is empty (or 5 s).</summary>
-    Public Shared Sub RunQueue()
-        Run(Function() True)
-    End Sub
-
-    ''' <summary>Reads (or, with v, writes) holding register a of the instrument through Modbus TCP.</summary>
-    Public Shared Function Reg(ByVal a As Integer, Optional ByVal v As Integer = -1) As Integer
-        Return Regs(a, v:=v)(0)
-    End Function
-
     Public Shared Function Addr(ByVal table As String, ByVal mn As String) As Integer
         Dim rs = gdbConst.OpenRecordset("SELECT Offset FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
         Addr = CInt(rs.Fields(0).Value)
         rs.Close()
     End Function
-
-    ''' <summary>Goes offline (answering Yes) and File › Close.</summary>
-    Public Shared Sub Offline()
-        GoOffline()
-        CloseFile()
-    End Sub
 
     <Fact>
     Public Sub EthUploadOverEthernetAndDownloadWritesInstrument()
@@ -75,8 +59,8 @@ Public Class XM210Tests
             Ui.Pump()
             MyProject.Forms.frmXM210ETH_Dwl_Up.cmdDownload.PerformClick()
             RunQueue()
-            Assert.Equal(6, Reg(Addr("XM210ETH_Modbus", "TS03")))
-            Assert.Equal(5, Reg(Addr("XM210ETH_Modbus", "TS02")))
+            Assert.Equal(6, Regs(Addr("XM210ETH_Modbus", "TS03"))(0))
+            Assert.Equal(5, Regs(Addr("XM210ETH_Modbus", "TS02"))(0))
             ' An edit left on the open channel screen, then the Comunicação screen's Upload: the screen and a save hold the instrument's 6.
             SelectNode(ex.trwXM210ETHConfig, "nConfigCanal3")
             MyProject.Forms.frmXM210ETHAlarmeConfig.cmbTipoSensor.SelectedIndex = 7
@@ -87,11 +71,11 @@ Public Class XM210Tests
             Assert.Equal(6, MyProject.Forms.frmXM210ETHAlarmeConfig.cmbTipoSensor.SelectedIndex)
             Dim s = WorkingFiles("eth210.lannetor")(0)
             MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick()
-            ModelJobs.RunQueue(FileAnswer(s))
+            RunQueue(FileAnswer(s))
             Dim db = DAODBEngine_definst.OpenDatabase(s)
             Assert.Equal(6, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 3", db)))
             db.Close()
-        End Sub, Sub() Reg(Addr("XM210ETH_Modbus", "TS02"), 5))
+        End Sub, Sub() Regs(Addr("XM210ETH_Modbus", "TS02"), v:=5))
     End Sub
 
     <Fact>
@@ -109,24 +93,15 @@ Public Class XM210Tests
         End Try
     End Sub
 
-    ''' <summary>Brings the tab pages holding b to the front, then clicks it.</summary>
-    Public Shared Sub Click(ByVal b As Button)
-        Front(b)
-        Ui.WithDialogs(Sub()
-                           b.PerformClick()
-                           RunQueue()
-                       End Sub)
-    End Sub
-
     <Fact>
     Public Sub CalibrationLoginAndSerialOverEthernet()
         Uploaded(26, "XM210ETH/V1", Sub()
-            Dim c = DM310Tests.LoggedIn(Of frmXM210Calibration)()
+            Dim c = LoggedIn(Of frmXM210Calibration)()
             Assert.True(c.gbCalibracao.Visible, String.Join(";", Ui.Shown))
             c.nUDSerial.Value = 777
-            Click(c.cmdEnviarSerial)
+            Click(c.cmdEnviarSerial) : RunQueue()
             c.nUDSerial.Value = 0
-            Click(c.cmdLerSerial)
+            Click(c.cmdLerSerial) : RunQueue()
             Assert.Equal(777D, c.nUDSerial.Value)
             c.Close()
         End Sub)
@@ -134,7 +109,7 @@ Public Class XM210Tests
 
     ''' <summary>Tools › Alarm monitor online: Leitura reads the alarm status mn the instrument holds (v) into m's _Modbus table; Force (4) and Reset (1) of relay 1 write R101.</summary>
     Public Shared Sub Alarms(ByVal m As String, ByVal mn As String, ByVal v As Integer, ParamArray ByVal r101() As Integer)
-        Reg(Addr(m & "_Modbus", mn), v)
+        Regs(Addr(m & "_Modbus", mn), v:=v)
         MyProject.Forms.frmMain.MnuMonitAlarms.PerformClick()
         Ui.Pump(500)
         Dim a As frmMonit_Alarmes = MyProject.Forms.frmMonit_Alarmes
@@ -148,7 +123,7 @@ Public Class XM210Tests
                                b.PerformClick()
                                RunQueue()
                            End Sub)
-            Assert.Equal(r, Reg(Addr(m & "_Modbus", "R101")))
+            Assert.Equal(r, Regs(Addr(m & "_Modbus", "R101"))(0))
         Next
         a.Close()
     End Sub
@@ -184,16 +159,16 @@ Public Class XM210Tests
             c.txtUsuario.Text = "ana" : c.txtSenha.Text = "wrong"
             Ui.WithDialogs(Sub() c.btnLogin.PerformClick())
             Assert.False(c.gbCalibracao.Visible)
-            DM310Tests.CalibrationLogin(c.btnADLogger, c.txtUsuario, c.txtSenha, c.btnLogin)
-            Click(c.cmdZeroCorrente_20mA_C1)
-            Click(c.cmdSpanCorrente_20mA_C1)
+            Login(c, "cal1")
+            Click(c.cmdZeroCorrente_20mA_C1) : RunQueue()
+            Click(c.cmdSpanCorrente_20mA_C1) : RunQueue()
             Assert.Equal({CStr(0.12), "170", CStr(20.04), "31700"}, {c.txtZeroCorrente_20mA_C1.Text, c.txtZeroCorrenteAD_20mA_C1.Text, c.txtSpanCorrente_20mA_C1.Text, c.txtSpanCorrenteAD_20mA_C1.Text})
-            Click(c.cmdZeroPT100_C1)
-            Click(c.cmdSpanPT100_620mV)
+            Click(c.cmdZeroPT100_C1) : RunQueue()
+            Click(c.cmdSpanPT100_620mV) : RunQueue()
             Assert.Equal({"-5", CStr(0.62), "17850"}, {c.txtZeroPT100AD_C1.Text, c.txtSpanPT100_620mV.Text, c.txtSpanPT100_AD620mV.Text})
             c.Close()
         End Sub, Sub()
-                     Reg(&HCA22, 12) : Reg(&HCA23, 170) : Reg(&HCA24, 2004) : Reg(&HCA25, 31700) : Reg(&HCA1B, 65531) : Reg(&HCA1C, 62) : Reg(&HCA1D, 17850) ' '@' code s reads &HCA00 + 2s, +1
+                     Regs(&HCA22, v:=12) : Regs(&HCA23, v:=170) : Regs(&HCA24, v:=2004) : Regs(&HCA25, v:=31700) : Regs(&HCA1B, v:=65531) : Regs(&HCA1C, v:=62) : Regs(&HCA1D, v:=17850) ' '@' code s reads &HCA00 + 2s, +1
                  End Sub)
     End Sub
 
@@ -230,7 +205,7 @@ Public Class XM210Tests
                 Assert.Equal(k + 1, Said.Count)
                 c.Close()
             Finally
-                Offline()
+                CloseFile()
             End Try
         End Using
     End Sub
@@ -239,7 +214,7 @@ Public Class XM210Tests
     Public Sub WorkspaceScreensUploadAndDownloadWithInstrument()
         Dim forms = {"frmMonit_Alarmes", "frmmonitoracao", "frmXM210_Chart"}
         Using d As New Instrument(2)
-            Reg(Addr("XM210_Modbus", "TS04"), 7)
+            Regs(Addr("XM210_Modbus", "TS04"), v:=7)
             NewFile("XM210/V1")
             Try
                 Dim ex As frmXM210Explorer = MyProject.Forms.frmXM210Explorer
@@ -263,9 +238,9 @@ Public Class XM210Tests
                 Run(Function() IsOpen("frmXM210_Dwl_Up")) ' online, the poll's timer opens it
                 MyProject.Forms.frmXM210_Dwl_Up.cmdDownload.PerformClick()
                 RunQueue()
-                Assert.Equal({3, 7}, {Reg(Addr("XM210_Modbus", "TS05")), Reg(Addr("XM210_Modbus", "TS04"))})
+                Assert.Equal({3, 7}, {Regs(Addr("XM210_Modbus", "TS05"))(0), Regs(Addr("XM210_Modbus", "TS04"))(0)})
             Finally
-                Offline()
+                CloseFile()
             End Try
         End Using
     End Sub
