@@ -31,21 +31,11 @@ Public Class FileMenuTests
         Return P.Main.MdiChildren.Select(Function(f) f.Name).ToArray()
     End Function
 
-    ' File > New, then the model and tag chosen in frmSelecEquip and Ok.
-    Private Sub NewFile(ByVal model As String, ByVal tag As String)
-        Click(P.Main.mnuFileNew)
-        Dim sel = Application.OpenForms.OfType(Of frmSelecEquip)().Single()
-        sel.lUESelectDevice.EditValue = model
-        sel.txtTagEquip.Text = tag
-        Ui.WithDialogs(Sub() sel.cmdFechar.PerformClick())
-        Ui.Pump(200)
-    End Sub
-
     <Theory>
     <InlineData("I200/V1", 10, "frmI200_Explorer")>
     <InlineData("XM112/V1", 24, "frmXM112_Explorer")>
     Public Sub NewCopiesModelTablesStampsInformationAndOpensWorkspace(ByVal model As String, ByVal id As Integer, ByVal workspace As String)
-        NewFile(model, "T1")
+        ModelJobs.NewFile(model, "T1")
         Dim name = model.Split("/"c)(0)
         Assert.Equal(id, CInt(ModelJobs.Trab("SELECT EqId FROM Equipamento")))
         Dim rs = gdbConst.OpenRecordset("SELECT COUNT(*) FROM " & name & "_Modbus", DAO.RecordsetTypeEnum.dbOpenDynaset)
@@ -64,19 +54,19 @@ Public Class FileMenuTests
     <InlineData("XM112/V1", 24, "I200/V1")>
     Public Sub SaveAsSaveOpenAndRecentGiveBackTheFile(ByVal model As String, ByVal id As Integer, ByVal other As String)
         Dim file = Path.Combine(Folder, model.Split("/"c)(0) & Guid.NewGuid().ToString("N").Substring(0, 6) & ".lannetor")
-        NewFile(model, "TAG" & id)
+        ModelJobs.NewFile(model, "TAG" & id)
         Click(P.Main.mnuFileSaveAs, file)
         Assert.True(IO.File.Exists(file))
         gdbTrab.Execute("UPDATE Equipamento SET TagEquip = 'SAVED" & id & "'")
         P.Main.Sub_IndicarMudanca() ' as a model screen does on an edit; it enables Save
         Click(P.Main.mnuFileSave)
         Assert.NotEqual(DBNull.Value, ModelJobs.Trab("SELECT DataFinal FROM Equipamento"))
-        NewFile(other, "OTHER")
+        ModelJobs.NewFile(other, "OTHER")
         Click(P.Main.mnuFileOpen, file)
         Assert.Equal(id, CInt(ModelJobs.Trab("SELECT EqId FROM Equipamento")))
         Assert.Equal("SAVED" & id, ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Assert.Equal(file, P.Main.mnuHistoryFilePath0.ToolTipText)
-        NewFile(other, "OTHER")
+        ModelJobs.NewFile(other, "OTHER")
         Click(P.Main.mnuHistoryFilePath0)
         Assert.Equal("SAVED" & id, ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
@@ -102,11 +92,11 @@ Public Class FileMenuTests
     <Fact>
     Public Sub SaveAsOntoAnExistingFileReplacesIt()
         Dim file = Path.Combine(Folder, "over.lannetor")
-        NewFile("I200/V1", "FIRST")
+        ModelJobs.NewFile("I200/V1", "FIRST")
         Click(P.Main.mnuFileSaveAs, file)
-        NewFile("I200/V1", "SECOND")
+        ModelJobs.NewFile("I200/V1", "SECOND")
         Click(P.Main.mnuFileSaveAs, file) ' the dialog's overwrite question is answered OK
-        NewFile("XM112/V1", "OTHER")
+        ModelJobs.NewFile("XM112/V1", "OTHER")
         Click(P.Main.mnuFileOpen, file)
         Assert.Equal("SECOND", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Click(P.Main.mnuFileClose)
@@ -114,7 +104,7 @@ Public Class FileMenuTests
 
     <Fact>
     Public Sub ExitAsksToSaveAnUnsavedFileAndCancelKeepsTheProgram()
-        NewFile("XM112/V1", "STAY")
+        ModelJobs.NewFile("XM112/V1", "STAY")
         Ui.Shown.Clear()
         Ui.WithDialogs(Sub() P.Main.mnuFileExit.PerformClick(), DialogResult.Cancel)
         Assert.Single(Ui.Shown) ' save the changes?
@@ -126,7 +116,7 @@ Public Class FileMenuTests
 
     <Fact>
     Public Sub MistakesAreRefusedOrLeaveTheWorkAlone()
-        NewFile("I200/V1", "KEEP")
+        ModelJobs.NewFile("I200/V1", "KEEP")
         Ui.Shown.Clear()
         Click(P.Main.mnuFilePrint)
         Assert.Single(Ui.Shown) ' "Função não disponível"
@@ -147,7 +137,7 @@ Public Class FileMenuTests
     <Fact>
     Public Sub RecentListIsKeptInTheIniAndEntry2OpensItsFile()
         Dim files = Enumerable.Range(0, 4).Select(Function(i) Path.Combine(Folder, "r" & i & ".lannetor")).ToArray()
-        NewFile("IM111/V1", "R")
+        ModelJobs.NewFile("IM111/V1", "R")
         Click(P.Main.mnuFileSaveAs, files(0))
         Click(P.Main.mnuFileClose)
         For i = 3 To 0 Step -1

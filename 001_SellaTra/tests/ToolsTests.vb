@@ -16,12 +16,6 @@ Public Class ToolsTests
         Ui.Pump(100)
     End Sub
 
-    ''' <summary>File › Close, unsaved changes dropped.</summary>
-    Friend Shared Sub CloseFile(ByVal m As frmMain)
-        m.CloseAllToolStripMenuItem.PerformClick()
-        ModelJobs.CloseFile()
-    End Sub
-
     <Fact>
     Public Sub PreferencesTakeEffectOnSair()
         Dim keep As Integer = gintAjusteTCPDL200
@@ -241,7 +235,7 @@ Public Class ToolsTests
         Assert.Equal(2, CInt(gstructDadosTrend.sintHistoricoSequencia))
         Ui.WithDialogs(Sub() h.cmdCancelar.PerformClick())
         Assert.False(h.Visible)
-        CloseFile(P.Main)
+        ModelJobs.CloseFile()
     End Sub
     <Fact>
     Public Sub UserScaleOfTheOlderTrendIsKeptOnOk()
@@ -264,7 +258,7 @@ Public Class ToolsTests
         Assert.Equal(20, CInt(gstrucChart.PlotPontoInicial)) : Assert.Equal(50, CInt(gstrucChart.PlotPontoFinal))
         Assert.False(u.Visible)
         If MyProject.Forms.frmVBChartPSM750A.Visible Then MyProject.Forms.frmVBChartPSM750A.Close()
-        CloseFile(P.Main)
+        ModelJobs.CloseFile()
     End Sub
     <Fact>
     Public Sub ChartFigureIsSavedAsJpegInTheWorkingFolder()
@@ -280,6 +274,6 @@ Public Class ToolsTests
         Ui.WithDialogs(Sub() b.PerformClick(), answer:=ModelJobs.FileAnswer("fig112.jpg"))
         Assert.Equal({&HFF, &HD8}, File.ReadAllBytes(jpg).Take(2).Select(Function(x) CInt(x)))
         c.Close()
-        CloseFile(P.Main)
+        ModelJobs.CloseFile()
     End Sub
 End Class
