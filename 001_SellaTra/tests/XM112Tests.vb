@@ -28,15 +28,12 @@ Public Class XM112Tests
             SelectNode(F.frmXM112_Explorer.trwXM112Config, "nCConfig")
             F.frmXM112_Config.nUDFiltroEntrada.Value = 35
             Online(download:=True)
-            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
             Dim off = CInt(Cfg("XM112_Modbus", "FLTIN", "Offset"))
-            Console.WriteLine(String.Join(",", Regs(0, 40)))
             Assert.Equal(35, Regs(off)(0))
             Regs(off, v:=45)
             F.frmXM112_Dwl_Up.Show()
             F.frmXM112_Dwl_Up.cmdUpload.PerformClick()
             RunQueue()
-            Console.WriteLine(String.Join(" | ", Said) & " online=" & gintOnLineStatus)
             Assert.Equal(45.0, Cfg("XM112_Config", "FLTIN"))
             CloseFile()
         End Using
