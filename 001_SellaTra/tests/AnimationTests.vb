@@ -107,7 +107,7 @@ Public Class AnimationTests
         Dim file As String = ModelJobs.WorkingFiles("anim.lannetor")(0)
         ModelJobs.SaveAs(file)
         ModelJobs.CloseFile()
-        Ui.WithDialogs(Sub() P.Main.mnuFileOpen.PerformClick(), answer:=FileMenuTests.Typing(file))
+        Ui.WithDialogs(Sub() P.Main.mnuFileOpen.PerformClick(), answer:=ModelJobs.FileAnswer(file))
         Ui.WithDialogs(Sub() MyProject.Forms.frmSelecEquip.cmdFechar.PerformClick())
         ex = MyProject.Forms.frmXJ102_Explorer
         ex.trwXJ102Config.SelectedNode = ModelJobs.Node(ex.trwXJ102Config, "Tela_0")

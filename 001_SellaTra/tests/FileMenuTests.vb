@@ -11,7 +11,7 @@ Public Class FileMenuTests
 
     ' Answers Mono's file dialog as a user does (types the name, presses Open/Save or Cancel);
     ' any message box meanwhile is answered No (or OK when it has no No).
-    Friend Shared Function Typing(ByVal name As String) As Action(Of Form)
+    Private Shared Function Typing(ByVal name As String) As Action(Of Form)
         Return Sub(f)
                    Dim cs = f.Controls.Cast(Of Control)()
                    Dim box = cs.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList)
