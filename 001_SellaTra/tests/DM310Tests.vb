@@ -61,9 +61,7 @@ Public Class DM310Tests
             Assert.Equal({9, 15}, {Regs(XM210Tests.Addr("DM310_Modbus", "OF04"))(0), Regs(of02)(0)})
             P.Main.mnuFileSaveAs.PerformClick()
             RunQueue(FileAnswer(s))
-            Dim db = DAODBEngine_definst.OpenDatabase(s)
-            Assert.Equal(15.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2", db)))
-            db.Close()
+            Assert.Equal(15.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2", s)))
         End Sub, Sub() Regs(of02, v:=12))
     End Sub
 

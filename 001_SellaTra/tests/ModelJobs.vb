@@ -92,18 +92,18 @@ Friend NotInheritable Class ModelJobs
         Return Enumerable.Range(0, n).Select(Function(x) r(3 + 2 * x) * 256 + r(4 + 2 * x)).ToArray()
     End Function
 
-    ''' <summary>The first field of the first row a query of Trab (or of db) gives; Nothing when none.</summary>
-    Public Shared Function Trab(ByVal sql As String, Optional ByVal db As DAO.Database = Nothing) As Object
-        Dim r = If(db, gdbTrab).OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
+    ''' <summary>The first field of the first row a query of Trab (or of a saved file) gives; Nothing when none.</summary>
+    Public Shared Function Trab(ByVal sql As String, Optional ByVal file As String = Nothing) As Object
+        Dim db = If(file Is Nothing, gdbTrab, DAODBEngine_definst.OpenDatabase(file))
+        Dim r = db.OpenRecordset(sql, DAO.RecordsetTypeEnum.dbOpenDynaset)
         Trab = If(r.EOF, Nothing, r.Fields(0).Value)
         r.Close()
+        If file IsNot Nothing Then db.Close()
     End Function
 
     ''' <summary>The number of rows in a table of a history (or other) file.</summary>
     Public Shared Function HisRows(ByVal file As String, ByVal table As String) As Integer
-        Dim db = DAODBEngine_definst.OpenDatabase(file)
-        HisRows = CInt(Trab("SELECT COUNT(*) FROM [" & table & "]", db))
-        db.Close()
+        Return CInt(Trab("SELECT COUNT(*) FROM [" & table & "]", file))
     End Function
 
     ''' <summary>Full paths of files in the Working folder beside the exe (where the file dialogs start), earlier copies deleted.</summary>
@@ -115,9 +115,7 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Valor of a mnemonic in a table of Trab (or of a saved file), or another column, e.g. Offset.</summary>
     Public Shared Function Cfg(ByVal table As String, ByVal mn As String, Optional ByVal col As String = "Valor", Optional ByVal file As String = Nothing) As Double
-        Dim db = If(file Is Nothing, Nothing, DAODBEngine_definst.OpenDatabase(file))
-        Cfg = CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", db))
-        If db IsNot Nothing Then db.Close()
+        Return CDbl(Trab("SELECT " & col & " FROM [" & table & "] WHERE Mnemonico = '" & mn & "'", file))
     End Function
 
     ''' <summary>Registers a factory-level calibration user through the calibration screen's "Gerenciador" (frmADLogger) as a manager does, then types the user and pwd and clicks its login button; runs the queue.</summary>

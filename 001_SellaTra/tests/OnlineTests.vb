@@ -29,10 +29,7 @@ Public Class OnlineTests
             P.Main.mnuFileSave.PerformClick()
             Assert.Equal(901, Queued())
             RunQueue(AddressOf Answer)
-            Dim db = DAODBEngine_definst.OpenDatabase(file)
-            Dim r = db.OpenRecordset("SELECT Valor FROM I210_Config WHERE Mnemonico = 'TYPIN'")
-            Assert.Equal(3.0, CDbl(r.Fields(0).Value))
-            r.Close() : db.Close()
+            Assert.Equal(3.0, Cfg("I210_Config", "TYPIN", file:=file))
         End Sub, before:=Sub() SelectNode(F.frmI210_Explorer.trwI210Config, "nCConfig"))
     End Sub
 

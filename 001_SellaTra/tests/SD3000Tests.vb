@@ -335,11 +335,8 @@ Public Class SD3000Tests
         Online(19, {9, 7, 148, 8}, Sub() ' CXSV, CRSV: the readings the monitoring boxes show
             Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count
             For Each t In {"XS", "RS"}
-                Dim g = CType(cfg.Controls.Find("dgViewLin" & t, True)(0), DataGridView), c As Control = g
-                Do Until c Is cfg
-                    If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-                    c = c.Parent
-                Loop
+                Dim g = CType(cfg.Controls.Find("dgViewLin" & t, True)(0), DataGridView)
+                Front(g)
                 Dim b = Sub(name As String, s As String) Ui.WithDialogs(Sub() Tap(cfg.Controls.Find(name.Replace("?", t), True)(0)), answer:=Typing(s))
                 Dim rows = Function() String.Join(" ", Enumerable.Range(0, 4).Select(Function(i) CInt(g.Rows(i).Cells(1).Value) & "/" & CInt(g.Rows(i).Cells(2).Value)))
                 For i = 0 To 2 : g.Rows(i).Cells(1).Value = 10 * i + 10 : g.Rows(i).Cells(2).Value = i + 1 : Next

@@ -72,9 +72,7 @@ Public Class XM210Tests
             Dim s = WorkingFiles("eth210.lannetor")(0)
             MyProject.Forms.frmMain.mnuFileSaveAs.PerformClick()
             RunQueue(FileAnswer(s))
-            Dim db = DAODBEngine_definst.OpenDatabase(s)
-            Assert.Equal(6, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 3", db)))
-            db.Close()
+            Assert.Equal(6, CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 3", s)))
         End Sub, Sub() Regs(Addr("XM210ETH_Modbus", "TS02"), v:=5))
     End Sub
 

@@ -40,10 +40,15 @@ Namespace AxMSComctlLib
         Protected Overrides Sub OnDeselecting(ByVal e As TabControlCancelEventArgs)
             MyBase.OnDeselecting(e)
             If SelectedIndex < 0 Then Exit Sub
+            e.Cancel = BeforeClickCancels()
+        End Sub
+
+        ''' <summary>Raises BeforeClick; True when a handler cancelled the click.</summary>
+        Private Function BeforeClickCancels() As Boolean
             Dim args As New ITabStripEvents_BeforeClickEvent(False)
             RaiseEvent BeforeClick(Me, args)
-            e.Cancel = args.cancel
-        End Sub
+            Return args.cancel
+        End Function
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
@@ -51,9 +56,7 @@ Namespace AxMSComctlLib
         End Sub
 
         Friend Sub ClickSelected()
-            Dim args As New ITabStripEvents_BeforeClickEvent(False)
-            RaiseEvent BeforeClick(Me, args)
-            If Not args.cancel Then RaiseEvent ClickEvent(Me, EventArgs.Empty)
+            If Not BeforeClickCancels() Then RaiseEvent ClickEvent(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
