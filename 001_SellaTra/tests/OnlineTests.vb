@@ -73,6 +73,7 @@ Public Class OnlineTests
             F.frmSD3000_GrafBRIX.Close()
         Finally
             CloseFile()
+            gstrFilePathLOG = "" ' its rows leave out fields the program always writes
         End Try
     End Sub
 End Class
