@@ -139,7 +139,7 @@ Public Class DM310Tests
             Ui.WithDialogs(Sub() Tap(c.Controls.Find("cmdSaveChart", True)(0)), answer:=FileAnswer("dm310.jpg"))
             Ui.Pump(300)
             Assert.True(File.Exists(jpg))
-            File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+            File.Delete(jpg) ' see FileAnswer
             c.Close()
         End Sub, False)
     End Sub

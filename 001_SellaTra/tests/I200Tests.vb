@@ -161,7 +161,7 @@ Public Class I200Tests
         File.Delete(jpg)
         Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
         Assert.True(New FileInfo(jpg).Length > 0)
-        File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+        File.Delete(jpg) ' see FileAnswer
     End Sub
 
     ''' <summary>Trend: "Iniciar" offline is refused; with a new history file online the polling appends points to I200_Grafico; "Parar" stops.</summary>

@@ -105,7 +105,7 @@ Public Class IM111Tests
             Assert.True(rg.Begin <= v(1) And rg.End >= v(2) And rg.End > rg.Begin, rg.Begin & ".." & rg.End & " " & String.Join(",", v))
             Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(IO.File.Exists(jpg))
-            IO.File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+            IO.File.Delete(jpg) ' see FileAnswer
             c.Close()
         End Sub, before:=Sub() Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123))
     End Sub

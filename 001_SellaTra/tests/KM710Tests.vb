@@ -147,7 +147,7 @@ Public Class KM710Tests
             File.Delete(jpg)
             Ui.WithDialogs(Sub() CType(MyProject.Forms.frmKM710_Chart.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(New FileInfo(jpg).Length > 0)
-            File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+            File.Delete(jpg) ' see FileAnswer
             CloseFile()
         End Using
     End Sub

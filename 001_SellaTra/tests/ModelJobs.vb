@@ -316,7 +316,8 @@ Friend NotInheritable Class ModelJobs
         r.Close() : d.Close()
     End Function
 
-    ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.</summary>
+    ''' <summary>Answers a file dialog with the given path (typed into its name box, then its Save/Open button); other boxes get OK.
+    ''' Mono's dialog reads the images in the folder it lists on a thread that can hang or crash as it closes, so a test deletes the image it saved.</summary>
     Public Shared Function FileAnswer(ByVal path As String) As Action(Of Form)
         Return Sub(f)
                    Dim cb = AllControls(f).OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).ToList()

@@ -226,7 +226,7 @@ Public Class SD3000Tests
                 Assert.Empty(ModelJobs.Said.Skip(n)) ' no error box from the chart's updates
                 Ui.WithDialogs(Sub() Tap(c.Controls.Find("cmdSaveChart", True)(0)), answer:=ModelJobs.FileAnswer(jpg))
                 Assert.True(New IO.FileInfo(jpg).Length > 0)
-                IO.File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+                IO.File.Delete(jpg) ' see FileAnswer
                 Assert.Contains("250", Rows(his, "SELECT CXSV FROM SD3000_Grafico"))
                         End Sub)
     End Sub

@@ -273,7 +273,7 @@ Public Class ToolsTests
         Assert.Single(Ui.Shown) : Assert.False(File.Exists(jpg))
         Ui.WithDialogs(Sub() b.PerformClick(), answer:=ModelJobs.FileAnswer("fig112.jpg"))
         Assert.Equal({&HFF, &HD8}, File.ReadAllBytes(jpg).Take(2).Select(Function(x) CInt(x)))
-        File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+        File.Delete(jpg) ' see FileAnswer
         c.Close()
         ModelJobs.CloseFile()
     End Sub

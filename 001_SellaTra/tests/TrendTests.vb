@@ -41,7 +41,7 @@ Public Class TrendTests
         IO.File.Delete(jpg)
         Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
         Assert.True(New IO.FileInfo(jpg).Length > 0)
-        IO.File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+        IO.File.Delete(jpg) ' see FileAnswer
     End Sub
 
     <Fact>

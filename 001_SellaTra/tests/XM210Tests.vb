@@ -190,7 +190,7 @@ Public Class XM210Tests
                 Assert.Equal(k + 1, Said.Count)
                 Ui.WithDialogs(Sub() Btn(c, "cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
                 Assert.True(File.Exists(jpg))
-                File.Delete(jpg) ' Mono's file dialogs read the images they list on a thread of their own, and may hang or crash closing
+                File.Delete(jpg) ' see FileAnswer
                 c.Close()
                 Upload()
                 RunQueue()
