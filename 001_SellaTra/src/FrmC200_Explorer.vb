@@ -392,6 +392,7 @@ Public Class frmC200_Explorer
             ' "nAnima" matches the Animação folder, which allows only "Nova Tela". "Tela" matches
             ' the screen nodes named "Tela_n".
             If tNode.Name.StartsWith("nAnima") Then
+                trwC200Config.SelectedNode = tNode
                 Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = False
                 MnuEditar.Enabled = False
@@ -399,6 +400,8 @@ Public Class frmC200_Explorer
                 MnuNovo.Enabled = True
                 mnuParar.Enabled = False
             ElseIf tNode.Name.StartsWith("Tela") Then
+                trwC200Config.SelectedNode = tNode
+                Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False
