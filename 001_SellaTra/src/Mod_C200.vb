@@ -57,12 +57,12 @@ Module Mod_C200
                             ' Only rows flagged Tempontodecimal are divided by a power of ten.
                             ' Other rows keep whole units.
                             If rstDescEqui("Tempontodecimal").Value Then
-                                ' Raw values below &H7FFF count as non-negative. For example, raw
+                                ' Raw values below &H8000 count as non-negative. For example, raw
                                 ' 1234 with one decimal place becomes 123.4.
                                 Select Case pintPontoDecimal
                                     Case 0
                                         ' Converte para 0 decimal
-                                        If rstDescEqui("Valor").Value < &H7FFF Then
+                                        If rstDescEqui("Valor").Value < &H8000 Then
                                             rstDescEqui("Valor").Value = rstDescEqui("Valor").Value / 1
                                         Else
                                             rstDescEqui("Valor").Value = -1 * ((&H10000 - rstDescEqui("Valor").Value) / 1)
@@ -71,7 +71,7 @@ Module Mod_C200
                                         rstDescEqui("Valor").Value = Math.Round(rstDescEqui("Valor").Value, 0)
                                     Case 1
                                         ' Converte para 1 decimal
-                                        If rstDescEqui("Valor").Value < &H7FFF Then
+                                        If rstDescEqui("Valor").Value < &H8000 Then
                                             rstDescEqui("Valor").Value = rstDescEqui("Valor").Value / 10
                                         Else
                                             rstDescEqui("Valor").Value = -1 * ((&H10000 - rstDescEqui("Valor").Value) / 10)
@@ -80,7 +80,7 @@ Module Mod_C200
                                         rstDescEqui("Valor").Value = Math.Round(rstDescEqui("Valor").Value, 1)
                                     Case 2
                                         ' Converte para 2 decimais
-                                        If rstDescEqui("Valor").Value < &H7FFF Then
+                                        If rstDescEqui("Valor").Value < &H8000 Then
                                             rstDescEqui("Valor").Value = rstDescEqui("Valor").Value / 100
                                         Else
                                             rstDescEqui("Valor").Value = -1 * ((&H10000 - rstDescEqui("Valor").Value) / 100)
@@ -89,7 +89,7 @@ Module Mod_C200
                                         rstDescEqui("Valor").Value = Math.Round(rstDescEqui("Valor").Value, 2)
                                     Case 3
                                         ' Converte para 3 decimais
-                                        If rstDescEqui("Valor").Value < &H7FFF Then
+                                        If rstDescEqui("Valor").Value < &H8000 Then
                                             rstDescEqui("Valor").Value = rstDescEqui("Valor").Value / 1000
                                         Else
                                             rstDescEqui("Valor").Value = -1 * ((&H10000 - rstDescEqui("Valor").Value) / 1000)
@@ -111,19 +111,23 @@ Module Mod_C200
                                 rstDescEqui("Valor").Value = Math.Round(rstDescEqui("Valor").Value, 0)
                             End If
                         End If
-                        ' The update is committed here, and the config recordset is closed only
-                        ' when a row was found.
+                        ' The update is committed here, and the config recordset is closed below
+                        ' whether or not a row was found.
                         rstDescEqui.Update()
-                        rstDescEqui.Close()
 
                     End If
+                    rstDescEqui.Close()
+                    rstDescEqui = Nothing
 
                     rstModbus.MoveNext()
                 Loop
 
             End If
             rstModbus.Close()
+            rstModbus = Nothing
         Catch ex As Exception
+            If rstDescEqui IsNot Nothing Then rstDescEqui.Close()
+            If rstModbus IsNot Nothing Then rstModbus.Close()
             blnRetorno = False
         End Try
 
@@ -343,6 +347,7 @@ Module Mod_C200
                 strBufferOut = Chr(lngStartReg \ &H100) & Chr(lngStartReg Mod &H100)
             End If
         Loop
+        rstTemp.Close()
 
         ' Blocks run from 0 to intcntblk, giving intcntblk+1 steps plus one for the date write.
         ' For example, 3 blocks give a maximum of 4.
@@ -406,12 +411,12 @@ Module Mod_C200
 
                         If (Mod_Comm.MCO_funbool_ComparaCRC(strBufferIn) = True) Then
 
-                            ' Any function byte other than &H86 counts as success and ends the
-                            ' retries for this block. With &H86, the third byte is shown as the
+                            ' Any function byte other than &H90 counts as success and ends the
+                            ' retries for this block. With &H90, the third byte is shown as the
                             ' error code and the write stops.
-                            If Asc(Mid$(strBufferIn, 2, 1)) <> &H86 Then
+                            If Asc(Mid$(strBufferIn, 2, 1)) <> &H90 Then
                                 Exit For
-                            ElseIf (Asc(Mid$(strBufferIn, 2, 1)) = &H86) Then
+                            ElseIf (Asc(Mid$(strBufferIn, 2, 1)) = &H90) Then
 
                                 If intIDEqui = 11 Then
 
@@ -488,7 +493,7 @@ Module Mod_C200
             'Comando para download das datas e versões
             strBufferOut = Chr(gbytID) & Chr(&H10) & Chr(170) & Chr(170) & Chr(Len(strGetDateTime) / 2 / &H100) & Chr(Len(strGetDateTime) / 2 Mod &H100) & Chr(Len(strGetDateTime)) & strGetDateTime
 
-            intTam = 6
+            intTam = 8
 
         Else
             strBufferOut = Chr(gbytID) & "A" & strGetDateTime
@@ -520,14 +525,14 @@ Module Mod_C200
 
                 If Len(strBufferIn) > 2 Then
 
-                    ' Any function byte other than &HC1 ends the loop as success. An &HC1 reply
-                    ' leaves the loop running, so it is retried like a missing reply.
+                    ' Any function byte other than &HC1 or &H90 ends the loop as success. An
+                    ' &HC1 or &H90 reply is shown as a protocol error and the write stops.
                     If (Mod_Comm.MCO_funbool_ComparaCRC(strBufferIn) = True) Then
 
                         'verificar o erro do protocolo
-                        If (Asc(Mid$(strBufferIn, 2, 1)) <> &HC1) Then
+                        If (Asc(Mid$(strBufferIn, 2, 1)) <> &HC1) And (Asc(Mid$(strBufferIn, 2, 1)) <> &H90) Then
                             Exit For
-                        ElseIf (Asc(Mid$(strBufferIn, 2, 1)) = &H86) Then
+                        Else
 
                             MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid$(strBufferIn, 3, 1)) & "", MsgBoxStyle.Information)
 
@@ -744,6 +749,7 @@ lbError:
             End If
 
             rstTemp.MoveFirst()
+            rstTemp.Close()
 
             strComando = Nothing
 
@@ -764,6 +770,7 @@ lbError:
             ' range is set before this adjustment.
             If (lngNumRest = 0) And Not (lngNumPac = 1) Then
                 lngNumPac = lngNumPac - 1
+                lngNumRest = 100
             End If
 
             For i = 1 To lngNumPac
