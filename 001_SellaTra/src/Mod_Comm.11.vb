@@ -30,7 +30,7 @@ Partial Module Mod_Comm
         IndAtual = 0
         IndCanal = 0
 
-        ' Any error jumps to the handler, which returns False without closing the open recordsets.
+        ' Any error jumps to the handler, which closes the open recordsets and returns False.
         On Error GoTo errHandler_Renamed
         res = True
 
@@ -590,6 +590,8 @@ Partial Module Mod_Comm
             Loop
 
         End If
+
+        tbGeralCFG.Close()
 
         Dim Cont As Integer
 
@@ -1991,12 +1993,22 @@ Partial Module Mod_Comm
         Mod_Funbool_UpdateUpload = res
         Exit Function
 
-' On the error exit, rows already updated stay as they are, and recordsets left open are not
+' On the error exit, rows already updated stay as they are, and recordsets left open are
 ' closed here.
 errHandler_Renamed:
+        Sub_FechaRecordset(tbGeral)
+        Sub_FechaRecordset(tbGeralCFG)
+        Sub_FechaRecordset(tbGeral4)
         Mod_Funbool_UpdateUpload = False
         Exit Function
 
     End Function
+
+    Private Sub Sub_FechaRecordset(ByVal rs As DAO.Recordset)
+        Try
+            If rs IsNot Nothing Then rs.Close()
+        Catch
+        End Try
+    End Sub
 
 End Module
