@@ -373,6 +373,8 @@ Partial Module Mod_Comm
             Loop
         End If
 
+        prstOnline.Close()
+
         iTotalRecParam = 0
 
         ' Seta os Alarmes MA11, MA12, MA21, MA22, com seus canais correspondentes
@@ -456,6 +458,8 @@ Partial Module Mod_Comm
                 prstOnline.MoveNext()
             Loop
         End If
+
+        prstOnline.Close()
 
         iTotalRecParam = 0
 
@@ -962,6 +966,7 @@ Partial Module Mod_Comm
                         prstOnline.Fields("BurnOut").Value = prstTemp.Fields("Valor").Value / gcstAsyncOLSendSPLocal_PSM750
                         prstOnline.Update()
                     End If
+                    prstOnline.Close()
                 Loop
             End If
             prstTemp.Close()
@@ -975,6 +980,9 @@ Partial Module Mod_Comm
 Mod_Funbool_UpdateUploadXM210_Err:
         ' Any records updated before the error stay as they were written.
         Mod_Funbool_UpdateUploadXM210 = False
+        Call Sub_FechaRecordset(prstOnline)
+        Call Sub_FechaRecordset(prstTemp)
+        Call Sub_FechaRecordset(prstAlarme)
         Exit Function
 
     End Function
