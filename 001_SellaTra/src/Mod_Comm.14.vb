@@ -645,6 +645,12 @@ Partial Module Mod_Comm
                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13 + gintLanguage), MsgBoxStyle.Critical)
                                 ' This exit happens when none of MA11, MA12, MA21 or MA22 exists
                                 ' for the device.
+                                Rs1.Close()
+                                frmPrgBar.Close()
+                                frmMain.sbStatusBar_Panel3.Visible = False
+                                gblnIsCommPolling.IsCommPoll = False
+                                Application.UseWaitCursor = False
+                                frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                                 Exit Function
                             End If
 
@@ -675,6 +681,12 @@ Partial Module Mod_Comm
                                 intSubEspera = Rs1.RecordCount
                             Else
                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13 + gintLanguage), MsgBoxStyle.Critical)
+                                Rs1.Close()
+                                frmPrgBar.Close()
+                                frmMain.sbStatusBar_Panel3.Visible = False
+                                gblnIsCommPolling.IsCommPoll = False
+                                Application.UseWaitCursor = False
+                                frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                                 Exit Function
                             End If
 
@@ -1063,7 +1075,7 @@ Partial Module Mod_Comm
                                                             End If
                                                             If gblnGeraArqCaliDM Then
                                                                 ' File number 1 stays open for the whole send loop.
-                                                                ' It is closed on the success path and in Err_Err.
+                                                                ' It is closed on every exit and in Err_Err.
                                                                 FileOpen(1, strFilePath & strFileNameOnly & ".dmc", OpenMode.Output)
                                                             End If
 
@@ -1156,19 +1168,22 @@ Partial Module Mod_Comm
                                                                         Else
                                                                             ' The legacy format sends the name and date-time raw
                                                                             ' under a different function code. It expects a
-                                                                            ' 4-byte reply. intQdadeByteSend and intFuncCode are
-                                                                            ' not set back afterwards.
+                                                                            ' 4-byte reply. Block 17 sets intFuncCode and
+                                                                            ' intQdadeByteSend back for the burnout write.
                                                                             intFuncCode = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C5
                                                                             strBufferOut = Chr(gbytID) & Chr(intFuncCode) & strDevDateTime
                                                                             intQdadeByteSend = 4
                                                                         End If
 
-                                                                    ' For non-qualifying equipment, this case builds no
-                                                                    ' new frame and strBufferOut keeps its previous
-                                                                    ' contents.
+                                                                    ' For non-qualifying equipment, this case ends the
+                                                                    ' block loop without building a new frame.
                                                                     Case 17
                                                                         If intIDEqui = 2 And (VersionFirmware > 2 Or (VersionFirmware = 2 And Release > 6) Or (VersionFirmware = 2 And Release = 6 And Bugs >= 3)) Then
+                                                                            intFuncCode = 16
+                                                                            intQdadeByteSend = 8
                                                                             strBufferOut = Chr(gbytID) & Chr(intFuncCode) & strBurnOut
+                                                                        Else
+                                                                            Exit For
                                                                         End If
                                                                     Case Else
                                                                 End Select
@@ -1199,6 +1214,7 @@ Partial Module Mod_Comm
                                                                     ' download aborts at once without retrying.
                                                                     If MCO_FunboolEnvRecDado(j, strBufferOut, strBufferIn, intQdadeByteSend, False, 500) = False Then
                                                                         MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C15 + gintLanguage), MsgBoxStyle.Critical, GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C16 + gintLanguage))
+                                                                        If gblnGeraArqCaliDM Then FileClose(1)
 
                                                                         frmPrgBar.Close()
                                                                         frmMain.sbStatusBar_Panel3.Visible = False
@@ -1226,6 +1242,7 @@ Partial Module Mod_Comm
                                                                         ' Both frames are logged for diagnosis.
                                                                         If MCO_funbool_ComparaCRC(strBufferIn) = False Then
                                                                             MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C3 + gintLanguage) & vbLf & vbCr & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
+                                                                            If gblnGeraArqCaliDM Then FileClose(1)
                                                                             frmPrgBar.Close()
                                                                             frmMain.sbStatusBar_Panel3.Visible = False
                                                                             gblnIsCommPolling.IsCommPoll = False
@@ -1244,6 +1261,7 @@ Partial Module Mod_Comm
                                                                                 ' accepts the block. Any other value falls through
                                                                                 ' to the next attempt.
                                                                                 If Asc(Mid(strBufferIn, 2, 1)) = gcstAsyncOLSendCalibX210CorrPT100_800_C9 Then 'Mensagem de Erro
+                                                                                    If gblnGeraArqCaliDM Then FileClose(1)
                                                                                     MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C1 + gintLanguage) & " " & Asc(Mid(strBufferIn, 3, 1)) & vbLf & vbCr & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
                                                                                     frmPrgBar.Close()
                                                                                     frmMain.sbStatusBar_Panel3.Visible = False
@@ -1261,6 +1279,7 @@ Partial Module Mod_Comm
                                                                                 ' way. 193 marks an error, and the legacy function
                                                                                 ' code marks success.
                                                                                 If Asc(Mid(strBufferIn, 2, 1)) = 193 Then
+                                                                                    If gblnGeraArqCaliDM Then FileClose(1)
                                                                                     MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C1 + gintLanguage) & " " & Asc(Mid(strBufferIn, 3, 1)) & vbLf & vbCr & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
                                                                                     frmPrgBar.Close()
                                                                                     frmMain.sbStatusBar_Panel3.Visible = False
@@ -1271,13 +1290,14 @@ Partial Module Mod_Comm
                                                                                     Mod_SubRegistraLogError("BufferIn: " & DebugBin(strBufferIn))
                                                                                     Exit Function
                                                                                 ElseIf Asc(Mid(strBufferIn, 2, 1)) = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C5 Then
-                                                                                    ' After an accepted legacy frame, this busy-waits
+                                                                                    ' After an accepted legacy frame, this waits
                                                                                     ' for just over a second on Timer before the next
                                                                                     ' block. The UI thread is blocked for that time.
                                                                                     Dim StartTimer As Single
                                                                                     StartTimer = Microsoft.VisualBasic.DateAndTime.Timer
                                                                                     Do
-                                                                                    Loop Until Microsoft.VisualBasic.DateAndTime.Timer - StartTimer > 1
+                                                                                        System.Threading.Thread.Sleep(10)
+                                                                                    Loop Until (Microsoft.VisualBasic.DateAndTime.Timer - StartTimer + 86400) Mod 86400 > 1
                                                                                     Exit For
                                                                                 End If
                                                                             End If
@@ -1290,6 +1310,7 @@ Partial Module Mod_Comm
                                                                     ' not end with Exit For. Once j passes
                                                                     ' gbytNumRetrans, the last attempt has failed.
                                                                     If j > gbytNumRetrans Then
+                                                                        If gblnGeraArqCaliDM Then FileClose(1)
                                                                         MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C12 + gintLanguage) & vbLf & vbCr & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical)
                                                                         frmPrgBar.Close()
                                                                         frmMain.sbStatusBar_Panel3.Visible = False
