@@ -288,8 +288,8 @@ Partial Module Mod_Comm
         frmPrgBar.lblStatus.Text = GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C5 + gintLanguage)
 
         ' When the rows divide evenly, the extra block would read zero registers, so it is
-        ' dropped: 2B rows give 2 full blocks. A table with no rows keeps its single block, which
-        ' then asks for 0 registers.
+        ' dropped: 2B rows give 2 full blocks. An empty selection never gets here, because
+        ' MoveFirst above raises on it.
         If intblockscount = 0 And inttotalblocks <> 1 Then
             inttotalblocks = inttotalblocks - 1
         End If
@@ -327,8 +327,10 @@ Partial Module Mod_Comm
                 End If
 
                 bytReg1 = 0
-                ' The last block asks only for the leftover registers.
+                ' The last block asks only for the leftover registers, or a full block when the
+                ' rows divide evenly.
                 bytReg2 = intblockscount
+                If intblockscount = 0 Then bytReg2 = gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
                 strstringtemp = Chr(gbytID) & Chr(3) & Chr(intaddresoffsetMSW) & Chr(intaddresoffsetLSW) & _
                                         Chr(bytReg1) & Chr(bytReg2)
@@ -591,6 +593,8 @@ Partial Module Mod_Comm
             frmMain.sbStatusBar_Panel3.Visible = False
             gblnIsCommPolling.IsCommPoll = False
             frmPrgBar.Close()
+            Application.UseWaitCursor = False
+            frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
             GoTo EndOfSub
         Else
 
@@ -724,6 +728,7 @@ ErrorSub:
 
         ' Any runtime error above lands here, including database and port errors. The return value
         ' stays True.
+        Call Sub_FechaRecordset(rsModbus)
         MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C12 + gintLanguage), MsgBoxStyle.Critical)
 
         frmMain.stBarLblOnOff.Text = "Offline"
