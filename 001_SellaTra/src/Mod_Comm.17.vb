@@ -242,8 +242,8 @@ fim:
                     rsqstDevice_UpdateUploadPSM750A.Fields("Valor").Value = rsqstReadPSM750A_Modbus_UpdateUploadPSM750A.Fields("Valor").Value
 
                     rsqstDevice_UpdateUploadPSM750A.Update()
-                    rsqstDevice_UpdateUploadPSM750A.Close()
                 End If
+                rsqstDevice_UpdateUploadPSM750A.Close()
                 rsqstReadPSM750A_Modbus_UpdateUploadPSM750A.MoveNext()
             Loop
 
@@ -345,8 +345,8 @@ Catch_Exception_Afx_Open_Data:
                     End If
 
                     rsqstDevice_UpdateUploadMCom.Update()
-                    rsqstDevice_UpdateUploadMCom.Close()
                 End If
+                rsqstDevice_UpdateUploadMCom.Close()
                 rsqstReadMCom_Modbus_Param_UpdateUploadMCom.MoveNext()
             Loop
 
@@ -451,8 +451,10 @@ Catch_Exception_Afx_Open_Data:
         If Not rsqstValueName_MsgSt.EOF Then
             strnome = rsqstValueName_MsgSt.Fields("Nome").Value
         Else
+            rsqstValueName_MsgSt.Close()
             Return ""
         End If
+        rsqstValueName_MsgSt.Close()
         Return strnome
     End Function
 
