@@ -88,6 +88,7 @@ Partial Module Mod_Comm
                 intEquiId = rsTrab.Fields("EqId").Value
                 fstNome = rsTrab.Fields("Nome").Value.ToString
             End If
+            rsTrab.Close()
             '----------------------------------------------------------------------------------
             'monta nome de tela título do MDI
             '-----------------------------------------------------------------------------------
@@ -103,6 +104,7 @@ Partial Module Mod_Comm
                 intNumAnaEntra = rs.Fields("QtdeAnaEntradas").Value
                 intNumAlarmes = rs.Fields("QtdeAlarmesCanal").Value
             End If
+            rs.Close()
 
             'condicao do equipamento a ser definido
             Select Case intEquiId
@@ -471,7 +473,7 @@ Partial Module Mod_Comm
                 readbuffer2 = ""
                 If networkStream.CanRead Then
                     Do
-                        intReadCont = 0
+                        If ReadLen2 > 0 Then intReadCont = 0
                         ReadLen2 = networkStream.Read(bytes, 0, bytes.Length)
 
                         readbuffer2 = System.Text.Encoding.GetEncoding(1252).GetString(bytes, 0, ReadLen2)
@@ -556,7 +558,7 @@ Partial Module Mod_Comm
             If readbytes < 1 Then
                 Exit Sub
             End If
-            readText = System.Text.Encoding.ASCII.GetString(readBuffer, 0, readbytes - 2)
+            readText = System.Text.Encoding.ASCII.GetString(readBuffer, 0, Math.Max(readbytes - 2, 0))
             StringBuider.AppendFormat("{0}", System.Text.Encoding.ASCII.GetString(readBuffer, 0, readbytes))
             ' Each completed read starts the next one, so reading continues until a read returns 0
             ' bytes or throws.
