@@ -227,9 +227,9 @@ ErrHandler:
 
     Public Function MCO_FunBool_BufferSaida(ByRef pstrOutput As String) As Boolean
 
-        ' Errors are skipped here, so a True result only means none of the explicit False exits
-        ' below was taken.
-        On Error Resume Next
+        ' An error in any step returns False, so a True result means no error was raised and
+        ' none of the explicit False exits below was taken.
+        On Error GoTo ErrHandler
 
         Dim pintDestinyPortCom As Byte
         Dim pbytDadoEnvia() As Byte
@@ -297,6 +297,9 @@ ErrHandler:
 
         MCO_FunBool_BufferSaida = True
 
+        Exit Function
+ErrHandler:
+        MCO_FunBool_BufferSaida = False
     End Function
 
     Public Function MCO_FunBool_AbrirConexao(ByVal pblnOpenConnect As Boolean, _
@@ -347,6 +350,7 @@ ErrHandler:
             End If
             If Not tcpClient.Connected Then
                 If Not pblnKillClient Then
+                    tcpClient.Close()
                     tcpClient = New TcpClient()
                 End If
                 ' No callback or state is passed. The attempt is polled below, and the loop ends
@@ -383,9 +387,9 @@ ErrHandler:
                     pblnConnOpenOK = False
                 End If
             Else
-                ' When closing a connected TCP link, this leads to ErrHandler, which closes the
-                ' client and returns False.
-                pblnConnOpenOK = True
+                ' When closing a connected TCP link, this closes the client and returns True.
+                If Not pblnOpenConnect Then tcpClient.Close()
+                pblnConnOpenOK = pblnOpenConnect
             End If
         End If
 
@@ -500,6 +504,7 @@ ErrHandler:
             Thread.Sleep(500)
             'Tenta de novo antes de encerrar a procura, pois em alguns casos o porta anda muito rapido
             If Len(gstrNumPortaCom) Then
+                On Error GoTo -1
                 On Error GoTo ErrHandlerPortInUse
                 With SerialPort
                     If .IsOpen Then .Close()
