@@ -119,6 +119,7 @@ Partial Module Mod_Comm
         Dim lstrMSG As String = String.Empty
         Dim lblnJaTentou As Boolean = False
 
+        gblnErrorPortNumber = False
         On Error GoTo Trata_Erro
         With SerialPort
             ' The port is closed first because PortName cannot be changed while it is open.
@@ -164,8 +165,9 @@ Trata_Erro:
             End With
 
         Else
-            ' Any other error ends the sub without raising, and the port may be left closed.
+            ' Any other error sets gblnErrorPortNumber, which the callers check before going on.
             lstrMSG = Err.Description
+            gblnErrorPortNumber = True
         End If
 
     End Sub
