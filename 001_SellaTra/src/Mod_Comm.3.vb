@@ -135,8 +135,9 @@ Partial Module Mod_Comm
                 rs.MoveLast(0)
                 'get number point
                 intNumPointRead = rs.RecordCount
+                rs.MoveFirst()
             End If
-            rs.MoveFirst()
+            rs.Close()
 
             'initialize buffer out and buffer in
             strBuffOut = Nothing
