@@ -126,8 +126,9 @@ Partial Module Mod_Comm
 			' the rows visited so far.
 			rsModbus.MoveLast(False)
 			lngRegsToRead = rsModbus.RecordCount
+			rsModbus.MoveFirst()
 		End If
-		rsModbus.MoveFirst()
+		rsModbus.Close()
 
 		strBufOutID = Nothing
 
@@ -144,6 +145,7 @@ Partial Module Mod_Comm
 
 		If intNumRegsInLastPage = 0 And intNumPagesToPrg <> 1 Then
 			intNumPagesToPrg = intNumPagesToPrg - 1
+			intNumRegsInLastPage = gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 		End If
 		For intForCount = 1 To intNumPagesToPrg '---Perform read loop until complete
 			' Every page but the last requests a full 100 registers.
