@@ -249,6 +249,8 @@ Partial Module Mod_Comm
         ' On an empty table this MoveFirst raises an error, so the poll ends through LbErro with
         ' error type 1.
         rsSQLCanal.MoveFirst()
+        rsSQLCanal.Close()
+        rsSQLCanal = Nothing
         astrData = Nothing
         ' The rows are read in blocks of gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13 registers,
         ' and the last block carries the remainder. For example, with a block of 10, 25 rows give
@@ -257,6 +259,7 @@ Partial Module Mod_Comm
         intContReg = intTotAtribu Mod gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
         If intContReg = 0 And intNumMsg <> 1 Then
             intNumMsg = intNumMsg - 1
+            intContReg = gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
         End If
         For Nr = 1 To intNumMsg
             If Nr <= intNumMsg - 1 Then
@@ -320,7 +323,7 @@ Partial Module Mod_Comm
                                     ' onto the wrong register.
                                     While Not rsSQLCanal.EOF
                                         rsSQLCanal.Edit()
-                                        If Len(strDadoRecebido) > 2 Then
+                                        If Len(strDadoRecebido) >= 2 Then
                                             intDadoRecebidoCalc = Asc(Mid(strDadoRecebido, intTotAtribu, 1)) * gcstOLXM101_Meter + Asc(Mid(strDadoRecebido, intTotAtribu + 1, 1))
                                             ' When the masked bit is set, the register is read as
                                             ' a negative two's complement value, -(65536 - raw).
@@ -481,6 +484,7 @@ Partial Module Mod_Comm
                                     End While
                                 End If
                                 rsSQLCanal.Close()
+                                rsSQLCanal = Nothing
                                 ' A processed block leaves the retry loop, so the failure check
                                 ' below is skipped.
                                 Exit For
@@ -519,6 +523,7 @@ Partial Module Mod_Comm
 ' Any runtime error lands here, including DAO errors, a short reply, or a channel index outside
 ' intCanal.
 LbErro:
+        If Not rsSQLCanal Is Nothing Then rsSQLCanal.Close()
         pintTipoErro = 1
         System.Windows.Forms.Application.UseWaitCursor = False
         Exit Function
