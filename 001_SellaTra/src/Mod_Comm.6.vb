@@ -186,6 +186,7 @@ Partial Module Mod_Comm
         End If
 
         rst1.MoveFirst()
+        rst1.Close()
 
         strRes = Nothing
 
@@ -199,6 +200,7 @@ Partial Module Mod_Comm
         ' removed.
         If intAux01 = 0 And intNumCmds03 <> 1 Then
             intNumCmds03 = intNumCmds03 - 1
+            intAux01 = gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
         End If
 
         For bytCntMsg = 1 To intNumCmds03
@@ -536,6 +538,7 @@ TrataErro1:
         End If
 
         rst1.MoveFirst()
+        rst1.Close()
 
         strRes = Nothing
 
@@ -545,6 +548,7 @@ TrataErro1:
 
         If intAux01 = 0 And intNumCmds03 <> 1 Then
             intNumCmds03 = intNumCmds03 - 1
+            intAux01 = gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
         End If
 
         ' Timing starts here, so the cycle time covers only the polling.
@@ -708,7 +712,8 @@ TrataErro:
                 End While
             Else
                 'Não localizou um parâmetro chave...
-                Return Not funbln_GetStatusAlarm
+                rst01.Close()
+                Return False
             End If
             rst01.Close()
 
@@ -716,6 +721,7 @@ TrataErro:
 
         Catch ex As Exception
             ' Any DAO or conversion error returns False.
+            If rst01 IsNot Nothing Then rst01.Close()
             funbln_GetStatusAlarm = False
         End Try
 
