@@ -301,12 +301,12 @@ Partial Module Mod_Comm
                                 VB6.Format(pdatAuxDate, "dd/mm/yy hh:mm:ss")
                             Catch ex As Exception
                                 pstrDataHora = "00:00:00 00:00:00"
+                                Exit For
                             End Try
 
                             If IsDate(pdatAuxDate) Then
-                                ' CStr formats the Date with the current culture's short date and
-                                ' long time patterns.
-                                pstrDataHora = CStr(pdatAuxDate)
+                                ' The Date is formatted as day/month/year followed by the time.
+                                pstrDataHora = VB6.Format(pdatAuxDate, "dd/mm/yyyy hh:nn:ss")
                             Else
                                 pstrDataHora = ""
                             End If
