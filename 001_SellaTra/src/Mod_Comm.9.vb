@@ -143,6 +143,7 @@ Partial Module Mod_Comm
                 For I = 1 To (gbytNumRetrans + 1)
                     ' A failed send/receive aborts the whole download at once and is not retried.
                     If Not MCO_FunboolEnvRecDado(I, strBufferOut, strBufferIn, intNumByteEnvParamEqui, False, 0) Then
+                        rstRecSetDownload.Close()
                         ' Texts come from GetStrings at a constant plus gintLanguage, so these
                         ' constants serve here as string-table indices.
                         Call MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C15 + gintLanguage), MsgBoxStyle.Critical, GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C16 + gintLanguage))
@@ -168,6 +169,7 @@ Partial Module Mod_Comm
                                     Exit For
                                 End If
                                 If Asc(Mid(strBufferIn, 2, 1)) = gcstAsyncOLSendCalibDM310ZeroPT100_Linha_C15 Then
+                                    rstRecSetDownload.Close()
                                     MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C1 + gintLanguage) & " " & Asc(Mid(strBufferIn, 3, 1)) & "", MsgBoxStyle.Information)
                                     gblnStopCyclicRead = True
                                     gblnIsCyclic = False
@@ -180,6 +182,7 @@ Partial Module Mod_Comm
                             Else
                                 ' A CRC mismatch aborts at once without using the remaining
                                 ' attempts.
+                                rstRecSetDownload.Close()
                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C3 + gintLanguage), MsgBoxStyle.Information)
                                 gblnIsCommPolling.IsCommPoll = False
                                 Application.UseWaitCursor = False
@@ -191,6 +194,7 @@ Partial Module Mod_Comm
                             End If
                         End If
                         If I > gbytNumRetrans Then
+                            rstRecSetDownload.Close()
                             MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C12 + gintLanguage), MsgBoxStyle.Information)
                             gblnStopCyclicRead = True
                             gblnIsCyclic = False
@@ -206,6 +210,8 @@ Partial Module Mod_Comm
                 rstRecSetDownload.MoveNext()
             Loop
         End If
+        rstRecSetDownload.Close()
+        rstRecSetDownload = Nothing
 
         intDifBytesRestantes = Len(strConfigDateTime) \ 2 + 1
         intRegisterZero = (Len(strConfigDateTime)) Mod 2
@@ -311,6 +317,7 @@ Partial Module Mod_Comm
         System.Threading.Thread.Sleep(gcstAsyncOLSendDM310CorrPT100mAC7)
         Exit Function
 Error1:
+        If Not rstRecSetDownload Is Nothing Then rstRecSetDownload.Close()
         Call MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C12 + gintLanguage))
         gblnStopCyclicRead = True
         gblnIsCyclic = False
@@ -468,7 +475,7 @@ Error1:
                         'Analisa a Resposta
                         intByteResposta = Asc(Mid(strBufferIn, 4, 1))
                         If intByteResposta <> 222 Then
-                            Exit For
+                            GoTo error1
                         End If
 
                         ' Byte 3 is the reply length and must be at least 8. Positions read below:
@@ -477,7 +484,7 @@ Error1:
                         ' constants &HA to &HD double as positions 10 to 13.
                         intTamanhoResposta = Asc(Mid(strBufferIn, 3, 1))
                         If intTamanhoResposta < 8 Then
-                            Exit For
+                            GoTo error1
                         End If
 
                         'TIPO DE INSTRUMENTO
@@ -566,6 +573,8 @@ Error1:
                             gintIndexMenuKM710 = Asc(Mid(strBufferIn, 14, 1)) * gcstOLXM101_Meter + Asc(Mid(strBufferIn, 15, 1))
                             gintStatusAlarmeKM710 = Asc(Mid(strBufferIn, 16, 1))
                         Else
+                            ' The cyclic poll also runs for the other types (e.g. 19, 27): they end
+                            ' it as a success, leaving gtypCmdLook as it was.
                             Exit For
                         End If
                         strQuery = "SELECT * FROM Equipamento WHERE Id = " & intTipoEquipamento & " ;"
@@ -577,6 +586,7 @@ Error1:
                         If Not rstTable.EOF Then
                             strNomeVersao = rstTable.Fields("Nome").Value.ToString & "/V" & rstTable.Fields("Versao").Value.ToString
                         End If
+                        rstTable.Close()
 
                         'NUMERO DE SERIE
                         intNumeroSerie = Asc(Mid(strBufferIn, gcstAsyncOLSendSPLocal_PSM750, 1)) * gcstOLXM101_Meter + Asc(Mid(strBufferIn, gcstAsyncOLSendUploadDM310, 1))
