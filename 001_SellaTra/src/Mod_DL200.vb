@@ -141,11 +141,13 @@ Module Mod_DL200
 
             If networkStream.CanRead Then
                 Do
-                    sngCont = 0
                     ' bytData(1024) holds 1025 bytes in VB. Read blocks for up to ReceiveTimeout
                     ' (2000 ms), and a timeout raises an exception that ends up in the Catch
                     ' below.
                     lngbytesLidos = networkStream.Read(bytData, 0, bytData.Length)
+                    If lngbytesLidos > 0 Then
+                        sngCont = 0
+                    End If
 
                     ' Encoding.Default uses the system ANSI code page, so each byte maps to one
                     ' character before decoding.
@@ -491,14 +493,14 @@ Module Mod_DL200
                 intValue3 = 0
                 intFactor = 0
                 ' The divisor depends on the fractional field. For example, "12.50" gives 50 and
-                ' selects 100, while "12.345" gives 345 and selects 1000. The whole reply value,
-                ' not the split parts, is what gets divided.
+                ' selects 100, while "12.345" gives 345 and selects 1000. Only the fractional
+                ' field is divided and then added to the integer part.
                 If intValue2 < 100 Then
                     intFactor = 100
                 Else
                     intFactor = 1000
                 End If
-                FunsngSendCmdLerVoltsBateria = CSng(arrCMDDL200(1)) / intFactor
+                FunsngSendCmdLerVoltsBateria = CSng(intValue1 + intValue2 / intFactor)
 
                 Exit For
             ElseIf bytCountRetrans > gbytNumRetrans Then
