@@ -348,6 +348,7 @@ Module Mod_DataBase
         Else
             MDB_FunGetOffsetFromMnemonico = -1
         End If
+        rstDadosGerais.Close()
 
     End Function
 
@@ -522,7 +523,8 @@ Module Mod_DataBase
         If Not rstEquip.EOF Then
 
         Else
-            MsgBox(Err.Description, vbCritical)
+            MsgBox("Equipamento Id " & intID, vbCritical)
+            rstEquip.Close()
             Exit Sub
         End If
 
@@ -761,7 +763,8 @@ Module Mod_DataBase
                     rstEquipmentModbusTrab.Fields("Descricao").Value = rstEquipmentModbus.Fields("Descricao" & strLanguage).Value
                     rstEquipmentModbusTrab.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
                 Else
-                    MsgBox(Err.Description, vbCritical)
+                    MsgBox("Offset " & rstEquipmentModbus.Fields("Offset").Value, vbCritical)
+                    rstEquipmentModbusTrab.Close()
                     Exit Do
                 End If
 
@@ -1023,7 +1026,7 @@ Falha:
         MOD_PrecisaAlterarValor = False
 
         'Pega o primeiro registro
-        rstTabela.MoveFirst()
+        If Not rstTabela.EOF Then rstTabela.MoveFirst()
 
         If Not rstTabela.EOF Then
 
@@ -1208,6 +1211,7 @@ Erro:
         Else
             Mod_FunstrGetAlarme = ""
         End If
+        rstAlarme.Close()
 
 
     End Function
@@ -1235,6 +1239,7 @@ Erro:
         Else
             Mod_FunstrGetCasaDecimal = ""
         End If
+        rstCasaDecimal.Close()
 
 
     End Function
@@ -1267,6 +1272,7 @@ Erro:
         Else
             Mod_FunStrGetNameOfSensor = ""
         End If
+        rstTipoSensor.Close()
 
     End Function
 
