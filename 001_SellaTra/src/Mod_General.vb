@@ -797,14 +797,14 @@ Err:
             'Now center the control.
             If pblnMoveLeft And pblnMoveTop Then
                 If pctlContainer.Width > pctlControl.Width And pctlContainer.Height > pctlControl.Height Then
-                    pctlControl.SetBounds(CType(VB6.TwipsToPixelsX(sglLeft + (pctlContainer.Width - pctlControl.Width) / 2), Integer), CType(sglTop + (pctlContainer.Height - pctlControl.Height) / 2, Integer), CType(psglWidth, Integer), CType(psglHeight, Integer))
+                    pctlControl.SetBounds(CType(sglLeft + (pctlContainer.Width - pctlControl.Width) / 2, Integer), CType(sglTop + (pctlContainer.Height - pctlControl.Height) / 2, Integer), CType(psglWidth, Integer), CType(psglHeight, Integer))
                 Else
                     pctlControl.SetBounds(CType(sglLeft, Integer), pctlContainer.Top, CType(psglWidth, Integer), CType(psglHeight, Integer))
                     If pctlContainer.Width > pctlControl.Width Then
                         pctlControl.SetBounds(CType(sglLeft + (pctlContainer.Width - pctlControl.Width) / 2, Integer), pctlContainer.Top, pctlControl.Width, pctlControl.Height)
                     End If
                     If pctlContainer.Height > pctlControl.Height Then
-                        pctlControl.SetBounds(pctlControl.Left, CType(sglTop + (pctlContainer.Height - pctlControl.Height) / 2, Integer), pctlContainer.Width, pctlContainer.Height)
+                        pctlControl.SetBounds(pctlControl.Left, CType(sglTop + (pctlContainer.Height - pctlControl.Height) / 2, Integer), pctlControl.Width, pctlControl.Height)
                     End If
                 End If
             ElseIf pblnMoveLeft Then
@@ -900,6 +900,7 @@ Err:
                         ' The staging database is closed before compacting, because
                         ' CompactDatabase needs the source file closed.
                         dbBrwse.Close()
+                        dbBrwse = Nothing
                         DAODBEngine_definst.CompactDatabase(strDBPathSource, TemPath)
                         ' The table is emptied only after the .his file has been written. An error
                         ' before this point keeps the data and ends in the catch block.
@@ -909,6 +910,10 @@ Err:
                 Catch ex As Exception
                     ' Every failure during the save shows the same message. The chart table is
                     ' left untouched.
+                    If dbBrwse IsNot Nothing Then
+                        dbBrwse.Close()
+                        dbBrwse = Nothing
+                    End If
                     MsgBox(GetStrings(388 + gintLanguage), MsgBoxStyle.Information)
                 End Try
             Else
@@ -1116,7 +1121,7 @@ Err:
                         pctlControl.Move((pctlContainer.ScaleWidth - pctlControl.Width) / 2, pctlContainer.Top)
                     End If
                     If pctlContainer.ScaleHeight > pctlControl.Height Then
-                        pctlControl.Move(sglLeft, (pctlContainer.ScaleHeight - pctlControl.Height) / 2)
+                        pctlControl.Move(pctlControl.Left, (pctlContainer.ScaleHeight - pctlControl.Height) / 2)
                     End If
                 End If
             ElseIf pblnMoveLeft Then
