@@ -91,6 +91,7 @@ Module Mod_I200
         End If
 
         dbx.MoveFirst()
+        dbx.Close()
         'seta o valor da string BufferOut como nulo
         BufferOut = Nothing
 
@@ -136,6 +137,7 @@ Module Mod_I200
 
                 unicount = 0
                 bytJ = varPage
+                If bytJ = 0 Then bytJ = 100
 
                 BufferOut = Chr(gbytID) + Chr(&H3) + Chr(unioffset) + Chr(unipage) + Chr(unicount) + Chr(bytJ)
 
@@ -384,9 +386,9 @@ Module Mod_I200
                         End If
 
                         dbxConfig.Update()
-                        dbxConfig.Close()
 
                     End If 'config
+                    dbxConfig.Close()
 
                     dbx4.MoveNext()
 
@@ -409,7 +411,7 @@ Module Mod_I200
     Function MDBFunInt_GetOffsetI200(ByVal pstrMnemonico As String) As Integer
 
         ' Returns -1 when the mnemonic has no row, when Offset is null, or on any database error.
-        ' With no row, Read returns False and reading the field throws. Only the first matching
+        ' With no row, Read returns False and the field is not read. Only the first matching
         ' row is used.
         Try
             Dim strOffset As String
@@ -426,8 +428,7 @@ Module Mod_I200
             ' in matching.
             cmbOffset.Parameters.AddWithValue("@Mnemonico", pstrMnemonico)
             MyReader = cmbOffset.ExecuteReader()
-            MyReader.Read()
-            If IsDBNull(MyReader("Offset")) = False Then
+            If MyReader.Read() AndAlso IsDBNull(MyReader("Offset")) = False Then
                 MDBFunInt_GetOffsetI200 = MyReader("Offset")
             Else
                 MDBFunInt_GetOffsetI200 = -1
@@ -561,7 +562,7 @@ Module Mod_I200
         Select Case typeID
             Case 10
                 strTempValue = "SELECT * FROM " & name & "_Config Where Escrita = -1; "
-                ' The write loop scales with this fixed count of 2.
+                ' This default of 2 is replaced by the PD01 value read below.
                 intpontodecimal = 2
             Case Else
         End Select
@@ -593,6 +594,7 @@ Module Mod_I200
         Dim ponto As Integer = 0
 
         ponto = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strTempValue, "Mnemonico")
+        intpontodecimal = ponto
 
         Dim pntx As Int32 = 0
         Dim m2 As DAO.Recordset
@@ -653,8 +655,8 @@ Module Mod_I200
                 Else
                     Dim pntAuxTemp As Decimal = 0
 
-                    ' For values from 32768 up, the magnitude 65536 - Valor is scaled, and 65536
-                    ' is then added to it.
+                    ' For values from 32768 up, the magnitude 65536 - Valor is scaled, and then
+                    ' subtracted from 65536.
                     pntAuxTemp = (CType(m2.Fields("Valor"), DAO._Field).Value - 65536) * (-1)
 
                     If (CType(CType(m2.Fields("TemPontoDecimal"), DAO._Field).Value, Boolean)) Then 'Tem ponto decimal
@@ -669,11 +671,11 @@ Module Mod_I200
                             Case 3
                                 pntx = (pntAuxTemp * 1000)
                         End Select
-                        pntx = 65536 - (pntx * -1)
+                        pntx = 65536 - pntx
 
                     Else
                         pntx = (pntAuxTemp * 1)
-                        pntx = 65536 - (pntx * -1)
+                        pntx = 65536 - pntx
                     End If
                 End If
             End If
@@ -709,6 +711,7 @@ Module Mod_I200
             strAuxData = Chr(intNewOffset \ 256) + Chr(intNewOffset Mod 256)
 
         End While
+        m2.Close()
         '------------------------------------------FIM DA LEITURA DOS PARAMETROS DO EQUIPAMENTO--------------------------------------------------------------------------------
 
         sub_SettingPartProg(1, i + intqteRegs)
@@ -767,7 +770,7 @@ Module Mod_I200
                         ' 0x10) is taken as an acknowledgement and ends the retries.
                         If Asc(Mid(strBufferIn, 2, 1)) <> 144 Then
                             Exit For
-                        ElseIf Asc(Mid(strBufferIn, 2, 1)) = 134 Then
+                        ElseIf Asc(Mid(strBufferIn, 2, 1)) = 144 Then
                             If gintTipoTerminal = 11 Then 'Novo I80
                                 If Asc(Mid(strBufferIn, 3, 1)) = 6 Then
                                     MsgBox("Não é possível validar a alteração, pois a configuração esta sendo editada por outro usuário.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
@@ -845,10 +848,11 @@ Module Mod_I200
 
                 If MCO_funbool_ComparaCRC(strBufferFim) Then 'se o crc esta ok
 
-                    ' Any function byte other than 193 counts as an acknowledgement.
-                    If Asc(Mid(strBufferFim, 2, 1)) <> 193 Then
+                    ' Any function byte other than 193 or 144 counts as an acknowledgement. 144
+                    ' (0x90, the exception reply to 0x10) ends the download; 193 is tried again.
+                    If Asc(Mid(strBufferFim, 2, 1)) <> 193 And Asc(Mid(strBufferFim, 2, 1)) <> 144 Then
                         Exit For 'sai do loop
-                    ElseIf Asc(Mid(strBufferFim, 2, 1)) = 134 Then
+                    ElseIf Asc(Mid(strBufferFim, 2, 1)) = 144 Then
 
                         MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strBufferFim, 3, 1)) & "", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
 
