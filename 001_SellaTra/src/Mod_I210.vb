@@ -46,9 +46,9 @@ Module Mod_I210
                             ' keeps the raw value unscaled.
                             Select Case pintPontoDecimal
                                 Case 0
-                                    ' Raw values at or above 32767 take the signed branch; below
+                                    ' Raw values at or above 32768 take the signed branch; below
                                     ' that, the value is simply divided by the power of ten.
-                                    If rsI210Config.Fields("Valor").Value < 32767 Then
+                                    If rsI210Config.Fields("Valor").Value < 32768 Then
                                         rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 1
                                     Else
                                         ' The magnitude of the negative number is scaled first.
@@ -64,7 +64,7 @@ Module Mod_I210
                                     ' value never carries more decimals than the device setting.
                                     rsI210Config.Fields("Valor").Value = System.Math.Round(rsI210Config.Fields("Valor").Value, 0)
                                 Case 1
-                                    If rsI210Config.Fields("Valor").Value < 32767 Then
+                                    If rsI210Config.Fields("Valor").Value < 32768 Then
                                         rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 10
                                     Else
                                         rsI210Config.Fields("Valor").Value = (-1) * ((65536 - rsI210Config.Fields("Valor").Value) / 10)
@@ -72,7 +72,7 @@ Module Mod_I210
                                     End If
                                     rsI210Config.Fields("Valor").Value = System.Math.Round(rsI210Config.Fields("Valor").Value, 1)
                                 Case 2
-                                    If rsI210Config.Fields("Valor").Value < 32767 Then
+                                    If rsI210Config.Fields("Valor").Value < 32768 Then
                                         rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 100
                                     Else
                                         rsI210Config.Fields("Valor").Value = (-1) * ((65536 - rsI210Config.Fields("Valor").Value) / 100)
@@ -80,7 +80,7 @@ Module Mod_I210
                                     End If
                                     rsI210Config.Fields("Valor").Value = System.Math.Round(rsI210Config.Fields("Valor").Value, 2)
                                 Case 3
-                                    If rsI210Config.Fields("Valor").Value < 32767 Then
+                                    If rsI210Config.Fields("Valor").Value < 32768 Then
                                         rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 1000
                                     Else
                                         rsI210Config.Fields("Valor").Value = (-1) * ((65536 - rsI210Config.Fields("Valor").Value) / 1000)
@@ -88,7 +88,7 @@ Module Mod_I210
                                     End If
                                     rsI210Config.Fields("Valor").Value = System.Math.Round(rsI210Config.Fields("Valor").Value, 3)
                                 Case 4
-                                    If rsI210Config.Fields("Valor").Value < 32767 Then
+                                    If rsI210Config.Fields("Valor").Value < 32768 Then
                                         rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 10000
                                     Else
                                         rsI210Config.Fields("Valor").Value = (-1) * ((65536 - rsI210Config.Fields("Valor").Value) / 10000)
@@ -111,9 +111,9 @@ Module Mod_I210
 
                         ' Update must run before Close, or the Edit is discarded.
                         rsI210Config.Update()
-                        rsI210Config.Close()
 
                     End If
+                    rsI210Config.Close()
 
                     rsI210Modbus.MoveNext()
                 Loop
@@ -430,7 +430,9 @@ Module Mod_I210
             End If
 
             'Tratar valores TXT com ponto decimal
-            If (rsConfig.Fields("Valor").Value < 32768) Then
+            If IsDBNull(rsConfig.Fields("Valor").Value) Then
+                intValorTxt = 0
+            ElseIf (rsConfig.Fields("Valor").Value < 32768) Then
                 'Multiplica por 10, 100, 1000 ou 10000 caso tenha casa decimal
                 If (rsConfig.Fields("TemPontoDecimal").Value) Then
                     ' Scaled values must fit in 16 bits. For example, 12.5 with ENGDP 2 gives
@@ -681,12 +683,13 @@ Module Mod_I210
             'Checando o CRC do buffer recebido 
             If Len(strAuxData) > 2 Then
                 If MCO_funbool_ComparaCRC(strAuxData) Then
-                    ' Any CRC-valid reply whose second byte is not 0xC1 ends the retries as a
-                    ' success. A 0xC1 reply leads to another attempt.
-                    If Not Asc(Mid(strAuxData, 2, 1)) = &HC1 Then
+                    ' Any CRC-valid reply whose second byte is neither 0xC1 nor 0x90 ends the
+                    ' retries as a success. A 0xC1 reply leads to another attempt, and a 0x90
+                    ' exception reply ends the download.
+                    If Not (Asc(Mid(strAuxData, 2, 1)) = &HC1 Or Asc(Mid(strAuxData, 2, 1)) = &H90) Then
                         Exit For
                     Else
-                        If Asc(Mid(strAuxData, 2, 1)) = &H86 Then
+                        If Asc(Mid(strAuxData, 2, 1)) = &H90 Then
                             MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strAuxData, 3, 1)) & "", MsgBoxStyle.Information)
                             Application.UseWaitCursor = False
                             frmPrgBar.Close()
@@ -935,6 +938,7 @@ PROBLEMA:
             intNumVars = rsConfig.RecordCount()
         End If
         rsConfig.MoveFirst()
+        rsConfig.Close()
 
         strStr2Send = Nothing
 
@@ -956,6 +960,7 @@ PROBLEMA:
 
         If aux = 0 And Not intcontcicle = 1 Then
             intcontcicle = intcontcicle - 1
+            aux = 100
         End If
 
         'Inicio do upload
@@ -1148,8 +1153,8 @@ PROBLEMA:
     Function MDBFunInt_GetOffsetI210(ByVal pstrMnemonico As String) As Integer
         ' Returns the offset for a mnemonic from I210_Config, or -1 when the offset is null, the
         ' row is missing or any error occurs.
+        Dim cntPageEvents2 As OleDbConnection = Nothing
         Try
-            Dim cntPageEvents2 As OleDbConnection
             Dim cmdPageEvents2 As OleDbCommand
             Dim rdrPageEvents2 As OleDbDataReader
             Dim State2 As ConnectionState
@@ -1192,6 +1197,7 @@ PROBLEMA:
             cntPageEvents2.Dispose()
 
         Catch Ex As Exception
+            If cntPageEvents2 IsNot Nothing Then cntPageEvents2.Dispose()
             MDBFunInt_GetOffsetI210 = -1
         End Try
     End Function
