@@ -112,9 +112,9 @@ Module Mod_KM710
     '********************************************************************
 
     Public Function MDBFunInt_GetOffsetKM710(ByVal pstrMnemonico As String) As Integer
-        Dim TasCmdOff As OleDbCommand
-        Dim TasConnOff As OleDbConnection
-        Dim OffRs As OleDbDataReader
+        Dim TasCmdOff As OleDbCommand = Nothing
+        Dim TasConnOff As OleDbConnection = Nothing
+        Dim OffRs As OleDbDataReader = Nothing
         Dim RespDinOff As ConnectionState
         Try
             TasConnOff = New OleDbConnection
@@ -140,6 +140,9 @@ Module Mod_KM710
             TasCmdOff.Dispose()
             TasConnOff.Dispose()
         Catch ex As Exception
+            If OffRs IsNot Nothing Then OffRs.Close()
+            If TasCmdOff IsNot Nothing Then TasCmdOff.Dispose()
+            If TasConnOff IsNot Nothing Then TasConnOff.Dispose()
             MDBFunInt_GetOffsetKM710 = -1
         End Try
     End Function
@@ -156,12 +159,12 @@ Module Mod_KM710
     End Function
 
     Public Function MDBFunStr_GetValueDisplayKM710(ByVal pintValorIndex As Integer) As String
+        Dim TagCmdDispIndex As OleDbCommand = Nothing
+        Dim TasConnDispIndex As OleDbConnection = Nothing
+        Dim ReadDispIndex As OleDbDataReader = Nothing
         Try
             Dim strReadDispIndex As String
             Dim sngReadDispIndex As Single
-            Dim TagCmdDispIndex As OleDbCommand
-            Dim TasConnDispIndex As OleDbConnection
-            Dim ReadDispIndex As OleDbDataReader
             Dim RespDinDispIndex As ConnectionState
             strReadDispIndex = String.Empty
             sngReadDispIndex = 0.0
@@ -328,6 +331,9 @@ Module Mod_KM710
             TagCmdDispIndex.Dispose()
             TasConnDispIndex.Dispose()
         Catch ex As Exception
+            If ReadDispIndex IsNot Nothing Then ReadDispIndex.Close()
+            If TagCmdDispIndex IsNot Nothing Then TagCmdDispIndex.Dispose()
+            If TasConnDispIndex IsNot Nothing Then TasConnDispIndex.Dispose()
             MDBFunStr_GetValueDisplayKM710 = -1
         End Try
     End Function
@@ -353,7 +359,7 @@ Module Mod_KM710
         Dim strquery As String
         Dim intTasNum_Config As Integer = 0
         Dim intValor As Integer = 0
-        Dim rst_Config As Recordset
+        Dim rst_Config As Recordset = Nothing
         Dim ReadComPonto As Boolean
         Dim strDadoAux As String = ""
         Dim FalhaLeituraQuanti As Integer = 0
@@ -481,7 +487,9 @@ Module Mod_KM710
                     Else
                         intType = Input_TEMPO_CLICK_INPUT
                     End If
-                    If rst_Config.Fields("Valor").Value < &H8000 Then
+                    If IsDBNull(rst_Config.Fields("Valor").Value) Then
+                        intTasValorConfigTemp = 0
+                    ElseIf rst_Config.Fields("Valor").Value < &H8000 Then
                         If rst_Config.Fields("TemPontoDecimal").Value Then
                             ' intType is a decimal-place count: 0 scales by 1, 1 by 10, 2 by 100,
                             ' 3 by 1000. For example, Valor 25 with intType 2 is sent as 2500. Any
@@ -523,6 +531,8 @@ Module Mod_KM710
                                     intTasValorConfigTemp = nTmp * 100
                                 Case 3
                                     intTasValorConfigTemp = nTmp * 1000
+                                Case Else
+                                    intTasValorConfigTemp = nTmp * 1
                             End Select
                             intTasValorConfigTemp = 65536 - (intTasValorConfigTemp * -1)
                         Else
@@ -578,6 +588,7 @@ Module Mod_KM710
                                 Else
                                     MsgBox(GetStrings(106 + gintLanguage), MsgBoxStyle.Information)
                                     Application.UseWaitCursor = False
+                                    frmPrgBar.Close()
                                     frmMain.sbStatusBar_Panel3.Visible = False
                                     Exit Function
                                 End If
@@ -632,11 +643,12 @@ Module Mod_KM710
                     MCO_Sub_GeraCRC_TCP_Com(strResp_Ri)
                     If Len(strResp_Ri) > 2 Then
                         If MCO_funbool_ComparaCRC(strResp_Ri) = True Then
-                            ' Any valid reply whose function byte is not 0xC1 is accepted. A 0xC1
+                            ' A 0x90 exception reply to function 16 aborts the download. Any
+                            ' other valid reply whose function byte is not 0xC1 is accepted. A 0xC1
                             ' reply uses up an attempt and the name is sent again.
-                            If Asc(Mid(strResp_Ri, 2, 1)) <> &HC1 Then
+                            If Asc(Mid(strResp_Ri, 2, 1)) <> &HC1 And Asc(Mid(strResp_Ri, 2, 1)) <> &H90 Then
                                 Exit For
-                            ElseIf (Asc(Mid(strResp_Ri, 2, 1)) = &H86) Then
+                            ElseIf Asc(Mid(strResp_Ri, 2, 1)) = &H90 Then
                                 MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strResp_Ri, 3, 1)) & "", MsgBoxStyle.Information)
                                 Application.UseWaitCursor = False
                                 frmPrgBar.Close()
@@ -673,6 +685,10 @@ Module Mod_KM710
             frmPrgBar.Close()
             frmMain.sbStatusBar_Panel3.Visible = False
             Application.UseWaitCursor = False
+        Finally
+            If rst_Config IsNot Nothing Then
+                rst_Config.Close()
+            End If
         End Try
 
     End Function
@@ -695,12 +711,12 @@ Module Mod_KM710
     ''' Returns the number of rows affected, or 0 if anything throws.
     ''' </summary>
     Public Function MDBFunInt_UpdateHistoricoKM710() As Integer
+        Dim CmdUpdHistK710 As OleDbCommand = Nothing
+        Dim ConnUpdHistK710 As OleDbConnection = Nothing
         Try
             ' The Static counter lasts for the life of the process and is incremented before the
             ' insert, even when the insert fails.
             Static Index As Integer = 0
-            Dim CmdUpdHistK710 As OleDbCommand
-            Dim ConnUpdHistK710 As OleDbConnection
             Dim RespHistUpDinK710 As ConnectionState
 
             ConnUpdHistK710 = New OleDbConnection
@@ -717,6 +733,8 @@ Module Mod_KM710
             CmdUpdHistK710.Dispose()
             ConnUpdHistK710.Dispose()
         Catch ex As Exception
+            If CmdUpdHistK710 IsNot Nothing Then CmdUpdHistK710.Dispose()
+            If ConnUpdHistK710 IsNot Nothing Then ConnUpdHistK710.Dispose()
             MDBFunInt_UpdateHistoricoKM710 = 0
         End Try
     End Function
