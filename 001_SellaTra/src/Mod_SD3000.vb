@@ -72,8 +72,8 @@ Module Mod_SD3000
                             End If
                         End If
                         prs.Update()
-                        prs.Close()
                     End If
+                    prs.Close()
                     prsModbus.MoveNext()
                 Loop
             End If
@@ -396,6 +396,7 @@ Module Mod_SD3000
                 ' Raw 16-bit values from 32768 upward stand for negatives. They are turned into
                 ' the signed number, scaled, and wrapped back into 0 to 65535. For example, 65535
                 ' with decimal point 1 is -1, becomes -10, and is sent as 65526.
+                If Not IsDBNull(prsConfig.Fields("Valor").Value) Then
                 If prsConfig.Fields("Valor").Value < 32768 Then
                     If prsConfig.Fields("TemPontoDecimal").Value Then
                         ' The PDMA setting gives the power of ten applied to values flagged
@@ -435,6 +436,7 @@ Module Mod_SD3000
                         intValorPonto = 65536 - (intValorPonto * -1)
                     End If
                 End If
+                End If
 
                 'ACOPLAR INTERRUPÇÃO PARA A PRIMEIRA VEZ QUANDO OFFSET FOR IGUAL À SEQUENCIA
                 If blnStartFirst = True Then
@@ -469,6 +471,7 @@ Module Mod_SD3000
                     End If
                 End If
             End While
+            prsConfig.Close()
 
             Dim idxx As Integer
             Dim strPacketRecebimento, strMensagem, strMensagemSalva As String
@@ -562,7 +565,7 @@ Module Mod_SD3000
                             ' A reply whose first four bytes are all zero is not taken as an
                             ' answer. The same frame is sent once more with a wait of 1000 instead
                             ' of 200 before the reply is checked.
-                            If Asc(Mid(strMensagem, 1, 1)) = 0 And Asc(Mid(strMensagem, 2, 1)) = 0 And Asc(Mid(strMensagem, 3, 1)) = 0 And Asc(Mid(strMensagem, 4, 1)) = 0 Then
+                            If Len(strMensagem) >= 4 AndAlso (Asc(Mid(strMensagem, 1, 1)) = 0 And Asc(Mid(strMensagem, 2, 1)) = 0 And Asc(Mid(strMensagem, 3, 1)) = 0 And Asc(Mid(strMensagem, 4, 1)) = 0) Then
                                 strMensagem = ""
                                 Threading.Thread.Sleep(10)
                                 If MCO_FunboolEnvRecDado(intTentativas, strMensagemSalva, strMensagem, intSizeLen, False, 1000) = False Then
@@ -679,9 +682,9 @@ Module Mod_SD3000
 
                     If Len(strMensagem) > 2 Then
                         If MCO_funbool_ComparaCRC(strMensagem) = True Then
-                            If Asc(Mid(strMensagem, 2, 1)) <> &HC1 Then
+                            If Asc(Mid(strMensagem, 2, 1)) <> &HC1 And Asc(Mid(strMensagem, 2, 1)) <> &H90 Then
                                 Exit For
-                            ElseIf Asc(Mid(strMensagem, 2, 1)) = &H86 Then
+                            ElseIf Asc(Mid(strMensagem, 2, 1)) = &HC1 Or Asc(Mid(strMensagem, 2, 1)) = &H90 Then
                                 MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strMensagem, 3, 1)), vbInformation + vbOKOnly)
                                 Application.UseWaitCursor = False
                                 frmPrgBar.Close()
@@ -822,6 +825,7 @@ Module Mod_SD3000
                     Call fun_blnCtrlShowRegCalibSD3000(True)
                     pblnIsRegShow = True
                 Else
+                    frmSD3000_Config.gbPrmControle.Visible = False
                     frmSD3000_Config.cmdPassword.Text = "Habilita Ajustes"
                     Call fun_blnCtrlShowRegCalibSD3000(False)
                     pblnIsRegShow = False
@@ -848,7 +852,7 @@ Module Mod_SD3000
         If MGE_CheckIsFormOpened("frmSD3000_Config") Then
             Dim intId As Integer = 0
             Dim strNome As String = ""
-            FunBlnSendGenericCmd03(CInt(intCfgFerro), intValue)
+            If FunBlnSendGenericCmd03(CInt(intCfgFerro), intValue) = False Then Return False
 
             If (intValue And &H200) = &H200 Then
                 frmSD3000_Config.gbPrmControle.Visible = True
@@ -972,9 +976,10 @@ Module Mod_SD3000
                 prsConfig.MoveFirst()
                 prsConfig.MoveLast(0)
                 intTotalMessageRX = prsConfig.RecordCount
+                prsConfig.MoveFirst()
             End If
+            prsConfig.Close()
 
-            prsConfig.MoveFirst()
             strMessageTX = vbNullString
 
             ' Registers are read in blocks of 100. For example, 250 rows give 250 \ 100 + 1 = 3
@@ -990,6 +995,7 @@ Module Mod_SD3000
 
             If intRestoMsgs = 0 And intTotalMsgsUpload <> 1 Then
                 intTotalMsgsUpload -= 1
+                intRestoMsgs = 100
             End If
 
             For n = 1 To intTotalMsgsUpload
@@ -1130,7 +1136,7 @@ Module Mod_SD3000
     End Function
     ''' <summary>
     ''' Returns the Offset of the first _Config row with the mnemonic. Returns -1 when that Offset
-    ''' is null, when no row exists (the field access throws after a failed Read), or on any other
+    ''' is null, when no row exists, or on any other
     ''' exception.
     ''' </summary>
     Public Function MDBFunInt_GetOffsetSD3000(ByVal pstrMnemonico As String) As Integer
@@ -1160,8 +1166,7 @@ Module Mod_SD3000
             comm.Parameters.AddWithValue("@Mnemonico", If(pstrMnemonico, ""))
 
             dtr = comm.ExecuteReader
-            dtr.Read()
-            If Not IsDBNull(dtr("Offset")) Then
+            If dtr.Read() AndAlso Not IsDBNull(dtr("Offset")) Then
                 MDBFunInt_GetOffsetSD3000 = dtr("Offset")
             Else
                 MDBFunInt_GetOffsetSD3000 = -1
