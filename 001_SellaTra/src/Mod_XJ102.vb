@@ -87,8 +87,8 @@ Module Mod_XJ102
                         End If
                         prsTrab.Update()
 
-                        prsTrab.Close()
                     End If
+                    prsTrab.Close()
                     prsConfig.MoveNext()
                 End While
             End If
@@ -275,7 +275,9 @@ Module Mod_XJ102
             ' Stored values of 32768 and above are treated as the 16-bit two's complement form of
             ' a negative number. They are converted to the signed value, scaled, and converted
             ' back to the 0..65535 range.
-            If prsTrab("Valor").Value < 32768 Then
+            If IsDBNull(prsTrab("Valor").Value) = True Then
+                ' A null value is sent as 0.
+            ElseIf prsTrab("Valor").Value < 32768 Then
 
                 ' Registers flagged with a decimal point are sent as whole numbers scaled by 10 to
                 ' the power of ENGDP. For example, 12.34 with ENGDP 2 becomes 1234. Assigning to
@@ -366,6 +368,7 @@ Module Mod_XJ102
                 'Pego o novo cabeçalho
             End If
         End While
+        prsTrab.Close()
 
         ' There is one progress step per packet (pintPacket is the last index, so the count is
         ' pintPacket + 1), plus one step for the configuration title write. Together these make
@@ -489,7 +492,7 @@ Module Mod_XJ102
             ' For example, 20 chars give 10 registers and a byte count of 20. Chr of the length
             ' needs the string to be at most 255 chars.
             pstrBytesToSend = Chr(Mod_Comm.gbytID) & Chr(16) & Chr(&HAA) & Chr(&HAA) & Chr(CInt(Len(pstrTitleAndLast) / 2 / 256)) & Chr(CInt(Len(pstrTitleAndLast) / 2 Mod 256)) & Chr(Len(pstrTitleAndLast)) & (pstrTitleAndLast)
-            pintTotFinal = 6
+            pintTotFinal = 8
         Else
             pstrBytesToSend = Chr(Mod_Comm.gbytID) & Chr(&H41) & pstrTitleAndLast
             pintTotFinal = 4
@@ -517,11 +520,11 @@ Module Mod_XJ102
                 If Len(pstrMsgTemp) > 2 Then
 
                     If Mod_Comm.MCO_funbool_ComparaCRC(pstrMsgTemp) = True Then
-                        If Asc(Mid(pstrMsgTemp, 2, 1)) <> (&HC1) Then
+                        If Asc(Mid(pstrMsgTemp, 2, 1)) <> (&HC1) AndAlso Asc(Mid(pstrMsgTemp, 2, 1)) <> (&H90) Then
                             'Saiu do while sem erro
                             Exit For
                         Else
-                            If Asc(Mid(pstrMsgTemp, 2, 1)) = (&H86) Then
+                            If Asc(Mid(pstrMsgTemp, 2, 1)) = (&HC1) OrElse Asc(Mid(pstrMsgTemp, 2, 1)) = (&H90) Then
                                 MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(pstrMsgTemp, 3, 1)) & "", MsgBoxStyle.Information)
                                 Application.UseWaitCursor = False
                                 frmPrgBar.Close()
@@ -698,6 +701,7 @@ L0:
                 pintNumRegLastBlock = prsConfig.RecordCount
             End If
             prsConfig.MoveFirst()
+            prsConfig.Close()
             pstrMsgOut = Nothing
             ' The device is read in blocks of up to 100 registers, sized from the row count of the
             ' _Modbus table. For example, 250 rows give 3 blocks, and the last block reads 50
@@ -713,6 +717,7 @@ L0:
 
             If pintNumRegLastBlock = 0 And pintNumBlocos <> 1 Then
                 pintNumBlocos = pintNumBlocos - 1
+                pintNumRegLastBlock = 100
             End If
 
             For pintBlockOffSetCount = 1 To pintNumBlocos
@@ -867,8 +872,7 @@ L0:
 
     ''' <summary>
     ''' This returns the register offset for a mnemonic. It returns -1 when the offset is null, when
-    ''' no row matches (reading after a failed Read throws and is caught), or when any other error
-    ''' occurs.
+    ''' no row matches, or when any other error occurs.
     ''' </summary>
     Public Function MDBFunInt_GetOffsetXJ102(ByVal pstrMnemonico As String) As Integer
         Try
@@ -896,9 +900,9 @@ L0:
 
             rstSystem = comTrab.ExecuteReader
 
-            rstSystem.Read()
-
-            If IsDBNull(rstSystem!Offset) = False Then
+            If rstSystem.Read() = False Then
+                MDBFunInt_GetOffsetXJ102 = -1
+            ElseIf IsDBNull(rstSystem!Offset) = False Then
                 MDBFunInt_GetOffsetXJ102 = rstSystem!Offset
             Else
                 MDBFunInt_GetOffsetXJ102 = -1
