@@ -86,16 +86,26 @@ Module Mod_XM101
                             End If
                         End If
                         rstRecordEvtUp.Update(1)
-                        rstRecordEvtUp.Close()
                     End If
+                    rstRecordEvtUp.Close()
                     rstRecordUp.MoveNext()
                 End While
             End If
             rstRecordUp.Close()
         Catch ex As Exception
             Mod_Funbool_UpdateUploadXM101 = False
+            Call Sub_CloseRst(rstRecordEvtUp)
+            Call Sub_CloseRst(rstRecordUp)
         End Try
     End Function
+
+    Private Sub Sub_CloseRst(ByRef prst As DAO.Recordset)
+        Try
+            If prst IsNot Nothing Then prst.Close()
+        Catch
+        End Try
+        prst = Nothing
+    End Sub
 
     ''' <summary>
     ''' Returns 1 when the statement runs, even if no row has this mnemonic, and 0 when it throws.
@@ -339,6 +349,7 @@ Module Mod_XM101
             ' expected.
             For intRx = 1 To gbytNumRetrans + 1
                 If MCO_FunboolEnvRecDado(intRx, strValue2, strValue, bytSizeDados, False, 50) = False Then
+                    Call Sub_CloseRst(rstRecord)
                     MsgBox(GetStrings((102 + gintLanguage)), MsgBoxStyle.Critical, GetStrings((103 + gintLanguage)))
                     frmPrgBar.Close()
                     Application.UseWaitCursor = False
@@ -375,10 +386,12 @@ Module Mod_XM101
                             Application.UseWaitCursor = False
                             frmPrgBar.Close()
                             frmMain.sbStatusBar_Panel3.Visible = False
+                            Call Sub_CloseRst(rstRecord)
                             Exit Function
                         End If
                     Else
                         MsgBox(GetStrings(106 + gintLanguage), MsgBoxStyle.Information)
+                        Call Sub_CloseRst(rstRecord)
                         Application.UseWaitCursor = False
                         frmPrgBar.Close()
                         frmMain.sbStatusBar_Panel3.Visible = False
@@ -389,6 +402,7 @@ Module Mod_XM101
                 ' attempt.
                 If intRx > gbytNumRetrans Then
                     MsgBox(GetStrings(99 + gintLanguage), MsgBoxStyle.Information)
+                    Call Sub_CloseRst(rstRecord)
                     Application.UseWaitCursor = False
                     frmPrgBar.Close()
                     frmMain.sbStatusBar_Panel3.Visible = False
@@ -403,6 +417,7 @@ Module Mod_XM101
             rstRecord.MoveNext()
 
         Loop
+        Call Sub_CloseRst(rstRecord)
 
         intcont += 1
         Call Sub_UpdatePrgBar((CInt(intcont)), False)
@@ -448,12 +463,12 @@ Module Mod_XM101
 
             If Len(strValueModbus) > 2 Then
                 If MCO_funbool_ComparaCRC(strValueModbus) = True Then
-                    ' Any valid reply whose function byte is not 193 counts as success. 193 is
-                    ' function 65 ("A") with the exception bit set. Such a reply matches neither
-                    ' branch, so the loop retries and, on the last attempt, stops with message 99.
-                    If Asc(Mid(strValueModbus, 2, 1)) <> 193 Then
+                    ' Any valid reply whose function byte is neither 193 nor 144 counts as success.
+                    ' 193 is function 65 ("A") and 144 is function 16, each with the exception bit
+                    ' set. Such a reply shows its exception code and stops the download.
+                    If Asc(Mid(strValueModbus, 2, 1)) <> 193 And Asc(Mid(strValueModbus, 2, 1)) <> 144 Then
                         Exit For
-                    ElseIf Asc(Mid(strValueModbus, 2, 1)) = 134 Then
+                    ElseIf Asc(Mid(strValueModbus, 2, 1)) = 193 Or Asc(Mid(strValueModbus, 2, 1)) = 144 Then
                         MsgBox(GetStrings((104 + gintLanguage)) & " " & Asc(Mid(strValueModbus, 3, 1)) & Chr(10))
                         Application.UseWaitCursor = False
                         frmPrgBar.Close()
@@ -491,6 +506,7 @@ Module Mod_XM101
 FunBln_DownConfig_Error:
 
         MsgBox(GetStrings((99 + gintLanguage)))
+        Call Sub_CloseRst(rstRecord)
         frmPrgBar.Close()
         frmMain.sbStatusBar_Panel3.Visible = False
         Application.UseWaitCursor = False
@@ -637,8 +653,9 @@ FunBln_DownConfig_Error:
                 ' only visited rows.
                 rstRecord.MoveLast(0)
                 lngNumRegMod = rstRecord.RecordCount
+                rstRecord.MoveFirst()
             End If
-            rstRecord.MoveFirst()
+            rstRecord.Close()
 
             strModbus = ""
             ' Registers are read in pages of 100. With 250 rows this gives 3 pages and 50 left
@@ -656,6 +673,7 @@ FunBln_DownConfig_Error:
 
             If intLin = 0 And intTotPages <> 1 Then
                 intTotPages = intTotPages - 1
+                intLin = 100
             End If
 
             For intPagNum = 1 To intTotPages
@@ -860,6 +878,9 @@ FunBln_DownConfig_Error:
 
         Catch ex
             MDBFunInt_GetOffsetXM101 = -1
+            If ReadData IsNot Nothing Then ReadData.Close()
+            If CommandBD IsNot Nothing Then CommandBD.Dispose()
+            If ConnectionBD IsNot Nothing Then ConnectionBD.Dispose()
         End Try
 
     End Function
