@@ -87,15 +87,19 @@ Module Mod_XM112
 
                         ' Update type 1 writes the edit made since Edit.
                         rsReg.Update(1, False)
-                        rsReg.Close()
                     End If
+                    rsReg.Close()
+                    rsReg = Nothing
                     rsRegOff.MoveNext()
                 End While
             End If
             rsRegOff.Close()
+            rsRegOff = Nothing
 
         Catch ex As Exception
 
+            If rsReg IsNot Nothing Then rsReg.Close()
+            If rsRegOff IsNot Nothing Then rsRegOff.Close()
             Mod_Funbool_UpdateUploadXM112 = False
 
         End Try
@@ -301,7 +305,9 @@ Module Mod_XM112
                 lintTemp2 = 0
             End If
 
-            If lrsReg("Valor").Value < &H8000 Then
+            If IsDBNull(lrsReg("Valor").Value) Then
+                'valor nulo é enviado como 0
+            ElseIf lrsReg("Valor").Value < &H8000 Then
 
                 'seta o numero de pontos decinais
                 If lrsReg("TemPontoDecimal").Value Then
@@ -389,6 +395,7 @@ Module Mod_XM112
                 lstrMensagem = Chr(lintMensagem \ 256) & Chr(lintMensagem Mod 256)
             End If
         End While
+        lrsReg.Close()
 
         sub_SettingPartProg(1, IndexPonteiro + lintEndereco)
         frmMain.sbStatusBar_Panel3.Minimum = 0
@@ -541,9 +548,9 @@ Module Mod_XM112
                     If MCO_funbool_ComparaCRC(lstrResposta) Then
 
                         'checa msg NAO Confirmar
-                        If Asc(Mid$(lstrResposta, 2, 1)) <> &HC1 Then
+                        If Asc(Mid$(lstrResposta, 2, 1)) <> &HC1 AndAlso Asc(Mid$(lstrResposta, 2, 1)) <> &H90 Then
                             Exit For
-                        ElseIf (Asc(Mid$(lstrResposta, 2, 1)) = &H86) Then
+                        ElseIf (Asc(Mid$(lstrResposta, 2, 1)) = &H90) Then
 
                             MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid$(lstrResposta, 3, 1)) & "", MsgBoxStyle.Information)
 
@@ -725,10 +732,9 @@ TrataErro:
                 ' DAO counts only visited rows, so MoveLast is needed before RecordCount.
                 lrsRegOff.MoveLast(0)
                 lintCount = lrsRegOff.RecordCount
+                lrsRegOff.MoveFirst()
             End If
-            ' On an empty table this MoveFirst raises. There is no handler here, so the error
-            ' reaches the caller.
-            lrsRegOff.MoveFirst()
+            lrsRegOff.Close()
             TempString = Nothing
 
             ' Reads go in parts of 100 registers. Example: 250 rows give 3 parts, reading 100
@@ -743,6 +749,7 @@ TrataErro:
             'verifica o resto
             If (lintResto = 0) And (lintNumPart <> 1) Then
                 lintNumPart = lintNumPart - 1
+                lintResto = 100
             End If
 
             ' Addresses come from the row count, not from stored offsets, so _Modbus is expected
@@ -968,6 +975,9 @@ Label1:
 
         Catch ex As Exception
 
+            If sdr IsNot Nothing Then sdr.Close()
+            If objCMD IsNot Nothing Then objCMD.Dispose()
+            If objCnn IsNot Nothing Then objCnn.Dispose()
             MDBFunInt_GetOffsetXM112 = -1
 
         End Try
