@@ -96,8 +96,8 @@ Module Mod_XM152
 
 
                         RecArqTrab.Update()
-                        RecArqTrab.Close()
                     End If
+                    RecArqTrab.Close()
 
                     RecArqTrabMB152.MoveNext()
                 End While
@@ -280,6 +280,7 @@ Module Mod_XM152
         Dim vetString As Integer = 0
         Dim total_byte As Integer
 
+        RecArqTrabDown.Close()
         strSQL = "SELECT * FROM " & lNomeEquipDB & "_Config Where Escrita = " & -1 & " ORDER BY Offset ASC; "
         RecArqTrabDown = gdbTrab.OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
 
@@ -306,11 +307,11 @@ Module Mod_XM152
 
             ' Stored values of 32768 and above are read back as negative. For example, 65526
             ' becomes -10 before it is scaled.
-            If RecArqTrabDown.Fields("Valor").Value < 32768 Then
+            If Valor < 32768 Then
 
-                Valor = CType(RecArqTrabDown.Fields("Valor").Value, Single)
+                Valor = CType(Valor, Single)
             Else
-                Valor = (65536 - RecArqTrabDown.Fields("Valor").Value) * -1
+                Valor = (65536 - Valor) * -1
 
             End If
 
@@ -448,6 +449,7 @@ Module Mod_XM152
 
         End While
 
+        RecArqTrabDown.Close()
 
         ' The count covers vetString + 1 register packets plus the configuration-name packet.
         ' Pacote2 reaches vetString + 2 after the final increment.
@@ -623,13 +625,13 @@ Module Mod_XM152
                 If Len(strBufferOut) > 2 Then
 
                     If MCO_funbool_ComparaCRC(strBufferOut) = True Then
-                        ' Any reply function byte other than 0xC1 is accepted and ends the
+                        ' Any reply function byte other than 0xC1 or 0x90 is accepted and ends the
                         ' retries.
-                        If Asc(Mid(strBufferOut, 2, 1)) <> &HC1 Then
+                        If Asc(Mid(strBufferOut, 2, 1)) <> &HC1 And Asc(Mid(strBufferOut, 2, 1)) <> &H90 Then
                             Exit For
                         Else
 
-                            If Asc(Mid(strBufferOut, 2, 1)) = &H86 Then
+                            If Asc(Mid(strBufferOut, 2, 1)) = &HC1 Or Asc(Mid(strBufferOut, 2, 1)) = &H90 Then
                                 Call MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strBufferOut, 3, 1)) & ".", MsgBoxStyle.Information)
                                 Application.UseWaitCursor = False
                                 frmPrgBar.Close()
@@ -838,6 +840,7 @@ OpenExcpHandler:
         End If
 
         RecArqTrab.MoveFirst()
+        RecArqTrab.Close()
 
         bytRecBuffer = Nothing
 
@@ -861,6 +864,7 @@ OpenExcpHandler:
         If RegsRemainLastPacket = 0 And NumPackets <> 1 Then
 
             NumPackets = NumPackets - 1
+            RegsRemainLastPacket = 100
 
         End If
 
@@ -1093,6 +1097,9 @@ OpenExcpHandler:
 
         Catch ex As Exception
             MDBFunInt_GetOffsetXM152 = -1
+            If objRs IsNot Nothing Then objRs.Close()
+            objCmd.Dispose()
+            objCn.Dispose()
         End Try
 
     End Function
