@@ -261,8 +261,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -395,8 +398,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -484,8 +490,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -576,8 +585,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -653,8 +665,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -805,8 +820,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -939,8 +957,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1027,8 +1048,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
     End Sub
@@ -1138,8 +1162,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1271,8 +1298,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1351,8 +1381,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1419,8 +1452,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1490,8 +1526,11 @@ Public Class frmADLogger
 
         Finally
 
-            rs.Close()
-            gdbADLog.Close()
+            Try
+                If rs IsNot Nothing Then rs.Close()
+                gdbADLog.Close()
+            Catch ex As Exception
+            End Try
 
         End Try
 
@@ -1595,6 +1634,8 @@ Public Class frmADLogger
             End If
 
         Catch ex As Exception
+
+            MsgBox("Não foi possível carregar a lista de usuários!", MsgBoxStyle.Critical)
 
         Finally
 
