@@ -396,10 +396,13 @@ Public Class frmC200_Config
             objCommand.Dispose()
 
         Catch ex As Exception
+            If Not objConnection Is Nothing Then objConnection.Dispose()
+            If Not objCommand Is Nothing Then objCommand.Dispose()
+            MsgBox("Error unexpected.", MsgBoxStyle.Critical)
         End Try
 
 
-        ' This runs even when the block above failed, because its catch ignores every error.
+        ' This runs even when the block above failed, because its catch only reports the error.
         Sub_AtualizaGridAlarmeC200()
 
 
@@ -959,6 +962,7 @@ L0:
                     nUDLimiteHi.Value = sng
                 Catch ex As Exception
                     nUDLimiteHi.Value = 1
+                    FunBlnUpdateControlsC200 = False
                 End Try
             Else
                 nUDLimiteHi.Value = 1
@@ -1285,7 +1289,9 @@ L0:
         '-------L SUPERIOR------
         '-------Retransmissao PV
 
-        blnErroNoRegisto = FunblnSaveDBCtrlRetrans(intPDecimal)
+        If Not FunblnSaveDBCtrlRetrans(intPDecimal) Then
+            blnErroNoRegisto = False
+        End If
 
         Dim strTextoDisplay As String = txtTextoDisplay.Text
 
@@ -1606,7 +1612,7 @@ L0:
                         End If
                         '
                     Else
-                        If CInt(sNumRows.Fields.Item("ValorMaximo").Value And &H8000) = &H8000 Then
+                        If CInt(sObjBussinesC200.GetIndMax(fintCanal) And &H8000) = &H8000 Then
                             'REQ 473
                             nUpDowIndMax.Value = -1 * (65536 - sObjBussinesC200.GetIndMax(fintCanal))
                         Else
@@ -1636,7 +1642,7 @@ L0:
                         End If
                         '
                     Else
-                        If CInt(sNumRows.Fields.Item("ValorMinimo").Value And &H8000) = &H8000 Then
+                        If CInt(sObjBussinesC200.GetIndMin(fintCanal) And &H8000) = &H8000 Then
                             'REQ 473
                             nUpDowIndMin.Value = -1 * (65536 - sObjBussinesC200.GetIndMin(fintCanal))
                         Else
@@ -1790,6 +1796,8 @@ L0:
         Dim sng As Single
         Dim sQuery As String
         Dim sNomeEq As String
+        Dim intDecimalesAnt As Integer
+        Dim decValor As Decimal
 
         'INICIO -  REQ 042 - PONTO DECIMAL
         intDivMax = 0
@@ -1802,7 +1810,7 @@ L0:
         sNomeEq = ""
 
 
-        ' Any exception ends the handler silently, including a Value set outside a control's
+        ' Any exception ends the handler with a message, including a Value set outside a control's
         ' current limits. Controls after the failing one keep their old limits and format.
         Try
             Sub_GetIDandNomeEqui(Index, sNomeEq)
@@ -1812,6 +1820,7 @@ L0:
                 Exit Sub
             End If
 
+            intDecimalesAnt = CInt(10 ^ Math.Max(fintPDecimal, 0))
             fintPDecimal = cmbPontoDecimal.SelectedIndex
 
             intTipoSensor = cmbTipoSensor.SelectedIndex
@@ -1846,6 +1855,7 @@ L0:
             End With
 
             sNumRows.Close()
+            sNumRows = Nothing
 
             ' IndMax and IndMin are raw limits. Dividing by 10^decimals gives display limits, and
             ' the increment is one unit of the last digit. IndMax 30000 at two places gives a
@@ -1966,40 +1976,47 @@ L0:
 
             '-----
             'RAIZ QUADRADO UpDown
+            ' The value is rescaled before Maximum is set, because NumericUpDown pulls a value above
+            ' a new Maximum down to it. At two places, 10000 at none becomes 100.00, and a result
+            ' above intDivMax is set to intDivMax.
+            decValor = nUDLimiteHi.Value * intDecimalesAnt / intDecimales
             nUDLimiteHi.Maximum = intDivMax
-            ' Maximum is set before the value is divided. NumericUpDown pulls a value above the
-            ' new Maximum down to it first. If intDivMax is 300 at two places, a value of 10000
-            ' becomes 300 and then 3.00.
             nUDLimiteHi.Minimum = 0
-            nUDLimiteHi.Value = nUDLimiteHi.Value / intDecimales
+            nUDLimiteHi.Value = Math.Min(decValor, intDivMax)
             nUDLimiteHi.Increment = sngDiferenca
             nUDLimiteHi.DecimalPlaces = intStepSize
 
             '-----
             'RAIZ QUADRADO UpDown
+            decValor = nUDLimiteLow.Value * intDecimalesAnt / intDecimales
             nUDLimiteLow.Maximum = intDivMax
             nUDLimiteLow.Minimum = 0
-            nUDLimiteLow.Value = nUDLimiteLow.Value / intDecimales
+            nUDLimiteLow.Value = Math.Min(decValor, intDivMax)
             nUDLimiteLow.Increment = sngDiferenca
             nUDLimiteLow.DecimalPlaces = intStepSize
 
             '-----
             'RAIZ QUADRADO UpDown
+            decValor = nUD_SQR_Fator.Value * intDecimalesAnt / intDecimales
             nUD_SQR_Fator.Maximum = intDivMax
             ' The factor keeps a minimum of one unit of the last digit, so two places give 0.01.
             nUD_SQR_Fator.Minimum = 1 / intDecimales
-            nUD_SQR_Fator.Value = nUD_SQR_Fator.Value / intDecimales
+            nUD_SQR_Fator.Value = Math.Min(decValor, intDivMax)
             nUD_SQR_Fator.Increment = sngDiferenca
             nUD_SQR_Fator.DecimalPlaces = intStepSize
 
 
-            If cmbPontoDecimal.SelectedIndex <> sObjBussinesC200.GetTipoSensor Then
+            sQuery = "SELECT * FROM [" & sNomeEq & "_Config] WHERE Mnemonico = 'PD01' ;"
+            sng = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", sQuery, "Mnemonico")
+            If cmbPontoDecimal.SelectedIndex <> sng Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
                     frmMain.Sub_IndicarMudanca(True)
                 End If
             End If
 
         Catch ex As Exception
+            If Not sNumRows Is Nothing Then sNumRows.Close()
+            MsgBox("Error unexpected.", MsgBoxStyle.Critical)
         End Try
 
     End Sub
