@@ -87,6 +87,7 @@ Public Class frmC200_MonitoraStatus
                 End While
             Else
                 funbln_GetStatusAlarm = Not funbln_GetStatusAlarm
+                ldbTable.Close()
                 Exit Function
 
             End If
@@ -95,6 +96,7 @@ Public Class frmC200_MonitoraStatus
 
             funbln_GetStatusAlarm = True
         Catch ex As Exception
+            If ldbTable IsNot Nothing Then ldbTable.Close()
             funbln_GetStatusAlarm = False
         End Try
 
@@ -206,6 +208,7 @@ Public Class frmC200_MonitoraStatus
                 lintOffSet = ldbTable!Offset
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
+                ldbTable.Close()
                 Exit Sub
             End If
 
@@ -251,6 +254,7 @@ Public Class frmC200_MonitoraStatus
                 lintOffSet = ldbTable!Offset
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
+                ldbTable.Close()
                 Exit Sub
             End If
 
@@ -291,6 +295,7 @@ Public Class frmC200_MonitoraStatus
                 lintOffSet = ldbTable!Offset
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
+                ldbTable.Close()
                 Exit Sub
             End If
 
@@ -331,6 +336,7 @@ Public Class frmC200_MonitoraStatus
                 lintOffSet = ldbTable!Offset
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
+                ldbTable.Close()
                 Exit Sub
             End If
 
