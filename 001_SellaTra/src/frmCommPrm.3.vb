@@ -176,6 +176,7 @@ Partial Public Class frmCommPrm
                 If Not (MCO_FunboolEnvRecDado(lintTentativa, lstrCommand, lstrReceivedPacket, 7, False, 500)) Then
                     MsgBox(GetStrings(102 + gintLanguage), MsgBoxStyle.Critical, GetStrings(102 + gintLanguage))
                     lblInformacao1.Text = GetStrings(203 + gintLanguage)
+                    Application.UseWaitCursor = False
                     Return False
                 End If
                 ' Pending window messages are processed between serial exchanges; TCP skips this.
@@ -252,7 +253,7 @@ Partial Public Class frmCommPrm
                             Else
                                 'LE DR
                                 lintTmp1 = Asc(Mid(lstrReceivedPacket, 4, 1)) * 256 + Asc(Mid(lstrReceivedPacket, 5, 1))
-                                If (pintID = 10) Or (pintID = 11) Or (pintID >= 12) And (pintID <= 15) Or (pintID = 22) Or (pintID = 24) Or (pintID = 25) Or (pintID = 27) Or (pintID = 30) Then
+                                If (pintID = 10) Or (pintID = 11) Or (pintID >= 12) And (pintID <= 15) Or (pintID = 22) Or (pintID = 24) Or (pintID = 25) Or (pintID = 27) Or (pintID = 30) Or (pintID = 31) Then
 
                                     ' lintTmpIndexP1 still carries the +3 shift from the baud
                                     ' step, so subtracting 3 gives back the raw baud code, which
@@ -409,6 +410,7 @@ L1:
                 If Not (MCO_FunboolEnvRecDado(lintTentativa, lstrCommand, lstrReceivedPacket, lintTmp4, False, 100)) Then
                     MsgBox(GetStrings(102 + gintLanguage), MsgBoxStyle.Critical, GetStrings(102 + gintLanguage))
                     lblInformacao1.Text = GetStrings(203 + gintLanguage)
+                    Application.UseWaitCursor = False
                     Return False
                 End If
                 If gbytTipoConexao < 2 Then
