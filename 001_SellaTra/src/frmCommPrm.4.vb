@@ -79,8 +79,8 @@ Partial Public Class frmCommPrm
             If gbytTipoConexao < 2 Then Application.DoEvents()
             MCO_Sub_GeraCRC_TCP_Com(lstrReply)
 
-            ' Replies of two bytes or fewer are not parsed and end at the message after this
-            ' block.
+            ' Replies of two bytes or fewer are not parsed and are retried, ending at the message
+            ' after this block on the last attempt.
             If Len(lstrReply) > 2 Then
                 If MCO_funbool_ComparaCRC(lstrReply) Then
                     If Asc(Mid(lstrReply, 1, 1)) = pintAddress Then
@@ -279,8 +279,8 @@ Partial Public Class frmCommPrm
                         Exit Function
                     End If
                 Else
-                    ' A bad CRC does not leave here, so it falls through to the general failure
-                    ' message below.
+                    ' A bad CRC does not leave here, so it falls through to the retry check
+                    ' below.
                     MsgBox(GetStrings(106 + gintLanguage), MsgBoxStyle.Information)
                     lblInformacao1.Text = GetStrings(203 + gintLanguage)
                     Application.UseWaitCursor = False
@@ -288,7 +288,7 @@ Partial Public Class frmCommPrm
                 End If
             End If
 
-            If lintI > 0 Then
+            If lintI = 5 Then
                 MsgBox(GetStrings(99 + gintLanguage), MsgBoxStyle.OkOnly)
                 lblInformacao1.Text = GetStrings(203 + gintLanguage)
                 Application.UseWaitCursor = False
