@@ -74,6 +74,7 @@ Partial Friend Class frmConfigDM310
             ' refused, while 2.9 and 3.0 go on. Other sensor signals skip the version test.
             If (firmware_Version < 2 Or (firmware_Version = 2 And firmware_Revision < 9)) And (sensorSignal = 1) Then
                 MsgBox(GetStrings(633 + gintLanguage), MsgBoxStyle.Information)
+                frmMain.sub_AjustaMenuToolBar(frmMain.MnuDownload, , , False, frmMain._tbToolBar_Download, , , False)
                 Exit Sub
             End If
             '----------------------------------------------------------------------------------
