@@ -126,7 +126,7 @@ Partial Friend Class frmConfigDM310
 
             vQtdeRegLe = vRSParam.RecordCount
         End If
-        vRSParam.MoveFirst()
+        vRSParam.Close()
         vBuffer = vbNullString
         'OBTENDO A QUANTIDADE DE LEITURAS
         'COMPLETAS A PARTIR DO TOTAL
@@ -144,6 +144,7 @@ Partial Friend Class frmConfigDM310
 
         If ((vQtdeRegLeLastTime = 0) And (vQtdeLeiturasCompletas <> 1)) Then
             vQtdeLeiturasCompletas = vQtdeLeiturasCompletas - 1
+            vQtdeRegLeLastTime = 100
         End If
 
         For vx1 = 1 To vQtdeLeiturasCompletas
