@@ -313,6 +313,7 @@ ErrOnClick:
         ' below.
         strSQL = "SELECT * FROM [Equip_Detail] WHERE Index = " & intTipoEqui & " AND TipoSensor = " & cmbTipoSensor.SelectedIndex & ""
         rsP = gdbConst.OpenRecordset(strSQL, RecordsetTypeEnum.dbOpenDynaset)
+        Try
 
         If Not rsP.EOF Then
             If rsP.Fields("TipoSensor").Value = 8 Then
@@ -396,7 +397,9 @@ ErrOnClick:
         Else
             MsgBox(GetStrings(224 + gintLanguage), MsgBoxStyle.Critical)
         End If
-        rsP.Close()
+        Finally
+            rsP.Close()
+        End Try
 
     End Sub
 
