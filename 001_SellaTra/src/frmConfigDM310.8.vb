@@ -330,7 +330,8 @@ Partial Friend Class frmConfigDM310
 
         'Modo_Rele
         If cmdModoRele2.SelectedIndex = -1 Then
-            cmdModoRele1.SelectedIndex = 0
+            gStrParamCanal(1).Modo_Rele = cmdModoRele1.SelectedIndex
+            cmdModoRele2.SelectedIndex = 0
         ElseIf cmdModoRele2.SelectedIndex = 0 And cmdModoRele1.SelectedIndex = 0 Then
             gStrParamCanal(1).Modo_Rele = 0
         ElseIf cmdModoRele2.SelectedIndex = 0 And cmdModoRele1.SelectedIndex = 1 Then
