@@ -84,7 +84,7 @@ Partial Friend Class frmConfigDM310
 
 	Private Sub cmdModoRele2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmdModoRele2.SelectedIndexChanged
 		' Relay 2 mode is bit &H2 of the same channel 1 Modo_Rele.
-		If cmdModoRele2.SelectedIndex <> (gStrParamCanal(1).Modo_Rele And &H2S) Then
+		If cmdModoRele2.SelectedIndex <> ((gStrParamCanal(1).Modo_Rele And &H2S) \ &H2S) Then
 			AtualizaArrayDMSemAlarme()
 
 			' Se estiver um ficheiro de configurações aberto ou gravado, MARCAR COMO MUDADO
