@@ -153,6 +153,7 @@ Partial Public Class frmDL200_Comm
 
             Application.UseWaitCursor = False
         Catch ex As Exception
+            MsgBox("Erro ao baixar arquivos: " & ex.Message, MsgBoxStyle.Critical)
             Application.UseWaitCursor = False
         End Try
 
