@@ -190,6 +190,9 @@ Fim_ValidIP:
 
             If Not res Then
                 MsgBox("Não foi possível salvar os dados da Regra: " & canal & ". Download abortado!", MsgBoxStyle.Critical)
+                cmdDownload.Enabled = True
+                Application.UseWaitCursor = False
+                Exit Function
             End If
             cmdDownload.Enabled = True
         End If
@@ -250,6 +253,20 @@ Fim_ValidIP:
                 '*********************************************
                 '   Acessar a tabela de regras:deviceDL200ID_Config
                 '*********************************************
+                lngIDCanal = 0
+                lngIDIni = 0
+                intFuncao = 0
+                intFormatacao = 0
+                intFifo = 0
+                lngIDFin = 0
+                intIntervalo = 0
+                intMath = 0
+                intMedia = 0
+                dataInicial = Nothing
+                horaInicial = Nothing
+                dataFinal = Nothing
+                horaFinal = Nothing
+                strnomearquivo = ""
                 sqlBanco1 = "SELECT * FROM " & strnomeequip & "_Config" & " WHERE Regra = " & iReg & " ;"
 
                 rdcBanco1 = gdbTrab.OpenRecordset(sqlBanco1, RecordsetTypeEnum.dbOpenDynaset)
