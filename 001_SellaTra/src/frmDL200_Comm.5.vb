@@ -183,6 +183,7 @@ Partial Public Class frmDL200_Comm
                                             & " WHERE Regra = " _
                                             & intNumRegrasDL200 & " ;"
                             TBRegras = gdbTrab.OpenRecordset(strCmmd, RecordsetTypeEnum.dbOpenDynaset)
+                            Try
 
                             ' Only the first row for this rule is edited. If the table has no row
                             ' for the rule, nothing is written, yet the rule is still marked as
@@ -219,7 +220,9 @@ Partial Public Class frmDL200_Comm
                                 TBRegras.Update()
 
                             End If
-                            TBRegras.Close()
+                            Finally
+                                TBRegras.Close()
+                            End Try
                             ' Exit For leaves the retry loop as soon as a non-empty reply has been
                             ' handled.
                             Sub_ControlPicUplRegras(intNumRegrasDL200, True)
