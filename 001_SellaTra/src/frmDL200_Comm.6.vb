@@ -361,6 +361,7 @@ Partial Public Class frmDL200_Comm
 
     Private Sub ListView1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ListView1.SelectedIndexChanged
 
+        If ListView1.Items.Count = 0 Then Exit Sub
         Dim ItemX As String = ListView1.Items(0).Text
     End Sub
 
@@ -503,6 +504,10 @@ Partial Public Class frmDL200_Comm
                 If Err.Number = 5 Then
                     Application.UseWaitCursor = False
                     MsgBox("Não existe arquivo selecionado! Função Baixar arquivo não pode continuar.", MsgBoxStyle.Critical)
+                Else
+                    Application.UseWaitCursor = False
+                    frmMain.tmrOnLineComm.Enabled = True
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End If
             End Try
         Else
@@ -553,6 +558,11 @@ Partial Public Class frmDL200_Comm
                 ' Int16 counter: a list with more than 32767 rows would overflow it.
                 Dim DimBaixarTodosArquivos As Int16
 
+                If ListView1.Items.Count = 0 Then
+                    MsgBox("Não existe arquivo selecionado! Função Baixar arquivo não pode continuar.", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
                 For DimBaixarTodosArquivos = 0 To (ListView1.Items.Count - 1)
 
                     If (txtFileOpened.Text.Length > 0 And ListView1.Items(DimBaixarTodosArquivos).SubItems(0).Text.Length > 0) Then
@@ -581,7 +591,9 @@ Partial Public Class frmDL200_Comm
                         gstructBaixarTodosArquivos(DimBaixarTodosArquivos).Caminho = gstrArquivoDL200
                         gstructBaixarTodosArquivos(DimBaixarTodosArquivos).slngTamanho = glngNumFramesDL200BaixarArquivo
                     Else
+                        Application.UseWaitCursor = False
                         MsgBox("É necessário selecionar um caminho para download do arquivo!", MsgBoxStyle.Exclamation)
+                        Exit Sub
                     End If
 
                 Next DimBaixarTodosArquivos
