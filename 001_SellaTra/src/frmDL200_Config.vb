@@ -302,6 +302,7 @@ Friend Class frmDL200_Config
         Dim lstrSQL As String = "SELECT * FROM " & lstrTableName & "_Config WHERE NomeArquivo = '" & Replace(pstrNomeArquivo, "'", "''") & "' ;"
 
         Dim lrstNomeArq As DAO.Recordset = gdbTrab.OpenRecordset(lstrSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Try
 
         If lrstNomeArq.EOF = False Then
             If lrstNomeArq.Fields("Regra").Value <> pintCanal Then
@@ -313,6 +314,9 @@ Friend Class frmDL200_Config
         Else
             Return False
         End If
+        Finally
+            lrstNomeArq.Close()
+        End Try
 
     End Function
 
@@ -325,6 +329,7 @@ Friend Class frmDL200_Config
         Dim lstrSQL As String = "SELECT * FROM " & lstrTableName & "_Config WHERE Regra = " & pintRegra & " ;"
 
         Dim lrstNomeArq As DAO.Recordset = gdbTrab.OpenRecordset(lstrSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Try
 
         If lrstNomeArq.EOF = False Then
             pstrNomeRegra = lrstNomeArq.Fields("NomeArquivo").Value
@@ -333,6 +338,9 @@ Friend Class frmDL200_Config
         Else
             Return False
         End If
+        Finally
+            lrstNomeArq.Close()
+        End Try
 
     End Function
 
