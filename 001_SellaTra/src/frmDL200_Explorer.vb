@@ -388,7 +388,7 @@ Public Class frmDL200_Explorer
 
                 If Not IsNothing(lNodeParent) Then ' O node clicado é o grupo raiz?
 
-                    If lNoderoot_selected.Name = "nCConfig" Or lNodeSelected.Name = "nCConfig" Then
+                    If (Not IsNothing(lNoderoot_selected) AndAlso lNoderoot_selected.Name = "nCConfig") OrElse lNodeSelected.Name = "nCConfig" Then
                         '   Habilita o menu e coloca o índice do canal copiado no menu
 
                         ' Salva os dados do canal anterior
@@ -659,7 +659,7 @@ Public Class frmDL200_Explorer
 
 
                 ' Obtém os dados pertinentes aos ajustes do Canal selecionado
-                blnOk = frmDL200_Config.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210)
+                blnOk = frmDL200_Config.FunBlnGetBDDadosCanal(CShort(trwDL200Config.SelectedNode.Index + 1))
                 ' Checa se houve problema ao salvar os dados
                 If Not blnOk Then
                     MsgBox("Não foi possível salvar os dados do canal: " & fintCanalCopiadoXM210, vbCritical)
@@ -703,7 +703,7 @@ Public Class frmDL200_Explorer
         If MnuColarTodos.CheckState = CheckState.Checked Then
             Dim blnOk As Boolean = FunBlnColarTodosCanais()
             ' Obtém os dados pertinentes aos ajustes do Canal selecionado
-            blnOk = frmDL200_Config.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210)
+            blnOk = frmDL200_Config.FunBlnGetBDDadosCanal(CShort(trwDL200Config.SelectedNode.Index + 1))
             ' Checa se houve problema ao salvar os dados
             If Not blnOk Then
                 MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Critical)
