@@ -302,7 +302,7 @@ Partial Public Class frmDM310_Chart
 
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NButton1.Click
         Try
-            Dim psd As New PageSetupDialog
+            Using psd As New PageSetupDialog
 
             ' Initialize dialog
             psd.PrinterSettings = m_PrintDocument.PrinterSettings
@@ -318,9 +318,11 @@ Partial Public Class frmDM310_Chart
             m_PrintDocument.DefaultPageSettings = psd.PageSettings
 
             ' Preview print document
-            Dim ppd As New PrintPreviewDialog
+            Using ppd As New PrintPreviewDialog
             ppd.Document = m_PrintDocument
             ppd.ShowDialog()
+            End Using
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
