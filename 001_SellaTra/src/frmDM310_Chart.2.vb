@@ -20,10 +20,10 @@ Partial Public Class frmDM310_Chart
         frmMain.Show()
         ' Runs after InitializeComponent, so the designer-created controls already exist here.
         Initialize()
-        ' "hh" is a 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09. Both labels
+        ' "HH" is a 24-hour clock, so 14:05:09 shows as 14:05:09. Both labels
         ' start at the same moment.
-        lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
         m_DataCursorTool = New NDataCursorTool
         m_DataZoomTool = New NDataZoomTool
 
