@@ -365,8 +365,8 @@ Partial Public Class frmDM310_Chart
 
             linearScale = New Nevron.Chart.NLinearScaleConfigurator()
             m_AxDeepPink_C15.ScaleConfigurator = linearScale
-            linearScale.RulerStyle.FillStyle = New Nevron.GraphicsCore.NColorFillStyle(Color.DarkViolet)
-            linearScale.RulerStyle.BorderStyle.Color = Color.DarkViolet
+            linearScale.RulerStyle.FillStyle = New Nevron.GraphicsCore.NColorFillStyle(Color.DeepPink)
+            linearScale.RulerStyle.BorderStyle.Color = Color.DeepPink
             linearScale.InnerMajorTickStyle.LineStyle.Color = Color.DeepPink
             linearScale.OuterMajorTickStyle.LineStyle.Color = Color.DeepPink
             linearScale.MajorGridStyle.ShowAtWalls = New Nevron.Chart.ChartWallType() {Nevron.Chart.ChartWallType.Left, Nevron.Chart.ChartWallType.Back}
@@ -375,7 +375,7 @@ Partial Public Class frmDM310_Chart
 
             linearScale = New Nevron.Chart.NLinearScaleConfigurator()
             m_AxLightBlue_C16.ScaleConfigurator = linearScale
-            linearScale.RulerStyle.FillStyle = New Nevron.GraphicsCore.NColorFillStyle(Color.DarkViolet)
+            linearScale.RulerStyle.FillStyle = New Nevron.GraphicsCore.NColorFillStyle(Color.LightBlue)
             linearScale.RulerStyle.BorderStyle.Color = Color.LightBlue
             linearScale.InnerMajorTickStyle.LineStyle.Color = Color.LightBlue
             linearScale.OuterMajorTickStyle.LineStyle.Color = Color.LightBlue
