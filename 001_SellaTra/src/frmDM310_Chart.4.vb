@@ -31,6 +31,7 @@ Partial Public Class frmDM310_Chart
         ' picker values that UpdatePreviewChart writes below do not rebuild the paging view. It is
         ' cleared again at the end of this handler.
         Me.fblnCameFromScroll = True
+        Try
         Call Me.ShowSeriesChart()
 
         Me.UpdatePreviewChart()
@@ -57,11 +58,12 @@ Partial Public Class frmDM310_Chart
 
             'ABRINDO A TABELA DE HISTORICO E LISTANDO O REGISTRO QUE CONTEM A DATA E HORA 
 
-            Dim pDB As DAO.Database
-            Dim pRecordHistorico As DAO.Recordset
+            Dim pDB As DAO.Database = Nothing
+            Dim pRecordHistorico As DAO.Recordset = Nothing
 
             ' The history database is opened on every scroll change while this tool is selected
             ' and closed at the end, with the recordset closed before its database.
+            Try
             pDB = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
             Dim strSQLHistorico As String
@@ -107,13 +109,17 @@ Partial Public Class frmDM310_Chart
                 Next
             End If
 
-            pRecordHistorico.Close()
-            pDB.Close()
+            Finally
+                If pRecordHistorico IsNot Nothing Then pRecordHistorico.Close()
+                If pDB IsNot Nothing Then pDB.Close()
+            End Try
         End If
         Me.XAxisTextBox.Text = CStr(Date.FromOADate(Me.m_HorizontalAxisCursor.Value))
         Me.YAxisTextBox.Text = Math.Round(Me.m_VerticalAxisCursor.Value, 3).ToString()
 
+        Finally
         Me.fblnCameFromScroll = False
+        End Try
     End Sub
 
     Private Sub UpdatePreviewChart()
@@ -147,15 +153,17 @@ Partial Public Class frmDM310_Chart
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
 
-            ' Only the hours, minutes and seconds of the picker difference are kept. So 1 day
-            ' 02:30:00 gives 02:30:00, selects the hours option and sets nUDHoras to 2, dropping
-            ' the 30 minutes.
-            ts2 = New TimeSpan((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
+            ' The days, hours, minutes and seconds of the picker difference are kept, and the
+            ' largest nonzero unit selects the option. So 1 day 02:30:00 selects the days option
+            ' and sets nUDDias to 1. nUDDias is set first, as the days option rebuilds the view from
+            ' it and nUDDias has no handler of its own.
+            ts2 = New TimeSpan((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Days, _
+                               (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
                                (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _
                                (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds)
             If Math.Abs(ts2.Days) > 0 Then
-                Me.optDias.Checked = True
                 Me.nUDDias.Value = ts2.Days
+                Me.optDias.Checked = True
             ElseIf Math.Abs(ts2.Hours) > 0 Then
                 Me.optHoras.Checked = True
                 Me.nUDHoras.Value = ts2.Hours
@@ -277,7 +285,7 @@ Partial Public Class frmDM310_Chart
 
             End If
             Me.chartControl.Charts(0).Axis(StandardAxis.Bottom).PagingView = tmDateTime
-            Me.chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            Me.AddAxisScrollToolOnce()
 
             Me.MaskedTextBox1.Text = TimeSerial((dthDataHoraFinal - dthDataHoraInicial).Hours, _
                                                 (dthDataHoraFinal - dthDataHoraInicial).Minutes, _
@@ -305,6 +313,13 @@ Partial Public Class frmDM310_Chart
         Catch ex As Exception
             MsgBox("Internal error!", MsgBoxStyle.Critical)
         End Try
+    End Sub
+
+    Private Sub AddAxisScrollToolOnce()
+        For Each tool As Object In Me.chartControl.Controller.Tools
+            If TypeOf tool Is NAxisScrollTool Then Exit Sub
+        Next
+        Me.chartControl.Controller.Tools.Add(New NAxisScrollTool())
     End Sub
 
 #End Region
