@@ -380,21 +380,21 @@ Partial Public Class frmDM310_Chart
             ' no effect on the chart.
             Me.m_Chart.Axis(StandardAxis.PrimaryX).PagingView = objView
 
-            Me.chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            Me.AddAxisScrollToolOnce()
 
             ' Raised before the pickers are assigned below and lowered right after them, so it is
             ' True only during these programmatic changes.
             fblnControlChart = True
 
-            ' In this format string, hh is the 12-hour field. For example, 14:00:00 is shown as
-            ' 02:00:00.
-            lblTimeInicial.Text = Format(objStartTime - VisibleAxis, "hh:mm:ss")
+            ' In this format string, HH is the 24-hour field. For example, 14:00:00 is shown as
+            ' 14:00:00.
+            lblTimeInicial.Text = Format(objStartTime - VisibleAxis, "HH:mm:ss")
             dtpTimeInicial.Value = objStartTime - VisibleAxis
             dtpDataInicial.Value = objStartTime - VisibleAxis
             ' pReturn holds the window start, so objStartTime - pReturn below equals VisibleAxis.
             pReturn = objStartTime - VisibleAxis
 
-            lblTimeFinal.Text = Format(objStartTime, "hh:mm:ss")
+            lblTimeFinal.Text = Format(objStartTime, "HH:mm:ss")
             dtpTimeFinal.Value = objStartTime
             dtpDataFinal.Value = objStartTime
 
