@@ -111,7 +111,7 @@ Partial Public Class frmDM310_Chart
                 If i <> lintNumOfCanais + 1 Then
                     lst.Fields("Canal_" & i).Value = 0
                 Else
-                    lst.Fields("TAMB").Value = 0
+                    lst.Fields("TempAmbiente").Value = 0
                 End If
 
             Else
@@ -155,7 +155,9 @@ Partial Public Class frmDM310_Chart
         ' reads.
         lst.Update(, 0)
         lst.Close()
+        lst = Nothing
         lconDB.Close()
+        lconDB = Nothing
 
         ' With item 3 selected, the new row is stored, but the series are not reloaded. Only the
         ' scroll bar is shown and the chart is repainted with the data it already has.
@@ -223,6 +225,8 @@ Partial Public Class frmDM310_Chart
         Exit Function
 
 ErrorHandler:
+        If Not lst Is Nothing Then lst.Close()
+        If Not lconDB Is Nothing Then lconDB.Close()
         Exit Function
     End Function
 
@@ -342,8 +346,8 @@ ErrorHandler:
         ' setup the analog scale labels to display time on the axis
         Dim timeConfigurator As NDateTimeScaleConfigurator = New NDateTimeScaleConfigurator
         timeConfigurator.EnableUnitSensitiveFormatting = False
-        ' hh is the 12-hour clock with no AM/PM marker, so 14:05:00 is shown as 02:05:00.
-        timeConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        ' HH is the 24-hour clock, so 14:05:00 is shown as 14:05:00.
+        timeConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         ' Labels are rotated 45 degrees relative to the view so that long date-time labels do not
         ' overlap.
         timeConfigurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
