@@ -54,55 +54,87 @@ Partial Public Class frmDM310_Chart
             NlineCanal1.XValues.Clear()
             NlineCanal1.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal2.Values.Clear()
+            NlineCanal2.XValues.Clear()
             NlineCanal2.Values.FillFromDataTable(dst, "Canal_2")
             NlineCanal2.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal3.Values.Clear()
+            NlineCanal3.XValues.Clear()
             NlineCanal3.Values.FillFromDataTable(dst, "Canal_3")
             NlineCanal3.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal4.Values.Clear()
+            NlineCanal4.XValues.Clear()
             NlineCanal4.Values.FillFromDataTable(dst, "Canal_4")
             NlineCanal4.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal5.Values.Clear()
+            NlineCanal5.XValues.Clear()
             NlineCanal5.Values.FillFromDataTable(dst, "Canal_5")
             NlineCanal5.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal6.Values.Clear()
+            NlineCanal6.XValues.Clear()
             NlineCanal6.Values.FillFromDataTable(dst, "Canal_6")
             NlineCanal6.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal7.Values.Clear()
+            NlineCanal7.XValues.Clear()
             NlineCanal7.Values.FillFromDataTable(dst, "Canal_7")
             NlineCanal7.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal8.Values.Clear()
+            NlineCanal8.XValues.Clear()
             NlineCanal8.Values.FillFromDataTable(dst, "Canal_8")
             NlineCanal8.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal9.Values.Clear()
+            NlineCanal9.XValues.Clear()
             NlineCanal9.Values.FillFromDataTable(dst, "Canal_9")
             NlineCanal9.XValues.FillFromDataTable(dst, "Date_Time")
 
+            NlineCanal10.Values.Clear()
+            NlineCanal10.XValues.Clear()
             NlineCanal10.Values.FillFromDataTable(dst, "Canal_10")
             NlineCanal10.XValues.FillFromDataTable(dst, "Date_Time")
 
             'DM-310-48
             If strEquipamento = 5 Then
 
+                NlineCanal11.Values.Clear()
+                NlineCanal11.XValues.Clear()
                 NlineCanal11.Values.FillFromDataTable(dst, "Canal_11")
                 NlineCanal11.XValues.FillFromDataTable(dst, "Date_Time")
 
+                NlineCanal12.Values.Clear()
+                NlineCanal12.XValues.Clear()
                 NlineCanal12.Values.FillFromDataTable(dst, "Canal_12")
                 NlineCanal12.XValues.FillFromDataTable(dst, "Date_Time")
 
+                NlineCanal13.Values.Clear()
+                NlineCanal13.XValues.Clear()
                 NlineCanal13.Values.FillFromDataTable(dst, "Canal_13")
                 NlineCanal13.XValues.FillFromDataTable(dst, "Date_Time")
 
+                NlineCanal14.Values.Clear()
+                NlineCanal14.XValues.Clear()
                 NlineCanal14.Values.FillFromDataTable(dst, "Canal_14")
                 NlineCanal14.XValues.FillFromDataTable(dst, "Date_Time")
 
+                NlineCanal15.Values.Clear()
+                NlineCanal15.XValues.Clear()
                 NlineCanal15.Values.FillFromDataTable(dst, "Canal_15")
                 NlineCanal15.XValues.FillFromDataTable(dst, "Date_Time")
 
+                NlineCanal16.Values.Clear()
+                NlineCanal16.XValues.Clear()
                 NlineCanal16.Values.FillFromDataTable(dst, "Canal_16")
                 NlineCanal16.XValues.FillFromDataTable(dst, "Date_Time")
             End If
 
+            NlineTempAmb.Values.Clear()
+            NlineTempAmb.XValues.Clear()
             NlineTempAmb.Values.FillFromDataTable(dst, "TempAmbiente")
             NlineTempAmb.XValues.FillFromDataTable(dst, "Date_Time")
 
@@ -115,7 +147,7 @@ Partial Public Class frmDM310_Chart
             ' per date unit.
             configurator.EnableUnitSensitiveFormatting = False
 
-            configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
             configurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45.0F)
             configurator.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, Drawing.FontStyle.Bold)
@@ -240,9 +272,9 @@ Partial Public Class frmDM310_Chart
                 ' minute.
                 m_Chart.Axis(StandardAxis.PrimaryX).PagingView = Paging
                 m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
-                chartControl.Controller.Tools.Add(New NAxisScrollTool())
+                Me.AddAxisScrollToolOnce()
 
-                lblTimeInicial.Text = Format(dDataInicial, "hh:mm:ss")
+                lblTimeInicial.Text = Format(dDataInicial, "HH:mm:ss")
                 ' These assignments can raise the pickers' change events, which happen while
                 ' fblnControlChart is still True.
                 dtpTimeInicial.Value = dDataInicial
@@ -252,7 +284,7 @@ Partial Public Class frmDM310_Chart
                 ' dDataInicial.
                 Dim tsIntervalo As Date = dataFinal - tsData
 
-                lblTimeFinal.Text = Format(dataFinal, "hh:mm:ss")
+                lblTimeFinal.Text = Format(dataFinal, "HH:mm:ss")
                 dtpTimeFinal.Value = dataFinal
                 dtpDataFinal.Value = dataFinal
 
@@ -282,9 +314,9 @@ Partial Public Class frmDM310_Chart
             ' Clears the flag so event handling resumes after a failure, such as an empty session.
             fblnControlChart = False
         Catch ex As Exception
-            ' Any other failure also resets the flag; no message is shown and the chart keeps
-            ' whatever was filled before the error.
+            ' Any other failure also resets the flag and shows the error message.
             fblnControlChart = False
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
