@@ -47,9 +47,9 @@ Partial Public Class frmDM310_Chart
         dtpTimeInicial.Value = Now
 
         dtDataInicial = dtpDataInicial.Value
-        dtTimeInicial = dtpTimeFinal.Value
+        dtTimeInicial = dtpTimeInicial.Value
         dtDataFinal = dtpDataFinal.Value
-        dtTimeFinal = dtpTimeInicial.Value
+        dtTimeFinal = dtpTimeFinal.Value
 
         ' The combo boxes are filled and their SelectedIndex set while fblnControlChart is still
         ' True.
@@ -60,8 +60,8 @@ Partial Public Class frmDM310_Chart
     End Sub
 
     Private Sub Sub_CheckFieldDate_Time_Text()
-        Dim ldb As DAO.Database
-        Dim ltb As DAO.Recordset
+        Dim ldb As DAO.Database = Nothing
+        Dim ltb As DAO.Recordset = Nothing
         Dim strSQL As String
         Try
             Application.UseWaitCursor = True
@@ -98,11 +98,14 @@ Partial Public Class frmDM310_Chart
                     ltb.MoveLast()
                 End If
                 ltb.Close()
-                ldb.Close()
+                ltb = Nothing
             End If
             Application.UseWaitCursor = False
         Catch ex As Exception
             Application.UseWaitCursor = False
+        Finally
+            If ltb IsNot Nothing Then ltb.Close()
+            If ldb IsNot Nothing Then ldb.Close()
         End Try
     End Sub
 
@@ -208,8 +211,9 @@ Partial Public Class frmDM310_Chart
             ' Sub_LoadControls and these Case numbers must change together. With ID = 5 the list
             ' holds 17 entries and "Temp Amb" sits at index 16. Otherwise it holds 11 and "Temp
             ' Amb" sits at index 10.
+            ' From list index 2 on, the Case number is one more than the list index.
             If ID = 5 Then
-                Select Case CursorPen.SelectedIndex
+                Select Case If(CursorPen.SelectedIndex >= 2, CursorPen.SelectedIndex + 1, CursorPen.SelectedIndex)
                     Case 0
                         primaryXAxis = Me.m_Chart.Axis(StandardAxis.PrimaryX)
                         primaryYAxis = Me.m_Chart.Axis(StandardAxis.PrimaryY)
@@ -229,10 +233,6 @@ Partial Public Class frmDM310_Chart
                         primaryYAxis.Cursors.Clear()
                         primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                         primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
-
-                    ' An index with no matching case, like this empty one, leaves primaryXAxis,
-                    ' primaryYAxis and the cursors where the previous selection put them.
-                    Case 2
 
                     Case 3
                         primaryXAxis = Me.m_Chart.Axis(StandardAxis.PrimaryX)
@@ -358,7 +358,7 @@ Partial Public Class frmDM310_Chart
                         primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
                 End Select
             Else
-                Select Case CursorPen.SelectedIndex
+                Select Case If(CursorPen.SelectedIndex >= 2, CursorPen.SelectedIndex + 1, CursorPen.SelectedIndex)
                     Case 0
                         primaryXAxis = Me.m_Chart.Axis(StandardAxis.PrimaryX)
                         primaryYAxis = Me.m_Chart.Axis(StandardAxis.PrimaryY)
