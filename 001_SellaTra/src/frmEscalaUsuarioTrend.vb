@@ -290,6 +290,7 @@ Public Class frmEscalaUsuarioTrend
         'verificar se esta em modo on o off
         If (gintOnLineStatus And 4) = 4 Then
             gbPlotSequencia.Enabled = False
+            Exit Sub
         Else
             gbPlotSequencia.Enabled = True
         End If
