@@ -59,6 +59,7 @@ Public Class frmExportToExcel
         Dim intStringLen As Integer = 0
 
         Dim objSaveFileDialog As New SaveFileDialog
+        Dim db As DAO.Database = Nothing
 
         Try
             txtFileExported.Text = ""
@@ -66,14 +67,14 @@ Public Class frmExportToExcel
             '' Set the initial directory the dialog will show to save a file
             objSaveFileDialog.InitialDirectory = gstrAppPath & "Working"
             '' Set the filter for the extensions to be shown in the dialog
-            objSaveFileDialog.Filter = "MS Excel(*.xls)|*.xls"
+            objSaveFileDialog.Filter = "MS Excel(*.xls)|*.xls|HTML(*.html)|*.html"
             '' Set the dialog title
             objSaveFileDialog.Title = "Exportar Dados"
             If (objSaveFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
                 strFileExportedPath = objSaveFileDialog.FileName
                 ' With no history file opened, the export does nothing and shows no message.
                 If Me.txtFileOpened.Text.Length > 0 Then
-                    Dim db As DAO.Database = DAODBEngine_definst.OpenDatabase(txtFileOpened.Text.Trim)
+                    db = DAODBEngine_definst.OpenDatabase(txtFileOpened.Text.Trim)
 
                     ' From here on strFileOpened holds the export target path. Dir returns its
                     ' name only if the file already exists, and an empty string otherwise.
@@ -157,6 +158,13 @@ Public Class frmExportToExcel
                 End If
             End If
         Catch ex As Exception
+            ' Closing the database also closes any recordset still open on it.
+            If db IsNot Nothing Then
+                Try
+                    db.Close()
+                Catch
+                End Try
+            End If
             ' The error message depends on which format was selected.
             Select Case objSaveFileDialog.FilterIndex
                 Case 1
