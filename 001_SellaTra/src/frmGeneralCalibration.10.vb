@@ -137,10 +137,6 @@ Partial Public Class frmGeneralCalibration
             Dim j As Single
             Dim strTemp As String = ""
 
-            ' Envio do sinal DLE para início do comando
-            lngIndex = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(lngIndex)
-
             j = 0
             i = 0
 
@@ -160,12 +156,16 @@ Partial Public Class frmGeneralCalibration
                     ' neighbour.
                     i = CInt(j)
                     ' The high byte goes first, which keeps the frame at 8 characters.
-                    strTemp = Chr(i \ &H100) & Chr(i Mod &H100)
+                    strTemp = Chr((i And &HFFFF) \ &H100) & Chr((i And &HFFFF) Mod &H100)
                 End If
             Else
                 MsgBox(GetStrings(250 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
+
+            ' Envio do sinal DLE para início do comando
+            lngIndex = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(lngIndex)
 
             ' Adiciona Comando 
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(23) & Chr(0) & strTemp 'abre calibração
@@ -362,6 +362,7 @@ Partial Public Class frmGeneralCalibration
             tmrLerCanais.Stop()
             tmrLerCanais.Enabled = False
             cmdLerPT100_1.Text = "Ler"
+            gintOnLineStatus = gintOnLineStatus And (Not egolReadVariable)
             MsgBox(GetStrings(133 + gintLanguage), vbInformation)
             Exit Sub
         End If
@@ -458,6 +459,7 @@ Partial Public Class frmGeneralCalibration
             ' offsets 100 to 109.
             strSQL = "SELECT * FROM [" & nomeEquip & "_Modbus] WHERE Offset >= " & CStr(offsetIni) & " AND Offset <= " & CStr(offsetIni + totalInput - 1)
             rs = gdbTrab.OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
+            Try
             If Not rs.EOF Then
                 linha = 0
                 ' Records fill grid rows in the order the recordset returns them, so the grid must
@@ -476,7 +478,6 @@ Partial Public Class frmGeneralCalibration
                     linha = linha + 1
                     rs.MoveNext()
                 Loop
-                rs.Close()
 
                 If fillDataGrid = 0 Then
                     dgPT100_Canais.Refresh()
@@ -485,6 +486,9 @@ Partial Public Class frmGeneralCalibration
                 End If
                 funBlnUpdateCanais = True
             End If
+            Finally
+                rs.Close()
+            End Try
         End If
     End Function
 
