@@ -36,6 +36,12 @@ Partial Public Class frmGeneralCalibration
         Dim intIndex As Long
         Dim StrBuffer As String
 
+        If gblnIsCommPolling.IsCommPoll = True Then
+            ' Exit if currently comm polling
+            MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
         If gintOnLineStatus And 1 Then
             intIndex = UBound(gAsyncCmmdSend) + 1
 
