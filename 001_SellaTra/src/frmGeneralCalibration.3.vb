@@ -298,7 +298,7 @@ Partial Public Class frmGeneralCalibration
                     gbSpanPT100Linha.Visible = False
                     lblPT100_700.Visible = False
                     gbTrocaDM310.Enabled = True
-                    cmdZeroPT100_1.Text = "Span"
+                    cmdZeroPT100_1.Text = "Cal"
                     gbZeroPT100.Text = "PT100 para 0 ºC"
                     gbEscalaPT620mV.Text = "PT100 para 700° C"
 
