@@ -468,7 +468,9 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Dim strValor As String = ""
             ' An empty or non-numeric entry shows a message and queues nothing.
             If Me.txtZeroSaidaAna.Text.Length > 0 Then
-                If IsNumeric(Me.txtZeroSaidaAna.Text) Then
+                If IsNumeric(Me.txtZeroSaidaAna.Text) AndAlso _
+                   Math.Round(CDbl(Me.txtZeroSaidaAna.Text)) >= 0 AndAlso _
+                   Math.Round(CDbl(Me.txtZeroSaidaAna.Text)) <= 65535 Then
                     ' CInt rounds a fractional entry to the nearest whole number, with halves
                     ' going to the even number: "12.5" becomes 12.
                     fValor = CInt(Me.txtZeroSaidaAna.Text)
