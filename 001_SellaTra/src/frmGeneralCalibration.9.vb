@@ -307,8 +307,14 @@ Partial Public Class frmGeneralCalibration
 				cmdDownload.Enabled = False
 			End If
 		Catch ex As Exception
+			If FileNumberBin > 0 Then
+				FileClose(FileNumberBin)
+			End If
 			cmdDownload.Enabled = False
 			Application.UseWaitCursor = False
+			txtPathArquivoCal.Text = ""
+			ReDim fstrDwlFileDefaultDM(0)
+			Call MsgBox(ex.Message, MsgBoxStyle.Information)
 		End Try
 		
 	End Sub
