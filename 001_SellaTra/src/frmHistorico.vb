@@ -350,6 +350,7 @@ Public Class frmHistorico
             dbHist.Close()
 
         Catch ex As System.Exception
+            If dbHist IsNot Nothing Then dbHist.Close()
             MsgBox("Erro ao processar comando.", MsgBoxStyle.Exclamation)
         End Try
 
@@ -599,7 +600,7 @@ Public Class frmHistorico
                         , vbCritical)
                             '"O Equipamento de destino"  is " Equipament Types
                             '". "Dá dar manutenção nessa tabela e depois carregá-la novamente." 
-                            txtFilePath.Text = ""
+                            txtFilePath.Text = gstructDadosTrend.strPathFileHistoricoTrend
                             fdbHistTemp.Close()
                             Exit Sub
                         Else
@@ -716,11 +717,19 @@ Public Class frmHistorico
 
 
         Catch ex As System.Exception
+            If fdbHistTemp IsNot Nothing Then
+                Try
+                    fdbHistTemp.Close()
+                Catch
+                End Try
+            End If
             MsgBox(GetStrings(gintLanguage + 269), vbInformation)
             ' Changed MousePointer to Default
             Application.UseWaitCursor = False
             Exit Sub
 
+        Finally
+            Application.UseWaitCursor = False
         End Try
 
 
