@@ -69,8 +69,9 @@ Partial Public Class frmI200_Calibracao
         'coloca as text box em branco!!!!!
         vRespostaQtdBIt = 0
         Sendstr = ""
-        ' txtZeroCorrenteAD_20mA_C1 is not cleared here, so it keeps its previous text until step
-        ' 6 gets a reply.
+        ' txtZeroCorrenteAD_20mA_C1 is cleared here too, and is filled again when step 6 gets a
+        ' reply.
+        txtZeroCorrenteAD_20mA_C1.Text = String.Empty
         txtZero10V.Text = String.Empty
         txtZero5V.Text = String.Empty
         txtZero75mV.Text = String.Empty
