@@ -327,9 +327,6 @@ Partial Public Class frmI200_Calibracao
             Exit Sub
         End If
 
-        i = UBound(gAsyncCmmdSend) + 1
-        ReDim Preserve gAsyncCmmdSend(i)
-
         Dim vTempHex As Integer
         Dim vTemp As Single = 0S
         Dim vHex As String = ""
@@ -353,6 +350,9 @@ Partial Public Class frmI200_Calibracao
             MsgBox(GetStrings(250 + gintLanguage), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+
+        i = UBound(gAsyncCmmdSend) + 1
+        ReDim Preserve gAsyncCmmdSend(i)
 
         sTMP = Chr(gbytID) & _
             "@" & Chr(gintSenhaCalibI200 \ 256) & Chr(gintSenhaCalibI200 Mod 256) & Chr(24) & _
