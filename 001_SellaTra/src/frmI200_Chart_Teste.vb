@@ -111,13 +111,9 @@ Public Class frmI200_Chart_Teste
     End Sub
 
     Private Sub SetUpScroller()
+        ' The bar spans seriesMinX..seriesMaxX. CType to Integer rounds to the nearest integer, not down.
         HScrollBar1.Minimum = CType(seriesMinX, Integer)
         HScrollBar1.Maximum = CType(seriesMaxX, Integer)
-
-        ' These Y bounds replace the X bounds just assigned, so the bar ends up spanning
-        ' seriesMinY..seriesMaxY. CType to Integer rounds to the nearest integer, not down.
-        HScrollBar1.Minimum = CType(seriesMinY, Integer)
-        HScrollBar1.Maximum = CType(seriesMaxY, Integer)
 
         HScrollBar1.SmallChange = 1
         HScrollBar1.SmallChange = 1
@@ -353,6 +349,7 @@ Public Class frmI200_Chart_Teste
 
                     canvas = Me.CreateGraphics()
                     sz = canvas.MeasureString(txt, CType(hoverAnnotation.TextFormat.Font, System.Drawing.Font))
+                    canvas.Dispose()
 
                     ' The box is sized to the measured text in the 10-point Arial font set above.
                     hoverAnnotation.Size = New System.Drawing.Size(CInt(sz.Width), CInt(sz.Height))
@@ -500,6 +497,7 @@ Public Class frmI200_Chart_Teste
         If Not rsConst.EOF Then
             intQtdeAnaEntradas = rsConst.Fields("QtdeAnaEntradas").Value
         End If
+        rsConst.Close()
 
         gstrucChart.TipoChart = "Line2D"
 
@@ -563,6 +561,7 @@ Public Class frmI200_Chart_Teste
 
         If Not rsTrab.EOF Then
             If IsDBNull(rsTrab.Fields("TipoSensor").Value) Then
+                rsTrab.Close()
                 Return ""
             Else
                 sintTipoSensor = rsTrab.Fields("TipoSensor").Value
