@@ -288,7 +288,7 @@ Partial Public Class frmI200_Config
             ' Posicionando no primeiro registro............: 
             dtReadCmb.Read() 'banco de dados abertos
             ' Only the first Equipamento row is used. If the table is empty, reading the fields
-            ' throws and the empty Catch skips filling every list below.
+            ' throws and the Catch skips filling every list below.
             lintIndex = CInt(dtReadCmb("EqId"))
             lstrModeloEqui = CStr(dtReadCmb("Nome"))
             ' Stored as Nome & "/V" & Versao. For example, Versao 2 gives the suffix "/V2".
@@ -415,6 +415,15 @@ Partial Public Class frmI200_Config
             cmdComm.Dispose()
 
         Catch ex As Exception
+            If dtReadCmb IsNot Nothing Then dtReadCmb.Close()
+            If dtReadCmb2 IsNot Nothing Then dtReadCmb2.Close()
+            If dtReadCmb3 IsNot Nothing Then dtReadCmb3.Close()
+            If cmdComm IsNot Nothing Then cmdComm.Dispose()
+            If dbConn IsNot Nothing Then
+                dbConn.Close()
+                dbConn.Dispose()
+            End If
+            MsgBox("Error unexpected.", MsgBoxStyle.Critical)
         End Try
 
         ' Runs even when the Try above failed, because it sits after the Catch.
