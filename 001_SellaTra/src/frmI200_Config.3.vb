@@ -20,7 +20,7 @@ Partial Public Class frmI200_Config
         ' of the table name.
         strEquiID = Replace(strEquiID, "]", "]]")
 
-        ' D0 : 0 - Liga , 1 - desliga      
+        ' D0 : 1 - Liga , 0 - desliga      
         ' D1 : 0 - Desab, 1 - Habilita
         ' D2 : 0 - Ação em alarme, 1 - Desabilita  
         ' D3 : 0 - Ação em digital, 1 - Desabilita  
@@ -507,8 +507,9 @@ Partial Public Class frmI200_Config
                 Try
                     nUDLimiteHi.Value = vlTemp
                 Catch ex As Exception
-                    ' An out-of-range value falls back to 1 here without clearing the result flag.
+                    ' An out-of-range value falls back to 1 here and the result is flagged False.
                     nUDLimiteHi.Value = 1
+                    FunBlnUpdateControlsI200 = False
                 End Try
 
             Else
