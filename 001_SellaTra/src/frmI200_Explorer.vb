@@ -352,6 +352,7 @@ Public Class frmI200_Explorer
 
             ' The animation root offers only "Nova Tela".
             If NC.Name.StartsWith("nAnima") Then
+                trwI200Config.SelectedNode = NC
                 Sub_HabilitaDesabilitaMenuPopUp(True)
 
                 MnuDeletar.Enabled = False
@@ -361,6 +362,8 @@ Public Class frmI200_Explorer
                 mnuParar.Enabled = False
 
             ElseIf NC.Name.StartsWith("Tela") Then
+                trwI200Config.SelectedNode = NC
+                Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False

@@ -386,6 +386,7 @@ Public Class frmI210_Explorer
 
             ' "nAnima" matches the Animação node, and "Tela" matches its children, named Tela_n.
             If pobjNodeAtual.Name.StartsWith("nAnima") Then
+                trwI210Config.SelectedNode = pobjNodeAtual
 
                 Call Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = False
@@ -395,6 +396,8 @@ Public Class frmI210_Explorer
                 mnuParar.Enabled = False
 
             ElseIf pobjNodeAtual.Name.StartsWith("Tela") Then
+                trwI210Config.SelectedNode = pobjNodeAtual
+                Call Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False

@@ -339,6 +339,7 @@ Public Class frmIM111_Explorer
             mnuParar.Enabled = False
             ' Only the animation root matches "nAnima". Screen nodes are named Tela_n.
             If NodoTela.Name.StartsWith("nAnima") Then
+                trwIM111Config.SelectedNode = NodoTela
                 Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = False
                 MnuEditar.Enabled = False
@@ -346,6 +347,8 @@ Public Class frmIM111_Explorer
                 MnuNovo.Enabled = True
                 mnuParar.Enabled = False
             ElseIf NodoTela.Name.StartsWith("Tela") Then
+                trwIM111Config.SelectedNode = NodoTela
+                Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False

@@ -523,6 +523,7 @@ Public Class frmKM710_Explorer
             Me.mnuParar.Enabled = False
 
             If (SelectNodoClicked.Name.StartsWith("nAnima")) Then
+                Me.trwKM710Config.SelectedNode = SelectNodoClicked
 
                 ' Makes the items visible again in case a right-click on another node hid them.
                 Call Sub_HabilitaDesabilitaMenuPopUp(True)
@@ -535,6 +536,8 @@ Public Class frmKM710_Explorer
 
 
             ElseIf (SelectNodoClicked.Name.StartsWith("Tela")) Then
+                Me.trwKM710Config.SelectedNode = SelectNodoClicked
+                Call Sub_HabilitaDesabilitaMenuPopUp(True)
 
                 Me.MnuDeletar.Enabled = True
                 Me.MnuEditar.Enabled = True

@@ -397,6 +397,7 @@ Public Class frmXJ102_Explorer
 
             'verificando se é o Nodo animação
             If e.Node.Name.StartsWith("nAnima") Then
+                trwXJ102Config.SelectedNode = e.Node
                 ' The animation node offers only "Nova Tela".
                 Call Sub_HabilitaDesabilitaMenuPopUp(True)
                 Me.MnuDeletar.Enabled = False
@@ -405,6 +406,8 @@ Public Class frmXJ102_Explorer
                 Me.MnuNovo.Enabled = True
                 Me.mnuParar.Enabled = False
             ElseIf e.Node.Name.StartsWith("Tela") Then
+                trwXJ102Config.SelectedNode = e.Node
+                Call Sub_HabilitaDesabilitaMenuPopUp(True)
                 'habilitar
                 Me.MnuDeletar.Enabled = True
                 Me.MnuEditar.Enabled = True

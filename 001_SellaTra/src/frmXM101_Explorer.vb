@@ -692,6 +692,7 @@ Public Class frmXM101_Explorer
             ' The "nAnima" prefix matches the "nAnimation" node. Only creating a new screen is
             ' offered there.
             If e.Node.Name.StartsWith("nAnima") Then
+                trwXM101Config.SelectedNode = e.Node
 
                 'ajusta menu do modelo
                 Sub_HabilitaDesabilitaMenuPopUp(True)
@@ -703,6 +704,8 @@ Public Class frmXM101_Explorer
                 mnuParar.Enabled = False
 
             ElseIf e.Node.Name.StartsWith("Tela") Then
+                trwXM101Config.SelectedNode = e.Node
+                Sub_HabilitaDesabilitaMenuPopUp(True)
 
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True

@@ -413,6 +413,7 @@ Public Class frmXM112_Explorer
             mnuParar.Enabled = False
 
             If nSelNode.Name.StartsWith("nAnima") Then
+                trwXM112Config.SelectedNode = nSelNode
                 ' Items may have been hidden by an earlier right-click elsewhere, so they are made
                 ' visible again here.
                 Sub_HabilitaDesabilitaMenuPopUp(True)
@@ -422,6 +423,8 @@ Public Class frmXM112_Explorer
                 MnuNovo.Enabled = True
                 mnuParar.Enabled = False
             ElseIf nSelNode.Name.StartsWith("Tela") Then
+                trwXM112Config.SelectedNode = nSelNode
+                Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False

@@ -335,6 +335,7 @@ Public Class frmXM152_Explorer
             ' The "nAnima" prefix matches the Animação node, and "Tela" matches its screen
             ' children, which are named Tela_n.
             If nodNodeClick.Name.StartsWith("nAnima") Then
+                trwXM152Config.SelectedNode = nodNodeClick
                 Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = False
                 MnuEditar.Enabled = False
@@ -342,6 +343,8 @@ Public Class frmXM152_Explorer
                 MnuNovo.Enabled = True
                 mnuParar.Enabled = False
             ElseIf nodNodeClick.Name.StartsWith("Tela") Then
+                trwXM152Config.SelectedNode = nodNodeClick
+                Sub_HabilitaDesabilitaMenuPopUp(True)
                 MnuDeletar.Enabled = True
                 MnuEditar.Enabled = True
                 MnuNovo.Enabled = False
