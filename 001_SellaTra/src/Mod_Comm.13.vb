@@ -942,9 +942,8 @@ Partial Module Mod_Comm
                                                                     End If
 
                                                                     If gblnGeraArqCaliDM Then
-                                                                        ' File number 1 is fixed, and both the success path
-                                                                        ' and the error handler close number 1 when
-                                                                        ' gblnGeraArqCaliDM is set.
+                                                                        ' File number 1 is fixed, and every exit closes
+                                                                        ' number 1 when gblnGeraArqCaliDM is set.
                                                                         FileOpen(1, strPath & strFileName & ".dmc", OpenMode.Output)
                                                                     End If
 
@@ -1057,6 +1056,7 @@ Partial Module Mod_Comm
                                                                         For j = 1 To gbytNumRetrans + 1
                                                                             If Not MCO_FunboolEnvRecDado(CByte(j), strBin_Dado, strBin_Buf1_in, CShort(IncrementaPartida), False, 500) Then
                                                                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C15 + gintLanguage), MsgBoxStyle.Critical, GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C16 + gintLanguage))
+                                                                                If gblnGeraArqCaliDM Then FileClose(1)
 
                                                                                 frmPrgBar.Close()
                                                                                 frmMain.sbStatusBar_Panel3.Visible = False
@@ -1089,6 +1089,7 @@ Partial Module Mod_Comm
                                                                                         ' Any other second byte uses up the attempt.
                                                                                         If Asc(Mid(strBin_Buf1_in, 2, 1)) = gcstAsyncOLSendCalibX210CorrPT100_800_C9 Then
                                                                                             MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C1 + gintLanguage) & " " & Asc(Mid(strBin_Buf1_in, 3, 1)) & Chr(10) & Chr(13) & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
+                                                                                            If gblnGeraArqCaliDM Then FileClose(1)
 
                                                                                             frmPrgBar.Close()
                                                                                             frmMain.sbStatusBar_Panel3.Visible = False
@@ -1108,6 +1109,7 @@ Partial Module Mod_Comm
                                                                                         ' byte equal to cmdConfig is the acceptance.
                                                                                         If Asc(Mid(strBin_Buf1_in, 2, 1)) = 193 Then
                                                                                             MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C1 + gintLanguage) & " " & Asc(Mid(strBin_Buf1_in, 3, 1)) & Chr(10) & Chr(13) & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
+                                                                                            If gblnGeraArqCaliDM Then FileClose(1)
 
                                                                                             frmPrgBar.Close()
                                                                                             frmMain.sbStatusBar_Panel3.Visible = False
@@ -1121,12 +1123,12 @@ Partial Module Mod_Comm
                                                                                         ElseIf Asc(Mid(strBin_Buf1_in, 2, 1)) = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C5 Then
                                                                                             ' After an accepted reply in this mode the code
                                                                                             ' waits at least one second before the next step.
-                                                                                            ' The loop spins on Timer, so the UI thread stays
-                                                                                            ' busy for that second.
+                                                                                            ' The UI thread is blocked for that second.
                                                                                             Dim tmpTimer As Single
                                                                                             tmpTimer = DateAndTime.Timer
                                                                                             Do
-                                                                                            Loop Until DateAndTime.Timer - tmpTimer > 1
+                                                                                                System.Threading.Thread.Sleep(10)
+                                                                                            Loop Until (DateAndTime.Timer - tmpTimer + 86400) Mod 86400 > 1
                                                                                             Exit For
                                                                                         End If
                                                                                     End If
@@ -1134,6 +1136,7 @@ Partial Module Mod_Comm
                                                                                     ' A CRC mismatch ends the download at once and is
                                                                                     ' not retried.
                                                                                     MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C3 + gintLanguage) & Chr(10) & Chr(13) & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical, CStr(64))
+                                                                                    If gblnGeraArqCaliDM Then FileClose(1)
                                                                                     frmPrgBar.Close()
                                                                                     frmMain.sbStatusBar_Panel3.Visible = False
                                                                                     gblnIsCommPolling.IsCommPoll = False
@@ -1151,6 +1154,7 @@ Partial Module Mod_Comm
                                                                             ' resend.
                                                                             If j > gbytNumRetrans Then
                                                                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C12 + gintLanguage) & Chr(10) & Chr(13) & GetStrings(gcstAsyncOLSendCalibDM310ZeroPT100_C2 + gintLanguage), MsgBoxStyle.Critical)
+                                                                                If gblnGeraArqCaliDM Then FileClose(1)
                                                                                 frmPrgBar.Close()
                                                                                 frmMain.sbStatusBar_Panel3.Visible = False
                                                                                 gblnIsCommPolling.IsCommPoll = False
