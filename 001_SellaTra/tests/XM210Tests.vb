@@ -60,6 +60,7 @@ Public Class XM210Tests
             MyProject.Forms.frmXM210ETH_Dwl_Up.cmdDownload.PerformClick()
             RunQueue()
             Assert.Equal(6, Regs(Addr("XM210ETH_Modbus", "TS03"))(0))
+            Assert.Single(Instrument.Heard.ToArray(), Function(h) h.StartsWith("tcp < 01 10 AA AA")) ' the name and date-time go once; block 17 has no burnout for model 26
             Assert.Equal(5, Regs(Addr("XM210ETH_Modbus", "TS02"))(0))
             ' An edit left on the open channel screen, then the Comunicação screen's Upload: the screen and a save hold the instrument's 6.
             SelectNode(ex.trwXM210ETHConfig, "nConfigCanal3")
