@@ -317,11 +317,11 @@ Module Mod_I200
 
                                     Case 0
 
-                                        ' Words from 32767 up are handled as negatives. The
+                                        ' Words from 32768 up are handled as negatives. The
                                         ' magnitude 65536 - Valor is divided, and the result is
                                         ' then subtracted from 65536. For example, raw 65526 with
                                         ' one decimal gives a magnitude of 1 and stores 65535.
-                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32767 Then
+                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32768 Then
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = CType(dbxConfig.Fields("Valor"), DAO._Field).Value / 1
                                         Else
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = (-1) * (((65536 - CType(dbxConfig.Fields("Valor"), DAO._Field).Value) / 1))
@@ -332,7 +332,7 @@ Module Mod_I200
 
                                     Case 1
 
-                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32767 Then
+                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32768 Then
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = CType(dbxConfig.Fields("Valor"), DAO._Field).Value / 10
                                         Else
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = (-1) * (((65536 - CType(dbxConfig.Fields("Valor"), DAO._Field).Value) / 10))
@@ -346,7 +346,7 @@ Module Mod_I200
 
                                     Case 2
 
-                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32767 Then
+                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32768 Then
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = CType(dbxConfig.Fields("Valor"), DAO._Field).Value / 100
                                         Else
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = (-1) * (((65536 - CType(dbxConfig.Fields("Valor"), DAO._Field).Value) / 100))
@@ -357,7 +357,7 @@ Module Mod_I200
 
                                     Case 3
 
-                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32767 Then
+                                        If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32768 Then
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = CType(dbxConfig.Fields("Valor"), DAO._Field).Value / 1000
                                         Else
                                             CType(dbxConfig.Fields("Valor"), DAO._Field).Value = (-1) * (((65536 - CType(dbxConfig.Fields("Valor"), DAO._Field).Value) / 1000))
