@@ -615,7 +615,7 @@ Module Mod_I200
         While m2.EOF = False 'Leitura dos parametros do equipamento
 
             ' pntx defaults to the raw Valor, or 0 when Valor is null. The four SPT*_W* offsets
-            ' are sent with that value unscaled.
+            ' and a null Valor are sent with that value unscaled.
             intNewOffset = CInt(CType((m2).Fields("Offset"), DAO._Field).Value)
             If Not IsDBNull(CType((m2).Fields("Valor"), DAO._Field).Value) Then
                 pntx = CInt(CType((m2).Fields("Valor"), DAO._Field).Value)
@@ -630,7 +630,7 @@ Module Mod_I200
             intOffsetG21 = MDBFunInt_GetOffsetI200("SPT2_W1")
             intOffsetG22 = MDBFunInt_GetOffsetI200("SPT2_W2")
 
-            If Not (intNewOffset = intOffsetW1 Or intNewOffset = intOffsetW2 Or intNewOffset = intOffsetG21 Or intNewOffset = intOffsetG22) Then
+            If Not (intNewOffset = intOffsetW1 Or intNewOffset = intOffsetW2 Or intNewOffset = intOffsetG21 Or intNewOffset = intOffsetG22 Or IsDBNull(CType((m2).Fields("Valor"), DAO._Field).Value)) Then
                 If CType(m2.Fields("Valor"), DAO._Field).Value < 32768 Then
 
                     If (CType(CType(m2.Fields("TemPontoDecimal"), DAO._Field).Value, Boolean)) Then  'Tem ponto decimal
