@@ -443,7 +443,9 @@ Module Mod_IM111
             'Implementar caso onde valor é negativo (maior que 32767)
             'Será necessário o cálculo de um complemento de dois e levar em conta
             'a casa decimal.
-            If Rst.Fields("Valor").Value < 32768 Then
+            If IsDBNull(Rst.Fields("Valor").Value) Then
+                bytValor1 = 0
+            ElseIf Rst.Fields("Valor").Value < 32768 Then
                 'Caso o valor seja POSITIVO... Podendo se tornar NEGATIVO com
                 'a aplicação do ponto decimal, uma vez que se estiver em um
                 'range de 0 a 32767, aplicando o ponto decimal, podemos obter
