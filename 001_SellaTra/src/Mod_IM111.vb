@@ -872,9 +872,11 @@ fim:
 
         frmPrgBar.lblStatus.Text = GetStrings(108 + gintLanguage)
 
-        ' When the count is an exact multiple of 100, the empty extra packet is dropped.
+        ' When the count is an exact multiple of 100, the empty extra packet is dropped and the
+        ' last packet reads a full 100.
         If intNumCanais = 0 And bytTotalCanais <> 1 Then
             bytTotalCanais = bytTotalCanais - 1
+            intNumCanais = 100
         End If
 
         For intConta = 1 To bytTotalCanais
