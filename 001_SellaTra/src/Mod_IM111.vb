@@ -673,11 +673,12 @@ Module Mod_IM111
                 MCO_Sub_GeraCRC_TCP_Com(strBuffer)
                 If Len(strBuffer) > 2 Then
                     If MCO_funbool_ComparaCRC(strBuffer) = True Then
-                        ' Any valid reply whose function byte is not 0xC1 ends the retries. A
-                        ' reply of 0xC1 is retried like a missing reply.
-                        If Asc(Mid(strBuffer, 2, 1)) <> &HC1 Then
+                        ' Any valid reply whose function byte is neither 0xC1 nor 0x90 ends the
+                        ' retries. A reply of 0xC1 is retried like a missing reply; a 0x90
+                        ' exception reply ends the download.
+                        If Asc(Mid(strBuffer, 2, 1)) <> &HC1 And Asc(Mid(strBuffer, 2, 1)) <> &H90 Then
                             Exit For
-                        ElseIf Asc(Mid(strBuffer, 2, 1)) = &H86 Then
+                        ElseIf Asc(Mid(strBuffer, 2, 1)) = &H90 Then
                             MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid(strBuffer, 3, 1)) & "") 'Status 2
                             System.Windows.Forms.Application.UseWaitCursor = False
                             frmPrgBar.Close()
