@@ -700,7 +700,8 @@ Module Mod_DataBase
         If Not rstEquip.EOF Then
 
         Else
-            MsgBox(Err.Description, vbCritical)
+            MsgBox("Equipamento Id " & intID, vbCritical)
+            rstEquip.Close()
             Exit Sub
         End If
 
