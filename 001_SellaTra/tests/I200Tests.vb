@@ -23,16 +23,17 @@ Public Class I200Tests
         CloseFile()
     End Sub
 
-    ''' <summary>Download sends the edited config to the instrument; frmI200_Dwl_Up "Upload" reads a changed register back into I200_Config.</summary>
+    ''' <summary>Download sends the edited config (a negative one as its 16-bit word) to the instrument; frmI200_Dwl_Up "Upload" reads a changed register back into I200_Config.</summary>
     <Fact>
     Public Sub DownloadThenUpload()
         Said.Clear()
         Using New Instrument(10)
             NewFile(10)
-            MyProject.Forms.frmI200_Config.nUpDowIndMax.Value = 700
+            MyProject.Forms.frmI200_Config.nUpDowIndMax.Value = 700 : MyProject.Forms.frmI200_Config.nUpDowIndMin.Value = -20
             SelectNode("nMonitoringModbus")
             Online(download:=True)
             Assert.Equal(700, Regs(11)(0))
+            Assert.Equal(65516, Regs(CInt(Cfg("I200_Modbus", "IL01", "Offset")))(0))
             Regs(11, v:=321)
             Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.Show())
             Dlg(Sub() MyProject.Forms.frmI200_Dwl_Up.cmdUpload.PerformClick())
