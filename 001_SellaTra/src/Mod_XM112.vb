@@ -550,7 +550,7 @@ Module Mod_XM112
                         'checa msg NAO Confirmar
                         If Asc(Mid$(lstrResposta, 2, 1)) <> &HC1 AndAlso Asc(Mid$(lstrResposta, 2, 1)) <> &H90 Then
                             Exit For
-                        ElseIf (Asc(Mid$(lstrResposta, 2, 1)) = &H90) Then
+                        ElseIf (Asc(Mid$(lstrResposta, 2, 1)) = &HC1) OrElse (Asc(Mid$(lstrResposta, 2, 1)) = &H90) Then
 
                             MsgBox(GetStrings(104 + gintLanguage) & " " & Asc(Mid$(lstrResposta, 3, 1)) & "", MsgBoxStyle.Information)
 
