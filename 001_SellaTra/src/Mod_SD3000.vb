@@ -653,11 +653,11 @@ Module Mod_SD3000
             ' Device type and firmware from FunGetFirmwareVersion choose how the configuration
             ' name and date-time are sent. Newer devices get a function 16 frame with Chr(170) &
             ' Chr(170) as the address. Others get unit ID, "A" and the text. The expected reply
-            ' length is 6 for the first form and 4 for the second.
+            ' length is 8 for the first form and 4 for the second.
             If bytTipoEquipamento > 1 Or (bytTipoEquipamento = 1 And bytVersaoFirmware >= 0) Then
                 strArrayMsg = {Chr(gbytID), Chr(16), Chr(170), Chr(170), Chr((Len(strAllNameDatetime) / 2) / 256), Chr((Len(strAllNameDatetime) / 2) Mod 256), Chr(Len(strAllNameDatetime)), strAllNameDatetime}
                 strMensagemSalva = String.Concat(strArrayMsg)
-                intSizeLen = 6
+                intSizeLen = 8
             Else
                 Dim blnStatusCommand As Boolean
                 strMensagemSalva = Chr(gbytID) & "A" & strAllNameDatetime
