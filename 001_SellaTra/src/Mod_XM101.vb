@@ -438,7 +438,7 @@ Module Mod_XM101
         If intVerMaior > 1 Or (intVerMaior = 1 And intVerMenor >= 3) Then
             strValue = Chr(gbytID) & Chr(16) & Chr(170) & Chr(170) & Chr(Len(strCompare) / 2 \ 256) & Chr(Len(strCompare) / 2 Mod (256)) & Chr(Len(strCompare)) & strCompare
             ' Comando para fazer update -------------------------
-            bytSizeDados = 6
+            bytSizeDados = 8
         Else
             strValue = Chr(gbytID) & "A" & strCompare
             ' Comando para fazer update -------------------------
