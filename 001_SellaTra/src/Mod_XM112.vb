@@ -518,7 +518,7 @@ Module Mod_XM112
             ' most 255.
             lstrMensagem = Chr(gbytID) & Chr(&H10) & Chr(&HAA) & Chr(&HAA) & Chr(Len(strSQL) / 2 / 256) _
                         & Chr(Len(strSQL) / 2 Mod 256) & Chr(Len(strSQL)) & strSQL
-            lbytTamanho = 6
+            lbytTamanho = 8
         Else
 
             lstrMensagem = Chr(gbytID) & "A" & strSQL
