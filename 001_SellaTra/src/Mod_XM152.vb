@@ -592,7 +592,7 @@ Module Mod_XM152
             ' For example, a 10-char name gives 5 registers and a byte count of 10.
             strComFirstValue = Chr(gbytID) + Chr(&H10) + Chr(&HAA) + Chr(&HAA) + Chr((Len(lNomeConfiguracaoDB) / 2) \ 256) + Chr((Len(lNomeConfiguracaoDB) / 2) Mod 256) + Chr(Len(lNomeConfiguracaoDB)) + lNomeConfiguracaoDB
 
-            bytSizeCommand = 6
+            bytSizeCommand = 8
         Else
 
             ' Older firmware receives the ID, the letter "A" and the name with no register
