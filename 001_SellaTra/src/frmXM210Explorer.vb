@@ -861,7 +861,7 @@ Public Class frmXM210Explorer
                 MnuColar.CheckState = CheckState.Unchecked
                 Exit Sub
             Else
-                bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210)
+                bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(trwXM210Config.SelectedNode.Index + 1)
                 If bRESULT = False Then
                     MsgBox("Não foi possível salvar os dados do canal: " & fintCanalCopiadoXM210, MsgBoxStyle.Critical)
                 End If
@@ -902,7 +902,7 @@ Public Class frmXM210Explorer
         If MnuColarTodos.CheckState = CheckState.Checked Then
             Dim bRESULT As Boolean
             bRESULT = FunBlnColarTodosCanais()
-            bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210)
+            bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(trwXM210Config.SelectedNode.Index + 1)
             If bRESULT = False Then
                 MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Critical)
                 MnuColar.CheckState = CheckState.Unchecked
