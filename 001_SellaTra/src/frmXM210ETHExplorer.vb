@@ -715,9 +715,8 @@ Public Class frmXM210ETHExplorer
                 MnuColar.CheckState = CheckState.Unchecked
                 Exit Sub
             End If
-            ' Reloads the source channel into the config form. After the paste the target holds
-            ' the same copied fields, and the caption below is set to the target channel number.
-            blnGetDataConfig = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210ETH)
+            ' Reloads the target channel, which now holds the copied fields, into the config form.
+            blnGetDataConfig = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(trwXM210ETHConfig.SelectedNode.Index + 1)
             If blnGetDataConfig = False Then
                 MsgBox("Não foi possível salvar os dados do canal: " & CInt(fintCanalCopiadoXM210ETH), _
                  MsgBoxStyle.Critical)
@@ -764,7 +763,7 @@ Public Class frmXM210ETHExplorer
 
     ''' <summary>
     ''' Same flow as MnuColar_Click, but pastes the source channel to all channels. Afterwards the
-    ''' form is reloaded with the source channel and titled with the selected channel.
+    ''' form is reloaded with the selected channel.
     ''' </summary>
     Private Sub MnuColarTodos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuColarTodos.Click
         Dim blnColarCanal As Boolean
@@ -774,7 +773,7 @@ Public Class frmXM210ETHExplorer
 
             blnColarCanal = FunBlnColarTodosCanais()
 
-            blnColarCanal = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(fintCanalCopiadoXM210ETH)
+            blnColarCanal = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(trwXM210ETHConfig.SelectedNode.Index + 1)
             If blnColarCanal = False Then
                 MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Critical)
                 MnuColar.CheckState = CheckState.Unchecked
