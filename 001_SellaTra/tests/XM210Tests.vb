@@ -33,6 +33,10 @@ Public Class XM210Tests
             Ui.WithDialogs(Sub() ex.MnuColar.PerformClick())
             Assert.Equal(4, CInt(Trab("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 4")))
             Assert.Equal(13, CInt(Trab("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 5")))
+            MyProject.Forms.frmXm210AlarmeConfig.nUpDowOffSet.Value = 7
+            ex.trwXM210Config.SelectedNode = cfg.Nodes(1)
+            Ui.Pump()
+            Assert.Equal({7.0, 5.0}, {CDbl(Trab("SELECT Offset FROM XM210_Config WHERE IndexCanal = 4")), CDbl(Trab("SELECT Offset FROM XM210_Config WHERE IndexCanal = 2"))})
             Ui.WithDialogs(Sub() ex.MnuColarTodos.PerformClick())
             Assert.Equal(16, CInt(Trab("SELECT COUNT(*) FROM XM210_Config WHERE TipoSensor = 4 AND Offset = 5")))
         Finally
