@@ -102,7 +102,7 @@ Module Mod_C200
 
                                 ' Rows without a decimal point keep a non-negative raw value as it
                                 ' is.
-                                If rstDescEqui("Valor").Value < &H7FFF Then
+                                If rstDescEqui("Valor").Value < &H8000 Then
                                     rstDescEqui("Valor").Value = rstDescEqui("Valor").Value / 1
                                 Else
                                     rstDescEqui("Valor").Value = -1 * (&H10000 - rstDescEqui("Valor").Value)

@@ -239,7 +239,7 @@ Partial Module Mod_Comm
                     Select Case tbGeralCFG.Fields("PDecimal").Value
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Offset").Value < 32767 Then
+                            If tbGeralCFG.Fields("Offset").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Offset").Value = tbGeralCFG.Fields("Offset").Value / 1
 
@@ -257,7 +257,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Offset").Value < 32767 Then
+                            If tbGeralCFG.Fields("Offset").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Offset").Value = tbGeralCFG.Fields("Offset").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -272,7 +272,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Offset").Value < 32767 Then
+                            If tbGeralCFG.Fields("Offset").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Offset").Value = tbGeralCFG.Fields("Offset").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -287,7 +287,7 @@ Partial Module Mod_Comm
 
                         Case 3
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Offset").Value < 32767 Then
+                            If tbGeralCFG.Fields("Offset").Value < 32768 Then
 
                                 ' With three decimals a raw 1500 becomes 1.5.
                                 tbGeralCFG.Fields("Offset").Value = tbGeralCFG.Fields("Offset").Value / 1000
@@ -367,7 +367,7 @@ Partial Module Mod_Comm
                     Select Case tbGeralCFG.Fields("PDecimal").Value
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Min").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Min").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Min").Value = tbGeralCFG.Fields("Ind_Min").Value / 1
 
@@ -382,7 +382,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Min").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Min").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Min").Value = tbGeralCFG.Fields("Ind_Min").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -397,7 +397,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Min").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Min").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Min").Value = tbGeralCFG.Fields("Ind_Min").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -412,7 +412,7 @@ Partial Module Mod_Comm
 
                         Case 3
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Min").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Min").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Min").Value = tbGeralCFG.Fields("Ind_Min").Value / 1000
 
@@ -490,7 +490,7 @@ Partial Module Mod_Comm
                     Select Case tbGeralCFG.Fields("PDecimal").Value
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Max").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Max").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Max").Value = tbGeralCFG.Fields("Ind_Max").Value / 1
 
@@ -505,7 +505,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Max").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Max").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Max").Value = tbGeralCFG.Fields("Ind_Max").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -520,7 +520,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Max").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Max").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Max").Value = tbGeralCFG.Fields("Ind_Max").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -535,7 +535,7 @@ Partial Module Mod_Comm
 
                         Case 3
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Ind_Max").Value < 32767 Then
+                            If tbGeralCFG.Fields("Ind_Max").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Ind_Max").Value = tbGeralCFG.Fields("Ind_Max").Value / 1000
 
@@ -816,7 +816,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value = tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value / 1
 
@@ -832,7 +832,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value = tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -847,7 +847,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value = tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -862,7 +862,7 @@ Partial Module Mod_Comm
 
                         Case 3
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value = tbGeralCFG.Fields("Tipo_Retrans_LHigh").Value / 1000
 
@@ -942,7 +942,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LLow").Value = tbGeralCFG.Fields("Tipo_Retrans_LLow").Value / 1
 
@@ -957,7 +957,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LLow").Value = tbGeralCFG.Fields("Tipo_Retrans_LLow").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -973,7 +973,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LLow").Value = tbGeralCFG.Fields("Tipo_Retrans_LLow").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -988,7 +988,7 @@ Partial Module Mod_Comm
 
                         Case 3
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32767 Then
+                            If tbGeralCFG.Fields("Tipo_Retrans_LLow").Value < 32768 Then
 
                                 tbGeralCFG.Fields("Tipo_Retrans_LLow").Value = tbGeralCFG.Fields("Tipo_Retrans_LLow").Value / 1000
 
@@ -1313,7 +1313,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / 1
 
@@ -1328,7 +1328,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -1343,7 +1343,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -1358,7 +1358,7 @@ Partial Module Mod_Comm
 
                         Case 3
 
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / 1000
 
@@ -1447,7 +1447,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / 1
 
@@ -1462,7 +1462,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -1477,7 +1477,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -1492,7 +1492,7 @@ Partial Module Mod_Comm
 
                         Case 3
 
-                            If tbGeral4.Fields("Histerese").Value < 32767 Then
+                            If tbGeral4.Fields("Histerese").Value < 32768 Then
 
                                 tbGeral4.Fields("Histerese").Value = tbGeral4.Fields("Histerese").Value / 1000
 
@@ -1784,7 +1784,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / 1
 
@@ -1799,7 +1799,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -1814,7 +1814,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -1829,7 +1829,7 @@ Partial Module Mod_Comm
 
                         Case 3
 
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / 1000
 
@@ -1912,7 +1912,7 @@ Partial Module Mod_Comm
 
                         Case 0
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / 1
 
@@ -1927,7 +1927,7 @@ Partial Module Mod_Comm
 
                         Case 1
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / gcstAsyncOLSendSPLocal_PSM750
 
@@ -1942,7 +1942,7 @@ Partial Module Mod_Comm
 
                         Case 2
                             'Configuração salva com sinal presente, retira sinal
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
 
@@ -1957,7 +1957,7 @@ Partial Module Mod_Comm
 
                         Case 3
 
-                            If tbGeral4.Fields("SetPoint").Value < 32767 Then
+                            If tbGeral4.Fields("SetPoint").Value < 32768 Then
 
                                 tbGeral4.Fields("SetPoint").Value = tbGeral4.Fields("SetPoint").Value / 1000
 

@@ -180,10 +180,8 @@ Partial Module Mod_Comm
                     ' Offset unchanged.
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            ' Raw values at or above 32767 are treated as negative 16-bit numbers.
-                            ' Because the test is "< 32767", the value 32767 itself takes the Else
-                            ' branch.
-                            If prstOnline.Fields("Offset").Value < 32767 Then
+                            ' Raw values at or above 32768 are treated as negative 16-bit numbers.
+                            If prstOnline.Fields("Offset").Value < 32768 Then
                                 prstOnline.Fields("Offset").Value = prstOnline.Fields("Offset").Value / 1
                             Else
                                 ' Worked number: a raw value of 65535 with divisor 1 gives -1
@@ -195,7 +193,7 @@ Partial Module Mod_Comm
                                 prstOnline.Fields("Offset").Value = 65536 - (prstOnline.Fields("Offset").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstOnline.Fields("Offset").Value < 32767 Then
+                            If prstOnline.Fields("Offset").Value < 32768 Then
                                 ' One decimal place divides by gcstAsyncOLSendSPLocal_PSM750 and
                                 ' two places by gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13,
                                 ' while three places use the literal 1000.
@@ -205,14 +203,14 @@ Partial Module Mod_Comm
                                 prstOnline.Fields("Offset").Value = 65536 - (prstOnline.Fields("Offset").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstOnline.Fields("Offset").Value < 32767 Then
+                            If prstOnline.Fields("Offset").Value < 32768 Then
                                 prstOnline.Fields("Offset").Value = prstOnline.Fields("Offset").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstOnline.Fields("Offset").Value = (-1) * ((65536 - prstOnline.Fields("Offset").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstOnline.Fields("Offset").Value = 65536 - (prstOnline.Fields("Offset").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstOnline.Fields("Offset").Value < 32767 Then
+                            If prstOnline.Fields("Offset").Value < 32768 Then
                                 prstOnline.Fields("Offset").Value = prstOnline.Fields("Offset").Value / 1000
                             Else
                                 prstOnline.Fields("Offset").Value = (-1) * ((65536 - prstOnline.Fields("Offset").Value) / 1000)
@@ -255,28 +253,28 @@ Partial Module Mod_Comm
                     prstOnline.Fields("Ind_Min").Value = prstTemp.Fields("Valor").Value
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstOnline.Fields("Ind_Min").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Min").Value < 32768 Then
                                 prstOnline.Fields("Ind_Min").Value = prstOnline.Fields("Ind_Min").Value / 1
                             Else
                                 prstOnline.Fields("Ind_Min").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Min").Value) / 1)
                                 prstOnline.Fields("Ind_Min").Value = 65536 - (prstOnline.Fields("Ind_Min").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstOnline.Fields("Ind_Min").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Min").Value < 32768 Then
                                 prstOnline.Fields("Ind_Min").Value = prstOnline.Fields("Ind_Min").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstOnline.Fields("Ind_Min").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Min").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstOnline.Fields("Ind_Min").Value = 65536 - (prstOnline.Fields("Ind_Min").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstOnline.Fields("Ind_Min").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Min").Value < 32768 Then
                                 prstOnline.Fields("Ind_Min").Value = prstOnline.Fields("Ind_Min").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstOnline.Fields("Ind_Min").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Min").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstOnline.Fields("Ind_Min").Value = 65536 - (prstOnline.Fields("Ind_Min").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstOnline.Fields("Ind_Min").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Min").Value < 32768 Then
                                 prstOnline.Fields("Ind_Min").Value = prstOnline.Fields("Ind_Min").Value / 1000
                             Else
                                 prstOnline.Fields("Ind_Min").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Min").Value) / 1000)
@@ -317,28 +315,28 @@ Partial Module Mod_Comm
                     prstOnline.Fields("Ind_Max").Value = prstTemp.Fields("Valor").Value
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstOnline.Fields("Ind_Max").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Max").Value < 32768 Then
                                 prstOnline.Fields("Ind_Max").Value = prstOnline.Fields("Ind_Max").Value / 1
                             Else
                                 prstOnline.Fields("Ind_Max").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Max").Value) / 1)
                                 prstOnline.Fields("Ind_Max").Value = 65536 - (prstOnline.Fields("Ind_Max").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstOnline.Fields("Ind_Max").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Max").Value < 32768 Then
                                 prstOnline.Fields("Ind_Max").Value = prstOnline.Fields("Ind_Max").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstOnline.Fields("Ind_Max").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Max").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstOnline.Fields("Ind_Max").Value = 65536 - (prstOnline.Fields("Ind_Max").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstOnline.Fields("Ind_Max").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Max").Value < 32768 Then
                                 prstOnline.Fields("Ind_Max").Value = prstOnline.Fields("Ind_Max").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstOnline.Fields("Ind_Max").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Max").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstOnline.Fields("Ind_Max").Value = 65536 - (prstOnline.Fields("Ind_Max").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstOnline.Fields("Ind_Max").Value < 32767 Then
+                            If prstOnline.Fields("Ind_Max").Value < 32768 Then
                                 prstOnline.Fields("Ind_Max").Value = prstOnline.Fields("Ind_Max").Value / 1000
                             Else
                                 prstOnline.Fields("Ind_Max").Value = (-1) * ((65536 - prstOnline.Fields("Ind_Max").Value) / 1000)
@@ -561,28 +559,28 @@ Partial Module Mod_Comm
                     ' "_Config", so it ends up in the same units as the indication limits.
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / 1
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / 1)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / 1000
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / 1000)
@@ -632,28 +630,28 @@ Partial Module Mod_Comm
 
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / 1
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / 1)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstAlarme.Fields("Histerese").Value = 65536 - (prstAlarme.Fields("Histerese").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstAlarme.Fields("Histerese").Value < 32767 Then
+                            If prstAlarme.Fields("Histerese").Value < 32768 Then
                                 prstAlarme.Fields("Histerese").Value = prstAlarme.Fields("Histerese").Value / 1000
                             Else
                                 prstAlarme.Fields("Histerese").Value = (-1) * ((65536 - prstAlarme.Fields("Histerese").Value) / 1000)
@@ -834,28 +832,28 @@ Partial Module Mod_Comm
 
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / 1
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / 1)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / 1000
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / 1000)
@@ -903,28 +901,28 @@ Partial Module Mod_Comm
 
                     Select Case prstOnline.Fields("PDecimal").Value
                         Case Is = 0
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / 1
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / 1)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 1
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / gcstAsyncOLSendSPLocal_PSM750
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 2
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13)
                                 prstAlarme.Fields("SetPoint").Value = 65536 - (prstAlarme.Fields("SetPoint").Value * (-1))
                             End If
                         Case Is = 3
-                            If prstAlarme.Fields("SetPoint").Value < 32767 Then
+                            If prstAlarme.Fields("SetPoint").Value < 32768 Then
                                 prstAlarme.Fields("SetPoint").Value = prstAlarme.Fields("SetPoint").Value / 1000
                             Else
                                 prstAlarme.Fields("SetPoint").Value = (-1) * ((65536 - prstAlarme.Fields("SetPoint").Value) / 1000)

@@ -306,21 +306,21 @@ Catch_Exception_Afx_Open_Data:
                     If rsqstDevice_UpdateUploadMCom.Fields("Tempontodecimal").Value Then
                         Select Case intVal1
                             Case 0
-                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32767 Then
+                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32768 Then
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = rsqstDevice_UpdateUploadMCom.Fields("Valor").Value / 1
                                 Else
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = -1 * ((65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value) / 1)
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = 65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value * -1
                                 End If
                             Case 1
-                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32767 Then
+                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32768 Then
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = rsqstDevice_UpdateUploadMCom.Fields("Valor").Value / gcstAsyncOLSendSPLocal_PSM750
                                 Else
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = -1 * ((65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value) / gcstAsyncOLSendSPLocal_PSM750)
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = 65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value * -1
                                 End If
                             Case 2
-                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32767 Then
+                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32768 Then
                                     ' With 2 decimal places, a raw 1234 is stored as 12.34.
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = rsqstDevice_UpdateUploadMCom.Fields("Valor").Value / gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13
                                 Else
@@ -328,7 +328,7 @@ Catch_Exception_Afx_Open_Data:
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = 65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value * -1
                                 End If
                             Case 3
-                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32767 Then
+                                If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32768 Then
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = (rsqstDevice_UpdateUploadMCom.Fields("Valor").Value / 1000)
                                 Else
                                     rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = -1 * ((65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value) / (1000))
@@ -336,7 +336,7 @@ Catch_Exception_Afx_Open_Data:
                                 End If
                         End Select
                     Else
-                        If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32767 Then
+                        If rsqstDevice_UpdateUploadMCom.Fields("Valor").Value < 32768 Then
                             rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = rsqstDevice_UpdateUploadMCom.Fields("Valor").Value / 1
                         Else
                             rsqstDevice_UpdateUploadMCom.Fields("Valor").Value = -1 * (65536 - rsqstDevice_UpdateUploadMCom.Fields("Valor").Value)

@@ -372,7 +372,7 @@ Module Mod_I200
 
                                 ' Without a decimal point, the same negative handling is applied
                                 ' with a divisor of 1.
-                                If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32767 Then
+                                If CType(dbxConfig.Fields("Valor"), DAO._Field).Value < 32768 Then
                                     CType(dbxConfig.Fields("Valor"), DAO._Field).Value = CType(dbxConfig.Fields("Valor"), DAO._Field).Value / 1
                                 Else
                                     CType(dbxConfig.Fields("Valor"), DAO._Field).Value = (-1) * ((65536 - CType(dbxConfig.Fields("Valor"), DAO._Field).Value))

@@ -100,7 +100,7 @@ Module Mod_I210
                             ' Rows without a decimal point go through the same two steps, and
                             ' those cancel out. For example, 65530 gives -6 and then 65530 again,
                             ' so the raw value is kept.
-                            If rsI210Config.Fields("Valor").Value < 32767 Then
+                            If rsI210Config.Fields("Valor").Value < 32768 Then
                                 rsI210Config.Fields("Valor").Value = rsI210Config.Fields("Valor").Value / 1
                             Else
                                 rsI210Config.Fields("Valor").Value = (-1) * ((65536 - rsI210Config.Fields("Valor").Value))

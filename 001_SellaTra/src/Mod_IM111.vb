@@ -3,7 +3,7 @@ Module Mod_IM111
     ''' <summary>
     ''' Copies each raw register from IM111_Modbus into the IM111_Config row with the same
     ''' Modbus_End. Rows flagged Tempontodecimal are scaled by pintPontoDecimal (0 to 3 places), and
-    ''' values of 32767 and up are treated as negative. Returns False on any exception; rows already
+    ''' values of 32768 and up are treated as negative. Returns False on any exception; rows already
     ''' updated stay changed.
     ''' </summary>
     Function Mod_Funbool_UpdateUploadIM111(ByVal pintPontoDecimal As Integer) As Boolean
@@ -35,8 +35,8 @@ Module Mod_IM111
                         If CBool(Rst_ConfigIM111!Tempontodecimal) = True Then
                             Select Case pintPontoDecimal
                                 Case 0
-                                    If Rst_ConfigIM111!Valor < 32767 Then
-                                        ' Raw values below 32767 are positive and are only divided
+                                    If Rst_ConfigIM111!Valor < 32768 Then
+                                        ' Raw values below 32768 are positive and are only divided
                                         ' by the decimal setting. Example: 12345 with setting 2
                                         ' gives 123.45.
                                         Rst_ConfigIM111!Valor = Rst_ConfigIM111!Valor / 1
@@ -50,7 +50,7 @@ Module Mod_IM111
                                     End If
                                     Rst_ConfigIM111!Valor = Math.Round(Rst_ConfigIM111!Valor, 0)
                                 Case 1
-                                    If Rst_ConfigIM111!Valor < 32767 Then
+                                    If Rst_ConfigIM111!Valor < 32768 Then
                                         Rst_ConfigIM111!Valor = Rst_ConfigIM111!Valor / 10
                                     Else
                                         Rst_ConfigIM111!Valor = -1 * ((65536 - Rst_ConfigIM111!Valor) / 10)
@@ -58,7 +58,7 @@ Module Mod_IM111
                                     End If
                                     Rst_ConfigIM111!Valor = Math.Round(Rst_ConfigIM111!Valor, 1)
                                 Case 2
-                                    If Rst_ConfigIM111!Valor < 32767 Then
+                                    If Rst_ConfigIM111!Valor < 32768 Then
                                         Rst_ConfigIM111!Valor = Rst_ConfigIM111!Valor / 100
                                     Else
                                         Rst_ConfigIM111!Valor = -1 * ((65536 - Rst_ConfigIM111!Valor) / 100)
@@ -66,7 +66,7 @@ Module Mod_IM111
                                     End If
                                     Rst_ConfigIM111!Valor = Math.Round(Rst_ConfigIM111!Valor, 2)
                                 Case 3
-                                    If Rst_ConfigIM111!Valor < 32767 Then
+                                    If Rst_ConfigIM111!Valor < 32768 Then
                                         Rst_ConfigIM111!Valor = Rst_ConfigIM111!Valor / 1000
                                     Else
                                         Rst_ConfigIM111!Valor = -1 * ((65536 - Rst_ConfigIM111!Valor) / 1000)
@@ -80,7 +80,7 @@ Module Mod_IM111
                             End Select
 
                         Else
-                            If Rst_ConfigIM111!Valor < 32767 Then
+                            If Rst_ConfigIM111!Valor < 32768 Then
                                 Rst_ConfigIM111!Valor = Rst_ConfigIM111!Valor / 1
                             Else
                                 Rst_ConfigIM111!Valor = -1 * (65536 - Rst_ConfigIM111!Valor)

@@ -30,33 +30,33 @@ Module Mod_SD3000
                         prs.Edit()
                         prs.Fields("Valor").Value = prsModbus.Fields("Valor").Value
                         If prs.Fields("Tempontodecimal").Value Then
-                            ' Values below 32767 are divided by ten to the power of the
+                            ' Values below 32768 are divided by ten to the power of the
                             ' decimal-point setting, so raw 1234 with setting 2 is stored as
                             ' 12.34. A setting outside 0 to 3 leaves the copied raw value.
                             Select Case pintPontoDecimal
                                 Case 0
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 1)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 1
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 10
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 10)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 2
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 100
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 100)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 3
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1000
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 1000)
@@ -64,7 +64,7 @@ Module Mod_SD3000
                                     End If
                             End Select
                         Else
-                            If prs.Fields("Valor").Value < 32767 Then
+                            If prs.Fields("Valor").Value < 32768 Then
                                 prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1
                             Else
                                 prs.Fields("Valor").Value = -1 * (65536 - (prs.Fields("Valor").Value))
@@ -113,28 +113,28 @@ Module Mod_SD3000
                         If prs.Fields("Tempontodecimal").Value Then
                             Select Case pintPontoDecimal
                                 Case 0
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 1)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 1
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 10
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 10)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 2
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 100
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 100)
                                         prs.Fields("Valor").Value = 65536 - (prs.Fields("Valor").Value * -1)
                                     End If
                                 Case 3
-                                    If prs.Fields("Valor").Value < 32767 Then
+                                    If prs.Fields("Valor").Value < 32768 Then
                                         prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1000
                                     Else
                                         prs.Fields("Valor").Value = -1 * ((65536 - (prs.Fields("Valor").Value)) / 1000)
@@ -142,7 +142,7 @@ Module Mod_SD3000
                                     End If
                             End Select
                         Else
-                            If prs.Fields("Valor").Value < 32767 Then
+                            If prs.Fields("Valor").Value < 32768 Then
                                 prs.Fields("Valor").Value = prs.Fields("Valor").Value / 1
                             Else
                                 prs.Fields("Valor").Value = -1 * (65536 - (prs.Fields("Valor").Value))

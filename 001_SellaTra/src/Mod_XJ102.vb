@@ -34,7 +34,7 @@ Module Mod_XJ102
                         If CBool(prsTrab("Tempontodecimal").Value) = True Then
                             Select Case pintPontoDecimal
                                 Case 0
-                                    If prsTrab("Valor").Value < 32767 Then
+                                    If prsTrab("Valor").Value < 32768 Then
                                         prsTrab("Valor").Value = prsTrab("Valor").Value / 1
                                     Else
                                         ' With a divisor of 1, these two steps cancel out. For
@@ -45,7 +45,7 @@ Module Mod_XJ102
                                     End If
                                     prsTrab("Valor").Value = Math.Round(prsTrab("Valor").Value, 0)
                                 Case 1
-                                    If prsTrab("Valor").Value < 32767 Then
+                                    If prsTrab("Valor").Value < 32768 Then
                                         prsTrab("Valor").Value = prsTrab("Valor").Value / 10
                                     Else
                                         prsTrab("Valor").Value = -1 * ((65536 - prsTrab("Valor").Value) / 10)
@@ -54,7 +54,7 @@ Module Mod_XJ102
                                     End If
                                     prsTrab("Valor").Value = Math.Round(prsTrab("Valor").Value, 1)
                                 Case 2
-                                    If prsTrab("Valor").Value < 32767 Then
+                                    If prsTrab("Valor").Value < 32768 Then
                                         prsTrab("Valor").Value = prsTrab("Valor").Value / 100
                                     Else
                                         prsTrab("Valor").Value = -1 * ((65536 - prsTrab("Valor").Value) / 100)
@@ -63,7 +63,7 @@ Module Mod_XJ102
                                     End If
                                     prsTrab("Valor").Value = Math.Round(prsTrab("Valor").Value, 2)
                                 Case 3
-                                    If prsTrab("Valor").Value < 32767 Then
+                                    If prsTrab("Valor").Value < 32768 Then
                                         prsTrab("Valor").Value = prsTrab("Valor").Value / 1000
                                     Else
                                         prsTrab("Valor").Value = -1 * ((65536 - prsTrab("Valor").Value) / 1000)
@@ -74,10 +74,10 @@ Module Mod_XJ102
                             End Select
                         Else
 
-                            If prsTrab("Valor").Value < 32767 Then
+                            If prsTrab("Valor").Value < 32768 Then
                                 prsTrab("Valor").Value = prsTrab("Valor").Value / 1
                             Else
-                                ' These two steps cancel out, so values of 32767 and above keep
+                                ' These two steps cancel out, so values of 32768 and above keep
                                 ' their unsigned 0..65535 form.
                                 prsTrab("Valor").Value = -1 * (65536 - prsTrab("Valor").Value)
                                 prsTrab("Valor").Value = 65536 - (prsTrab("Valor").Value * -1)

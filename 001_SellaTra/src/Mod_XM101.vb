@@ -43,10 +43,10 @@ Module Mod_XM101
                         If rstRecordEvtUp.Fields("Tempontodecimal").Value Then
                             Select Case pintPontoDecimal
                                 Case 0
-                                    ' Raw values below 32767 are divided by 10 to the power of
+                                    ' Raw values below 32768 are divided by 10 to the power of
                                     ' pintPontoDecimal, so 1234 with 2 decimals becomes 12.34.
-                                    ' Values from 32767 up take the Else branch.
-                                    If rstRecordEvtUp.Fields("Valor").Value < 32767 Then
+                                    ' Values from 32768 up take the Else branch.
+                                    If rstRecordEvtUp.Fields("Valor").Value < 32768 Then
                                         rstRecordEvtUp.Fields("Valor").Value = rstRecordEvtUp.Fields("Valor").Value / 1
                                     Else
                                         ' The two steps give 65536 minus the scaled distance from
@@ -56,21 +56,21 @@ Module Mod_XM101
                                         rstRecordEvtUp.Fields("Valor").Value = 65536 - (rstRecordEvtUp.Fields("Valor").Value * -1)
                                     End If
                                 Case 1
-                                    If rstRecordEvtUp.Fields("Valor").Value < 32767 Then
+                                    If rstRecordEvtUp.Fields("Valor").Value < 32768 Then
                                         rstRecordEvtUp.Fields("Valor").Value = rstRecordEvtUp.Fields("Valor").Value / 10
                                     Else
                                         rstRecordEvtUp.Fields("Valor").Value = -1 * ((65536 - rstRecordEvtUp.Fields("Valor").Value) / 10)
                                         rstRecordEvtUp.Fields("Valor").Value = 65536 - (rstRecordEvtUp.Fields("Valor").Value * -1)
                                     End If
                                 Case 2
-                                    If rstRecordEvtUp.Fields("Valor").Value < 32767 Then
+                                    If rstRecordEvtUp.Fields("Valor").Value < 32768 Then
                                         rstRecordEvtUp.Fields("Valor").Value = rstRecordEvtUp.Fields("Valor").Value / 100
                                     Else
                                         rstRecordEvtUp.Fields("Valor").Value = -1 * ((65536 - rstRecordEvtUp.Fields("Valor").Value) / 100)
                                         rstRecordEvtUp.Fields("Valor").Value = 65536 - (rstRecordEvtUp.Fields("Valor").Value * -1)
                                     End If
                                 Case 3
-                                    If rstRecordEvtUp.Fields("Valor").Value < 32767 Then
+                                    If rstRecordEvtUp.Fields("Valor").Value < 32768 Then
                                         rstRecordEvtUp.Fields("Valor").Value = rstRecordEvtUp.Fields("Valor").Value / 1000
                                     Else
                                         rstRecordEvtUp.Fields("Valor").Value = -1 * ((65536 - rstRecordEvtUp.Fields("Valor").Value) / 1000)
@@ -78,7 +78,7 @@ Module Mod_XM101
                                     End If
                             End Select
                         Else
-                            If rstRecordEvtUp.Fields("Valor").Value < 32767 Then
+                            If rstRecordEvtUp.Fields("Valor").Value < 32768 Then
                                 rstRecordEvtUp.Fields("Valor").Value = rstRecordEvtUp.Fields("Valor").Value / 1
                             Else
                                 rstRecordEvtUp.Fields("Valor").Value = -1 * (65536 - rstRecordEvtUp.Fields("Valor").Value)

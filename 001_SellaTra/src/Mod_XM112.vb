@@ -35,10 +35,10 @@ Module Mod_XM112
                         If rsReg("Tempontodecimal").Value Then
                             Select Case pintPontoDecimal
                                 Case 0
-                                    If rsReg("Valor").Value < 32767 Then
+                                    If rsReg("Valor").Value < 32768 Then
                                         rsReg("Valor").Value = rsReg("Valor").Value / 1
                                     Else
-                                        ' Raw values from 32767 up are read as negative 16-bit
+                                        ' Raw values from 32768 up are read as negative 16-bit
                                         ' numbers. Together the two lines give 65536 - (65536 -
                                         ' raw) / divisor, so the scaled negative is stored still
                                         ' offset by 65536.
@@ -47,7 +47,7 @@ Module Mod_XM112
                                     End If
                                     rsReg("Valor").Value = Math.Round(rsReg("Valor").Value, 0)
                                 Case 1
-                                    If rsReg("Valor").Value < 32767 Then
+                                    If rsReg("Valor").Value < 32768 Then
                                         rsReg("Valor").Value = rsReg("Valor").Value / 10
                                     Else
                                         ' With one decimal, raw 65526 (-10) becomes -1.0 and is
@@ -57,7 +57,7 @@ Module Mod_XM112
                                     End If
                                     rsReg("Valor").Value = Math.Round(rsReg("Valor").Value, 1)
                                 Case 2
-                                    If rsReg("Valor").Value < 32767 Then
+                                    If rsReg("Valor").Value < 32768 Then
                                         rsReg("Valor").Value = rsReg("Valor").Value / 100
                                     Else
                                         rsReg("Valor").Value = (-1 * ((65536 - rsReg("Valor").Value) / 100))
@@ -65,7 +65,7 @@ Module Mod_XM112
                                     End If
                                     rsReg("Valor").Value = Math.Round(rsReg("Valor").Value, 2)
                                 Case 3
-                                    If rsReg("Valor").Value < 32767 Then
+                                    If rsReg("Valor").Value < 32768 Then
                                         rsReg("Valor").Value = rsReg("Valor").Value / 1000
                                     Else
                                         rsReg("Valor").Value = (-1 * ((65536 - rsReg("Valor").Value) / 1000))
@@ -76,7 +76,7 @@ Module Mod_XM112
                             End Select
                         Else
                             ' Unflagged rows get only the signed conversion, with divisor 1.
-                            If rsReg("Valor").Value < 32767 Then
+                            If rsReg("Valor").Value < 32768 Then
                                 rsReg("Valor").Value = rsReg("Valor").Value / 1
                             Else
                                 rsReg("Valor").Value = (-1 * (65536 - rsReg("Valor").Value))

@@ -32,7 +32,7 @@ Module Mod_XM152
                                 Case 0
 
                                     ' For example, raw 1234 with two decimal places becomes 12.34.
-                                    If RecArqTrab("Valor").Value < 32767 Then
+                                    If RecArqTrab("Valor").Value < 32768 Then
                                         RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 1
                                     Else
                                         RecArqTrab("Valor").Value = -1 * ((65536 - RecArqTrab("Valor").Value) / 1)
@@ -42,7 +42,7 @@ Module Mod_XM152
 
                                 Case 1
 
-                                    If RecArqTrab("Valor").Value < 32767 Then
+                                    If RecArqTrab("Valor").Value < 32768 Then
                                         RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 10
                                     Else
                                         RecArqTrab("Valor").Value = -1 * ((65536 - RecArqTrab("Valor").Value) / 10)
@@ -52,7 +52,7 @@ Module Mod_XM152
 
                                 Case 2
 
-                                    If RecArqTrab("Valor").Value < 32767 Then
+                                    If RecArqTrab("Valor").Value < 32768 Then
                                         RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 100
                                     Else
                                         RecArqTrab("Valor").Value = -1 * ((65536 - RecArqTrab("Valor").Value) / 100)
@@ -63,7 +63,7 @@ Module Mod_XM152
 
                                 Case 3
 
-                                    If RecArqTrab("Valor").Value < 32767 Then
+                                    If RecArqTrab("Valor").Value < 32768 Then
                                         RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 1000
                                     Else
                                         RecArqTrab("Valor").Value = -1 * ((65536 - RecArqTrab("Valor").Value) / 1000)
@@ -73,7 +73,7 @@ Module Mod_XM152
 
                                 Case 4
 
-                                    If RecArqTrab("Valor").Value < 32767 Then
+                                    If RecArqTrab("Valor").Value < 32768 Then
                                         RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 10000
                                     Else
                                         RecArqTrab("Valor").Value = -1 * ((65536 - RecArqTrab("Valor").Value) / 10000)
@@ -85,7 +85,7 @@ Module Mod_XM152
 
                         Else
                             ' Rows without a decimal point keep whole numbers.
-                            If RecArqTrab("Valor").Value < 32767 Then
+                            If RecArqTrab("Valor").Value < 32768 Then
                                 RecArqTrab("Valor").Value = RecArqTrab("Valor").Value / 1
                             Else
                                 RecArqTrab("Valor").Value = -1 * (65536 - RecArqTrab("Valor").Value)
