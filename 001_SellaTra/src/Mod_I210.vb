@@ -646,7 +646,7 @@ Module Mod_I210
             ' Len / 2 registers and Len bytes. The division is converted to a byte, so the name
             ' length must be even.
             strStr2Send = Chr(gbytID) & Chr(&H10) & Chr(&HAA) & Chr(&HAA) & Chr(Len(strConfigName) / 2 / 256) & Chr(Len(strConfigName) / 2 Mod 256) & Chr(Len(strConfigName)) & strConfigName
-            shtNumEnvRetrans = 6
+            shtNumEnvRetrans = 8
         Else
             ' Older firmware takes the unit id, the character "A" and the name, and its reply is
             ' expected to be 4 bytes long.

@@ -649,7 +649,7 @@ Module Mod_IM111
         If bytMajor > 1 Or (bytMajor = 1 And bytMinor >= 0) Then
             ' agora reseto contadores de vazão, quer eu ta enviando o arquivo
             strCommand = Chr(gbytID) & Chr(16) & Chr(&HAA) & Chr(&HAA) & Chr(Len(strFileToSend) \ 2 \ 256) & Chr((Len(strFileToSend) \ 2) Mod 256) & Chr(Len(strFileToSend)) & strFileToSend
-            bytSendUpDown = 6
+            bytSendUpDown = 8
         Else
             strCommand = Chr(gbytID) & "A" & strFileToSend
             bytSendUpDown = 4

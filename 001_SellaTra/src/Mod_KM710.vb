@@ -622,7 +622,7 @@ Module Mod_KM710
             If intN24Firm > 2 Or (intN24Firm = 1 And intN124Firm >= 1) Then
                 strResp_Tx = Chr(gbytID) & Chr(16) & Chr(&HAA) & Chr(&HAA) & Chr(Len(strNomeCF) / 2 / 256) & Chr(Len(strNomeCF) / 2 Mod 256) & _
                     Chr(Len(strNomeCF)) & strNomeCF
-                bytNumDadosTx = 6
+                bytNumDadosTx = 8
             Else
                 strResp_Tx = Chr(gbytID) & "A" & strNomeCF
                 bytNumDadosTx = 4
