@@ -149,9 +149,9 @@ Partial Public Class frmDM310_Chart
             Me.MaskedTextBox1.Text = TimeSerial((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
                                                 (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _
                                                 (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds)
-            ' "hh" is the 12-hour clock, so 14:05:09 shows as 02:05:09 with no AM or PM.
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            ' "HH" is the 24-hour clock, so 14:05:09 shows as 14:05:09.
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             ' The days, hours, minutes and seconds of the picker difference are kept, and the
             ' largest nonzero unit selects the option. So 1 day 02:30:00 selects the days option
@@ -215,7 +215,7 @@ Partial Public Class frmDM310_Chart
 
             End If
             m_Chart.Axis(StandardAxis.Bottom).PagingView = yearDateTime
-            Me.chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            Me.AddAxisScrollToolOnce()
 
             dtHora = yearDateTime.Begin
             ' The pickers are rewritten from the new view, so the start picker shows the final
@@ -236,8 +236,8 @@ Partial Public Class frmDM310_Chart
             Me.MaskedTextBox1.Text = TimeSerial((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
                                                 (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _
                                                 (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds)
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Me.chartControl.Refresh()
 
@@ -290,8 +290,8 @@ Partial Public Class frmDM310_Chart
             Me.MaskedTextBox1.Text = TimeSerial((dthDataHoraFinal - dthDataHoraInicial).Hours, _
                                                 (dthDataHoraFinal - dthDataHoraInicial).Minutes, _
                                                 (dthDataHoraFinal - dthDataHoraInicial).Seconds)
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim ts2 As TimeSpan = New TimeSpan((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
                                                (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _
