@@ -93,7 +93,7 @@ Partial Public Class frmXM210_Chart
                         If l_intID <> 17 Then
                             l_rsIndex.Fields("Canal_" & CInt(l_intID)).Value = 0
                         Else
-                            l_rsIndex.Fields("TAMB").Value = 0
+                            l_rsIndex.Fields("TempAmbiente").Value = 0
                         End If
                     Else
 
