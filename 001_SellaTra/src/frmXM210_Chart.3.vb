@@ -315,8 +315,8 @@ Partial Public Class frmXM210_Chart
 
         sclDefInit = New NLinearScaleConfigurator
         m_AxDeepPink_C15.ScaleConfigurator = sclDefInit
-        sclDefInit.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet)
-        sclDefInit.RulerStyle.BorderStyle.Color = Color.DarkViolet
+        sclDefInit.RulerStyle.FillStyle = New NColorFillStyle(Color.DeepPink)
+        sclDefInit.RulerStyle.BorderStyle.Color = Color.DeepPink
         sclDefInit.InnerMajorTickStyle.LineStyle.Color = Color.DeepPink
         sclDefInit.OuterMajorTickStyle.LineStyle.Color = Color.DeepPink
         sclDefInit.MajorGridStyle.ShowAtWalls = New ChartWallType() {ChartWallType.Floor, ChartWallType.Back}
@@ -325,7 +325,7 @@ Partial Public Class frmXM210_Chart
 
         sclDefInit = New NLinearScaleConfigurator
         m_AxLightBlue_C16.ScaleConfigurator = sclDefInit
-        sclDefInit.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet)
+        sclDefInit.RulerStyle.FillStyle = New NColorFillStyle(Color.LightBlue)
         sclDefInit.RulerStyle.BorderStyle.Color = Color.LightBlue
         sclDefInit.InnerMajorTickStyle.LineStyle.Color = Color.LightBlue
         sclDefInit.OuterMajorTickStyle.LineStyle.Color = Color.LightBlue
