@@ -247,9 +247,7 @@ Partial Public Class frmXM210ETH_Chart
         scaleConfigurator_AxBrown_C1 = New NLinearScaleConfigurator()
         m_AxDeepPink_C15.ScaleConfigurator = scaleConfigurator_AxBrown_C1
 
-        ' This axis paints its ruler fill and border with the values written here, and its ticks
-        ' and labels with DeepPink. Keep the two in step when changing its colour.
-        scaleConfigurator_AxBrown_C1.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet) : scaleConfigurator_AxBrown_C1.RulerStyle.BorderStyle.Color = Color.DarkViolet
+        scaleConfigurator_AxBrown_C1.RulerStyle.FillStyle = New NColorFillStyle(Color.DeepPink) : scaleConfigurator_AxBrown_C1.RulerStyle.BorderStyle.Color = Color.DeepPink
         scaleConfigurator_AxBrown_C1.InnerMajorTickStyle.LineStyle.Color = Color.DeepPink : scaleConfigurator_AxBrown_C1.OuterMajorTickStyle.LineStyle.Color = Color.DeepPink
         scaleConfigurator_AxBrown_C1.MajorGridStyle.ShowAtWalls = New ChartWallType() {ChartWallType.Back, ChartWallType.Left} : scaleConfigurator_AxBrown_C1.LabelStyle.TextStyle.FillStyle = New NColorFillStyle(Color.DeepPink)
         scaleConfigurator_AxBrown_C1.LabelValueFormatter = New NNumericValueFormatter("#0.##")
@@ -258,9 +256,7 @@ Partial Public Class frmXM210ETH_Chart
         scaleConfigurator_AxBrown_C1 = New NLinearScaleConfigurator()
         m_AxLightBlue_C16.ScaleConfigurator = scaleConfigurator_AxBrown_C1
 
-        ' The ruler fill and the border colour are set separately, so changing one does not change
-        ' the other.
-        scaleConfigurator_AxBrown_C1.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet) : scaleConfigurator_AxBrown_C1.RulerStyle.BorderStyle.Color = Color.LightBlue
+        scaleConfigurator_AxBrown_C1.RulerStyle.FillStyle = New NColorFillStyle(Color.LightBlue) : scaleConfigurator_AxBrown_C1.RulerStyle.BorderStyle.Color = Color.LightBlue
         scaleConfigurator_AxBrown_C1.InnerMajorTickStyle.LineStyle.Color = Color.LightBlue : scaleConfigurator_AxBrown_C1.OuterMajorTickStyle.LineStyle.Color = Color.LightBlue
         scaleConfigurator_AxBrown_C1.MajorGridStyle.ShowAtWalls = New ChartWallType() {ChartWallType.Back, ChartWallType.Left} : scaleConfigurator_AxBrown_C1.LabelStyle.TextStyle.FillStyle = New NColorFillStyle(Color.LightBlue)
         scaleConfigurator_AxBrown_C1.LabelValueFormatter = New NNumericValueFormatter("#0.##")
