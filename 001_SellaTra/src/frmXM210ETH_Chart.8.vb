@@ -180,8 +180,8 @@ Partial Public Class frmXM210ETH_Chart
         scaleConfig = New Nevron.Chart.NLinearScaleConfigurator
         m_AxDeepPink_C15.ScaleConfigurator = scaleConfig
         With scaleConfig
-            .RulerStyle.FillStyle = New NColorFillStyle(System.Drawing.Color.DarkViolet)
-            .RulerStyle.BorderStyle.Color = System.Drawing.Color.DarkViolet
+            .RulerStyle.FillStyle = New NColorFillStyle(System.Drawing.Color.DeepPink)
+            .RulerStyle.BorderStyle.Color = System.Drawing.Color.DeepPink
             .InnerMajorTickStyle.LineStyle.Color = System.Drawing.Color.DeepPink
             .OuterMajorTickStyle.LineStyle.Color = System.Drawing.Color.DeepPink
             .LabelStyle.TextStyle.FillStyle = New NColorFillStyle(System.Drawing.Color.DeepPink)
@@ -191,7 +191,7 @@ Partial Public Class frmXM210ETH_Chart
         scaleConfig = New Nevron.Chart.NLinearScaleConfigurator
         m_AxLightBlue_C16.ScaleConfigurator = scaleConfig
         With scaleConfig
-            .RulerStyle.FillStyle = New NColorFillStyle(System.Drawing.Color.DarkViolet)
+            .RulerStyle.FillStyle = New NColorFillStyle(System.Drawing.Color.LightBlue)
             .RulerStyle.BorderStyle.Color = System.Drawing.Color.LightBlue
             .InnerMajorTickStyle.LineStyle.Color = System.Drawing.Color.LightBlue
             .OuterMajorTickStyle.LineStyle.Color = System.Drawing.Color.LightBlue
