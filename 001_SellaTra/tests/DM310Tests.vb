@@ -135,6 +135,9 @@ Public Class DM310Tests
             RunQueue()
             Dim c As frmDM310_Chart = MyProject.Forms.frmDM310_Chart
             Logs(c, his, "DM310_Grafico")
+            Dim n = HisRows(his, "DM310_Grafico")
+            c.FunblnUpdateChartDM310(True) ' a failed reading: its row holds 0, ambient too
+            Assert.Equal({n + 1, n + 1}, {HisRows(his, "DM310_Grafico"), CInt(Trab("SELECT COUNT(TempAmbiente) FROM DM310_Grafico", his))})
             Ui.WithDialogs(Sub() Tap(c.Controls.Find("ResetAxesButton", True)(0)), answer:=AddressOf Answer)
             Ui.WithDialogs(Sub() Tap(c.Controls.Find("cmdSaveChart", True)(0)), answer:=FileAnswer("dm310.jpg"))
             Ui.Pump(300)
