@@ -51,9 +51,8 @@ Public Class frmI200_Chart
     frmMain.Show()
     ' Add any initialization after the InitializeComponent() call.
     Initialize()
-    ' The "hh" format gives a 12-hour clock with no AM/PM marker, so 14:05:00 shows as 02:05:00.
-    lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-    lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+    lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+    lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
     m_DataCursorTool = New NDataCursorTool()
     m_DataZoomTool = New NDataZoomTool()
   End Sub
@@ -251,10 +250,10 @@ Public Class frmI200_Chart
       MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
       'time Inicial
-      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
       'time Final
-      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
       ' The span is rebuilt from Hours, Minutes and Seconds only, so duracao.Days is always 0 here
       ' and only Horas or Minutos can be picked. Changing the option or the up-down value raises
@@ -337,10 +336,10 @@ Public Class frmI200_Chart
       MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
       'time Inicial
-      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
       'time Final
-      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
       chartControl.Refresh()
     Catch ex As Exception
@@ -395,10 +394,10 @@ Public Class frmI200_Chart
       MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
 
       'time Inicial
-      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+      lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
       'time Final
-      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+      lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
       'Atualizar o nud controls
       Dim duracao As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
@@ -565,12 +564,12 @@ Public Class frmI200_Chart
       fblnControlChart = True
 
       'Tempo inicial
-      lblTimeInicial.Text = Format(ValorTempoFinal - m_timeSpan, "hh:mm:ss")
+      lblTimeInicial.Text = Format(ValorTempoFinal - m_timeSpan, "HH:mm:ss")
       dtpTimeInicial.Value = ValorTempoFinal - m_timeSpan
       dtpDataInicial.Value = ValorTempoFinal - m_timeSpan
       Dim dt_Inicial As DateTime = ValorTempoFinal - m_timeSpan
 
-      lblTimeFinal.Text = Format(ValorTempoFinal, "hh:mm:ss")
+      lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
       MaskedTextBox1.Text = TimeSerial((ValorTempoFinal - dt_Inicial).Hours, (ValorTempoFinal - dt_Inicial).Minutes, (ValorTempoFinal - dt_Inicial).Seconds)
@@ -841,8 +840,7 @@ Public Class frmI200_Chart
       Dim configurator As New NDateTimeScaleConfigurator()
       configurator.EnableUnitSensitiveFormatting = False
 
-      ' "hh" is a 12-hour clock with no AM/PM marker, so afternoon and morning labels look alike.
-      configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+      configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
       configurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
       configurator.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, System.Drawing.FontStyle.Bold)
@@ -946,7 +944,7 @@ Public Class frmI200_Chart
       Dim configurator As New NDateTimeScaleConfigurator()
       configurator.EnableUnitSensitiveFormatting = False
 
-      configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+      configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
       configurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
       configurator.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, System.Drawing.FontStyle.Bold)
@@ -1019,14 +1017,14 @@ Public Class frmI200_Chart
       chartControl.Controller.Tools.Add(New NAxisScrollTool())
 
       'Tempo inicial
-      lblTimeInicial.Text = Format(ValorTempoInicial, "hh:mm:ss")
+      lblTimeInicial.Text = Format(ValorTempoInicial, "HH:mm:ss")
       dtpTimeInicial.Value = ValorTempoInicial
       dtpDataInicial.Value = ValorTempoInicial
       ' This equals ValorTempoInicial, so the box shows the length of the whole history without
       ' its whole days.
       Dim dt_Inicial As DateTime = ValorTempoFinal - diferenca
 
-      lblTimeFinal.Text = Format(ValorTempoFinal, "hh:mm:ss")
+      lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
       MaskedTextBox1.Text = TimeSerial((ValorTempoFinal - dt_Inicial).Hours, _

@@ -80,9 +80,8 @@ Public Class frmI210_Chart
 
         Initialize()
 
-        ' Format with "hh" gives a 12-hour clock, so 14:05:00 shows as 02:05:00.
-        lblTimeInicial.Text = Format(Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(Now, "HH:mm:ss")
 
         m_DataCursorTool = New Nevron.Chart.WinForm.NDataCursorTool()
         m_DataZoomTool = New Nevron.Chart.WinForm.NDataZoomTool()
@@ -286,8 +285,8 @@ Public Class frmI210_Chart
             ' TimeSerial receives only hours, minutes and seconds, so whole days are not shown in
             ' the duration box.
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             ' Only the hour, minute and second parts are used, so whole days drop out. For
             ' example, a 1 day 2 hours span selects Horas with value 2. Checking a radio button or
             ' changing an up-down value fires its handler, which reruns SubUpdateScalaTempoX.
@@ -355,8 +354,8 @@ Public Class frmI210_Chart
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
                 MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
                 chartControl.Refresh()
 
@@ -378,8 +377,8 @@ Public Class frmI210_Chart
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
                 MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
                 chartControl.Refresh()
 
@@ -402,8 +401,8 @@ Public Class frmI210_Chart
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
                 MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+                lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+                lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
                 chartControl.Refresh()
 
@@ -464,8 +463,8 @@ Public Class frmI210_Chart
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
             MaskedTextBox1.Text = TimeSerial((ldtDataHoraFinal - ldtDataHoraInicial).Hours, (ldtDataHoraFinal - ldtDataHoraInicial).Minutes, (ldtDataHoraFinal - ldtDataHoraInicial).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             'Update preview chart
             ldtSpanPageAxisX = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
@@ -625,11 +624,11 @@ Public Class frmI210_Chart
             fblnControlChart = True
             ' The page ends at the newest sample and begins one page length earlier. For example,
             ' newest 10:34:02 with 10 Minutos gives 10:24:02 to 10:34:02.
-            lblTimeInicial.Text = Format(ldtDateTimeEnd - ldtSpanPage, "hh:mm:ss")
+            lblTimeInicial.Text = Format(ldtDateTimeEnd - ldtSpanPage, "HH:mm:ss")
             dtpTimeInicial.Value = ldtDateTimeEnd - ldtSpanPage
             dtpDataInicial.Value = ldtDateTimeEnd - ldtSpanPage
             ldtCurrentPageBeginDate = ldtDateTimeEnd - ldtSpanPage
-            lblTimeFinal.Text = Format(ldtDateTimeEnd, "hh:mm:ss")
+            lblTimeFinal.Text = Format(ldtDateTimeEnd, "HH:mm:ss")
             dtpTimeFinal.Value = ldtDateTimeEnd
             dtpDataFinal.Value = ldtDateTimeEnd
             MaskedTextBox1.Text = TimeSerial((ldtDateTimeEnd - ldtCurrentPageBeginDate).Hours, (ldtDateTimeEnd - ldtCurrentPageBeginDate).Minutes, (ldtDateTimeEnd - ldtCurrentPageBeginDate).Seconds)
@@ -907,7 +906,7 @@ Errhandle:
             'This is useful when you want a constant label format for the scale.
             configurator.EnableUnitSensitiveFormatting = False
             'Set new date time format for the labels of the scale.
-            configurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            configurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             ldtDateTimeScale = configurator
             ldtDateTimeScale.LabelStyle.Angle = New Nevron.Chart.NScaleLabelAngle(Nevron.Chart.ScaleLabelAngleMode.View, 45)
             ldtDateTimeScale.LabelStyle.TextStyle.FontStyle = New Nevron.GraphicsCore.NFontStyle("Arial", 8.0, FontStyle.Bold)
@@ -1019,7 +1018,7 @@ Errhandle:
             'This is useful when you want a constant label format for the scale.
             ldtDateTimeScale.EnableUnitSensitiveFormatting = False
             'Set new date time format for the labels of the scale.
-            ldtDateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            ldtDateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             ldtDateTimeScale.LabelStyle.Angle = New Nevron.Chart.NScaleLabelAngle(Nevron.Chart.ScaleLabelAngleMode.View, 45)
             ldtDateTimeScale.LabelStyle.TextStyle.FontStyle = New Nevron.GraphicsCore.NFontStyle("Arial", 8.0, FontStyle.Bold)
             'Set new Date time Scale to the axis.
@@ -1079,11 +1078,11 @@ Errhandle:
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
-            lblTimeInicial.Text = Format(lastDate, "hh:mm:ss")
+            lblTimeInicial.Text = Format(lastDate, "HH:mm:ss")
             dtpTimeInicial.Value = lastDate
             dtpDataInicial.Value = lastDate
             tmp = firstDate - diferenca
-            lblTimeFinal.Text = Format(firstDate, "hh:mm:ss")
+            lblTimeFinal.Text = Format(firstDate, "HH:mm:ss")
             dtpTimeFinal.Value = firstDate
             dtpDataFinal.Value = firstDate
             ' tmp equals lastDate again, so the box shows the hours, minutes and seconds of the

@@ -56,9 +56,8 @@ Public Class frmIM111_Chart
 
         Initialize()
 
-        ' "hh" is the 12-hour clock with no AM/PM, so 14:05:09 shows as 02:05:09.
-        lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
 
         ' Create the data cursor tool
         m_DataCursorTool = New NDataCursorTool()
@@ -263,9 +262,9 @@ Public Class frmIM111_Chart
         MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
 
-        lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+        lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
-        lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+        lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
         Dim objTimeSpan As TimeSpan
@@ -390,9 +389,9 @@ Public Class frmIM111_Chart
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
 
         Catch ex As Exception
@@ -471,9 +470,9 @@ Public Class frmIM111_Chart
 
             MaskedTextBox1.Text = TimeSerial((dtDataTimeFinal - dtDataTimeInicial).Hours, (dtDataTimeFinal - dtDataTimeInicial).Minutes, (dtDataTimeFinal - dtDataTimeInicial).Seconds)
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
             ' Days is dropped here as in UpdatePreviewChart, so the unit shown can differ from the
@@ -670,12 +669,12 @@ Public Class frmIM111_Chart
 
             ' The flag set above keeps the picker handlers from rebuilding the page while these
             ' values are written one at a time.
-            lblTimeInicial.Text = Format(endDate - timeSpanPagingView, "hh:mm:ss")
+            lblTimeInicial.Text = Format(endDate - timeSpanPagingView, "HH:mm:ss")
             dtpTimeInicial.Value = endDate - timeSpanPagingView
             dtpDataInicial.Value = endDate - timeSpanPagingView
 
             dataInicial = endDate - timeSpanPagingView
-            lblTimeFinal.Text = Format(endDate, "hh:mm:ss")
+            lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
             MaskedTextBox1.Text = TimeSerial((endDate - dataInicial).Hours, (endDate - dataInicial).Minutes, (endDate - dataInicial).Seconds)
@@ -932,9 +931,7 @@ ErrorHandler:
 
             DateTimeScale = New NDateTimeScaleConfigurator()
             DateTimeScale.EnableUnitSensitiveFormatting = False
-            ' As in the labels, "hh" is the 12-hour clock with no AM/PM marker, so ticks at 02:00
-            ' and 14:00 read alike.
-            formatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            formatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
             DateTimeScale.LabelValueFormatter = formatter
 
@@ -1055,7 +1052,7 @@ ErrorHandler:
             Dim DateTimeScale As NDateTimeScaleConfigurator
             DateTimeScale = New NDateTimeScaleConfigurator()
             DateTimeScale.EnableUnitSensitiveFormatting = False
-            formatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            formatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             DateTimeScale.LabelValueFormatter = formatter
             DateTimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             DateTimeScale.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
@@ -1123,14 +1120,14 @@ ErrorHandler:
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
 
 
-            lblTimeInicial.Text = Format(beginDate, "hh:mm:ss")
+            lblTimeInicial.Text = Format(beginDate, "HH:mm:ss")
             dtpTimeInicial.Value = beginDate
             dtpDataInicial.Value = beginDate
 
 
             Dim dataInicial As Date
             dataInicial = endDate - TotalTimeSpan
-            lblTimeFinal.Text = Format(endDate, "hh:mm:ss")
+            lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
             MaskedTextBox1.Text = TimeSerial((endDate - dataInicial).Hours, (endDate - dataInicial).Minutes, (endDate - dataInicial).Seconds)

@@ -479,7 +479,7 @@ L0:
         ' Customize the DateTime scale configurator
         Dim DateTimeScale As New NDateTimeScaleConfigurator()
         DateTimeScale.EnableUnitSensitiveFormatting = False
-        DateTimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        DateTimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         ' At 270 degrees the long date labels run vertically, so neighbouring labels take less
         ' horizontal room.
         DateTimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 270)

@@ -57,8 +57,8 @@ Public Class frmKM710_Chart
         frmMain.Show()
         Initialize()
 
-        lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
 
         '-- Instancia Ferramentas de Zomm e Cursor.
         m_DataCursorTool = New WinForm.NDataCursorTool
@@ -252,8 +252,8 @@ Public Class frmKM710_Chart
             ' Only the hours, minutes and seconds of the picker difference are used. For example,
             ' 10:24:02 to 11:54:02 gives 01:30:00, which selects Horas with the value 1.
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             ' Create a TimeSpan object to the exact amount of time between the two dates.
             Dim interval As New TimeSpan(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
@@ -336,8 +336,8 @@ Public Class frmKM710_Chart
             dtpTimeFinal.Value = pagingView.Begin + tsTempInterval
 
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             chartControl.Refresh()
         Catch ex As System.Exception
@@ -397,8 +397,8 @@ Public Class frmKM710_Chart
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial((dtFinal - dtInicial).Hours, (dtFinal - dtInicial).Minutes, (dtFinal - dtInicial).Seconds)
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             tsTempo = New TimeSpan(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
 
             If System.Math.Abs(tsTempo.Days) > 0 Then
@@ -520,13 +520,13 @@ Public Class frmKM710_Chart
             ' while the pickers are set to match it.
             fblnControlChart = True
 
-            lblTimeInicial.Text = Format((dtFinalInicial - interval), "hh:mm:ss")
+            lblTimeInicial.Text = Format((dtFinalInicial - interval), "HH:mm:ss")
             dtpTimeInicial.Value = dtFinalInicial - interval
             dtpDataInicial.Value = dtFinalInicial - interval
             Dim dt As DateTime
             dt = dtFinalInicial - interval
 
-            lblTimeFinal.Text = Format(dtFinalInicial, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtFinalInicial, "HH:mm:ss")
             dtpTimeFinal.Value = dtFinalInicial
             dtpDataFinal.Value = dtFinalInicial
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial((dtFinalInicial - dt).Hours, (dtFinalInicial - dt).Minutes, (dtFinalInicial - dt).Seconds)
@@ -778,7 +778,7 @@ ErrorHandler:
         Dim scale As New NDateTimeScaleConfigurator
         scale.EnableUnitSensitiveFormatting = False
         ' With unit-sensitive formatting off, every tick label uses this one format.
-        scale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        scale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
         Dim scaleTime As NDateTimeScaleConfigurator = scale
         scaleTime.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
@@ -864,7 +864,7 @@ ErrorHandler:
             '                               Disable unit-sensitive formatting ...
             scale.EnableUnitSensitiveFormatting = False
             '                               ... and as a result specify a data-time 
-            scale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            scale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             '                               value formatter providing the same format
             '                               for all axis tick labels
             Dim scaleTime As NDateTimeScaleConfigurator = scale
@@ -936,13 +936,13 @@ ErrorHandler:
             ' add the axis scroll interactivity tool
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
 
-            lblTimeInicial.Text = Format(dtInicio, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtInicio, "HH:mm:ss")
             dtpTimeInicial.Value = dtInicio
             dtpDataInicial.Value = dtInicio
             Dim dt2pInicial As DateTime
             dt2pInicial = dtFinal - dateDurationData
 
-            lblTimeFinal.Text = Format(dtFinal, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtFinal, "HH:mm:ss")
             dtpTimeFinal.Value = dtFinal
             dtpDataFinal.Value = dtFinal
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial((dtFinal - dt2pInicial).Hours, (dtFinal - dt2pInicial).Minutes, (dtFinal - dt2pInicial).Seconds)

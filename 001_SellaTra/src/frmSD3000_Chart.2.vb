@@ -43,8 +43,8 @@ Partial Public Class frmSD3000_Chart
         Initialize()
 
         'Definindo cabeçalho do gráfico
-        Me.lblTimeInicial.Text = Format(DateTime.Now, "hh:mm:ss")
-        Me.lblTimeFinal.Text = Format(DateTime.Now, "hh:mm:ss")
+        Me.lblTimeInicial.Text = Format(DateTime.Now, "HH:mm:ss")
+        Me.lblTimeFinal.Text = Format(DateTime.Now, "HH:mm:ss")
 
         'Inicializar as ferramentas interativas do chart
         m_DataCursorTool = New NDataCursorTool

@@ -33,8 +33,8 @@ Partial Public Class frmSD3000_Chart
             ' The text shows only hours, minutes and seconds. A span of 1 day 2 hours shows as
             ' 02:00:00.
             Me.MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             difTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
             If Abs(difTime.Days) > 0 Then
                 optDias.Checked = True
@@ -104,8 +104,8 @@ Partial Public Class frmSD3000_Chart
             Me.dtpDataFinal.Value = m_Axis.Begin + diferencia
             Me.dtpTimeFinal.Value = m_Axis.Begin + diferencia
             Me.MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
         Catch ex As Exception
             MsgBox("Internal error!", vbCritical)
@@ -162,8 +162,8 @@ Partial Public Class frmSD3000_Chart
             chartControl.Controller.Tools.Add(New NAxisScrollTool)
 
             MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
             difTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
@@ -481,12 +481,12 @@ L0:
             ' Setting the pickers below therefore does not rebuild the paging view that was just
             ' set.
             fblnControlChart = True
-            lblTimeInicial.Text = Format(endDate - difTime, "hh:mm:ss")
+            lblTimeInicial.Text = Format(endDate - difTime, "HH:mm:ss")
             dtpTimeInicial.Value = endDate - difTime
             dtpDataInicial.Value = endDate - difTime
             Dim m_Date As Date = CType(endDate - difTime, Date)
 
-            lblTimeFinal.Text = Format(CType(endDate, Date), "hh:mm:ss")
+            lblTimeFinal.Text = Format(CType(endDate, Date), "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
             ' endDate minus m_Date equals difTime, so the text repeats the selected window length

@@ -416,7 +416,7 @@ Err_Function:
             ' prepare date configurator for the X axes
             Dim dateTimeScaleCfg As New NDateTimeScaleConfigurator()
             dateTimeScaleCfg.EnableUnitSensitiveFormatting = False
-            dateTimeScaleCfg.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeScaleCfg.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             dateTimeScaleCfg.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             dateTimeScaleCfg.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, Drawing.FontStyle.Bold)
             ' Without rounding to ticks, the X axis starts at the first reading and ends at the

@@ -85,7 +85,7 @@ Partial Public Class frmSD3000_Chart
             ' With unit-sensitive formatting off, every label uses the single formatter set next,
             ' whatever the zoom.
             dateTimeScale.EnableUnitSensitiveFormatting = False
-            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             dateTimeScale.LabelStyle.Angle = New Nevron.Chart.NScaleLabelAngle(Nevron.Chart.ScaleLabelAngleMode.View, 45)
             dateTimeScale.LabelStyle.TextStyle.FontStyle = New Nevron.GraphicsCore.NFontStyle("Arial", 8, FontStyle.Bold)
 
@@ -192,15 +192,13 @@ Partial Public Class frmSD3000_Chart
             chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool)
 
             'Stampa il primo paging
-            lblTimeInicial.Text = Format(fecha_i, "hh:mm:ss")
+            lblTimeInicial.Text = Format(fecha_i, "HH:mm:ss")
             dtpTimeInicial.Value = fecha_i
             dtpDataInicial.Value = fecha_i
 
             'Stampa l'ultimo
             fecha_temp = fecha_f - ts 'Cálculo más exacto
-            ' hh is the 12-hour field, so 14:05:00 prints as 02:05:00; the axis labels use the
-            ' same hh pattern.
-            lblTimeFinal.Text = Format(fecha_f, "hh:mm:ss")
+            lblTimeFinal.Text = Format(fecha_f, "HH:mm:ss")
             dtpTimeFinal.Value = fecha_f 'Calculo esata time
             dtpDataFinal.Value = fecha_f
             ' fecha_f - fecha_temp is ts again, so the box gets its hours, minutes and seconds;

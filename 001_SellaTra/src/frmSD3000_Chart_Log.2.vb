@@ -44,10 +44,9 @@ Partial Public Class frmSD3000_Chart_Log
 
         Call Initialize()
 
-        ' "hh" is the 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09. Both
-        ' labels start from the same moment.
-        Me.lblTimeInicial.Text = Format(Now, "hh:mm:ss")
-        Me.lblTimeFinal.Text = Format(Now, "hh:mm:ss")
+        ' Both labels start from the same moment.
+        Me.lblTimeInicial.Text = Format(Now, "HH:mm:ss")
+        Me.lblTimeFinal.Text = Format(Now, "HH:mm:ss")
 
         ' The tools are created after Initialize, so they are still Nothing while Initialize runs.
         ' The language update runs last, once every captioned control exists.

@@ -447,9 +447,8 @@ Partial Public Class frmSD3000_Chart_Log
             ' shows as 02:00:00.
             Me.MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
-            ' "hh" is the 12-hour clock, so 14:30:00 shows as 02:30:00.
-            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim valor As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 

@@ -78,9 +78,8 @@ Partial Public Class frmSD3000_Chart_Log
             ' Only the hours, minutes and seconds of the window reach the box and whole days are
             ' dropped, so a window of 1 day 3 hours gives the same text as one of 3 hours.
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            ' "hh" is the 12-hour clock with no AM/PM marker, so 15:30:00 shows as 03:30:00.
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             chartControl.Refresh()
         Catch ex As Exception
@@ -145,8 +144,8 @@ Partial Public Class frmSD3000_Chart_Log
 
             MaskedTextBox1.Text = TimeSerial((pDate_Final - pDate_Inicial).Hours, (pDate_Final - pDate_Inicial).Minutes, (pDate_Final - pDate_Inicial).Seconds)
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             ' Matches the unit option and its counter to the picked range, since
             ' SubUpdateScalaTempoX and UpdateAxis size their window from those controls.
@@ -359,12 +358,12 @@ Partial Public Class frmSD3000_Chart_Log
             ' to False afterwards, or that method keeps doing nothing.
             fblnControlChart = True
 
-            lblTimeInicial.Text = Format(pDateLast - pTime_Min_Datebluplus, "hh:mm:ss")
+            lblTimeInicial.Text = Format(pDateLast - pTime_Min_Datebluplus, "HH:mm:ss")
             dtpTimeInicial.Value = pDateLast - pTime_Min_Datebluplus
             dtpDataInicial.Value = pDateLast - pTime_Min_Datebluplus
             Dim pDateBase As DateTime = pDateLast - pTime_Min_Datebluplus
 
-            lblTimeFinal.Text = Format(pDateLast, "hh:mm:ss")
+            lblTimeFinal.Text = Format(pDateLast, "HH:mm:ss")
             dtpTimeFinal.Value = pDateLast
             dtpDataFinal.Value = pDateLast
             MaskedTextBox1.Text = TimeSerial((pDateLast - pDateBase).Hours, (pDateLast - pDateBase).Minutes, (pDateLast - pDateBase).Seconds)

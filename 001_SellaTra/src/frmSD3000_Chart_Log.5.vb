@@ -314,7 +314,7 @@ FunI_Err:
 
             Dim config3 As New NDateTimeScaleConfigurator()
             config3.EnableUnitSensitiveFormatting = False
-            config3.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            config3.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             config3.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             config3.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
             ' With rounding off, the time axis starts and ends at the first and last readings

@@ -71,9 +71,7 @@ Partial Public Class frmSD3000_Chart_Log
             ' With unit-sensitive formatting off, the fixed pattern below is used at every zoom
             ' level.
             configurator.EnableUnitSensitiveFormatting = False
-            ' "hh" is the 12-hour clock and the pattern has no AM/PM part. The same holds for the
-            ' two time labels set below.
-            configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            configurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             configurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45.0F)
             configurator.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, Drawing.FontStyle.Bold)
             m_Chart.Axis(StandardAxis.PrimaryX).ScaleConfigurator = configurator
@@ -160,14 +158,14 @@ Partial Public Class frmSD3000_Chart_Log
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             chartControl.Controller.Tools.Add(New NAxisScrollTool)
 
-            lblTimeInicial.Text = Format(dateInicial, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dateInicial, "HH:mm:ss")
             ' Setting the pickers raises their ValueChanged handlers, which rescale the X axis and
             ' store the dt* fields while the load is still running.
             Me.dtpTimeInicial.Value = dateInicial
             Me.dtpDataInicial.Value = dateInicial
 
             Dim dateInicialCenario As DateTime = dateFinal - dateDif
-            lblTimeFinal.Text = Format(dateFinal, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dateFinal, "HH:mm:ss")
             Me.dtpTimeFinal.Value = dateFinal
             Me.dtpDataFinal.Value = dateFinal
             ' dateInicialCenario equals dateInicial, so this is the full span. TimeSerial keeps

@@ -38,7 +38,7 @@ Public Class frmTesteChar
         ' switch off automatic formats
         lDateTimeScaleConfigurator.EnableUnitSensitiveFormatting = False
         ' set your custom format
-        lDateTimeScaleConfigurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        lDateTimeScaleConfigurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         ' set the datetime scale configurator to the X axis
         lChart.Axis(StandardAxis.PrimaryX).ScaleConfigurator = lDateTimeScaleConfigurator
 
@@ -78,7 +78,7 @@ Public Class frmTesteChar
         ' switch off automatic formats
         lDateTimeScaleConfigurator.EnableUnitSensitiveFormatting = False
         ' set your custom format
-        lDateTimeScaleConfigurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        lDateTimeScaleConfigurator.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         ' set the datetime scale configurator to the X axis
         lChart.Axis(StandardAxis.PrimaryX).ScaleConfigurator = lDateTimeScaleConfigurator
 

@@ -80,10 +80,10 @@ Public Class frmXJ102_Chart
         ' chart.
         Initialize()
 
-        ' "hh" is the 12-hour clock with no AM/PM marker, so 14:05:00 shows as 02:05:00. The same
-        ' pattern is used in every Format call and in the X-axis labels.
-        lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        ' "HH" is the 24-hour clock. The same pattern is used in every Format call and in the
+        ' X-axis labels.
+        lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
         ' Created once and reused. InteractivityToolComboBox puts them into the controller when
         ' Data Zoom or Data Cursor is chosen.
         m_DataCursorTool = New NDataCursorTool()
@@ -320,8 +320,8 @@ Public Class frmXJ102_Chart
             ' dropped. For example, 1 day 2 h 5 min shows as 02:05:00.
             Me.MaskedTextBox1.Text = CStr(TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds))
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim lTimeSpan As System.TimeSpan
             lTimeSpan = New System.TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
@@ -421,8 +421,8 @@ Public Class frmXJ102_Chart
 
             Me.MaskedTextBox1.Text = CStr(TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds))
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             chartControl.Refresh()
 
@@ -500,8 +500,8 @@ Public Class frmXJ102_Chart
             ' whole days.
             MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicial).Hours, (llngDataFinal - llngDataInicial).Minutes, (llngDataFinal - llngDataInicial).Seconds))
 
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim lTimeSpan As System.TimeSpan
             lTimeSpan = New System.TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
@@ -670,12 +670,12 @@ Public Class frmXJ102_Chart
             ' SubUpdateScalaTempoXFromDateTimePicker.
             fblnControlChart = True
 
-            lblTimeInicial.Text = Format(llngDataFinal - pspan, "hh:mm:ss")
+            lblTimeInicial.Text = Format(llngDataFinal - pspan, "HH:mm:ss")
             dtpTimeInicial.Value = llngDataFinal - pspan
             dtpDataInicial.Value = llngDataFinal - pspan
             llngDataInicial = llngDataFinal - pspan
 
-            lblTimeFinal.Text = Format(llngDataFinal, "hh:mm:ss")
+            lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
             MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicial).Hours, (llngDataFinal - llngDataInicial).Minutes, (llngDataFinal - llngDataInicial).Seconds))
@@ -958,7 +958,7 @@ Exit Function
             Dim dateTimeScale As New NDateTimeScaleConfigurator()
             ' Unit-sensitive formatting is off, so the fixed pattern applies to every label.
             dateTimeScale.EnableUnitSensitiveFormatting = False
-            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             dateTimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             dateTimeScale.LabelStyle.TextStyle.FontStyle = New Nevron.GraphicsCore.NFontStyle("Arial", 8, FontStyle.Bold)
             ' No rounding to ticks, so the axis ends exactly where the data or window ends.
@@ -1064,7 +1064,7 @@ Exit Function
             ' configure the date-time scale of the X axis
             Dim dateTimeScale As New NDateTimeScaleConfigurator()
             dateTimeScale.EnableUnitSensitiveFormatting = False
-            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeScale.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             dateTimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             dateTimeScale.LabelStyle.TextStyle.FontStyle = New Nevron.GraphicsCore.NFontStyle("Arial", 8, FontStyle.Bold)
             m_Chart.Axis(StandardAxis.PrimaryX).ScaleConfigurator = dateTimeScale
@@ -1130,13 +1130,13 @@ Exit Function
 
             ' add the axis scroll tool
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
-            lblTimeInicial.Text = Format(llngDataInicial, "hh:mm:ss")
+            lblTimeInicial.Text = Format(llngDataInicial, "HH:mm:ss")
             dtpTimeInicial.Value = llngDataInicial
             dtpDataInicial.Value = llngDataInicial
             ' This equals llngDataInicial, so the duration box shows the whole recorded range,
             ' without whole days.
             llngDataInicioJanela = llngDataFinal - lts
-            lblTimeFinal.Text = Format(llngDataFinal, "hh:mm:ss")
+            lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
             MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicioJanela).Hours, (llngDataFinal - llngDataInicioJanela).Minutes, (llngDataFinal - llngDataInicioJanela).Seconds))

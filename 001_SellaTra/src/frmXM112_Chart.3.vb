@@ -46,10 +46,9 @@ Partial Public Class frmXM112_Chart
         'CARREGA VALORES ENTRADA E SAIDA'
         Initialize()
 
-        ' In .NET, "hh" is the 12-hour clock with no AM/PM marker, so 14:05:09 shows as 02:05:09.
         ' Both labels start at the same moment, so the span between them starts at zero.
-        Me.lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        Me.lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        Me.lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        Me.lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
 
         'Cursor
         m_DataCursorTool = New Nevron.Chart.WinForm.NDataCursorTool()

@@ -211,9 +211,8 @@ Partial Public Class frmXM112_Chart
             dtpTimeFinal.Value = axisPagingView.Begin + dtFinal
             ' TimeSerial drops whole days. A window of 1 day 2 hours shows as 02:00:00.
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            ' "hh" is the 12-hour clock, so 13:05:00 is shown as 01:05:00.
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim ts As New TimeSpan
             ' ts is built only from Hours, Minutes and Seconds, so ts.Days is always 0 and the day
             ' branch below is never taken. A span of exactly one day matches none of the branches.
@@ -284,8 +283,8 @@ Partial Public Class frmXM112_Chart
             dtpDataFinal.Value = pagingView.Begin + tsFinal
             dtpTimeFinal.Value = pagingView.Begin + tsFinal
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
 
         Catch ex As Exception
@@ -334,8 +333,8 @@ Partial Public Class frmXM112_Chart
             chartControl.Controller.Tools.Add(New NAxisScrollTool)
 
             MaskedTextBox1.Text = TimeSerial((dtFinal - dtInicial).Hours, (dtFinal - dtInicial).Minutes, (dtFinal - dtInicial).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim tsDiff As TimeSpan
             ' tsDiff has the same shape as ts in UpdatePreviewChart: the days are dropped, so the
             ' day branch is never taken here either.

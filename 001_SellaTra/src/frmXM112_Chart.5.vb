@@ -170,12 +170,11 @@ Partial Public Class frmXM112_Chart
             ' True only while the date and time controls below are being assigned from code.
             fblnControlChart = True
 
-            ' In .NET "hh" is the 12-hour clock, so 14:05:00 shows as 02:05:00.
-            lblTimeInicial.Text = Format(ldtData_Hora_Fim - ltSpan_Grafico, "hh:mm:ss")
+            lblTimeInicial.Text = Format(ldtData_Hora_Fim - ltSpan_Grafico, "HH:mm:ss")
             dtpTimeInicial.Value = ldtData_Hora_Fim - ltSpan_Grafico
             dtpDataInicial.Value = ldtData_Hora_Fim - ltSpan_Grafico
             ldtData_Hora_Ini = ldtData_Hora_Fim - ltSpan_Grafico
-            lblTimeFinal.Text = Format(ldtData_Hora_Fim, "hh:mm:ss")
+            lblTimeFinal.Text = Format(ldtData_Hora_Fim, "HH:mm:ss")
             dtpTimeFinal.Value = ldtData_Hora_Fim
             dtpDataFinal.Value = ldtData_Hora_Fim
             ' Only the Hours, Minutes and Seconds parts are used, so whole days are dropped. A
@@ -458,9 +457,8 @@ ExitFunction:
 
             lDateTimeAxisFormatScaleConfigurator = New NDateTimeScaleConfigurator
             lDateTimeAxisFormatScaleConfigurator.EnableUnitSensitiveFormatting = False
-            ' "hh" here is also the 12-hour clock. With unit-sensitive formatting off, every label
-            ' uses this one format.
-            lDateTimeAxisFormatScaleConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            ' With unit-sensitive formatting off, every label uses this one format.
+            lDateTimeAxisFormatScaleConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
 
             With lDateTimeAxisFormatScaleConfigurator
                 .LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45.0F)

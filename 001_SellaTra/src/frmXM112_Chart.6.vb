@@ -80,9 +80,7 @@ Partial Public Class frmXM112_Chart
             ' below.
             dateTimeScale.EnableUnitSensitiveFormatting = False
 
-            ' The hour is in 12-hour form here as well, so afternoon samples carry the same label
-            ' hours as morning ones.
-            dateTimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             dateTimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             dateTimeScale.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
 
@@ -166,8 +164,7 @@ Partial Public Class frmXM112_Chart
 
             chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool)
 
-            ' "hh" is the 12-hour field with no AM/PM, so 13:05:00 is shown as 01:05:00.
-            lblTimeInicial.Text = Format(dtpMostraChartPrimeiraDateTime, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpMostraChartPrimeiraDateTime, "HH:mm:ss")
             ' Assigning these pickers can raise their ValueChanged handlers, which call
             ' SubUpdateScalaTempoXFromDateTimePicker and overwrite the dtDataInicial and
             ' dtTimeInicial fields.
@@ -177,7 +174,7 @@ Partial Public Class frmXM112_Chart
             ' Last minus the span is the first sample again, so the text box shows the span. Only
             ' its Hours, Minutes and Seconds are used, so 1 day 02:03:04 is shown as 02:03:04.
             primeiraDataHora = CDate(dtpMostraChartUltimaDateTime) - difHoraMin
-            lblTimeFinal.Text = Format(dtpMostraChartUltimaDateTime, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtpMostraChartUltimaDateTime, "HH:mm:ss")
             Me.dtpTimeFinal.Value = CDate(dtpMostraChartUltimaDateTime)
             Me.dtpDataFinal.Value = CDate(dtpMostraChartUltimaDateTime)
             Me.MaskedTextBox1.Text = TimeSerial((dtpMostraChartUltimaDateTime - primeiraDataHora).Hours, (dtpMostraChartUltimaDateTime - primeiraDataHora).Minutes, (dtpMostraChartUltimaDateTime - primeiraDataHora).Seconds)

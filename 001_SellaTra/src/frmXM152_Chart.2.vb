@@ -48,10 +48,8 @@ Partial Public Class frmXM152_Chart
         ' Add any initialization after the InitializeComponent() call.
         ' Set up the column scale for good look
         Initialize()
-        ' The "hh" pattern is a 12-hour clock with no AM/PM marker. For example, 14:05:09 shows as
-        ' 02:05:09.
-        lblTimeInicial.Text = Format(DateTime.Now, "hh:mm:ss")
-        lblTimeFinal.Text = Format(DateTime.Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(DateTime.Now, "HH:mm:ss")
+        lblTimeFinal.Text = Format(DateTime.Now, "HH:mm:ss")
 
         ' initialize the data cursor tool
         m_DataCursorTool = New NDataCursorTool

@@ -273,8 +273,8 @@ Partial Public Class frmXM152_Chart
             ' Only the hours, minutes and seconds of the difference are shown, so a span of 1 day
             ' 2 h appears as 2 hours.
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim diftempo As TimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 
@@ -345,8 +345,8 @@ Partial Public Class frmXM152_Chart
             dtpTimeFinal.Value = SVK.Begin + ts3
 
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
 
         Catch ex As Exception
@@ -401,8 +401,8 @@ Partial Public Class frmXM152_Chart
             chartControl.Controller.Tools.Add(New NAxisScrollTool)
 
             MaskedTextBox1.Text = TimeSerial((dtmVal2 - dtmVal1).Hours, (dtmVal2 - dtmVal1).Minutes, (dtmVal2 - dtmVal1).Seconds)
-            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "hh:mm:ss")
-            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
+            lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim diftempo As TimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
 

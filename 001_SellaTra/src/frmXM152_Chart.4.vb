@@ -182,13 +182,12 @@ Partial Public Class frmXM152_Chart
             ' exception in between leaves it True, since neither catch resets it.
             fblnControlChart = True
 
-            ' "hh" is the 12-hour clock, so a 14:05:00 start shows as 02:05:00.
-            lblTimeInicial.Text = Format((dtmLastData - dtmTimerFinal), "hh:mm:ss")
+            lblTimeInicial.Text = Format((dtmLastData - dtmTimerFinal), "HH:mm:ss")
             dtpTimeInicial.Value = (dtmLastData - dtmTimerFinal)
             dtpDataInicial.Value = (dtmLastData - dtmTimerFinal)
             Dim dtmInicial As DateTime = (dtmLastData - dtmTimerFinal)
 
-            lblTimeFinal.Text = Format(dtmLastData, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtmLastData, "HH:mm:ss")
             dtpTimeFinal.Value = (dtmLastData)
             dtpDataFinal.Value = (dtmLastData)
             ' Only the hours, minutes and seconds parts of the span are used and whole days are

@@ -52,9 +52,8 @@ Partial Public Class frmXM152_Chart
             datetimeScale = New NDateTimeScaleConfigurator()
 
             datetimeScale.EnableUnitSensitiveFormatting = False
-            ' The "hh" here is also 12-hour. Turning off unit-sensitive formatting makes every
-            ' label use this one fixed pattern.
-            datetimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            ' Turning off unit-sensitive formatting makes every label use this one fixed pattern.
+            datetimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             datetimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             datetimeScale.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, System.Drawing.FontStyle.Bold)
             ' Without tick rounding, the X axis starts and ends at the first and last readings.
@@ -286,7 +285,7 @@ Partial Public Class frmXM152_Chart
             datetimeScale = New NDateTimeScaleConfigurator()
 
             datetimeScale.EnableUnitSensitiveFormatting = False
-            datetimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            datetimeScale.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             datetimeScale.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
             datetimeScale.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, System.Drawing.FontStyle.Bold)
 
@@ -373,13 +372,13 @@ Partial Public Class frmXM152_Chart
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
 
             ' Ajusta data e hora do filtro de dados
-            lblTimeInicial.Text = Format(dtFirstData, "hh:mm:ss")
+            lblTimeInicial.Text = Format(dtFirstData, "HH:mm:ss")
             dtpTimeInicial.Value = dtFirstData
             dtpDataInicial.Value = dtFirstData
 
             ' Because tsLarg is dtMaxData minus dtFirstData, this always equals dtFirstData.
             dtFinalData = dtMaxData - tsLarg
-            lblTimeFinal.Text = Format(dtMaxData, "hh:mm:ss")
+            lblTimeFinal.Text = Format(dtMaxData, "HH:mm:ss")
             dtpTimeFinal.Value = dtMaxData
             dtpDataFinal.Value = dtMaxData
 

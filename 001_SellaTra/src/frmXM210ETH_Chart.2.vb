@@ -35,10 +35,9 @@ Partial Public Class frmXM210ETH_Chart
 
         ' Propiedades '
 
-        lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        ' Both labels start with the same time. The "hh" pattern gives a 12-hour clock with no AM
-        ' or PM, so 13:05:09 shows as 01:05:09.
-        lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        ' Both labels start with the same time.
+        lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
 
         ' Inicializacion de las variables de graficas
 

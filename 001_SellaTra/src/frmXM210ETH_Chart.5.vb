@@ -265,7 +265,7 @@ Partial Public Class frmXM210ETH_Chart
         Dim RangeTimeSpan As TimeSpan
         Dim _TimeSpan As TimeSpan
 
-        Const mstrTimeFormat As String = "hh:mm:ss"
+        Const mstrTimeFormat As String = "HH:mm:ss"
 
         ' Before the chart is set up there is no axis to page, so no control is touched.
         If m_Chart Is Nothing Then
@@ -315,8 +315,6 @@ Partial Public Class frmXM210ETH_Chart
             ' Raising the flag around the writes below lets code that reads it tell these changes
             ' from user edits of the pickers.
             fblnControlChart = True
-            ' "hh" is the 12-hour clock and the format has no AM/PM marker, so 14:30:00 shows as
-            ' 02:30:00.
             lblTimeInicial.Text = Format(pdataFinal - _TimeSpan, mstrTimeFormat)
             dtpTimeInicial.Value = pdataFinal - _TimeSpan
             dtpDataInicial.Value = pdataFinal - _TimeSpan

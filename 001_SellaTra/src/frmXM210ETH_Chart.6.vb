@@ -310,7 +310,7 @@ L0:
         ' degrees in bold Arial 8.
         dateTimeConfigurator = New NDateTimeScaleConfigurator
         dateTimeConfigurator.EnableUnitSensitiveFormatting = False
-        dateTimeConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        dateTimeConfigurator.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         dateTimeConfigurator.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45)
         dateTimeConfigurator.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
         m_Chart.Axis(StandardAxis.PrimaryX).ScaleConfigurator = dateTimeConfigurator

@@ -123,7 +123,7 @@ Partial Public Class frmXM210ETH_Chart
             ' Unit-sensitive formatting is turned off so that the single formatter below is used
             ' for every label, whatever the visible range.
             DateTimeconfig.EnableUnitSensitiveFormatting = False
-            DateTimeconfig.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            DateTimeconfig.LabelValueFormatter = New Nevron.Dom.NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             DateTimeconfig.LabelStyle.Angle = New Nevron.Chart.NScaleLabelAngle(Nevron.Chart.ScaleLabelAngleMode.View, 45)
             DateTimeconfig.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
             ' Assigning the date/time configurator makes the X axis read the Date_Time values as
@@ -234,14 +234,14 @@ Partial Public Class frmXM210ETH_Chart
             ' controller's tool list.
             chartControl.Controller.Tools.Add(New NAxisScrollTool())
 
-            lblTimeInicial.Text = Format$(dtFim, "hh:mm:ss")
+            lblTimeInicial.Text = Format$(dtFim, "HH:mm:ss")
             dtpTimeInicial.Value = dtFim
             dtpDataInicial.Value = dtFim
 
 
             ' This equals dtFim, so dtAux - dtInicio is the same span as tsDiferencaData.
             dtInicio = dtAux - tsDiferencaData
-            lblTimeFinal.Text = Format$(dtAux, "hh:mm:ss")
+            lblTimeFinal.Text = Format$(dtAux, "HH:mm:ss")
             dtpTimeFinal.Value = dtAux
             dtpDataFinal.Value = dtAux
             ' The duration text is built only from the hour, minute and second components. For

@@ -23,10 +23,9 @@ Partial Public Class frmXM210_Chart
         ' is called.
         Me.Initialize()
 
-        ' The "hh" pattern gives a 12-hour clock without AM/PM, so 14:05:00 shows as 02:05:00.
         ' Both labels start at the same moment.
-        Me.lblTimeInicial.Text = Format(Date.Now, "hh:mm:ss")
-        Me.lblTimeFinal.Text = Format(Date.Now, "hh:mm:ss")
+        Me.lblTimeInicial.Text = Format(Date.Now, "HH:mm:ss")
+        Me.lblTimeFinal.Text = Format(Date.Now, "HH:mm:ss")
 
         m_DataCursorTool = New Nevron.Chart.WinForm.NDataCursorTool
         m_DataZoomTool = New Nevron.Chart.WinForm.NDataZoomTool

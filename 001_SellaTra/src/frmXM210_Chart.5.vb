@@ -450,13 +450,13 @@ Partial Public Class frmXM210_Chart
             fblnControlChart = True
 
             'Label indica valor inicial do gráfico
-            lblTimeInicial.Text = Format((intdataMaior - tsTempAmb), "hh:mm:ss")
+            lblTimeInicial.Text = Format((intdataMaior - tsTempAmb), "HH:mm:ss")
             dtpTimeInicial.Value = intdataMaior - tsTempAmb
             dtpDataInicial.Value = intdataMaior - tsTempAmb
             dtInicial = (intdataMaior - tsTempAmb)
 
             'Label indica valor final do gráfico
-            lblTimeFinal.Text = Format(intdataMaior, "hh:mm:ss")
+            lblTimeFinal.Text = Format(intdataMaior, "HH:mm:ss")
             dtpTimeFinal.Value = intdataMaior
             dtpDataFinal.Value = intdataMaior
 

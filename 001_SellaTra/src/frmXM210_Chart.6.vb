@@ -356,7 +356,7 @@ Err_FunblnUpdateChartXM210:
         Dim l_DateTimeAx As New NDateTimeScaleConfigurator
 
         l_DateTimeAx.EnableUnitSensitiveFormatting = False
-        l_DateTimeAx.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+        l_DateTimeAx.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
         l_DateTimeAx.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45.0F)
         l_DateTimeAx.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, System.Drawing.FontStyle.Bold)
 

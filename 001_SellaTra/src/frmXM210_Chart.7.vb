@@ -107,9 +107,7 @@ Partial Public Class frmXM210_Chart
 
             'config eixo canal
             dateTimeConfig.EnableUnitSensitiveFormatting = False
-            ' hh is the 12-hour clock with no AM/PM marker, so 01:00 and 13:00 get the same label.
-            ' The same holds for the labels set below.
-            dateTimeConfig.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy hh:mm:ss")
+            dateTimeConfig.LabelValueFormatter = New NDateTimeValueFormatter("dd/MM/yy HH:mm:ss")
             'tela de atualizacao de grafico, define angulo da escala no eixo DateTime.
             dateTimeConfig.LabelStyle.Angle = New NScaleLabelAngle(ScaleLabelAngleMode.View, 45.0F)
             dateTimeConfig.LabelStyle.TextStyle.FontStyle = New NFontStyle("Arial", 8, FontStyle.Bold)
@@ -264,7 +262,7 @@ Partial Public Class frmXM210_Chart
             ''''''''''''''''''''''''''''''''''''''''''''
             ' trava os horarios aonde inicia o chart
             '''''''''''''''''''''''''''''''''''''''''''
-            lblTimeInicial.Text = Format(xFinal, "hh:mm:ss")
+            lblTimeInicial.Text = Format(xFinal, "HH:mm:ss")
             ' Both start pickers get the full first timestamp, and both end pickers get the full
             ' last one.
             dtpTimeInicial.Value = xFinal
@@ -273,7 +271,7 @@ Partial Public Class frmXM210_Chart
             ' pagingViewFinal works out to xFinal, so xinicial - pagingViewFinal equals
             ' tempoTotal.
             Dim pagingViewFinal As Date = xinicial - tempoTotal
-            lblTimeFinal.Text = Format(xinicial, "hh:mm:ss")
+            lblTimeFinal.Text = Format(xinicial, "HH:mm:ss")
             dtpTimeFinal.Value = xinicial
             dtpDataFinal.Value = xinicial
             ' Only the hours, minutes and seconds of the duration are shown. A session of 1 day

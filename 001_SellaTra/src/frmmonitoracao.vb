@@ -1163,7 +1163,7 @@ labError:
 
             DataGridView1.Columns(2).Width = intCol1
             DataGridView1.Columns(2).Name = "TimeStamp"
-            DataGridView1.Columns(2).DefaultCellStyle.Format = "d/M/yy hh:mm:ss"
+            DataGridView1.Columns(2).DefaultCellStyle.Format = "d/M/yy HH:mm:ss"
 
             DataGridView1.Columns(3).Width = intCol1
             DataGridView1.Columns(3).Name = GetStrings(155 + gintLanguage)
