@@ -74,6 +74,7 @@ Partial Public Class frmCommPrm
             If Not MCO_FunboolEnvRecDado(lintI, strFaceP1, lstrReply, lintComandLen, False, 100) Then
                 MsgBox(GetStrings(102 + gintLanguage), vbCritical, GetStrings(102 + gintLanguage))
                 lblInformacao1.Text = GetStrings(203 + gintLanguage)
+                Application.UseWaitCursor = False
                 Exit Function
             End If
             If gbytTipoConexao < 2 Then Application.DoEvents()
