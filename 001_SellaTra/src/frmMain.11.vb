@@ -63,6 +63,7 @@ Partial Public Class frmMain
                     firmVersionOK = FunGetFirmwareVersion(vers_major, vers_minor, revision)
                     If ((vers_major < 2) Or (vers_major = 2 And vers_minor < 9)) And sensorSignal = 1 Then
                         MsgBox(GetStrings(633 + gintLanguage), MsgBoxStyle.Information)
+                        Sub_AjustaMenuToolBar(MnuDownload, Nothing, Nothing, False, _tbToolBar_Download, Nothing, Nothing, False)
                         Exit Sub
                     End If
             End Select
