@@ -171,6 +171,11 @@ Public Class ToolsTests
         Ui.WithDialogs(Sub() f.cmdExport.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
         Assert.Equal("Arquivo exportado!", f.lbInfo.Text)
         Assert.True(File.Exists(xls))
+        ' A calibration logged to a log file that is gone: one message, and it goes on.
+        File.Delete(log)
+        Ui.Shown.Clear()
+        Ui.WithDialogs(Sub() f.KM710_ADLog(1, 1, "", 0, 0, 0, 0, 0, 0, 0, 0, "", ""))
+        Assert.Single(Ui.Shown)
         f.cmdLimpar.PerformClick()
         Assert.Equal("", strADLogDBPath)
         f.lbUsers.SelectedItem = rb
