@@ -252,15 +252,15 @@ Partial Public Class frmI200_Config
         If MDBFunInt_UpdateConfigI200("IN_FIL", sngValueFloat) <= 0 Then blnProgSucess = False
 
         'salva linearização ***
-        blnProgSucess = FunBln_SaveDBGridValueLin(bytPntDecimal)
+        If Not FunBln_SaveDBGridValueLin(bytPntDecimal) Then blnProgSucess = False
 
         'salva parametros do controle
         'Controle e parametros da retrasnmissão linear esta na função
 
-        blnProgSucess = FunblnSaveDBCtrlRetrans(bytPntDecimal)
+        If Not FunblnSaveDBCtrlRetrans(bytPntDecimal) Then blnProgSucess = False
 
         'Salva parametros de totalização 
-        blnProgSucess = FunblnSaveDBTot()
+        If Not FunblnSaveDBTot() Then blnProgSucess = False
 
         'Salvando texto para display
         strTextoDisplay = txtTextoDisplay.Text

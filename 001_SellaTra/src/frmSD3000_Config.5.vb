@@ -253,9 +253,9 @@ Partial Public Class frmSD3000_Config
         If MDBFunInt_UpdateConfigSD3000("ERRD", dblAux) <= 0 Then blnretorno = False
 
         ' Grava Linearização
-        blnretorno = FunBln_SaveDBGridValueLin(intPontoDecimal)
+        If Not FunBln_SaveDBGridValueLin(intPontoDecimal) Then blnretorno = False
 
-        blnretorno = FunblnSaveDBCtrlRetrans(intPontoDecimal)
+        If Not FunblnSaveDBCtrlRetrans(intPontoDecimal) Then blnretorno = False
 
         ' Flags the main form as changed only when a file is open or has been saved.
         If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then

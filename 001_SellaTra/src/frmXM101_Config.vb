@@ -1058,7 +1058,9 @@ Public Class frmXM101_Config
             blnreturn = False
         End If
         'atualiza retrans
-        blnreturn = FunblnSaveDBCtrlRetrans()
+        If Not FunblnSaveDBCtrlRetrans() Then
+            blnreturn = False
+        End If
         If blnreturn = False Then
             Return False
         End If
