@@ -478,8 +478,9 @@ Partial Public Class frmI200_Config
 
 
             ' Marks the project changed only when a file is open or saved and the new index
-            ' differs from what GetTipoSensor returns.
-            If cmbPontoDecimal.SelectedIndex <> sObjBussinesI200.GetTipoSensor Then
+            ' differs from the stored decimal setting (PD01).
+            tSQL = "SELECT * FROM [" & name & "_Config] WHERE Mnemonico = 'PD01' ;"
+            If cmbPontoDecimal.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", tSQL, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
                     frmMain.Sub_IndicarMudanca(True)
                 End If

@@ -636,7 +636,8 @@ Partial Public Class frmI210_Config
 
             Next
 
-            If cmbPontoDecimal.SelectedIndex <> sObjBussinesI210.GetTipoSensor Then
+            strSQL = "SELECT * FROM [" & strEquipName & "_Config] WHERE Mnemonico = 'ENGDP' ;"
+            If cmbPontoDecimal.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then frmMain.Sub_IndicarMudanca(True)
             End If
 

@@ -755,7 +755,8 @@ Partial Public Class frmIM111_Config
                 End If
             Next pintcount
 
-            If Me.cmbPontoDecimal.SelectedIndex <> Me.sObjBussinesIM111.GetTipoSensor Then
+            pstrSqlEquiDetail = "SELECT * FROM [" & pstrDeviceName & "_Config] WHERE Mnemonico = 'ENGDP' ;"
+            If Me.cmbPontoDecimal.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", pstrSqlEquiDetail, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
                     frmMain.Sub_IndicarMudanca(True)
                 End If

@@ -1415,9 +1415,10 @@ Public Class frmXM101_Config
         Loop
 
 
-        ' The main form is told of a change only when the selection differs from the value held
-        ' for this channel and a file is open or saved.
-        If cmbPontoDecimal.SelectedIndex <> sObjBussinesXM101.GetTipoSensor(fintCanal) Then
+        ' The main form is told of a change only when the selection differs from the stored
+        ' decimal setting (PD01) and a file is open or saved.
+        strSQL = "SELECT * FROM [" & nomeEquip & "_Config] WHERE Mnemonico = 'PD01' ;"
+        If cmbPontoDecimal.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico") Then
             If ((gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved)) Then
                 frmMain.Sub_IndicarMudanca(True)
             End If

@@ -511,7 +511,8 @@ Partial Public Class frmXM112_Config
                 End If
             Next
 
-            If Me.cmbPontoDecimal.SelectedIndex <> Me.sObjBussinesXM112.GetTipoSensor Then
+            strQuery = "SELECT * FROM [" & strIDEquipamento & "_Config] WHERE Mnemonico = 'ENGDP' ;"
+            If Me.cmbPontoDecimal.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strQuery, "Mnemonico") Then
                 ' Unsaved changes are flagged only once a file has been opened or saved.
                 If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                     frmMain.Sub_IndicarMudanca(True)

@@ -154,7 +154,8 @@ Partial Public Class frmXM152_Config
 
             Next
 
-            If cmbPontoDecimal_C1.SelectedIndex <> sObjBussinesXM152.GetTipoSensor Then
+            strSQL = "SELECT * FROM [" & strnomeequi & "_Config] WHERE Mnemonico = 'PD0' ;"
+            If cmbPontoDecimal_C1.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then 'Garante que só registra modificação se tiver feito Load ou salvamento.
                     Call frmMain.Sub_IndicarMudanca(True)
                 End If
@@ -626,7 +627,8 @@ Partial Public Class frmXM152_Config
 
             Next
 
-            If cmbPontoDecimal_C2.SelectedIndex <> sObjBussinesXM152.GetTipoSensor Then
+            strSQL = "SELECT * FROM [" & strnomeequi & "_Config] WHERE Mnemonico = 'PD1' ;"
+            If cmbPontoDecimal_C2.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then 'Garante que só registra modificação se tiver feito Load ou salvamento.
                     Call frmMain.Sub_IndicarMudanca(True)
                 End If
@@ -758,7 +760,8 @@ Partial Public Class frmXM152_Config
 
             Next
 
-            If cmbPontoDecimal_C3.SelectedIndex <> sObjBussinesXM152.GetTipoSensor Then
+            strSQL = "SELECT * FROM [" & strnomeequi & "_Config] WHERE Mnemonico = 'PD2' ;"
+            If cmbPontoDecimal_C3.SelectedIndex <> MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico") Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then 'Garante que só registra modificação se tiver feito Load ou salvamento.
                     Call frmMain.Sub_IndicarMudanca(True)
                 End If
