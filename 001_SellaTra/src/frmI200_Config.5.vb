@@ -312,6 +312,8 @@ Partial Public Class frmI200_Config
         Dim Rst As Recordset
         Dim mdouble As Single
         Dim PontoDec As Integer
+        Dim PontoDecAnt As Integer
+        Dim decValor As Decimal
         Dim mindex As Integer
         Dim name As String
 
@@ -332,6 +334,7 @@ Partial Public Class frmI200_Config
 
             ' Stored before the database read, so an early exit on a null IndMax or IndMin still
             ' records the new decimal point without rescaling any control.
+            PontoDecAnt = CInt(10 ^ Math.Max(fintPDecimal, 0))
             fintPDecimal = cmbPontoDecimal.SelectedIndex
 
             i = cmbTipoSensor.SelectedIndex
@@ -454,24 +457,28 @@ Partial Public Class frmI200_Config
 
 
             'mod raiz
+            ' The value is rescaled from the old decimals to the new before Maximum is set, because
+            ' NumericUpDown pulls a value above a new Maximum down to it. 500 at none becomes 5.00
+            ' at two decimals, and a result above VMax is set to VMax. The range always starts at 0.
+            decValor = nUDLimiteHi.Value * PontoDecAnt / PontoDec
             nUDLimiteHi.Maximum = VMax
             nUDLimiteHi.Minimum = 0
-            ' The value is divided by the new factor itself, e.g. 500 becomes 5.00 when two
-            ' decimals are chosen. The range always starts at 0.
-            nUDLimiteHi.Value = (nUDLimiteHi.Value / PontoDec)
+            nUDLimiteHi.Value = Math.Min(decValor, VMax)
             nUDLimiteHi.Increment = mdouble
             nUDLimiteHi.DecimalPlaces = j
 
+            decValor = nUDLimiteLow.Value * PontoDecAnt / PontoDec
             nUDLimiteLow.Maximum = VMax
             nUDLimiteLow.Minimum = 0
-            nUDLimiteLow.Value = (nUDLimiteLow.Value / PontoDec)
+            nUDLimiteLow.Value = Math.Min(decValor, VMax)
             nUDLimiteLow.Increment = mdouble
             nUDLimiteLow.DecimalPlaces = j
 
+            decValor = nUD_SQR_Fator.Value * PontoDecAnt / PontoDec
             nUD_SQR_Fator.Maximum = VMax
             ' The smallest factor is one display step, e.g. 0.01 with two decimals.
             nUD_SQR_Fator.Minimum = 1 / PontoDec
-            nUD_SQR_Fator.Value = (nUD_SQR_Fator.Value / PontoDec)
+            nUD_SQR_Fator.Value = Math.Min(decValor, VMax)
             nUD_SQR_Fator.Increment = mdouble
             nUD_SQR_Fator.DecimalPlaces = j
 
