@@ -23,6 +23,21 @@ Public Class I200Tests
         CloseFile()
     End Sub
 
+    ''' <summary>Two decimals and back to none rescale the root-extraction limit there and back, so RQ_LIM_H keeps its value.</summary>
+    <Fact>
+    Public Sub DecimalPointChangeRescalesRootLimit()
+        NewFile(10)
+        SelectNode("nCConfig")
+        Dim c = MyProject.Forms.frmI200_Config
+        c.nUDLimiteHi.Value = 50
+        c.cmbPontoDecimal.SelectedIndex = 2
+        Assert.Equal(0.5D, c.nUDLimiteHi.Value)
+        c.cmbPontoDecimal.SelectedIndex = 0
+        SelectNode("nVizualizarStatus")
+        Assert.Equal(50, Cfg("I200_Config", "RQ_LIM_H"))
+        CloseFile()
+    End Sub
+
     ''' <summary>Download sends the edited config (a negative one as its 16-bit word) to the instrument; frmI200_Dwl_Up "Upload" reads a changed register back into I200_Config.</summary>
     <Fact>
     Public Sub DownloadThenUpload()
