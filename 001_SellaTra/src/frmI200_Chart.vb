@@ -273,6 +273,13 @@ Public Class frmI200_Chart
     End Try
   End Sub
 
+  Private Sub AddAxisScrollToolOnce()
+    For Each tool As Object In chartControl.Controller.Tools
+      If TypeOf tool Is NAxisScrollTool Then Exit Sub
+    Next
+    chartControl.Controller.Tools.Add(New NAxisScrollTool())
+  End Sub
+
   Private Sub SubUpdateScalaTempoX()
     Try
       Dim dtFinal As New DateTime(dtpDataFinal.Value.Year, dtpDataFinal.Value.Month, dtpDataFinal.Value.Day, _
@@ -319,9 +326,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).PagingView = view
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      ' Each call adds one more NAxisScrollTool. The tool list is emptied only when the
-      ' interactivity tool is changed.
-      chartControl.Controller.Tools.Add(New NAxisScrollTool())
+      AddAxisScrollToolOnce()
 
       Dim begin As DateTime = view.Begin
       dtpDataInicial.Value = view.Begin
@@ -389,7 +394,7 @@ Public Class frmI200_Chart
       chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = view
       chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      chartControl.Controller.Tools.Add(New NAxisScrollTool())
+      AddAxisScrollToolOnce()
 
       MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
 
@@ -558,7 +563,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).PagingView = view
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      chartControl.Controller.Tools.Add(New NAxisScrollTool())
+      AddAxisScrollToolOnce()
 
       ' Set before the picker writes below so their ValueChanged handlers return early.
       fblnControlChart = True
@@ -1014,7 +1019,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      chartControl.Controller.Tools.Add(New NAxisScrollTool())
+      AddAxisScrollToolOnce()
 
       'Tempo inicial
       lblTimeInicial.Text = Format(ValorTempoInicial, "HH:mm:ss")

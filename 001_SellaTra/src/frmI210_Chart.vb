@@ -309,6 +309,13 @@ Public Class frmI210_Chart
 
     End Sub
 
+    Private Sub AddAxisScrollToolOnce()
+        For Each tool As Object In chartControl.Controller.Tools
+            If TypeOf tool Is Nevron.Chart.WinForm.NAxisScrollTool Then Exit Sub
+        Next
+        chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+    End Sub
+
     Private Sub SubUpdateScalaTempoX()
         Dim ldtCurrentPageBeginDate As DateTime
         Dim ldtSpanPage As TimeSpan
@@ -340,9 +347,7 @@ Public Class frmI210_Chart
                 pagingView.Enabled = True
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-                ' Scroll tools are appended on every call. Only the InteractivityToolComboBox
-                ' handler empties the list.
-                chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+                AddAxisScrollToolOnce()
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -367,7 +372,7 @@ Public Class frmI210_Chart
                 pagingView.Enabled = True
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-                chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+                AddAxisScrollToolOnce()
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -391,7 +396,7 @@ Public Class frmI210_Chart
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-                chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+                AddAxisScrollToolOnce()
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -461,7 +466,7 @@ Public Class frmI210_Chart
 
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+            AddAxisScrollToolOnce()
             MaskedTextBox1.Text = TimeSerial((ldtDataHoraFinal - ldtDataHoraInicial).Hours, (ldtDataHoraFinal - ldtDataHoraInicial).Minutes, (ldtDataHoraFinal - ldtDataHoraInicial).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -617,7 +622,7 @@ Public Class frmI210_Chart
             pagingView.Enabled = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             ' The flag keeps the picker writes below from rebuilding the paging view just set
             ' above.
@@ -1077,7 +1082,7 @@ Errhandle:
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+            AddAxisScrollToolOnce()
             lblTimeInicial.Text = Format(lastDate, "HH:mm:ss")
             dtpTimeInicial.Value = lastDate
             dtpDataInicial.Value = lastDate
@@ -1629,7 +1634,7 @@ Errhandle:
                     m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = False
                 End If
                 ' Only the selected tool stays installed. Clearing here also removes the
-                ' NAxisScrollTool instances appended by each paging-view update.
+                ' NAxisScrollTool added by the paging-view updates.
                 chartControl.Controller.Tools.Clear()
                 chartControl.Controller.Tools.Add(ctrlTool)
                 chartControl.Refresh()

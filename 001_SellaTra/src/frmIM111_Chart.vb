@@ -308,6 +308,13 @@ Public Class frmIM111_Chart
 
     End Sub
 
+    Private Sub AddAxisScrollToolOnce()
+        For Each tool As Object In chartControl.Controller.Tools
+            If TypeOf tool Is NAxisScrollTool Then Exit Sub
+        Next
+        chartControl.Controller.Tools.Add(New NAxisScrollTool())
+    End Sub
+
     ''' <summary>
     ''' Rebuilds the page from the unit controls, anchored at the end date-time held in the pickers.
     ''' </summary>
@@ -372,7 +379,7 @@ Public Class frmIM111_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             Dim endDate As Date
 
@@ -465,7 +472,7 @@ Public Class frmIM111_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
 
             MaskedTextBox1.Text = TimeSerial((dtDataTimeFinal - dtDataTimeInicial).Hours, (dtDataTimeFinal - dtDataTimeInicial).Minutes, (dtDataTimeFinal - dtDataTimeInicial).Seconds)
@@ -662,7 +669,7 @@ Public Class frmIM111_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             'Set Control Chart
             fblnControlChart = True
@@ -1117,7 +1124,7 @@ ErrorHandler:
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
 
             lblTimeInicial.Text = Format(beginDate, "HH:mm:ss")

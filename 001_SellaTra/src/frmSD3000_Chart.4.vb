@@ -51,6 +51,13 @@ Partial Public Class frmSD3000_Chart
 
     End Sub
 
+    Private Sub AddAxisScrollToolOnce()
+        For Each tool As Object In chartControl.Controller.Tools
+            If TypeOf tool Is NAxisScrollTool Then Exit Sub
+        Next
+        chartControl.Controller.Tools.Add(New NAxisScrollTool)
+    End Sub
+
     Private Sub SubUpdateScalaTempoX()
         Dim begin As DateTime
         Dim m_Axis As Nevron.Chart.NDateTimeAxisPagingView
@@ -91,7 +98,7 @@ Partial Public Class frmSD3000_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            chartControl.Controller.Tools.Add(New NAxisScrollTool)
+            AddAxisScrollToolOnce()
 
             begin = m_Axis.Begin
 
@@ -159,7 +166,7 @@ Partial Public Class frmSD3000_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            chartControl.Controller.Tools.Add(New NAxisScrollTool)
+            AddAxisScrollToolOnce()
 
             MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -476,7 +483,7 @@ L0:
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            chartControl.Controller.Tools.Add(New NAxisScrollTool)
+            AddAxisScrollToolOnce()
             ' While this flag is set, SubUpdateScalaTempoXFromDateTimePicker returns at once.
             ' Setting the pickers below therefore does not rebuild the paging view that was just
             ' set.

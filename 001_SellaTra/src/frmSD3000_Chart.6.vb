@@ -189,7 +189,7 @@ Partial Public Class frmSD3000_Chart
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = x
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool)
+            AddAxisScrollToolOnce()
 
             'Stampa il primo paging
             lblTimeInicial.Text = Format(fecha_i, "HH:mm:ss")

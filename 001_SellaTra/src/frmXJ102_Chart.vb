@@ -345,6 +345,13 @@ Public Class frmXJ102_Chart
 
     End Sub
 
+    Private Sub AddAxisScrollToolOnce()
+        For Each tool As Object In chartControl.Controller.Tools
+            If TypeOf tool Is NAxisScrollTool Then Exit Sub
+        Next
+        chartControl.Controller.Tools.Add(New NAxisScrollTool())
+    End Sub
+
     ''' <summary>
     ''' Rebuilds the X window from the option buttons. The window ends at the picker end date/time
     ''' and spans the chosen count of minutes, hours or days. Example: end 10:34:02 with Minutos = 3
@@ -407,7 +414,7 @@ Public Class frmXJ102_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
 
             ' These writes raise the pickers' ValueChanged handlers. Those handlers rebuild the
@@ -494,7 +501,7 @@ Public Class frmXJ102_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             ' Shows the full picker difference rather than the truncated window, again without
             ' whole days.
@@ -664,7 +671,7 @@ Public Class frmXJ102_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             ' Keeps the picker writes below from rebuilding the view through
             ' SubUpdateScalaTempoXFromDateTimePicker.
@@ -1129,7 +1136,7 @@ Exit Function
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
             lblTimeInicial.Text = Format(llngDataInicial, "HH:mm:ss")
             dtpTimeInicial.Value = llngDataInicial
             dtpDataInicial.Value = llngDataInicial

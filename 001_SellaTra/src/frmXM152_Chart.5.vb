@@ -368,8 +368,7 @@ Partial Public Class frmXM152_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            ' Each call adds another scroll tool to the controller.
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce()
 
             ' Ajusta data e hora do filtro de dados
             lblTimeInicial.Text = Format(dtFirstData, "HH:mm:ss")
