@@ -1748,7 +1748,7 @@ Public Class frmI200_Chart
   Private Sub NButton1_Click(sender As Object, e As EventArgs) Handles NButton1.Click
     Try
       ' Show Page setup dialog. Don't execute if user presses cancel.
-      Dim pageSetup As New PageSetupDialog()
+      Using pageSetup As New PageSetupDialog()
       ' The dialog edits the print document's own settings. Cancel leaves them unchanged and skips
       ' the preview.
       pageSetup.PrinterSettings = m_PrintDocument.PrinterSettings
@@ -1760,9 +1760,11 @@ Public Class frmI200_Chart
       m_PrintDocument.DefaultPageSettings = pageSetup.PageSettings
 
       ' Show PrintPreviewDialog
-      Dim printPreview As New PrintPreviewDialog()
+      Using printPreview As New PrintPreviewDialog()
       printPreview.Document = m_PrintDocument
       printPreview.ShowDialog()
+      End Using
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message)
     End Try

@@ -1785,7 +1785,7 @@ Errhandle:
         Try
             ' Page setup runs first, and Cancel leaves the document settings unchanged. Accepted
             ' settings stay on m_PrintDocument for later prints.
-            Dim pageSetupLannetor As New System.Windows.Forms.PageSetupDialog()
+            Using pageSetupLannetor As New System.Windows.Forms.PageSetupDialog()
 
             'pass an existing PrinterSettings and PageSettings
             pageSetupLannetor.PrinterSettings = m_PrintDocument.PrinterSettings
@@ -1799,11 +1799,13 @@ Errhandle:
             m_PrintDocument.DefaultPageSettings = pageSetupLannetor.PageSettings
 
             'set up PrintPreviewDialog
-            Dim lannetor As New System.Windows.Forms.PrintPreviewDialog()
+            Using lannetor As New System.Windows.Forms.PrintPreviewDialog()
             lannetor.Document = m_PrintDocument
 
             'show the PrintPreviewDialog
             lannetor.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

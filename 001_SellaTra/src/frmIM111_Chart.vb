@@ -1873,7 +1873,7 @@ ErrorHandler:
         Try
 
             ' Create a new PageSetupDialog  
-            Dim pageSetupDialog As New PageSetupDialog()
+            Using pageSetupDialog As New PageSetupDialog()
 
             ' Assign the current printer and page settings to the page setup dialog  
             pageSetupDialog.PrinterSettings = m_PrintDocument.PrinterSettings
@@ -1889,7 +1889,7 @@ ErrorHandler:
             m_PrintDocument.DefaultPageSettings = pageSetupDialog.PageSettings
 
             ' Create a new print preview dialog  
-            Dim printPreviewLannetor As New PrintPreviewDialog()
+            Using printPreviewLannetor As New PrintPreviewDialog()
 
             ' Specify the document 
             printPreviewLannetor.Document = m_PrintDocument
@@ -1897,6 +1897,8 @@ ErrorHandler:
 
             ' Show the print preview dialog  
             printPreviewLannetor.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -1629,7 +1629,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NButton1.Click
         Try
-            Dim setupDialog As New System.Windows.Forms.PageSetupDialog()
+            Using setupDialog As New System.Windows.Forms.PageSetupDialog()
 
             setupDialog.PrinterSettings = m_PrintDocument.PrinterSettings
             setupDialog.PageSettings = m_PrintDocument.DefaultPageSettings
@@ -1641,10 +1641,12 @@ ErrorHandler:
             m_PrintDocument.PrinterSettings = setupDialog.PrinterSettings
             m_PrintDocument.DefaultPageSettings = setupDialog.PageSettings
 
-            Dim previewDialog As New PrintPreviewDialog
+            Using previewDialog As New PrintPreviewDialog
 
             previewDialog.Document = m_PrintDocument
             previewDialog.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

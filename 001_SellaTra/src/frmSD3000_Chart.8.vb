@@ -280,7 +280,7 @@ Partial Public Class frmSD3000_Chart
 
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImprimir.Click
         Try
-            Dim pageSetupDialog As New PageSetupDialog()
+            Using pageSetupDialog As New PageSetupDialog()
             ' set lannetor defaults to doc settings: 
             pageSetupDialog.PrinterSettings = m_PrintDocument.PrinterSettings
             pageSetupDialog.PageSettings = m_PrintDocument.DefaultPageSettings
@@ -295,9 +295,11 @@ Partial Public Class frmSD3000_Chart
 
             ' The preview renders through m_PrintDocument, so its page handler must already be
             ' attached.
-            Dim ppvw As New PrintPreviewDialog()
+            Using ppvw As New PrintPreviewDialog()
             ppvw.Document = m_PrintDocument
             ppvw.ShowDialog()
+            End Using
+            End Using
         Catch exc As Exception
             MessageBox.Show(exc.Message)
         End Try

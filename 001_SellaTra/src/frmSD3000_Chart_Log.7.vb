@@ -528,7 +528,7 @@ Partial Public Class frmSD3000_Chart_Log
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImprimir.Click
         Try
             ' show the page setup dialog
-            Dim pageSetupLannetor As New PageSetupDialog
+            Using pageSetupLannetor As New PageSetupDialog
             'Associa as propriedades
             pageSetupLannetor.PrinterSettings = m_PrintDocument.PrinterSettings
             pageSetupLannetor.PageSettings = m_PrintDocument.DefaultPageSettings
@@ -542,10 +542,12 @@ Partial Public Class frmSD3000_Chart_Log
             m_PrintDocument.DefaultPageSettings = pageSetupLannetor.PageSettings
 
             ' show the print preview dialog
-            Dim previewLannetor As New PrintPreviewDialog
+            Using previewLannetor As New PrintPreviewDialog
             'Associa o documento
             previewLannetor.Document = m_PrintDocument
             previewLannetor.ShowDialog()
+            End Using
+            End Using
 
         Catch ex As Exception
 

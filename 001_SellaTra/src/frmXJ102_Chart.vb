@@ -1991,7 +1991,7 @@ Exit Function
     ''' </summary>
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NButton1.Click
         Try
-            Dim pageSetupDialog As New PageSetupDialog()
+            Using pageSetupDialog As New PageSetupDialog()
             pageSetupDialog.PrinterSettings = m_PrintDocument.PrinterSettings
             pageSetupDialog.PageSettings = m_PrintDocument.DefaultPageSettings
 
@@ -2005,9 +2005,11 @@ Exit Function
             m_PrintDocument.DefaultPageSettings = pageSetupDialog.PageSettings
 
             ' show print preview
-            Dim dialog As New PrintPreviewDialog()
+            Using dialog As New PrintPreviewDialog()
             dialog.Document = m_PrintDocument
             dialog.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -674,7 +674,7 @@ Partial Public Class frmXM112_Chart
 
             '' create the Page Setup dialog and set the initial values that
             '' should be displayed
-            Dim dialog As PageSetupDialog = New PageSetupDialog()
+            Using dialog As PageSetupDialog = New PageSetupDialog()
             ' m_PrintDocument must be created before this button is used. Otherwise the
             ' exception's message is shown.
             dialog.PrinterSettings = m_PrintDocument.PrinterSettings
@@ -692,11 +692,13 @@ Partial Public Class frmXM112_Chart
             m_PrintDocument.DefaultPageSettings = dialog.PageSettings
 
             '' create the Print Preview dialog with the print document
-            Dim print_preview As PrintPreviewDialog = New PrintPreviewDialog()
+            Using print_preview As PrintPreviewDialog = New PrintPreviewDialog()
             print_preview.Document = m_PrintDocument
 
             '' show the Print Preview dialog
             print_preview.ShowDialog()
+            End Using
+            End Using
 
 
         Catch ex As Exception

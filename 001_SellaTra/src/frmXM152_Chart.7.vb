@@ -8,7 +8,7 @@ Partial Public Class frmXM152_Chart
 
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NButton1.Click
         Try
-            Dim Lannetor As PageSetupDialog = New PageSetupDialog
+            Using Lannetor As PageSetupDialog = New PageSetupDialog
             Lannetor.PrinterSettings = m_PrintDocument.PrinterSettings
             Lannetor.PageSettings = m_PrintDocument.DefaultPageSettings
             ' Only Cancel stops here; any other result applies the chosen settings and shows the
@@ -20,9 +20,11 @@ Partial Public Class frmXM152_Chart
             m_PrintDocument.DefaultPageSettings = Lannetor.PageSettings
 
             ' Settings are written back first so the preview lays out pages with them.
-            Dim PrvLannetor As PrintPreviewDialog = New PrintPreviewDialog
+            Using PrvLannetor As PrintPreviewDialog = New PrintPreviewDialog
             PrvLannetor.Document = Me.m_PrintDocument
             PrvLannetor.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -63,7 +63,7 @@ Partial Public Class frmXM210ETH_Chart
 
     Private Sub NButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NButton1.Click
         Try
-            Dim psd As New PageSetupDialog()
+            Using psd As New PageSetupDialog()
             psd.PrinterSettings = m_PrintDocument.PrinterSettings
             psd.PageSettings = m_PrintDocument.DefaultPageSettings
 
@@ -76,9 +76,11 @@ Partial Public Class frmXM210ETH_Chart
             m_PrintDocument.PrinterSettings = psd.PrinterSettings
             m_PrintDocument.DefaultPageSettings = psd.PageSettings
 
-            Dim lannetorPreview As New PrintPreviewDialog()
+            Using lannetorPreview As New PrintPreviewDialog()
             lannetorPreview.Document = m_PrintDocument
             lannetorPreview.ShowDialog()
+            End Using
+            End Using
         Catch ex As Exception
             ' Any failure during setup or preview is shown as a message instead of leaving the
             ' click handler.

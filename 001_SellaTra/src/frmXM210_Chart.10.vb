@@ -62,7 +62,7 @@ Partial Public Class frmXM210_Chart
     Try
 
       ' presents the user with PageSetupDialog
-      Dim pageSetupDialog As System.Windows.Forms.PageSetupDialog = New System.Windows.Forms.PageSetupDialog
+      Using pageSetupDialog As System.Windows.Forms.PageSetupDialog = New System.Windows.Forms.PageSetupDialog
       pageSetupDialog.PrinterSettings = Me.m_PrintDocument.PrinterSettings
       pageSetupDialog.PageSettings = Me.m_PrintDocument.DefaultPageSettings
 
@@ -76,9 +76,11 @@ Partial Public Class frmXM210_Chart
       Me.m_PrintDocument.DefaultPageSettings = pageSetupDialog.PageSettings
 
       ' use PrintPreviewDialog to print the document
-      Dim printPreviewDialog As New PrintPreviewDialog
+      Using printPreviewDialog As New PrintPreviewDialog
       printPreviewDialog.Document = Me.m_PrintDocument
       printPreviewDialog.ShowDialog()
+      End Using
+      End Using
     Catch ex As Exception
       ' Any failure while setting up or previewing is shown to the user instead of escaping the
       ' click handler.
