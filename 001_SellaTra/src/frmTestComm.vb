@@ -460,7 +460,7 @@ Friend Class frmTestComm
     End Function
     Public Function MCO_FunBool_BufferSaida_Generico(ByRef pstrOutput As String) As Boolean
 
-        On Error Resume Next
+        On Error GoTo ErrHandler
 
         Dim Bytes1Send() As Byte
         Dim i As Integer
@@ -526,6 +526,10 @@ Friend Class frmTestComm
         End If
 
         MCO_FunBool_BufferSaida_Generico = True
+
+        Exit Function
+ErrHandler:
+        MCO_FunBool_BufferSaida_Generico = False
     End Function
     Public Function MCO_FunboolEnvRecDado_Generico(ByVal pbytIteration As Byte, _
                                        ByVal pstrBufferOut As String, _
