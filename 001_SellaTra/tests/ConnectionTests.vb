@@ -51,6 +51,20 @@ Public Class ConnectionTests
         End Using
     End Sub
 
+    ' The scan's Data/Hora column shows the configuration date the device keeps after its name (bytes YY MM DD hh mm ss)
+    ' day first, whatever the culture.
+    <Fact>
+    Public Sub OnlineShowsTheConfigurationDateDayFirst()
+        Using New Instrument(30, False, "--tcp 502 --id 3")
+            For Each r In {New With {.a = 16, .v = 26 * 256 + 12}, New With {.a = 17, .v = 17 * 256 + 3}, New With {.a = 18, .v = 49 * 256 + 2}}
+                ModelJobs.Regs(&HAAAA + r.a, v:=r.v, id:=3)
+            Next
+            Settings(True)
+            Dim rows = Scan(3, 3)
+            Assert.Equal("17/12/2026 03:49:02", rows(0).Split("|"c)(6))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub OnlineFindsInstrumentOnSerial()
         Using New Instrument(10, True, "--tcp 502 --id 2")
