@@ -284,7 +284,7 @@ Module Mod_C200
             intOffSetSTP2_W2 = Mod_C200.MDBFunInt_GetOffsetC200("SPT2_W2")
 
             ' Não deve converter para letras, os pontos de ajuste
-            If Not (lngStartReg = intOffSetSTP1_W1 Or lngStartReg = intOffSetSTP1_W2 Or lngStartReg = intOffSetSTP2_W1 Or lngStartReg = intOffSetSTP2_W2) Then
+            If Not (lngStartReg = intOffSetSTP1_W1 Or lngStartReg = intOffSetSTP1_W2 Or lngStartReg = intOffSetSTP2_W1 Or lngStartReg = intOffSetSTP2_W2 Or IsDBNull(rstTemp("Valor").Value)) Then
                 If rstTemp("Valor").Value < &H8000 Then
                     ' For example, 12.3 with one decimal place becomes 123 and is sent as &H00
                     ' &H7B. A result that is not whole is rounded by the Integer assignment.

@@ -268,6 +268,7 @@ Module Mod_XM101
                 intExp = 0
             End If
 
+            If Not IsDBNull(rstRecord.Fields("Valor").Value) Then
             If rstRecord.Fields("Valor").Value < 32768 Then
                 If rstRecord.Fields("TemPontoDecimal").Value = True Then
 
@@ -326,6 +327,7 @@ Module Mod_XM101
                         intExp = 65536 - (intExp * -1)
                     End If
                 End If
+            End If
             End If
 
             strValue2 = ""
