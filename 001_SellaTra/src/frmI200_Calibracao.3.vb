@@ -343,9 +343,10 @@ Partial Public Class frmI200_Calibracao
 
             ' The temperature is sent in tenths of a unit: 25.3 becomes 253 and then bytes 0 and
             ' 253. CInt rounds, so digits beyond the first decimal are lost.
+            ' A negative temperature goes as its 16-bit two's complement: -1.0 is bytes 255 and 246.
             vTemp *= 10
             vTempHex = CInt(vTemp)
-            vHex = Chr(vTempHex \ 256) & Chr(vTempHex Mod 256)
+            vHex = Chr((vTempHex And &HFFFF) \ 256) & Chr((vTempHex And &HFFFF) Mod 256)
         Else
             MsgBox(GetStrings(250 + gintLanguage), MsgBoxStyle.Exclamation)
             Exit Sub

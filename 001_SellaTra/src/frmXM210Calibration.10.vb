@@ -440,9 +440,6 @@ Partial Public Class frmXM210Calibration
 
 		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
 
-			llngIndex = UBound(gAsyncCmmdSend) + 1
-			ReDim Preserve gAsyncCmmdSend(llngIndex)
-
 			Dim lfltPt100_Temp_P1 As Single = 0, lstrPt100_Temp_P1 As String = "", lint_Ch As Integer
 			lint_Ch = 0
 
@@ -460,12 +457,15 @@ Partial Public Class frmXM210Calibration
 					' Single to Integer rounds to the nearest whole number, so 25.34 gives 253.
 					lint_Ch = lfltPt100_Temp_P1
 					' High byte then low byte, split the same way as gintSenhaCalibDM310.
-					lstrPt100_Temp_P1 = Chr(lint_Ch \ 256) & Chr(lint_Ch Mod 256)
+					lstrPt100_Temp_P1 = Chr((lint_Ch And &HFFFF) \ 256) & Chr((lint_Ch And &HFFFF) Mod 256)
 				End If
 			Else
 				MsgBox(GetStrings(250 + gintLanguage), MsgBoxStyle.Exclamation)
 				Exit Sub
 			End If
+
+			llngIndex = UBound(gAsyncCmmdSend) + 1
+			ReDim Preserve gAsyncCmmdSend(llngIndex)
 
 			' "\!ID"@SENHA" & CHR$(egCALIBRA_PT100_1_LINHA) temp
 
