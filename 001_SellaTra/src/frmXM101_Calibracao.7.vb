@@ -188,9 +188,6 @@ Partial Public Class frmXM101_Calibracao
 
         If (gintOnLineStatus And 1) Then
 
-            lngIndex = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(lngIndex)
-
             Dim Temp_in As Single = 0
             Dim temp_in_10vezes As Integer = 0
             Dim temp_in_str As String = ""
@@ -208,13 +205,16 @@ Partial Public Class frmXM101_Calibracao
                     Temp_in = Temp_in * 10
                     temp_in_10vezes = Temp_in
 
-                    temp_in_str = Chr(temp_in_10vezes \ 256) + Chr(temp_in_10vezes Mod 256)
+                    temp_in_str = Chr((temp_in_10vezes And &HFFFF) \ 256) + Chr((temp_in_10vezes And &HFFFF) Mod 256)
 
                 End If
             Else
                 MsgBox(GetStrings(250 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
+
+            lngIndex = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(lngIndex)
 
             ' Chr(37) is the subcommand. Chr(0) and the two temperature bytes fill the usual
             ' 8-char frame.
