@@ -782,6 +782,8 @@ ExceptionHandler:
         Dim intCtrlSD3000 As Integer = 0
         Dim intVarAl1 As Integer = 0
         Dim intDecimalCtrl As Integer = 0
+        Dim intExpoenteAnt As Integer = 1
+        Dim decValor As Decimal = 0
 
         Call Sub_GetIDandNomeEqui(intIdEqui, strNome)
 
@@ -822,19 +824,23 @@ ExceptionHandler:
 
         End Select
 
-        ' The current value is divided by 10^n for n decimals before the limits shrink. Because
-        ' its magnitude only gets smaller, it stays inside the old limits while Value is set.
-        nUpDowIndMax.Value = nUpDowIndMax.Value / intExpoente
+        ' The current value is rescaled from the decimals the controls still show to the new ones,
+        ' e.g. 5 at none becomes 0.05 at two and 5 again at none. The new limits are set first;
+        ' as the value was inside the old ones (30000 / 10^old), the rescaled value is inside them.
+        intExpoenteAnt = CInt(10 ^ nUpDowIndMax.DecimalPlaces)
+        decValor = nUpDowIndMax.Value * intExpoenteAnt / intExpoente
         nUpDowIndMax.Increment = sngIncremento
             nUpDowIndMax.DecimalPlaces = intDecimalCtrl
         nUpDowIndMax.Maximum = CDec(intMaxAux)
         nUpDowIndMax.Minimum = CDec(intMinAux)
+        nUpDowIndMax.Value = decValor
 
-        nUpDowIndMin.Value = nUpDowIndMin.Value / intExpoente
+        decValor = nUpDowIndMin.Value * intExpoenteAnt / intExpoente
         nUpDowIndMin.Increment = sngIncremento
             nUpDowIndMin.DecimalPlaces = intDecimalCtrl
         nUpDowIndMin.Maximum = CDec(intMaxAux)
         nUpDowIndMin.Minimum = CDec(intMinAux)
+        nUpDowIndMin.Value = decValor
 
         If (gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved) Then frmMain.Sub_IndicarMudanca(True)
 
