@@ -114,6 +114,26 @@ Public Class SD3000Tests
         End Try
     End Sub
 
+    ''' <summary>Two decimals and back to none rescale the maximum indication there and back, so ENGH keeps its value.</summary>
+    <Fact>
+    Public Sub DecimalPointChangeRescalesIndMax()
+        OnUiThread()
+        Try
+            NewFile("SD3000/V2")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
+            Ui.WithDialogs(Sub()
+                               cfg.nUpDowIndMax.Value = 50
+                               cfg.cmbPontoDecimal.SelectedIndex = 2
+                               Assert.Equal(0.5D, cfg.nUpDowIndMax.Value)
+                               cfg.cmbPontoDecimal.SelectedIndex = 0
+                               Assert.True(cfg.FunBlnSalvarConfigDB_SD3000())
+                           End Sub, answer:=AddressOf ModelJobs.Answer)
+            Assert.Equal(50, ModelJobs.Cfg("SD3000_Config", "ENGH"))
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
         Online(19, {15, 9}, Sub()
