@@ -13,6 +13,8 @@ Partial Public Class frmXM152_Config
     ''' the handler silently.
     ''' </summary>
     Private Sub cmbPontoDecimal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPontoDecimal_C1.SelectedIndexChanged
+        Dim vintGrauengeAnt As Integer = 1
+        Dim decValor As Decimal = 0
         Dim i As Integer = 0
         Dim vintIndMax As Integer
         Dim vintIndMin As Integer
@@ -46,9 +48,10 @@ Partial Public Class frmXM152_Config
             End If
 
             ' Selecting the same number of decimal places again exits here, so the values are not
-            ' divided a second time. The new index is recorded before the database lookup, so an
-            ' early exit below still leaves it recorded.
+            ' rescaled a second time. The new index is recorded before the database lookup, so an
+            ' early exit below still leaves it recorded (without rescaling any control).
             If fintPDecimal(0) = cmbPontoDecimal_C1.SelectedIndex Then Exit Sub
+            vintGrauengeAnt = CInt(10 ^ Math.Max(fintPDecimal(0), 0))
             fintPDecimal(0) = cmbPontoDecimal_C1.SelectedIndex
 
 
@@ -112,24 +115,28 @@ Partial Public Class frmXM152_Config
                     vintDecimalPlaces = 4
             End Select
 
-            ' The value is divided while the old Minimum and Maximum still apply. NumericUpDown
-            ' throws on a Value outside its range, and the empty Catch then skips every later
-            ' step, so the controls after it keep their old scale.
-            nUpDowOffSet_C1.Value = nUpDowOffSet_C1.Value / vSngGrauenge
+            ' Each value is rescaled from the old decimal places to the new before the limits are
+            ' set, because NumericUpDown pulls a value outside a new limit in to it: 500 at none
+            ' becomes 5.00 at two and 500 again at none. A result outside the new range is set to
+            ' the nearer limit.
+            decValor = nUpDowOffSet_C1.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowOffSet_C1.Maximum = vintIndMax
             nUpDowOffSet_C1.Minimum = vintIndMin
+            nUpDowOffSet_C1.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowOffSet_C1.Increment = vintIncrement
             nUpDowOffSet_C1.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMax_C1.Value = nUpDowIndMax_C1.Value / vSngGrauenge
+            decValor = nUpDowIndMax_C1.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMax_C1.Maximum = vintIndMax
             nUpDowIndMax_C1.Minimum = vintIndMin
+            nUpDowIndMax_C1.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMax_C1.Increment = vintIncrement
             nUpDowIndMax_C1.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMin_C1.Value = nUpDowIndMin_C1.Value / vSngGrauenge
+            decValor = nUpDowIndMin_C1.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMin_C1.Maximum = vintIndMax
             nUpDowIndMin_C1.Minimum = vintIndMin
+            nUpDowIndMin_C1.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMin_C1.Increment = vintIncrement
             nUpDowIndMin_C1.DecimalPlaces = vintDecimalPlaces
 
@@ -137,20 +144,20 @@ Partial Public Class frmXM152_Config
             For i = 1 To 2
                 ' The first index is the alarm (1 or 2) and the second is the channel. Slot 0 of
                 ' the first dimension is not touched here.
-                fUpDowHisterese(i, 0).Value = fUpDowHisterese(i, 0).Value / vSngGrauenge
+                decValor = fUpDowHisterese(i, 0).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowHisterese(i, 0).Maximum = vintIndMax
                 fUpDowHisterese(i, 0).Minimum = vintIndMin
+                fUpDowHisterese(i, 0).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
                 fUpDowHisterese(i, 0).Increment = vintIncrement
                 fUpDowHisterese(i, 0).DecimalPlaces = vintDecimalPlaces
 
-                ' Set points get their limits before their value, the reverse of the controls
-                ' above. Narrowing Maximum or Minimum clamps the current value into the new range,
-                ' and the division then acts on the clamped value.
+                ' Set points are rescaled the same way.
+                decValor = fUpDowSetPoint(i, 0).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowSetPoint(i, 0).Maximum = vintIndMax
                 fUpDowSetPoint(i, 0).Minimum = vintIndMin
                 fUpDowSetPoint(i, 0).Increment = vintIncrement
                 fUpDowSetPoint(i, 0).DecimalPlaces = vintDecimalPlaces
-                fUpDowSetPoint(i, 0).Value = fUpDowSetPoint(i, 0).Value / vSngGrauenge
+                fUpDowSetPoint(i, 0).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
 
             Next
 
@@ -508,6 +515,8 @@ Partial Public Class frmXM152_Config
     ''' of the three handlers normally has to be repeated in the other two.
     ''' </summary>
     Private Sub cmbPontoDecimal_C2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPontoDecimal_C2.SelectedIndexChanged
+        Dim vintGrauengeAnt As Integer = 1
+        Dim decValor As Decimal = 0
         Dim i As Integer = 0
         Dim vintIndMax As Integer
         Dim vintIndMin As Integer
@@ -536,6 +545,7 @@ Partial Public Class frmXM152_Config
             End If
 
             If fintPDecimal(1) = cmbPontoDecimal_C2.SelectedIndex Then Exit Sub
+            vintGrauengeAnt = CInt(10 ^ Math.Max(fintPDecimal(1), 0))
             fintPDecimal(1) = cmbPontoDecimal_C2.SelectedIndex
 
 
@@ -593,37 +603,42 @@ Partial Public Class frmXM152_Config
                     vintDecimalPlaces = 4
             End Select
 
-            nUpDowOffSet_C2.Value = nUpDowOffSet_C2.Value / vSngGrauenge
+            decValor = nUpDowOffSet_C2.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowOffSet_C2.Maximum = vintIndMax
             nUpDowOffSet_C2.Minimum = vintIndMin
+            nUpDowOffSet_C2.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowOffSet_C2.Increment = vintIncrement
             nUpDowOffSet_C2.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMax_C2.Value = nUpDowIndMax_C2.Value / vSngGrauenge
+            decValor = nUpDowIndMax_C2.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMax_C2.Maximum = vintIndMax
             nUpDowIndMax_C2.Minimum = vintIndMin
+            nUpDowIndMax_C2.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMax_C2.Increment = vintIncrement
             nUpDowIndMax_C2.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMin_C2.Value = nUpDowIndMin_C2.Value / vSngGrauenge
+            decValor = nUpDowIndMin_C2.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMin_C2.Maximum = vintIndMax
             nUpDowIndMin_C2.Minimum = vintIndMin
+            nUpDowIndMin_C2.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMin_C2.Increment = vintIncrement
             nUpDowIndMin_C2.DecimalPlaces = vintDecimalPlaces
 
             'SEPARAR SPxA1,SPxA2
             For i = 1 To 2
-                fUpDowHisterese(i, 1).Value = fUpDowHisterese(i, 1).Value / vSngGrauenge
+                decValor = fUpDowHisterese(i, 1).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowHisterese(i, 1).Maximum = vintIndMax
                 fUpDowHisterese(i, 1).Minimum = vintIndMin
+                fUpDowHisterese(i, 1).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
                 fUpDowHisterese(i, 1).Increment = vintIncrement
                 fUpDowHisterese(i, 1).DecimalPlaces = vintDecimalPlaces
 
+                decValor = fUpDowSetPoint(i, 1).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowSetPoint(i, 1).Maximum = vintIndMax
                 fUpDowSetPoint(i, 1).Minimum = vintIndMin
                 fUpDowSetPoint(i, 1).Increment = vintIncrement
                 fUpDowSetPoint(i, 1).DecimalPlaces = vintDecimalPlaces
-                fUpDowSetPoint(i, 1).Value = fUpDowSetPoint(i, 1).Value / vSngGrauenge
+                fUpDowSetPoint(i, 1).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
 
             Next
 
@@ -641,6 +656,8 @@ Partial Public Class frmXM152_Config
     ''' Same steps as the channel 1 handler, applied to channel 3 and array slot 2.
     ''' </summary>
     Private Sub cmbPontoDecimal_C3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPontoDecimal_C3.SelectedIndexChanged
+        Dim vintGrauengeAnt As Integer = 1
+        Dim decValor As Decimal = 0
         Dim i As Integer = 0
         Dim vintIndMax As Integer
         Dim vintIndMin As Integer
@@ -669,6 +686,7 @@ Partial Public Class frmXM152_Config
             End If
 
             If fintPDecimal(2) = cmbPontoDecimal_C3.SelectedIndex Then Exit Sub
+            vintGrauengeAnt = CInt(10 ^ Math.Max(fintPDecimal(2), 0))
             fintPDecimal(2) = cmbPontoDecimal_C3.SelectedIndex
 
 
@@ -726,37 +744,42 @@ Partial Public Class frmXM152_Config
                     vintDecimalPlaces = 4
             End Select
 
-            nUpDowOffSet_C3.Value = nUpDowOffSet_C3.Value / vSngGrauenge
+            decValor = nUpDowOffSet_C3.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowOffSet_C3.Maximum = vintIndMax
             nUpDowOffSet_C3.Minimum = vintIndMin
+            nUpDowOffSet_C3.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowOffSet_C3.Increment = vintIncrement
             nUpDowOffSet_C3.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMax_C3.Value = nUpDowIndMax_C3.Value / vSngGrauenge
+            decValor = nUpDowIndMax_C3.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMax_C3.Maximum = vintIndMax
             nUpDowIndMax_C3.Minimum = vintIndMin
+            nUpDowIndMax_C3.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMax_C3.Increment = vintIncrement
             nUpDowIndMax_C3.DecimalPlaces = vintDecimalPlaces
 
-            nUpDowIndMin_C3.Value = nUpDowIndMin_C3.Value / vSngGrauenge
+            decValor = nUpDowIndMin_C3.Value * vintGrauengeAnt / vSngGrauenge
             nUpDowIndMin_C3.Maximum = vintIndMax
             nUpDowIndMin_C3.Minimum = vintIndMin
+            nUpDowIndMin_C3.Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
             nUpDowIndMin_C3.Increment = vintIncrement
             nUpDowIndMin_C3.DecimalPlaces = vintDecimalPlaces
 
             'SEPARAR SPxA1,SPxA2
             For i = 1 To 2
-                fUpDowHisterese(i, 2).Value = fUpDowHisterese(i, 2).Value / vSngGrauenge
+                decValor = fUpDowHisterese(i, 2).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowHisterese(i, 2).Maximum = vintIndMax
                 fUpDowHisterese(i, 2).Minimum = vintIndMin
+                fUpDowHisterese(i, 2).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
                 fUpDowHisterese(i, 2).Increment = vintIncrement
                 fUpDowHisterese(i, 2).DecimalPlaces = vintDecimalPlaces
 
+                decValor = fUpDowSetPoint(i, 2).Value * vintGrauengeAnt / vSngGrauenge
                 fUpDowSetPoint(i, 2).Maximum = vintIndMax
                 fUpDowSetPoint(i, 2).Minimum = vintIndMin
                 fUpDowSetPoint(i, 2).Increment = vintIncrement
                 fUpDowSetPoint(i, 2).DecimalPlaces = vintDecimalPlaces
-                fUpDowSetPoint(i, 2).Value = fUpDowSetPoint(i, 2).Value / vSngGrauenge
+                fUpDowSetPoint(i, 2).Value = Math.Max(Math.Min(decValor, vintIndMax), vintIndMin)
 
             Next
 
