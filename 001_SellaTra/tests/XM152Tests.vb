@@ -49,6 +49,21 @@ Public Class XM152Tests
         End Sub)
     End Sub
 
+    ''' <summary>Two decimals and back to none rescale channel 1's maximum indication there and back, so ENH0 keeps its value.</summary>
+    <Fact>
+    Public Sub DecimalPointChangeRescalesIndMax()
+        NewFile("XM152/V1")
+        SelectNode(Tv(), "nCConfig")
+        Dim c = F.frmXM152_Config
+        c.nUpDowIndMax_C1.Value = 50
+        c.cmbPontoDecimal_C1.SelectedIndex = 2
+        Assert.Equal(0.5D, c.nUpDowIndMax_C1.Value)
+        c.cmbPontoDecimal_C1.SelectedIndex = 0
+        SelectNode(Tv(), "nVizualizarStatus")
+        Assert.Equal(50.0, Cfg("XM152_Config", "ENH0"))
+        CloseFile()
+    End Sub
+
     <Fact>
     Public Sub ConfigKeptInSavedFile()
         SavedFile("XM152/V1", "XM152", Tv, Flt, "FLTIN1")
