@@ -1198,4 +1198,15 @@ Err:
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Adds the axis scroll tool that makes a chart's scrollbar follow the mouse, unless the chart's
+    ''' controller already holds one. The charts call this on every range change and reload.
+    ''' </summary>
+    Public Sub AddAxisScrollToolOnce(ByVal pchtControl As Nevron.Chart.WinForm.NChartControl)
+        For Each tool As Object In pchtControl.Controller.Tools
+            If TypeOf tool Is Nevron.Chart.WinForm.NAxisScrollTool Then Exit Sub
+        Next
+        pchtControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
+    End Sub
+
 End Module

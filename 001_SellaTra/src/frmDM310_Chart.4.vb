@@ -215,7 +215,7 @@ Partial Public Class frmDM310_Chart
 
             End If
             m_Chart.Axis(StandardAxis.Bottom).PagingView = yearDateTime
-            Me.AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             dtHora = yearDateTime.Begin
             ' The pickers are rewritten from the new view, so the start picker shows the final
@@ -285,7 +285,7 @@ Partial Public Class frmDM310_Chart
 
             End If
             Me.chartControl.Charts(0).Axis(StandardAxis.Bottom).PagingView = tmDateTime
-            Me.AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             Me.MaskedTextBox1.Text = TimeSerial((dthDataHoraFinal - dthDataHoraInicial).Hours, _
                                                 (dthDataHoraFinal - dthDataHoraInicial).Minutes, _
@@ -313,13 +313,6 @@ Partial Public Class frmDM310_Chart
         Catch ex As Exception
             MsgBox("Internal error!", MsgBoxStyle.Critical)
         End Try
-    End Sub
-
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In Me.chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        Me.chartControl.Controller.Tools.Add(New NAxisScrollTool())
     End Sub
 
 #End Region

@@ -380,7 +380,7 @@ Partial Public Class frmDM310_Chart
             ' no effect on the chart.
             Me.m_Chart.Axis(StandardAxis.PrimaryX).PagingView = objView
 
-            Me.AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' Raised before the pickers are assigned below and lowered right after them, so it is
             ' True only during these programmatic changes.

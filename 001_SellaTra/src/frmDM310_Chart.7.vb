@@ -272,7 +272,7 @@ Partial Public Class frmDM310_Chart
                 ' minute.
                 m_Chart.Axis(StandardAxis.PrimaryX).PagingView = Paging
                 m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
-                Me.AddAxisScrollToolOnce()
+                AddAxisScrollToolOnce(chartControl)
 
                 lblTimeInicial.Text = Format(dDataInicial, "HH:mm:ss")
                 ' These assignments can raise the pickers' change events, which happen while

@@ -273,13 +273,6 @@ Public Class frmI200_Chart
     End Try
   End Sub
 
-  Private Sub AddAxisScrollToolOnce()
-    For Each tool As Object In chartControl.Controller.Tools
-      If TypeOf tool Is NAxisScrollTool Then Exit Sub
-    Next
-    chartControl.Controller.Tools.Add(New NAxisScrollTool())
-  End Sub
-
   Private Sub SubUpdateScalaTempoX()
     Try
       Dim dtFinal As New DateTime(dtpDataFinal.Value.Year, dtpDataFinal.Value.Month, dtpDataFinal.Value.Day, _
@@ -326,7 +319,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).PagingView = view
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      AddAxisScrollToolOnce()
+      AddAxisScrollToolOnce(chartControl)
 
       Dim begin As DateTime = view.Begin
       dtpDataInicial.Value = view.Begin
@@ -394,7 +387,7 @@ Public Class frmI200_Chart
       chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = view
       chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      AddAxisScrollToolOnce()
+      AddAxisScrollToolOnce(chartControl)
 
       MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
 
@@ -563,7 +556,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).PagingView = view
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      AddAxisScrollToolOnce()
+      AddAxisScrollToolOnce(chartControl)
 
       ' Set before the picker writes below so their ValueChanged handlers return early.
       fblnControlChart = True
@@ -1019,7 +1012,7 @@ Public Class frmI200_Chart
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
       m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-      AddAxisScrollToolOnce()
+      AddAxisScrollToolOnce(chartControl)
 
       'Tempo inicial
       lblTimeInicial.Text = Format(ValorTempoInicial, "HH:mm:ss")

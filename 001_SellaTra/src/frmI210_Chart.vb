@@ -309,13 +309,6 @@ Public Class frmI210_Chart
 
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is Nevron.Chart.WinForm.NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
-    End Sub
-
     Private Sub SubUpdateScalaTempoX()
         Dim ldtCurrentPageBeginDate As DateTime
         Dim ldtSpanPage As TimeSpan
@@ -347,7 +340,7 @@ Public Class frmI210_Chart
                 pagingView.Enabled = True
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-                AddAxisScrollToolOnce()
+                AddAxisScrollToolOnce(chartControl)
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -372,7 +365,7 @@ Public Class frmI210_Chart
                 pagingView.Enabled = True
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-                AddAxisScrollToolOnce()
+                AddAxisScrollToolOnce(chartControl)
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -396,7 +389,7 @@ Public Class frmI210_Chart
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
                 m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-                AddAxisScrollToolOnce()
+                AddAxisScrollToolOnce(chartControl)
 
                 ldtCurrentPageBeginDate = pagingView.Begin
 
@@ -466,7 +459,7 @@ Public Class frmI210_Chart
 
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             MaskedTextBox1.Text = TimeSerial((ldtDataHoraFinal - ldtDataHoraInicial).Hours, (ldtDataHoraFinal - ldtDataHoraInicial).Minutes, (ldtDataHoraFinal - ldtDataHoraInicial).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -622,7 +615,7 @@ Public Class frmI210_Chart
             pagingView.Enabled = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' The flag keeps the picker writes below from rebuilding the paging view just set
             ' above.
@@ -1082,7 +1075,7 @@ Errhandle:
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             lblTimeInicial.Text = Format(lastDate, "HH:mm:ss")
             dtpTimeInicial.Value = lastDate
             dtpDataInicial.Value = lastDate

@@ -308,13 +308,6 @@ Public Class frmIM111_Chart
 
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool())
-    End Sub
-
     ''' <summary>
     ''' Rebuilds the page from the unit controls, anchored at the end date-time held in the pickers.
     ''' </summary>
@@ -379,7 +372,7 @@ Public Class frmIM111_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             Dim endDate As Date
 
@@ -472,7 +465,7 @@ Public Class frmIM111_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
 
             MaskedTextBox1.Text = TimeSerial((dtDataTimeFinal - dtDataTimeInicial).Hours, (dtDataTimeFinal - dtDataTimeInicial).Minutes, (dtDataTimeFinal - dtDataTimeInicial).Seconds)
@@ -669,7 +662,7 @@ Public Class frmIM111_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = currentAxisPagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             'Set Control Chart
             fblnControlChart = True
@@ -1124,7 +1117,7 @@ ErrorHandler:
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             'Add Tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
 
             lblTimeInicial.Text = Format(beginDate, "HH:mm:ss")

@@ -274,13 +274,6 @@ Public Class frmKM710_Chart
 
         End Try
     End Sub
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool())
-    End Sub
-
     ''' <summary>
     ''' Rebuilds the X paging view so it ends at the picked final date and time and spans the amount
     ''' in the selected unit's spinner. For example, a final time of 10:34:02 with Minutos = 10
@@ -328,7 +321,7 @@ Public Class frmKM710_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             ' add the axis scroll interactivity tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' every time the paging view changes, update the paging view in the control.
             dtimeIniciR1 = pagingView.Begin
@@ -401,7 +394,7 @@ Public Class frmKM710_Chart
             ' always show the scroll bar reset button
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             ' add the axis scroll interactivity tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial((dtFinal - dtInicial).Hours, (dtFinal - dtInicial).Minutes, (dtFinal - dtInicial).Seconds)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -522,7 +515,7 @@ Public Class frmKM710_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' Add interactivity tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             ' fblnControlChart keeps the picker ValueChanged handlers from rebuilding the window
             ' while the pickers are set to match it.
             fblnControlChart = True
@@ -941,7 +934,7 @@ ErrorHandler:
             ' always show the scroll bar reset button
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             ' add the axis scroll interactivity tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(dtInicio, "HH:mm:ss")
             dtpTimeInicial.Value = dtInicio

@@ -51,13 +51,6 @@ Partial Public Class frmSD3000_Chart
 
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool)
-    End Sub
-
     Private Sub SubUpdateScalaTempoX()
         Dim begin As DateTime
         Dim m_Axis As Nevron.Chart.NDateTimeAxisPagingView
@@ -98,7 +91,7 @@ Partial Public Class frmSD3000_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             begin = m_Axis.Begin
 
@@ -166,7 +159,7 @@ Partial Public Class frmSD3000_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -483,7 +476,7 @@ L0:
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = m_Axis
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             ' While this flag is set, SubUpdateScalaTempoXFromDateTimePicker returns at once.
             ' Setting the pickers below therefore does not rebuild the paging view that was just
             ' set.

@@ -189,7 +189,7 @@ Partial Public Class frmSD3000_Chart
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = x
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             'Stampa il primo paging
             lblTimeInicial.Text = Format(fecha_i, "HH:mm:ss")

@@ -12,13 +12,6 @@ Partial Public Class frmSD3000_Chart_Log
     'Canais
 
 #Region " Charts stuff "
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool)
-    End Sub
-
     ''' <summary>
     ''' Applies the minutes, hours or days window chosen with the option buttons, ending at the
     ''' final picker time. It then writes the resulting range back into the pickers and labels.
@@ -71,7 +64,7 @@ Partial Public Class frmSD3000_Chart_Log
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' Lets the paged X axis be scrolled with the mouse.
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             Dim pDate_Begin As DateTime = pDateTimeAxisPagingView.Begin
             ' The pickers are rewritten from the view, so the start the user picked is replaced by
@@ -147,7 +140,7 @@ Partial Public Class frmSD3000_Chart_Log
             'Enable the reset button so we can reset if necessary.
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             MaskedTextBox1.Text = TimeSerial((pDate_Final - pDate_Inicial).Hours, (pDate_Final - pDate_Inicial).Minutes, (pDate_Final - pDate_Inicial).Seconds)
 
@@ -358,7 +351,7 @@ Partial Public Class frmSD3000_Chart_Log
             'Enable the reset button so we can reset if necessary.
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' While this is True, SubUpdateScalaTempoXFromDateTimePicker returns at once, so
             ' writing the pickers below does not rebuild the view from them. It must be set back

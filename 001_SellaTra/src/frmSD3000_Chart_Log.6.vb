@@ -156,7 +156,7 @@ Partial Public Class frmSD3000_Chart_Log
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = CType(pagingView, NDateTimeAxisPagingView)
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(dateInicial, "HH:mm:ss")
             ' Setting the pickers raises their ValueChanged handlers, which rescale the X axis and

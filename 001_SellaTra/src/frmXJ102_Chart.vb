@@ -345,13 +345,6 @@ Public Class frmXJ102_Chart
 
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool())
-    End Sub
-
     ''' <summary>
     ''' Rebuilds the X window from the option buttons. The window ends at the picker end date/time
     ''' and spans the chosen count of minutes, hours or days. Example: end 10:34:02 with Minutos = 3
@@ -414,7 +407,7 @@ Public Class frmXJ102_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
 
             ' These writes raise the pickers' ValueChanged handlers. Those handlers rebuild the
@@ -501,7 +494,7 @@ Public Class frmXJ102_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' Shows the full picker difference rather than the truncated window, again without
             ' whole days.
@@ -671,7 +664,7 @@ Public Class frmXJ102_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' Keeps the picker writes below from rebuilding the view through
             ' SubUpdateScalaTempoXFromDateTimePicker.
@@ -1136,7 +1129,7 @@ Exit Function
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
             ' add the axis scroll tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             lblTimeInicial.Text = Format(llngDataInicial, "HH:mm:ss")
             dtpTimeInicial.Value = llngDataInicial
             dtpDataInicial.Value = llngDataInicial

@@ -502,13 +502,6 @@ Public Class frmXM101_Chart
 
 #Region "UpdateAxis"
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In ChartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        ChartControl.Controller.Tools.Add(New NAxisScrollTool())
-    End Sub
-
     ''' <summary>
     ''' Sets the X paging view so its right edge is the newest row of pDT_Inicial and its width is
     ''' the unit and count chosen by the option buttons and spinners.
@@ -564,7 +557,7 @@ Public Class frmXM101_Chart
 
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = PagView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(HF - HI, "HH:mm:ss")
             dtpTimeInicial.Value = HF - HI
@@ -1077,7 +1070,7 @@ L0:
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pagView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(ValueBegin, "HH:mm:ss")
             dtpTimeInicial.Value = ValueBegin
@@ -1167,7 +1160,7 @@ L0:
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(ValueBegin, "HH:mm:ss")
             dtpTimeInicial.Value = ValueBegin

@@ -230,13 +230,6 @@ Partial Public Class frmXM112_Chart
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool)
-    End Sub
-
     ''' <summary>
     ''' Builds a paging view that ends at the chosen final date and time, with the width taken from
     ''' the selected unit. Final 10:00 with 30 minutes gives a view from 09:30 to 10:00.
@@ -276,7 +269,7 @@ Partial Public Class frmXM112_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' The pickers are rewritten from the view so they show the window actually applied.
             Dim dtInicioView As New DateTime
@@ -337,7 +330,7 @@ Partial Public Class frmXM112_Chart
             End If
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = PagingView
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             MaskedTextBox1.Text = TimeSerial((dtFinal - dtInicial).Hours, (dtFinal - dtInicial).Minutes, (dtFinal - dtInicial).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")

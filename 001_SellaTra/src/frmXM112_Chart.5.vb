@@ -165,7 +165,7 @@ Partial Public Class frmXM112_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pPagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' True only while the date and time controls below are being assigned from code.
             fblnControlChart = True

@@ -162,7 +162,7 @@ Partial Public Class frmXM112_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format(dtpMostraChartPrimeiraDateTime, "HH:mm:ss")
             ' Assigning these pickers can raise their ValueChanged handlers, which call

@@ -294,13 +294,6 @@ Partial Public Class frmXM152_Chart
         End Try
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool)
-    End Sub
-
     ''' <summary>
     ''' Builds a new paging view from the chosen length in minutes, hours or days, ending at the
     ''' final date/time. It then writes the view's start and end back to the pickers.
@@ -341,7 +334,7 @@ Partial Public Class frmXM152_Chart
             End If
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = SVK
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             valueMin = SVK.Begin
             dtpDataInicial.Value = SVK.Begin
@@ -405,7 +398,7 @@ Partial Public Class frmXM152_Chart
 
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = SVK
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             MaskedTextBox1.Text = TimeSerial((dtmVal2 - dtmVal1).Hours, (dtmVal2 - dtmVal1).Minutes, (dtmVal2 - dtmVal1).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")

@@ -177,7 +177,7 @@ Partial Public Class frmXM152_Chart
             Pagging.Enabled = True
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = Pagging
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
             ' fblnControlChart is True only while the labels and pickers below are written. An
             ' exception in between leaves it True, since neither catch resets it.
             fblnControlChart = True

@@ -368,7 +368,7 @@ Partial Public Class frmXM152_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' Ajusta data e hora do filtro de dados
             lblTimeInicial.Text = Format(dtFirstData, "HH:mm:ss")

@@ -125,13 +125,6 @@ Partial Public Class frmXM210ETH_Chart
         End Try
     End Sub
 
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New NAxisScrollTool())
-    End Sub
-
     ''' <summary>
     ''' Builds a page that ends at the chosen final date and time, with a length taken from the
     ''' selected unit. For example, a final time of 10:00 with 90 minutes gives a page starting at
@@ -177,7 +170,7 @@ Partial Public Class frmXM210ETH_Chart
             End If
 
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pv
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' The pickers are rewritten from the view so they show the range the chart actually
             ' uses.
@@ -244,7 +237,7 @@ Partial Public Class frmXM210ETH_Chart
             End If
 
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = pv
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             MaskedTextBox1.Text = TimeSerial((dtCheckFinalTime - dtCheckInitialTime).Hours, (dtCheckFinalTime - dtCheckInitialTime).Minutes, (dtCheckFinalTime - dtCheckInitialTime).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")

@@ -310,7 +310,7 @@ Partial Public Class frmXM210ETH_Chart
 
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = PagingView
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' Raising the flag around the writes below lets code that reads it tell these changes
             ' from user edits of the pickers.

@@ -232,7 +232,7 @@ Partial Public Class frmXM210ETH_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
             ' The axis scrollbar only reacts to the mouse when a scroll tool is in the
             ' controller's tool list.
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             lblTimeInicial.Text = Format$(dtFim, "HH:mm:ss")
             dtpTimeInicial.Value = dtFim

@@ -137,13 +137,6 @@ Partial Public Class frmXM210_Chart
 
 
     End Sub
-    Private Sub AddAxisScrollToolOnce()
-        For Each tool As Object In chartControl.Controller.Tools
-            If TypeOf tool Is Nevron.Chart.WinForm.NAxisScrollTool Then Exit Sub
-        Next
-        chartControl.Controller.Tools.Add(New Nevron.Chart.WinForm.NAxisScrollTool())
-    End Sub
-
     Private Sub SubUpdateScalaTempoX()
         Try
 
@@ -192,7 +185,7 @@ Partial Public Class frmXM210_Chart
             ' Enable the scroll bar for the primary x
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
 
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' The pickers are rewritten from the view just set, so they show the window the chart
             ' actually uses rather than the values typed in.
@@ -264,7 +257,7 @@ Partial Public Class frmXM210_Chart
             End If
 
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
 
             ' The day part of the gap is dropped here as well.

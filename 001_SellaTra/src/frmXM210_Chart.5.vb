@@ -442,7 +442,7 @@ Partial Public Class frmXM210_Chart
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = paging
 
             ' add pan tool
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
             ' This flag is True only while the pickers below are written by code, and it is reset
             ' right after. Handlers that read it can use it to tell these assignments apart from

@@ -256,7 +256,7 @@ Partial Public Class frmXM210_Chart
             '''''''''''''''''''''''''''''''''''''''''''
             'habilita barra de rolamneto para cursor
             '''''''''''''''''''''''''''''''''''''''''''
-            AddAxisScrollToolOnce()
+            AddAxisScrollToolOnce(chartControl)
 
 
             ''''''''''''''''''''''''''''''''''''''''''''
