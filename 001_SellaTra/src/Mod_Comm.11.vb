@@ -2004,7 +2004,7 @@ errHandler_Renamed:
 
     End Function
 
-    Private Sub Sub_FechaRecordset(ByVal rs As DAO.Recordset)
+    Friend Sub Sub_FechaRecordset(ByVal rs As DAO.Recordset)
         Try
             If rs IsNot Nothing Then rs.Close()
         Catch

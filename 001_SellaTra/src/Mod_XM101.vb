@@ -94,18 +94,10 @@ Module Mod_XM101
             rstRecordUp.Close()
         Catch ex As Exception
             Mod_Funbool_UpdateUploadXM101 = False
-            Call Sub_CloseRst(rstRecordEvtUp)
-            Call Sub_CloseRst(rstRecordUp)
+            Call Sub_FechaRecordset(rstRecordEvtUp)
+            Call Sub_FechaRecordset(rstRecordUp)
         End Try
     End Function
-
-    Private Sub Sub_CloseRst(ByRef prst As DAO.Recordset)
-        Try
-            If prst IsNot Nothing Then prst.Close()
-        Catch
-        End Try
-        prst = Nothing
-    End Sub
 
     ''' <summary>
     ''' Returns 1 when the statement runs, even if no row has this mnemonic, and 0 when it throws.
@@ -351,7 +343,7 @@ Module Mod_XM101
             ' expected.
             For intRx = 1 To gbytNumRetrans + 1
                 If MCO_FunboolEnvRecDado(intRx, strValue2, strValue, bytSizeDados, False, 50) = False Then
-                    Call Sub_CloseRst(rstRecord)
+                    Call Sub_FechaRecordset(rstRecord)
                     MsgBox(GetStrings((102 + gintLanguage)), MsgBoxStyle.Critical, GetStrings((103 + gintLanguage)))
                     frmPrgBar.Close()
                     Application.UseWaitCursor = False
@@ -388,12 +380,12 @@ Module Mod_XM101
                             Application.UseWaitCursor = False
                             frmPrgBar.Close()
                             frmMain.sbStatusBar_Panel3.Visible = False
-                            Call Sub_CloseRst(rstRecord)
+                            Call Sub_FechaRecordset(rstRecord)
                             Exit Function
                         End If
                     Else
                         MsgBox(GetStrings(106 + gintLanguage), MsgBoxStyle.Information)
-                        Call Sub_CloseRst(rstRecord)
+                        Call Sub_FechaRecordset(rstRecord)
                         Application.UseWaitCursor = False
                         frmPrgBar.Close()
                         frmMain.sbStatusBar_Panel3.Visible = False
@@ -404,7 +396,7 @@ Module Mod_XM101
                 ' attempt.
                 If intRx > gbytNumRetrans Then
                     MsgBox(GetStrings(99 + gintLanguage), MsgBoxStyle.Information)
-                    Call Sub_CloseRst(rstRecord)
+                    Call Sub_FechaRecordset(rstRecord)
                     Application.UseWaitCursor = False
                     frmPrgBar.Close()
                     frmMain.sbStatusBar_Panel3.Visible = False
@@ -419,7 +411,7 @@ Module Mod_XM101
             rstRecord.MoveNext()
 
         Loop
-        Call Sub_CloseRst(rstRecord)
+        Call Sub_FechaRecordset(rstRecord)
 
         intcont += 1
         Call Sub_UpdatePrgBar((CInt(intcont)), False)
@@ -508,7 +500,7 @@ Module Mod_XM101
 FunBln_DownConfig_Error:
 
         MsgBox(GetStrings((99 + gintLanguage)))
-        Call Sub_CloseRst(rstRecord)
+        Call Sub_FechaRecordset(rstRecord)
         frmPrgBar.Close()
         frmMain.sbStatusBar_Panel3.Visible = False
         Application.UseWaitCursor = False
