@@ -210,6 +210,7 @@ Partial Public Class frmI200_Config
                 gbAlarme2.Enabled = True
             End If
         End If
+        rs.Close()
     End Sub
 
     Private Sub cmbPontoDecimal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbPontoDecimal.KeyPress
@@ -275,8 +276,8 @@ Partial Public Class frmI200_Config
                         MaxPerm = 300
                         DescPH = ".00"
                     Case 3
-                        MinPerm = -3
-                        MaxPerm = 3
+                        MinPerm = -30
+                        MaxPerm = 30
                         DescPH = ".000"
                 End Select
                 If vLin > MaxPerm Or vLin < MinPerm Then
@@ -322,7 +323,7 @@ Partial Public Class frmI200_Config
         j = 0
         mindex = 0
         name = ""
-        ' Any exception ends the handler without a message, leaving the controls after the failing
+        ' Any exception ends the handler with a message, leaving the controls after the failing
         ' step unchanged.
         Try
             Sub_GetIDandNomeEqui(mindex, name)
@@ -493,6 +494,7 @@ Partial Public Class frmI200_Config
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
