@@ -32,9 +32,10 @@ Public Class frmI200_Dwl_Up
                 Call frmI200_Config.Focus()
                 Dim blnOk As Boolean
                 blnOk = frmI200_Config.FunBlnSalvarConfigDB_I200
-                ' A failed save only shows a message; the Download command is still queued below.
+                ' A failed save shows a message and the Download command is not queued.
                 If blnOk = False Then
                     Call MsgBox("Não foi possível salvar os dados da configuração.", MsgBoxStyle.Critical)
+                    Exit Sub
                 End If
             End If
             Dim intIndex As Integer
