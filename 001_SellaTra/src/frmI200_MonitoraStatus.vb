@@ -53,7 +53,7 @@ Public Class frmI200_MonitoraStatus
 
     Public Function funbln_GetStatusAlarm(ByRef pintVlrMSA1 As Integer, ByRef pintSR01 As Integer) As Boolean
         Dim pintID As Integer
-        Dim prec As DAO.Recordset
+        Dim prec As DAO.Recordset = Nothing
         Dim pstrSQL, pstrEquipID As String
 
         Try
@@ -82,11 +82,13 @@ Public Class frmI200_MonitoraStatus
                 End While
             Else
                 '' Se não tiver termina com erro
-                Return (Not (False))
+                prec.Close()
+                Return False
             End If
             prec.Close()
             Return True
         Catch ex As Exception
+            If prec IsNot Nothing Then prec.Close()
             funbln_GetStatusAlarm = False
         End Try
     End Function
@@ -212,6 +214,7 @@ Public Class frmI200_MonitoraStatus
             If prec.EOF = False Then
                 pintAddress = prec.Fields("Offset").Value
             Else
+                prec.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -257,6 +260,7 @@ Public Class frmI200_MonitoraStatus
             If prec.EOF = False Then
                 pintAddress = prec.Fields("Offset").Value
             Else
+                prec.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -298,6 +302,7 @@ Public Class frmI200_MonitoraStatus
             If prec.EOF = False Then
                 pintAddress = prec.Fields("Offset").Value
             Else
+                prec.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -338,6 +343,7 @@ Public Class frmI200_MonitoraStatus
             If prec.EOF = False Then
                 pintAddress = prec.Fields("Offset").Value
             Else
+                prec.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
