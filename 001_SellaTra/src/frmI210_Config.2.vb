@@ -304,7 +304,7 @@ ErrorHandler:
     Public Sub Sub_InicializaI210()
         Dim lobjDataReader_Nome As OleDbDataReader
         Dim lobjDataReader_Detail As OleDbDataReader
-        Dim lobjDataReader_CAlarme As OleDbDataReader
+        Dim lobjDataReader_CAlarme As OleDbDataReader = Nothing
         Dim lobjDataReader_PontoDecimal As OleDbDataReader
 
         Dim lintStatus As ConnectionState
@@ -318,6 +318,8 @@ ErrorHandler:
         Dim intVerMajor As Integer
         Dim intVerMinor As Integer
         Dim intVerBuild As Integer
+        Dim oMyCn As OleDbConnection = New OleDbConnection
+        Dim objMyCmd As OleDbCommand = New OleDbCommand
 
         Try
 
@@ -325,8 +327,6 @@ ErrorHandler:
             lstrTextToAdd = GetStrings(392 + gintLanguage)
 
             lstrCommand = Nothing
-            Dim oMyCn As OleDbConnection = New OleDbConnection
-            Dim objMyCmd As OleDbCommand = New OleDbCommand
 
             oMyCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source = " & gstrAppPathDB & "Trab.mdb"
             lintStatus = oMyCn.State
@@ -425,8 +425,7 @@ ErrorHandler:
                     ' Items are removed from the highest index down so each removal leaves the
                     ' lower positions unchanged. Firmware older than 1.1.3 loses entries 7 to 9
                     ' and needs at least ten entries; fewer raises an exception, and the outer
-                    ' Catch then skips everything after it, including the range combos and closing
-                    ' the connection.
+                    ' Catch then skips everything after it, including the range combos.
                     Call fcmbCondAlarme(1).Items.RemoveAt(9)
                     Call fcmbCondAlarme(1).Items.RemoveAt(8)
                     Call fcmbCondAlarme(1).Items.RemoveAt(7)
@@ -455,7 +454,7 @@ ErrorHandler:
             End If
 
             ' The reader stays open until the trimming is done. If an exception occurs before this
-            ' line, it is never closed.
+            ' line, it is closed in the Finally block.
             lobjDataReader_CAlarme.Close()
 
             ' Unlike the other combos, this one is not cleared first, so calling this method again
@@ -484,6 +483,13 @@ ErrorHandler:
 
         Catch ex As Exception
 
+        Finally
+            If lobjDataReader_CAlarme IsNot Nothing Then
+                lobjDataReader_CAlarme.Close()
+            End If
+            oMyCn.Close()
+            oMyCn.Dispose()
+            objMyCmd.Dispose()
         End Try
 
         ' This is outside the Try, so the menu and toolbar are adjusted even when the setup above
