@@ -667,11 +667,10 @@ Partial Public Class frmI210_Config
         ' updater rather than the I210 one.
         sngValue = Mod_DataBase.MDBFunSng_GetValueFromConfig(Mod_General.gstrAppPathDB & "Trab.mdb", strSQL, "Mnemonico")
 
-        ' An updater result of zero or less marks the save as failed, but the remaining parameters
-        ' are still written. Nothing already written is undone here.
-        If Mod_IM111.MDBFunInt_UpdateConfigIM111("LOCKEY", sngValue) <= 0 Then
-            FunBlnSalvarConfigDB_I210 = False
-        End If
+        ' That updater writes IM111_Config, which an I210 file does not have, so its result does
+        ' not count. For the writes below, a result of zero or less marks the save as failed, but
+        ' the remaining parameters are still written. Nothing already written is undone here.
+        Call Mod_IM111.MDBFunInt_UpdateConfigIM111("LOCKEY", sngValue)
 
 #End Region
 
@@ -975,10 +974,14 @@ Partial Public Class frmI210_Config
 #End Region
 
         ''Salva Função Grid Linearização
-        FunBlnSalvarConfigDB_I210 = FunBln_SaveDBGridValueLin(intPDMax)
+        If Not FunBln_SaveDBGridValueLin(intPDMax) Then
+            FunBlnSalvarConfigDB_I210 = False
+        End If
 
         ''Salva dados de saída analógica 
-        FunBlnSalvarConfigDB_I210 = FunblnSaveDBCtrlRetrans(intPDMax)
+        If Not FunblnSaveDBCtrlRetrans(intPDMax) Then
+            FunBlnSalvarConfigDB_I210 = False
+        End If
 
         'Salva Temperatura Padrão
         If optTempC.Checked = True Then
@@ -998,9 +1001,8 @@ Partial Public Class frmI210_Config
             FunBlnSalvarConfigDB_I210 = False
         End If
 
-        ' The grid and retransmission saves above assign the result directly rather than only
-        ' clearing it. A failure recorded before them therefore does not reach this return, and
-        ' only the retransmission result and the UNTMP write decide the value returned.
+        ' The grid and retransmission saves above only clear the result when they fail, so a
+        ' failure recorded before them still reaches this return.
         Return If(FunBlnSalvarConfigDB_I210 = False, False, True)
 
     End Function
