@@ -202,7 +202,7 @@ Partial Public Class frmI210_Config
                     nUpDowIndMax.Minimum = -3
                     nUpDowIndMin.Maximum = 3
                     nUpDowIndMin.Minimum = -3
-                    intQtdeCasa = 3
+                    intQtdeCasa = 4
                     intMultFactor = 10000
                 Case Else
                     intMultFactor = 1
@@ -230,7 +230,7 @@ Partial Public Class frmI210_Config
                     Else
                         nUpDowIndMax.Value = sngValor
                     End If
-                ElseIf (RstEquipDetail.Fields("ValorMaximo").Value And &H8000) = &H8000 Then
+                ElseIf (sObjBussinesI210.GetIndMax(fintCanal) And &H8000) = &H8000 Then
                     nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI210.GetIndMax(fintCanal))
 
                 Else
@@ -247,7 +247,7 @@ Partial Public Class frmI210_Config
                     Else
                         nUpDowIndMin.Value = sngValor
                     End If
-                ElseIf (RstEquipDetail.Fields("ValorMinimo").Value And &H8000) = &H8000 Then
+                ElseIf (sObjBussinesI210.GetIndMin(fintCanal) And &H8000) = &H8000 Then
                     nUpDowIndMin.Value = -1 * (65536 - sObjBussinesI210.GetIndMin(fintCanal))
                 Else
                     nUpDowIndMin.Value = sObjBussinesI210.GetIndMin(fintCanal)
@@ -290,6 +290,7 @@ Partial Public Class frmI210_Config
 
         Else
             MsgBox(GetStrings(224 + gintLanguage), MsgBoxStyle.Critical, gstrDLGware)
+            RstEquipDetail.Close()
             Exit Sub
         End If
         RstEquipDetail.Close()
@@ -353,6 +354,7 @@ Partial Public Class frmI210_Config
             End If
 
         End If
+        RstEquipDetail.Close()
 
     End Sub
 
@@ -407,8 +409,8 @@ Partial Public Class frmI210_Config
 
             strFormat = ""
             ' Outputs (column 2) are checked against fixed limits that depend only on the
-            ' precision: 0 → ±30000, 1 → ±3000, 2 → ±300, 3 → ±3. An out-of-range output is set to
-            ' the lower limit, so with 1 decimal an output of 3500 becomes -3000.
+            ' precision: 0 → ±30000, 1 → ±3000, 2 → ±300, 3 and 4 → ±3. An out-of-range output
+            ' is set to the lower limit, so with 1 decimal an output of 3500 becomes -3000.
             Select Case fintPDecimal
                 Case 0
                     sngLimMin = -30000
@@ -426,6 +428,10 @@ Partial Public Class frmI210_Config
                     sngLimMin = -3
                     sngLimMax = 3
                     strFormat = ".000"
+                Case 4
+                    sngLimMin = -3
+                    sngLimMax = 3
+                    strFormat = ".0000"
             End Select
 
             If sngVlrInMin > sngLimMax Or sngVlrInMin < sngLimMin Then
@@ -463,7 +469,7 @@ Partial Public Class frmI210_Config
         Dim intMultFactor As Integer = 0
         Dim intIndEqui As Integer
         Dim intMultip As Integer
-        Dim RstEquipDetail As DAO.Recordset
+        Dim RstEquipDetail As DAO.Recordset = Nothing
         Dim fltIncrement As Single
         Dim strEquipName As String
         Dim strSQL As String = ""
@@ -513,6 +519,7 @@ Partial Public Class frmI210_Config
             End If
 
             RstEquipDetail.Close()
+            RstEquipDetail = Nothing
 
             Select Case cmbPontoDecimal.SelectedIndex
 
@@ -642,7 +649,8 @@ Partial Public Class frmI210_Config
             End If
 
         Catch Ex As Exception
-
+            If RstEquipDetail IsNot Nothing Then RstEquipDetail.Close()
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, gstrDLGware)
         End Try
 
 
