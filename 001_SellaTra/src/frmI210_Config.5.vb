@@ -429,16 +429,16 @@ Partial Public Class frmI210_Config
             '@ Define Campos
             fld1 = New DAO.Field()
             fld1.Name = "LININ"
-            ' dbInteger is a 16-bit field (-32768 to 32767). The ±30000 range accepted by the grid
-            ' fits inside it.
-            fld1.Type = DAO.DataTypeEnum.dbInteger
-            fld1.Size = 2
+            ' dbSingle is a 4-byte floating-point field. The ±30000 range accepted by the grid
+            ' fits inside it, decimals included.
+            fld1.Type = DAO.DataTypeEnum.dbSingle
+            fld1.Size = 4
             tdf.Fields.Append(fld1)
 
             fld1 = New DAO.Field()
             fld1.Name = "LINOUT"
-            fld1.Type = DAO.DataTypeEnum.dbInteger
-            fld1.Size = 2
+            fld1.Type = DAO.DataTypeEnum.dbSingle
+            fld1.Size = 4
             tdf.Fields.Append(fld1)
 
             'Cria a tabela
@@ -455,6 +455,7 @@ Partial Public Class frmI210_Config
                 rs1.Update()
             Next
             rs1.Close()
+            rs1 = Nothing
 
             ' Insere pontos de linearização em ordem crescente *
             strSQL = "SELECT * FROM LIN_Temp ORDER BY LININ ASC ;"
@@ -477,6 +478,7 @@ Partial Public Class frmI210_Config
             Application.UseWaitCursor = False
         Catch ex As Exception
             Application.UseWaitCursor = False
+            If rs1 IsNot Nothing Then rs1.Close()
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
@@ -509,14 +511,14 @@ Partial Public Class frmI210_Config
             '@ Define Campos
             fld1 = New DAO.Field()
             fld1.Name = "LININ"
-            fld1.Type = DAO.DataTypeEnum.dbInteger
-            fld1.Size = 2
+            fld1.Type = DAO.DataTypeEnum.dbSingle
+            fld1.Size = 4
             tdf.Fields.Append(fld1)
 
             fld1 = New DAO.Field()
             fld1.Name = "LINOUT"
-            fld1.Type = DAO.DataTypeEnum.dbInteger
-            fld1.Size = 2
+            fld1.Type = DAO.DataTypeEnum.dbSingle
+            fld1.Size = 4
             tdf.Fields.Append(fld1)
 
             'Cria a tabela
@@ -533,6 +535,7 @@ Partial Public Class frmI210_Config
                 rs1.Update()
             Next
             rs1.Close()
+            rs1 = Nothing
 
             ' Insere pontos de linearização em ordem decrescente *
             strSQL = "SELECT * FROM LIN_Temp ORDER BY LININ DESC ;"
@@ -552,6 +555,7 @@ Partial Public Class frmI210_Config
             Application.UseWaitCursor = False
         Catch ex As Exception
             Application.UseWaitCursor = False
+            If rs1 IsNot Nothing Then rs1.Close()
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
