@@ -54,14 +54,16 @@ Partial Public Class frmI210_Config
             rst = gdbTrab.OpenRecordset("LIN_Temp", RecordsetTypeEnum.dbOpenDynaset)
 
             'faz a cópia de todos os registros, para a tabela temporária
-            For i = 0 To sintIntervalo
-                rst.AddNew()
-                rst.Fields(("LININ")).Value = dgViewLin.Rows(i).Cells(1).Value
-                rst.Fields(("LINOUT")).Value = dgViewLin.Rows(i).Cells(2).Value
-                rst.Update(UpdateTypeEnum.dbUpdateRegular, False)
-            Next
-
-            rst.Close()
+            Try
+                For i = 0 To sintIntervalo
+                    rst.AddNew()
+                    rst.Fields(("LININ")).Value = dgViewLin.Rows(i).Cells(1).Value
+                    rst.Fields(("LINOUT")).Value = dgViewLin.Rows(i).Cells(2).Value
+                    rst.Update(UpdateTypeEnum.dbUpdateRegular, False)
+                Next
+            Finally
+                rst.Close()
+            End Try
 
             'Ordena as Linearizações pelo valor de LINOUT
             src_LIN = "SELECT * FROM LIN_Temp ORDER BY LINOUT ASC ;"
@@ -132,14 +134,16 @@ Partial Public Class frmI210_Config
             rst = gdbTrab.OpenRecordset("LIN_Temp", RecordsetTypeEnum.dbOpenDynaset)
 
             'faz a cópia de todos os registros, para a tabela temporária
-            For i = 0 To sintIntervalo
-                rst.AddNew()
-                rst.Fields(("LININ")).Value = dgViewLin.Rows(i).Cells(1).Value
-                rst.Fields(("LINOUT")).Value = dgViewLin.Rows(i).Cells(2).Value
-                rst.Update(UpdateTypeEnum.dbUpdateRegular, False)
-            Next
-
-            rst.Close()
+            Try
+                For i = 0 To sintIntervalo
+                    rst.AddNew()
+                    rst.Fields(("LININ")).Value = dgViewLin.Rows(i).Cells(1).Value
+                    rst.Fields(("LINOUT")).Value = dgViewLin.Rows(i).Cells(2).Value
+                    rst.Update(UpdateTypeEnum.dbUpdateRegular, False)
+                Next
+            Finally
+                rst.Close()
+            End Try
 
             'ordena decrescente pelo valor de LINOUT
             src_LIN = "SELECT * FROM LIN_Temp ORDER BY LINOUT DESC ;"
@@ -184,18 +188,18 @@ Partial Public Class frmI210_Config
             ' N runs from 1, so row indexes are N - 1.
             For N = 1 To dgViewLin.Rows.Count
                 sngLinOut = dgViewLin.Rows(N - 1).Cells(1).Value
-                ' Val reads only a period as the decimal point and stops at the first character it
-                ' cannot read, so "2.5" gives 2.5.
-                If radioFatorMulLINI.Checked = True Then dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut * Val(txtFatorMulLINI.Text)
+                ' CDbl reads the text with the system's decimal separator, the same way IsNumeric
+                ' checked it.
+                If radioFatorMulLINI.Checked = True Then dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut * CDbl(txtFatorMulLINI.Text)
 
                 ' Multiplying applies to every row; adding and subtracting skip rows whose input
                 ' value is 0 or less.
                 If radioFatorAdiLINI.Checked = True And dgViewLin.Rows(N - 1).Cells(1).Value > 0 Then
-                    dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut + Val(txtFatorMulLINI.Text)
+                    dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut + CDbl(txtFatorMulLINI.Text)
                 End If
 
                 If radioFatorSubLINI.Checked = True And dgViewLin.Rows(N - 1).Cells(1).Value > 0 Then
-                    dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut - Val(txtFatorMulLINI.Text)
+                    dgViewLin.Rows(N - 1).Cells(1).Value = sngLinOut - CDbl(txtFatorMulLINI.Text)
                 End If
             Next N
 
@@ -223,16 +227,16 @@ Partial Public Class frmI210_Config
         Try
             For N = 1 To dgViewLin.Rows.Count
                 sngLinOut = dgViewLin.Rows(N - 1).Cells(2).Value
-                If radioFatorMulLINO.Checked = True Then dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut * Val(txtFatorMulLINO.Text)
+                If radioFatorMulLINO.Checked = True Then dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut * CDbl(txtFatorMulLINO.Text)
 
                 ' Add and subtract on the output column are conditioned on the input column (cell
                 ' 1) being above 0, not on the output value.
                 If radioFatorAdiLINO.Checked = True And dgViewLin.Rows(N - 1).Cells(1).Value > 0 Then
-                    dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut + Val(txtFatorMulLINO.Text)
+                    dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut + CDbl(txtFatorMulLINO.Text)
                 End If
 
                 If radioFatorSubLINO.Checked = True And dgViewLin.Rows(N - 1).Cells(1).Value > 0 Then
-                    dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut - Val(txtFatorMulLINO.Text)
+                    dgViewLin.Rows(N - 1).Cells(2).Value = sngLinOut - CDbl(txtFatorMulLINO.Text)
                 End If
             Next N
 
