@@ -43,6 +43,7 @@ Public Class frmI210_Dwl_Up
                 frmI210_Config.Focus()
                 If frmI210_Config.FunBlnSalvarConfigDB_I210() = False Then
                     MsgBox("Não foi possível salvar os dados da configuração.", MsgBoxStyle.Critical)
+                    Exit Sub
                 End If
             End If
             Dim intOut As Integer
