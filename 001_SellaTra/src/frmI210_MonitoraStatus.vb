@@ -52,7 +52,7 @@ Public Class frmI210_MonitoraStatus
 
         'Obtem os valores da memória do registrador para atualização do form
         Dim strSQL As String         'Comando SQL
-        Dim rsDados As DAO.Recordset 'Recodset com os dados
+        Dim rsDados As DAO.Recordset = Nothing 'Recodset com os dados
         Dim intID As Integer         'Id do equipamento
         Dim strNomeEqui As String    'Nome do equipamento
         Try
@@ -93,7 +93,8 @@ Public Class frmI210_MonitoraStatus
 
             Else
                 'Não conseguiu abrir tabela
-                funbln_GetStatusAlarm = Not funbln_GetStatusAlarm
+                rsDados.Close()
+                funbln_GetStatusAlarm = False
                 Exit Function
             End If
 
@@ -102,6 +103,7 @@ Public Class frmI210_MonitoraStatus
 
             Return True
         Catch ex As Exception
+            If rsDados IsNot Nothing Then rsDados.Close()
             Return False
         End Try
 
@@ -252,12 +254,14 @@ Public Class frmI210_MonitoraStatus
             Dim rsDadosAux As DAO.Recordset
             rsDadosAux = gdbTrab.OpenRecordset(strSQLAux, DAO.RecordsetTypeEnum.dbOpenDynaset)
             Dim intOffset1 As Integer = 0
-            ' If the table has no LDREL row, a message is shown and the new slot gets no buffer,
-            ' timeout or command index.
+            ' If the table has no LDREL row, a message is shown and the new slot is removed
+            ' again.
             If Not (rsDadosAux.EOF) Then
                 intOffset1 = CInt(rsDadosAux.Fields("Offset").Value)
             Else
                 'Não conseguiu abrir tabela
+                rsDadosAux.Close()
+                ReDim Preserve gAsyncCmmdSend(CInt(intIndex) - 1)
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -303,6 +307,8 @@ Public Class frmI210_MonitoraStatus
                 intOffset1 = CInt(rsDadosAux.Fields("Offset").Value)
             Else
                 'Não conseguiu abrir tabela
+                rsDadosAux.Close()
+                ReDim Preserve gAsyncCmmdSend(CInt(intIndex) - 1)
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -346,6 +352,8 @@ Public Class frmI210_MonitoraStatus
                 intOffset1 = CInt(rsDadosAux.Fields("Offset").Value)
             Else
                 'Não conseguiu abrir tabela
+                rsDadosAux.Close()
+                ReDim Preserve gAsyncCmmdSend(CInt(intIndex) - 1)
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -388,6 +396,8 @@ Public Class frmI210_MonitoraStatus
                 intOffset1 = CInt(rsDadosAux.Fields("Offset").Value)
             Else
                 'Não conseguiu abrir tabela
+                rsDadosAux.Close()
+                ReDim Preserve gAsyncCmmdSend(CInt(intIndex) - 1)
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
