@@ -119,8 +119,9 @@ Public Class frmI210_RepGrafLin
         series2.UseXValues = True
 
         With dgViewLin
-            ' Grid rows start at 0, so range 3..7 reads rows 0..4, five points.
-            For element As Integer = 0 To nUDNumFinalReg.Value - nUDNumInicialReg.Value
+            ' Every grid row is plotted; range 3..7 has rows 0..4, five points. Rows added one by
+            ' one while the range changes are plotted as far as they go.
+            For element As Integer = 0 To .Rows.Count - 1
                 row(DataPointValue.Value) = .Rows(element).Cells(2).Value
                 row(DataPointValue.XValue) = .Rows(element).Cells(1).Value
                 row(DataPointValue.Label) = .Rows(element).Cells(0).Value
@@ -146,7 +147,7 @@ Public Class frmI210_RepGrafLin
         Dim intCursorX As Integer = Cursor.Position.X
         Dim p_Selectedpt As NDataPoint
         Dim intPtNo As Short
-        If Me.m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 Then
+        If Me.m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 AndAlso TypeOf Me.m_ChartControl.Controller.Selection.SelectedObjects.Item(0) Is NDataPoint Then
             p_Selectedpt = CType(Me.m_ChartControl.Controller.Selection.SelectedObjects.Item(0), NDataPoint)
             intPtNo = CShort(p_Selectedpt.IndexInSeries)
         End If
@@ -155,7 +156,6 @@ Public Class frmI210_RepGrafLin
 
 
         Dim row As New NDataPoint()
-        line.AddDataPoint(row)
 
         For i As Short = CShort(0) To CShort(line.GetDataPointCount - 1)
             Dim v1 As Single = line.Values(i)
@@ -259,16 +259,20 @@ Public Class frmI210_RepGrafLin
             If m_bInitOk Then
                 If lValue < m_maxData Then
                     ' Drops the last grid row; its index is the old range width. Example: range
-                    ' 1..10 lowered to 9 removes row 9. One row is removed per event.
-                    dgViewLin.Rows.RemoveAt(m_maxData - m_minData)
+                    ' 1..10 lowered to 9 removes row 9. Rows are removed until lValue is last.
+                    For element As Integer = CInt(m_maxData) To CInt(lValue) + 1 Step -1
+                        dgViewLin.Rows.RemoveAt(element - m_minData)
+                    Next
                     m_maxData = lValue
                     ChangeData()
                 ElseIf lValue > m_maxData Then
                     With frmI210_Config.dgViewLin
                         ' Point lValue is row lValue - 1 of the configuration grid. Example:
                         ' raising 10 to 11 appends row 10.
-                        Dim row() = New String() {.Rows(lValue - 1).Cells(0).Value, .Rows(lValue - 1).Cells(1).Value, .Rows(lValue - 1).Cells(2).Value}
-                        dgViewLin.Rows.Add(row)
+                        For element As Integer = CInt(m_maxData) + 1 To CInt(lValue)
+                            Dim row() = New String() {.Rows(element - 1).Cells(0).Value, .Rows(element - 1).Cells(1).Value, .Rows(element - 1).Cells(2).Value}
+                            dgViewLin.Rows.Add(row)
+                        Next
                         m_maxData = lValue
                         ChangeData()
                     End With
@@ -285,16 +289,20 @@ Public Class frmI210_RepGrafLin
         If lValue <= nUDNumFinalReg.Value Then
             If m_bInitOk Then
                 If lValue > m_minData Then
-                    dgViewLin.Rows.RemoveAt(0)
+                    For element As Integer = CInt(m_minData) To CInt(lValue) - 1
+                        dgViewLin.Rows.RemoveAt(0)
+                    Next
                     m_minData = lValue
                     ChangeData()
                 ElseIf lValue < m_minData Then
                     With frmI210_Config.dgViewLin
-                        Dim row() = New String() {.Rows(lValue - 1).Cells(0).Value, .Rows(lValue - 1).Cells(1).Value, .Rows(lValue - 1).Cells(2).Value}
-                        dgViewLin.Rows.Add(row)
+                        For element As Integer = CInt(lValue) - 1 To CInt(m_minData) - 2
+                            Dim row() = New String() {.Rows(element).Cells(0).Value, .Rows(element).Cells(1).Value, .Rows(element).Cells(2).Value}
+                            dgViewLin.Rows.Add(row)
+                        Next
 
                         With dgViewLin
-                            ' The new row was appended last, so this moves the first row to the
+                            ' The new rows were appended last, so this moves the first row to the
                             ' end once per old row. Example: range 3..7 lowered to 2 gives
                             ' [3,4,5,6,7,2]; five moves give [2,3,4,5,6,7].
                             For element As Integer = m_minData - 1 To nUDNumFinalReg.Value - 1
