@@ -295,13 +295,13 @@ Partial Public Class frmIM111_Config
     '=============================================================================================
 
     Sub Sub_InicializaIM111()
-        Dim cmd As OleDb.OleDbCommand
-        Dim cn As OleDb.OleDbConnection
+        Dim cmd As OleDb.OleDbCommand = Nothing
+        Dim cn As OleDb.OleDbConnection = Nothing
         Dim state As ConnectionState
-        Dim rs As OleDb.OleDbDataReader
+        Dim rs As OleDb.OleDbDataReader = Nothing
         Dim rs1 As OleDb.OleDbDataReader
-        Dim rs2 As OleDb.OleDbDataReader
-        Dim rs3 As OleDb.OleDbDataReader
+        Dim rs2 As OleDb.OleDbDataReader = Nothing
+        Dim rs3 As OleDb.OleDbDataReader = Nothing
         Dim eqId As Integer
         Dim szDBNomeEQipParam As String
         Dim szDBNomeEQipId As String
@@ -486,6 +486,12 @@ Partial Public Class frmIM111_Config
         Catch ex As Exception
 
 
+        Finally
+            If rs IsNot Nothing Then rs.Close()
+            If rs2 IsNot Nothing Then rs2.Close()
+            If rs3 IsNot Nothing Then rs3.Close()
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
 
         ' This runs outside the Try, so the menu and toolbar are adjusted even when initialization
