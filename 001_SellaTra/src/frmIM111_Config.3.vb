@@ -218,8 +218,9 @@ Partial Public Class frmIM111_Config
                     configRele2.CheckState = CheckState.Unchecked
                 End If
             Else
-                ' Unlike TPAL1, a missing TPAL2 leaves the return value unchanged. The relay box
+                ' As with TPAL1, a missing TPAL2 clears the return value. The relay box
                 ' is also left as it was.
+                FunBlnUpdateControlsIM111 = False
                 fcmbCondAlarme(2).SelectedIndex = 0
             End If
 
