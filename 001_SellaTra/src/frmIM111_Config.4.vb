@@ -297,7 +297,7 @@ Partial Public Class frmIM111_Config
                         End If
 
                     Else
-                        If (Rss.Fields("ValorMaximo").Value And &H8000&) = &H8000& Then
+                        If (Me.sObjBussinesIM111.GetIndMax(intPonto) And &H8000&) = &H8000& Then
                             ' A value with bit 15 set is read as a negative 16-bit number, so a
                             ' stored 65531 shows as -5.
                             Me.nUpDowIndMax.Value = -1 * (65536 - Me.sObjBussinesIM111.GetIndMax(intPonto))
@@ -318,7 +318,7 @@ Partial Public Class frmIM111_Config
                         End If
 
                     Else
-                        If (Rss.Fields("ValorMinimo").Value And &H8000&) = &H8000& Then
+                        If (Me.sObjBussinesIM111.GetIndMin(intPonto) And &H8000&) = &H8000& Then
 
                             Me.nUpDowIndMin.Value = -1 * (65536 - Me.sObjBussinesIM111.GetIndMin(intPonto))
                         Else
@@ -443,6 +443,7 @@ Partial Public Class frmIM111_Config
                 Me.gbAlarme2.Enabled = True
             End If
         End If
+        Rss.Close()
     End Sub
 
     Private Sub cmbPontoDecimal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbPontoDecimal.KeyPress
@@ -563,8 +564,8 @@ Partial Public Class frmIM111_Config
         Dim pstrDeviceName As String = ""
         Dim pintTipoSensor As Integer
 
-        ' Any exception ends the handler silently, and the controls not yet reached keep their old
-        ' ranges.
+        ' Any exception ends the handler with a message, and the controls not yet reached keep their
+        ' old ranges.
         Try
 
             ' pega o id do Equipamneto e o Nome
@@ -763,7 +764,7 @@ Partial Public Class frmIM111_Config
             End If
 
         Catch ex As Exception
-
+            MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
