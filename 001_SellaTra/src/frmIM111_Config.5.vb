@@ -509,6 +509,10 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
+            Try
+                If rsAux IsNot Nothing Then rsAux.Close()
+            Catch
+            End Try
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
@@ -592,6 +596,10 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
+            Try
+                If rsAux IsNot Nothing Then rsAux.Close()
+            Catch
+            End Try
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
@@ -677,6 +685,10 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
+            Try
+                If rsAux IsNot Nothing Then rsAux.Close()
+            Catch
+            End Try
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
