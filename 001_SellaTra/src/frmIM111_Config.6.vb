@@ -42,15 +42,15 @@ Partial Public Class frmIM111_Config
             tdfNSVTemp.Name = "LIN_Temp"
             Field = New DAO.Field
             Field.Name = "LININ"
-            ' dbInteger is a 2-byte field, so a grid value outside -32768 to 32767 makes Update
-            ' throw and the outer handler shows its message.
-            Field.Type = DAO.DataTypeEnum.dbInteger
-            Field.Size = 2
+            ' dbDouble is an 8-byte field, so fractional grid values keep their precision through
+            ' the sort.
+            Field.Type = DAO.DataTypeEnum.dbDouble
+            Field.Size = 8
             tdfNSVTemp.Fields.Append(Field)
             Field = New DAO.Field
             Field.Name = "LINOUT"
-            Field.Type = DAO.DataTypeEnum.dbInteger
-            Field.Size = 2
+            Field.Type = DAO.DataTypeEnum.dbDouble
+            Field.Size = 8
             tdfNSVTemp.Fields.Append(Field)
             ' Appending fails if LIN_Temp already exists, which is why the table is deleted first.
             gdbTrab.TableDefs.Append(tdfNSVTemp)
@@ -90,6 +90,12 @@ Partial Public Class frmIM111_Config
 
         Catch erro As Exception
             Application.UseWaitCursor = False
+            If rstLTemp IsNot Nothing Then
+                Try
+                    rstLTemp.Close()
+                Catch
+                End Try
+            End If
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
