@@ -51,12 +51,12 @@ Public Class frmIM111_Dwl_Up
             If MGE_CheckIsFormOpened("frmIM111_Config") Then
                 frmIM111_Config.Focus() 'garante ao funçao FunBlnSalvarConfigDB_IM111 estar lendo as infos do Form ativo
 
-                ' A failed save only shows the message; the download command below is still
+                ' A failed save shows the message and the download command below is not
                 ' queued.
                 bln_res = frmIM111_Config.FunBlnSalvarConfigDB_IM111()
                 If bln_res = False Then
                     MsgBox("Não foi possível salvar os dados da configuração.", MsgBoxStyle.Critical)
-
+                    Exit Sub
                 End If
             End If
 
