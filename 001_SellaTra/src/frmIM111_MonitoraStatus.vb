@@ -56,7 +56,7 @@ Public Class frmIM111_MonitoraStatus
                                          ByRef pintSR01 As Integer, _
                                          ByRef pintSTDIV As Integer) As Boolean
 
-        Dim rst As DAO.Recordset
+        Dim rst As DAO.Recordset = Nothing
         Dim strSqlstring As String
         Dim pintId As Int32
         Dim pstrNomeEqui As String
@@ -118,6 +118,7 @@ Public Class frmIM111_MonitoraStatus
             Else
 
                 funbln_GetStatusAlarm = Not (funbln_GetStatusAlarm)
+                rst.Close()
                 Exit Function
             End If
             rst.Close()
@@ -128,6 +129,12 @@ Public Class frmIM111_MonitoraStatus
 
         Catch ex As Exception
 
+            If Not rst Is Nothing Then
+                Try
+                    rst.Close()
+                Catch
+                End Try
+            End If
             funbln_GetStatusAlarm = False
 
         End Try
@@ -276,6 +283,7 @@ Public Class frmIM111_MonitoraStatus
                 ' The message index is shifted by the language number to pick the translated text.
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
+                rst.Close()
                 Exit Sub
 
             End If
@@ -340,6 +348,7 @@ Public Class frmIM111_MonitoraStatus
 
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
+                rst.Close()
                 Exit Sub
 
             End If
@@ -398,6 +407,7 @@ Public Class frmIM111_MonitoraStatus
 
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
+                rst.Close()
                 Exit Sub
 
             End If
@@ -458,6 +468,7 @@ Public Class frmIM111_MonitoraStatus
 
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
+                rst.Close()
                 Exit Sub
 
             End If
