@@ -125,9 +125,9 @@ Public Class frmIM111_RepGrafLin
         ' "<label>" format.
         xySeries.UseXValues = True
         With dgViewLin
-            ' Reads rows 0 to (final - initial), so the grid must hold exactly that many plus one.
-            ' Example: De 3 até 7 reads rows 0..4.
-            For i = 0 To CInt(nUDNumFinalReg.Value - Me.nUDNumInicialReg.Value)
+            ' Every grid row is plotted; De 3 até 7 has rows 0..4. Rows added one by one are plotted
+            ' as far as they go.
+            For i = 0 To .Rows.Count - 1
                 NDP(DataPointValue.Value) = .Rows(i).Cells(2).Value
                 NDP(DataPointValue.XValue) = .Rows(i).Cells(1).Value
                 NDP(DataPointValue.Label) = .Rows(i).Cells(0).Value
@@ -163,7 +163,7 @@ Public Class frmIM111_RepGrafLin
         xCursor = System.Windows.Forms.Cursor.Position.X
         Dim selectedObject As NDataPoint
         Dim index As Short
-        If m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 Then
+        If m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 AndAlso TypeOf m_ChartControl.Controller.Selection.SelectedObjects(0) Is NDataPoint Then
             selectedObject = CType(m_ChartControl.Controller.Selection.SelectedObjects(0), NDataPoint)
             index = CShort(selectedObject.IndexInSeries)
         End If
@@ -172,7 +172,6 @@ Public Class frmIM111_RepGrafLin
 
         ' obtain an interface to the line series
         NDP = New NDataPoint
-        series.AddDataPoint(NDP)
         Dim i, j As Short
         Dim z, z1 As Single
         For i = 0 To CShort(series.GetDataPointCount() - 1)
@@ -293,19 +292,29 @@ Public Class frmIM111_RepGrafLin
         If newval >= nUDNumInicialReg.Value Then
             If m_bInitOk Then
                 If newval < m_maxData Then
-                    ' Assumes the value dropped by one step, so one row goes. The last row index
+                    ' One row goes per step lowered. The last row index
                     ' is m_maxData - m_minData, e.g. De 1 até 10 removes row 9.
-                    dgViewLin.Rows.RemoveAt(CInt(m_maxData - m_minData))
+                    Do While m_maxData > newval
+                        dgViewLin.Rows.RemoveAt(CInt(m_maxData - m_minData))
+                        m_maxData -= 1
+                    Loop
                     m_maxData = newval
                     ChangeData()
                 ElseIf newval > m_maxData Then
                     With frmIM111_Config.dgViewLin
-                        ' Point numbers are 1-based, so point newval is row newval-1 of the config
-                        ' grid. It is appended at the end of this grid.
-                        cellInsert(0) = .Rows(CInt(newval - 1)).Cells(0).Value
-                        cellInsert(1) = .Rows(CInt(newval - 1)).Cells(1).Value
-                        cellInsert(2) = .Rows(CInt(newval - 1)).Cells(2).Value
-                        dgViewLin.Rows.Add(cellInsert)
+                        ' Point numbers are 1-based, so point n is row n-1 of the config
+                        ' grid. Each new point is appended at the end of this grid. The cell
+                        ' handler is held off meanwhile, as it redraws from a grid still short of
+                        ' rows.
+                        m_bInitOk = False
+                        Do While m_maxData < newval
+                            m_maxData += 1
+                            cellInsert(0) = .Rows(CInt(m_maxData - 1)).Cells(0).Value
+                            cellInsert(1) = .Rows(CInt(m_maxData - 1)).Cells(1).Value
+                            cellInsert(2) = .Rows(CInt(m_maxData - 1)).Cells(2).Value
+                            dgViewLin.Rows.Add(cellInsert)
+                        Loop
+                        m_bInitOk = True
                         m_maxData = newval
                         ChangeData()
                     End With
@@ -326,8 +335,11 @@ Public Class frmIM111_RepGrafLin
         If newval <= Me.nUDNumFinalReg.Value Then
             If m_bInitOk Then
                 If newval > m_minData Then
-                    ' Raising the start point drops the first row, assuming a one-step change.
-                    dgViewLin.Rows.RemoveAt(0)
+                    ' Raising the start point drops one first row per step raised.
+                    Do While m_minData < newval
+                        dgViewLin.Rows.RemoveAt(0)
+                        m_minData += 1
+                    Loop
                     m_minData = newval
                     ChangeData()
 
