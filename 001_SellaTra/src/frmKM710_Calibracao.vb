@@ -434,7 +434,7 @@ L0:
                 ' Deviation in volts. It is accepted within ±0.05 V, i.e. pintValor from 495 to
                 ' 505. Example: 498 gives (500 - 498) / 100 = 0.02, inside the band.
                 sngAuxFloat = (500 - pintValor) / 100
-                If sngAuxFloat > 0.05 Or sngAuxFloat < -0.05 Then
+                If sngAuxFloat > 0.05F Or sngAuxFloat < -0.05F Then
                     txtSpan5V.BackColor = DefColorError
                 Else
                     txtSpan5V.BackColor = DefColorOK
