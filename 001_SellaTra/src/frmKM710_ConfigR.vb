@@ -59,9 +59,9 @@ Public Class frmKM710_ConfigR
     ''' Clear, the designer's items stay in that list.
     ''' </summary>
     Private Function FunBlnInicializaKM710() As Boolean
+        Dim Cmd As OleDb.OleDbCommand = Nothing
+        Dim Connection As OleDb.OleDbConnection = Nothing
         Try
-            Dim Cmd As OleDb.OleDbCommand
-            Dim Connection As OleDb.OleDbConnection
             Dim Reader As OleDb.OleDbDataReader
             Dim cmbRdr As OleDb.OleDbDataReader
             Dim cmbRdr2 As OleDb.OleDbDataReader
@@ -142,6 +142,9 @@ Public Class frmKM710_ConfigR
             Connection.Dispose()
             Cmd.Dispose()
         Catch ex As Exception
+        Finally
+            If Connection IsNot Nothing Then Connection.Dispose()
+            If Cmd IsNot Nothing Then Cmd.Dispose()
         End Try
 
     End Function
@@ -465,7 +468,7 @@ Public Class frmKM710_ConfigR
                 Me.optVSegComRampa.Checked = True
                 Me.nUDVSegComRampa.Enabled = True
                 snglDataFromDB = snglDataFromDB / 100
-                Me.nUDVSegComRampa.Value = snglDataFromDB
+                Me.nUDVSegComRampa.Value = Me.nUDVSegComRampa.Minimum
             End If
 
             strCmd = "SELECT * FROM [KM710_Config] WHERE Mnemonico = 'SEG' ;"
@@ -751,6 +754,8 @@ Public Class frmKM710_ConfigR
 
         ' Codes 15 and 16 are written only when every box is clear. The option handlers clear the
         ' boxes for this reason.
+        ' The stored relay code is kept when none of the tests below sets a new one.
+        intLngValue = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", "SELECT * FROM [KM710_Config] WHERE Mnemonico = 'FRA' ;", "Mnemonico")
         If chkSaidaRele_EntDig.Checked = False And chkReleSaida_ValSeg.Checked = False And chkReleSaida_ModManual.Checked = False And chkReleSaida_VSetPoint.Checked = False Then
             If optAssCmdModbus.Checked = True Then
                 intLngValue = 15
@@ -1159,7 +1164,7 @@ Public Class frmKM710_ConfigR
         fintOutPDecimal = Me.cmbOutPontoDecimal.SelectedIndex
 
 
-        intQuerry = Me.cmbEnTipoSensor.SelectedIndex
+        intQuerry = Me.cmbOutTipoSensor.SelectedIndex
         strCMDText = "SELECT * FROM [KM710_TEntrada] WHERE Index = " & intQuerry & ";"
         Reader = gdbConst.OpenRecordset(strCMDText, DAO.RecordsetTypeEnum.dbOpenDynaset)
         If Reader.EOF = False Then
