@@ -7,10 +7,11 @@ Public Class frmKM710_Dwl_Up
         If (gintOnLineStatus And 1) Then
             If MGE_CheckIsFormOpened("frmKM710_ConfigR") Then
                 Dim ub As Boolean = frmKM710_ConfigR.FunBlnSalvarConfigDB_KM710()
-                ub = frmKM710_ConfigR.FunBlnUpdateControlsKM710()
+                ub = frmKM710_ConfigR.FunBlnUpdateControlsKM710() And ub
                 frmKM710_ConfigR.Show()
                 If ub = False Then
                     MsgBox("Não foi possível salvar os dados da configuração.", vbCritical)
+                    Exit Sub
                 End If
             End If
 
