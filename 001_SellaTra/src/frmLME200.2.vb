@@ -194,11 +194,11 @@ Partial Friend Class frmLME200
                     intErro = 9
                     If Not blnIPGW Then
                         txtGateway.Text = fstrGatewayC
-                        Erro += "Gateway IP"
+                        Erro += ", Gateway IP"
                     End If
                 Else
                     txtGateway.Text = fstrGatewayC
-                    Erro += "Gateway IP"
+                    Erro += ", Gateway IP"
                 End If
                 intErro = 10
             Else
@@ -250,7 +250,7 @@ Partial Friend Class frmLME200
                blnSerial = False Or _
                blnTimeOut = False Or _
                blnIPGW = False Then
-                MsgBox(Erro, vbCritical)
+                MsgBox(Erro.Replace(": , ", ": "), vbCritical)
                 blnRet = False
             End If
         Catch ex As Exception
