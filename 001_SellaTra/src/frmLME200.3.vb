@@ -509,13 +509,13 @@ trata_canal:
 
                 If i <> 1 Then
                     If Len(Hex(Asc(Mid$(currentMask, i, 1)))) = 1 Then
-                        substringM = substringM & ".0" & Asc(Mid$(currentMask, i, 1))
+                        substringM = substringM & "." & Asc(Mid$(currentMask, i, 1))
                     Else
                         substringM = substringM & "." & Asc(Mid$(currentMask, i, 1))
                     End If
                 Else
                     If Len(Hex(Asc(Mid$(currentMask, i, 1)))) = 1 Then
-                        substringM = substringM & "0" & Asc(Mid$(currentMask, i, 1))
+                        substringM = substringM & Asc(Mid$(currentMask, i, 1))
                     Else
                         substringM = substringM & Asc(Mid$(currentMask, i, 1))
                     End If
