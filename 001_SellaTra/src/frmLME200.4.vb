@@ -68,7 +68,7 @@ Partial Friend Class frmLME200
 
             ' With no interface selected, both timers are stopped and the progress display is
             ' reset. The socket is then bound with default arguments before the request is sent.
-            If gstrIP_InterfaceSel Is "" Then
+            If gstrIP_InterfaceSel = "" Then
                 cmdLocalizar.Text = "Find"
                 stbGeral.Items(0).Text = ""
                 progBar.Visible = False
@@ -89,9 +89,9 @@ Partial Friend Class frmLME200
 
         Exit Sub
 Erro_Renamed: 
-        ' On Winsock error 10049 the local discovery port moves up by one, so the next tick binds
+        ' On Winsock error 10048 the local discovery port moves up by one, so the next tick binds
         ' a different port. Any other error is dropped silently and the next tick simply retries.
-        If Err.Number = 10049 Then
+        If Err.Number = 10048 Then
             DiscoveryPort = DiscoveryPort + 1
         End If
     End Sub
