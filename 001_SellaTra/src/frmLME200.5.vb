@@ -345,8 +345,8 @@ Partial Class frmLME200
 
     ''' <summary>
     ''' Starts a parameter send or stops one in progress; the button caption tells which. The
-    ''' overlap check and data validation run before both branches. So while the data are invalid, a
-    ''' Stop click is refused and the timers keep running.
+    ''' overlap check and data validation run only before a send. A Stop click always stops the
+    ''' timers.
     ''' </summary>
     Private Sub cmdEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnviar.Click
         Dim lintCheckId As Integer
@@ -356,15 +356,17 @@ Partial Class frmLME200
         lintCheckId = typDataCurrent(0, gintIndexNode).ID
         ' The overlap check runs only for device IDs 20 and 33, the two values Fun_BlnCheckAddress
         ' handles. Other IDs go straight to validation.
-        If lintCheckId = 20 Or lintCheckId = 33 Then
-            lblnCheckAddress = Me.Fun_BlnCheckAddress(lintCheckId)
-            If lblnCheckAddress Then Exit Sub
-        End If
+        If Me.cmdEnviar.Text = "Send" Then
+            If lintCheckId = 20 Or lintCheckId = 33 Then
+                lblnCheckAddress = Me.Fun_BlnCheckAddress(lintCheckId)
+                If lblnCheckAddress Then Exit Sub
+            End If
 
-        lblnValidarDados = Fun_ValidarTodosDados()
-        If lblnValidarDados = False Then
-            MsgBox("Wrong data! It is not possible to continue. Tracking: cmdEnviar_Click", MsgBoxStyle.Critical)
-            Exit Sub
+            lblnValidarDados = Fun_ValidarTodosDados()
+            If lblnValidarDados = False Then
+                MsgBox("Wrong data! It is not possible to continue. Tracking: cmdEnviar_Click", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
         End If
         ' The caption is the only send/stop state. If the "Send" text is changed here but not in
         ' the else branch, the toggle breaks.
