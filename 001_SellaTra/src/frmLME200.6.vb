@@ -91,7 +91,7 @@ Partial Friend Class frmLME200
                     tmpVetorParada(intIndex) = Chr(CInt(Me.fnUDEndFinal(intIndex).Value))
                 End If
                 'FlagByPass
-                If (typDataCurrent(0, gintIndexNode).ID <> 21 And typDataCurrent(0, gintIndexNode).FirmV.Minor >= 2) _
+                If (typDataCurrent(0, gintIndexNode).ID <> 21 And typDataCurrent(0, gintIndexNode).ID <> 35 And typDataCurrent(0, gintIndexNode).FirmV.Minor >= 2) _
                         Or typDataCurrent(0, gintIndexNode).ID = 33 Then
 
                     ' Each port owns bit intIndex of a single flag byte. With ports 0 and 2 set to
@@ -112,7 +112,8 @@ Partial Friend Class frmLME200
             ' flag byte.
             If (typDataCurrent(0, gintIndexNode).ID <> 21 And typDataCurrent(0, gintIndexNode).FirmV.Minor >= 2) _
                 Or typDataCurrent(0, gintIndexNode).ID = 33 _
-                Or typDataCurrent(0, gintIndexNode).ID = 35 Then
+                Or typDataCurrent(0, gintIndexNode).ID = 35 _
+                Or (typDataCurrent(0, gintIndexNode).ID = 26 And typDataCurrent(0, gintIndexNode).FirmV.Major > 2) Then
                 ' All per-port bypass bits travel in this one byte, stored at index 0.
                 tmpFlagByPass(0) = Chr(intFlagByPass)
                 If intCount = 0 Then
@@ -123,7 +124,7 @@ Partial Friend Class frmLME200
                     ElseIf typDataCurrent(0, gintIndexNode).ID <> 26 Then
 
                         strCmd = " ChangeALL" & strMac2 & strIP & strMac & strMask & tmpBR(intCount) & tmpTimeOut(intCount) & tmpPar(intCount) & strSerial & strVersao & tmpFlagByPass(0)
-                    ElseIf typDataCurrent(0, gintIndexNode).ID = 26 And typDataCurrent(0, gintIndexNode).FirmV.Major >= 2 And typDataCurrent(0, gintIndexNode).FirmV.Minor >= 3 Then
+                    ElseIf typDataCurrent(0, gintIndexNode).ID = 26 And (typDataCurrent(0, gintIndexNode).FirmV.Major > 2 Or (typDataCurrent(0, gintIndexNode).FirmV.Major = 2 And typDataCurrent(0, gintIndexNode).FirmV.Minor >= 3)) Then
                         ' Firmware 2.3 and later on ID 26 takes the "2ChangeALL" form. It has no
                         ' serial-port fields, and the gateway follows the mask.
                         strCmd = "2ChangeALL" & strMac2 & strIP & strMac & strMask & strGt & strSerial & strVersao
