@@ -206,6 +206,7 @@ Partial Friend Class frmLME200
             intIDEquip = rs.Fields("EqId").Value
             strNomeEquip = rs.Fields("Nome").Value.ToString()
         End If
+        rs.Close()
 
         frmMain.Text = "Equipamento - [" & strNomeEquip & "]"
 
@@ -217,6 +218,7 @@ Partial Friend Class frmLME200
             intQtdeCanaisAna = rsXM.Fields("QtdeAnaEntradas").Value ' qtde de canais XM210
             intQtdeAlarmesCanal = rsXM.Fields("QtdeAlarmesCanal").Value
         End If
+        rsXM.Close()
 
         'Obtem o nomes das tabelas de trabalho
         strNomeTabelaConfig = strNomeEquip & "_Config"
@@ -343,6 +345,7 @@ Partial Friend Class frmLME200
             intIDEquip = rs.Fields("EqId").Value
             strNomeEquip = rs.Fields("Nome").Value.ToString()
         End If
+        rs.Close()
 
         frmMain.Text = "Equipamento - [" & strNomeEquip & "]"
 
