@@ -45,8 +45,8 @@ Partial Friend Class frmLME200
         fcmbFlagByPass(intTagTab).SelectedIndex = typDataCurrent(intTagTab, intIndexNode).FlagByPass
         ' Only ID 35 shows the command offset field.
         If typDataCurrent(0, intIndexNode).ID = 35 Then
-          typDataCurrent(intTagTab, intIndexNode).OffsetCmd =
-              CLng(fnUDOffsetCmd(intTagTab).Value)
+          fnUDOffsetCmd(intTagTab).Value =
+              CDec(typDataCurrent(intTagTab, intIndexNode).OffsetCmd)
           lblOffsetCmd.Visible = True
           nUDOffset_cmd.Visible = True
         Else
@@ -120,8 +120,14 @@ Partial Friend Class frmLME200
 
 
         typDataCurrent(intTagTab, intIndexNode).BR = CType(fcmbBR(intTagTab).SelectedIndex, Short)
-        ' Empty or non-numeric timeout text makes CInt throw. The fields below are then not saved.
-        typDataCurrent(intTagTab, intIndexNode).TimeOut = CInt(ftxtTimeOut(intTagTab).Text)
+        ' Empty or non-numeric timeout text makes CInt throw. The switch is then cancelled so the page stays open.
+        Try
+          typDataCurrent(intTagTab, intIndexNode).TimeOut = CInt(ftxtTimeOut(intTagTab).Text)
+        Catch exTimeOut As Exception
+          MsgBox("Invalid values for: Time Out.", vbCritical)
+          e.Cancel = True
+          Exit Sub
+        End Try
         typDataCurrent(intTagTab, intIndexNode).Parity = CType(fcmbParidade(intTagTab).SelectedIndex, Short)
         typDataCurrent(intTagTab, intIndexNode).EndInit = CInt(fnUDEndInit(intTagTab).Value)
         typDataCurrent(intTagTab, intIndexNode).EndFinal = CInt(fnUDEndFinal(intTagTab).Value)
