@@ -47,6 +47,8 @@ Public Class frmLME200_Interfaces
                 dgViewInterfaces.Rows.Add(row)
             End If
         Next
+        moMgtCol.Dispose()
+        moMgtClass.Dispose()
         ' A remembered IP is looked up by exact text in column 0. On a match the row is selected
         ' and made current, and the sub returns. With no match nothing is selected and the label
         ' keeps its designer text.
@@ -60,7 +62,7 @@ Public Class frmLME200_Interfaces
                     Exit Sub
                 End If
             Next
-        Else
+        ElseIf dgViewInterfaces.Rows.Count > 0 Then
             ' posicionar ip no dg
             fintIndexRow = 0
             ' With nothing remembered, the first listed adapter becomes the choice.
@@ -96,13 +98,17 @@ Public Class frmLME200_Interfaces
                 dgViewInterfaces.Rows.Add(row)
             End If
         Next
+        moMgtCol.Dispose()
+        moMgtClass.Dispose()
 
         ' Refresh always falls back to the first row, even when the remembered adapter is still
         ' listed.
-        fintIndexRow = 0
-        dgViewInterfaces.Rows(fintIndexRow).Selected = True
-        gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
-        lblIPSelecionado.Text = gstrIP_InterfaceSel
+        If dgViewInterfaces.Rows.Count > 0 Then
+            fintIndexRow = 0
+            dgViewInterfaces.Rows(fintIndexRow).Selected = True
+            gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
+            lblIPSelecionado.Text = gstrIP_InterfaceSel
+        End If
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

@@ -21,10 +21,17 @@ Namespace Global.System.Management
             Next
             Return c
         End Function
+
+        ''' <summary>Holds no native handle here, so there is nothing to release.</summary>
+        Public Sub Dispose()
+        End Sub
     End Class
 
     Public Class ManagementObjectCollection
         Inherits List(Of ManagementObject)
+
+        Public Sub Dispose()
+        End Sub
     End Class
 
     Public Class ManagementObject
