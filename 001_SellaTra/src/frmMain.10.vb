@@ -139,7 +139,7 @@ Partial Public Class frmMain
 
             Case 7
                 frmXM210Explorer.Show()
-                frmXm210AlarmeConfig.Enabled = True
+                frmXM210Explorer.Enabled = True
 
                 gblnShowfrmConfigXM210 = False
 
@@ -361,7 +361,7 @@ Partial Public Class frmMain
             Case 38 'XM210ETH Explorer
 
                 frmXM210ETHExplorer.Show()
-                frmXM210ETHAlarmeConfig.Enabled = True
+                frmXM210ETHExplorer.Enabled = True
 
                 gblnShowfrmConfigXM210ETH = False
 
