@@ -6,7 +6,7 @@ Partial Public Class frmMain
 
         Application.UseWaitCursor = True
 
-        ' Any runtime error jumps to the label at the end, which returns without a message.
+        ' Any runtime error jumps to the label at the end, which clears the wait cursor and shows the open-failure message.
         On Error GoTo err_mnuHistoryFilePath1_Click
 
         Dim i As Integer = 0
@@ -49,6 +49,7 @@ Partial Public Class frmMain
                 ' Bit 1 of gintOnLineStatus means devices are being polled, and the file cannot be
                 ' switched until communication is stopped.
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information) 'Stop communicating before closing file!
+                Application.UseWaitCursor = False
                 Exit Sub
             End If
 
@@ -66,6 +67,7 @@ Partial Public Class frmMain
                         mnuFileSave_Click(Me.mnuFileSave, New System.EventArgs)
 
                     Case MsgBoxResult.Cancel
+                        Application.UseWaitCursor = False
                         Exit Sub
 
                 End Select
@@ -112,6 +114,8 @@ Partial Public Class frmMain
         Exit Sub
 
 err_mnuHistoryFilePath1_Click:
+        Application.UseWaitCursor = False
+        MsgBox(GetStrings(190 + gintLanguage), MsgBoxStyle.Information)
 
     End Sub
 
@@ -521,9 +525,13 @@ err_mnuHistoryFilePath3_Click:
 
                     blnUpDatingSymbol = frmVBChartPSM750A.FunblnUpdateChartPSM750A(Not blnUpDatingSymbol)
 
-                ElseIf intSystem = 2 Or intSystem = 26 Then
+                ElseIf intSystem = 2 Then
 
-                    blnUpDatingSymbol = frmVBChart.FunblnUpdateChartDM310(Not blnUpDatingSymbol)
+                    blnUpDatingSymbol = frmXM210_Chart.FunblnUpdateChartXM210(Not blnUpDatingSymbol)
+
+                ElseIf intSystem = 26 Then
+
+                    blnUpDatingSymbol = frmXM210ETH_Chart.FunblnUpdateChartXM210ETH(Not blnUpDatingSymbol)
 
                 End If
 
