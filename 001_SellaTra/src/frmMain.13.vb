@@ -257,12 +257,14 @@ Partial Public Class frmMain
             End Select
             If (gintOnLineStatus And 4) = 4 Then
                 If (int_ReturnModbus = 1) Or (int_ReturnModbus = 5) Or (int_ReturnModbus = 6) Then
-                    ' On failure, IDs 2 and 26 go to the same chart form as 1, 5 and 6.
-                    bln_sucess = frmVBChart.FunblnUpdateChartDM310(Not bln_sucess)  '   Update the Chart
+                    ' On failure, each ID goes to the same chart form as in the success branch.
+                    bln_sucess = frmDM310_Chart.FunblnUpdateChartDM310(Not bln_sucess)  '   Update the Chart
                 ElseIf (int_ReturnModbus = 4) Then
                     bln_sucess = frmVBChartPSM750A.FunblnUpdateChartPSM750A(Not bln_sucess)
-                ElseIf (int_ReturnModbus = 2) Or (int_ReturnModbus = 26) Then
-                    bln_sucess = frmVBChart.FunblnUpdateChartDM310(Not bln_sucess)  '   Update the Chart
+                ElseIf int_ReturnModbus = 2 Then
+                    bln_sucess = frmXM210_Chart.FunblnUpdateChartXM210(Not bln_sucess)
+                ElseIf int_ReturnModbus = 26 Then
+                    bln_sucess = frmXM210ETH_Chart.FunblnUpdateChartXM210ETH(Not bln_sucess)
                 ElseIf int_ReturnModbus = 10 Then
                     bln_sucess = frmI200_Chart.FunblnUpdateChartI200(Not bln_sucess)
                 ElseIf int_ReturnModbus = 11 Then
