@@ -193,11 +193,12 @@ FindedDevice:
                                 aa.Refresh()
                             End While
                         End If
+                        Rs_Ctrl.Close()
                     End If
                     rs.MoveNext()
 
                 End While
-
+                rs.Close()
             Else
                 rs.Close()
             End If
@@ -222,6 +223,7 @@ FindedDevice:
         Dim Strsql As Object
         ' Open a database and a recordset.
         DBReleases = UpgradeSupport.DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+        Try
         Strsql = "SELECT * FROM KM710_grafico ORDER BY IndexTotal ASC;"
         rs = DBReleases.OpenRecordset(Strsql, RecordsetTypeEnum.dbOpenDynaset)
 
@@ -237,8 +239,10 @@ FindedDevice:
             End While
             rs.MoveLast()
         End If
-        rs.Close()
-        DBReleases.Close()
+        Finally
+            If rs IsNot Nothing Then rs.Close()
+            DBReleases.Close()
+        End Try
 
     End Sub
 
