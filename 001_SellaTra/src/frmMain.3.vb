@@ -121,8 +121,6 @@ Partial Public Class frmMain
             End Select
         End If
 
-        ' Clears the screen properties of the previous file before the new one is loaded.
-        gstrucPropTela = Nothing
         Sub_OpenFile()
     End Sub
     ''' <summary>
@@ -160,6 +158,8 @@ Partial Public Class frmMain
                 .Title = GetStrings(189 + gintLanguage)
                 If lannetorOpen.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                     strPathName = lannetorOpen.FileName
+                    ' Clears the screen properties of the previous file before the new one is loaded.
+                    gstrucPropTela = Nothing
                     Windows.Forms.Application.UseWaitCursor = True
                     ' The UI is reset and menus disabled before loading. If the file is rejected
                     ' below, the window stays in this empty state.
@@ -206,6 +206,7 @@ Partial Public Class frmMain
                     ' CompactDatabase fails if the destination already exists, so the delete must
                     ' come before the compact.
                     gdbTrab.Close()
+                    gdbTrab = Nothing
                     ' The compare mode 1 is text compare, so the match ignores case.
                     If StrComp(strCurFileName, "Trab.mdb", 1) = 0 Then
                         ' ** Trabalho existe.
@@ -332,7 +333,7 @@ Partial Public Class frmMain
 
 
             ' Same order as above: close, delete, then compact into the free name.
-            gdbTrab.Close()
+            If gdbTrab IsNot Nothing Then gdbTrab.Close()
             strTrabFileName = Dir$(gstrAppPathDB + "Trab.mdb")
             If StrComp(strTrabFileName, "Trab.mdb", 1) = 0 Then
                 ' ** Trabalho existe.
@@ -419,6 +420,7 @@ Partial Public Class frmMain
             ' Close before delete, and delete before compact: CompactDatabase fails if the
             ' destination already exists.
             gdbTrab.Close()
+            gdbTrab = Nothing
             If StrComp(strCurFileName, "Trab.mdb", 1) = 0 Then
                 ' ** Trabalho existe.
                 ' ** Delete!
@@ -534,7 +536,7 @@ Partial Public Class frmMain
             Dim strTrabFileName As String = ""
 
 
-            gdbTrab.Close()
+            If gdbTrab IsNot Nothing Then gdbTrab.Close()
             strTrabFileName = Dir$(gstrAppPathDB + "Trab.mdb")
             If StrComp(strTrabFileName, "Trab.mdb", 1) = 0 Then
                 ' ** Trabalho existe.
