@@ -464,11 +464,15 @@ Erro_Sub_AddFileHistory:
                                     MsgBox(GetStrings(277 + gintLanguage) + " " + pstrFileName + _
                                         "" + GetStrings(367 + gintLanguage) + " " + _
                                         GetStrings(368 + gintLanguage), MsgBoxStyle.Critical)
+                                    dbsFile.Close()
+                                    dbFile.Close()
                                     GoTo Sair
                                 ElseIf Buff_vMajor = My.Application.Info.Version.Major And Buff_vMinor > My.Application.Info.Version.Minor Then
                                     MsgBox(GetStrings(277 + gintLanguage) + " " + pstrFileName + _
                                         "" + GetStrings(367 + gintLanguage) + " " + _
                                         GetStrings(368 + gintLanguage), MsgBoxStyle.Critical)
+                                    dbsFile.Close()
+                                    dbFile.Close()
                                     GoTo Sair
 
                                 Else
