@@ -312,7 +312,7 @@ Partial Public Class frmMain
                             ' again, so the entry just moved into it is tested and numbered. Each
                             ' shift clears slot 3, so after at most three shifts slots 0 to 2 are
                             ' empty, bEmpty becomes True, and the repeats stop.
-                            If intIndexPath < 2 Then
+                            If intIndexPath < 3 Then
                                 intIndexPath -= 1
                             End If
                         End If
