@@ -331,7 +331,7 @@ Partial Public Class frmMain
           gblnShowfrmMonitoraAlarmeKM710 = True
         Case 12, 13, 14, 15
           gblnShowfrmMonitoraAlarmeXM101 = True
-        Case 20
+        Case 19, 34
           gblnShowfrmMonitoraAlarmeSD3000 = True
         Case 22
           gblnShowfrmMonitoraAlarmeIM111 = True
@@ -368,6 +368,7 @@ Partial Public Class frmMain
     Dim strRegLinguage As String
 
     Dim BtoShowAboutBox As Boolean
+    Dim aboutBox As frmAboutBox = Nothing
 
     ' This pass runs before the new language is loaded, so frmConfigDM310 can save its array while
     ' the old strings are still in place.
@@ -385,8 +386,10 @@ Partial Public Class frmMain
 
     ' Writes under HKEY_LOCAL_MACHINE. Without write access there, CreateSubKey throws before
     ' Sub_GetLanguage runs, and the language stays as it was.
-    My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").SetValue("linguagem", "1")
-    strRegLinguage = CType(My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem"), String)
+    Using regKey As RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra")
+      regKey.SetValue("linguagem", "1")
+      strRegLinguage = CType(regKey.GetValue("linguagem"), String)
+    End Using
 
     ' Reloads the language from the registry value just written. Every GetStrings call after this
     ' uses the new offset.
@@ -407,9 +410,10 @@ Partial Public Class frmMain
         Case "frmAboutBox"
           ' Refreshed here and then closed and reopened after the loop, so the box is built again
           ' with the new strings.
-          frmAboutBox.sub_InicializaFrmAboutBox()
-          frmAboutBox.sub_UpdateLanguage_frmAbout()
-          frmAboutBox.Update()
+          aboutBox = CType(ChildForm, frmAboutBox)
+          aboutBox.sub_InicializaFrmAboutBox()
+          aboutBox.sub_UpdateLanguage_frmAbout()
+          aboutBox.Update()
           BtoShowAboutBox = True
         Case "frmComunicacao"
           frmComunicacao.sub_UpdateLanguage_frmcomunicacao()
@@ -485,8 +489,9 @@ Partial Public Class frmMain
 
     ' Only an About box that was already open is reopened. One that was closed stays closed.
     If BtoShowAboutBox Then
-      frmAboutBox.Close()
-      frmAboutBox.Show()
+      aboutBox.Close()
+      aboutBox = New frmAboutBox
+      aboutBox.Show()
       BtoShowAboutBox = False
 
     End If
