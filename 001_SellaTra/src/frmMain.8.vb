@@ -30,10 +30,14 @@ Partial Public Class frmMain
       Next
       ' This writes under HKEY_LOCAL_MACHINE, which needs write access to that hive. CreateSubKey
       ' opens the key if it already exists.
-      My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").SetValue("linguagem", "2")
+      Using chaveLingua As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra")
+         chaveLingua.SetValue("linguagem", "2")
+      End Using
 
       Dim LinguagemAtual As String
-      LinguagemAtual = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem")
+      Using chaveLingua As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra")
+         LinguagemAtual = chaveLingua.GetValue("linguagem")
+      End Using
 
       ' The language must be reloaded before the loop below, since every refresh and the string
       ' ids that follow depend on gintLanguage.
@@ -309,10 +313,10 @@ Partial Public Class frmMain
                   If gbytTipoConexao < 2 Then
 
                      If mintNumCmd = 1 Or mintNumCmd = 5 Or mintNumCmd = 6 Then
-                        ' Major and minor are compared separately. For example, 2.4 and 2.7 take
-                        ' the 1B read, while 3.0 takes the 03 read because its minor 0 is below 4.
-                        If mintNumStatus_0 >= 2 And _
-                           mintNumStatus_1 >= 4 Then
+                        ' Major is compared first, then minor. For example, 2.4, 2.7 and 3.0
+                        ' take the 1B read, while 2.3 takes the 03 read.
+                        If mintNumStatus_0 > 2 Or _
+                           (mintNumStatus_0 = 2 And mintNumStatus_1 >= 4) Then
 
                            'Se status_02 rodando nao executa status_1b.
                            'Enquanto status_02 nao terminar , status_1b nao roda.
@@ -444,6 +448,7 @@ Partial Public Class frmMain
          bgwThread_Comm_03.CancelAsync()
          bgwThread_Comm_11.CancelAsync()
          bgwThread_Comm_03_PSM750A.CancelAsync()
+         bgwThread_Comm_Status_DL200.CancelAsync()
 
       End If
 
