@@ -98,8 +98,8 @@ Partial Public Class frmMain
             Case "frmPSM750"
             Case "frmExportToExcel"
                 'do nothing
-            Case "FrmVBChart"
-                frmVBChart.cmdStart.Enabled = False
+            Case "frmVBChart"
+                frmVBChart.cmdStart.Enabled = True
                 frmVBChart.cmdStop.Enabled = False
             Case "frmHistorico"
                 'do nothing
