@@ -52,8 +52,10 @@ Public Class frmMessageError
         Select Case gstrMessageError.TipoAction
             Case 1 '"Erro sem ação, apenas mensagem"
                 Me.cmdOk.Visible = True
-                ' With the main form disabled, this dialog's buttons are the only way forward.
-                frmMain.Enabled = False
+                ' With the other child forms disabled, this dialog's buttons are the only way forward.
+                For Each frmChild As Form In frmMain.MdiChildren
+                    If frmChild IsNot Me Then frmChild.Enabled = False
+                Next
 
             Case 2 '"TimeOut, pergunta de reconexão e envia cmd0ff_line"
                 
@@ -84,6 +86,15 @@ Public Class frmMessageError
         ' Reapplied after every size change, as in Load.
         CloseButton.Disable(Me)
         CloseButton = Nothing
+    End Sub
+
+    Private Sub frmMessageError_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Type 1 disabled the other child forms at load; they are enabled again as it closes.
+        If gstrMessageError.TipoAction = 1 Then
+            For Each frmChild As Form In frmMain.MdiChildren
+                frmChild.Enabled = True
+            Next
+        End If
     End Sub
 
     Private Sub cmdOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOffline.Click
