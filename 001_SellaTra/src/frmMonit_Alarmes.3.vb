@@ -333,10 +333,10 @@ Partial Public Class frmMonit_Alarmes
         If (pintVlrMSA2 And 256) = 256 Then linha1rele1.IsActive = True Else linha1rele1.IsActive = False
         If (pintVlrMSA2 And 512) = 512 Then linha1rele2.IsActive = True Else linha1rele2.IsActive = False
 
-        ' Only IDs 2 and 5 read bits 10 to 15. For IDs 1 and 6 the arrays stop at slot 10, so
+        ' Only IDs 2, 5 and 26 read bits 10 to 15. For IDs 1 and 6 the arrays stop at slot 10, so
         ' adding those IDs here would index past the end.
         Select Case intID
-            Case 2, 5 'DM-310/5C
+            Case 2, 5, 26 'DM-310/5C (26=GPC)
                 'GrupoCLPSR209
                 'Alarme 1
                 Dim linha0c8 As Bulb, linha0c9 As Bulb, linha0c10 As Bulb, linha0c11 As Bulb
