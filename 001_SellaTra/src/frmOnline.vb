@@ -267,6 +267,15 @@ Public Class frmOnline
 
             If gblnIsCommPolling.IsCommPoll Then
                 MsgBox(GetStrings(96 + gintLanguage), MsgBoxStyle.Information)
+                If dgViewScan.Rows.Count > 0 Then
+                    cmdUpl.Enabled = True
+                    cmdCommPrm.Enabled = True
+
+                    If gobjFileStatus.FileOpened Then cmdDwl.Enabled = True
+                End If
+                cmdParar.Enabled = False
+                cmdSair.Enabled = True
+                cmdProcurar.Enabled = True
                 Exit Sub
             End If
             lblInformation.Text = ""
@@ -426,6 +435,7 @@ Public Class frmOnline
                             cmdSair.Enabled = True
                             cmdProcurar.Enabled = True
                             lblInformation.Text = GetStrings(290 + gintLanguage)
+                            Application.UseWaitCursor = False
 
                             frmMain.sbarLbl_Rx.Visible = False
                             frmMain.sbarLbl_Tx.Visible = False
