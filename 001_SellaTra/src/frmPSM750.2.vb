@@ -327,6 +327,7 @@ Partial Public Class frmPSM750
         Exit Sub
 
 SubErroHandler:
+        gblnComesFromUpdPSM = False
         MsgBox(Err.Description, MsgBoxStyle.Critical)
 
     End Sub
