@@ -66,7 +66,8 @@ Partial Public Class frmPSM750
             rstTabModbus.MoveFirst()
         End If
 
-        rstTabModbus.MoveFirst()
+        If rstTabModbus.EOF = False Then rstTabModbus.MoveFirst()
+        rstTabModbus.Close()
 
         strRecMSGModbus = vbNullString
         ' Rows are read in packets of 100 registers: 250 rows give 250 \ 100 + 1 = 3 packets, and
@@ -75,7 +76,7 @@ Partial Public Class frmPSM750
         lngQtdePacotes = lngContTotal Mod 100
         ' When the count divides evenly by 100 the extra packet is dropped, so 200 rows give 2
         ' packets.
-        If lngQtdePacotes = 0 And lngQtdePacotesTotal <> 1 Then
+        If lngQtdePacotes = 0 Then
             lngQtdePacotesTotal = lngQtdePacotesTotal - 1
         End If
         blnStatusTimer = False
@@ -87,8 +88,8 @@ Partial Public Class frmPSM750
         End If
         For lngK = 1 To lngQtdePacotesTotal
             ' Every packet but the last asks for 100 registers, and the last asks for the
-            ' remainder.
-            If lngK <= lngQtdePacotesTotal - 1 Then
+            ' remainder, or 100 when there is none.
+            If lngK <= lngQtdePacotesTotal - 1 Or lngQtdePacotes = 0 Then
                 lngX = 100
                 intEnderecoInicioHighOrderCalc = ((lngK - 1) * 100) \ 256
                 intEnderecoInicioLowOrderCalc = ((lngK - 1) * 100) Mod 256
@@ -192,7 +193,7 @@ Partial Public Class frmPSM750
                                     lngContRecByte = 1
                                     Do While rstTabModbus.EOF = False
                                         rstTabModbus.Edit()
-                                        If Len(strRecMSGModbus) > 2 Then
+                                        If Len(strRecMSGModbus) >= 2 Then
                                             ' Registers arrive high byte first, so bytes 0x01 0x2C
                                             ' give 1 * 256 + 44 = 300.
                                             lngAdTab = (CInt((Asc(Mid(strRecMSGModbus, lngContRecByte, 1)))) * 256) + ((CInt(Asc(Mid(strRecMSGModbus, lngContRecByte + 1, 1)))))
@@ -414,6 +415,7 @@ Trata_Erro:
             intEnderecoInicioLowOrderCalc = CInt(rstAuxBanco.Fields("Offset").Value)
             lngValueOffsetTable = CInt(rstAuxBanco.Fields("Valor").Value)
             intSPLocal = lngValueOffsetTable
+            rstAuxBanco.Close()
             intEnderecoInicioHighOrderCalc = intEnderecoInicioLowOrderCalc \ 256
             intEnderecoInicioLowOrderCalc = intEnderecoInicioLowOrderCalc Mod 256
             ' Valor is split into two bytes, so it has to lie in 0..65535. For example, 300 goes
@@ -490,6 +492,7 @@ Trata_Erro:
                 End If
             Next intAux2
         Else
+            rstAuxBanco.Close()
             System.Windows.Forms.Application.UseWaitCursor = False
             frmPrgBar.Close()
 
@@ -604,6 +607,7 @@ Trata_Erro:
             strSendMSGModbus = Nothing
             intEnderecoInicioLowOrderCalc = CInt(rstAuxBanco.Fields("Offset").Value)
             lngValueOffsetTable = CInt(rstAuxBanco.Fields("Valor").Value)
+            rstAuxBanco.Close()
             intEnderecoInicioHighOrderCalc = intEnderecoInicioLowOrderCalc \ 256
             intEnderecoInicioLowOrderCalc = intEnderecoInicioLowOrderCalc Mod 256
             intNumeroPontosHighOrderCalc = lngValueOffsetTable \ 256
@@ -669,6 +673,7 @@ Trata_Erro:
                 End If
             Next intAux2
         Else
+            rstAuxBanco.Close()
             System.Windows.Forms.Application.UseWaitCursor = False
             frmPrgBar.Close()
 
