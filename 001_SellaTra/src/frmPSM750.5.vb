@@ -59,6 +59,8 @@ Partial Public Class frmPSM750
             frmMain.sbStatusBar_Panel3.Value = lngCount
             lintTmp = rs.Fields("Offset").Value
             lintTmp2 = rs.Fields("Valor").Value
+            Call rs.Close()
+            rs = Nothing
             lstrTmp1 = Nothing
             ' Six-byte request: device ID, function 6, register high and low byte, value high and
             ' low byte. For Offset 3 and Valor 300 the bytes are gbytID, 6, 0, 3, 1, 44. Both
@@ -128,6 +130,8 @@ Partial Public Class frmPSM750
                 End If
             Next
         Else
+            Call rs.Close()
+            rs = Nothing
             Application.UseWaitCursor = False
             Call frmPrgBar.Close()
             frmMain.sbStatusBar_Panel3.Visible = False
@@ -154,6 +158,8 @@ Partial Public Class frmPSM750
         Application.UseWaitCursor = False
         Exit Function
 ErrFunBln_ChangeAutManual:
+        FunBln_ChangeAutManual = False
+        If rs IsNot Nothing Then Call rs.Close()
         Call frmPrgBar.Close()
 
         frmMain.sbStatusBar_Panel3.Visible = False
@@ -211,6 +217,8 @@ ErrFunBln_ChangeAutManual:
             Call Application.DoEvents()
             lintTmp = rs.Fields("Offset").Value
             lintTmp2 = rs.Fields("Valor").Value
+            Call rs.Close()
+            rs = Nothing
             strTmp1 = Nothing
             ' Same frame layout as in FunBln_ChangeAutManual: ID, function 6, register and value,
             ' each split into high and low byte.
@@ -268,6 +276,8 @@ ErrFunBln_ChangeAutManual:
                 End If
             Next
         Else
+            Call rs.Close()
+            rs = Nothing
             Application.UseWaitCursor = False
 
             Call frmPrgBar.Close()
@@ -283,6 +293,7 @@ ErrFunBln_ChangeAutManual:
         Application.UseWaitCursor = False
         Exit Function
 FunBln_PSM_Reles_Err:
+        If rs IsNot Nothing Then Call rs.Close()
         Call frmPrgBar.Close()
         frmMain.sbStatusBar_Panel3.Visible = False
         Application.UseWaitCursor = False
@@ -336,6 +347,8 @@ FunBln_PSM_Reles_Err:
             lngCount = lngCount + 1
             Call sub_UpdatePrgBar(lngCount, False)
             frmMain.sbStatusBar_Panel3.Value = lngCount
+            Call rs.Close()
+            rs = Nothing
 
             strTmp1 = Nothing
             ' The value sent is the fixed pair 5 and 220, that is 5*256+220 = 1500. The Valor
@@ -395,6 +408,8 @@ FunBln_PSM_Reles_Err:
                 End If
             Next
         Else
+            Call rs.Close()
+            rs = Nothing
             Application.UseWaitCursor = False
 
             Call frmPrgBar.Close()
@@ -419,6 +434,7 @@ FunBln_PSM_Reles_Err:
         Application.UseWaitCursor = False
         Exit Function
 ErrFunBln_PSM_Calibrar:
+        If rs IsNot Nothing Then Call rs.Close()
         Call frmPrgBar.Close()
         frmMain.sbStatusBar_Panel3.Visible = False
         Application.UseWaitCursor = False
