@@ -299,20 +299,26 @@ PROC_ERR:
                 ' If no 'Senha' row exists, the offset falls back to register 28.
                 lintPSM750_OffSet = 28
             End If
+            rs.Close()
 
             Dim lSenha As Integer
             Dim lintSenha1 As Integer
             lSenha = 0
             lintSenha1 = 0
             Dim lstrSenha As String
-            lstrSenha = CStr(0)
+            lstrSenha = Chr(0) & Chr(0)
 
 
             If IsNumeric(txtSenha.Text) Then
                 ' The password is split into high and low bytes. For example, 1234 = 4 × 256 + 210
-                ' gives Chr(4) & Chr(210). CInt raises an error for text outside the Integer
-                ' range.
-                lSenha = CInt(txtSenha.Text)
+                ' gives Chr(4) & Chr(210). A value outside 0..65535 or with decimals is refused
+                ' with a beep and nothing is queued.
+                Dim ldblSenha As Double = CDbl(txtSenha.Text)
+                If ldblSenha < 0 Or ldblSenha > 65535 Or ldblSenha <> Int(ldblSenha) Then
+                    Beep()
+                    Exit Sub
+                End If
+                lSenha = CInt(ldblSenha)
                 lstrSenha = Chr(lSenha \ 256) & Chr(lSenha Mod 256)
             End If
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
