@@ -246,6 +246,7 @@ Partial Public Class frmPSM750
             ' address 0 therefore cannot be reached through the table. On zero the handler warns
             ' and leaves without building a frame or updating the table.
             If Offset = 0 Then
+                ReDim Preserve gAsyncCmmdSend(Índice - 1)
                 MsgBox(GetStrings(348 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
@@ -299,6 +300,7 @@ Partial Public Class frmPSM750
             Else
                 FunIntGetOffset = 0
             End If
+            rst.Close()
         Else
             ' Fecha o recordset
             rst.Close()
@@ -329,6 +331,7 @@ Partial Public Class frmPSM750
             Offset = FunIntGetOffset("Span_pwm")
 
             If Offset = 0 Then
+                ReDim Preserve gAsyncCmmdSend(Índice - 1)
                 MsgBox(GetStrings(348 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
