@@ -287,17 +287,22 @@ L0:
                 Calib_Stt = "VERMELHO"
             End If
 
-            ' The text is converted implicitly to Integer. Non-numeric text throws, and fractional
-            ' text is rounded, e.g. "12.5" becomes 12.
-            AD_Zero_Press = txtZeroAD1.Text
-            AD_Span_Press = txtSpanAD1.Text
-            Zero_Corrente = txtZeroCurr20mA.Text
-            Span_Corrente = txtSpanCurr20mA.Text
-            Saida_4ma = txtSaidaCurr1.Text
-            Saida_20ma = txtSaidaCurr2.Text
-            Saida_Vc1Da = txtVC1DA_Out.Text
-            Saida_Vc4Da = txtVC4DA_Out.Text
-            Saida_Vc3Da = txtVC3DA_Out.Text
+            ' The text is converted implicitly to Integer. Non-numeric text shows the error and
+            ' nothing is logged, and fractional text is rounded, e.g. "12.5" becomes 12.
+            Try
+                AD_Zero_Press = txtZeroAD1.Text
+                AD_Span_Press = txtSpanAD1.Text
+                Zero_Corrente = txtZeroCurr20mA.Text
+                Span_Corrente = txtSpanCurr20mA.Text
+                Saida_4ma = txtSaidaCurr1.Text
+                Saida_20ma = txtSaidaCurr2.Text
+                Saida_Vc1Da = txtVC1DA_Out.Text
+                Saida_Vc4Da = txtVC4DA_Out.Text
+                Saida_Vc3Da = txtVC3DA_Out.Text
+            Catch ex As Exception
+                MsgBox(ex.Message, vbCritical)
+                Exit Sub
+            End Try
 
             swVersionMaj = 0
             swVersionMin = 0
@@ -347,10 +352,15 @@ L0:
 
             Dim Zero_EscalaXS, Span_EscalaXS, Zero_EscalaRS, Span_EscalaRS As Integer
 
-            Zero_EscalaXS = txtZeroEscalaXS.Text
-            Span_EscalaXS = txtSpanEscalaXS.Text
-            Zero_EscalaRS = txtZeroEscalaRS.Text
-            Span_EscalaRS = txtSpanEscalaRS.Text
+            Try
+                Zero_EscalaXS = txtZeroEscalaXS.Text
+                Span_EscalaXS = txtSpanEscalaXS.Text
+                Zero_EscalaRS = txtZeroEscalaRS.Text
+                Span_EscalaRS = txtSpanEscalaRS.Text
+            Catch ex As Exception
+                MsgBox(ex.Message, vbCritical)
+                Exit Sub
+            End Try
 
             swVersionMaj = 0
             swVersionMin = 0
