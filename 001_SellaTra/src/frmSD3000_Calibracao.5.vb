@@ -347,6 +347,8 @@ Partial Public Class frmSD3000_Calibracao
             If rst.EOF = False Then
                 intOffset = rst.Fields("Offset").Value
             Else
+                rst.Close()
+                ReDim Preserve gAsyncCmmdSend(bytNumRegis - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -376,9 +378,6 @@ Partial Public Class frmSD3000_Calibracao
 
         If gintOnLineStatus And 1 Then
 
-            bytNumRegis = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(bytNumRegis)
-
             Dim bytIDEqui As Integer
             Dim rst As Recordset
             Dim strNomeEqui As String = ""
@@ -397,6 +396,7 @@ Partial Public Class frmSD3000_Calibracao
                 lngValor = rst.Fields("Offset").Value
                 lngValorPadrao = rst.Fields("Valor").Value
             Else
+                rst.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -436,6 +436,8 @@ Partial Public Class frmSD3000_Calibracao
             If rst.EOF = False Then
                 intOffset = rst.Fields("Offset").Value
             Else
+                rst.Close()
+                ReDim Preserve gAsyncCmmdSend(bytNumRegis - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -461,9 +463,6 @@ Partial Public Class frmSD3000_Calibracao
 
         If gintOnLineStatus And 1 Then
 
-            bytNumRegis = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(bytNumRegis)
-
             Dim bytIDEqui As Integer = 0
             Dim rst As Recordset
             Dim strNomeEqui As String = ""
@@ -483,6 +482,7 @@ Partial Public Class frmSD3000_Calibracao
                 lngValor = rst.Fields("Offset").Value
                 lngValorPadrao = rst.Fields("Valor").Value
             Else
+                rst.Close()
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -523,6 +523,8 @@ Partial Public Class frmSD3000_Calibracao
             If rst.EOF = False Then
                 intOffset = rst.Fields("Offset").Value
             Else
+                rst.Close()
+                ReDim Preserve gAsyncCmmdSend(bytNumRegis - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
