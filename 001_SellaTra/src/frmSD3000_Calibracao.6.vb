@@ -52,6 +52,7 @@ Partial Public Class frmSD3000_Calibracao
             ValCanal4 = dbRst.Fields("Valor").Value
 
         Else
+            dbRst.Close()
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -107,6 +108,7 @@ Partial Public Class frmSD3000_Calibracao
             IntReg = dbRst.Fields("Offset").Value
 
         Else
+            dbRst.Close()
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -180,6 +182,7 @@ Partial Public Class frmSD3000_Calibracao
             ' read request is placed in the queue slot reserved above.
             ValFitodigi = dbRst.Fields("Valor").Value
         Else
+            dbRst.Close()
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
             Exit Sub
@@ -296,6 +299,7 @@ Partial Public Class frmSD3000_Calibracao
             IntReg = dbRst.Fields("Offset").Value
             ValErro = dbRst.Fields("Valor").Value
         Else
+            dbRst.Close()
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
             Exit Sub
