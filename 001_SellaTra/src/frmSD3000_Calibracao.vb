@@ -119,10 +119,11 @@ Partial Public Class frmSD3000_Calibracao
             End If
 
             ' This runs only when all three _Config reads succeeded. Anything it throws is
-            ' swallowed by the Catch below.
+            ' reported by the Catch below.
             Call Funbl_UpdateControls()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
