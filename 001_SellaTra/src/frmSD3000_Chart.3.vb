@@ -363,8 +363,8 @@ Partial Public Class frmSD3000_Chart
     ''' it.
     ''' </summary>
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataBase As Database
-        Dim recordSet As Recordset
+        Dim dataBase As Database = Nothing
+        Dim recordSet As Recordset = Nothing
         Dim sql As Object
         Try
             Dim intId As Integer = 0
@@ -448,8 +448,10 @@ Partial Public Class frmSD3000_Chart
                 End If
                 'Fecha o objecto recor set
                 recordSet.Close()
+                recordSet = Nothing
                 'Fecha o objecto conexao
                 dataBase.Close()
+                dataBase = Nothing
 
             End If
 
@@ -464,6 +466,9 @@ Partial Public Class frmSD3000_Chart
             ' Any failure while reading or showing the values is swallowed, and the scroll goes
             ' on.
             Dim StrError As String = 0
+            fblnCameFromScroll = False
+            If recordSet IsNot Nothing Then recordSet.Close()
+            If dataBase IsNot Nothing Then dataBase.Close()
         End Try
 
     End Sub
