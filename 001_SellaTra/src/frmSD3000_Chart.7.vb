@@ -12,6 +12,8 @@ Partial Public Class frmSD3000_Chart
     Private Sub OnValueChanged(sender As Object, e As EventArgs)
         Me.XAxisTextBox.Text = CStr(Date.FromOADate(m_HorizontalAxisCursor.Value))
         Me.YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString
+        Dim dbsSD3000 As DAO.Database = Nothing
+        Dim rstSD3000 As DAO.Recordset = Nothing
         Try
             Dim intIndex As Integer = 0
             Dim strNomeEquip As String = ""
@@ -20,13 +22,11 @@ Partial Public Class frmSD3000_Chart
             ' items. Reordering that list changes which tool reads values from the history file.
             If Me.InteractivityToolComboBox.SelectedIndex = 2 Then
                 Dim n As Date = Date.FromOADate(m_HorizontalAxisCursor.Value)
-                Dim dbsSD3000 As DAO.Database
                 Dim dblData As Double
 
                 dbsSD3000 = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
                 dblData = CDbl(Me.m_HorizontalAxisCursor.Value)
                 Dim strSQL As Object
-                Dim rstSD3000 As DAO.Recordset
 
                 ' The row is matched on the Ano, MES, DIA, HORA, Minuto and Segundo columns, which
                 ' Sub_CheckFields_Ano_Mes_Dia_Hora_Min_Seg adds to older tables. The cursor must
@@ -89,6 +89,18 @@ Partial Public Class frmSD3000_Chart
             ' Any error while opening or reading the history file ends the handler without a
             ' message, and the boxes keep their earlier contents.
             Dim strDesError As String = Err.Description
+            If rstSD3000 IsNot Nothing Then
+                Try
+                    rstSD3000.Close()
+                Catch
+                End Try
+            End If
+            If dbsSD3000 IsNot Nothing Then
+                Try
+                    dbsSD3000.Close()
+                Catch
+                End Try
+            End If
             Exit Sub
         End Try
     End Sub
@@ -198,8 +210,8 @@ Partial Public Class frmSD3000_Chart
     ''' needs all six for cursor lookups to match.
     ''' </summary>
     Private Sub Sub_CheckFields_Ano_Mes_Dia_Hora_Min_Seg()
+        Dim dbsSD3000 As DAO.Database = Nothing
         Try
-            Dim dbsSD3000 As DAO.Database
             Dim intIndex As Integer = 0
             Dim strNomeEquip As String = ""
 
@@ -359,6 +371,12 @@ Partial Public Class frmSD3000_Chart
             dbsSD3000.Close()
             Application.UseWaitCursor = False
         Catch ex As Exception
+            If dbsSD3000 IsNot Nothing Then
+                Try
+                    dbsSD3000.Close()
+                Catch
+                End Try
+            End If
             Application.UseWaitCursor = False
         End Try
     End Sub
@@ -439,6 +457,7 @@ Partial Public Class frmSD3000_Chart
             ' Each pen puts the vertical cursor on that pen's own axis and the horizontal cursor
             ' on the bottom axis. Clearing first keeps each cursor on a single axis. An index
             ' outside 0 to 6 leaves the cursors where they were.
+            If CursorPen.SelectedIndex >= 0 AndAlso CursorPen.SelectedIndex <= 6 AndAlso primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
             Select Case CursorPen.SelectedIndex
 
 
