@@ -359,10 +359,9 @@ Partial Public Class frmSD3000_Config
 
             cmbVarRetr1.SelectedIndex = OpcapTRC1
 
-            ' This is the same nibble split as TRET. CLng rounding recovers channel 2 only while
-            ' the channel 1 index is below 8, because a fraction of 0.5 or more after the division
-            ' rounds up.
-            lngGetValue = lngGetValue / 16
+            ' This is the same nibble split as TRET. The integer division drops the channel 1
+            ' nibble, so any channel 1 index from 0 to 15 leaves channel 2 intact.
+            lngGetValue = CLng(lngGetValue) \ 16
             OpcapTRC2 = CInt(CLng(lngGetValue) And 15)
             cmbVarRetr2.SelectedIndex = OpcapTRC2
         End If
