@@ -85,6 +85,7 @@ Partial Public Class frmSD3000_Config
             Else
                 cmbPontoDecimal.SelectedIndex = 0
                 fintPDecimal = 0
+                FunBlnUpdateControlsSD3000 = False
             End If
 
             'Offset
@@ -352,11 +353,11 @@ Partial Public Class frmSD3000_Config
                 Try
                     If intNumEqui = 19 Then
                         ' CTRLA holds two 4-bit fields. The low bits go to the first combo. The
-                        ' quotient by 16 is a Single, and the And rounds it to a whole number, for
+                        ' quotient by 16 is truncated to a whole number, for
                         ' example 33 gives 1, then 33 / 16 = 2.0625 gives 2.
                         bteRele1 = (sngConfig) And 15
                         cmbVarAlarm1.SelectedIndex = bteRele1
-                        sngConfig = sngConfig / 16
+                        sngConfig = Int(sngConfig / 16)
                         bteRele2 = (sngConfig) And 15
                         cmbVarAlarm2.SelectedIndex = bteRele2
                     ElseIf intNumEqui = 34 Then
@@ -364,7 +365,7 @@ Partial Public Class frmSD3000_Config
                         ' variable.
                         bteRele1 = (sngConfig) And 15
                         cmbVarAlarm1.SelectedIndex = bteRele1
-                        sngConfig = sngConfig / 16
+                        sngConfig = Int(sngConfig / 16)
                         bteRele2 = (sngConfig) And 15
                         cmbAutoManual.SelectedIndex = bteRele2
                     End If
@@ -372,11 +373,13 @@ Partial Public Class frmSD3000_Config
                     cmbVarAlarm1.SelectedIndex = 0
                     cmbVarAlarm2.SelectedIndex = 0
                     cmbAutoManual.SelectedIndex = 0
+                    FunBlnUpdateControlsSD3000 = False
                 End Try
             Else
                 cmbVarAlarm1.SelectedIndex = 0
                 cmbVarAlarm2.SelectedIndex = 0
                 cmbAutoManual.SelectedIndex = 0
+                Throw New System.Exception("An exception has occurred.")
             End If
 
             ' TMDESC exists only for model 34. Its absence there ends the method.
