@@ -178,8 +178,8 @@ Fim:
 
     ''' <summary>
     ''' Removes the current XS point. Rows from the current one down each take the values of the row
-    ''' below. Example: A,B,C,D with row 1 current becomes A,C,D and then whatever snapshot entry 4
-    ''' holds, which this handler does not fill.
+    ''' below, and the last row is cleared to 0,0. Example: A,B,C,D with row 1 current becomes
+    ''' A,C,D,0.
     ''' </summary>
     Private Sub MnuDelLineXS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDelLineXS.Click, cmdDelLineXS.Click
         Dim intCurrRow As Integer
@@ -202,8 +202,13 @@ Fim:
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
             If intI >= intCurrRow Then
-                dgViewLinXS.Rows(intI).Cells(1).Value = fdgvAuxLin(intI + 1).sintLinIn
-                dgViewLinXS.Rows(intI).Cells(2).Value = fdgvAuxLin(intI + 1).sintLinOut
+                If intI = dgViewLinXS.Rows.Count - 1 Then
+                    dgViewLinXS.Rows(intI).Cells(1).Value = 0
+                    dgViewLinXS.Rows(intI).Cells(2).Value = 0
+                Else
+                    dgViewLinXS.Rows(intI).Cells(1).Value = fdgvAuxLin(intI + 1).sintLinIn
+                    dgViewLinXS.Rows(intI).Cells(2).Value = fdgvAuxLin(intI + 1).sintLinOut
+                End If
             ElseIf intI < intCurrRow Then
             End If
         Next
@@ -235,6 +240,7 @@ Fim:
             ' 14, so rows 0..14 (15 points) are sorted. An input of 0 or less copies no rows, and
             ' the grid stays as it was.
             intNRecs = intNRecs - 1
+            If intNRecs >= dgViewLinXS.Rows.Count Then Throw New ArgumentOutOfRangeException("intNRecs")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", vbCritical)
             Exit Sub
@@ -266,7 +272,7 @@ Fim:
 
         rstLins = gdbTrab.OpenRecordset("XS_Temp", DAO.RecordsetTypeEnum.dbOpenDynaset)
 
-        ' Rows(i) is indexed directly, so the point count must not exceed the grid's row count.
+        ' Rows(i) is indexed directly; an end point past the grid's last row was refused above.
         For i = 0 To intNRecs
             rstLins.AddNew()
             rstLins.Fields("LINI_XS").Value = dgViewLinXS.Rows(i).Cells(1).Value
