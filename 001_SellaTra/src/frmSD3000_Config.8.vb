@@ -167,7 +167,11 @@ Partial Public Class frmSD3000_Config
             Exit Sub
         End If
 
-        dgViewLinRS.Rows(lngLinha).Cells(1).Value = CInt(txtCalReg40004RS.Text)
+        Try
+            dgViewLinRS.Rows(lngLinha).Cells(1).Value = CInt(txtCalReg40004RS.Text)
+        Catch ex As Exception
+            MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     ''' <summary>
@@ -191,6 +195,7 @@ Partial Public Class frmSD3000_Config
             numResp = InputBox("Favor informar o ponto final para ordenação dos valores.", "Ordenação de valores", CStr(15))
             lintMaxPoints = numResp
             lintMaxPoints = lintMaxPoints - 1
+            If lintMaxPoints >= dgViewLinRS.Rows.Count Then Throw New ArgumentOutOfRangeException("numResp")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
             Exit Sub
@@ -273,6 +278,7 @@ Partial Public Class frmSD3000_Config
             numResp = InputBox("Favor informar o ponto final para ordenação decrescente dos valores.", "Ordenação de valores", CStr(15))
             lintMaxPoints = numResp
             lintMaxPoints = lintMaxPoints - 1
+            If lintMaxPoints >= dgViewLinRS.Rows.Count Then Throw New ArgumentOutOfRangeException("numResp")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
             Exit Sub
@@ -348,6 +354,7 @@ Partial Public Class frmSD3000_Config
             numResp = InputBox("Favor informar o ponto final para ordenação dos valores.", "Ordenação de valores", CStr(15))
             lintMaxPoints = numResp
             lintMaxPoints = lintMaxPoints - 1
+            If lintMaxPoints >= dgViewLinRS.Rows.Count Then Throw New ArgumentOutOfRangeException("numResp")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
             Exit Sub
@@ -422,6 +429,7 @@ Partial Public Class frmSD3000_Config
             numResp = InputBox("Favor informar o ponto final para ordenação decrescente dos valores.", "Ordenação de valores", CStr(15))
             lintMaxPoints = numResp
             lintMaxPoints = lintMaxPoints - 1
+            If lintMaxPoints >= dgViewLinRS.Rows.Count Then Throw New ArgumentOutOfRangeException("numResp")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
             Exit Sub
