@@ -357,11 +357,12 @@ Partial Public Class frmI200_Config
 
         strCT01 = My.Application.UICulture.NumberFormat.CurrencyDecimalSeparator
 
-        ' Val reads only a period as the decimal separator and stops at the first character it
-        ' cannot parse, so "1,5" yields 1.
-        sngValTotSP_Al1 = Val(txtTotSP_Al1.Text)
+        ' A numeric text is read with the current culture's decimal separator, the rule IsNumeric
+        ' uses when the form is closed, so "1,5" under a comma culture gives 1.5. Other text goes
+        ' through Val, so an empty box still gives 0.
+        sngValTotSP_Al1 = If(IsNumeric(txtTotSP_Al1.Text), CSng(txtTotSP_Al1.Text), Val(txtTotSP_Al1.Text))
 
-        sngValTotSP_Al2 = Val(txtTotSP_Al2.Text)
+        sngValTotSP_Al2 = If(IsNumeric(txtTotSP_Al2.Text), CSng(txtTotSP_Al2.Text), Val(txtTotSP_Al2.Text))
 
         ' Segregando dado de SP Alarme 1 em um array de 4 posições com dado da convercao de Float para Binário
         Call FunBln_Convert_FloatTo4Bytes(sngValTotSP_Al1, Bytes)
@@ -378,8 +379,7 @@ Partial Public Class frmI200_Config
         byte0x1234 = (Bytes(3) * 256) + Bytes(2)
 
 
-        ' Writes SPT1_W1 and then SPT1_W2. The results of these writes do not change
-        ' blnProgSucess.
+        ' Writes SPT1_W1 and then SPT1_W2. A failed write sets blnProgSucess to False.
         For index = 1 To 2 'O loop envia os 2 bytes 
             strTextoTotSP_Al1 = ""
             strTextoTotSP_Al1 = "SPT1_W" & index
@@ -393,7 +393,7 @@ Partial Public Class frmI200_Config
             End If
 
             If MDBFunInt_UpdateConfigI200(strTextoTotSP_Al1, intVal1Tot) <= 0 Then ' Esta funcao atualiza no arquivo de configuração
-
+                blnProgSucess = False
             End If
 
         Next
@@ -420,7 +420,7 @@ Partial Public Class frmI200_Config
             End If
 
             If MDBFunInt_UpdateConfigI200(strTextoTotSP_Al2, intVal2Tot) <= 0 Then ' Esta funcao atualiza no arquivo de configuração
-
+                blnProgSucess = False
             End If
 
         Next
@@ -689,9 +689,9 @@ erro:
         ' input. The decimal count is always 0 here, so it adds nothing. Enabled with the key
         ' disabled gives 1 Or 4 = 5.
         bytDatReg = CLng(intTotalizador) Or CLng(intNumCasDec * 1) Or intAtuaTecDeslica Or intEntDigDeslica
-        ' The result of this write does not affect the return value.
+        ' A failed write makes the function return False.
         If MDBFunInt_UpdateConfigI200("TOT_CTRL", bytDatReg) <= 0 Then
-
+            blnProgSucess = False
         End If
 
         FunblnSaveDBTot = blnProgSucess
@@ -730,8 +730,11 @@ erro:
         End If
 
         ' The save runs only when both setpoints pass IsNumeric. The form closes afterwards
-        ' whatever the save returns.
-        FunBlnSalvarConfigDB_I200()
+        ' only when the save succeeds.
+        If Not FunBlnSalvarConfigDB_I200() Then
+            MsgBox("Não foi possível salvar os dados da configuração.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
 
         Me.Close()
