@@ -235,6 +235,7 @@ Partial Public Class frmSD3000_Calibracao
             IntReg = dbRst.Fields("Offset").Value
 
         Else
+            dbRst.Close()
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -353,6 +354,7 @@ Partial Public Class frmSD3000_Calibracao
             IntReg = dbRst.Fields("Offset").Value
 
         Else
+            dbRst.Close()
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -417,6 +419,7 @@ Partial Public Class frmSD3000_Calibracao
             IntReg = dbRst.Fields("Offset").Value
             ValDA2 = dbRst.Fields("Valor").Value
         Else
+            dbRst.Close()
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
             Exit Sub
