@@ -215,6 +215,7 @@ Public Class frmI200_MonitoraStatus
                 pintAddress = prec.Fields("Offset").Value
             Else
                 prec.Close()
+                ReDim Preserve gAsyncCmmdSend(lngIndex - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -261,6 +262,7 @@ Public Class frmI200_MonitoraStatus
                 pintAddress = prec.Fields("Offset").Value
             Else
                 prec.Close()
+                ReDim Preserve gAsyncCmmdSend(lngIndex - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -303,6 +305,7 @@ Public Class frmI200_MonitoraStatus
                 pintAddress = prec.Fields("Offset").Value
             Else
                 prec.Close()
+                ReDim Preserve gAsyncCmmdSend(lngIndex - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
@@ -344,6 +347,7 @@ Public Class frmI200_MonitoraStatus
                 pintAddress = prec.Fields("Offset").Value
             Else
                 prec.Close()
+                ReDim Preserve gAsyncCmmdSend(lngIndex - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Return
             End If
