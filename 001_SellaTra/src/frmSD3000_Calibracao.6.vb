@@ -18,12 +18,6 @@ Partial Public Class frmSD3000_Calibracao
             Exit Sub
         End If
 
-        'Ajusta Índice de Gerenciamento Assincrono
-        lngTotCommAsync = UBound(gAsyncCmmdSend) + 1
-        ' Reached only when bit 0 of gintOnLineStatus is set. Grows the shared send queue by one,
-        ' keeping earlier entries, and lngTotCommAsync holds the new top index.
-        ReDim Preserve gAsyncCmmdSend(lngTotCommAsync)
-
         'Declara Variaveis auxiliares
         Dim ValCanal4 As Integer
         Dim iEquip As Integer = 0
@@ -109,6 +103,7 @@ Partial Public Class frmSD3000_Calibracao
 
         Else
             dbRst.Close()
+            ReDim Preserve gAsyncCmmdSend(lngTotCommAsync - 1)
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -153,10 +148,6 @@ Partial Public Class frmSD3000_Calibracao
             Exit Sub
         End If
 
-        'Ajusta Índice de Gerenciamento Assincrono
-        lngTotCommAsync = UBound(gAsyncCmmdSend) + 1
-        ReDim Preserve gAsyncCmmdSend(lngTotCommAsync)
-
         'Declara Variaveis auxiliares
         Dim ValFitodigi As Integer
         Dim iEquip As Integer = 0
@@ -179,7 +170,7 @@ Partial Public Class frmSD3000_Calibracao
             'Obtém Registro e Valor lido
             IntReg = dbRst.Fields("Offset").Value
             ' Like the other read handlers, this shows the value stored in the database row. No
-            ' read request is placed in the queue slot reserved above.
+            ' read request is queued.
             ValFitodigi = dbRst.Fields("Valor").Value
         Else
             dbRst.Close()
@@ -236,6 +227,7 @@ Partial Public Class frmSD3000_Calibracao
 
         Else
             dbRst.Close()
+            ReDim Preserve gAsyncCmmdSend(lngTotCommAsync - 1)
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -274,10 +266,6 @@ Partial Public Class frmSD3000_Calibracao
             'Sai do Procedimento
             Exit Sub
         End If
-
-        'Ajusta Índice de Gerenciamento Assincrono
-        lngTotCommAsync = UBound(gAsyncCmmdSend) + 1
-        ReDim Preserve gAsyncCmmdSend(lngTotCommAsync)
 
         'Declara Variaveis auxiliares
         Dim ValErro As Integer
@@ -355,6 +343,7 @@ Partial Public Class frmSD3000_Calibracao
 
         Else
             dbRst.Close()
+            ReDim Preserve gAsyncCmmdSend(lngTotCommAsync - 1)
 
             'Nenhum equipamento cadastrado 
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
@@ -393,10 +382,6 @@ Partial Public Class frmSD3000_Calibracao
             'Sai do Procedimento
             Exit Sub
         End If
-
-        'Ajusta Índice de Gerenciamento Assincrono
-        lngTotCommAsync = UBound(gAsyncCmmdSend) + 1
-        ReDim Preserve gAsyncCmmdSend(lngTotCommAsync)
 
         'Declara Variaveis auxiliares
         Dim ValDA2 As Integer
