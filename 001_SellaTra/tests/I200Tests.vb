@@ -3,7 +3,7 @@ Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class I200Tests
-    ''' <summary>Edits made offline go to I200_Config on leaving the Config node; File › Save As keeps them.</summary>
+    ''' <summary>Edits made offline go to I200_Config on leaving the Config node (a setpoint typed with a decimal comma under a comma culture keeps its fraction); File › Save As keeps them.</summary>
     <Fact>
     Public Sub ConfigEditsGoToTrabAndSavedFile()
         Said.Clear()
@@ -11,8 +11,16 @@ Public Class I200Tests
         SelectNode("nCConfig")
         Dim c = MyProject.Forms.frmI200_Config
         c.nUpDowIndMax.Value = 500 : c.nUpDowIndMin.Value = -20 : c.cmbTipoSensor.SelectedIndex = 2
-        SelectNode("nVizualizarStatus")
+        Dim ci = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            c.txtTotSP_Al1.Text = "1,5"
+            SelectNode("nVizualizarStatus")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ci
+        End Try
         Assert.Empty(Said)
+        Assert.Equal(16320, Cfg("I200_Config", "SPT1_W1")) ' 1.5 as a float is &H3FC00000
         Assert.Equal(500, Cfg("I200_Config", "IH01"))
         Assert.Equal(65516, Cfg("I200_Config", "IL01"))
         Assert.Equal(2, Cfg("I200_Config", "TS01"))
