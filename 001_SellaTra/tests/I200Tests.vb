@@ -31,7 +31,7 @@ Public Class I200Tests
         CloseFile()
     End Sub
 
-    ''' <summary>Two decimals and back to none rescale the root-extraction limit there and back, so RQ_LIM_H keeps its value.</summary>
+    ''' <summary>Two decimals and back to none rescale the root-extraction limit there and back, so RQ_LIM_H keeps its value; at three decimals a linearization output of 10 stays (outputs may go to ±30).</summary>
     <Fact>
     Public Sub DecimalPointChangeRescalesRootLimit()
         NewFile(10)
@@ -43,6 +43,11 @@ Public Class I200Tests
         c.cmbPontoDecimal.SelectedIndex = 0
         SelectNode("nVizualizarStatus")
         Assert.Equal(50, Cfg("I200_Config", "RQ_LIM_H"))
+        SelectNode("nCConfig")
+        c = MyProject.Forms.frmI200_Config
+        c.dgViewLin.Rows(1).Cells(2).Value = 10 ' LIN_OUT_01
+        Dlg(Sub() c.cmbPontoDecimal.SelectedIndex = 3)
+        Assert.Equal(10.0, CDbl(c.dgViewLin.Rows(1).Cells(2).Value))
         CloseFile()
     End Sub
 
