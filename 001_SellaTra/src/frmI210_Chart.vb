@@ -287,10 +287,10 @@ Public Class frmI210_Chart
             MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
-            ' Only the hour, minute and second parts are used, so whole days drop out. For
-            ' example, a 1 day 2 hours span selects Horas with value 2. Checking a radio button or
-            ' changing an up-down value fires its handler, which reruns SubUpdateScalaTempoX.
-            ldtSpanPageAxisX = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' The whole span is used, so a span of one day or more selects Dias. Checking a radio
+            ' button or changing an up-down value fires its handler, which reruns
+            ' SubUpdateScalaTempoX.
+            ldtSpanPageAxisX = dtpTimeFinal.Value - dtpTimeInicial.Value
 
             If Math.Abs(ldtSpanPageAxisX.Days) > 0 Then
                 optDias.Checked = True
@@ -464,7 +464,7 @@ Public Class frmI210_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             'Update preview chart
-            ldtSpanPageAxisX = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ldtSpanPageAxisX = ldtSpan
 
             If Math.Abs(ldtSpanPageAxisX.Days) > 0 Then
                 optDias.Checked = True
@@ -655,7 +655,8 @@ Public Class frmI210_Chart
         Dim sint_varredura As Integer  ''Index
         Dim Sequencia As Integer ''Número de sequencia dados armazenados
 
-        Dim rstDadosHistorico As DAO.Recordset
+        Dim rstDadosHistorico As DAO.Recordset = Nothing
+        Dim ldbHistorico As DAO.Database = Nothing
         Dim strSQL As String
         Dim sgl_data As Single
         Dim intDeviceID As Integer
@@ -673,7 +674,8 @@ Public Class frmI210_Chart
         sint_varredura_cont = 0
         strPathFileHistorico = gstructDadosTrend.strPathFileHistoricoTrend
 
-        With DAODBEngine_definst.OpenDatabase(strPathFileHistorico)
+        ldbHistorico = DAODBEngine_definst.OpenDatabase(strPathFileHistorico)
+        With ldbHistorico
             ' The ascending IndexTotal order makes MoveLast land on the newest row.
             strSQL = "SELECT * FROM I210_grafico ORDER BY IndexTotal ASC;"
             rstDadosHistorico = .OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
@@ -757,10 +759,12 @@ Public Class frmI210_Chart
 
             rstDadosHistorico.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             rstDadosHistorico.Close()
+            rstDadosHistorico = Nothing
 
 
             .Close()
         End With
+        ldbHistorico = Nothing
         ' In Scroll Bar mode (index 3) the sample is still written but the chart is not reloaded,
         ' which keeps the scrolled view stable. In all other modes the scroll bar is hidden and
         ' the chart is reloaded.
@@ -842,6 +846,8 @@ Public Class frmI210_Chart
         Exit Function
 
 Errhandle:
+        If Not rstDadosHistorico Is Nothing Then rstDadosHistorico.Close()
+        If Not ldbHistorico Is Nothing Then ldbHistorico.Close()
 
     End Function
 
@@ -890,10 +896,14 @@ Errhandle:
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
+            NlineSaida.Values.Clear()
             NlineSaida.Values.FillFromDataTable(dtbAquisicao, "Saida")
+            NlineSaida.XValues.Clear()
             NlineSaida.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dtbAquisicao, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
             AjusteScalaEixos()
@@ -1003,10 +1013,14 @@ Errhandle:
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
+            NlineSaida.Values.Clear()
             NlineSaida.Values.FillFromDataTable(dtbAquisicao, "Saida")
+            NlineSaida.XValues.Clear()
             NlineSaida.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dtbAquisicao, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dtbAquisicao, "Date_Time")
 
             AjusteScalaEixos()
@@ -1351,9 +1365,9 @@ Errhandle:
                     ldbDbRecordSet.MoveLast()
                 End If
                 ldbDbRecordSet.Close()
-                ldbDbData.Close()
 
             End If
+            ldbDbData.Close()
             Application.UseWaitCursor = False
 
         Catch ex As Exception
