@@ -426,8 +426,7 @@ Public Class frmI210_Explorer
 
     End Sub
     ''' <summary>
-    ''' This shows or hides every menu item together. Right-clicking a Tela node does not call it,
-    ''' so those items keep the visibility set by the previous call.
+    ''' This shows or hides every menu item together.
     ''' </summary>
     Private Sub Sub_HabilitaDesabilitaMenuPopUp(ByVal pblnControl As Boolean)
 
