@@ -37,16 +37,15 @@ Partial Public Class frmI210_Config
             'cria os campos da tabela temporária
             fldTemp = New Field
             fldTemp.Name = ("LININ")
-            ' dbInteger is a 2-byte integer, so values outside -32768 to 32767 make Update fail,
-            ' and the outer handler reports it.
-            fldTemp.Type = DataTypeEnum.dbInteger
-            fldTemp.Size = 2
+            ' dbSingle is a 4-byte floating-point field, so the decimals of each point are kept.
+            fldTemp.Type = DataTypeEnum.dbSingle
+            fldTemp.Size = 4
             tblDefTemp.Fields.Append((fldTemp))
 
             fldTemp = New Field
             fldTemp.Name = ("LINOUT")
-            fldTemp.Type = DataTypeEnum.dbInteger
-            fldTemp.Size = 2
+            fldTemp.Type = DataTypeEnum.dbSingle
+            fldTemp.Size = 4
             tblDefTemp.Fields.Append((fldTemp))
 
             gdbTrab.TableDefs.Append((tblDefTemp))
@@ -119,14 +118,14 @@ Partial Public Class frmI210_Config
             'cria os campos da tabela temporária
             fldTemp = New Field
             fldTemp.Name = ("LININ")
-            fldTemp.Type = DataTypeEnum.dbInteger
-            fldTemp.Size = 2
+            fldTemp.Type = DataTypeEnum.dbSingle
+            fldTemp.Size = 4
             tblDefTemp.Fields.Append((fldTemp))
 
             fldTemp = New Field
             fldTemp.Name = ("LINOUT")
-            fldTemp.Type = DataTypeEnum.dbInteger
-            fldTemp.Size = 2
+            fldTemp.Type = DataTypeEnum.dbSingle
+            fldTemp.Size = 4
             tblDefTemp.Fields.Append((fldTemp))
 
             gdbTrab.TableDefs.Append((tblDefTemp))
