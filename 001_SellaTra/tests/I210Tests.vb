@@ -29,11 +29,39 @@ Public Class I210Tests
     <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         IM111Tests.Table("I210/V1", "I210", Tv, Function() F.frmI210_Config)
+        ' Sorting by LIN_IN and by LIN_OUT keeps the decimals of each point.
+        NewFile("I210/V1")
+        SelectNode(Tv(), "nCConfig")
+        Dim c = F.frmI210_Config, g = c.dgViewLin
+        c.cmbPontoDecimal.SelectedIndex = 2
+        g.Rows(0).Cells(1).Value = 2.25 : g.Rows(0).Cells(2).Value = 1.5 : g.Rows(1).Cells(1).Value = 1.75 : g.Rows(1).Cells(2).Value = 2.5
+        IM111Tests.Press(c.cmdOrdenarCrescenteLININ, "2")
+        Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
+        IM111Tests.Press(c.cmdOrdenarCrescenteLINOUT, "2")
+        Assert.Equal({2.25, 1.5, 1.75, 2.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
+        CloseFile()
     End Sub
 
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         IM111Tests.Graph("I210/V1", Tv, Function() F.frmI210_Config)
+        ' End and start points typed several points lower or higher show exactly that range.
+        NewFile("I210/V1")
+        SelectNode(Tv(), "nCConfig")
+        Dim n = {0, 0, 0, 0, 0}
+        IM111Tests.Press(F.frmI210_Config.cmdLinAnaGrafico, answer:=Sub(d) d.BeginInvoke(New Action(Sub()
+                Dim r = F.frmI210_RepGrafLin
+                Try
+                    r.nUDNumFinalReg.Value = 5 : n(0) = r.dgViewLin.Rows.Count
+                    r.nUDNumFinalReg.Value = 8 : n(1) = r.dgViewLin.Rows.Count
+                    r.nUDNumInicialReg.Value = 4 : n(2) = r.dgViewLin.Rows.Count
+                    r.nUDNumInicialReg.Value = 1 : n(3) = r.dgViewLin.Rows.Count : n(4) = CInt(r.dgViewLin.Rows(0).Cells(0).Value)
+                Finally
+                    r.cmdCancelar.PerformClick()
+                End Try
+            End Sub)))
+        Assert.Equal({5, 8, 5, 8, 1}, n)
+        CloseFile()
     End Sub
 
     <Fact>
