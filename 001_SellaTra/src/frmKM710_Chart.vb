@@ -220,9 +220,9 @@ Public Class frmKM710_Chart
                 If chkSaida.Checked Then txtSaida.Text = rst.Fields("Saida").Value Else txtSaida.Text = String.Empty
                 txtAxisX.Text = DateScroll.ToString
             End If
-            rst.Close()
-            Db.Close()
         End If
+        rst.Close()
+        Db.Close()
 
         ' The cursor boxes are refreshed in every mode. The horizontal cursor holds an X value,
         ' shown as a date.
@@ -325,8 +325,9 @@ Public Class frmKM710_Chart
 
             ' every time the paging view changes, update the paging view in the control.
             dtimeIniciR1 = pagingView.Begin
-            ' Writing a picker whose value changes fires its ValueChanged handler, which rebuilds
-            ' the view from the picker values.
+            ' fblnControlChart is held True while the pickers are written, so their ValueChanged
+            ' handlers do not rebuild the view from the picker values.
+            fblnControlChart = True
             dtpDataInicial.Value = pagingView.Begin
             dtpTimeInicial.Value = pagingView.Begin
 
@@ -334,6 +335,7 @@ Public Class frmKM710_Chart
 
             dtpDataFinal.Value = pagingView.Begin + tsTempInterval
             dtpTimeFinal.Value = pagingView.Begin + tsTempInterval
+            fblnControlChart = False
 
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -341,6 +343,7 @@ Public Class frmKM710_Chart
 
             chartControl.Refresh()
         Catch ex As System.Exception
+            fblnControlChart = False
             MsgBox("Internal error!", MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -554,8 +557,8 @@ Public Class frmKM710_Chart
 
         intIndex = 0
 
-        ' Any runtime error jumps to ErrorHandler, which returns at once, so every step after the
-        ' failing one is skipped.
+        ' Any runtime error jumps to ErrorHandler, which closes the history file and returns, so
+        ' every step after the failing one is skipped.
         On Error GoTo ErrorHandler
 
         intIndexTotal = 0
@@ -729,7 +732,11 @@ Public Class frmKM710_Chart
 
         Exit Function
 ErrorHandler:
-        Exit Function
+        Resume LiberaRecursos
+LiberaRecursos:
+        On Error Resume Next
+        rst.Close()
+        db.Close()
     End Function
 
     Private Sub frmKM710_Chart_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -770,7 +777,9 @@ ErrorHandler:
         NlineEntrada.XValues.Clear()
         NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
+        NlineSaida.Values.Clear()
         NlineSaida.Values.FillFromDataTable(dt, "Saida")
+        NlineSaida.XValues.Clear()
         NlineSaida.XValues.FillFromDataTable(dt, "Date_Time")
         'Nova modificação em 02 de julho de 2013
         AjusteScalaEixos()
@@ -855,7 +864,9 @@ ErrorHandler:
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineSaida.Values.Clear()
             NlineSaida.Values.FillFromDataTable(dt, "Saida")
+            NlineSaida.XValues.Clear()
             NlineSaida.XValues.FillFromDataTable(dt, "Date_Time")
             ' Range AxisPrimaryX
             AjusteScalaEixos()
@@ -1212,8 +1223,8 @@ ErrorHandler:
                     rst.MoveLast()
                 End If
                 rst.Close()
-                Db.Close()
             End If
+            Db.Close()
             Application.UseWaitCursor = False
         Catch ex As System.Exception
             Application.UseWaitCursor = False
@@ -1569,11 +1580,11 @@ ErrorHandler:
 
     End Sub
     Private Sub optHoras_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optHoras.CheckedChanged
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
     Private Sub optDias_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optDias.CheckedChanged
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
     Private Sub dtpDataFinal_CausesValidationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataFinal.CausesValidationChanged
