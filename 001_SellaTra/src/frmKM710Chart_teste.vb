@@ -35,6 +35,8 @@ Partial Public Class frmKM710Chart_teste
 
     Private fInitDateTime As Date
 
+    ' Set while the scroll bar reloads the chart, so UpdateAxis keeps the page the user scrolled to.
+    Private fblnScrollUpdate As Boolean = False
 
     ''' <summary>
     ''' Appends one scan to KM710_grafico in the chosen history file, then redraws the chart from
@@ -108,12 +110,14 @@ Partial Public Class frmKM710Chart_teste
         Sub_GetIDandNomeEqui(varFunRet, strTipoEquip)   'Tipo defined by user into "Geral"
         Rs.Fields("Tipo_Equip").Value = varFunRet
 
-        ' Any error before this point jumps to L0 and skips the chart refresh and the form
-        ' hand-off below.
+        ' Any error before this point jumps to L0, which closes the file and returns False, and
+        ' skips the chart refresh and the form hand-off below.
         Rs.Update()
 
         Rs.Close()
+        Rs = Nothing
         Db.Close()
+        Db = Nothing
 
         ' The DAO database is closed first, so the file is released before SubUpdateKM710Chart
         ' opens it again through OLE DB.
@@ -172,9 +176,12 @@ Partial Public Class frmKM710Chart_teste
             frmMain.tmrFormShow.Enabled = True
         End If
 
+        FunblnUpdateChartKM710 = True
         Exit Function
 
 L0:
+        If Not Rs Is Nothing Then Rs.Close()
+        If Not Db Is Nothing Then Db.Close()
 
     End Function
 
@@ -197,7 +204,7 @@ L0:
     End Sub
 
     Private Sub UpdateAxis(Optional ByRef pDT_Inicial As DataTable = Nothing)
-        If m_Chart Is Nothing Then
+        If m_Chart Is Nothing Or fblnScrollUpdate Then
             Return
         End If
         Dim StartDateTime As DateTime
@@ -207,9 +214,9 @@ L0:
             ' Rows(1) needs at least two rows. A shorter table throws IndexOutOfRangeException,
             ' which is caught, so the paging view is left as it was.
             StartDateTime = pDT_Inicial.Rows(1)("Date_Time")
-            ' TimeSpan.Minutes is only the minutes part of the span, from 0 to 59. For example, 1
-            ' h 0 min 30 s gives 0 and 2 h 5 min gives 5.
-            a = (CDate(pDT_Inicial.Rows(pDT_Inicial.Rows.Count - 1)("Date_Time")) - CDate(pDT_Inicial.Rows(1)("Date_Time"))).Minutes
+            ' TimeSpan.TotalMinutes is the whole span in minutes. For example, 1 h 0 min 30 s
+            ' gives 60.5 and 2 h 5 min gives 125.
+            a = (CDate(pDT_Inicial.Rows(pDT_Inicial.Rows.Count - 1)("Date_Time")) - CDate(pDT_Inicial.Rows(1)("Date_Time"))).TotalMinutes
             ' Under a minute of span and fewer than 60 rows, the page size is read as seconds, not
             ' minutes. For example, a value of 2 gives a 2 s window instead of 2 min.
             If (a < 1) And pDT_Inicial.Rows.Count < 60 Then
@@ -236,7 +243,7 @@ L0:
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = ShowScrollbarCheckBox.Checked
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
 
-            chartControl.Controller.Tools.Add(New NAxisScrollTool())
+            AddAxisScrollToolOnce(chartControl)
 
             ' Update
             chartControl.Refresh()
@@ -401,7 +408,12 @@ L0:
     ''' scrollbar value is read back as an OLE Automation date for the picker.
     ''' </summary>
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        Call SubUpdateKM710Chart()
+        fblnScrollUpdate = True
+        Try
+            Call SubUpdateKM710Chart()
+        Finally
+            fblnScrollUpdate = False
+        End Try
         AjusteScalaEixos()
         MostrarMarcador_Valor(NlineEntrada, chkMarcador.Checked, chkValor.Checked)
         StartDateTimePicker.Value = DateTime.FromOADate(m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Value)
@@ -469,7 +481,9 @@ L0:
         NlineEntrada.Values.FillFromDataTable(myData, "Entrada")
         NlineEntrada.XValues.Clear()
         NlineEntrada.XValues.FillFromDataTable(myData, "Date_Time")
+        NlineSaida.Values.Clear()
         NlineSaida.Values.FillFromDataTable(myData, "Saida")
+        NlineSaida.XValues.Clear()
         NlineSaida.XValues.FillFromDataTable(myData, "Date_Time")
 
         ' Update the chart data
