@@ -450,7 +450,7 @@ L0:
             Case 2
                 ' Accepted reading 995 to 1005, i.e. 9.95 to 10.05 V.
                 sngAuxFloat = (1000 - pintValor) / 100
-                If sngAuxFloat > 0.05 Or sngAuxFloat < -0.05 Then
+                If sngAuxFloat > 0.05F Or sngAuxFloat < -0.05F Then
                     txtSpan10V.BackColor = DefColorError
                 Else
                     txtSpan10V.BackColor = DefColorOK
@@ -467,7 +467,7 @@ L0:
             Case 3
                 ' Accepted reading 395 to 405, i.e. 3.95 to 4.05 mA.
                 sngAuxFloat = (400 - pintValor) / 100
-                If sngAuxFloat > 0.05 Or sngAuxFloat < -0.05 Then
+                If sngAuxFloat > 0.05F Or sngAuxFloat < -0.05F Then
                     txtSpan4mA.BackColor = DefColorError
                 Else
                     txtSpan4mA.BackColor = DefColorOK
@@ -483,7 +483,7 @@ L0:
             Case 4
                 ' Accepted reading 1995 to 2005, i.e. 19.95 to 20.05 mA.
                 sngAuxFloat = (2000 - pintValor) / 100
-                If sngAuxFloat > 0.05 Or sngAuxFloat < -0.05 Then
+                If sngAuxFloat > 0.05F Or sngAuxFloat < -0.05F Then
                     txtSpan20mA.BackColor = DefColorError
                 Else
                     txtSpan20mA.BackColor = DefColorOK
