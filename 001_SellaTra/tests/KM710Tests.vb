@@ -3,7 +3,7 @@ Imports SellaTra.Tests.ModelJobs
 
 <Collection("Program")>
 Public Class KM710Tests
-    ''' <summary>frmKM710_ConfigR "Sair" writes its fields into KM710_Config; File › Save As keeps them.</summary>
+    ''' <summary>frmKM710_ConfigR "Sair" writes its fields into KM710_Config (relay "OU" with no box ticked keeps the stored FRA, not the SEG value); File › Save As keeps them.</summary>
     <Fact>
     Public Sub ConfigSairWritesTrabAndSavedFile()
         Said.Clear()
@@ -11,8 +11,14 @@ Public Class KM710Tests
         SelectNode("nCConfig")
         Dim c = MyProject.Forms.frmKM710_ConfigR
         c.nUpDowEnIndMax.Value = 800 : c.nUpDowEnIndMin.Value = -50
+        Dim fra = Cfg("KM710_Config", "FRA")
+        c.nUDValorSeg.Value = 7 : c.optReleSaidaOU.Checked = True
+        For Each b In {c.chkSaidaRele_EntDig, c.chkReleSaida_ValSeg, c.chkReleSaida_ModManual, c.chkReleSaida_VSetPoint}
+            b.Checked = False
+        Next
         Dlg(Sub() c.cmdSair.PerformClick())
         Assert.Equal(800, Cfg("KM710_Config", "IHCI"))
+        Assert.Equal(fra, Cfg("KM710_Config", "FRA"))
         Assert.Equal(65486, Cfg("KM710_Config", "ILCI"))
         Dim f = Path.GetFullPath("km710a.lannetor")
         File.Delete(f)
@@ -78,7 +84,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading; serial number written and read back; voltage and current output steps sent; Gerenciador opens the user manager.</summary>
+    ''' <summary>Calibration: a wrong password keeps the steps hidden; "Span 5V" shows the instrument's reading (4.95 V, at the border, is accepted); serial number written and read back; voltage and current output steps sent; Gerenciador opens the user manager.</summary>
     <Fact>
     Public Sub CalibrationSpan5VAndSerial()
         Said.Clear()
@@ -88,6 +94,10 @@ Public Class KM710Tests
             Click(c.cmdSpan5V)
             RunQueue()
             Assert.Equal("5", c.txtSpan5V.Text)
+            Regs(&HCA04, v:=495)
+            Click(c.cmdSpan5V)
+            RunQueue()
+            Assert.Equal(DefColorOK, c.txtSpan5V.BackColor)
             c.nUDSerial.Value = 2468
             Click(c.cmdEnviarSerial)
             RunQueue()
