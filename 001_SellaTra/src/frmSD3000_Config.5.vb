@@ -739,8 +739,8 @@ ExceptionHandler:
                         sngMinAux = 300S
                         strAux = ".00"
                     Case 3S
-                        sngMaxAux = -3S
-                        sngMinAux = 3S
+                        sngMaxAux = -30S
+                        sngMinAux = 30S
                         strAux = ".000"
                 End Select
 
