@@ -212,11 +212,10 @@ Partial Public Class frmPSM750
         dbsWork = gdbTrab.OpenRecordset(strSql, DAO.RecordsetTypeEnum.dbOpenDynaset)
         If Not dbsWork.EOF Then
             If (Not IsDBNull(dbsWork.Fields("Valor").Value)) Then
-                Return CInt(dbsWork.Fields("Valor").Value)
-            Else : Return 0
+                Funcao = CInt(dbsWork.Fields("Valor").Value)
             End If
-        Else : dbsWork.Close()
         End If
+        dbsWork.Close()
         Return Funcao
     End Function
     Private Sub SubSetValue(ByVal pintOffset As Integer, ByVal pintValor As Integer)
