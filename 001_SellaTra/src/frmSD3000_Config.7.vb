@@ -147,9 +147,13 @@ Fim:
                   & " " & intOut + 1 & " " & GetStrings(535 + gintLanguage) _
                   & " " & Me.dgViewLinXS.Columns(1).HeaderText & ". " & GetStrings(536 + gintLanguage), _
                   MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        ' CInt throws if the reading text is not numeric. This happens only after the user has
+        ' A reading that is not numeric, or no current row, is refused only after the user has
         ' answered Yes.
-        Me.dgViewLinXS.Rows(intOut).Cells(1).Value = CInt(txtCalReg40003XS.Text)
+        Try
+            Me.dgViewLinXS.Rows(intOut).Cells(1).Value = CInt(txtCalReg40003XS.Text)
+        Catch ex As Exception
+            MsgBox("Valor não válido! Não é possível executar a operação.", MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     ''' <summary>
@@ -335,6 +339,7 @@ Fim:
         Try
             intNRecs = InputBox("Favor informar o ponto final para ordenação dos valores.", "Ordenação de valores", 15)
             intNRecs = intNRecs - 1
+            If intNRecs >= dgViewLinXS.Rows.Count Then Throw New ArgumentOutOfRangeException("intNRecs")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", vbCritical)
             Exit Sub
@@ -397,6 +402,7 @@ Fim:
         Try
             intNRecs = InputBox("Favor informar o ponto final para ordenação decrescente dos valores.", "Ordenação de valores", 15)
             intNRecs = intNRecs - 1
+            If intNRecs >= dgViewLinXS.Rows.Count Then Throw New ArgumentOutOfRangeException("intNRecs")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", vbCritical)
             Exit Sub
@@ -459,6 +465,7 @@ Fim:
         Try
             intNRecs = InputBox("Favor informar o ponto final para ordenação decrescente dos valores.", "Ordenação de valores", 15)
             intNRecs = intNRecs - 1
+            If intNRecs >= dgViewLinXS.Rows.Count Then Throw New ArgumentOutOfRangeException("intNRecs")
         Catch ex As Exception
             MsgBox("Valor não válido! Não é possível executar a operação.", vbCritical)
             Exit Sub
