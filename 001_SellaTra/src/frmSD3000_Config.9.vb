@@ -37,6 +37,7 @@ Partial Public Class frmSD3000_Config
             If Not lrst.EOF Then
                 Temp_Off = lrst.Fields("Offset").Value
             Else
+                ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
@@ -78,6 +79,7 @@ Partial Public Class frmSD3000_Config
             If Not lrst.EOF Then
                 Temp_Off = lrst.Fields("Offset").Value
             Else
+                ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
@@ -254,6 +256,7 @@ Partial Public Class frmSD3000_Config
                 ' The trackbar is read only once the SRET row exists, so RetVal stays 0 otherwise.
                 RetVal = Me.trbRetVal.Value
             Else
+                ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
             End If
