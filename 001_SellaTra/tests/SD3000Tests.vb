@@ -368,7 +368,7 @@ Public Class SD3000Tests
                 Assert.Equal("10/1 20/2 30/3 0/0", rows())
                 b("cmd?_MoveDownLine", "")
                 Assert.Equal("10/1 30/3 20/2 0/0", rows())
-                For Each s In {"x", "3"} : b("cmdOrdenarDecrescenteLIN_?", s) : Next ' a non-numeric end point is refused
+                For Each s In {"x", "99", "3"} : b("cmdOrdenarDecrescenteLIN_?", s) : Next ' a non-numeric end point or one past the 50 rows is refused
                 Assert.Equal("30/3 20/2 10/1 0/0", rows())
                 Dim v = If(t = "XS", "7", "8")
                 Assert.True(Run(Function() cfg.Controls.Find("txtCalReg4000" & If(t = "XS", "3XS", "4RS"), True)(0).Text = v))
@@ -376,7 +376,7 @@ Public Class SD3000Tests
                 b("cmdAddValor?", "")
                 Assert.Equal("30/3 20/2 10/1 " & v & "/0", rows())
             Next
-            Assert.Equal(2, ModelJobs.Said.Skip(n).Count(Function(s) s.StartsWith("Valor não válido")))
+            Assert.Equal(4, ModelJobs.Said.Skip(n).Count(Function(s) s.StartsWith("Valor não válido")))
             Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
             Assert.Equal({30.0, 7, 30, 8}, {"LINIXS01", "LINIXS04", "LINIRS01", "LINIRS04"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
         End Sub)
