@@ -36,7 +36,7 @@ Public Class PSM750Tests
         End Using
     End Sub
 
-    ''' <summary>The password unlocks calibration; AD zero writes its register; the serial number is written and read back; offline the buttons queue nothing.</summary>
+    ''' <summary>The password unlocks calibration; AD zero writes its register; the serial number is written and read back; an empty password writes 0; offline the buttons queue nothing.</summary>
     <Fact>
     Public Sub AdZeroAndSerialNumber()
         Said.Clear()
@@ -63,6 +63,10 @@ Public Class PSM750Tests
             Click(f.cmdLerSerial)
             RunQueue()
             Assert.Equal(777D, f.nUDSerial.Value)
+            f.txtSenha.Text = ""
+            Click(f.cmdConfSenha)
+            RunQueue()
+            Assert.Equal(0, Regs(28)(0)) ' an empty password is written as 0, two data bytes
             CloseFile()
         End Using
     End Sub
