@@ -35,7 +35,7 @@ Partial Public Class frmSD3000_Chart
             Me.MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
-            difTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            difTime = dtpTimeFinal.Value - dtpTimeInicial.Value
             If Abs(difTime.Days) > 0 Then
                 optDias.Checked = True
                 nUDDias.Value = difTime.Days
@@ -152,7 +152,9 @@ Partial Public Class frmSD3000_Chart
             ElseIf dif.Minutes > 0 Then
                 m_Axis = New NDateTimeAxisPagingView(dataInicial, New Nevron.NDateTimeSpan(Fix(dif.Minutes), NDateTimeUnit.Minute))
                 m_Axis.Enabled = True
-
+            Else
+                m_Axis = New NDateTimeAxisPagingView(dataInicial, New Nevron.NDateTimeSpan(Fix(dif.Seconds), NDateTimeUnit.Second))
+                m_Axis.Enabled = True
 
             End If
 
@@ -166,7 +168,7 @@ Partial Public Class frmSD3000_Chart
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
-            difTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            difTime = dataFinal - dataInicial
             If Abs(difTime.Days) > 0 Then
                 optDias.Checked = True
                 nUDDias.Value = difTime.Days
@@ -282,8 +284,11 @@ Partial Public Class frmSD3000_Chart
         precordSet.Close()
         pdataBase.Close()
 
+        FunblnUpdateWithZeroWhenStopEnd = True
         Exit Function
 L0:
+        Sub_FechaRecordset(precordSet)
+        If Not pdataBase Is Nothing Then pdataBase.Close()
 
     End Function
 
