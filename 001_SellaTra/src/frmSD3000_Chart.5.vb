@@ -188,6 +188,7 @@ Partial Public Class frmSD3000_Chart
 
         prDAOmdbRecordSetGraf.Close()
         m_mdbDatabase.Close()
+        m_mdbDatabase = Nothing
 
         ' With entry 3 selected the data is not reloaded; the X scrollbar is shown and the chart
         ' repainted as it stands. New rows appear only after another entry is chosen.
@@ -310,6 +311,8 @@ Partial Public Class frmSD3000_Chart
         Exit Function
 
 Err_Function:
+        Sub_FechaRecordset(prDAOmdbRecordSetGraf)
+        If Not m_mdbDatabase Is Nothing Then m_mdbDatabase.Close()
 
     End Function
 
