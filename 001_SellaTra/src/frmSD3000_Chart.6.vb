@@ -153,8 +153,8 @@ Partial Public Class frmSD3000_Chart
             Dim ts2 As TimeSpan
             ' The page width is the largest whole unit of the span, and ts.Hours and ts.Minutes
             ' are components, not totals. They equal the totals here only because the earlier
-            ' branches already failed. A span under one minute matches no branch, so x stays
-            ' Nothing when assigned to the axis.
+            ' branches already failed. A span under one minute gets a disabled paging view and
+            ' no scrollbar.
             If ts.Days > 0 Then
                 ts2 = New TimeSpan(0, ts.Days, 0) 'Se lo spazio viene impostato maggiore di un giorno
 
@@ -184,10 +184,13 @@ Partial Public Class frmSD3000_Chart
                 x.SmallChange = New Nevron.NDateTimeSpan(CLng(Fix((ts.Minutes * 60) / 20)), Nevron.NDateTimeUnit.Second)
                 x.Enabled = True
                 x.AutoSmallChange = True
+            Else
+                x = New Nevron.Chart.NDateTimeAxisPagingView(fecha_i, New Nevron.NDateTimeSpan(Fix(ts.Seconds), Nevron.NDateTimeUnit.Second))
+                x.Enabled = False
             End If
 
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = x
-            m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = True
+            m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.Visible = x.Enabled
             m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
@@ -228,6 +231,7 @@ Partial Public Class frmSD3000_Chart
         Catch ex As System.Exception
 
             fblnControlChart = False
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
 
