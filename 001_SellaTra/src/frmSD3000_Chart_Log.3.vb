@@ -304,6 +304,8 @@ Partial Public Class frmSD3000_Chart_Log
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim intequi As Integer
         Dim strnameeq As String
+        Dim m_DBD As DAO.Database = Nothing
+        Dim rset As DAO.Recordset = Nothing
 
         ' Any exception is swallowed, so a failed open or query shows no message and stops filling
         ' the remaining text boxes.
@@ -331,7 +333,10 @@ Partial Public Class frmSD3000_Chart_Log
             struct = DateTime.FromOADate(axis.ScrollBar.Value)
 
 
-            Dim m_DBD As DAO.Database
+            ' Logged values are read only while the fourth interactivity tool entry is selected.
+            ' Other entries just refresh the series and the cursor text.
+            If InteractivityToolComboBox.SelectedIndex = 3 Then
+
             m_DBD = UpgradeSupport.DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
             ' The table is the equipment name plus "_Log", so "Eq1" reads Eq1_Log. Sequencia is
@@ -340,12 +345,7 @@ Partial Public Class frmSD3000_Chart_Log
             ' when the stored text uses the same culture format and the same second.
             Dim strSql As String = "SELECT * FROM " & strnameeq & "_Log WHERE Sequencia = " & gstrFilePathLOG & " AND date_Time_Text = '" & struct.ToString & "';"
 
-            Dim rset As DAO.Recordset
             rset = m_DBD.OpenRecordset(strSql, DAO.RecordsetTypeEnum.dbOpenDynaset)
-
-            ' Logged values are read only while the fourth interactivity tool entry is selected.
-            ' Other entries just refresh the series and the cursor text.
-            If InteractivityToolComboBox.SelectedIndex = 3 Then
 
                 ' When there is no row at that exact second, every text box, txtAxisX included,
                 ' keeps showing the previous reading.
@@ -399,6 +399,7 @@ Partial Public Class frmSD3000_Chart_Log
 
                 rset.Close()
                 m_DBD.Close()
+                m_DBD = Nothing
 
             End If
 
@@ -409,7 +410,9 @@ Partial Public Class frmSD3000_Chart_Log
             fblnCameFromScroll = False
 
         Catch ex As Exception
-
+            fblnCameFromScroll = False
+            Sub_FechaRecordset(rset)
+            If m_DBD IsNot Nothing Then m_DBD.Close()
         End Try
 
 
@@ -450,7 +453,7 @@ Partial Public Class frmSD3000_Chart_Log
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            Dim valor As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            Dim valor As TimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
 
             ' The largest nonzero unit picks the option. A 1 h 30 min window checks optHoras with
             ' 1, and a window under a minute changes no option.
