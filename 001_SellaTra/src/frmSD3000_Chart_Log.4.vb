@@ -118,7 +118,7 @@ Partial Public Class frmSD3000_Chart_Log
             Dim pDateTimeSpan As NDateTimeSpan
             ' Only the largest whole unit of the range is used and the rest is dropped. 1 day 5
             ' hours gives a 1-day view, and 2 h 40 min gives a 2-hour view. A range under one
-            ' minute matches no branch, so the view is still Nothing when assigned below.
+            ' minute gives a view in seconds.
             If pTime_Difference.Days > 0 Then
                 pDateTimeSpan = New Nevron.NDateTimeSpan(Fix(pTime_Difference.Days), NDateTimeUnit.Day)
                 ' Here the view starts at the start picker. SubUpdateScalaTempoX and UpdateAxis
@@ -131,6 +131,10 @@ Partial Public Class frmSD3000_Chart_Log
                 pDateTimeAxisPagingView.Enabled = True
             ElseIf pTime_Difference.Minutes > 0 Then
                 pDateTimeSpan = New Nevron.NDateTimeSpan(Fix(pTime_Difference.Minutes), NDateTimeUnit.Minute)
+                pDateTimeAxisPagingView = New NDateTimeAxisPagingView(pDate_Inicial, pDateTimeSpan)
+                pDateTimeAxisPagingView.Enabled = True
+            Else
+                pDateTimeSpan = New Nevron.NDateTimeSpan(Fix(pTime_Difference.Seconds), NDateTimeUnit.Second)
                 pDateTimeAxisPagingView = New NDateTimeAxisPagingView(pDate_Inicial, pDateTimeSpan)
                 pDateTimeAxisPagingView.Enabled = True
             End If
@@ -149,7 +153,7 @@ Partial Public Class frmSD3000_Chart_Log
 
             ' Matches the unit option and its counter to the picked range, since
             ' SubUpdateScalaTempoX and UpdateAxis size their window from those controls.
-            Dim tmSpanNew As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            Dim tmSpanNew As TimeSpan = pTime_Difference
             If Math.Abs(tmSpanNew.Days) > 0 Then
                 optDias.Checked = True
                 nUDDias.Value = tmSpanNew.Days
