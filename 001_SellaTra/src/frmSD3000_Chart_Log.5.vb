@@ -45,10 +45,10 @@ Dim strModuleName As String
         Call Sub_GetIDandNomeEqui(intIDEqui, strEquiNome)
         intLogIndexMax = 0 'Variavel que conterá o número Maximo de dados no archive de log
         tdbTemp = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
-        strSql = "SELECT * FROM " & strEquiNome & "_Log ORDER BY [Index] ASC;"
+        strSql = "SELECT * FROM " & strEquiNome & "_Log ORDER BY [Sequencia] ASC, [Index] ASC;"
         rstTemp = tdbTemp.OpenRecordset(strSql, RecordsetTypeEnum.dbOpenDynaset)
         If rstTemp.EOF = False Then
-            ' The query sorts by Index, so MoveLast lands on the row with the highest Index. Both
+            ' The query sorts by Sequencia and then Index, so MoveLast lands on the newest row. Both
             ' counters are taken from that row.
             rstTemp.MoveLast()
             intLogIndexMax = rstTemp.Fields("Index").Value
@@ -135,6 +135,7 @@ Dim strModuleName As String
         rstTemp.Close()
 
         tdbTemp.Close()
+        tdbTemp = Nothing
 
         ' When the tool combo is at index 3, the chart keeps its loaded data and only shows the
         ' scroll bar, so the user's scrolled view is not reset. Any other choice reloads the whole
@@ -245,6 +246,8 @@ Dim strModuleName As String
         End If
         Exit Function
 FunI_Err:
+        Sub_FechaRecordset(rstTemp)
+        If Not tdbTemp Is Nothing Then tdbTemp.Close()
     End Function
     Private Sub frmSD3000_Chart_Log_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
@@ -283,7 +286,7 @@ FunI_Err:
 
             NlineCanalXSLin.Values.FillFromDataTable(dataTable, "BrixMel") 'Antigo "IEN200"
             NlineCanalXSLin.XValues.FillFromDataTable(dataTable, "Date_Time")
-            NlineCanalXS.Labels.FillFromDataTable(dataTable, "TAG")
+            NlineCanalXSLin.Labels.FillFromDataTable(dataTable, "TAG")
 
             NlineRSLin.Values.FillFromDataTable(dataTable, "BrixMassa")
             NlineRSLin.XValues.FillFromDataTable(dataTable, "Date_Time")
