@@ -43,8 +43,9 @@ Partial Public Class frmSD3000_Chart_Log
     ''' it from Date_Time for every existing row.
     ''' </summary>
     Private Sub Sub_CheckFieldDate_Time_Text()
+        Dim myDB As DAO.Database = Nothing
+        Dim rs As DAO.Recordset = Nothing
         Try
-            Dim myDB As DAO.Database
             Dim intIDEqui As Integer
             Dim strNomeEquipamento As String = ""
 
@@ -63,7 +64,6 @@ Partial Public Class frmSD3000_Chart_Log
                 Mod_SubAdicionaCampo(myDB, strNomeEquipamento & "_Log", "Date_Time_Text", DAO.DataTypeEnum.dbText, 255, False, False, False)
 
                 'Recorre a Tabela e Grava data e Hora no campo texto Date_Time_Text
-                Dim rs As DAO.Recordset
                 ' Any "]" in the equipment name is doubled so the name cannot close the bracketed
                 ' table name early.
                 rs = myDB.OpenRecordset("SELECT * FROM [" & Replace(strNomeEquipamento, "]", "]]") & "_Log] ORDER BY [Index] ASC;", DAO.RecordsetTypeEnum.dbOpenDynaset)
@@ -80,11 +80,13 @@ Partial Public Class frmSD3000_Chart_Log
                     rs.MoveLast()
                 End If
                 rs.Close()
-                myDB.Close()
             End If
+            myDB.Close()
 
             Windows.Forms.Application.UseWaitCursor = False
         Catch objException As Exception
+            Sub_FechaRecordset(rs)
+            If myDB IsNot Nothing Then myDB.Close()
             Windows.Forms.Application.UseWaitCursor = False
         End Try
     End Sub
@@ -472,10 +474,16 @@ Partial Public Class frmSD3000_Chart_Log
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
+        nUDMinutos.Enabled = optMinutos.Checked
+        nUDHoras.Enabled = optHoras.Checked
+        nUDDias.Enabled = optDias.Checked
         Call SubUpdateScalaTempoX()
     End Sub
 
     Private Sub optDias_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
+        nUDMinutos.Enabled = optMinutos.Checked
+        nUDHoras.Enabled = optHoras.Checked
+        nUDDias.Enabled = optDias.Checked
         Call SubUpdateScalaTempoX()
     End Sub
 
