@@ -165,9 +165,10 @@ Partial Public Class frmSD3000_Chart
     ''' cursor is cleared on both the normal and the error path.
     ''' </summary>
     Private Sub Sub_CheckFieldDate_Time_Text()
+        Dim dbsSD3000 As DAO.Database = Nothing
         Try
             Application.UseWaitCursor = True
-            Dim dbsSD3000 As DAO.Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            dbsSD3000 = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
             Dim intIndex As Integer = 0
             Dim strNomeEquip As String = ""
 
@@ -199,6 +200,7 @@ Partial Public Class frmSD3000_Chart
             dbsSD3000.Close()
             Application.UseWaitCursor = False
         Catch ex As Exception
+            If dbsSD3000 IsNot Nothing Then dbsSD3000.Close()
             Application.UseWaitCursor = False
         End Try
     End Sub
