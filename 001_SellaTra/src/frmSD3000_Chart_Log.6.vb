@@ -37,7 +37,7 @@ Partial Public Class frmSD3000_Chart_Log
 
             NlineCanalXSLin.Values.FillFromDataTable(objDT, "BrixMel")
             NlineCanalXSLin.XValues.FillFromDataTable(objDT, "Date_Time")
-            NlineCanalXS.Labels.FillFromDataTable(objDT, "TAG")
+            NlineCanalXSLin.Labels.FillFromDataTable(objDT, "TAG")
 
             NlineRSLin.Values.FillFromDataTable(objDT, "BrixMassa")
             NlineRSLin.XValues.FillFromDataTable(objDT, "Date_Time")
@@ -96,12 +96,12 @@ Partial Public Class frmSD3000_Chart_Log
             MostrarMarcador_Valor(NlineMETA, True, True)
             NlineMETA.DisplayOnAxis(StandardAxis.PrimaryY, False)
             NlineMETA.DisplayOnAxis(m_VioletAxis.AxisId, True)
-            NlineMETA.Name = "Brix Mel"
+            NlineMETA.Name = "Pol"
 
             MostrarMarcador_Valor(NlineCanalCorrente, True, True)
             NlineCanalCorrente.DisplayOnAxis(StandardAxis.PrimaryY, False)
             NlineCanalCorrente.DisplayOnAxis(m_BrownAxis.AxisId, True)
-            NlineCanalCorrente.Name = "Brix Massa"
+            NlineCanalCorrente.Name = "Pureza"
 
 
             MostrarMarcador_Valor(NlineCanalRS, True, True)
@@ -187,6 +187,7 @@ Partial Public Class frmSD3000_Chart_Log
 
         Catch ex As Exception
             fblnControlChart = False
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
