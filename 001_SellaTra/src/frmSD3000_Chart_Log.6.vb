@@ -149,12 +149,14 @@ Partial Public Class frmSD3000_Chart_Log
                 pagingView.SmallChange = New NDateTimeSpan(Fix(dateDif.Minutes * 60 / 20), NDateTimeUnit.Second)
                 pagingView.Enabled = True
                 pagingView.AutoSmallChange = True
+            Else
+                pagingView = New NDateTimeAxisPagingView(dateInicial, New NDateTimeSpan(Fix(dateDif.Seconds), NDateTimeUnit.Second))
+                pagingView.Enabled = False
             End If
 
-            ' For a span under one minute no branch above ran, so pagingView is still Nothing
-            ' here.
+            ' A span under one minute gets a disabled paging view and no scrollbar.
             m_Chart.Axis(StandardAxis.PrimaryX).PagingView = CType(pagingView, NDateTimeAxisPagingView)
-            m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = True
+            m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = pagingView.Enabled
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
