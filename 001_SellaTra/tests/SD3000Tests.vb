@@ -347,7 +347,16 @@ Public Class SD3000Tests
                 Dim s As Object = MyProject.Forms.frmSD3000_Chart_Log.chartControl.Charts(0).Series(0) ' XS against Date_Time
                 Assert.Equal({321.0}, Enumerable.Cast(Of Double)(s.Values))
                 Assert.InRange(CDbl(s.XValues(0)), Now.AddHours(-1).ToOADate(), Now.ToOADate())
-                MyProject.Forms.frmSD3000_Chart_Log.Close()
+                Dim cl = MyProject.Forms.frmSD3000_Chart_Log, s1 As Object = cl.chartControl.Charts(0).Series(1) ' Brix Mel: the same TAG labels as XS
+                Assert.Equal(Enumerable.Cast(Of String)(s.Labels), Enumerable.Cast(Of String)(s1.Labels))
+                Dim fin = cl.dtpDataFinal.Value.Date + cl.dtpTimeFinal.Value.TimeOfDay
+                Ui.WithDialogs(Sub()
+                                   cl.dtpDataInicial.Value = fin.AddSeconds(-30)
+                                   cl.dtpTimeInicial.Value = fin.AddSeconds(-30)
+                               End Sub, answer:=AddressOf ModelJobs.Answer)
+                Dim pv = TryCast(cl.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView)
+                Assert.Equal(30 * TimeSpan.TicksPerSecond, If(pv Is Nothing, 0, pv.Length.Ticks)) ' a range under a minute is paged in seconds
+                cl.Close()
                         End Sub)
     End Sub
 
