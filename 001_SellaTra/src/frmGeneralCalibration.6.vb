@@ -22,7 +22,7 @@ Partial Public Class frmGeneralCalibration
                 ' counts of pintValor. Both bounds are exclusive, so a difference of exactly 0.05
                 ' is accepted.
                 pfltDiferenca = 10# - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpan10V.BackColor = DefColorError
                 Else
                     txtSpan10V.BackColor = DefColorOK
@@ -51,7 +51,7 @@ Partial Public Class frmGeneralCalibration
                     pfltDiferenca = 150 - (pintValor / 100)
                 End If
 
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpan176mV.BackColor = DefColorError
                 Else
                     txtSpan176mV.BackColor = DefColorOK
@@ -72,7 +72,7 @@ Partial Public Class frmGeneralCalibration
                     pfltDiferenca = 75 - (pintValor / 100)
                 End If
 
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpan88mV.BackColor = DefColorError
                 Else
                     txtSpan88mV.BackColor = DefColorOK
@@ -93,7 +93,7 @@ Partial Public Class frmGeneralCalibration
                     pfltDiferenca = 35 - (pintValor / 100)
                 End If
 
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpan44mV.BackColor = DefColorError
                 Else
                     txtSpan44mV.BackColor = DefColorOK
@@ -108,7 +108,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanAD44mV.Text = pintValorAD
             Case 5
                 pfltDiferenca = 5 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpan5V.BackColor = DefColorError
                 Else
                     txtSpan5V.BackColor = DefColorOK
@@ -123,7 +123,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanAD5V.Text = pintValorAD
             Case 6
                 pfltDiferenca = 350 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanPT100_350mV.BackColor = DefColorError
                 Else
                     txtSpanPT100_350mV.BackColor = DefColorOK
@@ -138,7 +138,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanPT100_AD350mV.Text = pintValorAD
             Case 7
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA.BackColor = DefColorOK
@@ -213,7 +213,7 @@ Partial Public Class frmGeneralCalibration
                 ' the same target of 20, the same ±0.05 tolerance and the same 29000 to 32700
                 ' count window.
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C1.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C1.BackColor = DefColorOK
@@ -228,7 +228,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C1.Text = pintValorAD
             Case 15
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C2.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C2.BackColor = DefColorOK
@@ -243,7 +243,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C2.Text = pintValorAD
             Case 16
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C3.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C3.BackColor = DefColorOK
@@ -258,7 +258,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C3.Text = pintValorAD
             Case 17
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C4.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C4.BackColor = DefColorOK
@@ -273,7 +273,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C4.Text = pintValorAD
             Case 18
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C5.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C5.BackColor = DefColorOK
@@ -288,7 +288,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C5.Text = pintValorAD
             Case 19
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C6.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C6.BackColor = DefColorOK
@@ -303,7 +303,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C6.Text = pintValorAD
             Case 20
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C7.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C7.BackColor = DefColorOK
@@ -318,7 +318,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C7.Text = pintValorAD
             Case 21
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C8.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C8.BackColor = DefColorOK
@@ -333,7 +333,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C8.Text = pintValorAD
             Case 22
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C9.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C9.BackColor = DefColorOK
@@ -348,7 +348,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C9.Text = pintValorAD
             Case 23
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C10.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C10.BackColor = DefColorOK
@@ -363,7 +363,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C10.Text = pintValorAD
             Case 24
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C11.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C11.BackColor = DefColorOK
@@ -378,7 +378,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C11.Text = pintValorAD
             Case 25
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C12.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C12.BackColor = DefColorOK
@@ -393,7 +393,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C12.Text = pintValorAD
             Case 26
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C13.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C13.BackColor = DefColorOK
@@ -408,7 +408,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C13.Text = pintValorAD
             Case 27
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C14.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C14.BackColor = DefColorOK
@@ -423,7 +423,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C14.Text = pintValorAD
             Case 28
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C15.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C15.BackColor = DefColorOK
@@ -438,7 +438,7 @@ Partial Public Class frmGeneralCalibration
                 txtSpanCorrenteAD_20mA_C15.Text = pintValorAD
             Case 29
                 pfltDiferenca = 20 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCorrente_20mA_C16.BackColor = DefColorError
                 Else
                     txtSpanCorrente_20mA_C16.BackColor = DefColorOK
@@ -467,7 +467,7 @@ Partial Public Class frmGeneralCalibration
                 ' The nominal value is 620, with the same ±0.05 tolerance as the other span
                 ' channels.
                 pfltDiferenca = 620 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanPT100_620mV.BackColor = DefColorError
                 Else
                     txtSpanPT100_620mV.BackColor = DefColorOK
@@ -502,7 +502,7 @@ Partial Public Class frmGeneralCalibration
                 ' This channel checks against 75 for every equipment ID, unlike case 3, which
                 ' switches between 88 and 75 according to pintEqui.
                 pfltDiferenca = 75 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanPT100_75mV_Linha.BackColor = DefColorError
                 Else
                     txtSpanPT100_75mV_Linha.BackColor = DefColorOK
@@ -542,7 +542,7 @@ Partial Public Class frmGeneralCalibration
                 ' This channel uses the same nominal value (620) and the same count window (50000
                 ' to 51000) as case 31, and likewise does not convert the sign of the count.
                 pfltDiferenca = 620 - (pintValor / 100)
-                If pfltDiferenca > 0.05 Or pfltDiferenca < -0.05 Then
+                If pfltDiferenca > 0.05F Or pfltDiferenca < -0.05F Then
                     txtSpanCu10.BackColor = DefColorError
                 Else
                     txtSpanCu10.BackColor = DefColorOK

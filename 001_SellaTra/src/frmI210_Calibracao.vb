@@ -869,7 +869,7 @@ L0:
                 ' The value arrives in hundredths: 998 means 9.98 V, a difference of 0.02, which
                 ' is inside the ±0.05 band. The A/D window below is inclusive, 113926 to 114367.
                 lsngTemp = 10 - (pintValor / 100)
-                If lsngTemp > 0.05 Or lsngTemp < -0.05 Then txtSpan10V.BackColor = DefColorError Else txtSpan10V.BackColor = DefColorOK
+                If lsngTemp > 0.05F Or lsngTemp < -0.05F Then txtSpan10V.BackColor = DefColorError Else txtSpan10V.BackColor = DefColorOK
                 txtSpan10V.Text = (pintValor / 100)
                 If pintValorAD < 113926 Or pintValorAD > 114367 Then txtSpanAD10V.BackColor = DefColorError Else txtSpanAD10V.BackColor = DefColorOK
                 txtSpanAD10V.Text = pintValorAD

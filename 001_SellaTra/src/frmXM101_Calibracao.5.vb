@@ -233,10 +233,10 @@ Partial Public Class frmXM101_Calibracao
         Select Case pintIndex
             Case 1 'Ganho, Span, 10 V DC
                 ' Readings arrive in hundredths of the unit. For example, 1003 shows as 10.03,
-                ' giving a divergence of -0.03, which is inside ±0.05. Results right at ±0.05 can
-                ' land on either side because of Single rounding.
+                ' giving a divergence of -0.03, which is inside ±0.05. Results right at ±0.05 are
+                ' accepted too.
                 lfltDivergencia = 10 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan10V.BackColor = DefColorError
                 Else
                     txtSpan10V.BackColor = DefColorOK
@@ -252,7 +252,7 @@ Partial Public Class frmXM101_Calibracao
                 txtSpanAD10V.Text = pintValorAD
             Case 2 'Ganho, Span, 250 V DC
                 lfltDivergencia = 250 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan250Vcc.BackColor = DefColorError
                 Else
                     txtSpan250Vcc.BackColor = DefColorOK
@@ -276,7 +276,7 @@ Partial Public Class frmXM101_Calibracao
                     lfltDivergencia = 75 - (pintValor / 100)
                 End If
 
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan75mV.BackColor = DefColorError
                 Else
                     txtSpan75mV.BackColor = DefColorOK
@@ -308,7 +308,7 @@ Partial Public Class frmXM101_Calibracao
                 txtSpanAD35mV.Text = pintValorAD
             Case 5 'ganho, Span, 5 V DC
                 lfltDivergencia = 50 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan5V.BackColor = DefColorError
                 Else
                     txtSpan5V.BackColor = DefColorOK
@@ -323,7 +323,7 @@ Partial Public Class frmXM101_Calibracao
                 txtSpanAD5V.Text = pintValorAD
             Case 6 'Ganho, Span, 250 V CA
                 lfltDivergencia = 250 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan250Vca.BackColor = DefColorError
                 Else
                     txtSpan250Vca.BackColor = DefColorOK
@@ -340,7 +340,7 @@ Partial Public Class frmXM101_Calibracao
                 txtSpan250Vca_AD.Text = pintValorAD
             Case 7 'Ganho correção fonte auxiliar do equipamento para 20 mA DC ou 11.7 mA DC (Versao 323)
                 lfltDivergencia = 20 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtCorrPT100_20mA.BackColor = DefColorError
                 Else
                     txtCorrPT100_20mA.BackColor = DefColorOK
@@ -364,7 +364,7 @@ Partial Public Class frmXM101_Calibracao
                 txtSpanAD150mV.Text = pintValorAD
             Case 9 '800°C PT100 no software
                 lfltDivergencia = 800 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtPT100_800C.BackColor = DefColorError
                 Else
                     txtPT100_800C.BackColor = DefColorOK
@@ -372,7 +372,7 @@ Partial Public Class frmXM101_Calibracao
                 txtPT100_800C.Text = pintValor / 100
             Case 10 ' Ganho, Span, 5 Arms CA
                 lfltDivergencia = 5 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan5Aca.BackColor = DefColorError
                 Else
                     txtSpan5Aca.BackColor = DefColorOK
@@ -442,7 +442,7 @@ Partial Public Class frmXM101_Calibracao
                 txtZeroPT100_75mA.Text = pintValorAD
             Case 31 'pt100 (versao 323 com pl aux. de 0-10V 0.25% ou 4-20mA 0.05%)
                 lfltDivergencia = 70 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpanPT100_75mV.BackColor = DefColorError
                 Else
                     txtSpanPT100_75mV.BackColor = DefColorOK
@@ -471,7 +471,7 @@ Partial Public Class frmXM101_Calibracao
                 txtZeroPT100AD_75mA.Text = pintValorAD
             Case 33 'pt100 baixa e (versao 323)
                 lfltDivergencia = 35 - (pintValor / 100)
-                If lfltDivergencia > 0.05 Or lfltDivergencia < -0.05 Then
+                If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpanPT100_35mV.BackColor = DefColorError
                 Else
                     txtSpanPT100_35mV.BackColor = DefColorOK

@@ -34,7 +34,7 @@ Partial Public Class frmXM112_Calibracao
                 NewValue = 10 - (pintValor / 100)
                 ' NewValue is the distance from 10 V, with pintValor in hundredths of a volt: 998
                 ' gives 9.98 V and a deviation of 0.02, inside the ±0.05 band.
-                If (NewValue > 0.05 Or NewValue < -0.05) Then
+                If (NewValue > 0.05F Or NewValue < -0.05F) Then
                     txtSpan10V.BackColor = DefColorError
                 Else
                     txtSpan10V.BackColor = DefColorOK
