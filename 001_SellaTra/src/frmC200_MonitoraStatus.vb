@@ -86,7 +86,7 @@ Public Class frmC200_MonitoraStatus
                     ldbTable.MoveNext()
                 End While
             Else
-                funbln_GetStatusAlarm = Not funbln_GetStatusAlarm
+                funbln_GetStatusAlarm = False
                 ldbTable.Close()
                 Exit Function
 

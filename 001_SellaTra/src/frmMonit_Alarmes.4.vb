@@ -316,7 +316,8 @@ ErroReadDM310:
                 Loop
             Else
 
-                funbln_GetStatusAlarm = Not funbln_GetStatusAlarm
+                rstModBus.Close()
+                funbln_GetStatusAlarm = False
                 GoTo ExitFunc
             End If
 

@@ -91,11 +91,8 @@ Public Class frmXM112_MonitoraStatus
                 Loop
 
             Else
-                ' The return value is still False here, so Not makes it True. With no matching
-                ' rows, the function reports success and leaves the ByRef values as the caller
-                ' passed them.
-                funbln_GetStatusAlarm = Not funbln_GetStatusAlarm
-                Exit Function
+                lrstModbus.Close()
+                Return False
             End If
 
             lrstModbus.Close()

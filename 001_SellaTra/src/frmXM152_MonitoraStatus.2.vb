@@ -88,7 +88,8 @@ Partial Public Class frmXM152_MonitoraStatus
                 Loop
 
             Else
-                Return Not funbln_GetStatusAlarm
+                rTmp.Close()
+                Return False
             End If
 
             rTmp.Close()
