@@ -48,16 +48,15 @@ Partial Public Class frmXM112_Config
 
             Prop = New FieldClass
             Prop.Name = "LININ"
-            ' dbInteger is a 2-byte integer (-32768 to 32767), so a grid value outside that range
-            ' fails on Update and ends in the generic message.
-            Prop.Type = DataTypeEnum.dbInteger
-            Prop.Size = 2
+            ' dbSingle is a 4-byte floating-point field, so the decimals of each point are kept.
+            Prop.Type = DataTypeEnum.dbSingle
+            Prop.Size = 4
             NewTableDef.Fields.Append(Prop)
 
             Prop = New FieldClass
             Prop.Name = "LINOUT"
-            Prop.Type = DataTypeEnum.dbInteger
-            Prop.Size = 2
+            Prop.Type = DataTypeEnum.dbSingle
+            Prop.Size = 4
             NewTableDef.Fields.Append(Prop)
 
             gdbTrab.TableDefs.Append(NewTableDef)
@@ -139,14 +138,14 @@ Partial Public Class frmXM112_Config
 
             Prop = New FieldClass
             Prop.Name = "LININ"
-            Prop.Type = DataTypeEnum.dbInteger
-            Prop.Size = 2
+            Prop.Type = DataTypeEnum.dbSingle
+            Prop.Size = 4
             NewTableDef.Fields.Append(Prop)
 
             Prop = New FieldClass
             Prop.Name = "LINOUT"
-            Prop.Type = DataTypeEnum.dbInteger
-            Prop.Size = 2
+            Prop.Type = DataTypeEnum.dbSingle
+            Prop.Size = 4
             NewTableDef.Fields.Append(Prop)
 
             gdbTrab.TableDefs.Append(NewTableDef)
@@ -231,19 +230,19 @@ Partial Public Class frmXM112_Config
                 ' is above zero, so zero points stay zero. With factor 2, an input of 100 becomes
                 ' 200. With add 5, it becomes 105.
                 If radioFatorMulLINI.Checked = True Then
-                    ' Val reads the text with a period as the decimal separator and stops at the
-                    ' first character it cannot use, so "1,5" gives 1.
-                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ * Val(txtFatorMulLINI.Text)
+                    ' CDbl reads the text with the system's decimal separator, the same way IsNumeric
+                    ' checked it.
+                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ * CDbl(txtFatorMulLINI.Text)
                 End If
 
                 If (radioFatorAdiLINI.Checked = True And
                     dgViewLin.Rows(pintLin - 1).Cells(1).Value > 0) Then
-                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ + Val(txtFatorMulLINI.Text)
+                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ + CDbl(txtFatorMulLINI.Text)
                 End If
 
                 If (radioFatorSubLINI.Checked = True And
                     dgViewLin.Rows(pintLin - 1).Cells(1).Value > 0) Then
-                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ - Val(txtFatorMulLINI.Text)
+                    dgViewLin.Rows(pintLin - 1).Cells(1).Value = psinLININ - CDbl(txtFatorMulLINI.Text)
                 End If
             Next pintLin
         Catch Exc As Exception
@@ -285,17 +284,17 @@ Partial Public Class frmXM112_Config
                 ' Multiply scales every output. Add and subtract below are gated on the input
                 ' column (cell 1), so an output whose input is zero keeps its value.
                 If radioFatorMulLINO.Checked = True Then
-                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT * Val(txtFatorMulLINO.Text)
+                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT * CDbl(txtFatorMulLINO.Text)
                 End If
 
                 If (radioFatorAdiLINO.Checked = True And
                     dgViewLin.Rows(pintLin - 1).Cells(1).Value > 0) Then
-                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT + Val(txtFatorMulLINO.Text)
+                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT + CDbl(txtFatorMulLINO.Text)
                 End If
 
                 If (radioFatorSubLINO.Checked = True And
                     dgViewLin.Rows(pintLin - 1).Cells(1).Value > 0) Then
-                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT - Val(txtFatorMulLINO.Text)
+                    dgViewLin.Rows(pintLin - 1).Cells(2).Value = psinLINOUT - CDbl(txtFatorMulLINO.Text)
                 End If
 
             Next pintLin
