@@ -50,6 +50,7 @@ Public Class frmC200_Dwl_Up
                 boolRespostaDaFuncao = frmC200_Config.FunBlnSalvarConfigDB_C200()
                 If boolRespostaDaFuncao = False Then
                     MsgBox("Não foi possível salvar os dados da configuração.", MsgBoxStyle.Critical)
+                    Exit Sub
                 End If
             End If
 
