@@ -409,7 +409,7 @@ Partial Public Class frmI210_Config
 
             strFormat = ""
             ' Outputs (column 2) are checked against fixed limits that depend only on the
-            ' precision: 0 → ±30000, 1 → ±3000, 2 → ±300, 3 and 4 → ±3. An out-of-range output
+            ' precision: 0 → ±30000, 1 → ±3000, 2 → ±300, 3 → ±30, 4 → ±3. An out-of-range output
             ' is set to the lower limit, so with 1 decimal an output of 3500 becomes -3000.
             Select Case fintPDecimal
                 Case 0
@@ -425,8 +425,8 @@ Partial Public Class frmI210_Config
                     sngLimMax = 300
                     strFormat = ".00"
                 Case 3
-                    sngLimMin = -3
-                    sngLimMax = 3
+                    sngLimMin = -30
+                    sngLimMax = 30
                     strFormat = ".000"
                 Case 4
                     sngLimMin = -3
