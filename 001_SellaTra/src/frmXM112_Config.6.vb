@@ -518,17 +518,16 @@ Partial Public Class frmXM112_Config
             ' Add LININ field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LININ"
-            ' Type 3 with size 2 is DAO's 16-bit integer, so decimal places in the grid do not
-            ' survive the sort.
-            Fd1.Type = 3
-            Fd1.Size = 2
+            ' Type 6 with size 4 is DAO's Single, so the decimal places in the grid survive the sort.
+            Fd1.Type = 6
+            Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Add LINOUT field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LINOUT"
-            Fd1.Type = 3
-            Fd1.Size = 2
+            Fd1.Type = 6
+            Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Append the new TableDef to the TableDefs collection of the Database.
@@ -603,15 +602,15 @@ Partial Public Class frmXM112_Config
             ' Add LININ field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LININ"
-            Fd1.Type = 3
-            Fd1.Size = 2
+            Fd1.Type = 6
+            Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Add LINOUT field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LINOUT"
-            Fd1.Type = 3
-            Fd1.Size = 2
+            Fd1.Type = 6
+            Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Append the new TableDef to the TableDefs collection of the Database.
