@@ -44,7 +44,7 @@ Partial Public Class frmXM210Calibration
                 ' This is the deviation from the 10 V nominal. pintValor 1003 reads as 10.03, so
                 ' inValor = 10 - 10.03 = -0.03, which is inside ±0.05 and shown as OK.
                 inValor = 10 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpan10V.BackColor = DefColorError
                 Else
                     Me.txtSpan10V.BackColor = DefColorOK
@@ -123,7 +123,7 @@ Partial Public Class frmXM210Calibration
                 ' The nominal is 5 with a tolerance of ±0.05. pintValor 496 gives 0.04 and passes,
                 ' while 494 gives 0.06 and fails.
                 inValor = 5 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpan5V.BackColor = DefColorError
                 Else
                     Me.txtSpan5V.BackColor = DefColorOK
@@ -142,7 +142,7 @@ Partial Public Class frmXM210Calibration
                 ' This uses the same nominal of 20 and ±0.05 tolerance as the per-channel 20 mA
                 ' spans. Its count window, 29000..32700, is wider than their 31573..31897.
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA.BackColor = DefColorOK
@@ -204,7 +204,7 @@ Partial Public Class frmXM210Calibration
                 ' cases differ only in the controls they write. Example: pintValor 2004 gives 20 -
                 ' 20.04 = -0.04, which is OK.
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C1.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C1.BackColor = DefColorOK
@@ -227,7 +227,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C2.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C2.BackColor = DefColorOK
@@ -248,7 +248,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C3.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C3.BackColor = DefColorOK
@@ -269,7 +269,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C4.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C4.BackColor = DefColorOK
@@ -290,7 +290,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C5.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C5.BackColor = DefColorOK
@@ -311,7 +311,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C6.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C6.BackColor = DefColorOK
@@ -332,7 +332,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C7.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C7.BackColor = DefColorOK
@@ -353,7 +353,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C8.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C8.BackColor = DefColorOK
@@ -374,7 +374,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C9.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C9.BackColor = DefColorOK
@@ -395,7 +395,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C10.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C10.BackColor = DefColorOK
@@ -416,7 +416,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C11.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C11.BackColor = DefColorOK
@@ -437,7 +437,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C12.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C12.BackColor = DefColorOK
@@ -458,7 +458,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C13.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C13.BackColor = DefColorOK
@@ -479,7 +479,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C14.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C14.BackColor = DefColorOK
@@ -500,7 +500,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C15.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C15.BackColor = DefColorOK
@@ -521,7 +521,7 @@ Partial Public Class frmXM210Calibration
                     MaxValor = 32700
                 End If
                 inValor = 20 - pintValor / 100
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanCorrente_20mA_C16.BackColor = DefColorError
                 Else
                     Me.txtSpanCorrente_20mA_C16.BackColor = DefColorOK
@@ -552,7 +552,7 @@ Partial Public Class frmXM210Calibration
                 Me.txtZeroPT100AD_C1.Text = pintValorAD
             Case 31 'CAL_Analog_Span_Pt100_ch1
                 inValor = CSng(pintValor)
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanPT100_620mV.BackColor = DefColorError
                 Else
                     Me.txtSpanPT100_620mV.BackColor = DefColorOK
@@ -587,7 +587,7 @@ Partial Public Class frmXM210Calibration
                 Else
                     inValor = 35 - pintValor / 100
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanPT100_75mV_Linha.BackColor = DefColorError
                 Else
                     Me.txtSpanPT100_75mV_Linha.BackColor = DefColorOK
@@ -612,7 +612,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C1.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C1.BackColor = DefColorOK
@@ -639,7 +639,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C2.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C2.BackColor = DefColorOK
@@ -662,7 +662,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C3.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C3.BackColor = DefColorOK
@@ -683,7 +683,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C4.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C4.BackColor = DefColorOK
@@ -704,7 +704,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C5.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C5.BackColor = DefColorOK
@@ -725,7 +725,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C6.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C6.BackColor = DefColorOK
@@ -746,7 +746,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C7.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C7.BackColor = DefColorOK
@@ -767,7 +767,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C8.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C8.BackColor = DefColorOK
@@ -788,7 +788,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C9.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C9.BackColor = DefColorOK
@@ -809,7 +809,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C10.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C10.BackColor = DefColorOK
@@ -830,7 +830,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C11.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C11.BackColor = DefColorOK
@@ -851,7 +851,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C12.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C12.BackColor = DefColorOK
@@ -872,7 +872,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C13.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C13.BackColor = DefColorOK
@@ -893,7 +893,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C14.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C14.BackColor = DefColorOK
@@ -914,7 +914,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C15.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C15.BackColor = DefColorOK
@@ -935,7 +935,7 @@ Partial Public Class frmXM210Calibration
                     MinValor = 29000
                     MaxValor = 32700
                 End If
-                If (inValor > 0.05) Or (inValor < -0.05) Then
+                If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtZeroCorrente_20mA_C16.BackColor = DefColorError
                 Else
                     Me.txtZeroCorrente_20mA_C16.BackColor = DefColorOK
