@@ -47,14 +47,16 @@ Partial Public Class frmMain
       gblnIsChanged = True
 
       mblnrforms = False
+      Dim aboutBox As frmAboutBox = Nothing
       ' This loop matches each open form by its Name, so a renamed form silently skips its
       ' refresh.
       For Each f In My.Application.OpenForms
          Select Case f.Name
             Case "frmAboutBox"
-               frmAboutBox.sub_InicializaFrmAboutBox()
-               frmAboutBox.sub_UpdateLanguage_frmAbout()
-               frmAboutBox.Update()
+               aboutBox = CType(f, frmAboutBox)
+               aboutBox.sub_InicializaFrmAboutBox()
+               aboutBox.sub_UpdateLanguage_frmAbout()
+               aboutBox.Update()
                ' The About box is only marked here. Closing it inside this loop would change
                ' OpenForms while it is being enumerated.
                mblnrforms = True
@@ -152,8 +154,9 @@ Partial Public Class frmMain
       If mblnrforms = True Then
          ' Closing and reshowing the About box rebuilds it with the new language after the loop
          ' has finished.
-         frmAboutBox.Close()
-         frmAboutBox.Show()
+         aboutBox.Close()
+         aboutBox = New frmAboutBox
+         aboutBox.Show()
          mblnrforms = False
       End If
    End Sub
