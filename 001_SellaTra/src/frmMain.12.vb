@@ -153,6 +153,7 @@ err_mnuHistoryFilePath1_Click:
             If (gintOnLineStatus And 1) <> 0 Then
 
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information) 'Stop communicating before closing file!
+                Application.UseWaitCursor = False
                 Exit Sub
 
             End If
@@ -167,6 +168,7 @@ err_mnuHistoryFilePath1_Click:
                         mnuFileSave_Click(Me.mnuFileSave, New System.EventArgs)
 
                     Case MsgBoxResult.Cancel
+                        Application.UseWaitCursor = False
                         Exit Sub
 
                 End Select
@@ -206,6 +208,8 @@ err_mnuHistoryFilePath1_Click:
         Exit Sub
 
 err_mnuHistoryFilePath2_Click:
+        Application.UseWaitCursor = False
+        MsgBox(GetStrings(190 + gintLanguage), MsgBoxStyle.Information)
 
     End Sub
 
@@ -257,6 +261,7 @@ err_mnuHistoryFilePath2_Click:
                 ' A non-zero And result converts to True, which is the same test as
                 ' (gintOnLineStatus And 1) <> 0 in the other handlers.
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information) 'Stop communicating before closing file!
+                Application.UseWaitCursor = False
                 Exit Sub
 
             End If
@@ -272,6 +277,7 @@ err_mnuHistoryFilePath2_Click:
 
                     Case MsgBoxResult.Cancel
 
+                        Application.UseWaitCursor = False
                         Exit Sub
 
                 End Select
@@ -312,6 +318,8 @@ err_mnuHistoryFilePath2_Click:
         Exit Sub
 
 err_mnuHistoryFilePath3_Click:
+        Application.UseWaitCursor = False
+        MsgBox(GetStrings(190 + gintLanguage), MsgBoxStyle.Information)
 
     End Sub
 
@@ -519,7 +527,7 @@ err_mnuHistoryFilePath3_Click:
                 'update / clean  screen
                 If intSystem = 1 Or intSystem = 5 Or intSystem = 6 Then
 
-                    blnUpDatingSymbol = frmVBChart.FunblnUpdateChartDM310(Not blnUpDatingSymbol)
+                    blnUpDatingSymbol = frmDM310_Chart.FunblnUpdateChartDM310(Not blnUpDatingSymbol)
 
                 ElseIf intSystem = 4 Then
 
