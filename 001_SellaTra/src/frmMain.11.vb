@@ -95,6 +95,7 @@ Partial Public Class frmMain
                 Case 4 'PSM750
                     If gblnReadPSM750 Then
                         MsgBox(GetStrings(275 + gintLanguage), MsgBoxStyle.OkOnly)
+                        ReDim Preserve gAsyncCmmdSend(lngI - 1)
                         Sub_AjustaMenuToolBar(MnuDownload, Nothing, Nothing, False, _tbToolBar_Download, Nothing, Nothing, False)
                         Exit Sub
                     End If
@@ -117,14 +118,14 @@ Partial Public Class frmMain
                     gAsyncCmmdSend(lngI).CommandIndex = 301
 
                 Case 19, 34 'SD3000_LinXS e SD3000_LinRS
-                    If MGE_CheckIsFormOpened("frmSD3000_Config") Then frmSD3000_Config.FunBlnSalvarConfigDB_SD3000()
-                    gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 501
-
                     If MGE_CheckIsFormOpened("frmSD3000_Config") Then
                         If frmSD3000_Config.dgViewLinXS.IsCurrentCellInEditMode Then frmSD3000_Config.dgViewLinXS.EndEdit()
                         If frmSD3000_Config.dgViewLinRS.IsCurrentCellInEditMode Then frmSD3000_Config.dgViewLinRS.EndEdit()
                     End If
+
+                    If MGE_CheckIsFormOpened("frmSD3000_Config") Then frmSD3000_Config.FunBlnSalvarConfigDB_SD3000()
+                    gAsyncCmmdSend(lngI).TimeOut = 1000
+                    gAsyncCmmdSend(lngI).CommandIndex = 501
 
                 Case 22 'IM111
                     Mod_IM111.Mod_AtualizaDBCanalIM111()
@@ -150,6 +151,8 @@ Partial Public Class frmMain
                     Mod_XM152.Mod_AtualizaDBCanalXM152()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
                     gAsyncCmmdSend(lngI).CommandIndex = 1728
+                Case Else
+                    ReDim Preserve gAsyncCmmdSend(lngI - 1)
             End Select
             gblnStopCyclicRead = False
 
@@ -290,6 +293,7 @@ Partial Public Class frmMain
         If gobjFileStatus.FilePath <> gstrFileHistoryPath(0) & gstrFileHistoryName(0) Then
             If CBool(gintOnLineStatus And &H1) Then
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information)
+                Application.UseWaitCursor = False
                 Exit Sub
             End If
 
@@ -300,6 +304,7 @@ Partial Public Class frmMain
                         mnuFileSave_Click(mnuFileSave, New System.EventArgs)
                     Case MsgBoxResult.No '7
                     Case MsgBoxResult.Cancel '2
+                        Application.UseWaitCursor = False
                         Exit Sub
                 End Select
             End If
@@ -333,6 +338,7 @@ Partial Public Class frmMain
 ErrTrap:
 
         Application.UseWaitCursor = False
+        MsgBox(GetStrings(190 + gintLanguage), MsgBoxStyle.Information)
 
 
         Exit Sub
@@ -468,6 +474,7 @@ ErrTrap:
 
                 Call Sub_AjustaMenuToolBar(mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                 Call Sub_AjustaMenuToolBar(mnuFileSaveAs, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+                Funbln_OpenRecentFile = True
             End If
         End If
 
