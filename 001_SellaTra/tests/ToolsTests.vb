@@ -64,7 +64,11 @@ Public Class ToolsTests
     Public Sub LanguageSwitchWritesRegistryAndRelabels()
         P.Main.mnuExport.PerformClick()
         Dim x As frmExportToExcel = MyProject.Forms.frmExportToExcel
+        P.Main.AboutToolStripMenuItem.PerformClick()
         Ui.WithDialogs(Sub() P.Main.mnuLangEnglish.PerformClick())
+        ' The About box open at the switch is rebuilt once, in the new language.
+        Dim about = Application.OpenForms.OfType(Of frmAboutBox)().ToList()
+        Assert.Single(about) : Assert.Equal(GetStrings(10057), about(0).cmdFechar.Text)
         Assert.Equal("2", My.Computer.Registry.LocalMachine.OpenSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem"))
         Assert.Equal(10000, gintLanguage)
         Assert.Equal(GetStrings(10011), P.Main.FileMenu.Text)
@@ -73,6 +77,7 @@ Public Class ToolsTests
         Assert.Equal(0, gintLanguage)
         Assert.Equal("&Arquivo", P.Main.FileMenu.Text)
         Assert.Equal(GetStrings(111), x.cmbAbrir.Text)
+        Assert.Equal(GetStrings(57), Application.OpenForms.OfType(Of frmAboutBox)().Single().cmdFechar.Text)
         ' Refused while polling: a message, the language stays.
         gblnIsCommPolling.IsCommPoll = True
         Ui.Shown.Clear()
