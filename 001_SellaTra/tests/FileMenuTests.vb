@@ -159,6 +159,12 @@ Public Class FileMenuTests
         Assert.Equal(files, items.Select(Function(m) m.ToolTipText))
         Assert.Equal(Enumerable.Range(1, 4).Select(Function(i) i & ". "), items.Select(Function(m) m.Text.Substring(0, 3)))
         Assert.All(items, Sub(m) Assert.Contains(".lannetor", m.Text))
+        ' A listed file gone from disk: the entry below it moves up into its place, numbered.
+        IO.File.Move(files(2), files(2) & ".away")
+        P.Main.Sub_INISetup()
+        IO.File.Move(files(2) & ".away", files(2))
+        Assert.Equal(files(3), items(2).ToolTipText) : Assert.StartsWith("3. ", items(2).Text)
+        P.Main.Sub_INISetup()
         Click(P.Main.mnuHistoryFilePath2)
         Assert.Equal("R2", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
         Ui.WithDialogs(Sub() Application.OpenForms.OfType(Of frmSelecEquip)().Single().cmdFechar.PerformClick()) ' the equipment selection, then the workspace, as File > Open shows them
