@@ -164,7 +164,7 @@ Public Class DeviceJobsTests
             g.txtIPAddress.Text = ""
             LME200Tests.FindAndPick(g)
             Assert.Equal("127.1.2.3", g.txtIPAddress.Text)
-            Assert.Equal("255.255.00.00", g.txtMask.Text) ' the code pads a byte below 16 with "0"
+            Assert.Equal("255.255.0.0", g.txtMask.Text)
             Said.Clear()
             g.txtIPAddress.Text = "230.1.2.3"
             Dlg(Sub() g.cmdEnviar.PerformClick())
