@@ -457,17 +457,16 @@ Partial Public Class frmIM111_Config
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LININ"
-            ' dbInteger with Size 2 is a 16-bit signed field (-32768 to 32767). It fits the ±30000
-            ' range but holds whole numbers only, so decimals typed in the grid are lost by a
-            ' sort.
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            ' dbDouble is an 8-byte field, so fractional grid values keep their precision through
+            ' the sort.
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LINOUT"
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             gdbTrab.TableDefs.Append(NewTab)
@@ -550,14 +549,14 @@ Partial Public Class frmIM111_Config
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LININ"
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LINOUT"
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             gdbTrab.TableDefs.Append(NewTab)
@@ -638,14 +637,14 @@ Partial Public Class frmIM111_Config
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LININ"
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             CurrProp = New DAO.Field
             CurrProp.Name = "LINOUT"
-            CurrProp.Type = DAO.DataTypeEnum.dbInteger
-            CurrProp.Size = 2
+            CurrProp.Type = DAO.DataTypeEnum.dbDouble
+            CurrProp.Size = 8
             NewTab.Fields.Append(CurrProp)
 
             gdbTrab.TableDefs.Append(NewTab)
