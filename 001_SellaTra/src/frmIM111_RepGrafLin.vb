@@ -345,16 +345,22 @@ Public Class frmIM111_RepGrafLin
 
                 ElseIf newval < m_minData Then
                     Dim i As Integer
+                    ' The cell handler is held off while rows are added, as it redraws from a grid
+                    ' still short of rows.
+                    m_bInitOk = False
                     With frmIM111_Config.dgViewLin
-                        cellInsert(0) = .Rows(CInt(newval - 1)).Cells(0).Value
-                        cellInsert(1) = .Rows(CInt(newval - 1)).Cells(1).Value
-                        cellInsert(2) = .Rows(CInt(newval - 1)).Cells(2).Value
-                        dgViewLin.Rows.Add(cellInsert)
+                        ' One row is appended per step lowered, points newval to m_minData - 1.
+                        For i = CInt(newval - 1) To CInt(m_minData - 2)
+                            cellInsert(0) = .Rows(i).Cells(0).Value
+                            cellInsert(1) = .Rows(i).Cells(1).Value
+                            cellInsert(2) = .Rows(i).Cells(2).Value
+                            dgViewLin.Rows.Add(cellInsert)
+                        Next
                         With dgViewLin
-                            ' Rotate the grid so the new row ends up first. Each pass moves row 0
+                            ' Rotate the grid so the new rows end up first. Each pass moves row 0
                             ' to the end, once per old row (m_minData through the final value).
-                            ' Example: De 3 até 7 lowered to 2 gives [3..7,2], and five passes
-                            ' give [2,3,4,5,6,7].
+                            ' Example: De 3 até 7 lowered to 1 gives [3..7,1,2], and five passes
+                            ' give [1,2,3,4,5,6,7].
                             For i = CInt(m_minData - 1) To CInt(Me.nUDNumFinalReg.Value - 1)
                                 cellInsert(0) = .Rows(0).Cells(0).Value
                                 cellInsert(1) = .Rows(0).Cells(1).Value
@@ -364,6 +370,7 @@ Public Class frmIM111_RepGrafLin
                             Next
 
                         End With
+                        m_bInitOk = True
                         m_minData = newval
                         ChangeData()
                     End With
