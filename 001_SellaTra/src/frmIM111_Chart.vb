@@ -222,10 +222,10 @@ Public Class frmIM111_Chart
 
                 txtAxisX.Text = objDate.ToString
             End If
-
-            rs.Close()
-            db.Close()
         End If
+
+        rs.Close()
+        db.Close()
 
         XAxisTextBox.Text = Date.FromOADate(m_HorizontalAxisCursor.Value)
         YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString
@@ -376,9 +376,9 @@ Public Class frmIM111_Chart
 
             Dim endDate As Date
 
-            ' These assignments are not wrapped in fblnControlChart. Each one that changes a
-            ' picker raises its ValueChanged handler, which rebuilds the page from the pickers
-            ' while they are being changed one by one.
+            ' These assignments are wrapped in fblnControlChart, so the picker ValueChanged
+            ' handlers do not rebuild the page while the pickers are being changed one by one.
+            fblnControlChart = True
             endDate = currentAxisPagingView.Begin
             dtpDataInicial.Value = currentAxisPagingView.Begin
             dtpTimeInicial.Value = currentAxisPagingView.Begin
@@ -392,9 +392,11 @@ Public Class frmIM111_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
+            fblnControlChart = False
             chartControl.Refresh()
 
         Catch ex As Exception
+            fblnControlChart = False
             MsgBox("Internal error!", MsgBoxStyle.Critical)
 
         End Try
@@ -707,8 +709,9 @@ Public Class frmIM111_Chart
         Dim strCommand As String = ""
         Dim sngValue As Single = 0
 
-        ' Any runtime error jumps to ErrorHandler, which exits quietly. Every step after the
-        ' failing one is skipped, including the form-show hand-off below.
+        ' Any runtime error jumps to ErrorHandler, which closes the history file and exits
+        ' quietly with False. Every step after the failing one is skipped, including the
+        ' form-show hand-off below.
         On Error GoTo ErrorHandler
         intIndexTotal = 0
         db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
@@ -873,11 +876,23 @@ LimpaCampos:
             frmMain.tmrFormShow.Interval = 17
             frmMain.tmrFormShow.Enabled = True
         End If
+        FunblnUpdateChartIM111 = True
         Exit Function
 ErrorHandler:
-
+        SubFechaDAO(rs, db)
 
     End Function
+
+    Private Sub SubFechaDAO(ByVal rs As DAO.Recordset, ByVal db As DAO.Database)
+        Try
+            If Not rs Is Nothing Then rs.Close()
+        Catch ex As Exception
+        End Try
+        Try
+            If Not db Is Nothing Then db.Close()
+        Catch ex As Exception
+        End Try
+    End Sub
 
     Private Sub frmIM111_Chart_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuGrafico, Nothing, True, False, frmMain._tbToolBar_Grafico, Nothing, True, False)
@@ -919,9 +934,13 @@ ErrorHandler:
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dataTable, "Date_Time")
 
+            NlineSaida.Values.Clear()
             NlineSaida.Values.FillFromDataTable(dataTable, "Saida")
+            NlineSaida.XValues.Clear()
             NlineSaida.XValues.FillFromDataTable(dataTable, "Date_Time")
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dataTable, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dataTable, "Date_Time")
 
 
@@ -1041,9 +1060,13 @@ ErrorHandler:
             NlineEntrada.Values.FillFromDataTable(dataTable, "Entrada")
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dataTable, "Date_Time")
+            NlineSaida.Values.Clear()
             NlineSaida.Values.FillFromDataTable(dataTable, "Saida")
+            NlineSaida.XValues.Clear()
             NlineSaida.XValues.FillFromDataTable(dataTable, "Date_Time")
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dataTable, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dataTable, "Date_Time")
 
             AjusteScalaEixos()
@@ -1082,7 +1105,7 @@ ErrorHandler:
                 Return
             End If
 
-            ' An empty Sequencia fails here with IndexOutOfRangeException. By then Entrada has
+            ' An empty Sequencia fails here with IndexOutOfRangeException. By then the series have
             ' already been cleared and refilled from the empty table.
             endDate = dataTable.Rows(dataTable.Rows.Count - 1).Item("Date_Time")
             beginDate = dataTable.Rows(0).Item("Date_Time")
@@ -1434,8 +1457,8 @@ ErrorHandler:
 
                 End If
                 rs.Close()
-                db.Close()
             End If
+            db.Close()
             Application.UseWaitCursor = False
 
         Catch ex As Exception
