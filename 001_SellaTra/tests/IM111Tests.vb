@@ -76,6 +76,17 @@ Public Class IM111Tests
     <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         Table("IM111/V1", "IM111", Tv, Function() F.frmIM111_Config)
+        ' With one decimal, both sorts keep the fractions (the integer sort columns made 2.5 into 2).
+        NewFile("IM111/V1")
+        SelectNode(Tv(), "nCConfig")
+        Dim c = F.frmIM111_Config, g = c.dgViewLin
+        Dlg(Sub() c.cmbPontoDecimal.SelectedIndex = 1)
+        g.Rows(0).Cells(1).Value = 2.5 : g.Rows(0).Cells(2).Value = 10.5
+        g.Rows(1).Cells(1).Value = 1.5 : g.Rows(1).Cells(2).Value = 20.5
+        Press(c.cmdOrdenarDecrescenteLINOUT, "2")
+        Press(c.cmdOrdenarCrescenteLININ, "2")
+        Assert.Equal({1.5, 20.5, 2.5, 10.5}, {g.Rows(0).Cells(1).Value, g.Rows(0).Cells(2).Value, g.Rows(1).Cells(1).Value, g.Rows(1).Cells(2).Value}.Select(Function(v) CDbl(v)))
+        CloseFile()
     End Sub
 
     ''' <summary>Trend job: EAI1 set in the instrument, Gráfico node online, Histórico › Novo, Iniciar, polling, Parar; Histórico › Existente lists the sequence and Ok loads it; Reset axes shows the logged range; Save figure writes the JPEG (print preview needs an installed printer: none here).</summary>
@@ -191,6 +202,24 @@ Public Class IM111Tests
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         Graph("IM111/V1", Tv, Function() F.frmIM111_Config)
+        ' Points typed several steps at once (até 10 › 5 › 8, De 1 › 3 › 1) keep one row per point.
+        NewFile("IM111/V1")
+        SelectNode(Tv(), "nCConfig")
+        Dim pts = ""
+        Press(F.frmIM111_Config.cmdLinAnaGrafico, answer:=Sub(f)
+                                                              Dim r = TryCast(f, frmIM111_RepGrafLin)
+                                                              If r Is Nothing Then Answer(f) : Return
+                                                              r.BeginInvoke(New Action(Sub()
+                                                                  Try
+                                                                      r.nUDNumFinalReg.Value = 5 : r.nUDNumInicialReg.Value = 3 : r.nUDNumInicialReg.Value = 1 : r.nUDNumFinalReg.Value = 8 : r.NovoXY()
+                                                                      pts = String.Join(",", r.dgViewLin.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(0).Value)))
+                                                                  Finally
+                                                                      r.cmdCancelar.PerformClick()
+                                                                  End Try
+                                                              End Sub))
+                                                          End Sub)
+        Assert.Equal("1,2,3,4,5,6,7,8", pts)
+        CloseFile()
     End Sub
 
     <Fact>
