@@ -117,7 +117,7 @@ Public Class frmIM111_MonitoraStatus
 
             Else
 
-                funbln_GetStatusAlarm = Not (funbln_GetStatusAlarm)
+                funbln_GetStatusAlarm = False
                 rst.Close()
                 Exit Function
             End If
