@@ -803,7 +803,7 @@ Err_sub:
                 ' For example, 1003 gives 10.03 (deviation -0.03, OK), while 1006 gives -0.06
                 ' (error).
                 sngValor = 10 - (pintValor / 100)
-                If (sngValor > 0.05) Or (sngValor < -0.05) Then
+                If (sngValor > 0.05F) Or (sngValor < -0.05F) Then
                     txtSpan10V.BackColor = DefColorError
                 Else
                     txtSpan10V.BackColor = DefColorOK
