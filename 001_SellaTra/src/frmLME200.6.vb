@@ -175,9 +175,9 @@ Partial Friend Class frmLME200
             strBytes = ""
 
         Catch ex As Exception
-            ' 10049 is the Winsock "address not available" error. Lowering DiscoveryPort makes the
+            ' 10048 is the Winsock "address in use" error. Lowering DiscoveryPort makes the
             ' next tick bind to a different local port. All other errors end the tick silently.
-            If Err.Number = 10049 Then DiscoveryPort = DiscoveryPort - 1
+            If Err.Number = 10048 Then DiscoveryPort = DiscoveryPort - 1
         End Try
 
     End Sub
