@@ -268,9 +268,9 @@ Partial Friend Class frmLME200
                         currentMinor(0) = Asc(Mid$(dadosRx, 34, 1))
                         currentRevision(0) = Asc(Mid$(dadosRx, 35, 1))
 
-                        ' The position of the gateway address depends on the firmware: 27 when
-                        ' Major >= 2 and Minor >= 3, otherwise 37.
-                        If currentMajor(0) >= 2 And currentMinor(0) >= 3 Then
+                        ' The position of the gateway address depends on the firmware: 27 from
+                        ' version 2.3 on, otherwise 37.
+                        If currentMajor(0) > 2 Or currentMajor(0) = 2 And currentMinor(0) >= 3 Then
                             currentGateway = Mid$(dadosRx, 27, 4)
                         Else
                             currentGateway = Mid$(dadosRx, 37, 4)
