@@ -16,7 +16,7 @@ Public Class frmLME200_Interfaces
             fintIndexRow = oRowGrid.Index
             Exit For
         Next
-        gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
+        If dgViewInterfaces.Rows.Count > 0 Then gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
     End Sub
 
     Private Sub frmLME200_Interfaces_Load( _
@@ -118,7 +118,7 @@ Public Class frmLME200_Interfaces
             fintIndexRow = oRowGrid.Index
             Exit For
         Next
-        gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
+        If dgViewInterfaces.Rows.Count > 0 Then gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
         ' Only Exit writes the choice to the main window's status bar.
         frmLME200.TSL_InterfaceCard.Text = "Interface Card Selected: " & gstrIP_InterfaceSel
         Me.Close()
@@ -151,7 +151,7 @@ Public Class frmLME200_Interfaces
             fintIndexRow = oRowGrid.Index
             Exit For
         Next
-        gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
+        If dgViewInterfaces.Rows.Count > 0 Then gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(fintIndexRow).Cells(0).Value)
         lblIPSelecionado.Text = gstrIP_InterfaceSel
     End Sub
 End Class
