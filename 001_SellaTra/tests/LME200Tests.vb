@@ -15,17 +15,19 @@ Public Class LME200Tests
         Dlg(Sub()
                 If g.cmdLocalizar.Text = "Find" Then g.cmdLocalizar.PerformClick() ' "Stop" would drop the devices found
                 Ui.Pump(4000) ' the first broadcast goes out after tmrSendCmd's 3 s
+                If g.cmdLocalizar.Text <> "Find" Then Ui.Pump(3000) ' a failed bind retries on the next tick
             End Sub)
         Dim n As TreeNode = g.trwGate.Nodes(0).Nodes(0).Nodes(0) ' Root > Eq > C<index>
         g.GetType().GetMethod("trwGate_NodeClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g.trwGate, New TreeNodeMouseClickEventArgs(n, MouseButtons.Left, 1, 0, 0)})
     End Sub
 
     ''' <summary>Tools › Gateway on the loopback interface (frmLME200_Interfaces), Find, then the first device picked in the tree.</summary>
-    Private Function Gateway() As frmLME200
+    Private Function Gateway(Optional ByVal busy As Net.Sockets.Socket = Nothing) As frmLME200
         P.Main.MnuGateway.PerformClick()
         Dim i As New frmLME200_Interfaces
         i.Show() : i.cmdLocalizar.PerformClick() : i.cmdCancel.PerformClick()
         Dim g As frmLME200 = MyProject.Forms.frmLME200
+        If busy IsNot Nothing Then g.GetType().GetField("DiscoveryPort", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(g, CType(busy.LocalEndPoint, Net.IPEndPoint).Port) ' another program holds Find's local port
         FindAndPick(g)
         Return g
     End Function
@@ -45,9 +47,11 @@ Public Class LME200Tests
 
     <Fact>
     Public Sub LME200PasswordUnlocksTheSerialThenSendChangesIt()
-        Using New Instrument(16, args:="--udp 4048 --sn 4321")
-            Dim g = Gateway()
+        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321"), busy As New Net.Sockets.Socket(Net.Sockets.SocketType.Dgram, Net.Sockets.ProtocolType.Udp) With {.ExclusiveAddressUse = True}
+            busy.Bind(New Net.IPEndPoint(Net.IPAddress.Loopback, 0))
+            Dim g = Gateway(busy)
             Try
+                Assert.Equal("255.0.0.0", g.txtMask.Text)
                 Said.Clear()
                 Password(g.cmdPwSerial, "wrong")
                 Assert.Equal({"Wrong password!"}, Said)
@@ -65,8 +69,15 @@ Public Class LME200Tests
                 g.txtSerialShow.Text = ""
                 FindAndPick(g)
                 Assert.Equal("5678", g.txtSerialShow.Text)
+                Dlg(Sub()
+                        g.cmdEnviar.PerformClick()
+                        g.txtTimeOut_C1.Text = "x" ' the data turn invalid while the send runs
+                        g.cmdEnviar.PerformClick()
+                    End Sub)
+                Assert.Equal("Send", g.cmdEnviar.Text)
+                Assert.False(g.tmrCmdChangePrm.Enabled)
             Finally
-                g.Close()
+                Dlg(Sub() g.Close()) ' closing validates every field
             End Try
         End Using
     End Sub
