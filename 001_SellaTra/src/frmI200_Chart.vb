@@ -825,10 +825,14 @@ Public Class frmI200_Chart
       NlineEntrada.XValues.Clear()
       NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
       ' Created binding for the second series.
+      NlineTot.Values.Clear()
       NlineTot.Values.FillFromDataTable(dt, "Totalizacao")
+      NlineTot.XValues.Clear()
       NlineTot.XValues.FillFromDataTable(dt, "Date_Time")
       ' Created binding for the third.
+      NlineTemperatura.Values.Clear()
       NlineTemperatura.Values.FillFromDataTable(dt, "TAMB")
+      NlineTemperatura.XValues.Clear()
       NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
       Call AjusteScalaEixos()
@@ -930,11 +934,15 @@ Public Class frmI200_Chart
       NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
       ' Created binding for the second series.
+      NlineTot.Values.Clear()
       NlineTot.Values.FillFromDataTable(dt, "Totalizacao")
+      NlineTot.XValues.Clear()
       NlineTot.XValues.FillFromDataTable(dt, "Date_Time")
 
       ' Created binding for the third.
+      NlineTemperatura.Values.Clear()
       NlineTemperatura.Values.FillFromDataTable(dt, "TAMB")
+      NlineTemperatura.XValues.Clear()
       NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
       Call AjusteScalaEixos()
