@@ -946,10 +946,14 @@ Exit Function
             ' below.
             NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineSaida1.Values.Clear()
             NlineSaida1.Values.FillFromDataTable(dt, "PesoLiquido")
+            NlineSaida1.XValues.Clear()
             NlineSaida1.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dt, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
             AjusteScalaEixos()
@@ -1053,10 +1057,14 @@ Exit Function
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineSaida1.Values.Clear()
             NlineSaida1.Values.FillFromDataTable(dt, "PesoLiquido")
+            NlineSaida1.XValues.Clear()
             NlineSaida1.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dt, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
             AjusteScalaEixos()
