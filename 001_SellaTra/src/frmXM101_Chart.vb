@@ -869,16 +869,24 @@ L0:
             NlineEAI1.XValues.Clear()
             NlineEAI1.XValues.FillFromDataTable(dt_Inicial, "Date_Time")
 
+            NlineEAI2.Values.Clear()
             NlineEAI2.Values.FillFromDataTable(dt_Inicial, "EAI2")
+            NlineEAI2.XValues.Clear()
             NlineEAI2.XValues.FillFromDataTable(dt_Inicial, "Date_Time")
 
+            NlineEAI3.Values.Clear()
             NlineEAI3.Values.FillFromDataTable(dt_Inicial, "EAI3")
+            NlineEAI3.XValues.Clear()
             NlineEAI3.XValues.FillFromDataTable(dt_Inicial, "Date_Time")
 
+            NlineEAI7.Values.Clear()
             NlineEAI7.Values.FillFromDataTable(dt_Inicial, "EAI7")
+            NlineEAI7.XValues.Clear()
             NlineEAI7.XValues.FillFromDataTable(dt_Inicial, "Date_Time")
 
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(dt_Inicial, "TAMB")
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(dt_Inicial, "Date_Time")
 
             objScaleConfig = New NDateTimeScaleConfigurator
@@ -993,13 +1001,19 @@ L0:
             NlineEAI1.XValues.Clear()
             NlineEAI1.XValues.FillFromDataTable(pds, "Date_Time")
 
+            NlineEAI2.Values.Clear()
             NlineEAI2.Values.FillFromDataTable(pds, "EAI2")
+            NlineEAI2.XValues.Clear()
             NlineEAI2.XValues.FillFromDataTable(pds, "Date_Time")
 
+            NlineEAI3.Values.Clear()
             NlineEAI3.Values.FillFromDataTable(pds, "EAI3")
+            NlineEAI3.XValues.Clear()
             NlineEAI3.XValues.FillFromDataTable(pds, "Date_Time")
 
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(pds, "TAMB")
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(pds, "Date_Time")
 
             AjusteScalaEixos()
