@@ -442,14 +442,20 @@ ExitFunction:
             NlineEntrada.XValues.Clear()
             NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineSaida1.Values.Clear()
             NlineSaida1.Values.FillFromDataTable(dt, "Saida1")
+            NlineSaida1.XValues.Clear()
             NlineSaida1.XValues.FillFromDataTable(dt, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dt, "Temperatura")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
             If intID_Equip = 25 Then
+                NlineSaida2.Values.Clear()
                 NlineSaida2.Values.FillFromDataTable(dt, "Saida2")
+                NlineSaida2.XValues.Clear()
                 NlineSaida2.XValues.FillFromDataTable(dt, "Date_Time")
             End If
 

@@ -56,18 +56,24 @@ Partial Public Class frmXM112_Chart
             NlineEntrada.XValues.FillFromDataTable(dt, "Date_Time")
 
             'DE MOMENTO SÓ TEM UMA SAIDA NO XM112 20/06/2012
+            NlineSaida1.Values.Clear()
             NlineSaida1.Values.FillFromDataTable(dt, "Saida1") ' -> Atribui os valores de Y
+            NlineSaida1.XValues.Clear()
             NlineSaida1.XValues.FillFromDataTable(dt, "Date_Time")
 
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(dt, "Temperatura") ' -> Atribui os valores de Y
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(dt, "Date_Time")
 
 
             'Se for o equipamento xm-25 , exibir o trend da saida2
             If intEquipamento = 25 Then
                 'DE MOMENTO SÓ TEM UMA SAIDA NO XM025 '20/06/2012
+                NlineSaida2.Values.Clear()
                 NlineSaida2.Values.FillFromDataTable(dt, "Saida2") ' -> Atribui os valores de Y
+                NlineSaida2.XValues.Clear()
                 NlineSaida2.XValues.FillFromDataTable(dt, "Date_Time")
 
             End If
