@@ -31,19 +31,29 @@ Partial Public Class frmXM152_Chart
             NlineCanal0.XValues.Clear()
             NlineCanal0.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal1.Values.Clear()
             NlineCanal1.Values.FillFromDataTable(tblDados, "EAI1")
+            NlineCanal1.XValues.Clear()
             NlineCanal1.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal2.Values.Clear()
             NlineCanal2.Values.FillFromDataTable(tblDados, "EAI2")
+            NlineCanal2.XValues.Clear()
             NlineCanal2.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal3.Values.Clear()
             NlineCanal3.Values.FillFromDataTable(tblDados, "EAI3")
+            NlineCanal3.XValues.Clear()
             NlineCanal3.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal4.Values.Clear()
             NlineCanal4.Values.FillFromDataTable(tblDados, "EAI4")
+            NlineCanal4.XValues.Clear()
             NlineCanal4.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(tblDados, "TAMB")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(tblDados, "Date_Time")
 
             AjusteScalaEixos()
@@ -264,19 +274,29 @@ Partial Public Class frmXM152_Chart
             NlineCanal0.XValues.Clear()
             NlineCanal0.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal1.Values.Clear()
             NlineCanal1.Values.FillFromDataTable(tblDados, "EAI1")
+            NlineCanal1.XValues.Clear()
             NlineCanal1.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal2.Values.Clear()
             NlineCanal2.Values.FillFromDataTable(tblDados, "EAI2")
+            NlineCanal2.XValues.Clear()
             NlineCanal2.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal3.Values.Clear()
             NlineCanal3.Values.FillFromDataTable(tblDados, "EAI3")
+            NlineCanal3.XValues.Clear()
             NlineCanal3.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineCanal4.Values.Clear()
             NlineCanal4.Values.FillFromDataTable(tblDados, "EAI4")
+            NlineCanal4.XValues.Clear()
             NlineCanal4.XValues.FillFromDataTable(tblDados, "Date_Time")
 
+            NlineTemperatura.Values.Clear()
             NlineTemperatura.Values.FillFromDataTable(tblDados, "TAMB")
+            NlineTemperatura.XValues.Clear()
             NlineTemperatura.XValues.FillFromDataTable(tblDados, "Date_Time")
 
             AjusteScalaEixos()
