@@ -278,63 +278,93 @@ Err_FunblnUpdateChartXM210:
         NlineCanal1.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 2
+        NlineCanal2.Values.Clear()
         NlineCanal2.Values.FillFromDataTable(l_DataTable, "Canal_2")
+        NlineCanal2.XValues.Clear()
         NlineCanal2.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 3
+        NlineCanal3.Values.Clear()
         NlineCanal3.Values.FillFromDataTable(l_DataTable, "Canal_3")
+        NlineCanal3.XValues.Clear()
         NlineCanal3.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 4
+        NlineCanal4.Values.Clear()
         NlineCanal4.Values.FillFromDataTable(l_DataTable, "Canal_4")
+        NlineCanal4.XValues.Clear()
         NlineCanal4.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 5
+        NlineCanal5.Values.Clear()
         NlineCanal5.Values.FillFromDataTable(l_DataTable, "Canal_5")
+        NlineCanal5.XValues.Clear()
         NlineCanal5.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 6
+        NlineCanal6.Values.Clear()
         NlineCanal6.Values.FillFromDataTable(l_DataTable, "Canal_6")
+        NlineCanal6.XValues.Clear()
         NlineCanal6.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 7
+        NlineCanal7.Values.Clear()
         NlineCanal7.Values.FillFromDataTable(l_DataTable, "Canal_7")
+        NlineCanal7.XValues.Clear()
         NlineCanal7.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 8
+        NlineCanal8.Values.Clear()
         NlineCanal8.Values.FillFromDataTable(l_DataTable, "Canal_8")
+        NlineCanal8.XValues.Clear()
         NlineCanal8.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 9
+        NlineCanal9.Values.Clear()
         NlineCanal9.Values.FillFromDataTable(l_DataTable, "Canal_9")
+        NlineCanal9.XValues.Clear()
         NlineCanal9.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 10
+        NlineCanal10.Values.Clear()
         NlineCanal10.Values.FillFromDataTable(l_DataTable, "Canal_10")
+        NlineCanal10.XValues.Clear()
         NlineCanal10.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 11
+        NlineCanal11.Values.Clear()
         NlineCanal11.Values.FillFromDataTable(l_DataTable, "Canal_11")
+        NlineCanal11.XValues.Clear()
         NlineCanal11.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 12
+        NlineCanal12.Values.Clear()
         NlineCanal12.Values.FillFromDataTable(l_DataTable, "Canal_12")
+        NlineCanal12.XValues.Clear()
         NlineCanal12.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 13
+        NlineCanal13.Values.Clear()
         NlineCanal13.Values.FillFromDataTable(l_DataTable, "Canal_13")
+        NlineCanal13.XValues.Clear()
         NlineCanal13.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 14
+        NlineCanal14.Values.Clear()
         NlineCanal14.Values.FillFromDataTable(l_DataTable, "Canal_14")
+        NlineCanal14.XValues.Clear()
         NlineCanal14.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 15
+        NlineCanal15.Values.Clear()
         NlineCanal15.Values.FillFromDataTable(l_DataTable, "Canal_15")
+        NlineCanal15.XValues.Clear()
         NlineCanal15.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         'Canal 16
+        NlineCanal16.Values.Clear()
         NlineCanal16.Values.FillFromDataTable(l_DataTable, "Canal_16")
+        NlineCanal16.XValues.Clear()
         NlineCanal16.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         '-----------------------------------------------
@@ -343,7 +373,9 @@ Err_FunblnUpdateChartXM210:
         '-----------------------------------------------
         '--------------Canais TEMP AMB------------------
 
+        NlineTempAmb.Values.Clear()
         NlineTempAmb.Values.FillFromDataTable(l_DataTable, "TempAmbiente")
+        NlineTempAmb.XValues.Clear()
         NlineTempAmb.XValues.FillFromDataTable(l_DataTable, "Date_Time")
 
         '-----------------------------------------------
