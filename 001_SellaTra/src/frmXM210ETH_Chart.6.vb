@@ -256,52 +256,84 @@ L0:
         NlineCanal1.XValues.Clear()
         NlineCanal1.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal2.Values.Clear()
         NlineCanal2.Values.FillFromDataTable(CurrentDataTable, "Canal_2")
+        NlineCanal2.XValues.Clear()
         NlineCanal2.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal3.Values.Clear()
         NlineCanal3.Values.FillFromDataTable(CurrentDataTable, "Canal_3")
+        NlineCanal3.XValues.Clear()
         NlineCanal3.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal4.Values.Clear()
         NlineCanal4.Values.FillFromDataTable(CurrentDataTable, "Canal_4")
+        NlineCanal4.XValues.Clear()
         NlineCanal4.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal5.Values.Clear()
         NlineCanal5.Values.FillFromDataTable(CurrentDataTable, "Canal_5")
+        NlineCanal5.XValues.Clear()
         NlineCanal5.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal6.Values.Clear()
         NlineCanal6.Values.FillFromDataTable(CurrentDataTable, "Canal_6")
+        NlineCanal6.XValues.Clear()
         NlineCanal6.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal7.Values.Clear()
         NlineCanal7.Values.FillFromDataTable(CurrentDataTable, "Canal_7")
+        NlineCanal7.XValues.Clear()
         NlineCanal7.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal8.Values.Clear()
         NlineCanal8.Values.FillFromDataTable(CurrentDataTable, "Canal_8")
+        NlineCanal8.XValues.Clear()
         NlineCanal8.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal9.Values.Clear()
         NlineCanal9.Values.FillFromDataTable(CurrentDataTable, "Canal_9")
+        NlineCanal9.XValues.Clear()
         NlineCanal9.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal10.Values.Clear()
         NlineCanal10.Values.FillFromDataTable(CurrentDataTable, "Canal_10")
+        NlineCanal10.XValues.Clear()
         NlineCanal10.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal11.Values.Clear()
         NlineCanal11.Values.FillFromDataTable(CurrentDataTable, "Canal_11")
+        NlineCanal11.XValues.Clear()
         NlineCanal11.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal12.Values.Clear()
         NlineCanal12.Values.FillFromDataTable(CurrentDataTable, "Canal_12")
+        NlineCanal12.XValues.Clear()
         NlineCanal12.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal13.Values.Clear()
         NlineCanal13.Values.FillFromDataTable(CurrentDataTable, "Canal_13")
+        NlineCanal13.XValues.Clear()
         NlineCanal13.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal14.Values.Clear()
         NlineCanal14.Values.FillFromDataTable(CurrentDataTable, "Canal_14")
+        NlineCanal14.XValues.Clear()
         NlineCanal14.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal15.Values.Clear()
         NlineCanal15.Values.FillFromDataTable(CurrentDataTable, "Canal_15")
+        NlineCanal15.XValues.Clear()
         NlineCanal15.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineCanal16.Values.Clear()
         NlineCanal16.Values.FillFromDataTable(CurrentDataTable, "Canal_16")
+        NlineCanal16.XValues.Clear()
         NlineCanal16.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
+        NlineTempAmb.Values.Clear()
         NlineTempAmb.Values.FillFromDataTable(CurrentDataTable, "TempAmbiente")
+        NlineTempAmb.XValues.Clear()
         NlineTempAmb.XValues.FillFromDataTable(CurrentDataTable, "Date_Time")
 
         AjusteScalaEixos()

@@ -53,67 +53,99 @@ Partial Public Class frmXM210ETH_Chart
             NlineCanal1.XValues.Clear()
             NlineCanal1.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
+            NlineCanal2.Values.Clear()
             NlineCanal2.Values.FillFromDataTable(dataTableHistorico, "Canal_2")
+            NlineCanal2.XValues.Clear()
             ' Every series takes its X values from the same Date_Time column, so all seventeen
             ' lines share one time base.
             NlineCanal2.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal3.Values.Clear()
             NlineCanal3.Values.FillFromDataTable(dataTableHistorico, "Canal_3")
+            NlineCanal3.XValues.Clear()
             NlineCanal3.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal4.Values.Clear()
             NlineCanal4.Values.FillFromDataTable(dataTableHistorico, "Canal_4")
+            NlineCanal4.XValues.Clear()
             NlineCanal4.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal5.Values.Clear()
             NlineCanal5.Values.FillFromDataTable(dataTableHistorico, "Canal_5")
+            NlineCanal5.XValues.Clear()
             NlineCanal5.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal6.Values.Clear()
             NlineCanal6.Values.FillFromDataTable(dataTableHistorico, "Canal_6")
+            NlineCanal6.XValues.Clear()
             NlineCanal6.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal7.Values.Clear()
             NlineCanal7.Values.FillFromDataTable(dataTableHistorico, "Canal_7")
+            NlineCanal7.XValues.Clear()
             NlineCanal7.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal8.Values.Clear()
             NlineCanal8.Values.FillFromDataTable(dataTableHistorico, "Canal_8")
+            NlineCanal8.XValues.Clear()
             NlineCanal8.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
+            NlineCanal9.Values.Clear()
             NlineCanal9.Values.FillFromDataTable(dataTableHistorico, "Canal_9")
+            NlineCanal9.XValues.Clear()
             NlineCanal9.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal10.Values.Clear()
             NlineCanal10.Values.FillFromDataTable(dataTableHistorico, "Canal_10")
+            NlineCanal10.XValues.Clear()
             NlineCanal10.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal11.Values.Clear()
             NlineCanal11.Values.FillFromDataTable(dataTableHistorico, "Canal_11")
+            NlineCanal11.XValues.Clear()
             NlineCanal11.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal12.Values.Clear()
             NlineCanal12.Values.FillFromDataTable(dataTableHistorico, "Canal_12")
+            NlineCanal12.XValues.Clear()
             NlineCanal12.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal13.Values.Clear()
             NlineCanal13.Values.FillFromDataTable(dataTableHistorico, "Canal_13")
+            NlineCanal13.XValues.Clear()
             NlineCanal13.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal14.Values.Clear()
             NlineCanal14.Values.FillFromDataTable(dataTableHistorico, "Canal_14")
+            NlineCanal14.XValues.Clear()
             NlineCanal14.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal15.Values.Clear()
             NlineCanal15.Values.FillFromDataTable(dataTableHistorico, "Canal_15")
+            NlineCanal15.XValues.Clear()
             NlineCanal15.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
 
+            NlineCanal16.Values.Clear()
             NlineCanal16.Values.FillFromDataTable(dataTableHistorico, "Canal_16")
+            NlineCanal16.XValues.Clear()
             NlineCanal16.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
+            NlineTempAmb.Values.Clear()
             NlineTempAmb.Values.FillFromDataTable(dataTableHistorico, "TempAmbiente")
+            NlineTempAmb.XValues.Clear()
             NlineTempAmb.XValues.FillFromDataTable(dataTableHistorico, "Date_Time")
 
             AjusteScalaEixos()
