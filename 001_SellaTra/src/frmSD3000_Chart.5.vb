@@ -385,31 +385,43 @@ Err_Function:
             NlineCanalXS.XValues.FillFromDataTable(datText, "Date_Time")
 
 
+            NlineCanalXSLin.Values.Clear()
             NlineCanalXSLin.Values.FillFromDataTable(datText, "CXSL")
 
+            NlineCanalXSLin.XValues.Clear()
             NlineCanalXSLin.XValues.FillFromDataTable(datText, "Date_Time")
 
 
+            NlineRSLin.Values.Clear()
             NlineRSLin.Values.FillFromDataTable(datText, "CRSL")
 
+            NlineRSLin.XValues.Clear()
             NlineRSLin.XValues.FillFromDataTable(datText, "Date_Time")
 
 
+            NlineMETA.Values.Clear()
             NlineMETA.Values.FillFromDataTable(datText, "CM")
 
+            NlineMETA.XValues.Clear()
             NlineMETA.XValues.FillFromDataTable(datText, "Date_Time")
 
+            NlineCanalCorrente.Values.Clear()
             NlineCanalCorrente.Values.FillFromDataTable(datText, "CCOR")
 
+            NlineCanalCorrente.XValues.Clear()
             NlineCanalCorrente.XValues.FillFromDataTable(datText, "Date_Time")
 
 
+            NlineCanalRS.Values.Clear()
             NlineCanalRS.Values.FillFromDataTable(datText, "CRSV")
 
+            NlineCanalRS.XValues.Clear()
             NlineCanalRS.XValues.FillFromDataTable(datText, "Date_Time")
 
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(datText, "TEMPI")
 
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(datText, "Date_Time")
 
 

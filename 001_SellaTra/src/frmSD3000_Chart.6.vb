@@ -54,27 +54,39 @@ Partial Public Class frmSD3000_Chart
             NlineCanalXS.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE CANALE I LIN
+            NlineCanalXSLin.Values.Clear()
             NlineCanalXSLin.Values.FillFromDataTable(dado_chart_new, "CXSL")
+            NlineCanalXSLin.XValues.Clear()
             NlineCanalXSLin.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE CANALE R/S LIN
+            NlineRSLin.Values.Clear()
             NlineRSLin.Values.FillFromDataTable(dado_chart_new, "CRSL")
+            NlineRSLin.XValues.Clear()
             NlineRSLin.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE META
+            NlineMETA.Values.Clear()
             NlineMETA.Values.FillFromDataTable(dado_chart_new, "CM")
+            NlineMETA.XValues.Clear()
             NlineMETA.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE CORRENTE
+            NlineCanalCorrente.Values.Clear()
             NlineCanalCorrente.Values.FillFromDataTable(dado_chart_new, "CCOR")
+            NlineCanalCorrente.XValues.Clear()
             NlineCanalCorrente.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE R/S 
+            NlineCanalRS.Values.Clear()
             NlineCanalRS.Values.FillFromDataTable(dado_chart_new, "CRSV")
+            NlineCanalRS.XValues.Clear()
             NlineCanalRS.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
             'LINE TEMPERATURA AMBIENTE
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(dado_chart_new, "TEMPI")
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(dado_chart_new, "Date_Time")
 
 

@@ -284,27 +284,39 @@ FunI_Err:
             NlineCanalXS.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineCanalXS.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineCanalXSLin.Values.Clear()
             NlineCanalXSLin.Values.FillFromDataTable(dataTable, "BrixMel") 'Antigo "IEN200"
+            NlineCanalXSLin.XValues.Clear()
             NlineCanalXSLin.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineCanalXSLin.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineRSLin.Values.Clear()
             NlineRSLin.Values.FillFromDataTable(dataTable, "BrixMassa")
+            NlineRSLin.XValues.Clear()
             NlineRSLin.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineRSLin.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineMETA.Values.Clear()
             NlineMETA.Values.FillFromDataTable(dataTable, "Pol") 'Antigo "META"
+            NlineMETA.XValues.Clear()
             NlineMETA.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineMETA.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineCanalCorrente.Values.Clear()
             NlineCanalCorrente.Values.FillFromDataTable(dataTable, "Pureza")
+            NlineCanalCorrente.XValues.Clear()
             NlineCanalCorrente.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineCanalCorrente.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineCanalRS.Values.Clear()
             NlineCanalRS.Values.FillFromDataTable(dataTable, "RS") 'Antigo, "Canal_Corrente"
+            NlineCanalRS.XValues.Clear()
             NlineCanalRS.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineCanalRS.Labels.FillFromDataTable(dataTable, "TAG")
 
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(dataTable, "TempInterna")
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(dataTable, "Date_Time")
             NlineTAMB.Labels.FillFromDataTable(dataTable, "TAG")
 

@@ -35,29 +35,41 @@ Partial Public Class frmSD3000_Chart_Log
             NlineCanalXS.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineCanalXS.Labels.FillFromDataTable(objDT, "TAG")
 
+            NlineCanalXSLin.Values.Clear()
             NlineCanalXSLin.Values.FillFromDataTable(objDT, "BrixMel")
+            NlineCanalXSLin.XValues.Clear()
             NlineCanalXSLin.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineCanalXSLin.Labels.FillFromDataTable(objDT, "TAG")
 
+            NlineRSLin.Values.Clear()
             NlineRSLin.Values.FillFromDataTable(objDT, "BrixMassa")
+            NlineRSLin.XValues.Clear()
             NlineRSLin.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineRSLin.Labels.FillFromDataTable(objDT, "TAG")
 
 
+            NlineMETA.Values.Clear()
             NlineMETA.Values.FillFromDataTable(objDT, "Pol")
+            NlineMETA.XValues.Clear()
             NlineMETA.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineMETA.Labels.FillFromDataTable(objDT, "TAG")
 
+            NlineCanalCorrente.Values.Clear()
             NlineCanalCorrente.Values.FillFromDataTable(objDT, "Pureza")
+            NlineCanalCorrente.XValues.Clear()
             NlineCanalCorrente.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineCanalCorrente.Labels.FillFromDataTable(objDT, "TAG")
 
+            NlineCanalRS.Values.Clear()
             NlineCanalRS.Values.FillFromDataTable(objDT, "RS")
+            NlineCanalRS.XValues.Clear()
             NlineCanalRS.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineCanalRS.Labels.FillFromDataTable(objDT, "TAG")
 
 
+            NlineTAMB.Values.Clear()
             NlineTAMB.Values.FillFromDataTable(objDT, "TempInterna")
+            NlineTAMB.XValues.Clear()
             NlineTAMB.XValues.FillFromDataTable(objDT, "Date_Time")
             NlineTAMB.Labels.FillFromDataTable(objDT, "TAG")
 
