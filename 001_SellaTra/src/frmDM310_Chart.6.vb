@@ -290,55 +290,87 @@ ErrorHandler:
         NlineCanal1.XValues.Clear()
         NlineCanal1.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal2.Values.Clear()
         NlineCanal2.Values.FillFromDataTable(queryDataTable, "Canal_2")
+        NlineCanal2.XValues.Clear()
         NlineCanal2.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal3.Values.Clear()
         NlineCanal3.Values.FillFromDataTable(queryDataTable, "Canal_3")
+        NlineCanal3.XValues.Clear()
         NlineCanal3.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal4.Values.Clear()
         NlineCanal4.Values.FillFromDataTable(queryDataTable, "Canal_4")
+        NlineCanal4.XValues.Clear()
         NlineCanal4.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal5.Values.Clear()
         NlineCanal5.Values.FillFromDataTable(queryDataTable, "Canal_5")
+        NlineCanal5.XValues.Clear()
         NlineCanal5.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal6.Values.Clear()
         NlineCanal6.Values.FillFromDataTable(queryDataTable, "Canal_6")
+        NlineCanal6.XValues.Clear()
         NlineCanal6.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal7.Values.Clear()
         NlineCanal7.Values.FillFromDataTable(queryDataTable, "Canal_7")
+        NlineCanal7.XValues.Clear()
         NlineCanal7.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal8.Values.Clear()
         NlineCanal8.Values.FillFromDataTable(queryDataTable, "Canal_8")
+        NlineCanal8.XValues.Clear()
         NlineCanal8.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal9.Values.Clear()
         NlineCanal9.Values.FillFromDataTable(queryDataTable, "Canal_9")
+        NlineCanal9.XValues.Clear()
         NlineCanal9.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+        NlineCanal10.Values.Clear()
         NlineCanal10.Values.FillFromDataTable(queryDataTable, "Canal_10")
+        NlineCanal10.XValues.Clear()
         NlineCanal10.XValues.FillFromDataTable(queryDataTable, "Date_Time")
         ' Channels 11 to 16 are loaded, named and scaled only for equipment ID 5. Other IDs plot
         ' channels 1 to 10 and ambient temperature.
         If lintIDCOLeitura = 5 Then
+            NlineCanal11.Values.Clear()
             NlineCanal11.Values.FillFromDataTable(queryDataTable, "Canal_11")
+            NlineCanal11.XValues.Clear()
             NlineCanal11.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+            NlineCanal12.Values.Clear()
             NlineCanal12.Values.FillFromDataTable(queryDataTable, "Canal_12")
+            NlineCanal12.XValues.Clear()
             NlineCanal12.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+            NlineCanal13.Values.Clear()
             NlineCanal13.Values.FillFromDataTable(queryDataTable, "Canal_13")
+            NlineCanal13.XValues.Clear()
             NlineCanal13.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+            NlineCanal14.Values.Clear()
             NlineCanal14.Values.FillFromDataTable(queryDataTable, "Canal_14")
+            NlineCanal14.XValues.Clear()
             NlineCanal14.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+            NlineCanal15.Values.Clear()
             NlineCanal15.Values.FillFromDataTable(queryDataTable, "Canal_15")
+            NlineCanal15.XValues.Clear()
             NlineCanal15.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
+            NlineCanal16.Values.Clear()
             NlineCanal16.Values.FillFromDataTable(queryDataTable, "Canal_16")
+            NlineCanal16.XValues.Clear()
             NlineCanal16.XValues.FillFromDataTable(queryDataTable, "Date_Time")
         End If
 
+        NlineTempAmb.Values.Clear()
         NlineTempAmb.Values.FillFromDataTable(queryDataTable, "TempAmbiente")
+        NlineTempAmb.XValues.Clear()
         NlineTempAmb.XValues.FillFromDataTable(queryDataTable, "Date_Time")
 
         AjusteScalaEixos()
