@@ -19,7 +19,7 @@ Public Class frmXM112_RepGrafLin
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These hold the range now loaded in the grid. The ValueChanged handlers compare against
-        ' them to add or remove one row.
+        ' them to add or remove rows.
         m_maxData = nUDNumFinalReg.Value
         m_minData = nUDNumInicialReg.Value
         m_bInitOk = True
@@ -125,8 +125,8 @@ Public Class frmXM112_RepGrafLin
 
         With dgViewLin
             ' Grid row r holds point nUDNumInicialReg + r. Example: range 3..7 gives r = 0..4,
-            ' five rows. The grid must already hold exactly that many rows.
-            For r = 0 To nUDNumFinalReg.Value - nUDNumInicialReg.Value
+            ' five rows. Rows added one by one while the range changes are plotted as they come.
+            For r = 0 To .Rows.Count - 1
                 point1(DataPointValue.Value) = .Rows(r).Cells(2).Value
                 point1(DataPointValue.XValue) = .Rows(r).Cells(1).Value
                 point1(DataPointValue.Label) = .Rows(r).Cells(0).Value
@@ -161,7 +161,7 @@ Public Class frmXM112_RepGrafLin
 
         index = Cursor.Position.X
 
-        If m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 Then
+        If m_ChartControl.Controller.Selection.SelectedObjects.Count = 1 AndAlso TypeOf m_ChartControl.Controller.Selection.SelectedObjects(0) Is NDataPoint Then
             point1 = CType(m_ChartControl.Controller.Selection.SelectedObjects(0), NDataPoint)
             pointIndex = point1.IndexInSeries
         End If
@@ -170,7 +170,6 @@ Public Class frmXM112_RepGrafLin
 
         point1 = New NDataPoint()
 
-        series1.AddDataPoint(point1)
         Dim i As Short
         Dim ValY As Single
         Dim ValX As Single
@@ -298,18 +297,22 @@ Public Class frmXM112_RepGrafLin
             ' m_bInitOk is still False.
             If m_bInitOk Then
                 If saturacao < m_maxData Then
-                    ' The index m_maxData - m_minData is the last grid row. Example: range 1..10
-                    ' removes index 9.
-                    dgViewLin.Rows.RemoveAt(m_maxData - m_minData)
+                    ' The index r - m_minData is the grid row of point r. Example: range 1..10
+                    ' lowered to 8 removes indexes 9 and 8.
+                    For r As Integer = m_maxData To saturacao + 1 Step -1
+                        dgViewLin.Rows.RemoveAt(r - m_minData)
+                    Next
                     m_maxData = saturacao
                     ChangeData()
                 Else
                     If saturacao > m_maxData Then
                         With frmXM112_Config.dgViewLin
-                            ' saturacao is a 1-based point number, so saturacao - 1 is its row in
-                            ' the configuration grid.
-                            Y1 = New String() {.Rows(saturacao - 1).Cells(0).Value, .Rows(saturacao - 1).Cells(1).Value, .Rows(saturacao - 1).Cells(2).Value}
-                            dgViewLin.Rows.Add(Y1)
+                            ' r is a 1-based point number, so r - 1 is its row in the
+                            ' configuration grid.
+                            For r As Integer = m_maxData + 1 To saturacao
+                                Y1 = New String() {.Rows(r - 1).Cells(0).Value, .Rows(r - 1).Cells(1).Value, .Rows(r - 1).Cells(2).Value}
+                                dgViewLin.Rows.Add(Y1)
+                            Next
                             m_maxData = saturacao
                             ChangeData()
                         End With
@@ -333,21 +336,25 @@ Public Class frmXM112_RepGrafLin
 
         If saturacao <= nUDNumFinalReg.Value Then
             If m_bInitOk Then
-                ' Raising the start drops the top grid row, which holds the old first point.
+                ' Raising the start drops one top grid row per point, from the old first point.
                 If saturacao > m_minData Then
-                    dgViewLin.Rows.RemoveAt(0)
+                    For pont = m_minData To saturacao - 1
+                        dgViewLin.Rows.RemoveAt(0)
+                    Next
                     m_minData = saturacao
                     ChangeData()
                 Else
                     If saturacao < m_minData Then
                         With frmXM112_Config.dgViewLin
-                            ' Rows.Add appends at the bottom, so the new first point is added last
-                            ' and moved up by the loop below.
-                            Y1 = New String() {.Rows(saturacao - 1).Cells(0).Value, .Rows(saturacao - 1).Cells(1).Value, .Rows(saturacao - 1).Cells(2).Value}
-                            dgViewLin.Rows.Add(Y1)
+                            ' Rows.Add appends at the bottom, so the new first points are added
+                            ' last and moved up by the loop below.
+                            For pont = saturacao - 1 To m_minData - 2
+                                Y1 = New String() {.Rows(pont).Cells(0).Value, .Rows(pont).Cells(1).Value, .Rows(pont).Cells(2).Value}
+                                dgViewLin.Rows.Add(Y1)
+                            Next
                             With dgViewLin
                                 ' Each pass moves row 0 to the end, once per old row, so the new
-                                ' first point ends up on top. Example: rows 3..7 with start
+                                ' first points end up on top. Example: rows 3..7 with start
                                 ' lowered to 2 gives [3,4,5,6,7,2], and five passes give
                                 ' [2,3,4,5,6,7].
                                 For pont = (m_minData - 1) To (nUDNumFinalReg.Value - 1)
