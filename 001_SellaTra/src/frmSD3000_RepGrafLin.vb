@@ -242,9 +242,9 @@ Public Class frmSD3000_RepGrafLin
         ds.UseXValues = True
 
         With dgViewLinXS
-            ' Assumes the table holds exactly Final - Inicial + 1 rows. For example, range 3 to 10
-            ' reads rows 0..7.
-            For i = 0 To Convert.ToInt32(nUDNumFinalRegXS.Value - nUDNumInicialRegXS.Value) Step 1
+            ' Reads every table row; range 3 to 10 has rows 0..7. Rows added one by one while the
+            ' range changes are drawn as they come.
+            For i = 0 To .Rows.Count - 1 Step 1
                 ' Brix goes on the vertical axis and the raw reading on the horizontal one. The
                 ' "<label>" format shows the point number beside each marker.
                 newXYData(Nevron.Chart.DataPointValue.Value) = .Rows(i).Cells(2).Value
@@ -283,8 +283,8 @@ Public Class frmSD3000_RepGrafLin
         ds.UseXValues = True
 
         With dgViewLinRS
-            ' Same row-count rule as ChangeData_XS: range 3 to 10 reads rows 0..7.
-            For i = 0 To Convert.ToInt32(nUDNumFinalRegRS.Value - nUDNumInicialRegRS.Value) Step 1
+            ' Same as ChangeData_XS: every table row is read.
+            For i = 0 To .Rows.Count - 1 Step 1
                 newXYData(Nevron.Chart.DataPointValue.Value) = .Rows(i).Cells(2).Value
                 newXYData(Nevron.Chart.DataPointValue.X) = .Rows(i).Cells(1).Value
                 newXYData(Nevron.Chart.DataPointValue.Label) = .Rows(i).Cells(0).Value
@@ -326,7 +326,7 @@ Public Class frmSD3000_RepGrafLin
         Dim newXYData As Nevron.Chart.NDataPoint
         Dim intCurPointIDX As Short
 
-        If m_ChartControlXS.Controller.Selection.SelectedObjects.Count = 1 Then
+        If m_ChartControlXS.Controller.Selection.SelectedObjects.Count = 1 AndAlso TypeOf m_ChartControlXS.Controller.Selection.SelectedObjects(0) Is Nevron.Chart.NDataPoint Then
             newXYData = CType(m_ChartControlXS.Controller.Selection.SelectedObjects(0), Nevron.Chart.NDataPoint)
             intCurPointIDX = newXYData.IndexInSeries
 
@@ -335,7 +335,6 @@ Public Class frmSD3000_RepGrafLin
 
         Dim ds As Nevron.Chart.NSeries = CType(m_ChartControlXS.Charts(0).Series(0), Nevron.Chart.NSeries)
         newXYData = New Nevron.Chart.NDataPoint
-        ds.AddDataPoint(newXYData)
 
 
         Dim i As Short
@@ -391,7 +390,7 @@ Public Class frmSD3000_RepGrafLin
         Dim intCurPointIDX As Short
 
 
-        If m_ChartControlRS.Controller.Selection.SelectedObjects.Count = 1 Then
+        If m_ChartControlRS.Controller.Selection.SelectedObjects.Count = 1 AndAlso TypeOf m_ChartControlRS.Controller.Selection.SelectedObjects(0) Is Nevron.Chart.NDataPoint Then
             newXYData = CType(m_ChartControlRS.Controller.Selection.SelectedObjects(0), Nevron.Chart.NDataPoint)
             intCurPointIDX = newXYData.IndexInSeries
 
@@ -401,7 +400,6 @@ Public Class frmSD3000_RepGrafLin
 
         Dim ds As Nevron.Chart.NSeries = CType(m_ChartControlRS.Charts(0).Series(0), Nevron.Chart.NSeries)
         newXYData = New Nevron.Chart.NDataPoint
-        ds.AddDataPoint(newXYData)
 
 
         Dim i As Short
@@ -634,12 +632,13 @@ Public Class frmSD3000_RepGrafLin
         ' applied.
         If decNewValue >= nUDNumInicialRegXS.Value Then
             If m_bInitOk Then
-                ' Each call adds or removes one row at the end of the table. For example, with
-                ' range 1 to 10 the table has rows 0..9; lowering to 9 removes row 10 - 1 = 9, the
-                ' last one.
+                ' Each call adds or removes rows at the end of the table. For example, with
+                ' range 1 to 10 the table has rows 0..9; lowering to 8 removes rows 9 and 8.
                 If decNewValue < m_maxData_XS Then
                     ' REMOVE ITEM DA TABELA
-                    dgViewLinXS.Rows.RemoveAt(m_maxData_XS - m_minData_XS)
+                    For i As Integer = m_maxData_XS To decNewValue + 1 Step -1
+                        dgViewLinXS.Rows.RemoveAt(i - m_minData_XS)
+                    Next
                     m_maxData_XS = decNewValue
 
                     ChangeData_XS() 'Carrega os valores no gráfico
@@ -649,8 +648,10 @@ Public Class frmSD3000_RepGrafLin
 
                     ' ADD ITEM DA TABELA
                     With frmSD3000_Config.dgViewLinXS
-                        arNewRowXS = New String() {.Rows(decNewValue - 1).Cells(0).Value, .Rows(decNewValue - 1).Cells(1).Value, .Rows(decNewValue - 1).Cells(2).Value}
-                        dgViewLinXS.Rows.Add(arNewRowXS)
+                        For i As Integer = m_maxData_XS To decNewValue - 1
+                            arNewRowXS = New String() {.Rows(i).Cells(0).Value, .Rows(i).Cells(1).Value, .Rows(i).Cells(2).Value}
+                            dgViewLinXS.Rows.Add(arNewRowXS)
+                        Next
                         m_maxData_XS = decNewValue
                         ChangeData_XS() 'Carrega os valores no gráfico
                     End With
@@ -686,11 +687,13 @@ Public Class frmSD3000_RepGrafLin
 
         If decNewValue >= nUDNumInicialRegRS.Value Then
             If m_bInitOk Then
-                ' Same single-row step at the end of the table as the XS handler: m_maxData_RS -
-                ' m_minData_RS is the index of the last row.
+                ' Same steps at the end of the table as the XS handler: i - m_minData_RS is the
+                ' index of the row of point i.
                 If decNewValue < m_maxData_RS Then
                     ' REMOVE ITEM DA TABELA
-                    dgViewLinRS.Rows.RemoveAt(m_maxData_RS - m_minData_RS)
+                    For i As Integer = m_maxData_RS To decNewValue + 1 Step -1
+                        dgViewLinRS.Rows.RemoveAt(i - m_minData_RS)
+                    Next
                     m_maxData_RS = decNewValue
 
                     ChangeData_RS() 'Carrega os valores no gráfico
@@ -700,8 +703,10 @@ Public Class frmSD3000_RepGrafLin
 
                     ' ADD ITEM DA TABELA
                     With frmSD3000_Config.dgViewLinRS
-                        arNewRowRS = New String() {.Rows(decNewValue - 1).Cells(0).Value, .Rows(decNewValue - 1).Cells(1).Value, .Rows(decNewValue - 1).Cells(2).Value}
-                        dgViewLinRS.Rows.Add(arNewRowRS)
+                        For i As Integer = m_maxData_RS To decNewValue - 1
+                            arNewRowRS = New String() {.Rows(i).Cells(0).Value, .Rows(i).Cells(1).Value, .Rows(i).Cells(2).Value}
+                            dgViewLinRS.Rows.Add(arNewRowRS)
+                        Next
                         m_maxData_RS = decNewValue
                         ChangeData_RS() 'Carrega os valores no gráfico
                     End With
@@ -730,10 +735,12 @@ Public Class frmSD3000_RepGrafLin
         ' The start may not pass the end. Otherwise it is pushed back to the last applied start.
         If decNewValue <= nUDNumFinalRegRS.Value Then
             If m_bInitOk Then
-                ' Raising the start by one drops row 0, which holds the lowest point shown.
+                ' Raising the start drops row 0, which holds the lowest point shown, once per point.
                 If decNewValue > m_minData_RS Then
                     ' REMOVE ITEM DA TABELA DE BAIXO
-                    dgViewLinRS.Rows.RemoveAt(0)
+                    For i As Integer = m_minData_RS To decNewValue - 1
+                        dgViewLinRS.Rows.RemoveAt(0)
+                    Next
                     m_minData_RS = decNewValue
                     ChangeData_RS() 'Carrega os valores no gráfico
 
@@ -743,10 +750,12 @@ Public Class frmSD3000_RepGrafLin
 
                     ' ADD ITEM DA TABELA DE CIMA
                     With frmSD3000_Config.dgViewLinRS
-                        ' Config row decNewValue - 1 is the new first point. It is appended at the
-                        ' end and then rotated to the top by the loop below.
-                        arNewRowRS = New String() {.Rows(decNewValue - 1).Cells(0).Value, .Rows(decNewValue - 1).Cells(1).Value, .Rows(decNewValue - 1).Cells(2).Value}
-                        dgViewLinRS.Rows.Add(arNewRowRS)
+                        ' Config rows decNewValue - 1 to m_minData_RS - 2 are the new first points.
+                        ' They are appended at the end and then rotated to the top by the loop below.
+                        For i = decNewValue - 1 To m_minData_RS - 2
+                            arNewRowRS = New String() {.Rows(i).Cells(0).Value, .Rows(i).Cells(1).Value, .Rows(i).Cells(2).Value}
+                            dgViewLinRS.Rows.Add(arNewRowRS)
+                        Next
 
                         With dgViewLinRS
                             'Carrega valores sequintes nas linhas de cima e retira uma linha de baixo
@@ -785,10 +794,12 @@ Public Class frmSD3000_RepGrafLin
 
         If decNewValue <= nUDNumFinalRegXS.Value Then
             If m_bInitOk Then
-                ' Raising the start by one drops row 0, the lowest point shown.
+                ' Raising the start drops row 0, the lowest point shown, once per point.
                 If decNewValue > m_minData_XS Then
                     ' REMOVE ITEM DA TABELA DE BAIXO
-                    dgViewLinXS.Rows.RemoveAt(0)
+                    For i As Integer = m_minData_XS To decNewValue - 1
+                        dgViewLinXS.Rows.RemoveAt(0)
+                    Next
                     m_minData_XS = decNewValue
 
                     ChangeData_XS() 'Carrega os valores no gráfico
@@ -799,10 +810,12 @@ Public Class frmSD3000_RepGrafLin
 
                     With frmSD3000_Config.dgViewLinXS
                         'ADD ITEM DA TABELA DE CIMA
-                        arNewRowXS = New String() {.Rows(decNewValue - 1).Cells(0).Value, .Rows(decNewValue - 1).Cells(1).Value, .Rows(decNewValue - 1).Cells(2).Value}
-                        ' Appends the new first point at the end. The loop below rotates it to the
-                        ' top.
-                        dgViewLinXS.Rows.Add(arNewRowXS)
+                        ' Appends the new first points at the end. The loop below rotates them to
+                        ' the top.
+                        For i = decNewValue - 1 To m_minData_XS - 2
+                            arNewRowXS = New String() {.Rows(i).Cells(0).Value, .Rows(i).Cells(1).Value, .Rows(i).Cells(2).Value}
+                            dgViewLinXS.Rows.Add(arNewRowXS)
+                        Next
 
                         With dgViewLinXS
                             'Carrega valores sequintes nas linhas de cima e retira uma linha de baixo
