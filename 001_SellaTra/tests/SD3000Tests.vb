@@ -291,6 +291,20 @@ Public Class SD3000Tests
             Graph(Sub(g) g.dgViewLinXS.Rows(1).Cells(2).Value = "99", False)
             Ui.WithDialogs(Sub() Assert.True(cfg.FunBlnSalvarConfigDB_SD3000()))
             Assert.Equal({0.0, 33, 44}, {"LINOXS01", "LINOXS02", "LINIRS02"}.Select(Function(m) ModelJobs.Cfg("SD3000_Config", m)))
+            ' Points typed several steps at once (até 10 › 5 › 8, De 1 › 3 › 1) keep one row per point in
+            ' both tables; a drag ending while the chart is selected (NovoXY_XS/RS) keeps them too.
+            Dim pts = ""
+            Graph(Sub(g)
+                      Try
+                          g.nUDNumFinalRegXS.Value = 5 : g.nUDNumInicialRegXS.Value = 3 : g.nUDNumInicialRegXS.Value = 1 : g.nUDNumFinalRegXS.Value = 8
+                          g.nUDNumFinalRegRS.Value = 5 : g.nUDNumInicialRegRS.Value = 3 : g.nUDNumInicialRegRS.Value = 1 : g.nUDNumFinalRegRS.Value = 8
+                          g.NovoXY_XS() : g.NovoXY_RS()
+                          pts = String.Join(",", g.dgViewLinXS.Rows.Cast(Of DataGridViewRow).Concat(g.dgViewLinRS.Rows.Cast(Of DataGridViewRow)).Select(Function(x) CStr(x.Cells(0).Value)))
+                      Catch ex As Exception
+                          pts = ex.Message
+                      End Try
+                  End Sub, False)
+            Assert.Equal("1,2,3,4,5,6,7,8,1,2,3,4,5,6,7,8", pts)
         Finally
             CloseFile()
         End Try

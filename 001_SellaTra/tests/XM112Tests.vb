@@ -57,6 +57,23 @@ Public Class XM112Tests
     <Fact>
     Public Sub LinearizationGraphValidarAndCancelar()
         IM111Tests.Graph("XM112/V1", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
+        ' Points typed several steps at once (até 10 › 5 › 8, De 1 › 3 › 1) keep one row per point; a drag
+        ' ending while the chart is selected (NovoXY) keeps them too.
+        NewFile("XM112/V1")
+        SelectNode(F.frmXM112_Explorer.trwXM112Config, "nCConfig")
+        Dim pts = ""
+        IM111Tests.Press(F.frmXM112_Config.cmdLinAnaGrafico, answer:=Sub(d) d.BeginInvoke(New Action(Sub()
+                Dim r = F.frmXM112_RepGrafLin
+                Try
+                    r.nUDNumFinalReg.Value = 5 : r.nUDNumInicialReg.Value = 3 : r.nUDNumInicialReg.Value = 1 : r.nUDNumFinalReg.Value = 8
+                    r.NovoXY()
+                    pts = String.Join(",", r.dgViewLin.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(0).Value)))
+                Finally
+                    r.cmdCancelar.PerformClick()
+                End Try
+            End Sub)))
+        Assert.Equal("1,2,3,4,5,6,7,8", pts)
+        CloseFile()
     End Sub
 End Class
 
