@@ -884,10 +884,7 @@ ErrorHandler:
     End Function
 
     Private Sub SubFechaDAO(ByVal rs As DAO.Recordset, ByVal db As DAO.Database)
-        Try
-            If Not rs Is Nothing Then rs.Close()
-        Catch ex As Exception
-        End Try
+        Sub_FechaRecordset(rs)
         Try
             If Not db Is Nothing Then db.Close()
         Catch ex As Exception

@@ -508,10 +508,7 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
-            Try
-                If rsAux IsNot Nothing Then rsAux.Close()
-            Catch
-            End Try
+            Sub_FechaRecordset(rsAux)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
@@ -595,10 +592,7 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
-            Try
-                If rsAux IsNot Nothing Then rsAux.Close()
-            Catch
-            End Try
+            Sub_FechaRecordset(rsAux)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
@@ -684,10 +678,7 @@ Partial Public Class frmIM111_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
-            Try
-                If rsAux IsNot Nothing Then rsAux.Close()
-            Catch
-            End Try
+            Sub_FechaRecordset(rsAux)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try

@@ -90,12 +90,7 @@ Partial Public Class frmIM111_Config
 
         Catch erro As Exception
             Application.UseWaitCursor = False
-            If rstLTemp IsNot Nothing Then
-                Try
-                    rstLTemp.Close()
-                Catch
-                End Try
-            End If
+            Sub_FechaRecordset(rstLTemp)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End Try

@@ -129,12 +129,7 @@ Public Class frmIM111_MonitoraStatus
 
         Catch ex As Exception
 
-            If Not rst Is Nothing Then
-                Try
-                    rst.Close()
-                Catch
-                End Try
-            End If
+            Sub_FechaRecordset(rst)
             funbln_GetStatusAlarm = False
 
         End Try

@@ -89,12 +89,7 @@ Partial Public Class frmSD3000_Chart
             ' Any error while opening or reading the history file ends the handler without a
             ' message, and the boxes keep their earlier contents.
             Dim strDesError As String = Err.Description
-            If rstSD3000 IsNot Nothing Then
-                Try
-                    rstSD3000.Close()
-                Catch
-                End Try
-            End If
+            Sub_FechaRecordset(rstSD3000)
             If dbsSD3000 IsNot Nothing Then
                 Try
                     dbsSD3000.Close()
