@@ -214,6 +214,7 @@ Public Class frmSD3000_DataLog
             End If
 
             rsTrab.Close()
+            dbTrab.Close()
             txtFilePath.Text = gstrFilePathLOG
 
         End If
@@ -321,7 +322,7 @@ Public Class frmSD3000_DataLog
         '   Which series
         Call Sub_GetIDandNomeEqui(intIDEqui, strEqui)
 
-        intIndex = 0
+        intIndex = dgLog.Rows(pintIndexRow).Cells("colIndex").Value
         strTag = ""
         strEvento = ""
         dblBrinxMel = 0
@@ -357,27 +358,27 @@ Public Class frmSD3000_DataLog
 
                         rsTrab.Fields("Evento").Value = strEvento
 
-                    Case 8
-                        dblBrinxMel = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(8).Value),
-                        dgLog.Rows(pintIndexRow).Cells(8).Value, 0)
+                    Case 9
+                        dblBrinxMel = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(9).Value),
+                        dgLog.Rows(pintIndexRow).Cells(9).Value, 0)
 
                         rsTrab.Fields("BrixMel").Value = Math.Round(dblBrinxMel, 3)
 
-                    Case 9
-                        dblBrinxMassa = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(9).Value),
-                        dgLog.Rows(pintIndexRow).Cells(9).Value, 0)
+                    Case 10
+                        dblBrinxMassa = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(10).Value),
+                        dgLog.Rows(pintIndexRow).Cells(10).Value, 0)
 
                         rsTrab.Fields("BrixMassa").Value = Math.Round(dblBrinxMassa, 3)
 
-                    Case 10
-                        dblPol = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(10).Value),
-                        dgLog.Rows(pintIndexRow).Cells(10).Value, 0)
+                    Case 12
+                        dblPol = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(12).Value),
+                        dgLog.Rows(pintIndexRow).Cells(12).Value, 0)
 
                         rsTrab.Fields("Pol").Value = Math.Round(dblPol, 3)
 
-                    Case 11
-                        dblPureza = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(11).Value),
-                        dgLog.Rows(pintIndexRow).Cells(11).Value, 0)
+                    Case 14
+                        dblPureza = IIf(IsNumeric(dgLog.Rows(pintIndexRow).Cells(14).Value),
+                        dgLog.Rows(pintIndexRow).Cells(14).Value, 0)
 
                         rsTrab.Fields("Pureza").Value = Math.Round(dblPureza, 3)
 
@@ -568,7 +569,7 @@ Public Class frmSD3000_DataLog
 
         Dim saveFileTrab As New SaveFileDialog()
 
-        Dim dbTrab As DAO.Database
+        Dim dbTrab As DAO.Database = Nothing
         Dim fileinfoTrab As IO.FileInfo
         Dim strArqDest As String
         Dim strArqExt As String
@@ -647,7 +648,7 @@ Public Class frmSD3000_DataLog
                             Case 1
                                 strSQL = "SELECT * INTO [Excel 8.0;Database=" & fileSource & "].[Sheet1]" & " FROM " & "[" & strNameTabela & "]" & " ;"
                             Case 2
-                                strSQL = "SELECT * INTO [HTML Export;Database=" & strArqDestDir & "]." & strArqDestName & " FROM " & "[" & strNameTabela & "]" & " ;"
+                                strSQL = "SELECT * INTO [HTML Export;Database=" & strArqDestDir & "].[" & strArqDestName & "] FROM " & "[" & strNameTabela & "]" & " ;"
                         End Select
 
                         dbTrab.Execute(strSQL)
@@ -661,6 +662,7 @@ Public Class frmSD3000_DataLog
 
         Catch ex As Exception
 
+            If dbTrab IsNot Nothing Then dbTrab.Close()
             ' The error message depends on the chosen format: 119 for Excel, 528 for HTML.
             Select Case saveFileTrab.FilterIndex
                 Case 1
@@ -803,6 +805,8 @@ Public Class frmSD3000_DataLog
 
                 End If
 
+
+                dbObj.Close()
 
                 ' The path is stored before the reload because Sub_ShowDataGridLog reads
                 ' gstrFilePathLOG and copies it into txtFilePath.
@@ -1047,10 +1051,10 @@ Public Class frmSD3000_DataLog
 
             dbLOG = DAODBEngine_definst.OpenDatabase(gstrFilePathLOG)
             ' Apaga o registro e renumera os seguintes
-            dbLOG.Execute("DELETE * FROM " & strEqui & "_Log WHERE Index = " & intIRow & "; ")
+            dbLOG.Execute("DELETE * FROM " & strEqui & "_Log WHERE [Index] = " & intIRow & "; ")
             ' Example: deleting Index 3 from 0–5 turns 4 and 5 into 3 and 4, so the numbering has
             ' no gap.
-            dbLOG.Execute("UPDATE " & strEqui & "_Log SET Index = Index - 1 WHERE Index > " & intIRow & "; ")
+            dbLOG.Execute("UPDATE " & strEqui & "_Log SET [Index] = [Index] - 1 WHERE [Index] > " & intIRow & "; ")
             dbLOG.Close()
 
             Call Sub_ShowDataGridLog()
@@ -1163,6 +1167,7 @@ Public Class frmSD3000_DataLog
                 Loop
             End If
             rsTrabLog.Close()
+            dbTrabLog.Close()
 
             ' Example: if the last row written has Index 4, it went to slot 5, and slots 6 to 50
             ' are zeroed. With no selected rows the value becomes 1, and all 50 slots are zeroed.
@@ -1281,6 +1286,7 @@ Public Class frmSD3000_DataLog
                 Loop
             End If
             rsTrabLog.Close()
+            dbTrabLog.Close()
 
             ' Zero-fills from the slot after the last one written up to slot 50, as in the XS
             ' transfer.
