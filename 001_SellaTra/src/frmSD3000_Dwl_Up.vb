@@ -15,6 +15,13 @@ Public Class frmSD3000_Dwl_Up
 
                 Dim blnTemp As Boolean
 
+                If (frmSD3000_Config.dgViewLinXS.IsCurrentCellInEditMode = True) Then
+                    frmSD3000_Config.dgViewLinXS.EndEdit()
+                End If
+                If (frmSD3000_Config.dgViewLinRS.IsCurrentCellInEditMode = True) Then
+                    frmSD3000_Config.dgViewLinRS.EndEdit()
+                End If
+
                 ' The open configuration form is saved to the database first. A failed save only
                 ' shows a warning, and the download is still queued.
                 blnTemp = frmSD3000_Config.FunBlnSalvarConfigDB_SD3000               'Salva no banco
@@ -24,13 +31,6 @@ Public Class frmSD3000_Dwl_Up
                     MsgBox(GetStrings(571 + gintLanguage), vbCritical Or vbOKOnly)
 
 
-                End If
-
-                If (frmSD3000_Config.dgViewLinXS.IsCurrentCellInEditMode = True) Then
-                    frmSD3000_Config.dgViewLinXS.EndEdit()
-                End If
-                If (frmSD3000_Config.dgViewLinRS.IsCurrentCellInEditMode = True) Then
-                    frmSD3000_Config.dgViewLinRS.EndEdit()
                 End If
             End If
 
@@ -262,6 +262,7 @@ Public Class frmSD3000_Dwl_Up
                 pstrRspData = Nothing
                 If Not MCO_FunboolEnvRecDado(CByte(i), pstrElementTag, pstrRspData, CType(pShortDataByteNumber, Short), False) Then
                     MsgBox(GetStrings(102 + gintLanguage), vbOKOnly + vbCritical, GetStrings(102 + gintLanguage))
+                    Application.UseWaitCursor = False
                     Exit Function
                 End If
 
