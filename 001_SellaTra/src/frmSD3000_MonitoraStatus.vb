@@ -233,10 +233,6 @@ trata_erro:
         ' A command is queued only while bit 0 of the online status is set. When that bit is
         ' clear, the click does nothing and shows no message.
         If (gintOnLineStatus And 1) <> 0 Then
-            ' This appends one slot at the end of the shared asynchronous command queue. Preserve
-            ' keeps the commands already queued.
-            lngNrCmd = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -251,10 +247,16 @@ trata_erro:
             If Not lrsTable_Modbus.EOF Then
                 lngAddr = lrsTable_Modbus.Fields("Offset").Value
             Else
+                lrsTable_Modbus.Close()
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             lrsTable_Modbus.Close()
+
+            ' This appends one slot at the end of the shared asynchronous command queue. Preserve
+            ' keeps the commands already queued.
+            lngNrCmd = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             ' Modbus function 06 writes one register. The frame is slave id, function code,
             ' register address high byte then low byte, then the 16-bit value 0x0004. For example,
@@ -274,8 +276,6 @@ trata_erro:
         Dim lstrBuf As String = ""
 
         If (gintOnLineStatus And 1) <> 0 Then
-            lngNrCmd = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -287,10 +287,14 @@ trata_erro:
             If Not lrsTable_Modbus.EOF Then
                 lngAddr = lrsTable_Modbus.Fields("Offset").Value
             Else
+                lrsTable_Modbus.Close()
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             lrsTable_Modbus.Close()
+
+            lngNrCmd = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             ' This is the same frame as Force Rele 1, but the value written is 0x0001. The four
             ' buttons differ only in this value (1, 2, 4 or 8) and in CommandIndex.
@@ -308,8 +312,6 @@ trata_erro:
         Dim lstrBuf As String = ""
 
         If (gintOnLineStatus And 1) <> 0 Then
-            lngNrCmd = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -321,10 +323,14 @@ trata_erro:
             If Not lrsTable_Modbus.EOF Then
                 lngAddr = lrsTable_Modbus.Fields("Offset").Value
             Else
+                lrsTable_Modbus.Close()
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             lrsTable_Modbus.Close()
+
+            lngNrCmd = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             ' Writing the value 0x0002 selects Reset Rele 2.
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H2)
@@ -341,8 +347,6 @@ trata_erro:
         Dim lstrBuf As String = ""
 
         If (gintOnLineStatus And 1) <> 0 Then
-            lngNrCmd = UBound(gAsyncCmmdSend) + 1
-            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -354,10 +358,14 @@ trata_erro:
             If Not lrsTable_Modbus.EOF Then
                 lngAddr = lrsTable_Modbus.Fields("Offset").Value
             Else
+                lrsTable_Modbus.Close()
                 MsgBox(GetStrings(gintLanguage + 233), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             lrsTable_Modbus.Close()
+
+            lngNrCmd = UBound(gAsyncCmmdSend) + 1
+            ReDim Preserve gAsyncCmmdSend(0 To lngNrCmd)
 
             ' Writing the value 0x0008 selects Force Rele 2.
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H8)
