@@ -111,6 +111,7 @@ Public Class frmSD3000_WizardLinPasso2
                             Exit Sub
                         End If
                 End Select
+                DataBase.Close()
                 gstrFilePathLOG = strFilePath
                 Sub_ShowDataGridLog()
             End If
@@ -261,6 +262,7 @@ Public Class frmSD3000_WizardLinPasso2
                 End While
             End If
             rsSFJ.Close()
+            Database.Close()
             txtFilePath.Text = gstrFilePathLOG
         End If
 
@@ -375,7 +377,7 @@ Public Class frmSD3000_WizardLinPasso2
                             Case 2
                                 ' For HTML the directory acts as the database and the file name as
                                 ' the table.
-                                cmd = "SELECT * INTO [HTML Export;Database=" & strPathName & "]." & strFileName & " " & "FROM [" & strTableName & "] ;"
+                                cmd = "SELECT * INTO [HTML Export;Database=" & strPathName & "].[" & strFileName & "] " & "FROM [" & strTableName & "] ;"
                         End Select
                         Database.Execute(cmd)
                         MsgBox(GetStrings(118 + gintLanguage), MsgBoxStyle.Information)
