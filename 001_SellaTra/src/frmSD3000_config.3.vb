@@ -9,13 +9,14 @@ Partial Public Class frmSD3000_Config
     ''' </summary>
     Public Sub Sub_InicializaSD3000()
 
+        Dim objCmd As OleDb.OleDbCommand = Nothing
+        Dim objDB As OleDb.OleDbConnection = Nothing
+        Dim Readerr As OleDb.OleDbDataReader = Nothing
+        Dim Reader2 As OleDb.OleDbDataReader = Nothing
+        Dim Reader4 As OleDb.OleDbDataReader = Nothing
+
         Try
 
-            Dim objCmd As OleDb.OleDbCommand
-            Dim objDB As OleDb.OleDbConnection
-            Dim Readerr As OleDb.OleDbDataReader
-            Dim Reader2 As OleDb.OleDbDataReader
-            Dim Reader4 As OleDb.OleDbDataReader
             Dim varConnectionState As ConnectionState
             Dim varEquipamento_id As Integer
             Dim varTabela_Modbus As String
@@ -284,6 +285,12 @@ Partial Public Class frmSD3000_Config
 
         Catch ex As Exception
 
+        Finally
+            If Readerr IsNot Nothing Then Readerr.Close()
+            If Reader2 IsNot Nothing Then Reader2.Close()
+            If Reader4 IsNot Nothing Then Reader4.Close()
+            If objDB IsNot Nothing Then objDB.Dispose()
+            If objCmd IsNot Nothing Then objCmd.Dispose()
         End Try
 
         ' This line and the menu updates run even when the Try block failed part-way.
