@@ -216,7 +216,9 @@ Partial Public Class frmScreen
                 & "VALUES ('" & TelaIndex & "','" & lintTipoGeral & "','" & DeviceIndex & "', '" & m_Device.Location.X & "', '" & m_Device.Location.Y & "', '" & m_Device.Size.Width & "', '" & m_Device.Size.Height & "');")
 
             Catch ex As Exception
-
+                m_Device.IsVisible = False
+                Me.VbWidgetWin1.Refresh()
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
 
