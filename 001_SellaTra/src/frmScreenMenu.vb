@@ -136,6 +136,8 @@ Public Class frmScreenMenu
             End If
         Catch ex
 
+        Finally
+            If Not rs Is Nothing Then rs.Close()
         End Try
 
     End Sub
@@ -236,6 +238,7 @@ Public Class frmScreenMenu
 
                     rs.Update()
                     rs.Close()
+                    rs = Nothing
 
                     If IsNothing(MGE_GetFormOpened("Tela_" & gstrucSelectedControl.Tela)) = False Then
 
@@ -357,10 +360,13 @@ Public Class frmScreenMenu
                     rs.Fields("Habilitado").Value = False
                     rs.Update()
                     rs.Close()
+                    rs = Nothing
                 End If
             End If
         Catch ex
 
+        Finally
+            If Not rs Is Nothing Then rs.Close()
         End Try
 
         Me.Close()
