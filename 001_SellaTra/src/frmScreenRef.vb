@@ -52,7 +52,7 @@ Public Class frmScreenRef
             pntPoint.Y = e.Y
             VbWidgetWin1.ContextMenuStrip.Show(VbWidgetWin1, pntPoint)
         Else
-            Call Sub_HabilitaDesabilitaMenuPopUp(True)
+            Call Sub_HabilitaDesabilitaMenuPopUp(False)
         End If
     End Sub
 
