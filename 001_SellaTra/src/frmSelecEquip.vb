@@ -93,6 +93,7 @@ Friend Class frmSelecEquip
             'para inicialização do programa
             If intIdEquip = 3 Or intIdEquip = 23 Then
                 MsgBox(GetStrings(355 + gintLanguage), vbInformation)
+                rsEquip.Close()
                 Exit Sub
             End If
             ' Edit must come before the field assignments, and Update commits them.
@@ -293,6 +294,8 @@ Friend Class frmSelecEquip
                     ModSub_CopiaTabela(strNameTableModbus, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", strNameTableModbus)
                     ModSub_CopiaTabela(strNameTableConfig, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", strNameTableConfig)
             End Select
+
+            rsCommTemps.Close()
 
             'Cópia as tabelas do template
             For Index = 1 To 2
@@ -803,6 +806,7 @@ Friend Class frmSelecEquip
                 rsConfig.Close()
 
                 rsEquip.Close()
+                rsEquip = Nothing
 
                 '' =====================================================================================================================================
                 ''*==========================ENVIA INFORMAÇÕES PARA O QUADRO DE TEXTO INFERIOR =========================================================
@@ -837,6 +841,7 @@ Friend Class frmSelecEquip
 
             End If
         Catch ex As Exception
+            If rsEquip IsNot Nothing Then rsEquip.Close()
             MsgBox("Não foi possível selecionar o equipamento.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         End Try
 
