@@ -25,18 +25,28 @@ Friend Class frmSplash
         strValue_Tx_Flash = ""
         strValue_Version = ""
 		
-		' CreateSubKey opens the key, creating it if absent. A missing value comes back as
-		' Nothing, which becomes 0 in this Integer.
-		dblLANNETOR = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem")
+		' OpenSubKey opens the key read-only. A missing key leaves 0, and a missing value comes
+		' back as Nothing, which becomes 0 in this Integer.
+		Using rkLANNETOR As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\LANNETOR\SellaTra")
+			If rkLANNETOR IsNot Nothing Then dblLANNETOR = rkLANNETOR.GetValue("linguagem")
+		End Using
 		
 
         ' For an Integer this is a test for 0, so a stored "0" is also reset to the default "1".
         If dblLANNETOR = Nothing Then
-            My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").SetValue("linguagem", "1")
+            Try
+                Using rkLANNETOR As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra")
+                    rkLANNETOR.SetValue("linguagem", "1")
+                End Using
+            Catch ex As UnauthorizedAccessException
+            Catch ex As System.Security.SecurityException
+            End Try
         End If
 
 		' Read again so the default just written drives the selection below.
-		dblLANNETOR = My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem")
+		Using rkLANNETOR As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\LANNETOR\SellaTra")
+			If rkLANNETOR IsNot Nothing Then dblLANNETOR = rkLANNETOR.GetValue("linguagem")
+		End Using
 		
 		' Stored 1 selects gintLanguage 0 (Portuguese), 2 selects 10000 (English), and any other
 		' number falls back to 0.
