@@ -50,7 +50,7 @@ Partial Public Class frmVBChart
         Dim SerieID15 As Integer
         Dim SerieID16 As Integer
         Dim n_Canais As Integer = 0
-        Dim XDataProvider As OleDBDataProvider
+        Dim XDataProvider As OleDBDataProvider = Nothing
         Dim Seq As Integer = 0
         Dim ContRec As Integer = 0
         Dim idequip As Integer = 0
@@ -65,6 +65,7 @@ Partial Public Class frmVBChart
 
         'alterado o cursor para ampulheta
         Windows.Forms.Application.UseWaitCursor = True
+        Try
 
         Call Sub_GetIDandNomeEqui(idequip, NomeEquip)
 
@@ -526,6 +527,7 @@ Partial Public Class frmVBChart
             ' The connection stays open until after Refresh has redrawn the chart from the bound
             ' series.
             XDataProvider.CloseConnection()
+            XDataProvider = Nothing
 
 
             'Bloco que grava os valores padrao
@@ -539,6 +541,10 @@ Partial Public Class frmVBChart
             'alterado o cursor para o padrao do VB
             Windows.Forms.Application.UseWaitCursor = False
         End If
+        Finally
+            If XDataProvider IsNot Nothing Then XDataProvider.CloseConnection()
+            Windows.Forms.Application.UseWaitCursor = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -598,6 +604,8 @@ Partial Public Class frmVBChart
         End With
 
         VbChartWin1.Chart.RecalcLayout()
+        Me.Refresh()
+        XDataProvider.CloseConnection()
 
 
     End Sub
