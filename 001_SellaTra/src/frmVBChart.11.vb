@@ -106,11 +106,9 @@ Partial Public Class frmVBChart
                 MouseStartPos.Y = -1
 
                 ' Clica e solta.. Término do zoom!
-                Me.DataRangeEnd.X = Me.CurrDataPos.X
-                ' The range end comes from the last data position stored by the move handler, not
-                ' from the release point, so a release with no earlier move over the grid reuses
-                ' an older position.
-                Me.DataRangeEnd.Y = Me.CurrDataPos.Y
+                Me.DataRangeEnd.X = CSng(CDec(e.AxisValues.XValue))
+                ' The range end comes from the release point.
+                Me.DataRangeEnd.Y = CSng(CDec(e.AxisValues.YValue))
 
                 ' ZoomGraph runs only after a press on the grid; a release alone, or one after a
                 ' click outside the grid, does not zoom.
