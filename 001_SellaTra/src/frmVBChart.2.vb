@@ -65,8 +65,6 @@ Partial Public Class frmVBChart
 
         HScrollBar1.Minimum = CInt(seriesMinX)
         HScrollBar1.Maximum = CInt(seriesMaxX)
-        HScrollBar1.Minimum = CInt(seriesMinY)
-        HScrollBar1.Maximum = CInt(seriesMaxY)
 
         HScrollBar1.SmallChange = 1
         HScrollBar1.SmallChange = 1
