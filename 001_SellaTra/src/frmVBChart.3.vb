@@ -137,6 +137,7 @@ Partial Public Class frmVBChart
                 Dim g As Graphics = Me.CreateGraphics
 
                 Dim sizeText As SizeF = g.MeasureString(tooltip, hoverAnnotation.TextFormat.Font)
+                g.Dispose()
 
                 ' The box is sized to the measured text so the text fits the border.
                 hoverAnnotation.Size = New Drawing.Size(CInt(sizeText.Width), CInt(sizeText.Height))
@@ -496,6 +497,7 @@ Partial Public Class frmVBChart
             ' If no row matches, lintNumOfVar stays 0 and no unit label is set.
             lintNumOfVar = rs("QtdeAnaEntradas").Value
         End If
+        rs.Close()
 
 
         ' QtdeAnaEntradas must not exceed the size of fArrayOfUnitLabel (10 or 16), or the
