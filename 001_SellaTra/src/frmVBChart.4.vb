@@ -165,6 +165,7 @@ Partial Public Class frmVBChart
         If fintNumOfChan = 0 Then
             MsgBox("Nenhum canal habilitado. A função Trend irá parar.", MsgBoxStyle.Information)
             Call cmdStop_Click(cmdStop, New System.EventArgs())
+            Exit Function
         End If
 
         ' ReDim without Preserve clears the slot-to-channel map every cycle. Slot 0 is the time
@@ -853,6 +854,8 @@ Partial Public Class frmVBChart
 
 TrateError:
 
+        Call SubFechaHistorico(RecordsModels, OpenDatabase)
+
         ' Error 9 is VB's "subscript out of range". It can come from sArray, sVecCanalSelected,
         ' fVecValorLeitura, toolTips or the text box and label arrays being smaller than the
         ' current channel or point counts. This branch stops and starts the trend again without a
@@ -869,5 +872,13 @@ TrateError:
         End If
 
     End Function
+
+    Private Sub SubFechaHistorico(ByVal pRecords As Dao.Recordset, ByVal pDatabase As Dao.Database)
+        Sub_FechaRecordset(pRecords)
+        Try
+            If Not pDatabase Is Nothing Then pDatabase.Close()
+        Catch
+        End Try
+    End Sub
 
 End Class
