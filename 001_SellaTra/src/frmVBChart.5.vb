@@ -40,6 +40,7 @@ Partial Public Class frmVBChart
         ' Testa se o conjunto esta fechado ou não possui dados
         If Not pDAOrecordset.EOF Then
             If IsDBNull(pDAOrecordset.Fields("TipoSensor").Value) Then
+                pDAOrecordset.Close()
                 Return ""
             End If
             TipoDeSensor = pDAOrecordset.Fields("TipoSensor").Value
@@ -512,6 +513,8 @@ SubErro:
 
         ' With no records, the grid stays all "0" and fintQtdPontos has already been set to 0.
         If blnIsEOF Then  ' Abre - Segundo IF
+            sDAOrs.Close()
+            sDAOdb.Close()
             Exit Sub
         End If  ' FECHA - Segundo IF
 
@@ -694,6 +697,8 @@ ErroExit:
             sDAOdb.Close()
             Exit Sub
         Else
+            If Not sDAOrs Is Nothing Then sDAOrs.Close()
+            If Not sDAOdb Is Nothing Then sDAOdb.Close()
             MsgBox("Erro interno!", MsgBoxStyle.Critical)
             Exit Sub
         End If
