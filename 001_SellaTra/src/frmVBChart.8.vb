@@ -83,6 +83,7 @@ Partial Public Class frmVBChart
 			With gstrucChart
 				' A non-positive window size leaves nothing to plot, so the reload stops here.
 				If .PontosJanela <= 0 Then
+					DBconnection.Close()
 					fblnScrollProcessing = False
 					Exit Sub
 				End If
@@ -135,14 +136,21 @@ Partial Public Class frmVBChart
 				gstructDadosTrend.sintSizeSequencia = intIndexMax
 			Else
 				rs.Close()
+				rs = Nothing
 				dbase.Close()
+				dbase = Nothing
+				DBconnection.Close()
+				fblnScrollProcessing = False
 				Exit Sub
 			End If
 
 			rs.Close()
+			rs = Nothing
 			dbase.Close()
+			dbase = Nothing
 
 			If (gstructDadosTrend.sintSizeSequencia = 0) Then
+				DBconnection.Close()
 				fblnScrollProcessing = False
 				Exit Sub
 			End If
@@ -682,6 +690,10 @@ ErrorHandlerUpdate:
 		' Any runtime error after the handler is armed ends here. The user sees the message and
 		' the scroll flag is cleared so later scrolls are handled.
 		MsgBox(Err.Description, MsgBoxStyle.Critical)
+		If Not rs Is Nothing Then rs.Close()
+		If Not dbase Is Nothing Then dbase.Close()
+		' Closing the connection also closes any data reader still open on it.
+		DBconnection.Close()
 		fblnScrollProcessing = False
 
 	End Sub
