@@ -62,9 +62,10 @@ Partial Public Class frmVBChart
 
         ' Set X-Axis Gridlines
         VbChartWin1.Chart.Grid.AxisX.GridLineProperties.Transparency = 50
-        ' This runs after both branches, so the Y grid lines always end up on, whatever VerGridY
-        ' holds.
-        VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+        ' In automatic mode the Y grid lines are turned on. In user mode VerGridY is kept.
+        If gstrucChart.TipoEscala <> 1 Then
+            VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+        End If
         VbChartWin1.Chart.Grid.AxisY.GridLineProperties.Transparency = 50
 
     End Sub
@@ -86,6 +87,7 @@ Partial Public Class frmVBChart
         Dim dt As New Data.DataTable
 
         Application.UseWaitCursor = True
+        Try
         Call Sub_GetIDandNomeEqui(i, strIDEquipamento)
         ' Clearing first keeps series from a previous load from stacking on the new ones.
         VbChartWin1.Chart.RemoveAllSeries() ' Delete any previous data from the data connections
@@ -134,9 +136,10 @@ Partial Public Class frmVBChart
         VbChartWin1.Chart.RecalcLayout()
 
 
-        ' This is reached only if everything above succeeds. An exception leaves the wait cursor
-        ' on.
+        Finally
+        ' This runs whether or not an exception is thrown above, so the wait cursor is cleared.
         Application.UseWaitCursor = False
+        End Try
 
     End Sub
 
