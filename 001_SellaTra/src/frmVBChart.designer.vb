@@ -586,11 +586,11 @@ Partial Class frmVBChart
         Me.VbChartWin1.Chart.SeriesDrawingList.Add(SeriesDrawing14)
         Me.VbChartWin1.Chart.SeriesDrawingList.Add(SeriesDrawing15)
         Me.VbChartWin1.Chart.SeriesDrawingList.Add(SeriesDrawing16)
-        Me.VbChartWin1.Chart.Size = New System.Drawing.Size(719, 503)
+        Me.VbChartWin1.Chart.Size = New System.Drawing.Size(719, 526)
         Me.VbChartWin1.Location = New System.Drawing.Point(-3, -4)
         Me.VbChartWin1.LockChartObjects = True
         Me.VbChartWin1.Name = "VbChartWin1"
-        Me.VbChartWin1.Size = New System.Drawing.Size(719, 503)
+        Me.VbChartWin1.Size = New System.Drawing.Size(719, 526)
         Me.VbChartWin1.TabIndex = 0
         Me.VbChartWin1.Chart.SeriesDrawingList.GetSeriesDrawing(0).GetSeries.BindComponent(GraphicsServer.GSNet.SeriesData.SeriesComponent.X_Values, Me.VbChartWin1.Chart.OleDBConnect.OleDBDataProvider, "@userData")
         Me.VbChartWin1.Chart.SeriesDrawingList.GetSeriesDrawing(0).GetSeries.BindComponent(GraphicsServer.GSNet.SeriesData.SeriesComponent.Y_Values, Me.VbChartWin1.Chart.OleDBConnect.OleDBDataProvider, "@userData")
@@ -745,7 +745,7 @@ Partial Class frmVBChart
         'cmdHistorico
         '
         Me.cmdHistorico.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdHistorico.Location = New System.Drawing.Point(728, 490)
+        Me.cmdHistorico.Location = New System.Drawing.Point(728, 513)
         Me.cmdHistorico.Name = "cmdHistorico"
         Me.cmdHistorico.Size = New System.Drawing.Size(78, 27)
         Me.cmdHistorico.TabIndex = 11
@@ -755,7 +755,7 @@ Partial Class frmVBChart
         'tstTesteBind
         '
         Me.tstTesteBind.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.tstTesteBind.Location = New System.Drawing.Point(728, 510)
+        Me.tstTesteBind.Location = New System.Drawing.Point(728, 533)
         Me.tstTesteBind.Name = "tstTesteBind"
         Me.tstTesteBind.Size = New System.Drawing.Size(52, 20)
         Me.tstTesteBind.TabIndex = 17
@@ -766,7 +766,7 @@ Partial Class frmVBChart
         'cmdEscUser
         '
         Me.cmdEscUser.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdEscUser.Location = New System.Drawing.Point(812, 427)
+        Me.cmdEscUser.Location = New System.Drawing.Point(812, 450)
         Me.cmdEscUser.Name = "cmdEscUser"
         Me.cmdEscUser.Size = New System.Drawing.Size(78, 27)
         Me.cmdEscUser.TabIndex = 12
@@ -777,7 +777,7 @@ Partial Class frmVBChart
         '
         Me.cmdClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmdClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.cmdClose.Location = New System.Drawing.Point(812, 490)
+        Me.cmdClose.Location = New System.Drawing.Point(812, 513)
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Size = New System.Drawing.Size(78, 27)
         Me.cmdClose.TabIndex = 12
@@ -787,7 +787,7 @@ Partial Class frmVBChart
         'cmdStop
         '
         Me.cmdStop.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdStop.Location = New System.Drawing.Point(728, 457)
+        Me.cmdStop.Location = New System.Drawing.Point(728, 480)
         Me.cmdStop.Name = "cmdStop"
         Me.cmdStop.Size = New System.Drawing.Size(78, 27)
         Me.cmdStop.TabIndex = 10
@@ -797,7 +797,7 @@ Partial Class frmVBChart
         'cmdStart
         '
         Me.cmdStart.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdStart.Location = New System.Drawing.Point(728, 427)
+        Me.cmdStart.Location = New System.Drawing.Point(728, 450)
         Me.cmdStart.Name = "cmdStart"
         Me.cmdStart.Size = New System.Drawing.Size(78, 27)
         Me.cmdStart.TabIndex = 9
@@ -808,7 +808,7 @@ Partial Class frmVBChart
         '
         Me.HScrollBar1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HScrollBar1.Location = New System.Drawing.Point(0, 498)
+        Me.HScrollBar1.Location = New System.Drawing.Point(0, 521)
         Me.HScrollBar1.Name = "HScrollBar1"
         Me.HScrollBar1.Size = New System.Drawing.Size(716, 18)
         Me.HScrollBar1.TabIndex = 13
@@ -816,7 +816,7 @@ Partial Class frmVBChart
         'cmdZoomOut
         '
         Me.cmdZoomOut.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdZoomOut.Location = New System.Drawing.Point(812, 457)
+        Me.cmdZoomOut.Location = New System.Drawing.Point(812, 480)
         Me.cmdZoomOut.Name = "cmdZoomOut"
         Me.cmdZoomOut.Size = New System.Drawing.Size(78, 27)
         Me.cmdZoomOut.TabIndex = 18
@@ -880,7 +880,7 @@ Partial Class frmVBChart
         Me.gbSelectChannel.Controls.Add(Me.chkCanal_1)
         Me.gbSelectChannel.Location = New System.Drawing.Point(722, 5)
         Me.gbSelectChannel.Name = "gbSelectChannel"
-        Me.gbSelectChannel.Size = New System.Drawing.Size(178, 363)
+        Me.gbSelectChannel.Size = New System.Drawing.Size(178, 386)
         Me.gbSelectChannel.TabIndex = 7
         Me.gbSelectChannel.TabStop = False
         Me.gbSelectChannel.Text = "Seleciona Canais"
@@ -1323,7 +1323,7 @@ Partial Class frmVBChart
         Me.gbTemAmb.Controls.Add(Me.Label1)
         Me.gbTemAmb.Controls.Add(Me.txtTempAmb)
         Me.gbTemAmb.Controls.Add(Me.chkTempAmb)
-        Me.gbTemAmb.Location = New System.Drawing.Point(722, 373)
+        Me.gbTemAmb.Location = New System.Drawing.Point(722, 396)
         Me.gbTemAmb.Name = "gbTemAmb"
         Me.gbTemAmb.Size = New System.Drawing.Size(178, 48)
         Me.gbTemAmb.TabIndex = 19
@@ -1361,7 +1361,7 @@ Partial Class frmVBChart
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(912, 520)
+        Me.ClientSize = New System.Drawing.Size(912, 543)
         Me.Controls.Add(Me.gbTemAmb)
         Me.Controls.Add(Me.cmdZoomOut)
         Me.Controls.Add(Me.HScrollBar1)
