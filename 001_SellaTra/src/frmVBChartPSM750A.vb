@@ -150,6 +150,8 @@ Public Class frmVBChartPSM750A
         PontoInicial = gstrucChart.PlotPontoInicial
         QtdPontosCalculo = gstrucChart.PontosJanela
 
+        If MinX = MaxX Then Exit Sub
+
         ' This turns the dragged X span into a new window size. Example: 60 points, active axis
         ' maximum 60, drag from 15 to 45 gives 60 x 30 / 60 = 30 points. Any result of 2 or less
         ' is set to 2.
@@ -283,13 +285,14 @@ Public Class frmVBChartPSM750A
                     tooltipText = Me.toolTips(Me.curHoverSeries)(e.DataPoint)
                     If (Me.hoverAnnotation Is Nothing) Then
                         Me.hoverAnnotation = New Annotation()
+                        Me.hoverAnnotation.TextFormat.Font = New Font("Arial", 10, FontStyle.Regular)
                     End If
                     Me.hoverAnnotation.Text = tooltipText
-                    Me.hoverAnnotation.TextFormat.Font = New Font("Arial", 10, FontStyle.Regular)
                     Me.hoverAnnotation.TextFormat.TextRenderingMode = System.Drawing.Text.TextRenderingHint.SystemDefault
 
                     Dim myGraphics As Graphics = Me.CreateGraphics()
                     Dim textSize As SizeF = myGraphics.MeasureString(tooltipText, Me.hoverAnnotation.TextFormat.Font)
+                    myGraphics.Dispose()
 
                     Me.hoverAnnotation.Size = New Size(CInt(textSize.Width), CInt(textSize.Height))
                     Me.hoverAnnotation.Location = New Point(e.ChartPoint.X, e.ChartPoint.Y)
@@ -579,8 +582,8 @@ Public Class frmVBChartPSM750A
     End Function
     ''' <summary>
     ''' This rebuilds sArray from the stored rows of the current Sequencia, starting at the last
-    ''' record in IndexTotal order. Row 0 gets the newest stored sample and later rows get older
-    ''' ones. When fewer rows are stored than fintQtdPontos, the point count shrinks to that number.
+    ''' record in IndexTotal order. Row fintQtdPontos gets the newest stored sample and earlier rows
+    ''' get older ones. When fewer rows are stored than fintQtdPontos, the point count shrinks to that number.
     ''' </summary>
     Public Sub Sub_FillArraySequenciaIndex()
         '----------------------------------------------------------------------------------
@@ -630,7 +633,8 @@ Public Class frmVBChartPSM750A
             fintQtdPontos = Size
         End If
 
-        For k = 0 To fintQtdPontos
+        For k = fintQtdPontos To 0 Step -1
+            If GeneralRecordset.BOF Or GeneralRecordset.EOF Then Exit For
             ' This is re-created per row, so funblnChecaSPOuPV assigns PV and SP to columns afresh
             ' for every record.
             ReDim sVecCanalSelected(fintNumOfChan)
@@ -860,7 +864,7 @@ Public Class frmVBChartPSM750A
         ' axis is automatic, and the active values are copied back into gstrucChart so they become
         ' the user scale next time.
         If gstrucChart.TipoEscala = 1 Then
-            CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).AxisScale = AxisScaleType.Time
+            CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).AxisScale = AxisScaleType.Linear
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MaxAxisValueUser = CDbl(gstrucChart.EsUsVMaxY)
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MinAxisValueUser = CDbl(gstrucChart.EsUsVMinY)
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MajorTickCount = CInt(gstrucChart.EsUsDivY)
@@ -1047,6 +1051,11 @@ Public Class frmVBChartPSM750A
 ' Any run-time error above ends here without a message.
 ErrHandler:
         strSQL = ""
+        Resume FechaBanco
+FechaBanco:
+        On Error Resume Next
+        If Not GeneralRecordset Is Nothing Then GeneralRecordset.Close()
+        If Not wrkDatabase Is Nothing Then wrkDatabase.Close()
 
     End Function
     ''' <summary>
@@ -1292,6 +1301,7 @@ ErrHandler:
         SizeSequenciaDB = gstructDadosTrend.sintSizeSequencia
 
         If SizeSequenciaDB = 0 Then
+            Application.UseWaitCursor = False
             Exit Sub
         End If
 
@@ -1648,10 +1658,18 @@ ErrorHandler:
         gstrucChart.VerGridX = Me.VbChartWin1.Chart.Grid.AxisX.GridLinesOn
         gstrucChart.VerGridY = Me.VbChartWin1.Chart.Grid.AxisY.GridLinesOn
 
+        Me.Refresh()
+        sampleData.CloseConnection()
         Exit Sub
 
 ErrorHandler:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
+        Resume LiberaRecursos
+LiberaRecursos:
+        On Error Resume Next
+        If Not GeneralRecordset Is Nothing Then GeneralRecordset.Close()
+        If Not wrkDatabase Is Nothing Then wrkDatabase.Close()
+        If Not sampleData Is Nothing Then sampleData.CloseConnection()
 
     End Sub
     ''' <summary>
