@@ -67,15 +67,11 @@ Partial Public Class frmVBChart
         ftempo_inicio = DateAndTime.Timer
 
         'obtendo qdtade de pontos do historico contigo valor do ponto incial e tambem a qtdade
+        If gstructDadosTrend.strPathFileHistoricoTrend.Length = 0 Then Exit Sub
         fDB_Pcs = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
         ' An empty sequence size ends the routine and releases the database opened above.
         If gstructDadosTrend.sintSizeSequencia = 0 Then
-            fDB_Pcs.Close()
-            Exit Sub
-        End If
-
-        If gstructDadosTrend.strPathFileHistoricoTrend.Length = 0 Then
             fDB_Pcs.Close()
             Exit Sub
         End If
@@ -114,6 +110,7 @@ Partial Public Class frmVBChart
                 ' When the sequence has no rows, the routine exits before the chart is touched, so
                 ' the previous drawing stays on screen.
                 fRecordCh.Close()
+                fDB_Pcs.Close()
                 Exit Sub
 
             End If
@@ -588,6 +585,8 @@ ErroGeralHistorico:
         ' Any runtime error after On Error ends here with a message box. Chart settings already
         ' applied before the failure stay in place.
         MsgBox(Err.Description, MsgBoxStyle.Critical)
+        Call SubFechaHistorico(fRecordCh, fDB_Pcs)
+        If fOleDBDataProvider1 IsNot Nothing Then fOleDBDataProvider1.CloseConnection()
 
     End Sub
 
