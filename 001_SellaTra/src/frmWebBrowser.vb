@@ -19,12 +19,12 @@ Public Class frmWebBrowser
         ' GoBack only starts the navigation, so this line may still read the old address;
         ' Navigated later writes the final one.
         WebBrowser1.GoBack()
-        Strip_txtURL.Text = WebBrowser1.Url.ToString
+        If WebBrowser1.Url IsNot Nothing Then Strip_txtURL.Text = WebBrowser1.Url.ToString
     End Sub
 
     Private Sub Strip_Forward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Strip_Forward.Click
         WebBrowser1.GoForward()
-        Strip_txtURL.Text = WebBrowser1.Url.ToString
+        If WebBrowser1.Url IsNot Nothing Then Strip_txtURL.Text = WebBrowser1.Url.ToString
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
@@ -38,14 +38,14 @@ Public Class frmWebBrowser
             'intervalos da progressbar
             Strip_PrgBar.Maximum = CInt(e.MaximumProgress)
             'Carregamento da pagina
-            Strip_PrgBar.Value = CInt(e.CurrentProgress)
+            Strip_PrgBar.Value = Math.Min(Math.Max(CInt(e.CurrentProgress), Strip_PrgBar.Minimum), Strip_PrgBar.Maximum)
 
             If e.MaximumProgress = 0 Then
                 Strip_PrgBar.Visible = False
             End If
 
             ' Hides the bar one step early as well, e.g. 9999 of 10000.
-            If e.CurrentProgress = (e.MaximumProgress - 1) Or e.MaximumProgress = e.CurrentProgress Then
+            If e.CurrentProgress < 0 Or e.CurrentProgress >= (e.MaximumProgress - 1) Then
                 Strip_PrgBar.Visible = False
             End If
 
