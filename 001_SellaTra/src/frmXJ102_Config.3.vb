@@ -481,6 +481,11 @@ Partial Public Class frmXJ102_Config
             sCmd.Dispose()
 
         Catch ex As Exception
+        Finally
+            If sdrCondAlar IsNot Nothing Then sdrCondAlar.Close()
+            If sDRXJ102 IsNot Nothing Then sDRXJ102.Close()
+            If sCmd IsNot Nothing Then sCmd.Dispose()
+            If sDbConnection IsNot Nothing Then sDbConnection.Dispose()
         End Try
 
         ' This is outside the Try, so the menu and toolbar are adjusted even when initialisation
