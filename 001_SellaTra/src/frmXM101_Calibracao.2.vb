@@ -49,6 +49,7 @@ Partial Public Class frmXM101_Calibracao
         ' shown are the two lowest offsets.
         strSQL = "SELECT * FROM [" & strCalibraçoes & "_Modbus] WHERE Pertence = -1 Order by Offset ASC; "
         rsRec = gdbTrab.OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
+        Try
 
 
         If Not rsRec.EOF Then
@@ -68,10 +69,12 @@ Partial Public Class frmXM101_Calibracao
                 rsRec.MoveNext()
                 y = y + 1
             Loop
-            rsRec.Close()
             dgCalibSaidas.Refresh()
             funBlnUpdateRegCalib = True
         End If
+        Finally
+            rsRec.Close()
+        End Try
     End Function
     Private Sub frmXM101_Calibration_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim ID_Equip As Integer = 0
