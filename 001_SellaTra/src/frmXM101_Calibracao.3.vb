@@ -47,6 +47,7 @@ Partial Public Class frmXM101_Calibracao
         For intJ = 0 To UBound(gAsyncCmmdSend)
 
             If (gAsyncCmmdSend(intJ).CommandIndex = 304) Then
+                FunBln_XM101_SendSenhaCalibrar = False
                 cmdSalvar.Enabled = False
                 Application.UseWaitCursor = True
                 gbCalibracao.Visible = False
@@ -300,6 +301,17 @@ ErrorHandlerExit:
         txtZero150mV.Text = String.Empty
         txtZero75mV.Text = String.Empty
         txtZero35mV.Text = String.Empty
+        txtCorr20mA.Text = String.Empty
+        txtZero250Vcc.Text = String.Empty
+        txtZero5Aca.Text = String.Empty
+        txtZero10V.ResetBackColor()
+        txtZero5V.ResetBackColor()
+        txtZero150mV.ResetBackColor()
+        txtZero75mV.ResetBackColor()
+        txtZero35mV.ResetBackColor()
+        txtCorr20mA.ResetBackColor()
+        txtZero250Vcc.ResetBackColor()
+        txtZero5Aca.ResetBackColor()
 
         ' Steps run in a fixed order and each sends one sub-command: 1 to 6, then 25 and 31. The
         ' textbox a reply goes to is chosen by bytStep, so the two Select blocks must stay
