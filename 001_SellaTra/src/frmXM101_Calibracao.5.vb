@@ -307,7 +307,7 @@ Partial Public Class frmXM101_Calibracao
                 End If
                 txtSpanAD35mV.Text = pintValorAD
             Case 5 'ganho, Span, 5 V DC
-                lfltDivergencia = 50 - (pintValor / 100)
+                lfltDivergencia = 5 - (pintValor / 100)
                 If lfltDivergencia > 0.05F Or lfltDivergencia < -0.05F Then
                     txtSpan5V.BackColor = DefColorError
                 Else
