@@ -271,7 +271,7 @@ Public Class frmXM101_Explorer
 
             'verificara se window ja esta aberta
             'caso nao esteja, abrir window
-            If MGE_CheckIsFormOpened("frmKM710_MonitoraStatus") = False Then
+            If MGE_CheckIsFormOpened("frmXM101_MonitoraStatus") = False Then
 
                 'caso esteja OnLine, 
                 If gintOnLineStatus And 1 Then
