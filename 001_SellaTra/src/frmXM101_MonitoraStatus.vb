@@ -59,9 +59,9 @@ Public Class frmXM101_MonitoraStatus
     ''' the rows exists.
     ''' </summary>
     Public Function funbln_XM101GetStatusAlarm(ByRef pintVlrMSA1 As Integer, ByRef pintSR01 As Integer) As Boolean
-        Dim cnDB As OleDb.OleDbConnection
-        Dim cmdDB As OleDb.OleDbCommand
-        Dim myReader As OleDb.OleDbDataReader
+        Dim cnDB As OleDb.OleDbConnection = Nothing
+        Dim cmdDB As OleDb.OleDbCommand = Nothing
+        Dim myReader As OleDb.OleDbDataReader = Nothing
         Dim OldConnState As ConnectionState
         Dim File As String
         Dim lngID As Integer
@@ -129,6 +129,10 @@ Public Class frmXM101_MonitoraStatus
             ' Any exception, including a missing table, returns False. In that case the ByRef
             ' arguments may hold partial values.
             funbln_XM101GetStatusAlarm = False
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If cnDB IsNot Nothing Then cnDB.Close()
+            If cmdDB IsNot Nothing Then cmdDB.Dispose()
         End Try
 
     End Function
