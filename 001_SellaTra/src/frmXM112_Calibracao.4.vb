@@ -48,7 +48,7 @@ Partial Public Class frmXM112_Calibracao
             ' Define senha
             If VB.IsNumeric(senha) Then
                 '    Senha válida: converte para Integer e depois para ASCII
-                If (CShort(senha) <= 32767) And (CShort(senha) >= 0) Then
+                If (CDbl(senha) <= 32767) And (CDbl(senha) >= 0) Then
                     intSenha = CInt(senha)
                     ' Any value from 0 to 32767 splits into two bytes from 0 to 255, which Chr
                     ' accepts. For example, 1234 \ 256 = 4 and 1234 Mod 256 = 210.
