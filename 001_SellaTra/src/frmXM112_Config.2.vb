@@ -169,13 +169,13 @@ Partial Public Class frmXM112_Config
                 pblnerro = True
             End If
 
-            sngValorDBASCII = System.Convert.ToSingle(System.Math.Round(Me.nUpDwnVSeg1Low.Value, pintPDecimal))
+            sngValorDBASCII = 0
 
             ' Channel 2 keys are written only when the equipment ID is 25. For any other ID, only
             ' the channel 1 keys are touched.
             If intIDEqui = 25 Then
-                ' Same packing as channel 1. If no branch matches here, the value left in
-                ' sngValorDBASCII by the assignment just before this block is written as RTTYP2.
+                ' Same packing as channel 1. If no branch matches here, 0 is written as RTTYP2, as
+                ' for channel 1.
                 If (Me.cmbTRFaixa2.SelectedIndex = 0 And Me.cmbTRReferencia2.SelectedIndex = 0) Then
                     sngValorDBASCII = 0
                 ElseIf (Me.cmbTRFaixa2.SelectedIndex = 0 And Me.cmbTRReferencia2.SelectedIndex = 1) Then
