@@ -585,6 +585,14 @@ Partial Public Class frmXM112_Config
 
 #Region "Tratamento de Erros"
         Catch Exp As Exception
+            MsgBox(Exp.Message)
+        Finally
+            If adoDBReaderCaption IsNot Nothing Then adoDBReaderCaption.Close()
+            If adoDBReaderSens IsNot Nothing Then adoDBReaderSens.Close()
+            If adoDBReaderPonto IsNot Nothing Then adoDBReaderPonto.Close()
+            If adoDBReader IsNot Nothing Then adoDBReader.Close()
+            If adoDBConnset IsNot Nothing Then adoDBConnset.Dispose()
+            If adoDBComset IsNot Nothing Then adoDBComset.Dispose()
         End Try
 #End Region
 
