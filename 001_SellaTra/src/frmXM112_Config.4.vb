@@ -1029,7 +1029,7 @@ Partial Public Class frmXM112_Config
                 sngAuxLININ = 65536 - (sngAuxLININ * -1)
             End If
 
-            intRtn = MDBFunInt_UpdateConfigSD3000(strLinIN, sngAuxLININ)
+            intRtn = MDBFunInt_UpdateConfigXM112(strLinIN, sngAuxLININ)
             If intRtn <= 0 Then
                 blnStatus = False
             End If
@@ -1038,7 +1038,7 @@ Partial Public Class frmXM112_Config
                 sngAuxLINOUT = 65536 - (sngAuxLINOUT * -1)
             End If
 
-            intRtn = MDBFunInt_UpdateConfigSD3000(strLinOUT, sngAuxLINOUT)
+            intRtn = MDBFunInt_UpdateConfigXM112(strLinOUT, sngAuxLINOUT)
             If intRtn <= 0 Then
                 blnStatus = False
             End If
