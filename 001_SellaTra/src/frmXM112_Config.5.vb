@@ -103,7 +103,7 @@ Partial Public Class frmXM112_Config
                     End If
                 Else
 
-                    If (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM112.GetIndMax(fintCanal) And 32768) = 32768 Then
                         Me.nUpDowIndMax.Value = -1 * (65536 - sObjBussinesXM112.GetIndMax(fintCanal))
                     Else
 
@@ -121,7 +121,7 @@ Partial Public Class frmXM112_Config
                     End If
                 Else
 
-                    If (rs.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM112.GetIndMin(fintCanal) And 32768) = 32768 Then
                         Me.nUpDowIndMin.Value = -1 * (65536 - sObjBussinesXM112.GetIndMin(fintCanal))
                     Else
 
@@ -207,12 +207,13 @@ Partial Public Class frmXM112_Config
                 cmbPontoDecimal.Enabled = False
             End If
 
-            If rs.Fields("TipoSensor").Value = 17 Then
+            If rs.Fields("TipoSensor").Value = 15 Or rs.Fields("TipoSensor").Value = 17 Then
                 gbAlarme1.Enabled = False
             Else
                 gbAlarme1.Enabled = True
             End If
         End If
+        rs.Close()
     End Sub
 
     ''' <summary>
