@@ -535,14 +535,16 @@ Partial Public Class frmXM112_Config
 
             rst = gdbTrab.OpenRecordset("LIN_Temp", DAO.RecordsetTypeEnum.dbOpenDynaset)
 
-            For intI = 0 To varAux
-                rst.AddNew()
-                rst.Fields("LININ").Value = dgViewLin.Rows(intI).Cells(1).Value
-                rst.Fields("LINOUT").Value = dgViewLin.Rows(intI).Cells(2).Value
-                rst.Update()
-            Next
-
-            rst.Close()
+            Try
+                For intI = 0 To varAux
+                    rst.AddNew()
+                    rst.Fields("LININ").Value = dgViewLin.Rows(intI).Cells(1).Value
+                    rst.Fields("LINOUT").Value = dgViewLin.Rows(intI).Cells(2).Value
+                    rst.Update()
+                Next
+            Finally
+                rst.Close()
+            End Try
 
             ' LINOUT travels with its LININ. Rows with equal LININ come back in no set order.
             SqlStr = "SELECT * FROM LIN_Temp ORDER BY LININ ASC ;"
@@ -618,14 +620,16 @@ Partial Public Class frmXM112_Config
 
             rst = gdbTrab.OpenRecordset("LIN_Temp", DAO.RecordsetTypeEnum.dbOpenDynaset)
 
-            For intI = 0 To varAux
-                rst.AddNew()
-                rst.Fields("LININ").Value = dgViewLin.Rows(intI).Cells(1).Value
-                rst.Fields("LINOUT").Value = dgViewLin.Rows(intI).Cells(2).Value
-                rst.Update()
-            Next
-
-            rst.Close()
+            Try
+                For intI = 0 To varAux
+                    rst.AddNew()
+                    rst.Fields("LININ").Value = dgViewLin.Rows(intI).Cells(1).Value
+                    rst.Fields("LINOUT").Value = dgViewLin.Rows(intI).Cells(2).Value
+                    rst.Update()
+                Next
+            Finally
+                rst.Close()
+            End Try
 
             SqlStr = "SELECT * FROM LIN_Temp ORDER BY LININ DESC ;"
 
