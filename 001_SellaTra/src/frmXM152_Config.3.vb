@@ -227,14 +227,14 @@ ED:
 
     ''' <summary>
     ''' Fills the item lists of every channel combo from Trab.mdb and Constante.mdb. Any exception
-    ''' is caught and dropped with no message. Lists not yet filled stay empty, the Close and
-    ''' Dispose calls at the end are skipped, and the menu calls after the Try still run.
+    ''' is caught and dropped with no message. Lists not yet filled stay empty, the Finally block
+    ''' still releases the reader and connection, and the menu calls after the Try still run.
     ''' </summary>
     Public Sub Sub_InicializaXM152()
 
-        Dim cnnDB As System.Data.OleDb.OleDbConnection
-        Dim sqlCmd As System.Data.OleDb.OleDbCommand
-        Dim drXM152 As System.Data.OleDb.OleDbDataReader
+        Dim cnnDB As System.Data.OleDb.OleDbConnection = Nothing
+        Dim sqlCmd As System.Data.OleDb.OleDbCommand = Nothing
+        Dim drXM152 As System.Data.OleDb.OleDbDataReader = Nothing
         Dim enumState As System.Data.ConnectionState
         Dim strSQL As String
         Dim intIndex As Integer
@@ -365,6 +365,10 @@ ED:
 
         Catch ex As Exception
 
+        Finally
+            If drXM152 IsNot Nothing Then drXM152.Close()
+            If cnnDB IsNot Nothing Then cnnDB.Dispose()
+            If sqlCmd IsNot Nothing Then sqlCmd.Dispose()
         End Try
 
         ' These menu and toolbar calls run whether or not the Try above completed.
