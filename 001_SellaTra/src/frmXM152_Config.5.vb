@@ -227,7 +227,7 @@ Partial Public Class frmXM152_Config
         fintCanal = 0
         Sub_HabilitaIndMinEIndMax(CType(intAux, Short))
 
-        If intAux <> sObjBussinesXM152.GetTipoSensor Then
+        If fcmbTipoSensor(intAux).SelectedIndex <> FunIntGetTipoSensorDB(intAux) Then
             'BUSCAR INFO COMO ESTA A LÓIGA ANTES DE QUALQUER VERIFICAÇÃO.
             If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                 frmMain.Sub_IndicarMudanca(True)
@@ -244,7 +244,7 @@ Partial Public Class frmXM152_Config
         fintCanal = 1
         Sub_HabilitaIndMinEIndMax(CType(intAux, Short))
 
-        If intAux <> sObjBussinesXM152.GetTipoSensor Then
+        If fcmbTipoSensor(intAux).SelectedIndex <> FunIntGetTipoSensorDB(intAux) Then
             'BUSCAR INFO COMO ESTA A LÓIGA ANTES DE QUALQUER VERIFICAÇÃO.
             If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                 frmMain.Sub_IndicarMudanca(True)
@@ -261,7 +261,7 @@ Partial Public Class frmXM152_Config
         fintCanal = 2
         Sub_HabilitaIndMinEIndMax(CType(intAux, Short))
 
-        If intAux <> sObjBussinesXM152.GetTipoSensor Then
+        If fcmbTipoSensor(intAux).SelectedIndex <> FunIntGetTipoSensorDB(intAux) Then
             'BUSCAR INFO COMO ESTA A LÓIGA ANTES DE QUALQUER VERIFICAÇÃO.
             If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                 frmMain.Sub_IndicarMudanca(True)
@@ -278,7 +278,7 @@ Partial Public Class frmXM152_Config
         fintCanal = 3
         Sub_HabilitaIndMinEIndMax(CType(intAux, Short))
 
-        If intAux <> sObjBussinesXM152.GetTipoSensor Then
+        If fcmbTipoSensor(intAux).SelectedIndex <> FunIntGetTipoSensorDB(intAux) Then
             'BUSCAR INFO COMO ESTA A LÓIGA ANTES DE QUALQUER VERIFICAÇÃO.
             If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                 frmMain.Sub_IndicarMudanca(True)
@@ -295,7 +295,7 @@ Partial Public Class frmXM152_Config
         fintCanal = 4
         Sub_HabilitaIndMinEIndMax(CType(intAux, Short))
 
-        If intAux <> sObjBussinesXM152.GetTipoSensor Then
+        If fcmbTipoSensor(intAux).SelectedIndex <> FunIntGetTipoSensorDB(intAux) Then
             'BUSCAR INFO COMO ESTA A LÓIGA ANTES DE QUALQUER VERIFICAÇÃO.
             If gobjFileStatus.FileOpened = True Or gobjFileStatus.FileSaved = True Then
                 frmMain.Sub_IndicarMudanca(True)
@@ -304,6 +304,20 @@ Partial Public Class frmXM152_Config
 
     End Sub
 
+
+    ''' <summary>
+    ''' The sensor type stored for the channel (TYIN0 to TYIN4) as a combo index: the stored codes
+    ''' 11 and 15 sit at positions 9 and 10, as the load maps them.
+    ''' </summary>
+    Private Function FunIntGetTipoSensorDB(ByVal pintCanal As Integer) As Integer
+        Dim lintIDEqui As Integer = 0
+        Dim lstrNomeEqui As String = ""
+        Sub_GetIDandNomeEqui(lintIDEqui, lstrNomeEqui)
+        Dim lstrSQL As String = "SELECT * FROM [" & lstrNomeEqui & "_Config] WHERE Mnemonico = 'TYIN" & pintCanal & "' ;"
+        FunIntGetTipoSensorDB = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", lstrSQL, "Mnemonico")
+        If FunIntGetTipoSensorDB = 11 Then FunIntGetTipoSensorDB = 9
+        If FunIntGetTipoSensorDB = 15 Then FunIntGetTipoSensorDB = 10
+    End Function
 
     Private Sub Sub_HabilitaIndMinEIndMax(ByVal i As Short)
 
@@ -452,7 +466,7 @@ Partial Public Class frmXM152_Config
                         fnUpDowIndMax(i).Value = sngTempMax
                     End If
                 Else
-                    If (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM152.GetIndMax(fintCanal) And 32768) = 32768 Then
                         fnUpDowIndMax(i).Value = -1 * (65536 - sObjBussinesXM152.GetIndMax(fintCanal))
                     Else
                         fnUpDowIndMax(i).Value = sObjBussinesXM152.GetIndMax(fintCanal)
@@ -472,7 +486,7 @@ Partial Public Class frmXM152_Config
                         fnUpDowIndMin(i).Value = sngTempMin
                     End If
                 Else
-                    If (rs.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM152.GetIndMin(fintCanal) And 32768) = 32768 Then
                         fnUpDowIndMin(i).Value = -1 * (65536 - sObjBussinesXM152.GetIndMin(fintCanal))
                     Else
                         fnUpDowIndMin(i).Value = sObjBussinesXM152.GetIndMin(fintCanal)
@@ -531,8 +545,8 @@ Partial Public Class frmXM152_Config
                 fUpDowSetPoint(intCont1, i).Increment = IntVardiv
                 fUpDowSetPoint(intCont1, i).DecimalPlaces = intDecimal
 
-                If fUpDowSetPoint(intCont1, i).Value > nUpDowIndMax_C1.Value Or fUpDowSetPoint(intCont1, i).Value < nUpDowIndMin_C1.Value Then
-                    fUpDowSetPoint(intCont1, i).Value = nUpDowIndMin_C1.Value
+                If fUpDowSetPoint(intCont1, i).Value > fnUpDowIndMax(i).Value Or fUpDowSetPoint(intCont1, i).Value < fnUpDowIndMin(i).Value Then
+                    fUpDowSetPoint(intCont1, i).Value = fnUpDowIndMin(i).Value
                 End If
             Next
         Else
@@ -593,6 +607,7 @@ Partial Public Class frmXM152_Config
 
         End If
 
+        rs.Close()
 
     End Sub
 
