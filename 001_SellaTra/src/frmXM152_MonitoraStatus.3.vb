@@ -303,6 +303,8 @@ Partial Public Class frmXM152_MonitoraStatus
             lintAddress = VbMbRs.Fields("Offset").Value
         Else
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
+            VbMbRs.Close()
+            ReDim Preserve gAsyncCmmdSend(llngCommIndex - 1)
             Exit Sub
         End If
         VbMbRs.Close()
@@ -355,6 +357,8 @@ Partial Public Class frmXM152_MonitoraStatus
             lintAddress = VbMbRs.Fields("Offset").Value
         Else
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
+            VbMbRs.Close()
+            ReDim Preserve gAsyncCmmdSend(llngCommIndex - 1)
             Exit Sub
         End If
         VbMbRs.Close()
@@ -401,6 +405,8 @@ Partial Public Class frmXM152_MonitoraStatus
             lintAddress = VbMbRs.Fields("Offset").Value
         Else
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
+            VbMbRs.Close()
+            ReDim Preserve gAsyncCmmdSend(llngCommIndex - 1)
             Exit Sub
         End If
         VbMbRs.Close()
@@ -448,6 +454,8 @@ Partial Public Class frmXM152_MonitoraStatus
             lintAddress = VbMbRs.Fields("Offset").Value
         Else
             MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
+            VbMbRs.Close()
+            ReDim Preserve gAsyncCmmdSend(llngCommIndex - 1)
             Exit Sub
         End If
         VbMbRs.Close()
