@@ -38,6 +38,7 @@ Partial Public Class frmXM210Calibration
         ' processed.
         For snCnt = 0 To gAsyncCmmdSend.Length - 1
             If gAsyncCmmdSend(snCnt).CommandIndex = 16 Then
+                FunBln_DM310_SendSenhaCalibrar = False
                 ' The early exits and L0 restore only the progress bar, status panel and wait
                 ' cursor. These buttons and the group box keep the state set here.
                 Me.cmdSalvar.Enabled = False
