@@ -1026,7 +1026,7 @@ FailingForAlarmReport:
                     nUpDowIndMax.Value = sglFatorPDecimal
                 End If
             Else
-                If (rstDetail.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                If (CLng(sObjBussinesXM210ETH.GetIndMax(fintCanal)) And 32768) = 32768 Then
                     nUpDowIndMax.Value = (-1 * (65536 - sObjBussinesXM210ETH.GetIndMax(fintCanal)))
                 Else
                     nUpDowIndMax.Value = sObjBussinesXM210ETH.GetIndMax(fintCanal)
@@ -1044,7 +1044,7 @@ FailingForAlarmReport:
                     nUpDowIndMin.Value = sglFatorPDecimal
                 End If
             Else
-                If (rstDetail.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                If (CLng(sObjBussinesXM210ETH.GetIndMin(fintCanal)) And 32768) = 32768 Then
                     nUpDowIndMin.Value = (-1 * (65536 - sObjBussinesXM210ETH.GetIndMin(fintCanal)))
                 Else
                     nUpDowIndMin.Value = sObjBussinesXM210ETH.GetIndMin(fintCanal)
@@ -1179,7 +1179,7 @@ FailingForAlarmReport:
         End Select
 
         'Atualizar o nUpDowOffSet
-        If nUpDowOffSet.Value > pintIndMax Or nUpDowOffSet.Value < pintIndMin Then
+        If (nUpDowOffSet.Value / pintNumPDecimal) > pintIndMax Or (nUpDowOffSet.Value / pintNumPDecimal) < pintIndMin Then
             nUpDowOffSet.Value = 0
         Else : nUpDowOffSet.Value = nUpDowOffSet.Value / pintNumPDecimal
         End If
@@ -1189,6 +1189,11 @@ FailingForAlarmReport:
         nUpDowOffSet.Minimum = pintIndMin
         nUpDowOffSet.Increment = psnglIncrement
         nUpDowOffSet.DecimalPlaces = pintCanal
+
+        Dim decSetPoint(2) As Decimal
+        For interator = 1 To 2
+            decSetPoint(interator) = fUpDowSetPoint(interator).Value / pintNumPDecimal
+        Next interator
 
         'Extrair o Valor do nUpDowIndMax
         nUpDowIndMax.Value = nUpDowIndMax.Value / pintNumPDecimal
@@ -1236,10 +1241,10 @@ FailingForAlarmReport:
             fUpDowSetPoint(interator).Minimum = nUpDowIndMin.Value
             fUpDowSetPoint(interator).Increment = psnglIncrement
             fUpDowSetPoint(interator).DecimalPlaces = pintCanal
-            If (fUpDowSetPoint(interator).Value / pintNumPDecimal) > nUpDowIndMax.Value Or (fUpDowSetPoint(interator).Value / pintNumPDecimal) < nUpDowIndMin.Value Then
+            If decSetPoint(interator) > nUpDowIndMax.Value Or decSetPoint(interator) < nUpDowIndMin.Value Then
                 fUpDowSetPoint(interator).Value = nUpDowIndMin.Value
             Else
-                fUpDowSetPoint(interator).Value = fUpDowSetPoint(interator).Value / pintNumPDecimal
+                fUpDowSetPoint(interator).Value = decSetPoint(interator)
             End If
         Next interator
 
