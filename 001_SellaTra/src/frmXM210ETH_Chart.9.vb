@@ -63,9 +63,9 @@ Partial Public Class frmXM210ETH_Chart
         dtpTimeInicial.Value = Now
 
         dtDataInicial = dtpDataInicial.Value
-        dtTimeInicial = dtpTimeFinal.Value
+        dtTimeInicial = dtpTimeInicial.Value
         dtDataFinal = dtpDataFinal.Value
-        dtTimeFinal = dtpTimeInicial.Value
+        dtTimeFinal = dtpTimeFinal.Value
 
         ' Sub_LoadControls must run inside the flag window because it selects combo box items,
         ' which raises their change handlers.
@@ -126,20 +126,30 @@ Partial Public Class frmXM210ETH_Chart
                 End If
 
                 rsMTGC.Close()
-                DbMTGC.Close()
 
             End If
+
+            DbMTGC.Close()
 
 
             Application.UseWaitCursor = False
 
-            ' Every exception is swallowed here. The caller gets no sign of failure, and the only
-            ' effect is restoring the cursor.
+            ' Every exception is swallowed here. The caller gets no sign of failure; the handler
+            ' only restores the cursor and closes what was opened.
             Exit Sub
 
         Catch ex As Exception
 
             Application.UseWaitCursor = False
+
+            Try
+                If rsMTGC IsNot Nothing Then rsMTGC.Close()
+            Catch
+            End Try
+            Try
+                If DbMTGC IsNot Nothing Then DbMTGC.Close()
+            Catch
+            End Try
 
             Exit Sub
 
@@ -268,7 +278,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 3
+                Case 2
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkCyan_C3
@@ -278,7 +288,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 4
+                Case 3
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkGoldenrod_C4
@@ -288,7 +298,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 5
+                Case 4
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkGray_C5
@@ -298,7 +308,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 6
+                Case 5
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkGreen_C6
@@ -308,7 +318,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 7
+                Case 6
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkKhaki_C7
@@ -318,7 +328,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 8
+                Case 7
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkMagenta_C8
@@ -328,7 +338,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 9
+                Case 8
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkOrange_C9
@@ -338,7 +348,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 10
+                Case 9
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkRed_C10
@@ -348,7 +358,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 11
+                Case 10
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkSalmon_C11
@@ -358,7 +368,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 12
+                Case 11
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkSeaGreen_C12
@@ -368,7 +378,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 13
+                Case 12
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkTurquoise_C13
@@ -378,7 +388,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 14
+                Case 13
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDarkViolet_C14
@@ -388,7 +398,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 15
+                Case 14
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxDeepPink_C15
@@ -398,7 +408,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 16
+                Case 15
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxLightBlue_C16
@@ -408,7 +418,7 @@ Partial Public Class frmXM210ETH_Chart
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
-                Case 17
+                Case 16
 
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
                     primaryYAxis = m_AxMagenta_TEMP
