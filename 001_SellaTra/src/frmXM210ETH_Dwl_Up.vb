@@ -187,6 +187,7 @@ Public Class frmXM210ETH_Dwl_Up
 
                 If Not MCO_FunboolEnvRecDado(lngIndex, strBuffer, strAccumulator, intSlvAddr, False, 100) Then
                     Call MsgBox(GetStrings(102 + gintLanguage), vbCritical, GetStrings(102 + gintLanguage))
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
 
