@@ -344,6 +344,8 @@ Public Class SD3000Tests
                 Dim n = ModelJobs.Said.Count
                 Ui.WithDialogs(Sub() g.Rows(0).Cells("colBrixMel").Value = "x", answer:=AddressOf ModelJobs.Answer) ' refused: 0
                 Assert.Equal(1, ModelJobs.Said.Count - n)
+                Ui.WithDialogs(Sub() g.Rows(1).Cells("colBrixMel").Value = "7", answer:=AddressOf ModelJobs.Answer) ' saved at once into the edited row's record
+                Assert.Equal({"1"}, Rows(log, "SELECT [Index] FROM SD3000_Log WHERE BrixMel = 7"))
                 g.Rows(0).Cells("colBrixMassa").Value = "55" : g.Rows(1).Cells("colBrixMassa").Value = "66" : g.Rows(1).Cells("ColSelect").Value = False
                 Ui.WithDialogs(Sub() Tap(dl.cmdLogAtualizar), answer:=AddressOf ModelJobs.Answer)
                 Assert.Equal(1, ModelJobs.Said.Count - n)
