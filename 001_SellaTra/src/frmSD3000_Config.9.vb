@@ -37,6 +37,7 @@ Partial Public Class frmSD3000_Config
             If Not lrst.EOF Then
                 Temp_Off = lrst.Fields("Offset").Value
             Else
+                lrst.Close()
                 ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
@@ -79,6 +80,7 @@ Partial Public Class frmSD3000_Config
             If Not lrst.EOF Then
                 Temp_Off = lrst.Fields("Offset").Value
             Else
+                lrst.Close()
                 ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
@@ -256,6 +258,7 @@ Partial Public Class frmSD3000_Config
                 ' The trackbar is read only once the SRET row exists, so RetVal stays 0 otherwise.
                 RetVal = Me.trbRetVal.Value
             Else
+                lrst.Close()
                 ReDim Preserve gAsyncCmmdSend(lvntAsyncCount - 1)
                 MsgBox(GetStrings(233 + gintLanguage), vbExclamation)
                 Exit Sub
