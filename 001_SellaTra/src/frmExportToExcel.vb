@@ -146,7 +146,7 @@ Public Class frmExportToExcel
                         Case 2
                             ' The HTML export writes into the chosen folder, using the chosen file
                             ' name as the table name.
-                            strSQL = "SELECT * INTO [HTML Export;Database=" & strDirectoryName & "]." & strFileName & " FROM [" & strFirstTable & "] ;"
+                            strSQL = "SELECT * INTO [HTML Export;Database=" & strDirectoryName & "].[" & strFileName & "] FROM [" & strFirstTable & "] ;"
                             db.Execute(strSQL)
                     End Select
 
