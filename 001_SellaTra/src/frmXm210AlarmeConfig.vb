@@ -1181,7 +1181,7 @@ AtualizaGridSaida_Error:
                 End If
 
             Else
-                If (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                If (CLng(sObjBussinesXM210.GetIndMax(fintCanal)) And 32768) = 32768 Then
                     nUpDowIndMax.Value = -1 * (65536 - sObjBussinesXM210.GetIndMax(fintCanal))
                 Else
                     nUpDowIndMax.Value = sObjBussinesXM210.GetIndMax(fintCanal)
@@ -1202,7 +1202,7 @@ AtualizaGridSaida_Error:
                 End If
 
             Else
-                If (rs.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                If (CLng(sObjBussinesXM210.GetIndMin(fintCanal)) And 32768) = 32768 Then
                     nUpDowIndMin.Value = -1 * (65536 - sObjBussinesXM210.GetIndMin(fintCanal))
                 Else
                     nUpDowIndMin.Value = sObjBussinesXM210.GetIndMin(fintCanal)
@@ -1357,9 +1357,8 @@ AtualizaGridSaida_Error:
 
         ' Each value is range-checked and reset to 0 before the new Maximum and Minimum are set.
         ' NumericUpDown clamps Value when a limit moves past it, so resetting first gives 0
-        ' instead of the nearest limit. Offset and burn-out are checked before scaling; IndMax,
-        ' IndMin, frequency and hysteresis are checked after.
-        If CDec(nUpDowOffSet.Value) > CDec(intIndMax) Or CDec(nUpDowOffSet.Value) < CDec(intIndMin) Then
+        ' instead of the nearest limit. Each value is checked after scaling.
+        If CDec(nUpDowOffSet.Value / intChangeMaxMin) > CDec(intIndMax) Or CDec(nUpDowOffSet.Value / intChangeMaxMin) < CDec(intIndMin) Then
             nUpDowOffSet.Value = 0
         Else
             ' The current value is divided by 10^d of the new setting, not by the ratio to the
@@ -1376,7 +1375,7 @@ AtualizaGridSaida_Error:
 
 
         'Burn Out
-        If CDec(nBurnOutUnico.Value) > CDec(intIndMax) Or CDec(nBurnOutUnico.Value) < CDec(intIndMin) Then
+        If CDec(nBurnOutUnico.Value / intChangeMaxMin) > CDec(intIndMax) Or CDec(nBurnOutUnico.Value / intChangeMaxMin) < CDec(intIndMin) Then
             nBurnOutUnico.Value = 0
         Else
             nBurnOutUnico.Value = CDec(nBurnOutUnico.Value / intChangeMaxMin)
@@ -1389,6 +1388,10 @@ AtualizaGridSaida_Error:
         nBurnOutUnico.Increment = CDec(singValorInc)
         nBurnOutUnico.DecimalPlaces = intTempIndDecimal
 
+        Dim decSetPoint(2) As Decimal
+        For i = 1 To 2
+            decSetPoint(i) = CDec(fUpDowSetPoint(i).Value / intChangeMaxMin)
+        Next
 
         '-----------------------
         nUpDowIndMax.Value = CDec(nUpDowIndMax.Value / intChangeMaxMin)
@@ -1459,10 +1462,10 @@ AtualizaGridSaida_Error:
 
 
             ' A set point outside IndMin..IndMax after scaling is moved to IndMin.
-            If CDec(fUpDowSetPoint(i).Value / intChangeMaxMin) > nUpDowIndMax.Value Or CDec(fUpDowSetPoint(i).Value / intChangeMaxMin) < nUpDowIndMin.Value Then
+            If decSetPoint(i) > nUpDowIndMax.Value Or decSetPoint(i) < nUpDowIndMin.Value Then
                 fUpDowSetPoint(i).Value = nUpDowIndMin.Value
             Else
-                fUpDowSetPoint(i).Value = CDec(fUpDowSetPoint(i).Value / intChangeMaxMin)
+                fUpDowSetPoint(i).Value = decSetPoint(i)
             End If
 
         Next
