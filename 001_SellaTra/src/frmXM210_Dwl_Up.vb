@@ -219,6 +219,7 @@ Public Class frmXM210_Dwl_Up
                 strRply = vbNullString
                 If Not (MCO_FunboolEnvRecDado(bytI, strReply1, strRply, intBytesResp)) Then
                     MsgBox(GetStrings(102 + gintLanguage), MsgBoxStyle.Critical, GetStrings(102 + gintLanguage))
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
 
