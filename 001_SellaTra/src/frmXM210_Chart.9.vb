@@ -60,9 +60,9 @@ Partial Public Class frmXM210_Chart
         dtpDataFinal.Value = Now
         dtpTimeInicial.Value = Now
         dtDataInicial = dtpDataInicial.Value
-        dtTimeInicial = dtpTimeFinal.Value
+        dtTimeInicial = dtpTimeInicial.Value
         dtDataFinal = dtpDataFinal.Value
-        dtTimeFinal = dtpTimeInicial.Value
+        dtTimeFinal = dtpTimeFinal.Value
 
         Call Sub_LoadControls()
 
@@ -76,20 +76,20 @@ Partial Public Class frmXM210_Chart
     ''' <summary>
     ''' Adds Date_Time_Text only when the column is missing, then fills it from Date_Time for every
     ''' row in IndexTotal order. A database that already has the column is left untouched. Any
-    ''' failure is swallowed after the wait cursor is restored.
+    ''' failure is swallowed after the wait cursor is restored and what was opened is closed.
     ''' </summary>
     Private Sub Sub_CheckFieldDate_Time_Text()
+        Dim DataBaseHistorico As DAO.Database = Nothing
+        Dim RecordSetHistorico As DAO.Recordset = Nothing
         Try
 
             Application.UseWaitCursor = True
-            Dim DataBaseHistorico As DAO.Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            DataBaseHistorico = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
             If Not MOD_FunBool_CampoExistente(DataBaseHistorico, "XM210_Grafico", "Date_Time_Text") Then
                 'Fields
                 Mod_SubAdicionaCampo(DataBaseHistorico, "XM210_Grafico", "Date_Time_Text", DAO.DataTypeEnum.dbText, 255, False, False, False)
 
-
-                Dim RecordSetHistorico As DAO.Recordset
 
                 Dim StrSelect As Object = "SELECT * FROM XM210_grafico ORDER BY IndexTotal ASC;"
 
@@ -111,13 +111,23 @@ Partial Public Class frmXM210_Chart
                 End If
 
                 RecordSetHistorico.Close()
-                DataBaseHistorico.Close()
             End If
+
+            DataBaseHistorico.Close()
 
             Application.UseWaitCursor = False
 
         Catch ex As Exception
             Application.UseWaitCursor = False
+
+            Try
+                If RecordSetHistorico IsNot Nothing Then RecordSetHistorico.Close()
+            Catch
+            End Try
+            Try
+                If DataBaseHistorico IsNot Nothing Then DataBaseHistorico.Close()
+            Catch
+            End Try
 
         End Try
     End Sub
