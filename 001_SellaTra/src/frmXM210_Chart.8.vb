@@ -217,8 +217,8 @@ Partial Public Class frmXM210_Chart
         l_ScaleConfigurator = New NLinearScaleConfigurator()
         m_AxDeepPink_C15.ScaleConfigurator = l_ScaleConfigurator
 
-        l_ScaleConfigurator.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet)
-        l_ScaleConfigurator.RulerStyle.BorderStyle.Color = Color.DarkViolet
+        l_ScaleConfigurator.RulerStyle.FillStyle = New NColorFillStyle(Color.DeepPink)
+        l_ScaleConfigurator.RulerStyle.BorderStyle.Color = Color.DeepPink
 
         l_ScaleConfigurator.InnerMajorTickStyle.LineStyle.Color = Color.DeepPink
         l_ScaleConfigurator.OuterMajorTickStyle.LineStyle.Color = Color.DeepPink
@@ -230,7 +230,7 @@ Partial Public Class frmXM210_Chart
         l_ScaleConfigurator = New NLinearScaleConfigurator()
         m_AxLightBlue_C16.ScaleConfigurator = l_ScaleConfigurator
 
-        l_ScaleConfigurator.RulerStyle.FillStyle = New NColorFillStyle(Color.DarkViolet)
+        l_ScaleConfigurator.RulerStyle.FillStyle = New NColorFillStyle(Color.LightBlue)
         l_ScaleConfigurator.RulerStyle.BorderStyle.Color = Color.LightBlue
 
         l_ScaleConfigurator.InnerMajorTickStyle.LineStyle.Color = Color.LightBlue
