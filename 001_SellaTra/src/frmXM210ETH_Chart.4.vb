@@ -30,6 +30,7 @@ Partial Public Class frmXM210ETH_Chart
         ' UpdatePreviewChart writes the pickers, so scrolling does not rebuild the paging view. It
         ' must be cleared at the end of this handler.
         fblnCameFromScroll = True
+        Try
 
         Call ShowSeriesChart()
         Call UpdatePreviewChart()
@@ -37,6 +38,8 @@ Partial Public Class frmXM210ETH_Chart
         If Me.InteractivityToolComboBox.SelectedIndex = 3 Then
             dtFromTrend = Date.FromOADate(axis.ScrollBar.Value)
             db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            rs = Nothing
+            Try
             ' The row is matched on exact text, so date_Time_Text must be stored in the same form
             ' that Date.ToString gives under the current culture.
             strSQL = "PARAMETERS prmSequencia Long, prmDateTimeText Text(255); SELECT * FROM XM210ETH_grafico WHERE Sequencia = prmSequencia AND date_Time_Text = prmDateTimeText;"
@@ -66,8 +69,10 @@ Partial Public Class frmXM210ETH_Chart
                     End If
                 Next
             End If
-            rs.Close()
-            db.Close()
+            Finally
+                If rs IsNot Nothing Then rs.Close()
+                db.Close()
+            End Try
         End If
 
         ' The cursor value is an OLE Automation date, so it is converted back to a Date for
@@ -76,7 +81,9 @@ Partial Public Class frmXM210ETH_Chart
         ' The value is rounded to three places, so 21.23456 shows 21.235.
         Me.YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString
 
+        Finally
         fblnCameFromScroll = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -107,11 +114,12 @@ Partial Public Class frmXM210ETH_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            diffTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' nUDDias is set before optDias, as the days option rebuilds the view from it.
+            diffTime = dblPagingLength
 
             If Math.Abs(diffTime.Days) > 0 Then
-                Me.optDias.Checked = True
                 Me.nUDDias.Value = diffTime.Days
+                Me.optDias.Checked = True
             ElseIf Math.Abs(diffTime.Hours) > 0 Then
                 Me.optHoras.Checked = True
                 Me.nUDHoras.Value = diffTime.Hours
@@ -234,6 +242,10 @@ Partial Public Class frmXM210ETH_Chart
                 settedDateTime = dtCheckInitialTime
                 pv = New NDateTimeAxisPagingView(settedDateTime, New NDateTimeSpan(Fix(diffDate.Minutes), NDateTimeUnit.Minute))
                 pv.Enabled = True
+            Else
+                settedDateTime = dtCheckInitialTime
+                pv = New NDateTimeAxisPagingView(settedDateTime, New NDateTimeSpan(Fix(diffDate.Seconds), NDateTimeUnit.Second))
+                pv.Enabled = True
             End If
 
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = pv
@@ -244,11 +256,11 @@ Partial Public Class frmXM210ETH_Chart
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
-            dblDiffTime = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            dblDiffTime = diffDate
 
             If Math.Abs(dblDiffTime.Days) > 0 Then
-                Me.optDias.Checked = True
                 Me.nUDDias.Value = dblDiffTime.Days
+                Me.optDias.Checked = True
             ElseIf Math.Abs(dblDiffTime.Hours) > 0 Then
                 Me.optHoras.Checked = True
                 Me.nUDHoras.Value = dblDiffTime.Hours
