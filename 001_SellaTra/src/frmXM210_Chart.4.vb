@@ -23,6 +23,7 @@ Partial Public Class frmXM210_Chart
         ' picker values that UpdatePreviewChart writes below do not build a new paging view from
         ' inside a scroll.
         fblnCameFromScroll = True
+        Try
         Call ShowSeriesChart()
         UpdatePreviewChart()
 
@@ -36,6 +37,9 @@ Partial Public Class frmXM210_Chart
 
             Dim VarCnx As DAO.Database
             VarCnx = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            Dim qdfGrafico As DAO.QueryDef = Nothing
+            Dim tbl_Grafico As DAO.Recordset = Nothing
+            Try
 
             Dim strSQL As String
             ' The timestamp is matched as text against date_Time_Text. A row is found only when
@@ -44,11 +48,9 @@ Partial Public Class frmXM210_Chart
             strSQL = "PARAMETERS [pSequencia] Long, [pDataHora] Text ( 255 ); " & _
             "SELECT * FROM XM210_grafico WHERE Sequencia = [pSequencia] " & _
             "AND date_Time_Text = [pDataHora];"
-            Dim qdfGrafico As DAO.QueryDef
             qdfGrafico = VarCnx.CreateQueryDef("", strSQL)
             qdfGrafico.Parameters("pSequencia").Value = gstructDadosTrend.sintHistoricoSequencia
             qdfGrafico.Parameters("pDataHora").Value = VarData.ToString
-            Dim tbl_Grafico As DAO.Recordset
             tbl_Grafico = qdfGrafico.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
 
             ' When no row matches, the text boxes keep the values shown for the previous position.
@@ -80,16 +82,20 @@ Partial Public Class frmXM210_Chart
             End If
 
             ' The recordset is closed before the query definition and the database it came from.
-            tbl_Grafico.Close()
-            qdfGrafico.Close()
-            VarCnx.Close()
+            Finally
+                If tbl_Grafico IsNot Nothing Then tbl_Grafico.Close()
+                If qdfGrafico IsNot Nothing Then qdfGrafico.Close()
+                VarCnx.Close()
+            End Try
 
         End If
 
         ' The horizontal cursor value is also an OLE Automation date.
         XAxisTextBox.Text = CStr(DateTime.FromOADate(m_HorizontalAxisCursor.Value))
         YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString()
+        Finally
         fblnCameFromScroll = False
+        End Try
     End Sub
     Private Sub UpdatePreviewChart()
 
@@ -115,15 +121,15 @@ Partial Public Class frmXM210_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            ' Built from Hours, Minutes and Seconds alone, this TimeSpan always has Days = 0. A 1
-            ' day 3 h window selects hours with a value of 3.
-            Dim time_Final As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' The whole window length, days included, so a 1 day 3 h window selects days with a
+            ' value of 1. nUDDias is set before optDias, as the days option rebuilds the view from it.
+            Dim time_Final As TimeSpan = time_Scroll
 
             ' Math.Abs lets a negative gap still pick a unit, but a negative value is outside a
             ' NumericUpDown range, so setting it throws and the Catch swallows it.
             If Math.Abs(time_Final.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = time_Final.Days
+                optDias.Checked = True
             ElseIf Math.Abs(time_Final.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = time_Final.Hours
@@ -238,7 +244,7 @@ Partial Public Class frmXM210_Chart
 
             ' The window starts at the initial time and uses only the largest whole unit in the
             ' gap. 1 day 5 h gives a 1 day window and 3 h 40 min gives 3 h. A gap under one minute
-            ' matches no branch, so Nothing is assigned as the paging view.
+            ' gives a window of its seconds.
             If time_Final.Days > 0 Then
                 Dim begin As DateTime = varDateInicial
                 Dim _Span As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(CLng(Fix(time_Final.Days)), Nevron.NDateTimeUnit.Day)
@@ -254,6 +260,11 @@ Partial Public Class frmXM210_Chart
                 Dim _Span As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(CLng(Fix(time_Final.Minutes)), Nevron.NDateTimeUnit.Minute)
                 pagingView = New NDateTimeAxisPagingView(begin, _Span)
                 pagingView.Enabled = True
+            Else
+                Dim begin As DateTime = varDateInicial
+                Dim _Span As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(CLng(Fix(time_Final.Seconds)), Nevron.NDateTimeUnit.Second)
+                pagingView = New NDateTimeAxisPagingView(begin, _Span)
+                pagingView.Enabled = True
             End If
 
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
@@ -266,12 +277,12 @@ Partial Public Class frmXM210_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            ' Days is always 0 here, for the same reason as in UpdatePreviewChart.
-            Dim time_Scroll As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Days are kept, as in UpdatePreviewChart.
+            Dim time_Scroll As TimeSpan = time_Final
 
             If Math.Abs(time_Scroll.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = time_Scroll.Days
+                optDias.Checked = True
             ElseIf Math.Abs(time_Scroll.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = time_Scroll.Hours
