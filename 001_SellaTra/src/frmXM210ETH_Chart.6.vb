@@ -29,8 +29,8 @@ Partial Public Class frmXM210ETH_Chart
         varMeasure = 0
 
         ' Any runtime error from here on jumps straight to L0. The rest of the cycle is skipped:
-        ' the row may not be saved, the recordset and database stay open, the chart is not redrawn
-        ' and no pending form is scheduled.
+        ' the row may not be saved, the chart is not redrawn and no pending form is scheduled. The
+        ' recordset and database are closed at L0.
         On Error GoTo L0
 
         intIndexTotal = 0
@@ -207,6 +207,12 @@ Partial Public Class frmXM210ETH_Chart
         End If
 
 L0:
+        If Err.Number <> 0 Then
+            On Error GoTo -1
+            On Error Resume Next
+            recSetSystemDOG.Close()
+            db.Close()
+        End If
 
     End Function
 
