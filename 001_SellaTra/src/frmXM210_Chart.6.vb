@@ -26,13 +26,14 @@ Partial Public Class frmXM210_Chart
         Dim lint_IndexNext As Integer = 0
         Dim l_intIDEqui As Integer
         Dim l_rsIndex As DAO.Recordset
+        Dim l_db As DAO.Database
         Dim intMediaArray As Single = 0
         Dim strValor As String = String.Empty
         Dim strSQL As String = ""
         Dim strNomeEqui As String
 
         ' Any error jumps to the end label, which skips the chart redraw and the pending form
-        ' request for this call.
+        ' request for this call and closes the recordset and database.
         On Error GoTo Err_FunblnUpdateChartXM210
 
         lint_Count = 0
@@ -44,7 +45,8 @@ Partial Public Class frmXM210_Chart
 
             'Leio a Tabela.
             'Read the Table.
-            With UpgradeSupport.DAODBEngine_definst.OpenDatabase(.strPathFileHistoricoTrend)
+            l_db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(.strPathFileHistoricoTrend)
+            With l_db
 
                 ' Sorting by IndexTotal makes MoveLast land on the newest row, whose counters seed
                 ' the new one.
@@ -223,6 +225,12 @@ Partial Public Class frmXM210_Chart
 
 
 Err_FunblnUpdateChartXM210:
+        If Err.Number <> 0 Then
+            On Error GoTo -1
+            On Error Resume Next
+            l_rsIndex.Close()
+            l_db.Close()
+        End If
 
     End Function
 
