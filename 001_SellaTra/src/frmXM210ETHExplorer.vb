@@ -446,7 +446,7 @@ Public Class frmXM210ETHExplorer
             sintIndexSelectedNode = sintIndexSelectedNode + 1
             With frmXM210ETHAlarmeConfig
                 If Not IsNothing(trwNodeMouseClickParent) Then
-                    If trwNodeConfParent.Name = "nCConfig" Or trwNodeSelected.Name = "nCConfig" Then
+                    If (Not IsNothing(trwNodeConfParent) AndAlso trwNodeConfParent.Name = "nCConfig") Or trwNodeSelected.Name = "nCConfig" Then
                         Call Sub_HabilitaDesabilitaMenuPopUp(MnuXM210ETH_CopyPaste, True)
                         If MGE_CheckIsFormOpened("frmXM210ETHAlarmeConfig") Then
                             blnSavarBancoDados = frmXM210ETHAlarmeConfig.FunBlnSalvarBDDadosCanal(sintIndexSelectedNode)
@@ -498,6 +498,8 @@ Public Class frmXM210ETHExplorer
                 MnuNovo.Enabled = False
                 MnuRun.Enabled = False
                 mnuParar.Enabled = False
+                ' The screen commands act on SelectedNode, so the clicked node is selected.
+                trwXM210ETHConfig.SelectedNode = trwNodeMouseClicked
                 If trwNodeMouseClicked.Name.StartsWith("nAnima") Then
                     Call Sub_HabilitaDesabilitaMenuPopUp(MnuXM210ETH_Animation, True)
                     MnuDeletar.Enabled = False
@@ -533,13 +535,13 @@ Public Class frmXM210ETHExplorer
     End Sub
 
     ''' <summary>
-    ''' Sets Visible on every item of the copy and paste menu to pblnControl.
+    ''' Sets Visible on every item of the given menu to pblnControl.
     ''' </summary>
     Private Sub Sub_HabilitaDesabilitaMenuPopUp(ByVal MnuXM210ETH_Animation As Object, ByVal pblnControl As Boolean)
         Dim intI As Integer = 0
         Dim intJ As Integer = 0
-        For intI = 0 To MnuXM210ETH_CopyPaste.Items.Count - 1
-            MnuXM210ETH_CopyPaste.Items(intI).Visible = pblnControl
+        For intI = 0 To MnuXM210ETH_Animation.Items.Count - 1
+            MnuXM210ETH_Animation.Items(intI).Visible = pblnControl
         Next
     End Sub
 
@@ -773,13 +775,13 @@ Public Class frmXM210ETHExplorer
 
             blnColarCanal = FunBlnColarTodosCanais()
 
-            blnColarCanal = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(trwXM210ETHConfig.SelectedNode.Index + 1)
             If blnColarCanal = False Then
                 MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Critical)
-                MnuColar.CheckState = CheckState.Unchecked
+                MnuColarTodos.CheckState = CheckState.Unchecked
                 Exit Sub
             End If
 
+            blnColarCanal = frmXM210ETHAlarmeConfig.FunBlnGetBDDadosCanal(trwXM210ETHConfig.SelectedNode.Index + 1)
             If blnColarCanal = False Then
                 MsgBox("Não foi possível salvar os dados do canal: " & CInt(fintCanalCopiadoXM210ETH), _
                  MsgBoxStyle.Critical)
