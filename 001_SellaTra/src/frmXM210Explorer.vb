@@ -522,7 +522,7 @@ Public Class frmXM210Explorer
 
             With frmXm210AlarmeConfig
                 If IsNothing(nextNode) = False Then
-                    If node_parent.Name = "nCConfig" Or Ntreenode.Name = "nCConfig" Then
+                    If (IsNothing(node_parent) = False AndAlso node_parent.Name = "nCConfig") Or Ntreenode.Name = "nCConfig" Then
 
                         Call Sub_HabilitaDesabilitaMenuPopUp(Me.MnuXM210_CopyPaste, True)
 
@@ -586,6 +586,9 @@ Public Class frmXM210Explorer
                 Me.MnuRun.Enabled = False
                 Me.mnuParar.Enabled = False
 
+                ' The screen commands act on SelectedNode, so the clicked node is selected.
+                Me.trwXM210Config.SelectedNode = NewtreeNode
+
                 '------------------------------------
                 ' Tratamento do nó nAnimação
                 '------------------------------------
@@ -636,12 +639,12 @@ Public Class frmXM210Explorer
     End Sub
 
     ''' <summary>
-    ''' Sets Visible on every item of MnuXM210_CopyPaste to pblnControl.
+    ''' Sets Visible on every item of the given menu to pblnControl.
     ''' </summary>
     Private Sub Sub_HabilitaDesabilitaMenuPopUp(ByVal MnuXM210_Animation As Object, ByVal pblnControl As Boolean)
         Dim mintContaMenuPopUp As Integer
-        For mintContaMenuPopUp = 0 To Me.MnuXM210_CopyPaste.Items.Count - 1
-            Me.MnuXM210_CopyPaste.Items.Item(mintContaMenuPopUp).Visible = pblnControl
+        For mintContaMenuPopUp = 0 To MnuXM210_Animation.Items.Count - 1
+            MnuXM210_Animation.Items.Item(mintContaMenuPopUp).Visible = pblnControl
         Next
 
     End Sub
@@ -902,12 +905,12 @@ Public Class frmXM210Explorer
         If MnuColarTodos.CheckState = CheckState.Checked Then
             Dim bRESULT As Boolean
             bRESULT = FunBlnColarTodosCanais()
-            bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(trwXM210Config.SelectedNode.Index + 1)
             If bRESULT = False Then
                 MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Critical)
-                MnuColar.CheckState = CheckState.Unchecked
+                MnuColarTodos.CheckState = CheckState.Unchecked
                 Exit Sub
             Else
+                bRESULT = frmXm210AlarmeConfig.FunBlnGetBDDadosCanal(trwXM210Config.SelectedNode.Index + 1)
                 If bRESULT = False Then
                     MsgBox("Não foi possível salvar os dados do canal: " & fintCanalCopiadoXM210, MsgBoxStyle.Critical)
                 End If
