@@ -20,11 +20,13 @@ Public Class XM210Tests
             Ui.Pump()
             Dim f As frmXm210AlarmeConfig = MyProject.Forms.frmXm210AlarmeConfig
             f.cmbTipoSensor.SelectedIndex = 4
+            f.nUpDowSetPoint1.Value = 500
             f.cmbPontoDecimal.SelectedIndex = 1
             f.nUpDowOffSet.Value = 5
             ex.trwXM210Config.SelectedNode = cfg.Nodes(2)
             Ui.Pump()
             Assert.Equal(4, CInt(Trab("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 2")))
+            Assert.Equal(50.0, CDbl(Trab("SELECT SetPoint FROM XM210_Alarm WHERE IndexCanal = 2 AND Alarme = 1"))) ' one decimal divides 500 once
             Assert.Equal(5.0, CDbl(Trab("SELECT Offset FROM XM210_Config WHERE IndexCanal = 2")))
             Assert.Equal(13, CInt(Trab("SELECT TipoSensor FROM XM210_Config WHERE IndexCanal = 3")))
             ex.trwXM210Config.SelectedNode = cfg.Nodes(1)
@@ -39,6 +41,25 @@ Public Class XM210Tests
             Assert.Equal({7.0, 5.0}, {CDbl(Trab("SELECT Offset FROM XM210_Config WHERE IndexCanal = 4")), CDbl(Trab("SELECT Offset FROM XM210_Config WHERE IndexCanal = 2"))})
             Ui.WithDialogs(Sub() ex.MnuColarTodos.PerformClick())
             Assert.Equal(16, CInt(Trab("SELECT COUNT(*) FROM XM210_Config WHERE TipoSensor = 4 AND Offset = 5")))
+            ' Right-clicks: a channel while the root is selected; screen B while screen A is selected, then Delete removes B.
+            Dim click = GetType(frmXM210Explorer).GetMethod("trwXM210Config_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim right = Sub(n As TreeNode) click.Invoke(ex, {ex.trwXM210Config, New TreeNodeMouseClickEventArgs(n, MouseButtons.Right, 1, 0, 0)})
+            ex.trwXM210Config.SelectedNode = ex.trwXM210Config.Nodes(0)
+            right(cfg.Nodes(0))
+            Dim anim As TreeNode = Node(ex.trwXM210Config, "nAnimation")
+            For Each nm In {"A", "B"}
+                ex.trwXM210Config.SelectedNode = anim
+                Ui.WithDialogs(Sub() ex.MnuNovo.PerformClick(), answer:=Sub(fm)
+                                                                          Dim sp = TryCast(fm, frmScreenPropriedade)
+                                                                          If sp Is Nothing Then Answer(fm) : Return
+                                                                          sp.txtName.Text = nm : sp.cmdOk.PerformClick()
+                                                                      End Sub)
+            Next
+            ex.trwXM210Config.SelectedNode = anim.Nodes(0)
+            right(anim.Nodes(1))
+            ex.MnuDeletar.PerformClick()
+            Assert.Equal({"A", "A"}, {CStr(Trab("SELECT Nome FROM TelasDef")), anim.Nodes(0).Text})
+            gstrucPropTela(0).frmTela.Close()
         Finally
             CloseFile()
         End Try
@@ -259,9 +280,12 @@ Public Class XM210Tests
             Ui.Pump()
             Dim f As frmXM210ETHAlarmeConfig = MyProject.Forms.frmXM210ETHAlarmeConfig
             f.cmbTipoSensor.SelectedIndex = 2
+            f.nUpDowOffSet.Value = 50 : f.nUpDowSetPoint1.Value = 5
             f.cmbPontoDecimal.SelectedIndex = 2
             f.Close()
             Assert.Equal({2, 2}, {CInt(Trab("SELECT TipoSensor FROM XM210ETH_Config WHERE IndexCanal = 4")), CInt(Trab("SELECT PDecimal FROM XM210ETH_Config WHERE IndexCanal = 4"))})
+            ' Two decimals divide the offset and the set point once each: 0.5 within the new limit 1, 0.05 within 0..0.1.
+            Assert.Equal({0.5, 0.05}, {Math.Round(CDbl(Trab("SELECT Offset FROM XM210ETH_Config WHERE IndexCanal = 4")), 4), Math.Round(CDbl(Trab("SELECT SetPoint FROM XM210ETH_Alarm WHERE IndexCanal = 4 AND Alarme = 1")), 4)})
             ex.trwXM210ETHConfig.SelectedNode = Node(ex.trwXM210ETHConfig, "nAlarmeSaida")
             Ui.Pump()
             MyProject.Forms.frmXM210ETHAlarmeConfig.dgViewSaida.Rows(7).Cells(1).Value = GetStrings(90 + gintLanguage)
