@@ -103,6 +103,7 @@ Partial Public Class frmXM112_Config
             ' Cleared here as well, so a failure partway through does not leave the wait cursor
             ' on.
             Application.UseWaitCursor = False
+            Sub_FechaRecordset(Rst)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
     End Sub
@@ -185,6 +186,7 @@ Partial Public Class frmXM112_Config
 
         Catch ex As Exception
             Application.UseWaitCursor = False
+            Sub_FechaRecordset(Rst)
             MsgBox("Não foi possível concluir a operação.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
     End Sub
