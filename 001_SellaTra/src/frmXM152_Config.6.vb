@@ -16,8 +16,8 @@ Partial Public Class frmXM152_Config
         Dim vintGrauengeAnt As Integer = 1
         Dim decValor As Decimal = 0
         Dim i As Integer = 0
-        Dim vintIndMax As Integer
-        Dim vintIndMin As Integer
+        Dim vintIndMax As Decimal
+        Dim vintIndMin As Decimal
         Dim vSngGrauenge As Integer = 0
         Dim vintIncrement As Single = 0
         Dim vintDecimalPlaces As Integer = 0
@@ -79,8 +79,8 @@ Partial Public Class frmXM152_Config
             rst.Close()
 
             ' Each Case divides the raw limits by 10 to the power of the decimal places and stores
-            ' them back in Integer variables, so they are rounded to whole numbers. For example,
-            ' IndMax 12345 with two places gives 123.45, kept as 123. An index outside 0 to 4
+            ' them back in Decimal variables, so the fraction is kept. For example, IndMax 100
+            ' with three places gives 0.1. An index outside 0 to 4
             ' leaves the divisor at 0, and the first division below throws into the empty Catch.
             Select Case cmbPontoDecimal_C1.SelectedIndex
                 Case 0
@@ -518,8 +518,8 @@ Partial Public Class frmXM152_Config
         Dim vintGrauengeAnt As Integer = 1
         Dim decValor As Decimal = 0
         Dim i As Integer = 0
-        Dim vintIndMax As Integer
-        Dim vintIndMin As Integer
+        Dim vintIndMax As Decimal
+        Dim vintIndMin As Decimal
         Dim vSngGrauenge As Integer = 0
         Dim vintIncrement As Single = 0
         Dim vintDecimalPlaces As Integer = 0
@@ -659,8 +659,8 @@ Partial Public Class frmXM152_Config
         Dim vintGrauengeAnt As Integer = 1
         Dim decValor As Decimal = 0
         Dim i As Integer = 0
-        Dim vintIndMax As Integer
-        Dim vintIndMin As Integer
+        Dim vintIndMax As Decimal
+        Dim vintIndMin As Decimal
         Dim vSngGrauenge As Integer = 0
         Dim vintIncrement As Single = 0
         Dim vintDecimalPlaces As Integer = 0
