@@ -49,7 +49,7 @@ Public Class XM152Tests
         End Sub)
     End Sub
 
-    ''' <summary>Two decimals and back to none rescale channel 1's maximum indication there and back, so ENH0 keeps its value.</summary>
+    ''' <summary>Two decimals, three (limit 100 / 1000 = 0.1, not 0) and back to none rescale channel 1's maximum indication there and back, so ENH0 keeps its value.</summary>
     <Fact>
     Public Sub DecimalPointChangeRescalesIndMax()
         NewFile("XM152/V1")
@@ -58,9 +58,29 @@ Public Class XM152Tests
         c.nUpDowIndMax_C1.Value = 50
         c.cmbPontoDecimal_C1.SelectedIndex = 2
         Assert.Equal(0.5D, c.nUpDowIndMax_C1.Value)
+        c.cmbPontoDecimal_C1.SelectedIndex = 3
+        Assert.Equal(0.05D, c.nUpDowIndMax_C1.Value)
         c.cmbPontoDecimal_C1.SelectedIndex = 0
         SelectNode(Tv(), "nVizualizarStatus")
         Assert.Equal(50.0, Cfg("XM152_Config", "ENH0"))
+        CloseFile()
+    End Sub
+
+    ''' <summary>A channel's sensor type is compared with that channel's stored TYIN, not with TYPIN: set back to 4-20 mA after a save, it marks the file changed.</summary>
+    <Fact>
+    Public Sub SensorTypeChangeMarksFileChanged()
+        NewFile("XM152/V1")
+        SelectNode(Tv(), "nCConfig")
+        F.frmXM152_Config.cmbTipoSensor_C1.SelectedIndex = 2
+        Assert.True(gobjFileStatus.Modified)
+        SelectNode(Tv(), "nMonitoringModbus")
+        Dim saved = IO.Path.GetFullPath("xm152s.lannetor")
+        IO.File.Delete(saved)
+        SaveAs(saved)
+        Assert.False(gobjFileStatus.Modified)
+        SelectNode(Tv(), "nCConfig")
+        F.frmXM152_Config.cmbTipoSensor_C1.SelectedIndex = 0
+        Assert.True(gobjFileStatus.Modified)
         CloseFile()
     End Sub
 
