@@ -104,7 +104,7 @@ Partial Public Class frmI200_Config
                     Else
                         nUpDowIndMax.Value = MultiplicadorPontoDecimal
                     End If
-                ElseIf (rs.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                ElseIf (sObjBussinesI200.GetIndMax(fintCanal) And 32768) = 32768 Then
                     nUpDowIndMax.Value = -1 * (65536 - sObjBussinesI200.GetIndMax(fintCanal))
                 Else
                     nUpDowIndMax.Value = sObjBussinesI200.GetIndMax(fintCanal)
@@ -121,7 +121,7 @@ Partial Public Class frmI200_Config
                     Else
                         nUpDowIndMin.Value = MultiplicadorPontoDecimal
                     End If
-                ElseIf (rs.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                ElseIf (sObjBussinesI200.GetIndMin(fintCanal) And 32768) = 32768 Then
                     nUpDowIndMin.Value = -1 * (65536 - sObjBussinesI200.GetIndMin(fintCanal))
                 Else
                     nUpDowIndMin.Value = sObjBussinesI200.GetIndMin(fintCanal)

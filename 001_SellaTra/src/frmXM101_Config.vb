@@ -1226,7 +1226,7 @@ Public Class frmXM101_Config
                     End If
                 Else
 
-                    If (rsTable.Fields("ValorMaximo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM101.GetIndMax(fintCanal) And 32768) = 32768 Then
                         nUpDowIndMax.Value = -1 * (65536 - sObjBussinesXM101.GetIndMax(fintCanal))
                     Else
                         nUpDowIndMax.Value = sObjBussinesXM101.GetIndMax(fintCanal)
@@ -1242,7 +1242,7 @@ Public Class frmXM101_Config
                         nUpDowIndMin.Value = sngValor
                     End If
                 Else
-                    If (rsTable.Fields("ValorMinimo").Value And 32768) = 32768 Then
+                    If (sObjBussinesXM101.GetIndMin(fintCanal) And 32768) = 32768 Then
                         nUpDowIndMin.Value = -1 * (65536 - sObjBussinesXM101.GetIndMin(fintCanal))
                     Else
                         nUpDowIndMin.Value = sObjBussinesXM101.GetIndMin(fintCanal)
