@@ -496,6 +496,13 @@ Public Class frmXM101_Config
             End If
         Catch ex As Exception
 
+        Finally
+            If objrs IsNot Nothing Then objrs.Close()
+            If objrs2 IsNot Nothing Then objrs2.Close()
+            If objrs4 IsNot Nothing Then objrs4.Close()
+            If objrs5 IsNot Nothing Then objrs5.Close()
+            If objcommand IsNot Nothing Then objcommand.Dispose()
+            If objcn IsNot Nothing Then objcn.Dispose()
         End Try
         ' These calls sit outside the Try, so they run even when loading the combos failed.
         Sub_AtualizaGridAlarmeXM101()
