@@ -238,10 +238,10 @@ Partial Public Class frmXM152_Chart
                 txtAxisX.Text = dtmTime.ToString
 
             End If
-            rs.Close()
-            db.Close()
 
         End If
+        rs.Close()
+        db.Close()
 
         XAxisTextBox.Text = Date.FromOADate(m_HorizontalAxisCursor.Value)
         ' Rounded to three decimals for display.
@@ -276,11 +276,11 @@ Partial Public Class frmXM152_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            Dim diftempo As TimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            Dim diftempo As TimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
 
             If Math.Abs(diftempo.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = diftempo.Days
+                optDias.Checked = True
             ElseIf Math.Abs(diftempo.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = diftempo.Hours
@@ -404,11 +404,11 @@ Partial Public Class frmXM152_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            Dim diftempo As TimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            Dim diftempo As TimeSpan = dtmVal2 - dtmVal1
 
             If Math.Abs(diftempo.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = diftempo.Days
+                optDias.Checked = True
             ElseIf Math.Abs(diftempo.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = diftempo.Hours
