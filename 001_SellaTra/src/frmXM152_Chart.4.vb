@@ -190,11 +190,10 @@ Partial Public Class frmXM152_Chart
             lblTimeFinal.Text = Format(dtmLastData, "HH:mm:ss")
             dtpTimeFinal.Value = (dtmLastData)
             dtpDataFinal.Value = (dtmLastData)
-            ' Only the hours, minutes and seconds parts of the span are used and whole days are
-            ' dropped, so a 2-day window shows a zero time.
-            MaskedTextBox1.Text = TimeSerial((dtmLastData - dtmInicial).Hours,
-                                                 (dtmLastData - dtmInicial).Minutes,
-                                                 (dtmLastData - dtmInicial).Seconds)
+            ' Whole days are counted into the hours part, so a 2-day window shows 48:00:00.
+            MaskedTextBox1.Text = Format(Int((dtmLastData - dtmInicial).TotalHours), "00") & ":" &
+                                                 Format((dtmLastData - dtmInicial).Minutes, "00") & ":" &
+                                                 Format((dtmLastData - dtmInicial).Seconds, "00")
 
             fblnControlChart = False
 
@@ -222,8 +221,8 @@ Partial Public Class frmXM152_Chart
         Dim vsngTemp As Single = 0
         Dim RcTrend As Recordset
 
-        ' Any runtime error jumps to L0 and leaves without the Update, the Close calls or the
-        ' chart refresh below, so the recordset and database stay open.
+        ' Any runtime error jumps to L0, which closes the recordset and database and leaves
+        ' without the Update or the chart refresh below.
         On Error GoTo L0
 
         '######## Atualiza Dados Históricos #########
@@ -453,6 +452,8 @@ Partial Public Class frmXM152_Chart
         End If
         Exit Function
 L0:
+        Sub_FechaRecordset(RcTrend)
+        If Not NewDB Is Nothing Then NewDB.Close()
     End Function
 
     Private Sub frmXM152_Chart_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
