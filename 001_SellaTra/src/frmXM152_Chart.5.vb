@@ -130,14 +130,19 @@ Partial Public Class frmXM152_Chart
             m_Brown.Visible = pblnShow
             m_Gray.Visible = pblnShow
 
-            ' Channel 0 stays on PrimaryY in both modes. Each other series goes back to its own
-            ' coloured axis here.
+            ' Channel 0 stays on PrimaryY in both modes. Each other series leaves PrimaryY and goes
+            ' back to its own coloured axis here.
             If pblnShow Then
                 NlineCanal0.DisplayOnAxis(StandardAxis.PrimaryY, True)
+                NlineCanal1.DisplayOnAxis(StandardAxis.PrimaryY, False)
                 NlineCanal1.DisplayOnAxis(m_GreenAxis.AxisId, True)
+                NlineCanal2.DisplayOnAxis(StandardAxis.PrimaryY, False)
                 NlineCanal2.DisplayOnAxis(m_Gray.AxisId, True)
+                NlineCanal3.DisplayOnAxis(StandardAxis.PrimaryY, False)
                 NlineCanal3.DisplayOnAxis(m_Brown.AxisId, True)
+                NlineCanal4.DisplayOnAxis(StandardAxis.PrimaryY, False)
                 NlineCanal4.DisplayOnAxis(m_Black.AxisId, True)
+                NlineTemperatura.DisplayOnAxis(StandardAxis.PrimaryY, False)
                 NlineTemperatura.DisplayOnAxis(m_BlueAxis.AxisId, True)
             Else
                 NlineCanal0.DisplayOnAxis(StandardAxis.PrimaryY, True)
