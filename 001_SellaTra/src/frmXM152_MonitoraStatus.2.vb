@@ -99,6 +99,7 @@ Partial Public Class frmXM152_MonitoraStatus
         Catch ex As Exception
             ' Any failure to open or read the table ends here. Values already assigned to the
             ' ByRef arguments keep what was read.
+            If rTmp IsNot Nothing Then rTmp.Close()
             Return False
         End Try
     End Function
