@@ -270,9 +270,8 @@ Partial Public Class frmXM152_Chart
             dtpDataFinal.Value = vk.Begin + ts
             dtpTimeFinal.Value = vk.Begin + ts
 
-            ' Only the hours, minutes and seconds of the difference are shown, so a span of 1 day
-            ' 2 h appears as 2 hours.
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Whole days are counted into the hours, so a span of 1 day 2 h appears as 26 hours.
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -344,7 +343,7 @@ Partial Public Class frmXM152_Chart
             dtpDataFinal.Value = SVK.Begin + ts3
             dtpTimeFinal.Value = SVK.Begin + ts3
 
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
@@ -400,7 +399,7 @@ Partial Public Class frmXM152_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = TimeSerial((dtmVal2 - dtmVal1).Hours, (dtmVal2 - dtmVal1).Minutes, (dtmVal2 - dtmVal1).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtmVal2 - dtmVal1).TotalHours), "00") & ":" & Format((dtmVal2 - dtmVal1).Minutes, "00") & ":" & Format((dtmVal2 - dtmVal1).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 

@@ -406,9 +406,8 @@ Partial Public Class frmXM152_Chart
             dtpTimeFinal.Value = dtMaxData
             dtpDataFinal.Value = dtMaxData
 
-            ' The value shown is only the hours, minutes and seconds of the span, because whole
-            ' days are dropped. Example: 1 day 2 h 15 min shows as 2:15:00.
-            MaskedTextBox1.Text = TimeSerial((dtMaxData - dtFinalData).Hours, (dtMaxData - dtFinalData).Minutes, (dtMaxData - dtFinalData).Seconds)
+            ' Whole days are counted into the hours. Example: 1 day 2 h 15 min shows as 26:15:00.
+            MaskedTextBox1.Text = Format(Int((dtMaxData - dtFinalData).TotalHours), "00") & ":" & Format((dtMaxData - dtFinalData).Minutes, "00") & ":" & Format((dtMaxData - dtFinalData).Seconds, "00")
 
             ShowSeriesChart()
             chartControl.Refresh()
