@@ -4,9 +4,26 @@ Public Class XM152Tests
     Private ReadOnly Tv As Func(Of TreeView) = Function() F.frmXM152_Explorer.trwXM152Config
     Private ReadOnly Flt As Func(Of NumericUpDown) = Function() F.frmXM152_Config.nUDFiltroEntrada_C2
 
+    ''' <summary>Then on the chart: an end two days after the start picks the days option with 2, a 48 h length and a 2-day view; the scale turned off and on again leaves channel 1 off the red axis.</summary>
     <Fact>
     Public Sub WorkspaceOpensScreensAndLeavingConfigSavesIt()
         Workspace("XM152/V1", "XM152", Tv, Flt, "FLTIN1")
+        NewFile("XM152/V1")
+        Dim c = CType(ChartOf(Tv, "XM152"), frmXM152_Chart), ch = c.chartControl.Charts(0), k = Said.Count
+        Ui.WithDialogs(Sub()
+                           c.dtpTimeFinal.Value = c.dtpTimeInicial.Value
+                           c.dtpDataFinal.Value = c.dtpDataInicial.Value.AddDays(2)
+                       End Sub, answer:=AddressOf Answer)
+        Dim pv = TryCast(ch.Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView)
+        Assert.True(c.optDias.Checked And c.nUDDias.Value = 2, String.Join("|", Said.Skip(k)))
+        Assert.Equal({"48:00", TimeSpan.FromDays(2).Ticks.ToString()}, {c.MaskedTextBox1.Text, pv.Length.Ticks.ToString()})
+        CType(ch.Series(0), Nevron.Chart.NLineSeries).Values.Add(1.0)
+        CType(ch.Series(1), Nevron.Chart.NLineSeries).Values.Add(100.0)
+        For Each v In {True, False, True}
+            c.chkShowScale.Checked = v
+        Next
+        Assert.Equal(1.0, ch.Axis(Nevron.Chart.StandardAxis.PrimaryY).ViewRange.End)
+        CloseFile()
     End Sub
 
     <Fact>
