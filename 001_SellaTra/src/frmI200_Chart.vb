@@ -255,13 +255,13 @@ Public Class frmI200_Chart
       'time Final
       lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-      ' The span is rebuilt from Hours, Minutes and Seconds only, so duracao.Days is always 0 here
-      ' and only Horas or Minutos can be picked. Changing the option or the up-down value raises
-      ' their handlers, which call SubUpdateScalaTempoX.
-      Dim duracao As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+      ' The whole span, days included, picks the unit. Changing the option or the hours or
+      ' minutes raises their handlers, which call SubUpdateScalaTempoX; the day count is set
+      ' before its option, since changing the count alone rebuilds nothing.
+      Dim duracao As TimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
       If Math.Abs(duracao.Days) > 0 Then
-        optDias.Checked = True
         nUDDias.Value = duracao.Days
+        optDias.Checked = True
       ElseIf Math.Abs(duracao.Hours) > 0 Then
         optHoras.Checked = True
         nUDHoras.Value = duracao.Hours
@@ -398,10 +398,10 @@ Public Class frmI200_Chart
       lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
       'Atualizar o nud controls
-      Dim duracao As New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+      Dim duracao As TimeSpan = dataFinal - dataInicial
       If Math.Abs(duracao.Days) > 0 Then
-        optDias.Checked = True
         nUDDias.Value = duracao.Days
+        optDias.Checked = True
       ElseIf Math.Abs(duracao.Hours) > 0 Then
         optHoras.Checked = True
         nUDHoras.Value = duracao.Hours

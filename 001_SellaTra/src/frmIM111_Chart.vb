@@ -268,17 +268,17 @@ Public Class frmIM111_Chart
 
 
         Dim objTimeSpan As TimeSpan
-        ' Only the hours, minutes and seconds of the difference are kept, so Days here is always
-        ' 0. A span of 1 day 2 hours ends up as Horas with 2.
-        objTimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+        ' The whole difference, days included, picks the unit. A span of 1 day 2 hours ends up as
+        ' Dias with 1.
+        objTimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
 
 
         Select Case Math.Abs(objTimeSpan.Days)
 
             Case Is > 0
 
-                optDias.Checked = True
                 nUDDias.Value = CDec(objTimeSpan.Days)
+                optDias.Checked = True
 
             Case 0
 
@@ -477,15 +477,15 @@ Public Class frmIM111_Chart
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
-            ' Days is dropped here as in UpdatePreviewChart, so the unit shown can differ from the
-            ' page above. A 1 day 5 h range pages by 1 day but sets Horas to 5.
-            objTimeSpan = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' As in UpdatePreviewChart the whole range picks the unit. A 1 day 5 h range pages by 1
+            ' day and sets Dias to 1.
+            objTimeSpan = elapsedTimeSpan
             Select Case Math.Abs(objTimeSpan.Days)
 
                 Case Is > 0
 
-                    optDias.Checked = True
                     nUDDias.Value = CDec(objTimeSpan.Days)
+                    optDias.Checked = True
 
 
                 Case 0
