@@ -220,9 +220,9 @@ Public Class frmI200_Chart
           End If
           txtAxisX.Text = beg.ToString()
         End If
-        rs.Close()
-        db.Close()
       End If
+      rs.Close()
+      db.Close()
 
       XAxisTextBox.Text = DateTime.FromOADate(m_HorizontalAxisCursor.Value)
       YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString()
