@@ -209,6 +209,7 @@ Public Class frmC200_MonitoraStatus
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
                 ldbTable.Close()
+                ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex - 1)
                 Exit Sub
             End If
 
@@ -255,6 +256,7 @@ Public Class frmC200_MonitoraStatus
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
                 ldbTable.Close()
+                ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex - 1)
                 Exit Sub
             End If
 
@@ -296,6 +298,7 @@ Public Class frmC200_MonitoraStatus
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
                 ldbTable.Close()
+                ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex - 1)
                 Exit Sub
             End If
 
@@ -337,6 +340,7 @@ Public Class frmC200_MonitoraStatus
             Else
                 MsgBox(GetStrings(233 + gintLanguage), 48) 'Nao pode ler informacao do equipamento, deixara de funcinar
                 ldbTable.Close()
+                ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex - 1)
                 Exit Sub
             End If
 

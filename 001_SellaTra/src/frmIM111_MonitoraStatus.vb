@@ -242,8 +242,8 @@ Public Class frmIM111_MonitoraStatus
 
             'Prepara leitura para colocar um comando na fila VT->IOC
             pCountFila = UBound(gAsyncCmmdSend) + 1
-            ' Grows the global queue by one slot at the end. The slot is filled below only after
-            ' the offset is found.
+            ' Grows the global queue by one slot at the end. The slot is filled below once the
+            ' offset is found, and dropped again when it is missing.
             ReDim Preserve gAsyncCmmdSend(pCountFila)
 
             'Compoe o comando Modbus RTU
@@ -279,6 +279,7 @@ Public Class frmIM111_MonitoraStatus
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
                 rst.Close()
+                ReDim Preserve gAsyncCmmdSend(pCountFila - 1)
                 Exit Sub
 
             End If
@@ -344,6 +345,7 @@ Public Class frmIM111_MonitoraStatus
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
                 rst.Close()
+                ReDim Preserve gAsyncCmmdSend(pCountFila - 1)
                 Exit Sub
 
             End If
@@ -403,6 +405,7 @@ Public Class frmIM111_MonitoraStatus
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
                 rst.Close()
+                ReDim Preserve gAsyncCmmdSend(pCountFila - 1)
                 Exit Sub
 
             End If
@@ -464,6 +467,7 @@ Public Class frmIM111_MonitoraStatus
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
 
                 rst.Close()
+                ReDim Preserve gAsyncCmmdSend(pCountFila - 1)
                 Exit Sub
 
             End If
