@@ -61,6 +61,7 @@ Public Class frmXJ102_MonitoraStatus
             Sub_GetIDandNomeEqui(lintIDEquipamento, lstrNomeEquip)
             lrstModbus = gdbTrab.OpenRecordset("SELECT * FROM [" & Replace(lstrNomeEquip, "]", "") & "_Modbus] " & _
                       "Where Mnemonico = 'MSA1' or Mnemonico = 'SR01' or Mnemonico = 'STDIV' ; ", DAO.RecordsetTypeEnum.dbOpenDynaset)
+            funbln_GetStatusAlarm = Not lrstModbus.EOF
             Do While Not lrstModbus.EOF
                 Select Case lrstModbus.Fields("Mnemonico").Value
                     Case "MSA1"
@@ -73,8 +74,8 @@ Public Class frmXJ102_MonitoraStatus
                 lrstModbus.MoveNext()
             Loop
             lrstModbus.Close()
-            funbln_GetStatusAlarm = True
         Catch ex As Exception
+            If lrstModbus IsNot Nothing Then lrstModbus.Close()
             funbln_GetStatusAlarm = False
         End Try
     End Function
