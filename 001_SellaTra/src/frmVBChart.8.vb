@@ -512,9 +512,10 @@ Partial Public Class frmVBChart
 
 			'Colocando o grade de um jeito que o X não atrapalhe a leitura entre as linhas da plotagem.
 			.Grid.AxisX.GridLineProperties.Transparency = 50
-			' Y grid lines are switched on regardless of VerGridY, so the value read back into
-			' VerGridY after drawing is True.
-			.Grid.AxisY.GridLinesOn = True
+			' In automatic mode the Y grid lines are turned on. In user mode VerGridY is kept.
+			If gstrucChart.TipoEscala <> 1 Then
+				.Grid.AxisY.GridLinesOn = True
+			End If
 			.Grid.AxisY.GridLineProperties.Transparency = 50
 
 			With .Legend

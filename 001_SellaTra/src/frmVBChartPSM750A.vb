@@ -1585,7 +1585,9 @@ ErrorHandler:
         Me.VbChartWin1.Chart.Grid.AxisX.LabelProperties.RotateAngle = 270
 
         Me.VbChartWin1.Chart.Grid.AxisX.GridLineProperties.Transparency = 50
-        Me.VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+        If gstrucChart.TipoEscala <> 1 Then
+            Me.VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+        End If
         Me.VbChartWin1.Chart.Grid.AxisY.GridLineProperties.Transparency = 50
 
         Me.VbChartWin1.Chart.Grid.AxisX.Color = System.Drawing.Color.Black

@@ -506,7 +506,9 @@ Partial Public Class frmVBChart
             VbChartWin1.Chart.Grid.MarginAxisLeft = 70
             VbChartWin1.Chart.Grid.AxisX.GridLineProperties.Transparency = 50
 
-            VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+            If gstrucChart.TipoEscala <> 1 Then
+                VbChartWin1.Chart.Grid.AxisY.GridLinesOn = True
+            End If
             VbChartWin1.Chart.Grid.AxisY.GridLineProperties.Transparency = 50
 
             With VbChartWin1.Chart.Legend
