@@ -1554,7 +1554,7 @@ ErrorHandler:
         Me.VbChartWin1.Chart.Grid.AxisY.LabelFormatMask = "#0.##"
 
         If gstrucChart.TipoEscala = 1 Then
-            CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).AxisScale = AxisScaleType.Time
+            CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).AxisScale = AxisScaleType.Linear
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MaxAxisValueUser = CDbl(gstrucChart.EsUsVMaxY)
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MinAxisValueUser = CDbl(gstrucChart.EsUsVMinY)
             CType(Me.VbChartWin1.Chart.Grid.AxisY, AxisLinear).MajorTickCount = CInt(gstrucChart.EsUsDivY)
