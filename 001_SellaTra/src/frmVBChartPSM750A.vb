@@ -1805,10 +1805,9 @@ LiberaRecursos:
                 Me.CurrMousePos.Y = -1
                 Me.MouseStartPos.X = -1
                 Me.MouseStartPos.Y = -1
-                ' The end of the range is the last position seen by MouseMoveChartEvent, not the
-                ' release point. That position is only tracked for Line2D charts.
-                Me.DataRangeEnd.X = CurrDataPos.X
-                Me.DataRangeEnd.Y = CurrDataPos.Y
+                ' The end of the range is the release point.
+                Me.DataRangeEnd.X = CDec(e.AxisValues.XValue)
+                Me.DataRangeEnd.Y = CDec(e.AxisValues.YValue)
                 If Me.ZoomStartClick Then
                     ZoomGraph()
                 End If
