@@ -100,9 +100,6 @@ Public Class frmVBChartPSM750A
         Me.HScrollBar1.Minimum = CInt(Me.seriesMinX)
         Me.HScrollBar1.Maximum = CInt(Me.seriesMaxX)
 
-        Me.HScrollBar1.Minimum = CInt(Me.seriesMinY)
-        Me.HScrollBar1.Maximum = CInt(Me.seriesMaxY)
-
         Me.HScrollBar1.SmallChange = 1
         Me.HScrollBar1.SmallChange = 1
 
