@@ -129,10 +129,10 @@ Partial Public Class frmVBChart
                 ' name "HoverAnnotation", both here and in timer1_Tick.
                 If hoverAnnotation Is Nothing Then
                     hoverAnnotation = New Annotation
+                    hoverAnnotation.TextFormat.Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
                 End If
 
                 hoverAnnotation.Text = tooltip
-                hoverAnnotation.TextFormat.Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
                 hoverAnnotation.TextFormat.TextRenderingMode = Drawing.Text.TextRenderingHint.SystemDefault
                 Dim g As Graphics = Me.CreateGraphics
 
