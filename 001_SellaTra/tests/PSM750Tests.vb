@@ -71,7 +71,7 @@ Public Class PSM750Tests
         End Using
     End Sub
 
-    ''' <summary>Trend (Tools › Chart): "Iniciar" with a new history file online stores the polled PV in PSM750A_Grafico; "Parar" stops.</summary>
+    ''' <summary>Trend (Tools › Chart): "Iniciar" with a new history file online stores the polled PV in PSM750A_Grafico; "Parar" stops; after "Prm" changes the number of points, a new run still stores its rows.</summary>
     <Fact>
     Public Sub TrendWritesHistory()
         Said.Clear()
@@ -86,6 +86,17 @@ Public Class PSM750Tests
             Assert.True(t(0) > 0)
             Assert.Equal(77.0, t(1))
             Assert.Equal(0, gintOnLineStatus And 4)
+            ' "Prm" with 30 points, then a second run into a new file: the window is reloaded from a run with no rows yet, and rows are still stored.
+            Dim ch = MyProject.Forms.frmVBChartPSM750A
+            Click(ch.cmdEscUser)
+            Dim e = MyProject.Forms.frmEscalaUsuarioTrend
+            e.txtQtdPontos.Text = "30" : e.txtStartTrend.Text = "0" : e.txtPontoFinal.Text = "0"
+            Click(e.cmdOk)
+            IO.File.Delete(Path.GetFullPath("psm750a2.his"))
+            t = Trend(ch, Path.GetFullPath("psm750a2.his"), "PSM750A_Grafico", "PV", "cmdStart", "cmdStop")
+            Click(ch.cmdZoomOut)
+            Assert.True(t(0) > 0, String.Join("|", Said))
+            Assert.Equal(77.0, t(1))
         End Sub)
     End Sub
 
