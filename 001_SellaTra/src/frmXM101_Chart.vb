@@ -341,14 +341,15 @@ Public Class frmXM101_Chart
     ''' </summary>
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
+        Dim db1 As DAO.Database = Nothing
+        Dim rs1 As DAO.Recordset = Nothing
+
         Try
 
             Dim PagView As NDateTimeAxisPagingView
 
             If CBool(chkScroll.Checked) Then
 
-                Dim db1 As DAO.Database
-                Dim rs1 As DAO.Recordset
                 Dim Index As Integer
 
                 Dim HI As New TimeSpan
@@ -469,6 +470,8 @@ Public Class frmXM101_Chart
 
             ' Any failure, such as an empty history path or a missing table, ends with this
             ' message. The scroll position itself is kept.
+            Sub_FechaRecordset(rs1)
+            If Not db1 Is Nothing Then db1.Close()
             MsgBox("Erro ao acessar base de dados.", MsgBoxStyle.Critical)
 
         End Try
@@ -610,8 +613,9 @@ Public Class frmXM101_Chart
         Dim vEai1 As Single = 0
         Dim Teste As Integer
 
-        ' Any runtime error from here on jumps to L0 and leaves silently. Nothing after the
-        ' failing line runs, including the chart refresh and the form-show checks.
+        ' Any runtime error from here on jumps to L0, which closes the history file and leaves
+        ' silently. Nothing after the failing line runs, including the chart refresh and the
+        ' form-show checks.
         On Error GoTo L0
 
         Index = 0
@@ -801,7 +805,11 @@ Public Class frmXM101_Chart
         Exit Function
 
 L0:
-        Exit Function
+        Resume LiberaRecursos
+LiberaRecursos:
+        On Error Resume Next
+        rs1.Close()
+        db1.Close()
 
     End Function
 
