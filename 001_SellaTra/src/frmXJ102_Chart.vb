@@ -696,7 +696,8 @@ Public Class frmXJ102_Chart
     ''' </summary>
     Function FunblnUpdateChartXJ102(ByVal pblnErrorLeitura As Boolean) As Boolean
 
-        ' Any runtime error jumps to L0 and leaves the function without a message.
+        ' Any runtime error jumps to L0, which closes the history file and leaves the function
+        ' without a message.
         On Error GoTo L0
 
         Dim lintSequencia As Integer, lintNewSeq As Integer, lintIndex As Integer, lintIndexTotal As Integer
@@ -898,7 +899,11 @@ Public Class frmXJ102_Chart
 
 Exit Function
 L0:
-Exit Function
+        Resume LiberaRecursos
+LiberaRecursos:
+        On Error Resume Next
+        rstValuesEquip.Close()
+        conn.Close()
     End Function
 
     ''' <summary>
