@@ -147,6 +147,12 @@ Public Class XM101Tests
             Tap(c.cmdSpan10V)
             RunQueue()
             Assert.Equal({"10", "61000"}, {c.txtSpan10V.Text, c.txtSpanAD10V.Text})
+            Regs(&HCA10, v:=500) ' a correct 5 V span reading (5.00 V) with an AD inside its window
+            Regs(&HCA11, v:=61000)
+            Tap(c.cmdSpan5V)
+            RunQueue()
+            Assert.Equal({"5", "61000"}, {c.txtSpan5V.Text, c.txtSpanAD5V.Text})
+            Assert.Equal(DefColorOK, c.txtSpan5V.BackColor)
             Dim g = c.dgCalibSaidas
             For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
                 Tap(b)
