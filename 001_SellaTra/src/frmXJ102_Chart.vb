@@ -221,6 +221,7 @@ Public Class frmXJ102_Chart
     ''' shows the stored values at the scroll position.
     ''' </summary>
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim conn As Database = Nothing
         Try
             ' Must be set before UpdatePreviewChart writes the pickers. Otherwise each picker
             ' change would rebuild the paging view while scrolling.
@@ -237,7 +238,6 @@ Public Class frmXJ102_Chart
             ' The scroll bar value is an OLE Automation date, a day count stored as a Double.
             mdtmDate_Time = Date.FromOADate(axis.ScrollBar.Value)
 
-            Dim conn As Database
             conn = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
             Dim StrSql
@@ -278,15 +278,18 @@ Public Class frmXJ102_Chart
 
                     Me.txtAxisX.Text = mdtmDate_Time.ToString
                 End If
-                rstValuesEquip.Close()
-                conn.Close()
             End If
+            rstValuesEquip.Close()
+            conn.Close()
+            conn = Nothing
             XAxisTextBox.Text = Date.FromOADate(m_HorizontalAxisCursor.Value)
             YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString
 
             fblnCameFromScroll = False
 
         Catch ex As Exception
+            fblnCameFromScroll = False
+            If conn IsNot Nothing Then conn.Close()
         End Try
 
     End Sub
@@ -324,13 +327,14 @@ Public Class frmXJ102_Chart
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             Dim lTimeSpan As System.TimeSpan
-            lTimeSpan = New System.TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            lTimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
             ' The largest non-zero unit wins and smaller parts are truncated, so a 1 h 30 min
             ' window selects Horas with 1. Checking an option or changing a value here raises its
-            ' handler, which calls SubUpdateScalaTempoX.
+            ' handler, which calls SubUpdateScalaTempoX; nUDDias has no such handler, so the day
+            ' count is set before its option.
             If System.Math.Abs(lTimeSpan.Days) > 0 Then
-                Me.optDias.Checked = True
                 Me.nUDDias.Value = lTimeSpan.Days
+                Me.optDias.Checked = True
             ElseIf System.Math.Abs(lTimeSpan.Hours) > 0 Then
                 Me.optHoras.Checked = True
                 Me.nUDHoras.Value = lTimeSpan.Hours
@@ -351,6 +355,7 @@ Public Class frmXJ102_Chart
     ''' gives 10:31:02 to 10:34:02.
     ''' </summary>
     Private Sub SubUpdateScalaTempoX()
+        Dim lblnControlChart As Boolean = fblnControlChart
         Try
             Dim pagingView As NDateTimeAxisPagingView, pspan As TimeSpan
             Dim llngDataFinal As DateTime
@@ -412,6 +417,7 @@ Public Class frmXJ102_Chart
 
             ' These writes raise the pickers' ValueChanged handlers. Those handlers rebuild the
             ' view from the pickers unless fblnControlChart or fblnCameFromScroll is set.
+            fblnControlChart = True
             Dim dateStart As Date = pagingView.Begin
             Me.dtpDataInicial.Value = pagingView.Begin
             Me.dtpTimeInicial.Value = pagingView.Begin
@@ -423,6 +429,7 @@ Public Class frmXJ102_Chart
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
+            fblnControlChart = lblnControlChart
 
             chartControl.Refresh()
 
@@ -430,6 +437,7 @@ Public Class frmXJ102_Chart
             ' Any exception ends in this message, and the paging view may already have been
             ' replaced.
             Call MsgBox("Internal error!", MsgBoxStyle.Critical)
+            fblnControlChart = lblnControlChart
         End Try
 
     End Sub
@@ -1455,19 +1463,19 @@ LiberaRecursos:
     ''' into it. Files that already have the column are left untouched.
     ''' </summary>
     Private Sub Sub_CheckFieldDate_Time_Text()
+        Dim conn As Database = Nothing
 
         Try
 
             Application.UseWaitCursor = True
-            Dim conn As Database
             Dim lintSequencia As Integer, mstrTipoGrafico As String
             Call Sub_GetIDandNomeEqui(lintSequencia, mstrTipoGrafico)
             conn = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
-            If Not MOD_FunBool_CampoExistente(conn, "[" & mstrTipoGrafico & "Grafico]", "Date_Time_Text") Then
-                Call Mod_SubAdicionaCampo(conn, "[" & mstrTipoGrafico & "Grafico]", "Date_Time_Text", DataTypeEnum.dbText, 255, False, False, False)
+            If Not MOD_FunBool_CampoExistente(conn, "[" & mstrTipoGrafico & "_Grafico]", "Date_Time_Text") Then
+                Call Mod_SubAdicionaCampo(conn, "[" & mstrTipoGrafico & "_Grafico]", "Date_Time_Text", DataTypeEnum.dbText, 255, False, False, False)
 
-                Dim StrSql = "SELECT * FROM [" & mstrTipoGrafico & "Grafico] ORDER BY IndexTotal ASC;"
+                Dim StrSql = "SELECT * FROM [" & mstrTipoGrafico & "_Grafico] ORDER BY IndexTotal ASC;"
 
                 Dim rst As DAO.Recordset
 
@@ -1486,11 +1494,12 @@ LiberaRecursos:
                     rst.MoveLast()
                 End If
                 rst.Close()
-                conn.Close()
             End If
+            conn.Close()
             Application.UseWaitCursor = False
         Catch ex As Exception
             Application.UseWaitCursor = False
+            If conn IsNot Nothing Then conn.Close()
         End Try
 
 
