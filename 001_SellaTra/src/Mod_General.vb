@@ -629,21 +629,25 @@ Module Mod_General
 
 #Region "Carrega a linguagem"
     ''' <summary>
-    ''' CreateSubKey opens the key, or creates it if it is absent. A missing "linguagem" value
-    ''' converts to 0, which marks a first run.
+    ''' The key is read without write access. A missing key or "linguagem" value converts to 0,
+    ''' which marks a first run.
     ''' </summary>
     Public Sub Sub_GetLanguage()
         'Carrega informação da linguagem da chave de registro
         Dim intLanguage As Integer
-        intLanguage = CType(My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem"), Integer)
+        intLanguage = CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LANNETOR\SellaTra", "linguagem", Nothing), Integer)
         If intLanguage = 0 Then
             'Por padrão coloca o idioma 1 - Portugues, '@ By default it sets the language 1 - Portuguese
             'ou seja, se não tem essa chave(linguagem) é por que é a primeira vez que entra no software. '@ That is, if the key (language) is missing, it is the first time you enter in the software.
-            My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").SetValue("linguagem", "1")
+            Try
+                My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").SetValue("linguagem", "1")
+            Catch ex As UnauthorizedAccessException
+            Catch ex As System.Security.SecurityException
+            End Try
         End If
         ' Read again so that intLanguage holds the value that is now stored, including the "1"
         ' written just above.
-        intLanguage = CType(My.Computer.Registry.LocalMachine.CreateSubKey("Software\LANNETOR\SellaTra").GetValue("linguagem"), Integer)
+        intLanguage = CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\LANNETOR\SellaTra", "linguagem", Nothing), Integer)
 
         ' 1 means Portuguese and 2 means English. Any other stored value falls back to Portuguese.
         ' The menu item of the active language gets False and the other one gets True.
