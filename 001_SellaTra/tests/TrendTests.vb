@@ -57,6 +57,18 @@ Public Class TrendTests
     <Fact>
     Public Sub XJ102StartAppendsPointsThenStopResetAxesSaveFigure()
         StartStop(30, "XJ102/V1", "XJ102", Function() F.frmXJ102_Explorer.trwXJ102Config, extras:=True)
+        ' Offline, a day between the pickers, then 90 in the Minutos box: the window is 90 minutes and Minutos stays chosen.
+        NewFile("XJ102/V1")
+        Dim c = CType(ChartOf(Function() F.frmXJ102_Explorer.trwXJ102Config, "XJ102"), frmXJ102_Chart)
+        c.dtpDataInicial.Value = c.dtpDataFinal.Value.AddDays(-1)
+        c.nUDMinutos.Value = 90
+        Dim v = CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView)
+        Assert.Equal(TimeSpan.FromMinutes(90), New TimeSpan(v.Length.Ticks))
+        Assert.Equal(TimeSpan.FromMinutes(90), c.dtpTimeFinal.Value - c.dtpTimeInicial.Value)
+        Assert.True(c.optMinutos.Checked)
+        Assert.Equal(90D, c.nUDMinutos.Value)
+        c.Close()
+        CloseFile()
     End Sub
 
     <Fact>
