@@ -67,6 +67,29 @@ Public Class TrendTests
         Assert.Equal(TimeSpan.FromMinutes(90), c.dtpTimeFinal.Value - c.dtpTimeInicial.Value)
         Assert.True(c.optMinutos.Checked)
         Assert.Equal(90D, c.nUDMinutos.Value)
+        ' An older XJ102 history file without Date_Time_Text gets that column when it is loaded.
+        Dim his = WorkingFiles("xj102old.his")(0)
+        Dim db = DAODBEngine_definst.CreateDatabase(his, "")
+        db.Execute("CREATE TABLE XJ102_Grafico (Sequencia INTEGER, [Index] INTEGER, IndexTotal INTEGER, Date_Time DATETIME, Varredura REAL, Tipo_Grafico INTEGER, Tipo_Equip INTEGER, PesoBruto REAL, PesoLiquido REAL, Temperatura REAL)")
+        Dim rs = db.OpenRecordset("XJ102_Grafico", DAO.RecordsetTypeEnum.dbOpenDynaset)
+        rs.AddNew()
+        For Each kv In {"Sequencia", "Index", "IndexTotal", "PesoBruto", "PesoLiquido", "Temperatura"}
+            rs.Fields(kv).Value = 1
+        Next
+        rs.Fields("Date_Time").Value = New Date(2024, 1, 1, 10, 0, 0)
+        rs.Fields("Tipo_Equip").Value = 30
+        rs.Update()
+        rs.Close()
+        db.Close()
+        Tap(c.Controls.Find("cmdHistorico", True)(0))
+        Dim h = F.frmHistorico
+        Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=FileAnswer(his))
+        h.dgridHistorico.CurrentCell = h.dgridHistorico.Rows(0).Cells(0)
+        Ui.WithDialogs(Sub() h.cmdOk.PerformClick(), answer:=AddressOf Answer)
+        h.Close()
+        db = DAODBEngine_definst.OpenDatabase(his)
+        Assert.True(MOD_FunBool_CampoExistente(db, "XJ102_Grafico", "Date_Time_Text"))
+        db.Close()
         c.Close()
         CloseFile()
     End Sub
