@@ -147,6 +147,8 @@ Partial Public Class frmXM112_Chart
     ''' swallowed.
     ''' </summary>
     Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim db As DAO.Database = Nothing
+        Dim rs As DAO.Recordset = Nothing
         Try
             fblnCameFromScroll = True
             Dim intIDEqui As Integer = 0
@@ -160,13 +162,13 @@ Partial Public Class frmXM112_Chart
             ' The scroll bar value is an OLE Automation date, a Double in days, so it has to be
             ' converted before it can be compared with stored times.
             Dim dtValueScroll As DateTime = DateTime.FromOADate(axis.ScrollBar.Value)
-            Dim db As DAO.Database = UpgradeSupport.DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            db = UpgradeSupport.DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
             Dim strSQL As Object
             ' The row is matched on the exact text of the scroll moment, so the stored
             ' date_Time_Text must use the same culture format as DateTime.ToString, to the second.
             ' When no row matches, the text boxes keep their old values.
             strSQL = "SELECT * FROM [" & strNomeEqui & "_grafico] WHERE Sequencia = " & gstructDadosTrend.sintHistoricoSequencia & " AND date_Time_Text = '" & dtValueScroll.ToString & "';"
-            Dim rs As DAO.Recordset = db.OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
+            rs = db.OpenRecordset(strSQL, DAO.RecordsetTypeEnum.dbOpenDynaset)
             ' Values are read into the text boxes only for the tool at index 3.
             If InteractivityToolComboBox.SelectedIndex = 3 Then
                 If rs.EOF = False Then
@@ -178,15 +180,16 @@ Partial Public Class frmXM112_Chart
                     If chkTemp.Checked = True Then txtTemp.Text = rs.Fields("Temperatura").Value Else txtTemp.Text = String.Empty
                     txtAxisX.Text = dtValueScroll.ToString
                 End If
-                rs.Close()
-                db.Close()
             End If
 
             XAxisTextBox.Text = CStr(DateTime.FromOADate(m_HorizontalAxisCursor.Value))
             YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString
-            fblnCameFromScroll = False
 
         Catch ex As Exception
+        Finally
+            fblnCameFromScroll = False
+            If rs IsNot Nothing Then rs.Close()
+            If db IsNot Nothing Then db.Close()
         End Try
     End Sub
 
@@ -214,12 +217,12 @@ Partial Public Class frmXM112_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim ts As New TimeSpan
-            ' ts is built only from Hours, Minutes and Seconds, so ts.Days is always 0 and the day
-            ' branch below is never taken. A span of exactly one day matches none of the branches.
-            ts = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' ts is the whole length of the view, so a view of one day or more selects the days
+            ' unit. The day count is set first, as its spinner rebuilds nothing when it changes.
+            ts = dtFinal
             If Math.Abs(ts.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = ts.Days
+                optDias.Checked = True
             ElseIf Math.Abs(ts.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = ts.Hours
@@ -314,7 +317,7 @@ Partial Public Class frmXM112_Chart
             Dim PagingView As NDateTimeAxisPagingView
             ' The view width is the largest whole unit of the span, and the rest is dropped. 2
             ' days 5 hours gives a 2-day view, and 90 minutes gives a 1-hour view. A span under
-            ' one minute, such as 45 seconds, matches no branch and leaves PagingView Nothing.
+            ' one minute, such as 45 seconds, gives a view of those seconds.
             If ts.Days > 0 Then
                 Dim ndtspan As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(Fix(ts.Days), Nevron.NDateTimeUnit.Day)
                 PagingView = New NDateTimeAxisPagingView(dtInicial, ndtspan)
@@ -327,6 +330,10 @@ Partial Public Class frmXM112_Chart
                 Dim ndtspan As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(Fix(ts.Minutes), Nevron.NDateTimeUnit.Minute)
                 PagingView = New NDateTimeAxisPagingView(dtInicial, ndtspan)
                 PagingView.Enabled = True
+            Else
+                Dim ndtspan As Nevron.NDateTimeSpan = New Nevron.NDateTimeSpan(Fix(ts.Seconds), Nevron.NDateTimeUnit.Second)
+                PagingView = New NDateTimeAxisPagingView(dtInicial, ndtspan)
+                PagingView.Enabled = True
             End If
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = PagingView
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
@@ -336,12 +343,12 @@ Partial Public Class frmXM112_Chart
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim tsDiff As TimeSpan
-            ' tsDiff has the same shape as ts in UpdatePreviewChart: the days are dropped, so the
-            ' day branch is never taken here either.
-            tsDiff = New TimeSpan((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' tsDiff is the whole picked range, as ts in UpdatePreviewChart, so whole days select
+            ' the days unit.
+            tsDiff = dtFinal - dtInicial
             If Math.Abs(tsDiff.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = tsDiff.Days
+                optDias.Checked = True
             ElseIf Math.Abs(tsDiff.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = tsDiff.Hours
