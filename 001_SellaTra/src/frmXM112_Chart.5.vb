@@ -209,7 +209,7 @@ Partial Public Class frmXM112_Chart
 
         lngIndex = 0
         sngValor = 0
-        ' Any error ends the function without a message.
+        ' Any error closes the history file and ends the function without a message.
         On Error GoTo ExitFunction
         intID_Tipo_Equip = 0
         strNomeEqui = ""
@@ -309,6 +309,7 @@ Partial Public Class frmXM112_Chart
         lrs.Update()
         lrs.Close()
         ldb.Close()
+        ldb = Nothing
 
         ' While entry 3 is selected, the new row is still stored but the chart is not reloaded;
         ' only the scroll bar is shown.
@@ -389,6 +390,8 @@ Partial Public Class frmXM112_Chart
 
         Exit Function
 ExitFunction:
+        Sub_FechaRecordset(lrs)
+        If Not ldb Is Nothing Then ldb.Close()
         Exit Function
     End Function
 
