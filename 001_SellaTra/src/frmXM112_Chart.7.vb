@@ -16,6 +16,8 @@ Partial Public Class frmXM112_Chart
     ''' </summary>
     Private Sub Sub_CheckFieldDate_Time_Text()
 
+        Dim db As Database = Nothing
+
         Try
 
             Application.UseWaitCursor = True
@@ -25,7 +27,7 @@ Partial Public Class frmXM112_Chart
 
             Sub_GetIDandNomeEqui(ID_Equipamento, strNomeEquipamento)
 
-            Dim db As Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+            db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
             ' The table name is the equipment name followed by "Grafico". It is bracketed because
             ' the name comes from data.
@@ -49,7 +51,6 @@ Partial Public Class frmXM112_Chart
                 End If
 
                 rs.Close()
-                db.Close()
 
             End If
 
@@ -58,6 +59,10 @@ Partial Public Class frmXM112_Chart
         Catch exerror As Exception
 
             Application.UseWaitCursor = False
+
+        Finally
+
+            If db IsNot Nothing Then db.Close()
 
         End Try
 
@@ -152,6 +157,9 @@ Partial Public Class frmXM112_Chart
             m_HorizontalAxisCursor.AxisValueSnapMode = HorizontalAxisSnapModeComboBox.SelectedIndex
             m_VerticalAxisCursor.AxisValueSnapMode = VerticalAxisSnapModeComboBox.SelectedIndex
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
 
             ' Equipment 24 handles pens 0 to 2 only. The other branch also handles pen 3, which
             ' exists only for equipment 25.
@@ -410,6 +418,8 @@ Partial Public Class frmXM112_Chart
 
                     tool = m_DataCursorTool
 
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
 
                     '' add new cursor to the primary X axis and primary Y axis
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
