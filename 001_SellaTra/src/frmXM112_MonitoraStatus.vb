@@ -98,6 +98,7 @@ Public Class frmXM112_MonitoraStatus
             lrstModbus.Close()
             funbln_GetStatusAlarm = True
         Catch ex As Exception
+            If lrstModbus IsNot Nothing Then lrstModbus.Close()
             funbln_GetStatusAlarm = False
         End Try
 
@@ -198,6 +199,8 @@ Public Class frmXM112_MonitoraStatus
             If lrstModbus.EOF = False Then
                 lintOffset = lrstModbus.Fields("Offset").Value
             Else
+                lrstModbus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngVetorSend - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -245,6 +248,8 @@ Public Class frmXM112_MonitoraStatus
             If lrstModbus.EOF = False Then
                 lintOffset = lrstModbus.Fields("Offset").Value
             Else
+                lrstModbus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngVetorSend - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
