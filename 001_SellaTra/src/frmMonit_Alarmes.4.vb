@@ -446,6 +446,8 @@ ExitFunc:
                 intOffSet = rstModBus.Fields("Offset").Value
             Else
 
+                rstModBus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngPtrAsync - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -511,6 +513,8 @@ ExitFunc:
                 intOffSet = rstModBus.Fields("Offset").Value
             Else
 
+                rstModBus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngPtrAsync - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -584,6 +588,8 @@ ExitFunc:
                 intOffSet = rstModBus.Fields("Offset").Value
             Else
 
+                rstModBus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngPtrAsync - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -644,6 +650,8 @@ ExitFunc:
                 intOffSet = rstModBus.Fields("Offset").Value
             Else
 
+                rstModBus.Close()
+                ReDim Preserve gAsyncCmmdSend(lngPtrAsync - 1)
                 MsgBox(GetStrings(233 + gintLanguage), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
