@@ -18,6 +18,33 @@ Public Class XM112Tests
         Next
         Assert.Equal(27.0, Cfg("XM112_Config", "FLTIN"))
         Assert.True(IsOpen("frmXM112_MonitoraStatus") And IsOpen("frmmonitoracao") And IsOpen("frmXM112_Chart"))
+        ' Trend: a picked range of one whole day selects the days unit; a scroll with no history open
+        ' leaves the pickers working, so a range of 45 s then gives a 45 s view; a second cursor pen and
+        ' the Data Cursor tool leave one cursor per axis.
+        Dim c = F.frmXM112_Chart
+        Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim pick = Sub(t0 As Date, t1 As Date)
+                       GetType(frmXM112_Chart).GetField("fblnControlChart", bf).SetValue(c, True)
+                       c.dtpDataInicial.Value = t0 : c.dtpTimeInicial.Value = t0 : c.dtpDataFinal.Value = t1 : c.dtpTimeFinal.Value = t1
+                       GetType(frmXM112_Chart).GetField("fblnControlChart", bf).SetValue(c, False)
+                       GetType(frmXM112_Chart).GetMethod("SubUpdateScalaTempoXFromDateTimePicker", bf).Invoke(c, Nothing)
+                   End Sub
+        Dim ch = c.chartControl.Charts(0), x = ch.Axis(Nevron.Chart.StandardAxis.PrimaryX)
+        Dim t = Date.Today.AddDays(-3).AddHours(10)
+        Dim cb = Function(n As String) CType(c.Controls.Find(n, True)(0), ComboBox)
+        Dlg(Sub()
+                pick(t, t.AddDays(1))
+                Assert.True(c.optDias.Checked And c.nUDDias.Value = 1)
+                gstructDadosTrend.strPathFileHistoricoTrend = ""
+                x.ScrollBar.Value = x.ScrollBar.Value
+                pick(t, t.AddSeconds(45))
+                Assert.Equal(45.0, New TimeSpan(CType(x.PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks).TotalSeconds)
+                cb("CursorPen").SelectedIndex = 1
+                cb("CursorPen").SelectedIndex = 2
+                Assert.Empty(ch.Axis(Nevron.Chart.StandardAxis.SecondaryY).Cursors)
+                cb("InteractivityToolComboBox").SelectedIndex = 2
+                Assert.Single(x.Cursors)
+            End Sub)
         CloseFile()
     End Sub
 
