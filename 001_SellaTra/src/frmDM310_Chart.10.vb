@@ -47,6 +47,8 @@ Partial Public Class frmDM310_Chart
 
                     ' Only the data cursor choice attaches the axis cursors. Every other choice
                     ' clears them, so switching away removes them from both axes.
+                    Me.primaryXAxis.Cursors.Clear()
+                    Me.primaryYAxis.Cursors.Clear()
                     Me.primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     Me.primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 

@@ -269,8 +269,8 @@ Partial Public Class frmDM310_Chart
             If dtTotal.TotalSeconds = 0 Then Exit Sub
 
             ' Only the largest nonzero unit is kept and the rest is truncated: 2 days 5 hours
-            ' gives a 2-day view, and 3 hours 45 minutes gives a 3-hour view. Under one minute no
-            ' branch runs, and Nothing is assigned as the paging view.
+            ' gives a 2-day view, and 3 hours 45 minutes gives a 3-hour view. Under one minute the
+            ' view is of those seconds.
             If dtTotal.Days > 0 Then
                 tmDateTime = New NDateTimeAxisPagingView(dthDataHoraInicial, New NDateTimeSpan(Fix(dtTotal.Days), NDateTimeUnit.Day))
                 tmDateTime.Enabled = True
@@ -283,6 +283,10 @@ Partial Public Class frmDM310_Chart
                 tmDateTime = New NDateTimeAxisPagingView(dthDataHoraInicial, New NDateTimeSpan(Fix(dtTotal.Minutes), NDateTimeUnit.Minute))
                 tmDateTime.Enabled = True
 
+            Else
+                tmDateTime = New NDateTimeAxisPagingView(dthDataHoraInicial, New NDateTimeSpan(Fix(dtTotal.Seconds), NDateTimeUnit.Second))
+                tmDateTime.Enabled = True
+
             End If
             Me.chartControl.Charts(0).Axis(StandardAxis.Bottom).PagingView = tmDateTime
             AddAxisScrollToolOnce(chartControl)
@@ -293,12 +297,10 @@ Partial Public Class frmDM310_Chart
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-            Dim ts2 As TimeSpan = New TimeSpan((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
-                                               (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _
-                                               (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds)
+            Dim ts2 As TimeSpan = dtTotal
             If Math.Abs(ts2.Days) > 0 Then
-                Me.optDias.Checked = True
                 Me.nUDDias.Value = ts2.Days
+                Me.optDias.Checked = True
             ElseIf Math.Abs(ts2.Hours) > 0 Then
                 Me.optHoras.Checked = True
                 Me.nUDHoras.Value = ts2.Hours

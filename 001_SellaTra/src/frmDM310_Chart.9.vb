@@ -207,6 +207,10 @@ Partial Public Class frmDM310_Chart
             m_HorizontalAxisCursor.AxisValueSnapMode = HorizontalAxisSnapModeComboBox.SelectedIndex
             m_VerticalAxisCursor.AxisValueSnapMode = VerticalAxisSnapModeComboBox.SelectedIndex
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
             ' CursorPen.SelectedIndex is matched to axes by list position, so the items added in
             ' Sub_LoadControls and these Case numbers must change together. With ID = 5 the list
             ' holds 17 entries and "Temp Amb" sits at index 16. Otherwise it holds 11 and "Temp

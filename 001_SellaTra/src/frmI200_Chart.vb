@@ -167,6 +167,8 @@ Public Class frmI200_Chart
   End Sub
 
   Private Sub ScrollBar_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Dim db As Database = Nothing
+    Dim rs As Recordset = Nothing
     Try
 
       ' Keeps the picker writes in UpdatePreviewChart from re-entering
@@ -179,7 +181,7 @@ Public Class frmI200_Chart
       ' turns it back into a DateTime. Example: a fraction of .5 is 12:00.
       Dim beg As DateTime = DateTime.FromOADate(axis.ScrollBar.Value)
 
-      Dim db As Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+      db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
       Dim strSQL
       ' This is a DAO PARAMETERS query. The values are bound by name through qd.Parameters and are
       ' never concatenated into the SQL text.
@@ -193,7 +195,7 @@ Public Class frmI200_Chart
       ' scroll position converts to the same second and culture format that was stored when the
       ' row was logged.
       qd.Parameters("pDateTimeText").Value = beg.ToString
-      Dim rs As Recordset = qd.OpenRecordset(RecordsetTypeEnum.dbOpenDynaset)
+      rs = qd.OpenRecordset(RecordsetTypeEnum.dbOpenDynaset)
       ' Index 3 is "Scroll Bar" in the list filled by Sub_LoadControls. The readout boxes change
       ' only while that tool is selected and a matching row exists.
       If InteractivityToolComboBox.SelectedIndex = 3 Then
@@ -221,13 +223,14 @@ Public Class frmI200_Chart
           txtAxisX.Text = beg.ToString()
         End If
       End If
-      rs.Close()
-      db.Close()
 
       XAxisTextBox.Text = DateTime.FromOADate(m_HorizontalAxisCursor.Value)
       YAxisTextBox.Text = Math.Round(m_VerticalAxisCursor.Value, 3).ToString()
-      fblnCameFromScroll = False
     Catch ex As Exception
+    Finally
+      fblnCameFromScroll = False
+      If rs IsNot Nothing Then rs.Close()
+      If db IsNot Nothing Then db.Close()
     End Try
   End Sub
 
@@ -255,10 +258,10 @@ Public Class frmI200_Chart
       'time Final
       lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-      ' The whole span, days included, picks the unit. Changing the option or the hours or
-      ' minutes raises their handlers, which call SubUpdateScalaTempoX; the day count is set
-      ' before its option, since changing the count alone rebuilds nothing.
-      Dim duracao As TimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
+      ' The whole span is used, so a view of one day or more selects Dias; its count is set first,
+      ' as the days up-down rebuilds nothing. Changing the option or the hours or minutes up-down
+      ' raises their handlers, which call SubUpdateScalaTempoX.
+      Dim duracao As TimeSpan = tempoFinal
       If Math.Abs(duracao.Days) > 0 Then
         nUDDias.Value = duracao.Days
         optDias.Checked = True
@@ -369,7 +372,7 @@ Public Class frmI200_Chart
       Dim view As NDateTimeAxisPagingView = Nothing
       ' Only the largest nonzero unit of the difference is kept, with the rest dropped. Example: 1
       ' day 5 h gives a 1-day view, and 2 h 30 min gives a 2-hour view. A range under one minute
-      ' leaves view as Nothing.
+      ' gives a view of those seconds.
       If diferenca.Days > 0 Then
         Dim dtSpan As New NDateTimeSpan(Fix(diferenca.Days), NDateTimeUnit.Day)
         view = New NDateTimeAxisPagingView(dataInicial, dtSpan)
@@ -380,6 +383,10 @@ Public Class frmI200_Chart
         view.Enabled = True
       ElseIf diferenca.Minutes > 0 Then
         Dim dtSpan As New NDateTimeSpan(Fix(diferenca.Minutes), NDateTimeUnit.Minute)
+        view = New NDateTimeAxisPagingView(dataInicial, dtSpan)
+        view.Enabled = True
+      Else
+        Dim dtSpan As New NDateTimeSpan(Fix(diferenca.Seconds), NDateTimeUnit.Second)
         view = New NDateTimeAxisPagingView(dataInicial, dtSpan)
         view.Enabled = True
       End If
@@ -398,7 +405,7 @@ Public Class frmI200_Chart
       lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
       'Atualizar o nud controls
-      Dim duracao As TimeSpan = dataFinal - dataInicial
+      Dim duracao As TimeSpan = diferenca
       If Math.Abs(duracao.Days) > 0 Then
         nUDDias.Value = duracao.Days
         optDias.Checked = True
@@ -589,16 +596,17 @@ Public Class frmI200_Chart
     Dim lngSequencia As Integer = 0
     Dim sngValor As Single = 0
     Dim strSQL As String = ""
-
+    Dim db As Database = Nothing
+    Dim rs As Recordset = Nothing
 
     Try
       Dim lngIndexTotal As Integer
       lngIndexTotal = 0
 
-      Dim db As Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+      db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
       strSQL = "SELECT * FROM I200_grafico ORDER BY IndexTotal ASC;"
-      Dim rs As Recordset = db.OpenRecordset(strSQL, RecordsetTypeEnum.dbOpenDynaset)
+      rs = db.OpenRecordset(strSQL, RecordsetTypeEnum.dbOpenDynaset)
 
       'New record
       If Not rs.EOF Then
@@ -714,6 +722,7 @@ Public Class frmI200_Chart
       rs.Update()
       rs.Close()
       db.Close()
+      db = Nothing
 
       'Atualizar grafico
       If InteractivityToolComboBox.SelectedIndex = 3 Then
@@ -780,7 +789,8 @@ Public Class frmI200_Chart
       End If
 
     Catch ex As Exception
-
+      Sub_FechaRecordset(rs)
+      If db IsNot Nothing Then db.Close()
     End Try
 
   End Function
@@ -1332,9 +1342,10 @@ Public Class frmI200_Chart
   ''' Runs only when the column is missing; existing files are left as they are.
   ''' </summary>
   Private Sub Sub_CheckFieldDate_Time_Text()
+    Dim db As Database = Nothing
     Try
       Application.UseWaitCursor = True
-      Dim db As Database = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
+      db = DAODBEngine_definst.OpenDatabase(gstructDadosTrend.strPathFileHistoricoTrend)
 
       If Not MOD_FunBool_CampoExistente(db, "I200_Grafico", "Date_Time_Text") Then
         Call Mod_SubAdicionaCampo(db, "I200_Grafico", "Date_Time_Text", DAO.DataTypeEnum.dbText, 255, False, False, False)
@@ -1352,11 +1363,12 @@ Public Class frmI200_Chart
           dr.MoveLast(0)
         End If
         dr.Close()
-        db.Close()
       End If
       Application.UseWaitCursor = False
     Catch ex As Exception
       Application.UseWaitCursor = False
+    Finally
+      If db IsNot Nothing Then db.Close()
     End Try
   End Sub
 
@@ -1434,6 +1446,10 @@ Public Class frmI200_Chart
     Try
       m_HorizontalAxisCursor.AxisValueSnapMode = CType(HorizontalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
       m_VerticalAxisCursor.AxisValueSnapMode = CType(VerticalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
+
+      ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+      ' axis only.
+      If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
 
       ' The pen index chooses the Y axis for the vertical cursor. 0 is PrimaryY (Entrada), 1 is
       ' SecondaryY (Totalizacao) and 2 is the custom blue axis (Temperatura). This matches the
@@ -1573,6 +1589,8 @@ Public Class frmI200_Chart
           primaryYAxis.Cursors.Clear()
         Case 2
           tool = m_DataCursorTool
+          primaryXAxis.Cursors.Clear()
+          primaryYAxis.Cursors.Clear()
           primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
           primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
         Case 3

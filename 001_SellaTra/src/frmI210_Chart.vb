@@ -441,7 +441,8 @@ Public Class frmI210_Chart
             End If
 
             ' The page length uses the largest non-zero component of the picker span, truncated.
-            ' For example, 1 day 5 hours gives a 1-day page, and 2 h 45 min gives a 2-hour page.
+            ' For example, 1 day 5 hours gives a 1-day page, 2 h 45 min gives a 2-hour page, and
+            ' 45 s a 45-second page.
             If ldtSpan.Days > 0 Then
 
                 pagingView = New Nevron.Chart.NDateTimeAxisPagingView(ldtDataHoraInicial, New Nevron.NDateTimeSpan(Fix(ldtSpan.Days), Nevron.NDateTimeUnit.Day))
@@ -454,6 +455,9 @@ Public Class frmI210_Chart
 
             ElseIf ldtSpan.Minutes > 0 Then
                 pagingView = New Nevron.Chart.NDateTimeAxisPagingView(ldtDataHoraInicial, New Nevron.NDateTimeSpan(Fix(ldtSpan.Minutes), Nevron.NDateTimeUnit.Minute))
+                pagingView.Enabled = True
+            Else
+                pagingView = New Nevron.Chart.NDateTimeAxisPagingView(ldtDataHoraInicial, New Nevron.NDateTimeSpan(Fix(ldtSpan.Seconds), Nevron.NDateTimeUnit.Second))
                 pagingView.Enabled = True
             End If
 
@@ -1443,6 +1447,10 @@ Errhandle:
             m_HorizontalAxisCursor.AxisValueSnapMode = CType(HorizontalAxisSnapModeComboBox.SelectedIndex, Nevron.Chart.AxisValueSnapMode)
             m_VerticalAxisCursor.AxisValueSnapMode = CType(VerticalAxisSnapModeComboBox.SelectedIndex, Nevron.Chart.AxisValueSnapMode)
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
             Select Case CursorPen.SelectedIndex
                 Case 0
                     primaryXAxis = m_Chart.Axis(Nevron.Chart.StandardAxis.PrimaryX)
@@ -1595,6 +1603,8 @@ Errhandle:
                     Case 2
                         ctrlTool = m_DataCursorTool
 
+                        primaryXAxis.Cursors.Clear()
+                        primaryYAxis.Cursors.Clear()
                         primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                         primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 

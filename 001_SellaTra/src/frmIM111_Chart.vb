@@ -268,9 +268,9 @@ Public Class frmIM111_Chart
 
 
         Dim objTimeSpan As TimeSpan
-        ' The whole difference, days included, picks the unit. A span of 1 day 2 hours ends up as
-        ' Dias with 1.
-        objTimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
+        ' The whole span is kept, so a span of 1 day 2 hours selects Dias with 1. The day count is
+        ' set first, as the days up-down rebuilds nothing.
+        objTimeSpan = TotalSpan
 
 
         Select Case Math.Abs(objTimeSpan.Days)
@@ -445,7 +445,7 @@ Public Class frmIM111_Chart
 
             ' The page length is the largest whole unit of the range, with the rest dropped: 1 day
             ' 5 h gives a 1-day page, and 2 h 40 min a 2-hour page. A range under one minute
-            ' matches no branch, so Nothing is assigned as the paging view.
+            ' gives a page of those seconds.
             If elapsedTimeSpan.Days > 0 Then
 
                 currentAxisPagingView = New NDateTimeAxisPagingView(dtDataTimeInicial, New NDateTimeSpan(Fix(elapsedTimeSpan.Days), NDateTimeUnit.Day))
@@ -459,6 +459,11 @@ Public Class frmIM111_Chart
             ElseIf elapsedTimeSpan.Minutes > 0 Then
 
                 currentAxisPagingView = New NDateTimeAxisPagingView(dtDataTimeInicial, New NDateTimeSpan(Fix(elapsedTimeSpan.Minutes), NDateTimeUnit.Minute))
+                currentAxisPagingView.Enabled = True
+
+            Else
+
+                currentAxisPagingView = New NDateTimeAxisPagingView(dtDataTimeInicial, New NDateTimeSpan(Fix(elapsedTimeSpan.Seconds), NDateTimeUnit.Second))
                 currentAxisPagingView.Enabled = True
 
             End If
@@ -477,8 +482,8 @@ Public Class frmIM111_Chart
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
 
-            ' As in UpdatePreviewChart the whole range picks the unit. A 1 day 5 h range pages by 1
-            ' day and sets Dias to 1.
+            ' The whole range is kept as in UpdatePreviewChart, so the unit shown matches the page
+            ' above. A 1 day 5 h range pages by 1 day and sets Dias to 1.
             objTimeSpan = elapsedTimeSpan
             Select Case Math.Abs(objTimeSpan.Days)
 
@@ -1524,6 +1529,10 @@ ErrorHandler:
             m_HorizontalAxisCursor.AxisValueSnapMode = CType(HorizontalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
             m_VerticalAxisCursor.AxisValueSnapMode = CType(VerticalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
             ' Add the cursors to the axes 
             Select Case CursorPen.SelectedIndex
                 ' Index 0, 1 and 2 attach the vertical cursor to the red, green or blue Y axis,
@@ -1680,6 +1689,8 @@ ErrorHandler:
 
                 Case 2
                     tool = m_DataCursorTool
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
                 Case 3

@@ -249,19 +249,20 @@ Public Class frmKM710_Chart
             dtpDataFinal.Value = AxisScroll.Begin + tsTempInterval
             dtpTimeFinal.Value = AxisScroll.Begin + tsTempInterval
 
-            ' Only the hours, minutes and seconds of the picker difference are used. For example,
+            ' The box shows only the hours, minutes and seconds of the picker difference. For example,
             ' 10:24:02 to 11:54:02 gives 01:30:00, which selects Horas with the value 1.
             MaskedTextBox1.Text = Microsoft.VisualBasic.TimeSerial(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
             ' Create a TimeSpan object to the exact amount of time between the two dates.
-            Dim interval As New TimeSpan(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
+            Dim interval As TimeSpan = tsTempInterval
 
-            ' Select the unit of the period.
+            ' Select the unit of the period. The day count is set first, as the days up-down
+            ' rebuilds nothing.
             If System.Math.Abs(interval.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = interval.Days
+                optDias.Checked = True
             ElseIf System.Math.Abs(interval.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = interval.Hours
@@ -373,7 +374,7 @@ Public Class frmKM710_Chart
 
             ' The window starts at the initial moment, and its length is the largest whole unit in
             ' the gap, truncated. For example, 2 days 5 hours gives a 2-day window, and 3 hours 40
-            ' minutes gives a 3-hour window.
+            ' minutes gives a 3-hour window, and 45 seconds a 45-second window.
             If tsPeriod.Days > 0 Then
                 Dim begin As DateTime = dtInicial
                 Dim nInterval As New NDateTimeSpan(Fix(tsPeriod.Days), NDateTimeUnit.Day)
@@ -392,6 +393,12 @@ Public Class frmKM710_Chart
 
                 pagingView = New NDateTimeAxisPagingView(begin, nInterval)
                 pagingView.Enabled = True
+            Else
+                Dim begin As DateTime = dtInicial
+                Dim nInterval As New NDateTimeSpan(Fix(tsPeriod.Seconds), NDateTimeUnit.Second)
+
+                pagingView = New NDateTimeAxisPagingView(begin, nInterval)
+                pagingView.Enabled = True
             End If
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = pagingView
             ' always show the scroll bar reset button
@@ -402,11 +409,11 @@ Public Class frmKM710_Chart
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
-            tsTempo = New TimeSpan(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Hours, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds)
+            tsTempo = tsPeriod
 
             If System.Math.Abs(tsTempo.Days) > 0 Then
-                optDias.Checked = True
                 nUDDias.Value = tsTempo.Days
+                optDias.Checked = True
             ElseIf System.Math.Abs(tsTempo.Hours) > 0 Then
                 optHoras.Checked = True
                 nUDHoras.Value = tsTempo.Hours
@@ -1307,6 +1314,10 @@ LiberaRecursos:
             Me.m_VerticalAxisCursor.AxisValueSnapMode = _
                 CType(Me.VerticalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If Me.primaryYAxis IsNot Nothing Then Me.primaryYAxis.Cursors.Clear()
+
             ' Set cursors to the axes
             Select Case Me.CursorPen.SelectedIndex
                 ' Pen 0 (Entrada) puts the Y cursor on the primary axis, and pen 1 (Saída) puts it
@@ -1459,6 +1470,8 @@ LiberaRecursos:
                 Case 2
                     tool = Me.m_DataCursorTool
 
+                    Me.primaryXAxis.Cursors.Clear()
+                    Me.primaryYAxis.Cursors.Clear()
                     Me.primaryXAxis.Cursors.Add(Me.m_HorizontalAxisCursor)
                     Me.primaryYAxis.Cursors.Add(Me.m_VerticalAxisCursor)
                 Case 3
