@@ -280,12 +280,12 @@ ErroReadDM310:
     ''' raises and the function returns False.
     ''' </summary>
     Public Function funbln_GetStatusAlarm(ByRef pintVlrMSA1 As Integer, ByRef pintVlrMSA2 As Integer, ByRef pintSR01 As Integer) As Boolean
+        Dim rstModBus As DAO.Recordset = Nothing
 
         Try
 
             Dim intAddrEquipedDM310 As Integer
             Dim strNomeEquipDM310 As String
-            Dim rstModBus As DAO.Recordset
             Dim strSql As String
 
             strSql = ""
@@ -327,6 +327,7 @@ ErroReadDM310:
             Exit Function
 
         Catch ex As Exception
+            If rstModBus IsNot Nothing Then rstModBus.Close()
             funbln_GetStatusAlarm = False
         End Try
 
