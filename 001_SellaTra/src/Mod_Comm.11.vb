@@ -2011,4 +2011,12 @@ errHandler_Renamed:
         End Try
     End Sub
 
+    Friend Sub Sub_FechaDAO(ByVal rs As DAO.Recordset, ByVal db As DAO.Database)
+        Sub_FechaRecordset(rs)
+        Try
+            If db IsNot Nothing Then db.Close()
+        Catch
+        End Try
+    End Sub
+
 End Module

@@ -884,17 +884,10 @@ LimpaCampos:
         FunblnUpdateChartIM111 = True
         Exit Function
 ErrorHandler:
-        SubFechaDAO(rs, db)
+        Sub_FechaDAO(rs, db)
 
     End Function
 
-    Private Sub SubFechaDAO(ByVal rs As DAO.Recordset, ByVal db As DAO.Database)
-        Sub_FechaRecordset(rs)
-        Try
-            If Not db Is Nothing Then db.Close()
-        Catch ex As Exception
-        End Try
-    End Sub
 
     Private Sub frmIM111_Chart_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuGrafico, Nothing, True, False, frmMain._tbToolBar_Grafico, Nothing, True, False)

@@ -89,13 +89,7 @@ Partial Public Class frmSD3000_Chart
             ' Any error while opening or reading the history file ends the handler without a
             ' message, and the boxes keep their earlier contents.
             Dim strDesError As String = Err.Description
-            Sub_FechaRecordset(rstSD3000)
-            If dbsSD3000 IsNot Nothing Then
-                Try
-                    dbsSD3000.Close()
-                Catch
-                End Try
-            End If
+            Sub_FechaDAO(rstSD3000, dbsSD3000)
             Exit Sub
         End Try
     End Sub
@@ -368,12 +362,7 @@ Partial Public Class frmSD3000_Chart
             dbsSD3000.Close()
             Application.UseWaitCursor = False
         Catch ex As Exception
-            If dbsSD3000 IsNot Nothing Then
-                Try
-                    dbsSD3000.Close()
-                Catch
-                End Try
-            End If
+            Sub_FechaDAO(Nothing, dbsSD3000)
             Application.UseWaitCursor = False
         End Try
     End Sub

@@ -854,7 +854,7 @@ Partial Public Class frmVBChart
 
 TrateError:
 
-        Call SubFechaHistorico(RecordsModels, OpenDatabase)
+        Call Sub_FechaDAO(RecordsModels, OpenDatabase)
 
         ' Error 9 is VB's "subscript out of range". It can come from sArray, sVecCanalSelected,
         ' fVecValorLeitura, toolTips or the text box and label arrays being smaller than the
@@ -873,12 +873,5 @@ TrateError:
 
     End Function
 
-    Private Sub SubFechaHistorico(ByVal pRecords As Dao.Recordset, ByVal pDatabase As Dao.Database)
-        Sub_FechaRecordset(pRecords)
-        Try
-            If Not pDatabase Is Nothing Then pDatabase.Close()
-        Catch
-        End Try
-    End Sub
 
 End Class

@@ -587,7 +587,7 @@ ErroGeralHistorico:
         ' Any runtime error after On Error ends here with a message box. Chart settings already
         ' applied before the failure stay in place.
         MsgBox(Err.Description, MsgBoxStyle.Critical)
-        Call SubFechaHistorico(fRecordCh, fDB_Pcs)
+        Call Sub_FechaDAO(fRecordCh, fDB_Pcs)
         If fOleDBDataProvider1 IsNot Nothing Then fOleDBDataProvider1.CloseConnection()
 
     End Sub

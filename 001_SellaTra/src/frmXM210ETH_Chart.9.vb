@@ -142,14 +142,7 @@ Partial Public Class frmXM210ETH_Chart
 
             Application.UseWaitCursor = False
 
-            Try
-                If rsMTGC IsNot Nothing Then rsMTGC.Close()
-            Catch
-            End Try
-            Try
-                If DbMTGC IsNot Nothing Then DbMTGC.Close()
-            Catch
-            End Try
+            Sub_FechaDAO(rsMTGC, DbMTGC)
 
             Exit Sub
 

@@ -120,14 +120,7 @@ Partial Public Class frmXM210_Chart
         Catch ex As Exception
             Application.UseWaitCursor = False
 
-            Try
-                If RecordSetHistorico IsNot Nothing Then RecordSetHistorico.Close()
-            Catch
-            End Try
-            Try
-                If DataBaseHistorico IsNot Nothing Then DataBaseHistorico.Close()
-            Catch
-            End Try
+            Sub_FechaDAO(RecordSetHistorico, DataBaseHistorico)
 
         End Try
     End Sub
