@@ -186,6 +186,8 @@ Public Class frmmonitoracao
 
         Catch ex As Exception
             MsgBox("Erro interno.", MsgBoxStyle.Exclamation)
+            If readerDB IsNot Nothing Then readerDB.Close()
+            If ConnectionDB IsNot Nothing Then ConnectionDB.Close()
 
         End Try
 
@@ -269,6 +271,8 @@ Public Class frmmonitoracao
 
         Catch ex As Exception
             Funbln_AtualizaCamposDataGrid = False
+            If readerDB IsNot Nothing Then readerDB.Close()
+            If ConnectionDB IsNot Nothing Then ConnectionDB.Close()
 
         End Try
 
@@ -394,8 +398,6 @@ Public Class frmmonitoracao
 
         DataGridView1.DataSource = BindingSource1
 
-        sub_UpdateLanguage_frmmonitoracao()
-
         lblNumOfRegistries.Text = GetStrings(157 + gintLanguage) & " " & DataGridView1.Rows.Count.ToString
 
         DataGridView1.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
@@ -501,7 +503,7 @@ labError:
             Case 1, 6
                 akaRevision = 10
 
-            Case 2 'Z300
+            Case 2, 26 'Z300
                 akaRevision = 16
 
             Case 5 '  I-210 10 bit
@@ -509,7 +511,7 @@ labError:
 
         End Select
 
-        ' The array is sized by akaRevision, which is set only for IDs 1, 2, 5 and 6. Any other ID
+        ' The array is sized by akaRevision, which is set only for IDs 1, 2, 5, 6 and 26. Any other ID
         ' leaves it at 0, which gives a one-element array and passes 0 as the register count
         ' below.
         Dim ArrayOf10Bytes(akaRevision) As Integer
@@ -584,6 +586,8 @@ labError:
                 strReadModbusAddress = "SELECT * FROM [" & strModbusAdd & "_Modbus]" & " ; "
             Case 12, 13, 14, 15 '  xm210
                 strReadModbusAddress = "SELECT * FROM [" & strModbusAdd & "_Modbus]" & " ; "
+            Case Else
+                strReadModbusAddress = "SELECT * FROM [" & strModbusAdd & "_Modbus]" & " ; "
         End Select
 
 
@@ -600,7 +604,7 @@ labError:
 
         End If
 
-        RecSet.MoveFirst()   ' resets record pointer
+        If numberOfpackets > 0 Then RecSet.MoveFirst() ' resets record pointer
 
         strtxRxBuffer = vbNullString
 
@@ -614,8 +618,9 @@ labError:
 
         ' When the row count is an exact multiple of 100, the extra block from the "+ 1" above is
         ' dropped. Example: 200 rows give 2 blocks, not 3.
-        If readingStartAddressLengthHigh = 0 And numberOfpacketsinModbusAddress <> 1 Then
+        If readingStartAddressLengthHigh = 0 Then
             numberOfpacketsinModbusAddress = numberOfpacketsinModbusAddress - 1
+            readingStartAddressLengthHigh = 100
         End If
 
         For readingCounter = 1 To numberOfpacketsinModbusAddress
@@ -678,9 +683,13 @@ labError:
                     ' every failure path below turns it back on.
                     frmMain.tmrOnLineComm.Enabled = True
 
+                    tmrCyclic.Enabled = False
+                    gintOnLineStatus = gintOnLineStatus And Not (ONLINE_CYCLIC)
                     MsgBox(GetStrings(102 + (gintLanguage)), MsgBoxStyle.Critical, GetStrings(103 + (gintLanguage)))
 
                     cmdCyclic.Text = GetStrings(152 + gintLanguage)
+                    cmdClose.Enabled = True
+                    cmdRead.Enabled = True
                     Application.UseWaitCursor = False
 
                     Exit Function
@@ -800,7 +809,9 @@ labError:
 
                         ElseIf Asc(Mid(df850monitRxBuffer, 2, 1)) = 131 Then
 
-                            frmMain.tmrOnLineComm.Enabled = False
+                            tmrCyclic.Enabled = False
+                            gintOnLineStatus = gintOnLineStatus And Not (ONLINE_CYCLIC)
+                            frmMain.tmrOnLineComm.Enabled = True
                             MsgBox(GetStrings(104 + (gintLanguage)) & " " & Asc(Mid(df850monitRxBuffer, 3, 1)) & "", MsgBoxStyle.Information)
 
                             cmdCyclic.Text = GetStrings(152 + gintLanguage)
@@ -1196,7 +1207,7 @@ labError:
     End Sub
     Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
 
-        fintRow = e.KeyValue
+        If DataGridView1.CurrentCell IsNot Nothing Then fintRow = DataGridView1.CurrentCell.RowIndex
 
         For Each row As DataGridViewRow In DataGridView1.SelectedRows
             fintRow = row.Index
@@ -1221,8 +1232,8 @@ labError:
 
     End Sub
     Private Sub DataGridView1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DataGridView1.Scroll
-        ' NewValue becomes the row restored after the next refill.
-        fintRow = e.NewValue
+        ' On vertical scrolls, NewValue becomes the row restored after the next refill.
+        If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then fintRow = e.NewValue
     End Sub
     Private Sub frmmonitoracao_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub
