@@ -189,9 +189,8 @@ Partial Public Class frmMain
 
             strFilePath = gobjFileStatus.FilePath
             rc = gobjFileStatus.FilePath
-            ' DAO CompactDatabase will not write over an existing file, so the saved file is
-            ' deleted first. If the compact below fails, that file is already gone.
-            Kill(rc)    'DELETA O ARQUIVO ANTIGO
+            ' DAO CompactDatabase will not write over an existing file, so the new copy is
+            ' written beside the saved file and replaces it only after the compact succeeds.
 
             Dim stArray() As String = strFilePath.Split("\")
             Dim shIndex As Short
@@ -205,10 +204,15 @@ Partial Public Class frmMain
             ' The work database is closed so it can be compacted. It is then reopened, and
             ' Trab.mdb stays the live copy while the chosen path only receives a snapshot.
             gdbTrab.Close()
-            DAODBEngine_definst.CompactDatabase(strAppPathBD, strFilePath)
-
-            strFilePath = gstrAppPathDB + "Trab.mdb"
-            gdbTrab = DAODBEngine_definst.OpenDatabase(strFilePath)
+            Try
+                If Dir(strFilePath & ".tmp") <> "" Then Kill(strFilePath & ".tmp")
+                DAODBEngine_definst.CompactDatabase(strAppPathBD, strFilePath & ".tmp")
+                Kill(rc)    'DELETA O ARQUIVO ANTIGO
+                Rename(strFilePath & ".tmp", strFilePath)
+            Finally
+                strFilePath = gstrAppPathDB + "Trab.mdb"
+                gdbTrab = DAODBEngine_definst.OpenDatabase(strFilePath)
+            End Try
 
             stBarTitle.Text = strFileNameMDB
             gobjFileStatus.FileSaved = True
