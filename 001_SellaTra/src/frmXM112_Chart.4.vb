@@ -218,7 +218,7 @@ Partial Public Class frmXM112_Chart
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim ts As New TimeSpan
             ' ts is the whole length of the view, so a view of one day or more selects the days
-            ' unit. The day count is set first, as its spinner rebuilds nothing when it changes.
+            ' unit.
             ts = dtFinal
             If Math.Abs(ts.Days) > 0 Then
                 nUDDias.Value = ts.Days

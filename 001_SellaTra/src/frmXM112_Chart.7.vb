@@ -619,13 +619,13 @@ Partial Public Class frmXM112_Chart
 
     End Sub
     Private Sub nUDDias_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nUDDias.ValueChanged
-
+        Call SubUpdateScalaTempoX()
     End Sub
     Private Sub optHoras_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optHoras.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
     Private Sub optDias_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optDias.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
     Private Sub dtpDataFinal_CausesValidationChanged(sender As System.Object, e As System.EventArgs) Handles dtpDataFinal.CausesValidationChanged
 

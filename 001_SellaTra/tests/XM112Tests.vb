@@ -19,8 +19,9 @@ Public Class XM112Tests
         Assert.Equal(27.0, Cfg("XM112_Config", "FLTIN"))
         Assert.True(IsOpen("frmXM112_MonitoraStatus") And IsOpen("frmmonitoracao") And IsOpen("frmXM112_Chart"))
         ' Trend: a picked range of one whole day selects the days unit; a scroll with no history open
-        ' leaves the pickers working, so a range of 45 s then gives a 45 s view; a second cursor pen and
-        ' the Data Cursor tool leave one cursor per axis.
+        ' leaves the pickers working, so a range of 45 s then gives a 45 s view; Horas after Dias enables
+        ' its box alone, and 2 in Dias gives a 2-day view; a second cursor pen and the Data Cursor tool
+        ' leave one cursor per axis.
         Dim c = F.frmXM112_Chart
         Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim pick = Sub(t0 As Date, t1 As Date)
@@ -39,6 +40,10 @@ Public Class XM112Tests
                 x.ScrollBar.Value = x.ScrollBar.Value
                 pick(t, t.AddSeconds(45))
                 Assert.Equal(45.0, New TimeSpan(CType(x.PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks).TotalSeconds)
+                c.optHoras.Checked = True
+                Assert.True(c.nUDHoras.Enabled And Not c.nUDDias.Enabled)
+                c.optDias.Checked = True : c.nUDDias.Value = 2
+                Assert.Equal(2.0, New TimeSpan(CType(x.PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks).TotalDays)
                 cb("CursorPen").SelectedIndex = 1
                 cb("CursorPen").SelectedIndex = 2
                 Assert.Empty(ch.Axis(Nevron.Chart.StandardAxis.SecondaryY).Cursors)
