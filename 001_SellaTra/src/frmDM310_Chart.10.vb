@@ -231,24 +231,27 @@ Partial Public Class frmDM310_Chart
 
         Catch ex As Exception
             MsgBox("Não foi possível salvar a figura.", MsgBoxStyle.Exclamation)
+        Finally
+            diaSave.Dispose()
         End Try
 
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
 
+        Call SubUpdateScalaTempoX()
 
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
 
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
 
     Private Sub optDias_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
 
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
 

@@ -155,8 +155,8 @@ Partial Public Class frmDM310_Chart
 
             ' The days, hours, minutes and seconds of the picker difference are kept, and the
             ' largest nonzero unit selects the option. So 1 day 02:30:00 selects the days option
-            ' and sets nUDDias to 1. nUDDias is set first, as the days option rebuilds the view from
-            ' it and nUDDias has no handler of its own.
+            ' and sets nUDDias to 1. nUDDias is set first, so the days option rebuilds the view from
+            ' the new count.
             ts2 = New TimeSpan((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Days, _
                                (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Hours, _
                                (Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, _

@@ -143,6 +143,12 @@ Public Class DM310Tests
             Ui.Pump(300)
             Assert.True(File.Exists(jpg))
             File.Delete(jpg) ' see FileAnswer
+            ' Horas, then Dias without Minutos: only the Dias box is enabled, and 2 in it gives a 2-day window.
+            c.optHoras.Checked = True
+            c.optDias.Checked = True
+            c.nUDDias.Value = 2
+            Assert.Equal({False, True}, {c.nUDHoras.Enabled, c.nUDDias.Enabled})
+            Assert.Equal(TimeSpan.FromDays(2), New TimeSpan(CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks))
             c.Close()
         End Sub, False)
     End Sub
