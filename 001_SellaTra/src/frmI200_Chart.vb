@@ -258,9 +258,8 @@ Public Class frmI200_Chart
       'time Final
       lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
-      ' The whole span is used, so a view of one day or more selects Dias; its count is set first,
-      ' as the days up-down rebuilds nothing. Changing the option or the hours or minutes up-down
-      ' raises their handlers, which call SubUpdateScalaTempoX.
+      ' The whole span is used, so a view of one day or more selects Dias. Changing the option or
+      ' an up-down raises their handlers, which call SubUpdateScalaTempoX.
       Dim duracao As TimeSpan = tempoFinal
       If Math.Abs(duracao.Days) > 0 Then
         nUDDias.Value = duracao.Days
@@ -1722,15 +1721,15 @@ Public Class frmI200_Chart
   End Sub
 
   Private Sub nUDDias_ValueChanged(sender As Object, e As EventArgs) Handles nUDDias.ValueChanged
-
+    SubUpdateScalaTempoX()
   End Sub
 
   Private Sub optHoras_CheckedChanged(sender As Object, e As EventArgs) Handles optHoras.CheckedChanged
-    Call SubUpdateScalaTempoX()
+    optMinutos_CheckedChanged(sender, e)
   End Sub
 
   Private Sub optDias_CheckedChanged(sender As Object, e As EventArgs) Handles optDias.CheckedChanged
-    Call SubUpdateScalaTempoX()
+    optMinutos_CheckedChanged(sender, e)
   End Sub
 
   Private Sub dtpDataFinal_CausesValidationChanged(sender As Object, e As EventArgs) Handles dtpDataFinal.CausesValidationChanged
