@@ -268,8 +268,7 @@ Public Class frmIM111_Chart
 
 
         Dim objTimeSpan As TimeSpan
-        ' The whole span is kept, so a span of 1 day 2 hours selects Dias with 1. The day count is
-        ' set first, as the days up-down rebuilds nothing.
+        ' The whole span is kept, so a span of 1 day 2 hours selects Dias with 1.
         objTimeSpan = TotalSpan
 
 
@@ -1821,18 +1820,17 @@ ErrorHandler:
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
-
-
+        SubUpdateScalaTempoX()
 
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
 
     Private Sub optDias_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
-        SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
 
