@@ -330,8 +330,7 @@ Public Class frmXJ102_Chart
             lTimeSpan = dtpTimeFinal.Value - dtpTimeInicial.Value
             ' The largest non-zero unit wins and smaller parts are truncated, so a 1 h 30 min
             ' window selects Horas with 1. Checking an option or changing a value here raises its
-            ' handler, which calls SubUpdateScalaTempoX; nUDDias has no such handler, so the day
-            ' count is set before its option.
+            ' handler, which calls SubUpdateScalaTempoX.
             If System.Math.Abs(lTimeSpan.Days) > 0 Then
                 Me.nUDDias.Value = lTimeSpan.Days
                 Me.optDias.Checked = True
@@ -1573,6 +1572,10 @@ LiberaRecursos:
             m_HorizontalAxisCursor.AxisValueSnapMode = CType((HorizontalAxisSnapModeComboBox.SelectedIndex), AxisValueSnapMode)
             m_VerticalAxisCursor.AxisValueSnapMode = CType((VerticalAxisSnapModeComboBox.SelectedIndex), AxisValueSnapMode)
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
             ' get the active axes
             If lintSequencia = 24 Then
                 Select Case CursorPen.SelectedIndex
@@ -1764,6 +1767,8 @@ LiberaRecursos:
                     primaryYAxis.Cursors.Clear()
                 Case 2
                     tool = m_DataCursorTool
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
                     primaryXAxis.Cursors.Add(Me.m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(Me.m_VerticalAxisCursor)
                 Case 3
@@ -1936,15 +1941,15 @@ LiberaRecursos:
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
-
+        Call SubUpdateScalaTempoX()
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
 
     Private Sub optDias_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
 
     End Sub
 
