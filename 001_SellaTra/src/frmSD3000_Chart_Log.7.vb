@@ -166,6 +166,9 @@ Partial Public Class frmSD3000_Chart_Log
 
             ' add the two markers to the axis, using the snap mode of the markers
             ' clear the cursors of the two axis so that we can add the markers
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If Me.primaryYAxis IsNot Nothing Then Me.primaryYAxis.Cursors.Clear()
 
             Select Case CursorPen.SelectedIndex
                 Case 0
@@ -342,6 +345,8 @@ Partial Public Class frmSD3000_Chart_Log
                 Case 2
                     tool = m_DataCursorTool
 
+                    Me.primaryXAxis.Cursors.Clear()
+                    Me.primaryYAxis.Cursors.Clear()
                     Me.primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     Me.primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
@@ -470,7 +475,7 @@ Partial Public Class frmSD3000_Chart_Log
 #End Region
 
     Private Sub nUDDias_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
-
+        Call SubUpdateScalaTempoX()
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
