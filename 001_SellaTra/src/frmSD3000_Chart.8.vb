@@ -33,6 +33,8 @@ Partial Public Class frmSD3000_Chart
                     selectedTool = m_DataCursorTool
                     ' Axis cursors are attached only while the data cursor tool is chosen. Every
                     ' other option clears them.
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
                 Case 3
