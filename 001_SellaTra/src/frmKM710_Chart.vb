@@ -258,8 +258,7 @@ Public Class frmKM710_Chart
             ' Create a TimeSpan object to the exact amount of time between the two dates.
             Dim interval As TimeSpan = tsTempInterval
 
-            ' Select the unit of the period. The day count is set first, as the days up-down
-            ' rebuilds nothing.
+            ' Select the unit of the period.
             If System.Math.Abs(interval.Days) > 0 Then
                 nUDDias.Value = interval.Days
                 optDias.Checked = True
@@ -1590,7 +1589,7 @@ LiberaRecursos:
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nUDDias.ValueChanged
-
+        SubUpdateScalaTempoX()
     End Sub
     Private Sub optHoras_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optHoras.CheckedChanged
         optMinutos_CheckedChanged(sender, e)
