@@ -212,6 +212,10 @@ Partial Public Class frmXM210_Chart
             Me.m_HorizontalAxisCursor.AxisValueSnapMode = CType(Me.HorizontalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
             Me.m_VerticalAxisCursor.AxisValueSnapMode = CType(Me.VerticalAxisSnapModeComboBox.SelectedIndex, AxisValueSnapMode)
 
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
             ' Index 0 binds the Y cursor to the left axis, index 1 to the right axis, and 2 to 16
             ' to the per-channel custom axes. The X cursor always stays on the bottom time axis.
             Select Case CursorPen.SelectedIndex
@@ -483,6 +487,8 @@ Partial Public Class frmXM210_Chart
 
                 Case 2 ' Data Cursor
                     interactivityTool = m_DataCursorTool
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
                     primaryXAxis.Cursors.Add(Me.m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(Me.m_VerticalAxisCursor)
                 Case 3
@@ -591,20 +597,22 @@ Partial Public Class frmXM210_Chart
             End If
         Catch ex As Exception
             MsgBox("Não foi possível salvar a figura.", MsgBoxStyle.Exclamation)
+        Finally
+            SaveFileDialog1.Dispose()
         End Try
 
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
-
+        Call SubUpdateScalaTempoX()
     End Sub
 
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
 
     Private Sub optDias_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
 #End Region
 

@@ -248,6 +248,15 @@ Public Class XM210Tests
                     Ui.Pump()
                 Next
                 Assert.All(forms, Sub(f) Assert.True(IsOpen(f), f))
+                ' Trend, Minutos then Horas then Dias: the Dias box is the one enabled; with 3 days between
+                ' the pickers, 5 in Dias gives a 5-day view.
+                Dim c As frmXM210_Chart = MyProject.Forms.frmXM210_Chart, k = Said.Count
+                c.optMinutos.Checked = True : c.optHoras.Checked = True : c.optDias.Checked = True
+                Assert.True(c.nUDDias.Enabled And Not c.nUDHoras.Enabled)
+                Dlg(Sub() c.dtpDataInicial.Value = c.dtpDataFinal.Value.AddDays(-3))
+                Dlg(Sub() c.nUDDias.Value = 5)
+                Assert.Equal(5.0, New TimeSpan(CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks).TotalDays)
+                Assert.Equal(k, Said.Count)
                 For Each o In Application.OpenForms.Cast(Of Form).Where(Function(x) forms.Contains(x.Name)).ToList()
                     o.Close()
                 Next
