@@ -245,10 +245,13 @@ Partial Public Class frmXM210ETH_Chart
             m_HorizontalAxisCursor.AxisValueSnapMode = Me.HorizontalAxisSnapModeComboBox.SelectedIndex
             m_VerticalAxisCursor.AxisValueSnapMode = Me.VerticalAxisSnapModeComboBox.SelectedIndex
 
-            ' Each case clears both axes' cursor lists before adding, so the cursors appear on one
-            ' pen's axis only. primaryXAxis and primaryYAxis keep the chosen axes for the
-            ' interactivity tool handler. An index with no case leaves the axes and their cursors
-            ' as they were.
+            ' The Y axis of the pen chosen before gives its cursor up, so the cursor sits on one
+            ' axis only.
+            If primaryYAxis IsNot Nothing Then primaryYAxis.Cursors.Clear()
+
+            ' Each case clears both chosen axes' cursor lists before adding, so neither gets a
+            ' second copy. primaryXAxis and primaryYAxis keep the chosen axes for the
+            ' interactivity tool handler. An index with no case leaves the axes as they were.
             Select Case Me.CursorPen.SelectedIndex
 
                 Case 0
@@ -567,6 +570,8 @@ Partial Public Class frmXM210ETH_Chart
 
                 Case 2
                     tool = m_DataCursorTool
+                    primaryXAxis.Cursors.Clear()
+                    primaryYAxis.Cursors.Clear()
                     primaryXAxis.Cursors.Add(m_HorizontalAxisCursor)
                     primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
 
@@ -703,22 +708,24 @@ Partial Public Class frmXM210ETH_Chart
         Catch ex As Exception
             ' Any exception, including from the dialog setup, ends in this message.
             MsgBox("Não foi possível salvar a figura.", MsgBoxStyle.Exclamation)
+        Finally
+            dialog.Dispose()
         End Try
 
     End Sub
 
     Private Sub nUDDias_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nUDDias.ValueChanged
-
+        Call SubUpdateScalaTempoX()
     End Sub
     ''' <summary>
-    ''' Only rescales; the spinner enabling for all three options is handled in
+    ''' The spinner enabling for all three options and the rescale are both done in
     ''' optMinutos_CheckedChanged.
     ''' </summary>
     Private Sub optHoras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optHoras.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
     Private Sub optDias_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDias.CheckedChanged
-        Call SubUpdateScalaTempoX()
+        optMinutos_CheckedChanged(sender, e)
     End Sub
     Private Sub dtpDataFinal_CausesValidationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataFinal.CausesValidationChanged
 
