@@ -99,20 +99,26 @@ Partial Public Class frmMain
                 strSplit = strPath.Split(CChar("\"))
                 intLevel = strSplit.GetUpperBound(0)
                 strName = strSplit(intLevel)
-                ' Dir returns the bare file name only when the file exists, so a match, ignoring
-                ' case, means the target is already on disk.
-                If (StrComp(strTempName, IO.Path.GetFileName(strOldName), CompareMethod.Text) = 0) Then ' file names compared; strName is the whole path when it has no \ (Mono)
-                    Kill(strOldName)
-                End If
                 gdbTrab.Close()
-                ' CompactDatabase fails if the destination file already exists, so an existing
-                ' file of the same name is deleted first. gdbTrab is closed just before because
-                ' the source database must not be open while it is compacted.
-                DAODBEngine_definst.CompactDatabase(strTempPath, strOldName)
-                strOldName = gstrAppPathDB & "Trab.mdb"
-                ' The working copy is reopened from Trab.mdb, not from the saved file, so later
-                ' edits go to the working database again.
-                gdbTrab = DAODBEngine_definst.OpenDatabase(strOldName)
+                ' CompactDatabase fails if the destination file already exists, so the copy is
+                ' written beside it and an existing file of the same name is replaced only after the
+                ' compact succeeds. gdbTrab is closed just before because the source database must
+                ' not be open while it is compacted.
+                Try
+                    If Dir(strOldName & ".tmp") <> "" Then Kill(strOldName & ".tmp")
+                    DAODBEngine_definst.CompactDatabase(strTempPath, strOldName & ".tmp")
+                    ' Dir returns the bare file name only when the file exists, so a match, ignoring
+                    ' case, means the target is already on disk.
+                    If (StrComp(strTempName, IO.Path.GetFileName(strOldName), CompareMethod.Text) = 0) Then ' file names compared; strName is the whole path when it has no \ (Mono)
+                        Kill(strOldName)
+                    End If
+                    Rename(strOldName & ".tmp", strOldName)
+                Finally
+                    strOldName = gstrAppPathDB & "Trab.mdb"
+                    ' The working copy is reopened from Trab.mdb, not from the saved file, so later
+                    ' edits go to the working database again.
+                    gdbTrab = DAODBEngine_definst.OpenDatabase(strOldName)
+                End Try
                 Me.stBarTitle.Text = strName
                 gobjFileStatus.FileSaved = True
                 Call Sub_IndicarMudanca(False)
