@@ -226,13 +226,21 @@ Public Class ConnectionTests
             Next
             m.cmdCyclic.PerformClick()
             Assert.Equal(0, gintOnLineStatus And 2)
+            ModelJobs.Regs(99, v:=63) ' Ler reads the 100 rows in one block of 100 registers
+            m.cmdRead.PerformClick()
+            ModelJobs.RunQueue(AddressOf Note)
+            Assert.Equal("63", m.DataGridView1.Rows(99).Cells(1).Value.ToString())
             Assert.NotEqual("0", m.txtTx.Text)
             m.cmdClear.PerformClick()
             Assert.Equal({"0", "0"}, {m.txtErros.Text, m.txtTx.Text})
             Ui.WithDialogs(Sub() m.cmbExportToExcel.PerformClick(), answer:=ModelJobs.FileAnswer(xls))
             Assert.Contains(vbTab & "62" & vbTab, File.ReadAllText(xls))
             m.Close()
-        End Sub)
+        End Sub, before:=Sub()
+                             For i = CInt(ModelJobs.Trab("SELECT COUNT(*) FROM I210_Modbus")) To 99 ' exactly 100 rows
+                                 gdbTrab.Execute("INSERT INTO I210_Modbus (Mnemonico, Offset, Modbus_End, Pertence, TemPontoDecimal) VALUES ('R" & i & "', " & i & ", " & 40001 + i & ", -1, 0)")
+                             Next
+                         End Sub)
     End Sub
 
     ' frmOnline Parar during a scan of ids 1-200: it stops before id 200, where the instrument answers.
