@@ -229,8 +229,7 @@ Public Class frmI200_Chart
     Catch ex As Exception
     Finally
       fblnCameFromScroll = False
-      If rs IsNot Nothing Then rs.Close()
-      If db IsNot Nothing Then db.Close()
+      Sub_FechaDAO(rs, db)
     End Try
   End Sub
 
@@ -788,8 +787,7 @@ Public Class frmI200_Chart
       End If
 
     Catch ex As Exception
-      Sub_FechaRecordset(rs)
-      If db IsNot Nothing Then db.Close()
+      Sub_FechaDAO(rs, db)
     End Try
 
   End Function

@@ -873,5 +873,4 @@ TrateError:
 
     End Function
 
-
 End Class

@@ -697,8 +697,7 @@ ErroExit:
             sDAOdb.Close()
             Exit Sub
         Else
-            If Not sDAOrs Is Nothing Then sDAOrs.Close()
-            If Not sDAOdb Is Nothing Then sDAOdb.Close()
+            Sub_FechaDAO(sDAOrs, sDAOdb)
             MsgBox("Erro interno!", MsgBoxStyle.Critical)
             Exit Sub
         End If

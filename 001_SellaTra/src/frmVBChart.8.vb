@@ -691,8 +691,7 @@ ErrorHandlerUpdate:
 		' Any runtime error after the handler is armed ends here. The user sees the message and
 		' the scroll flag is cleared so later scrolls are handled.
 		MsgBox(Err.Description, MsgBoxStyle.Critical)
-		If Not rs Is Nothing Then rs.Close()
-		If Not dbase Is Nothing Then dbase.Close()
+		Sub_FechaDAO(rs, dbase)
 		' Closing the connection also closes any data reader still open on it.
 		DBconnection.Close()
 		fblnScrollProcessing = False

@@ -470,8 +470,7 @@ Public Class frmXM101_Chart
 
             ' Any failure, such as an empty history path or a missing table, ends with this
             ' message. The scroll position itself is kept.
-            Sub_FechaRecordset(rs1)
-            If Not db1 Is Nothing Then db1.Close()
+            Sub_FechaDAO(rs1, db1)
             MsgBox("Erro ao acessar base de dados.", MsgBoxStyle.Critical)
 
         End Try

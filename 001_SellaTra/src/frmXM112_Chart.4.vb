@@ -188,8 +188,7 @@ Partial Public Class frmXM112_Chart
         Catch ex As Exception
         Finally
             fblnCameFromScroll = False
-            If rs IsNot Nothing Then rs.Close()
-            If db IsNot Nothing Then db.Close()
+            Sub_FechaDAO(rs, db)
         End Try
     End Sub
 

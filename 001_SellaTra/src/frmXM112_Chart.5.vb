@@ -390,8 +390,7 @@ Partial Public Class frmXM112_Chart
 
         Exit Function
 ExitFunction:
-        Sub_FechaRecordset(lrs)
-        If Not ldb Is Nothing Then ldb.Close()
+        Sub_FechaDAO(lrs, ldb)
         Exit Function
     End Function
 

@@ -271,7 +271,7 @@ Partial Public Class frmXM152_Chart
             dtpTimeFinal.Value = vk.Begin + ts
 
             ' Whole days are counted into the hours, so a span of 1 day 2 h appears as 26 hours.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -343,7 +343,7 @@ Partial Public Class frmXM152_Chart
             dtpDataFinal.Value = SVK.Begin + ts3
             dtpTimeFinal.Value = SVK.Begin + ts3
 
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
@@ -399,7 +399,7 @@ Partial Public Class frmXM152_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = Format(Int((dtmVal2 - dtmVal1).TotalHours), "00") & ":" & Format((dtmVal2 - dtmVal1).Minutes, "00") & ":" & Format((dtmVal2 - dtmVal1).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtmVal2 - dtmVal1)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -422,6 +422,14 @@ Partial Public Class frmXM152_Chart
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' The span as hh:mm:ss for the length box, with whole days counted into the hours: 1 day
+    ''' 2 h 15 min gives 26:15:00.
+    ''' </summary>
+    Private Function FunStrDuracao(ByVal pSpan As TimeSpan) As String
+        Return Format(Int(pSpan.TotalHours), "00") & ":" & Format(pSpan.Minutes, "00") & ":" & Format(pSpan.Seconds, "00")
+    End Function
 
 #End Region 'Code privado
 

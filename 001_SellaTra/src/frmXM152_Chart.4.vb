@@ -191,9 +191,7 @@ Partial Public Class frmXM152_Chart
             dtpTimeFinal.Value = (dtmLastData)
             dtpDataFinal.Value = (dtmLastData)
             ' Whole days are counted into the hours part, so a 2-day window shows 48:00:00.
-            MaskedTextBox1.Text = Format(Int((dtmLastData - dtmInicial).TotalHours), "00") & ":" &
-                                                 Format((dtmLastData - dtmInicial).Minutes, "00") & ":" &
-                                                 Format((dtmLastData - dtmInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtmLastData - dtmInicial)
 
             fblnControlChart = False
 
@@ -452,8 +450,7 @@ Partial Public Class frmXM152_Chart
         End If
         Exit Function
 L0:
-        Sub_FechaRecordset(RcTrend)
-        If Not NewDB Is Nothing Then NewDB.Close()
+        Sub_FechaDAO(RcTrend, NewDB)
     End Function
 
     Private Sub frmXM152_Chart_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

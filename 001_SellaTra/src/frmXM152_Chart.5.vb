@@ -407,7 +407,7 @@ Partial Public Class frmXM152_Chart
             dtpDataFinal.Value = dtMaxData
 
             ' Whole days are counted into the hours. Example: 1 day 2 h 15 min shows as 26:15:00.
-            MaskedTextBox1.Text = Format(Int((dtMaxData - dtFinalData).TotalHours), "00") & ":" & Format((dtMaxData - dtFinalData).Minutes, "00") & ":" & Format((dtMaxData - dtFinalData).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtMaxData - dtFinalData)
 
             ShowSeriesChart()
             chartControl.Refresh()

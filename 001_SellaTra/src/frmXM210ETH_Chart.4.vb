@@ -70,8 +70,7 @@ Partial Public Class frmXM210ETH_Chart
                 Next
             End If
             Finally
-                If rs IsNot Nothing Then rs.Close()
-                db.Close()
+                Sub_FechaDAO(rs, db)
             End Try
         End If
 
