@@ -1,7 +1,7 @@
 Imports SellaTra.My
 Imports System.Reflection
 
-''' <summary>Animation screens of a file, from the KM710 and XJ102 Explorers' context menus (issues 14, 34, 40).</summary>
+''' <summary>Animation screens of a file, from the KM710 and XJ102 Explorers' context menus.</summary>
 <Collection("Program")>
 Public Class AnimationTests
     Private ReadOnly P As ProgramFixture

@@ -1,6 +1,6 @@
 Imports SellaTra.Tests.ModelJobs
 
-''' <summary>Commands frmMain queues while online (issue 9: Save 901, Online/Offline 902) and the SD3000 Brix screen (issue 8).</summary>
+''' <summary>Commands frmMain queues while online (Save 901, Online/Offline 902) and the SD3000 Brix screen.</summary>
 <Collection("Program")>
 Public Class OnlineTests
     Private ReadOnly P As ProgramFixture

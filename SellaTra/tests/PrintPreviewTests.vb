@@ -1,5 +1,5 @@
 Imports SellaTra.Tests.ModelJobs
-''' <summary>Each model's trend chart: "Imprimir figura" (page setup, then print preview of the chart), issues 15-28.</summary>
+''' <summary>Each model's trend chart: "Imprimir figura" (page setup, then print preview of the chart).</summary>
 <Collection("Program")>
 Public Class PrintPreviewTests
     Private ReadOnly P As ProgramFixture

@@ -1,6 +1,6 @@
 Imports SellaTra.My
 
-''' <summary>Tools, View, Windows and Help menus of the main window (issue 14).</summary>
+''' <summary>Tools, View, Windows and Help menus of the main window.</summary>
 <Collection("Program")>
 Public Class ToolsTests
     Private ReadOnly P As ProgramFixture

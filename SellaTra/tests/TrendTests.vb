@@ -1,5 +1,5 @@
 Imports SellaTra.Tests.ModelJobs
-''' <summary>Live trend screens (issues 25-28): a history file made through frmHistorico Novo, Iniciar while online, Parar, Salvar figura.</summary>
+''' <summary>Live trend screens: a history file made through frmHistorico Novo, Iniciar while online, Parar, Salvar figura.</summary>
 <Collection("Program")>
 Public Class TrendTests
     Private ReadOnly P As ProgramFixture
