@@ -79,7 +79,7 @@ Module Device
         Return Enumerable.Range(reg, count).SelectMany(Function(r) {CByte(Bank(r) >> 8), CByte(Bank(r) And 255)})
     End Function
 
-    ' The register that holds the Modbus address on the models whose Com Prm writes it (frmCommPrm.5.vb).
+    ' The register that holds the Modbus address on the models whose Com Prm writes it (frmCommPrm.ParameterChange.vb).
     Function IdRegister() As Integer
         Select Case Model
             Case 4 : Return 26

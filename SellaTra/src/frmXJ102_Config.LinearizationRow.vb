@@ -1,4 +1,4 @@
-' Row buffer of the linearisation grid (fdgvAuxLin in frmXJ102_Config.3), declared as the other Config forms declare it.
+' Row buffer of the linearisation grid (fdgvAuxLin in frmXJ102_Config.Initialization), declared as the other Config forms declare it.
 Partial Public Class frmXJ102_Config
 
     Public Structure LinAux

@@ -2,7 +2,7 @@ Partial Public Class frmXM210Calibration
     Inherits System.Windows.Forms.Form
 
     ' Login, serial, channel reading and 20 mA zero of the XM210 calibration screen, after
-    ' frmGeneralCalibration (.10 and .11), the screen this one was cloned from.
+    ' frmGeneralCalibration (.PT100AndReading and .SerialCu10Login), the screen this one was cloned from.
 
     Private Sub btnADLogger_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnADLogger.Click
         frmADLogger.ShowDialog()

@@ -37,9 +37,9 @@ Partial Module Mod_Comm
 #End Region
 
 #Region "CommandIndex lists"
-    ' frmGeneralCalibration.7: each handler gets the code of the Mod_Comm constant named after it.
+    ' frmGeneralCalibration.ScaleCommands: each handler gets the code of the Mod_Comm constant named after it.
     Public Enum CommandList
-        gAsync_Cmmd_Send_Login_Calibracao = gcstAsyncOLSendSenhaCalibDM310          ' 16, queued by frmGeneralCalibration.2
+        gAsync_Cmmd_Send_Login_Calibracao = gcstAsyncOLSendSenhaCalibDM310          ' 16, queued by frmGeneralCalibration.PasswordAndLanguage
         gAsync_Cmmd_Send_SaveCalibration = gcstAsyncOLSendCalibDM310Salvar
         gAsync_Cmmd_Send_SaveCalibrationZero = gcstAsyncOLSendCalibDM310Zero
         gAsync_Cmmd_Send_SaveCalibrationSpanHigh4_20mA = gcstAsyncOLSendCalibDM310Span10V
@@ -54,7 +54,7 @@ Partial Module Mod_Comm
         gAsync_Cmmd_Send_SaveCalibrationSpanSaidaAnaCorrente = gcstAsyncOLSendCalibDM310SpanSAnaCorrente
     End Enum
 
-    ' frmSD3000_Calibracao.4 (codes 3 to 8 and 11 to 15 of the "@" frame).
+    ' frmSD3000_Calibracao.OutputCalibration (codes 3 to 8 and 11 to 15 of the "@" frame).
     Public Enum eAsyncCmmd
         CalibZero_EscalaRS = gcstAsyncOLSendCalibSD3000ZeroEscalaRS
         CalibSpan_EscalaRS = gcstAsyncOLSendCalibSD3000SpanEscalaRS
@@ -75,7 +75,7 @@ Partial Module Mod_Comm
         intUPLD_I210 = gcstAsyncOLSendUploadI210
     End Enum
 
-    ' frmXM152_Calibracao sends the queued password entry (frmXM152_Calibracao.3 queues it as 1701).
+    ' frmXM152_Calibracao sends the queued password entry (frmXM152_Calibracao.ChannelsAndLogin queues it as 1701).
     Public Const READ_Parameters As Integer = gcstAsyncOLSendSenhaCalibXM152
 #End Region
 
@@ -84,7 +84,7 @@ Partial Module Mod_Comm
     Public Const TCP_RTU_CLIENT As Byte = 2
     Public Const tipoCONEXAO_ETHERNET As Byte = 2
 
-    ' Extra reply wait in ms for MCO_FunboolEnvRecDado (frmXM210Calibration.9).
+    ' Extra reply wait in ms for MCO_FunboolEnvRecDado (frmXM210Calibration.FileDownload).
     Public Const DM510_TIME_OUT_NO_RECEIBED_10_SEC As Integer = 10000
 
     ' 1-based positions in a Modbus function 3 reply: function code, byte count, first data byte.
@@ -92,14 +92,14 @@ Partial Module Mod_Comm
     Public Const cintLenData_03 As Integer = 3
     Public Const cintInicioRes_04 As Integer = 4
 
-    ' The five zero bytes of the Modbus TCP header before the length byte (Mod_Comm.19).
+    ' The five zero bytes of the Modbus TCP header before the length byte (Mod_Comm.SendAndConnect).
     Public Const gscNULL As String = vbNullChar
 
     ' Direction of the last IM111 transfer: 1 = download, 2 = upload.
     Public gbytSendUpDown As Byte
 
     ' SD3000 status register read by Funbl_GetValueToCheckStatusCalibSD3000 (bit &H200 = adjustments
-    ' locked); frmSD3000_Calibracao.2 sets lngAddress = 17 just before that call.
+    ' locked); frmSD3000_Calibracao.DeviceExchange sets lngAddress = 17 just before that call.
     Public Const intCfgFerro As Integer = 17
 #End Region
 
