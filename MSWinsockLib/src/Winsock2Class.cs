@@ -9,10 +9,10 @@ namespace MSWinsockLib
 	/// IMSWinsockControl, and events are raised through DMSWinsockControlEvents_Event. The Guid
 	/// selects the coclass that gets created, so it must stay as it is.
 	/// </summary>
-	[ClassInterface((short)0)]
+	[ClassInterface(ClassInterfaceType.None)]
 	[Guid("39977C62-C383-463D-AF61-C71220634656")]
 	[ComSourceInterfaces("MSWinsockLib.DMSWinsockControlEvents\0\0")]
-	[TypeLibType((short)50)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FControl)]
 	[DefaultMember("_RemoteHost")]
 	[ComImport]
 	public class Winsock2Class : IMSWinsockControl, Winsock2, DMSWinsockControlEvents_Event
@@ -20,7 +20,7 @@ namespace MSWinsockLib
 		/// <summary>
 		/// DispId -552 is the standard COM dispatch id for showing an about box.
 		/// </summary>
-		[TypeLibFunc((short)64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(-552)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void AboutBox();

@@ -8,10 +8,10 @@ namespace MSWinsockLib
 	/// COM coclass wrapper for another version of the same control, with the same members and
 	/// dispatch ids. Only the Guid and the Winsock3 interface are different.
 	/// </summary>
-	[ClassInterface((short)0)]
+	[ClassInterface(ClassInterfaceType.None)]
 	[Guid("6E5311A1-325D-4FFD-9AF4-B373F02AE458")]
 	[ComSourceInterfaces("MSWinsockLib.DMSWinsockControlEvents\0\0")]
-	[TypeLibType((short)50)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FControl)]
 	[DefaultMember("_RemoteHost")]
 	[ComImport]
 	public class Winsock3Class : IMSWinsockControl, Winsock3, DMSWinsockControlEvents_Event
@@ -19,7 +19,7 @@ namespace MSWinsockLib
 		/// <summary>
 		/// DispId -552 is the standard COM dispatch id for showing an about box.
 		/// </summary>
-		[TypeLibFunc((short)64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(-552)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void AboutBox();

@@ -5,13 +5,13 @@ using System.Runtime.InteropServices;
 namespace MSWinsockLib
 {
 	/// <summary>
-	/// COM coclass wrapper for the base version of the control. Its TypeLibType flags are 34, while
-	/// the other two versions use 50. The Guid selects the coclass that gets created.
+	/// COM coclass wrapper for the base version of the control. Its TypeLibType flags leave out
+	/// FHidden, which the other two versions set. The Guid selects the coclass that gets created.
 	/// </summary>
-	[ClassInterface((short)0)]
+	[ClassInterface(ClassInterfaceType.None)]
 	[Guid("248DD896-BB45-11CF-9ABC-0080C7E7B78D")]
 	[ComSourceInterfaces("MSWinsockLib.DMSWinsockControlEvents\0\0")]
-	[TypeLibType((short)34)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
 	[DefaultMember("_RemoteHost")]
 	[ComImport]
 	public class WinsockClass : IMSWinsockControl, Winsock, DMSWinsockControlEvents_Event
@@ -19,7 +19,7 @@ namespace MSWinsockLib
 		/// <summary>
 		/// DispId -552 is the standard COM dispatch id for showing an about box.
 		/// </summary>
-		[TypeLibFunc((short)64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(-552)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void AboutBox();
