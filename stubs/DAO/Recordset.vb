@@ -134,7 +134,7 @@ Namespace DAO
             mMode = 2
         End Sub
 
-        Public Sub Update(Optional ByVal UpdateCriteria As Integer = 1, Optional ByVal Force As Boolean = False)
+        Public Sub Update(Optional ByVal UpdateCriteria As Integer = UpdateTypeEnum.dbUpdateRegular, Optional ByVal Force As Boolean = False)
             If mMode = 0 Then Throw JetSqlite.Fail(3020, "Update or CancelUpdate without AddNew or Edit.")
             Dim prm As New Dictionary(Of String, Object)
             Dim cols As New List(Of String)
