@@ -205,10 +205,10 @@ Namespace DAO
             If Not m.Success Then Return NonQuery(cn, Translate(sql, If(prm IsNot Nothing, prm.Keys, Nothing)), prm)
             Dim q As String = "SELECT " & m.Groups("cols").Value & " " & m.Groups("from").Value
             Dim dst As String = m.Groups("dst").Value
-            Dim ex As Match = Regex.Match(dst, "^\[(Excel 8\.0|HTML Export);\s*Database=([^\]]*)\]\.(.+)$", RegexOptions.IgnoreCase)
-            If ex.Success Then
+            Dim exportMatch As Match = Regex.Match(dst, "^\[(Excel 8\.0|HTML Export);\s*Database=([^\]]*)\]\.(.+)$", RegexOptions.IgnoreCase)
+            If exportMatch.Success Then
                 Dim rows As JetRows = Query(cn, q, prm)
-                Export(rows, ex.Groups(1).Value.StartsWith("HTML", StringComparison.OrdinalIgnoreCase), NativePath(ex.Groups(2).Value), Unbracket(ex.Groups(3).Value))
+                Export(rows, exportMatch.Groups(1).Value.StartsWith("HTML", StringComparison.OrdinalIgnoreCase), NativePath(exportMatch.Groups(2).Value), Unbracket(exportMatch.Groups(3).Value))
                 Return rows.Rows.Count
             End If
             Dim target As String = Quote(dst)
