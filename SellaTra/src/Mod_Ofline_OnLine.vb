@@ -24,129 +24,129 @@ Module Mod_Ofline_OnLine
 
             Select Case pintCommandIndex
                 '--- Download: the queued frame is only a ping, the whole configuration is sent ---
-                Case 3, 5, 86, 200, 301, 421, 501, 701, 801, 1201, 1301, 1401, 1501, 1728
+                Case gcstAsyncOLDownloadOnline, gcstAsyncOLSendDownladPSM750A, gcstAsyncOLDownloadOnlineXM210, gcstAsyncOLDownloadOnlineKM710, gcstAsyncOLDownloadOnlineXM101, gcstAsyncOLDownloadOnlineI200, gcstAsyncOLDownloadOnlineSD3000, gcstAsyncOLDownloadOnlineC200, gcstAsyncOLDownloadOnlineIM111, gcstAsyncOLDownloadOnlineXM112, gcstAsyncOLDownloadOnlineI210, gcstAsyncOLDownloadOnlineXM210ETH, gcstAsyncOLDownloadOnlineXJ102, gcstAsyncOLDownloadOnlineXM152
                     Select Case pintCommandIndex
-                        Case 3 : MCM_FunBool_Download()
-                        Case 5 : FunBln_DownConfigPSM750A()
-                        Case 86, 1401 : MCM_FunBool_Download_XM210()
-                        Case 200 : FunBln_DownConfigKM710()
-                        Case 301 : FunBln_DownConfigXM101()
-                        Case 421 : FunBln_DownConfigI200()
-                        Case 501 : MCM_FunBool_Download_SD3000()
-                        Case 701 : FunBln_DownConfigC200()
-                        Case 801 : FunBln_DownConfigIM111()
-                        Case 1201 : FunBln_DownConfigXM112()
-                        Case 1301 : FunBln_DownConfigI210()
-                        Case 1501 : FunBln_DownConfigXJ102()
-                        Case 1728 : FunBln_DownConfigXM152()
+                        Case gcstAsyncOLDownloadOnline : MCM_FunBool_Download()
+                        Case gcstAsyncOLSendDownladPSM750A : FunBln_DownConfigPSM750A()
+                        Case gcstAsyncOLDownloadOnlineXM210, gcstAsyncOLDownloadOnlineXM210ETH : MCM_FunBool_Download_XM210()
+                        Case gcstAsyncOLDownloadOnlineKM710 : FunBln_DownConfigKM710()
+                        Case gcstAsyncOLDownloadOnlineXM101 : FunBln_DownConfigXM101()
+                        Case gcstAsyncOLDownloadOnlineI200 : FunBln_DownConfigI200()
+                        Case gcstAsyncOLDownloadOnlineSD3000 : MCM_FunBool_Download_SD3000()
+                        Case gcstAsyncOLDownloadOnlineC200 : FunBln_DownConfigC200()
+                        Case gcstAsyncOLDownloadOnlineIM111 : FunBln_DownConfigIM111()
+                        Case gcstAsyncOLDownloadOnlineXM112 : FunBln_DownConfigXM112()
+                        Case gcstAsyncOLDownloadOnlineI210 : FunBln_DownConfigI210()
+                        Case gcstAsyncOLDownloadOnlineXJ102 : FunBln_DownConfigXJ102()
+                        Case gcstAsyncOLDownloadOnlineXM152 : FunBln_DownConfigXM152()
                     End Select
                     ' MnuDownload_Click checks menu and toolbar while the download is pending.
                     frmMain.sub_AjustaMenuToolBar(frmMain.MnuDownload, Nothing, Nothing, False, frmMain._tbToolBar_Download, Nothing, Nothing, False)
 
                 '--- Upload ---
-                Case 11 : frmConfigDM310.FunBlnUploadConfigDM310()
-                Case 87, 1402 : FunBlnUploadConfigXM210()
-                Case 201 : FunBlnUploadConfigKM710()
-                Case 302 : FunBlnUploadConfigXM101()
-                Case 422 : FunBlnUploadConfigI200()
-                Case 502 : FunBlnUploadConfigSD3000()
-                Case 702 : FunBlnUploadConfigC200()
-                Case 802 : FunBlnUploadConfigIM111()
-                Case 1202 : FunBlnUploadConfigXM112()
-                Case 1302 : FunBlnUploadConfigI210()
-                Case 1502 : FunBlnUploadConfigXJ102()
-                Case 1729 : FunBlnUploadConfigXM152()
+                Case gcstAsyncOLSendUploadDM310 : frmConfigDM310.FunBlnUploadConfigDM310()
+                Case gcstAsyncOLSendUploadXM210, gcstAsyncOLSendUploadXM210ETH : FunBlnUploadConfigXM210()
+                Case gcstAsyncOLSendUploadKM710 : FunBlnUploadConfigKM710()
+                Case gcstAsyncOLSendUploadXM101 : FunBlnUploadConfigXM101()
+                Case gcstAsyncOLSendUploadI200 : FunBlnUploadConfigI200()
+                Case gcstAsyncOLSendUploadSD3000 : FunBlnUploadConfigSD3000()
+                Case gcstAsyncOLSendUploadC200 : FunBlnUploadConfigC200()
+                Case gcstAsyncOLSendUploadIM111 : FunBlnUploadConfigIM111()
+                Case gcstAsyncOLSendUploadXM112 : FunBlnUploadConfigXM112()
+                Case gcstAsyncOLSendUploadI210 : FunBlnUploadConfigI210()
+                Case gcstAsyncOLSendUploadXJ102 : FunBlnUploadConfigXJ102()
+                Case gcstAsyncOLSendUploadXM152 : FunBlnUploadConfigXM152()
 
                 '--- Communication parameters read by the *_Dwl_Up screens ---
-                Case 152 : frmXM210_Dwl_Up.Fun_BlnReadCommPrmXM210(strNome)
-                Case 503 : frmSD3000_Dwl_Up.Fun_BlnReadCommPrmSD3000(strNome)
-                Case 1403 : frmXM210ETH_Dwl_Up.Fun_BlnReadCommPrmXM210ETH(strNome)
+                Case gcstAsyncOLSendXM210LeituraPrmComm : frmXM210_Dwl_Up.Fun_BlnReadCommPrmXM210(strNome)
+                Case gcstAsyncOLSendSD3000LeituraPrmComm : frmSD3000_Dwl_Up.Fun_BlnReadCommPrmSD3000(strNome)
+                Case gcstAsyncOLSendXM210ETHLeituraPrmComm : frmXM210ETH_Dwl_Up.Fun_BlnReadCommPrmXM210ETH(strNome)
 
                 '--- frmMain: Save (Buffer 1) / Save As (Buffer 2) and the online toggle ---
-                Case 901
+                Case gcstAsyncOLExeCmdSave
                     If pstrBuffer = "2" Then frmMain.CmdFileSaveAs() Else frmMain.cmdFileSave()
-                Case 902 : frmMain.Sub_GoOnOffLine()
+                Case gcstAsyncOLExeCmdOnOffLine : frmMain.Sub_GoOnOffLine()
 
                 '--- Monitoring "Ler", communication test and the 0x11 serial read ---
-                Case 1 : frmmonitoracao.FunBln_MonitoringRead()
-                Case 4 : frmTestComm.Sub_SendCmd()
-                Case 84
+                Case gcstAsyncOLSendMonitoring : frmmonitoracao.FunBln_MonitoringRead()
+                Case gcstAsyncOLSendCmdTestComm : frmTestComm.Sub_SendCmd()
+                Case gcstAsyncOLSendcmd11
                     If FunBlnSendCmd11ReportId(gbytID, intValor) Then Sub_AtualizaControleAberto("nUDSerial", intValor)
 
                 '--- PSM750 (its functions build their frames from PSM750A_Config) ---
-                Case 6 : frmPSM750.FunBln_TrocarSP_PSM750()
-                Case 7 : frmPSM750.FunBln_SendSenha_PSM750()
-                Case 8 : frmPSM750.FunBln_ChangeAutManual()
-                Case 9 : frmPSM750.FunBln_PSM_Reles()
-                Case 10 : frmPSM750.FunBln_SendSPLocal_PSM750()
-                Case 12 To 15 ' zero/span of AD and AD1: registers 29 to 32 (Zero_do_AD .. Span_do_AD1)
+                Case gcstAsyncOLSendAlterarSpPSM750A : frmPSM750.FunBln_TrocarSP_PSM750()
+                Case gcstAsyncOLSendSenhaCalibPSM750 : frmPSM750.FunBln_SendSenha_PSM750()
+                Case gcstAsyncOLSendChangeAutManual : frmPSM750.FunBln_ChangeAutManual()
+                Case gcstAsyncOLSendPSM_Reles : frmPSM750.FunBln_PSM_Reles()
+                Case gcstAsyncOLSendSPLocal_PSM750 : frmPSM750.FunBln_SendSPLocal_PSM750()
+                Case gcstAsyncOLSendCmdCalibrarZeroAD To gcstAsyncOLSendCmdCalibrarSpanAD1 ' zero/span of AD and AD1: registers 29 to 32 (Zero_do_AD .. Span_do_AD1)
                     frmPSM750.FunBln_PSM_Calibrar(pintCommandIndex + 17)
-                Case 42 ' function 03 of one register: the serial number
+                Case gcstAsyncOLSendCmdCalibrarLerSerial ' function 03 of one register: the serial number
                     If FunBlnSendGenericCmd03(CStr(Asc(Mid(pstrBuffer, 3, 1)) * 256 + Asc(Mid(pstrBuffer, 4, 1))), intValor) Then frmPSM750.nUDSerial.Value = intValor
 
                 '--- Calibration password: each function sends the queued entries of its own index ---
-                Case 16
+                Case gcstAsyncOLSendSenhaCalibDM310
                     If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DM310_SendSenhaCalibrar() Else frmGeneralCalibration.FunBln_DM310_SendSenhaCalibrar()
-                Case 204 : frmKM710_Calibracao.FunBln_KM710_SendSenhaCalibrar()
-                Case 304 : frmXM101_Calibracao.FunBln_XM101_SendSenhaCalibrar()
-                Case 425 : frmI200_Calibracao.FunBln_I200_SendSenhaCalibrar()
-                Case 504 : frmSD3000_Calibracao.FunBln_SD3000_SendSenhaCalibrar()
-                Case 808 : frmIM111_Calibracao.FunBln_IM111_SendSenhaCalibrar()
-                Case 1205 : frmXM112_Calibracao.FunBln_XM112_SendSenhaCalibrar()
-                Case 1308 : frmI210_Calibracao.FunBln_I210_SendSenhaCalibrar()
-                Case 1505 : frmXJ102_Calibracao.FunBln_XJ102_SendSenhaCalibrar()
-                Case 1701 : frmXM152_Calibracao.FunBln_XM152_SendSenhaCalibrar()
-                Case 522 : frmSD3000_Calibracao.FunBln_SD300_HabilitaRegs()
+                Case gcstAsyncOLSendSenhaCalibKM710 : frmKM710_Calibracao.FunBln_KM710_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibXM101 : frmXM101_Calibracao.FunBln_XM101_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibI200 : frmI200_Calibracao.FunBln_I200_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibSD3000 : frmSD3000_Calibracao.FunBln_SD3000_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibIM111 : frmIM111_Calibracao.FunBln_IM111_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibXM112 : frmXM112_Calibracao.FunBln_XM112_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibI210 : frmI210_Calibracao.FunBln_I210_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibXJ102 : frmXJ102_Calibracao.FunBln_XJ102_SendSenhaCalibrar()
+                Case gcstAsyncOLSendSenhaCalibXM152 : frmXM152_Calibracao.FunBln_XM152_SendSenhaCalibrar()
+                Case gcstAsyncOLSendCalibSD3000SenhaLibReg : frmSD3000_Calibracao.FunBln_SD300_HabilitaRegs()
 
                 '--- Calibration zeros, which read several inputs with their own frames ---
-                Case 17
+                Case gcstAsyncOLSendCalibDM310Zero
                     If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DM310_CalibrarZero(intTimeOut) Else frmGeneralCalibration.FunBln_DM310_CalibrarZero(intTimeOut)
-                Case 305 : frmXM101_Calibracao.FunBln_XM101_CalibrarZero(intTimeOut)
-                Case 318 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr20mA(intTimeOut)
-                Case 319 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVcc(intTimeOut)
-                Case 320 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr5Ac(intTimeOut)
-                Case 325 : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVca(intTimeOut)
-                Case 427 : frmI200_Calibracao.FunBln_I200_CalibrarZero(intTimeOut)
-                Case 805 : frmIM111_Calibracao.FunBln_IM111_CalibrarZero(intTimeOut)
-                Case 807 : frmIM111_Calibracao.FunBln_IM111_CalibrarZero4mA(intTimeOut)
-                Case 1207 : frmXM112_Calibracao.FunBln_XM112_CalibrarZero(intTimeOut)
-                Case 1216 : frmXM112_Calibracao.FunBln_XM112_CalibrarZero4mA(intTimeOut)
-                Case 1305 : frmI210_Calibracao.FunBln_I210_CalibrarZero(intTimeOut)
-                Case 1307 : frmI210_Calibracao.FunBln_I210_CalibrarZero4mA(intTimeOut)
-                Case 1507 : frmXJ102_Calibracao.FunBln_XJ102_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibXM101Zero : frmXM101_Calibracao.FunBln_XM101_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibXM101ZeroCurr20mA : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr20mA(intTimeOut)
+                Case gcstAsyncOLSendCalibXM101ZeroVcc : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVcc(intTimeOut)
+                Case gcstAsyncOLSendCalibXM101ZeroCurr5Ac : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroCurr5Ac(intTimeOut)
+                Case gcstAsyncOLSendCalibXM101ZeroVca : frmXM101_Calibracao.FunBln_XM101_CalibrarZeroVca(intTimeOut)
+                Case gcstAsyncOLSendCalibI200Zero : frmI200_Calibracao.FunBln_I200_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibIM111Zero : frmIM111_Calibracao.FunBln_IM111_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibIM111Zero4mA : frmIM111_Calibracao.FunBln_IM111_CalibrarZero4mA(intTimeOut)
+                Case gcstAsyncOLSendCalibXM112Zero : frmXM112_Calibracao.FunBln_XM112_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibXM112Zero4mA : frmXM112_Calibracao.FunBln_XM112_CalibrarZero4mA(intTimeOut)
+                Case gcstAsyncOLSendCalibI210Zero : frmI210_Calibracao.FunBln_I210_CalibrarZero(intTimeOut)
+                Case gcstAsyncOLSendCalibI210Zero4mA : frmI210_Calibracao.FunBln_I210_CalibrarZero4mA(intTimeOut)
+                Case gcstAsyncOLSendCalibXJ102Zero : frmXJ102_Calibracao.FunBln_XJ102_CalibrarZero(intTimeOut)
 
                 '--- Calibration file download (DM310 / XM210) ---
-                Case 60
+                Case gcstAsyncOLSendDMFile
                     If intEquip = 2 Or intEquip = 26 Then frmXM210Calibration.FunBln_DwlDefaultFile() Else frmGeneralCalibration.FunBln_DwlDefaultFile()
 
                 '--- DL200: Buffer holds the rule number, or the text command ---
-                Case 601 To 604
+                Case gcstAsyncOLSendCmdIniciarRegra1 To gcstAsyncOLSendCmdIniciarRegra4
                     If FunBlnSendCmdIniciarRegra(CInt(pstrBuffer)) Then
                         frmDL200_Comm.SubHabilitaCmdStartRegras(CInt(pstrBuffer), False)
                         frmDL200_Comm.SubHabilitaCmdStopRegras(CInt(pstrBuffer), True)
                     End If
-                Case 605 To 608
+                Case gcstAsyncOLSendCmdPararRegra1 To gcstAsyncOLSendCmdPararRegra4
                     If FunBlnSendCmdPararRegra(CInt(pstrBuffer)) Then
                         frmDL200_Comm.SubHabilitaCmdStopRegras(CInt(pstrBuffer), False)
                         frmDL200_Comm.SubHabilitaCmdStartRegras(CInt(pstrBuffer), True)
                     End If
-                Case 609
+                Case gcstAsyncOLSendCmdLerBat
                     sngValor = FunsngSendCmdLerVoltsBateria()
                     If sngValor >= 0 Then frmDL200_Comm.lblVoltsBat.Text = CStr(sngValor) & " V"
                     frmPrgBar.Close()
                     frmMain.sbStatusBar_Panel3.Visible = False
-                Case 610
+                Case gcstAsyncOLSendCmdLerRelogio
                     If FunblnSendCmdLerRelogio(strResp) Then frmDL200_Comm.lblDataHora.Text = strResp
-                Case 611
+                Case gcstAsyncOLSendCmdSyncRelogio
                     strResp = FunStrSendCmdSyncRelogio(pstrBuffer)
                     If strResp <> "" Then frmDL200_Comm.lblDataHora.Text = strResp
-                Case 612 : frmDL200_Comm.FunBlnDwlConfigRegras()
-                Case 613 : frmDL200_Comm.FunBlnUplConfigRegras()
-                Case 614 : frmDL200_Comm.FunBlnSendCmdExplorarMem()
-                Case 615 : frmDL200_Comm.FunBlnSendCmdFormatarMem()
-                Case 616 : frmDL200_Comm.FunBlnSendCmdBaixarArquivo(pstrBuffer)
-                Case 617 : frmDL200_Comm.FunBlnSendCmdApagarArquivo(pstrBuffer)
-                Case 618 : frmDL200_Comm.FunBlnBaixarTodosArquivos()
+                Case gcstAsyncOLSendCmdDwlRegras : frmDL200_Comm.FunBlnDwlConfigRegras()
+                Case gcstAsyncOLSendCmdUplRegras : frmDL200_Comm.FunBlnUplConfigRegras()
+                Case gcstAsyncOLSendCmdLerMemoria : frmDL200_Comm.FunBlnSendCmdExplorarMem()
+                Case gcstAsyncOLSendCmdFormatarMem : frmDL200_Comm.FunBlnSendCmdFormatarMem()
+                Case gcstAsyncOLSendCmdBaixarArquivo : frmDL200_Comm.FunBlnSendCmdBaixarArquivo(pstrBuffer)
+                Case gcstAsyncOLSendCmdApagarArquivo : frmDL200_Comm.FunBlnSendCmdApagarArquivo(pstrBuffer)
+                Case gcstAsyncOLSendCmdBaixarTodosArquivos : frmDL200_Comm.FunBlnBaixarTodosArquivos()
 
                 Case Else
                     If FunInt_IndiceCalib(pintCommandIndex) > 0 Then
@@ -164,9 +164,9 @@ Module Mod_Ofline_OnLine
                         ' The calibration screens load their "default sent" boxes in the error colour.
                         If blnOK Then
                             Select Case pintCommandIndex
-                                Case 560 : Sub_AtualizaControleAberto("txtDefaultSent", -1)
-                                Case 817, 1217, 1317, 1517, 1703 : Sub_AtualizaControleAberto("txtDefaultCalSent", -1)
-                                Case 818, 1218, 1318, 1518, 1706 : Sub_AtualizaControleAberto("txtDefaultModSent", -1)
+                                Case gcstAsyncOLSendCalibSD3000Default : Sub_AtualizaControleAberto("txtDefaultSent", -1)
+                                Case gcstAsyncOLSendCalibIM111Default, gcstAsyncOLSendCalibXM112Default, gcstAsyncOLSendCalibI210Default, gcstAsyncOLSendCalibXJ102Default, gcstAsyncOLSendCalibXM152Default : Sub_AtualizaControleAberto("txtDefaultCalSent", -1)
+                                Case gcstAsyncOLSendCalibIM111DefaultModbus, gcstAsyncOLSendCalibXM112DefaultModbus, gcstAsyncOLSendCalibI210DefaultModbus, gcstAsyncOLSendCalibXJ102DefaultModbus, gcstAsyncOLSendCalibXM152DefaultModbus : Sub_AtualizaControleAberto("txtDefaultModSent", -1)
                             End Select
                         End If
                     End If
