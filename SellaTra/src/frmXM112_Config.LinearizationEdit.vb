@@ -518,15 +518,15 @@ Partial Public Class frmXM112_Config
             ' Add LININ field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LININ"
-            ' Type 6 with size 4 is DAO's Single, so the decimal places in the grid survive the sort.
-            Fd1.Type = 6
+            ' dbSingle with size 4 is DAO's Single, so the decimal places in the grid survive the sort.
+            Fd1.Type = DAO.DataTypeEnum.dbSingle
             Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Add LINOUT field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LINOUT"
-            Fd1.Type = 6
+            Fd1.Type = DAO.DataTypeEnum.dbSingle
             Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
@@ -604,14 +604,14 @@ Partial Public Class frmXM112_Config
             ' Add LININ field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LININ"
-            Fd1.Type = 6
+            Fd1.Type = DAO.DataTypeEnum.dbSingle
             Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
             ' Add LINOUT field and append to the fields collection of the TableDef (tdf1).
             Fd1 = New DAO.Field
             Fd1.Name = "LINOUT"
-            Fd1.Type = 6
+            Fd1.Type = DAO.DataTypeEnum.dbSingle
             Fd1.Size = 4
             tdf1.Fields.Append(Fd1)
 
