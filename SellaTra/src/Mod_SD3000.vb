@@ -852,7 +852,7 @@ Module Mod_SD3000
         If MGE_CheckIsFormOpened("frmSD3000_Config") Then
             Dim intId As Integer = 0
             Dim strNome As String = ""
-            If FunBlnSendGenericCmd03(CInt(intCfgFerro), intValue) = False Then Return False
+            If FunBlnSendGenericCmd03(intCfgFerro, intValue) = False Then Return False
 
             If (intValue And &H200) = &H200 Then
                 frmSD3000_Config.gbPrmControle.Visible = True

@@ -307,10 +307,7 @@ Module Mod_XM152
 
             ' Stored values of 32768 and above are read back as negative. For example, 65526
             ' becomes -10 before it is scaled.
-            If Valor < 32768 Then
-
-                Valor = CType(Valor, Single)
-            Else
+            If Valor >= 32768 Then
                 Valor = (65536 - Valor) * -1
 
             End If

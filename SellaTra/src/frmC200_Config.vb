@@ -1612,7 +1612,7 @@ L0:
                         End If
                         '
                     Else
-                        If CInt(sObjBussinesC200.GetIndMax(fintCanal) And &H8000) = &H8000 Then
+                        If (sObjBussinesC200.GetIndMax(fintCanal) And &H8000) = &H8000 Then
                             'REQ 473
                             nUpDowIndMax.Value = -1 * (65536 - sObjBussinesC200.GetIndMax(fintCanal))
                         Else
@@ -1642,7 +1642,7 @@ L0:
                         End If
                         '
                     Else
-                        If CInt(sObjBussinesC200.GetIndMin(fintCanal) And &H8000) = &H8000 Then
+                        If (sObjBussinesC200.GetIndMin(fintCanal) And &H8000) = &H8000 Then
                             'REQ 473
                             nUpDowIndMin.Value = -1 * (65536 - sObjBussinesC200.GetIndMin(fintCanal))
                         Else

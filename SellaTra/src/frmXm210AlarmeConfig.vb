@@ -1358,7 +1358,7 @@ AtualizaGridSaida_Error:
         ' Each value is range-checked and reset to 0 before the new Maximum and Minimum are set.
         ' NumericUpDown clamps Value when a limit moves past it, so resetting first gives 0
         ' instead of the nearest limit. Each value is checked after scaling.
-        If CDec(nUpDowOffSet.Value / intChangeMaxMin) > CDec(intIndMax) Or CDec(nUpDowOffSet.Value / intChangeMaxMin) < CDec(intIndMin) Then
+        If nUpDowOffSet.Value / intChangeMaxMin > CDec(intIndMax) Or nUpDowOffSet.Value / intChangeMaxMin < CDec(intIndMin) Then
             nUpDowOffSet.Value = 0
         Else
             ' The current value is divided by 10^d of the new setting, not by the ratio to the
@@ -1375,7 +1375,7 @@ AtualizaGridSaida_Error:
 
 
         'Burn Out
-        If CDec(nBurnOutUnico.Value / intChangeMaxMin) > CDec(intIndMax) Or CDec(nBurnOutUnico.Value / intChangeMaxMin) < CDec(intIndMin) Then
+        If nBurnOutUnico.Value / intChangeMaxMin > CDec(intIndMax) Or nBurnOutUnico.Value / intChangeMaxMin < CDec(intIndMin) Then
             nBurnOutUnico.Value = 0
         Else
             nBurnOutUnico.Value = CDec(nBurnOutUnico.Value / intChangeMaxMin)
@@ -1390,7 +1390,7 @@ AtualizaGridSaida_Error:
 
         Dim decSetPoint(2) As Decimal
         For i = 1 To 2
-            decSetPoint(i) = CDec(fUpDowSetPoint(i).Value / intChangeMaxMin)
+            decSetPoint(i) = fUpDowSetPoint(i).Value / intChangeMaxMin
         Next
 
         '-----------------------
