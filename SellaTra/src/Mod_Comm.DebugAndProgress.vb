@@ -53,9 +53,9 @@ Partial Module Mod_Comm
             Do While lpctrStr <= len_string
                 i = i + 1
                 If Len(Hex(Asc(Mid(pstrResponse, lpctrStr, 1)))) = 1 Then
-                    strTemp = "0" & CStr(Hex(Asc(Mid(pstrResponse, lpctrStr, 1))))
+                    strTemp = "0" & Hex(Asc(Mid(pstrResponse, lpctrStr, 1)))
                 Else
-                    strTemp = CStr(Hex(Asc(Mid(pstrResponse, lpctrStr, 1))))
+                    strTemp = Hex(Asc(Mid(pstrResponse, lpctrStr, 1)))
                 End If
 
                 ' Each byte is followed by two spaces, and a line break is added after every 16

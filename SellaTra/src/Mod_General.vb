@@ -1019,8 +1019,8 @@ Err:
     ''' value keeps the previous title.
     ''' </summary>
     Public Sub Mod_ShowFormMessageError(ByVal pstrMessageError As String, ByVal pstrDica As String, ByVal pintTipoAction As String)
-        gstrMessageError.MessageError = CType(pstrMessageError, String)
-        gstrMessageError.Dica = CType(pstrDica, String)
+        gstrMessageError.MessageError = pstrMessageError
+        gstrMessageError.Dica = pstrDica
         gstrMessageError.TipoAction = CType(pintTipoAction, Integer)
         If Not MGE_CheckIsFormOpened("frmMessageError") Then
             frmMessageError.Show()

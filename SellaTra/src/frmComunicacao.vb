@@ -63,7 +63,7 @@ Public Class frmComunicacao
                 gbytTipoConexao = 2
                 frmMain.stBarLblStatusTypeComm.Text = "ETHERNET"
             End If
-            gstrBaudRate = CStr(cmbBaudRate.Text)
+            gstrBaudRate = cmbBaudRate.Text
             glngTimeOutUser = CInt(Val(Me.txtTimeOut.Text))
             gbytID = CInt(Val(cmbID.Text))
             frmMain.stBarLblStatusIDEquip.Text = GetStrings(68 + gintLanguage) & Space(1) & CStr(gbytID)
@@ -193,7 +193,7 @@ Public Class frmComunicacao
             chkPadrao.Checked = False
         End If
         trbTimesOfRetry.Value = gbytNumRetrans
-        lblTentativas.Text = CStr(gbytNumRetrans.ToString)
+        lblTentativas.Text = gbytNumRetrans.ToString
         cmbID.SelectedIndex = gbytID - 1
         nUDVarredura.Value = CDec(gsngMonitorPeriod)
     End Sub

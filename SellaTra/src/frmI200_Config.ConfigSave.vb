@@ -484,7 +484,7 @@ erro:
             End If
 
             ' The equipment name becomes part of the table name, giving [name_Config].
-            strQuery = "SELECT * FROM [" & CStr(StrNomeEqui) & "_Config] WHERE Mnemonico = '" & CStr(strItemLinIn) & "' ;"
+            strQuery = "SELECT * FROM [" & StrNomeEqui & "_Config] WHERE Mnemonico = '" & strItemLinIn & "' ;"
 
             sngValLin = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strQuery, "Mnemonico")
             ' A result of -1 is treated as no stored value, and the cell shows 0.
@@ -522,7 +522,7 @@ erro:
                 strItemLinOut = "LIN_OUT_" & CStr(intContLinIn)
             End If
 
-            strQuery = "SELECT * FROM [" & CStr(StrNomeEqui) & "_Config] WHERE Mnemonico = '" & CStr(strItemLinOut) & "' ;"
+            strQuery = "SELECT * FROM [" & StrNomeEqui & "_Config] WHERE Mnemonico = '" & strItemLinOut & "' ;"
 
             sngValLin = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strQuery, "Mnemonico")
 
@@ -553,7 +553,7 @@ erro:
         AddHandler dgViewLin.CellValueChanged, AddressOf dgViewLin_CellValueChanged1
 
         ' CRTLIN left unchanged if no value is found, otherwise any nonzero value checks the box.
-        strQuery = "SELECT * FROM [" & CStr(StrNomeEqui) & "_Config] WHERE Mnemonico = 'CRTLIN' ;"
+        strQuery = "SELECT * FROM [" & StrNomeEqui & "_Config] WHERE Mnemonico = 'CRTLIN' ;"
         sngValLin = MDBFunSng_GetValueFromConfig(gstrAppPathDB & "Trab.mdb", strQuery, "Mnemonico")
 
         If sngValLin <> -1 Then
@@ -608,7 +608,7 @@ erro:
                 sngVal = sngValAux
             End If
 
-            If MDBFunInt_UpdateConfigI200(CStr(strItemLin), sngVal) <= 0 Then
+            If MDBFunInt_UpdateConfigI200(strItemLin, sngVal) <= 0 Then
                 blnProgSucess = False
                 Exit Function
             End If
@@ -650,7 +650,7 @@ erro:
 
             sngVal = CSng(dgTot.Rows(bytIndice - 1).Cells(3).Value) 'Pegando valor na celula
 
-            If MDBFunInt_UpdateConfigI200(CStr(strItemTot), sngVal) <= 0 Then
+            If MDBFunInt_UpdateConfigI200(strItemTot, sngVal) <= 0 Then
                 blnProgSucess = False
                 Exit Function
             End If

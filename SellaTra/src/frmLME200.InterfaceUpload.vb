@@ -263,7 +263,7 @@ Partial Friend Class frmLME200
 
         rs.Close()
         'Mudou a Tabelas Modbus 20/03/2012
-        Call ModSub_CopiaTabela(strNomeTabelaModbus, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", CStr(strNomeTabelaModbus))
+        Call ModSub_CopiaTabela(strNomeTabelaModbus, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", strNomeTabelaModbus)
 
         Dim nome As String
 
@@ -357,7 +357,7 @@ Partial Friend Class frmLME200
 
                 'Copia tabelas do DL200 para Trab.mdb
                 Call ModSub_CopiaTabela(strNomeTabelaComm, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", strNomeTabelaComm)
-                Call ModSub_CopiaTabela(strNomeTabelaConfig, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", CStr(strNomeTabelaConfig))
+                Call ModSub_CopiaTabela(strNomeTabelaConfig, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", strNomeTabelaConfig)
 
                 tspCalendarTime = New Global.System.TimeSpan(5, 0, 0) ' AS REGRAS COMEÇAM COM 5 HORAS DE DURAÇÃO
                 For cntRegras = 1 To 4
@@ -385,7 +385,7 @@ Partial Friend Class frmLME200
         For cntRegras = 1 To 2
             Dim nome As String = ""
             If cntRegras = 1 Then nome = "TelaControleDef" Else nome = "TelasDef"
-            Call ModSub_CopiaTabela(nome, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", CStr(nome))
+            Call ModSub_CopiaTabela(nome, gdbConst, gdbTrab, gstrAppPathDB, "Trab.mdb", nome)
         Next
 
 

@@ -117,7 +117,7 @@ Partial Public Class frmMain
                             ' A value outside 0.01 to 10 keeps the previous period. The result is
                             ' then clamped to 0.1 to 5, e.g. 0.05 becomes 0.1 (100 ms) and 7
                             ' becomes 5 (5000 ms).
-                            If Trim(Mid(CStr(strLine), lngTam + 1)) >= 0.01 And Trim(Mid(CStr(strLine), lngTam + 1)) <= 10 Then
+                            If Trim(Mid(strLine, lngTam + 1)) >= 0.01 And Trim(Mid(strLine, lngTam + 1)) <= 10 Then
                                 gsngMonitorPeriod = Trim(Mid((strLine), lngTam + 1))
                             End If
                             If gsngMonitorPeriod < 0.1 Then
@@ -132,71 +132,71 @@ Partial Public Class frmMain
                                 .Enabled = False
                             End With
                         Case "File History Path 0"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryPath(0) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryPath(0) = Trim(Mid(strLine, lngTam + 1))
                             End If
                         Case "File History Name 0"
                             ' The menu label is built only when the Name key is read. The Path key
                             ' for the same slot must therefore come earlier in the file, or the
                             ' label is skipped.
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryName(0) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryName(0) = Trim(Mid(strLine, lngTam + 1))
                                 If Len(gstrFileHistoryPath(0) & gstrFileHistoryName(0)) <> 0 Then ' the path part is empty where paths have no \ (Mono)
                                     ' Up to 23 characters are shown in full. Longer entries show
                                     ' the first 3 characters of the path, "..." and the last 20 of
                                     ' path plus name, for 26 characters in total.
                                     If Len(gstrFileHistoryPath(0) & gstrFileHistoryName(0)) <= 23 Then
-                                        mnuHistoryFilePath0.Text = CStr(gstrFileHistoryPath(0) & gstrFileHistoryName(0))
+                                        mnuHistoryFilePath0.Text = gstrFileHistoryPath(0) & gstrFileHistoryName(0)
                                     Else
-                                        mnuHistoryFilePath0.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(0), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(0) & gstrFileHistoryName(0)), 20))
+                                        mnuHistoryFilePath0.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(0), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(0) & gstrFileHistoryName(0)), 20)
                                     End If
                                     mnuHistoryFilePath0.Visible = True
                                 End If
                             End If
                         Case "File History Path 1"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryPath(1) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryPath(1) = Trim(Mid(strLine, lngTam + 1))
                             End If
                         Case "File History Name 1"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryName(1) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryName(1) = Trim(Mid(strLine, lngTam + 1))
                                 If Len(gstrFileHistoryPath(1) & gstrFileHistoryName(1)) <> 0 Then
                                     If Len(gstrFileHistoryPath(1) & gstrFileHistoryName(1)) <= 23 Then
-                                        mnuHistoryFilePath1.Text = CStr(gstrFileHistoryPath(1) & gstrFileHistoryName(1))
+                                        mnuHistoryFilePath1.Text = gstrFileHistoryPath(1) & gstrFileHistoryName(1)
                                     Else
-                                        mnuHistoryFilePath1.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(1), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(1) & gstrFileHistoryName(1)), 20))
+                                        mnuHistoryFilePath1.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(1), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(1) & gstrFileHistoryName(1)), 20)
                                     End If
                                     mnuHistoryFilePath1.Visible = True
                                 End If
                             End If
                         Case "File History Path 2"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryPath(2) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryPath(2) = Trim(Mid(strLine, lngTam + 1))
                             End If
                         Case "File History Name 2"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryName(2) = Trim(Mid(CStr(strLine), lngTam + 1))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryName(2) = Trim(Mid(strLine, lngTam + 1))
                                 If Len(gstrFileHistoryPath(2) & gstrFileHistoryName(2)) <> 0 Then
                                     If Len(gstrFileHistoryPath(2) & gstrFileHistoryName(2)) <= 23 Then
                                         mnuHistoryFilePath2.Text = gstrFileHistoryPath(2) & gstrFileHistoryName(2)
                                     Else
-                                        mnuHistoryFilePath2.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(2), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(2) & gstrFileHistoryName(2)), 20))
+                                        mnuHistoryFilePath2.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(2), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(2) & gstrFileHistoryName(2)), 20)
                                     End If
                                     mnuHistoryFilePath2.Visible = True
                                 End If
                             End If
                         Case "File History Path 3"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryPath(3) = CStr(Trim(Mid(CStr(strLine), lngTam + 1)))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryPath(3) = Trim(Mid(strLine, lngTam + 1))
                             End If
                         Case "File History Name 3"
-                            If Len(Trim(Mid(CStr(strLine), lngTam + 1))) Then
-                                gstrFileHistoryName(3) = CStr(Trim(Mid(CStr(strLine), lngTam + 1)))
+                            If Len(Trim(Mid(strLine, lngTam + 1))) Then
+                                gstrFileHistoryName(3) = Trim(Mid(strLine, lngTam + 1))
                                 If Len(gstrFileHistoryPath(3) & gstrFileHistoryName(3)) <> 0 Then
                                     If Len(gstrFileHistoryPath(3) & gstrFileHistoryName(3)) <= 23 Then
-                                        mnuHistoryFilePath3.Text = CStr(gstrFileHistoryPath(3) & gstrFileHistoryName(3))
+                                        mnuHistoryFilePath3.Text = gstrFileHistoryPath(3) & gstrFileHistoryName(3)
                                     Else
-                                        mnuHistoryFilePath3.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(3), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(3) & gstrFileHistoryName(3)), 20))
+                                        mnuHistoryFilePath3.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(3), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(3) & gstrFileHistoryName(3)), 20)
                                     End If
                                     mnuHistoryFilePath3.Visible = True
                                 End If
@@ -287,24 +287,24 @@ Partial Public Class frmMain
                                 If Len(gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)) <= 23 Then
                                     Select Case intCont
                                         Case 0
-                                            mnuHistoryFilePath0.Text = CStr(gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont))
+                                            mnuHistoryFilePath0.Text = gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)
                                         Case 1
-                                            mnuHistoryFilePath1.Text = CStr(gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont))
+                                            mnuHistoryFilePath1.Text = gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)
                                         Case 2
-                                            mnuHistoryFilePath2.Text = CStr(gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont))
+                                            mnuHistoryFilePath2.Text = gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)
                                         Case 3
-                                            mnuHistoryFilePath3.Text = CStr(gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont))
+                                            mnuHistoryFilePath3.Text = gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)
                                     End Select
                                 Else
                                     Select Case intCont
                                         Case 0
-                                            mnuHistoryFilePath0.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20))
+                                            mnuHistoryFilePath0.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20)
                                         Case 1
-                                            mnuHistoryFilePath1.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20))
+                                            mnuHistoryFilePath1.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20)
                                         Case 2
-                                            mnuHistoryFilePath2.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20))
+                                            mnuHistoryFilePath2.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20)
                                         Case 3
-                                            mnuHistoryFilePath3.Text = CStr(Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20))
+                                            mnuHistoryFilePath3.Text = Microsoft.VisualBasic.Left(gstrFileHistoryPath(intCont), 3) & "..." & Microsoft.VisualBasic.Right((gstrFileHistoryPath(intCont) & gstrFileHistoryName(intCont)), 20)
                                     End Select
                                 End If
                             Next

@@ -1782,7 +1782,7 @@ LiberaRecursos:
 
         ' Only a press and release on the plot grid form a zoom. A click anywhere else cancels a
         ' pending zoom.
-        If CStr(e.SenderType.ToString()) = "GraphicsServer.GSNet.Charting.Grid" Then
+        If e.SenderType.ToString() = "GraphicsServer.GSNet.Charting.Grid" Then
             If e.ButtonState = GraphicsServer.GSNet.Charting.ButtonState.Down Then
                 MouseStartPos.X = e.ChartPoint.X
                 MouseStartPos.Y = e.ChartPoint.Y
@@ -1823,7 +1823,7 @@ LiberaRecursos:
         currentMousePos.X = e.ChartPoint.X
         currentMousePos.Y = e.ChartPoint.Y
 
-        If CStr(e.SenderType.ToString()) = "GraphicsServer.GSNet.Charting.Grid" Then
+        If e.SenderType.ToString() = "GraphicsServer.GSNet.Charting.Grid" Then
 
             If sender.Equals(Me.VbChartWin1) = True Then
                 ' Each move first erases the previous frame by redrawing it, then draws the new

@@ -1478,7 +1478,7 @@ LiberaRecursos:
 
                 Dim rst As DAO.Recordset
 
-                rst = conn.OpenRecordset(CStr(StrSql), RecordsetTypeEnum.dbOpenDynaset)
+                rst = conn.OpenRecordset(StrSql, RecordsetTypeEnum.dbOpenDynaset)
                 If Not rst.EOF Then
 
                     While Not rst.EOF
