@@ -686,7 +686,7 @@ Partial Module Mod_Comm
             ' The elapsed time is written back only when a non-Nothing value was passed in.
             If Not IsNothing(pvarTotalTime) Then
                 'Altera variável passada somente se parâmetro foi usado ?
-                pvarTotalTime = CInt(plngTotMS)
+                pvarTotalTime = plngTotMS
             End If
         End With
 

@@ -549,7 +549,7 @@ Module Mod_I210
             Application.DoEvents()
 
             strStr2Send = ""
-            intValorTxt = CInt(Asc(Mid(strBufferVal(j), 1, 1)) * 256 + Asc(Mid(strBufferVal(j), 2, 1)))
+            intValorTxt = Asc(Mid(strBufferVal(j), 1, 1)) * 256 + Asc(Mid(strBufferVal(j), 2, 1))
             ' The register count is half the string length minus the address pair. For example, 8
             ' characters give 8 / 2 - 1 = 3 registers.
             intBytes = CInt(Len(strBufferVal(j)) / 2 - 1)

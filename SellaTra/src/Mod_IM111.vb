@@ -282,7 +282,7 @@ Module Mod_IM111
         blnDownOk = FunBlnSendGenericCmd03(CInt(strOffSet), 1, strBuffer)
         ' Bytes 4 and 5 of the reply form one big-endian register. Example: 0x01 and 0x2C give
         ' 300.
-        intRes = CInt(Asc(Mid(strBuffer, 4, 1)) * &H100 + Asc(Mid(strBuffer, 5, 1)))
+        intRes = Asc(Mid(strBuffer, 4, 1)) * &H100 + Asc(Mid(strBuffer, 5, 1))
         intRes = MDBFunInt_UpdateConfigIM111("LOCKEY", intRes)
         If intRes <= 0 Then
             blnDownOk = False

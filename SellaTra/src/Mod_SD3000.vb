@@ -599,7 +599,7 @@ Module Mod_SD3000
                                 If Asc(Mid(strMensagem, 2, 1)) <> &H90 Then
                                     Exit For
                                 ElseIf Asc(Mid(strMensagem, 2, 1)) = &H90 Then
-                                    If intID = CInt(intCfgFerro) Then
+                                    If intID = intCfgFerro Then
                                         If Asc(Mid(strMensagem, 3, 1)) = 6 Then
                                             MsgBox("Não é possível validar a alteração, pois a configuração esta sendo editada por outro usuário.", vbInformation + vbOKOnly)
                                         Else

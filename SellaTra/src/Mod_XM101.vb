@@ -247,7 +247,7 @@ Module Mod_XM101
             Call sub_RxTxImg(False)
 
             intcont += 1
-            Call Sub_UpdatePrgBar(CInt(intcont), False)
+            Call Sub_UpdatePrgBar(intcont, False)
             frmMain.sbStatusBar_Panel3.Value = intcont
 
             'Offset
@@ -414,7 +414,7 @@ Module Mod_XM101
         Call Sub_FechaRecordset(rstRecord)
 
         intcont += 1
-        Call Sub_UpdatePrgBar((CInt(intcont)), False)
+        Call Sub_UpdatePrgBar((intcont), False)
         frmMain.sbStatusBar_Panel3.Value = intcont
 
         '<-------- Manda comando para update

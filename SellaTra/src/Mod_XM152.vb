@@ -583,7 +583,7 @@ Module Mod_XM152
 
         ' With a non-negative minor number, this holds for any major version of 1 or more. Those
         ' devices take the name as a 0x10 write to register 0xAAAA.
-        If CType(mgstrFWVersion1, Integer) > 1 Or (CType(mgstrFWVersion1, Integer) = 1 And CType(mgstrFWVersion2, Integer) >= 0) Then
+        If mgstrFWVersion1 > 1 Or (mgstrFWVersion1 = 1 And mgstrFWVersion2 >= 0) Then
 
             ' The register count is half the name length and the byte count is the full length.
             ' For example, a 10-char name gives 5 registers and a byte count of 10.

@@ -1318,7 +1318,7 @@ L0:
 
         Lsb1 = Lsb1 * &H100
 
-        sng = CInt(Lsb1) Or Msb1
+        sng = Lsb1 Or Msb1
 
         '--------
         ' Update o Texto Indicativo 1 e 2
@@ -1334,7 +1334,7 @@ L0:
 
         lsb2 = lsb2 * &H100
 
-        sngSibla = CInt(lsb2) Or msb2
+        sngSibla = lsb2 Or msb2
 
         '--------
         ' Update o Texto Indicativo 3 e 4
@@ -1352,7 +1352,7 @@ L0:
 
         Lsb3 = Lsb3 * &H100
 
-        sng = CInt(Lsb3) Or Msb3
+        sng = Lsb3 Or Msb3
 
         '--------
         ' Update o Texto Indicativo 5
@@ -1529,7 +1529,7 @@ L0:
                 '-------------------------------------
 
 
-                Select Case CInt(cmbPontoDecimal.SelectedIndex)
+                Select Case cmbPontoDecimal.SelectedIndex
                     ' Each decimal place shrinks the limits tenfold so the raw value stays within
                     ' ±30000. With two places the limit is ±300, and 300.00 * 100 = 30000.
                     ' sngRangeIndicMax is the matching divisor for the table values.

@@ -52,7 +52,7 @@ Partial Public Class frmI200_Config
 
         ' Salvando indicação do Off
 
-        sngValueFloat = System.Math.Round(nUpDowOffSet.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowOffSet.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             ' Negative values are stored as a 16-bit two's complement word, so -25 is written as
             ' 65511. The same rule applies to every signed field below, and the grid reader turns
@@ -64,7 +64,7 @@ Partial Public Class frmI200_Config
 
         ' Salvando indicação de Ind. Maximo
 
-        sngValueFloat = System.Math.Round(nUpDowIndMax.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowIndMax.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -73,7 +73,7 @@ Partial Public Class frmI200_Config
 
         ' Salvando indicação de Ind. Minimo
 
-        sngValueFloat = System.Math.Round(nUpDowIndMin.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowIndMin.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -106,7 +106,7 @@ Partial Public Class frmI200_Config
         ' Salvando histerese  ------------------------------------------------------------------------------------------------------------------
 
         ' Salvando histerese 1
-        sngValueFloat = System.Math.Round(nUpDowHisterese1.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowHisterese1.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -114,7 +114,7 @@ Partial Public Class frmI200_Config
         If MDBFunInt_UpdateConfigI200("H101", sngValueFloat) <= 0 Then blnProgSucess = False
 
         'Salvando histerese 2
-        sngValueFloat = System.Math.Round(nUpDowHisterese2.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowHisterese2.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -124,7 +124,7 @@ Partial Public Class frmI200_Config
         ' Salvando Tempo de Espera ------------------------------------------------------------------------------------------------------------
 
         ' Salvando Tempo de espera 1
-        sngValueFloat = System.Math.Round(nUpDowTEspera1.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowTEspera1.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -132,7 +132,7 @@ Partial Public Class frmI200_Config
         If MDBFunInt_UpdateConfigI200("T101", sngValueFloat) <= 0 Then blnProgSucess = False
 
         ' Salvando Tempo de espera 2
-        sngValueFloat = System.Math.Round(nUpDowTEspera2.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowTEspera2.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -143,7 +143,7 @@ Partial Public Class frmI200_Config
 
         ' Salvando SetPoint 1
 
-        sngValueFloat = System.Math.Round(nUpDowSetPoint1.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowSetPoint1.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -151,7 +151,7 @@ Partial Public Class frmI200_Config
         If MDBFunInt_UpdateConfigI200("S101", sngValueFloat) <= 0 Then blnProgSucess = False
 
         ' Salvando SetPoint 2
-        sngValueFloat = System.Math.Round(nUpDowSetPoint2.Value, CInt(bytPntDecimal))
+        sngValueFloat = System.Math.Round(nUpDowSetPoint2.Value, bytPntDecimal)
         If sngValueFloat < 0 Then
             sngValueFloat = 65536 - (sngValueFloat * -1)
         End If
@@ -503,7 +503,7 @@ erro:
 
                 End If
 
-                sngValLin = System.Math.Round(sngValLin, CInt(fintPDecimal))
+                sngValLin = System.Math.Round(sngValLin, fintPDecimal)
 
             Else
                 sngValLin = 0
@@ -540,7 +540,7 @@ erro:
 
                 End If
 
-                sngValLin = System.Math.Round(sngValLin, CInt(fintPDecimal))
+                sngValLin = System.Math.Round(sngValLin, fintPDecimal)
 
             Else
                 sngValLin = 0

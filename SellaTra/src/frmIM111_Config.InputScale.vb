@@ -874,16 +874,16 @@ Partial Public Class frmIM111_Config
             ' RTTYP packs both combos: the range is the value divided by two and the reference is
             ' the remainder, so 2 gives range 1, reference 0. Values outside 0 to 3 leave both at
             ' 0.
-            If CInt(fSngValue) = 0 Then
+            If fSngValue = 0 Then
                 IntAuxRange = 0
                 IntAuxRef = 0
-            ElseIf CInt(fSngValue) = 1 Then
+            ElseIf fSngValue = 1 Then
                 IntAuxRange = 0
                 IntAuxRef = 1
-            ElseIf CInt(fSngValue) = 2 Then
+            ElseIf fSngValue = 2 Then
                 IntAuxRange = 1
                 IntAuxRef = 0
-            ElseIf CInt(fSngValue) = 3 Then
+            ElseIf fSngValue = 3 Then
                 IntAuxRange = 1
                 IntAuxRef = 1
             End If
@@ -932,16 +932,16 @@ Partial Public Class frmIM111_Config
         '-----------------------------------------------------------
         If Me.cmbTRReferencia.Focused = True Then
             ' Same RTTYP mapping as in cmbTRFaixa_SelectedIndexChanged.
-            If CInt(intTRTYP) = 0 Then
+            If intTRTYP = 0 Then
                 IntAuxRange = 0
                 IntAuxRef = 0
-            ElseIf CInt(intTRTYP) = 1 Then
+            ElseIf intTRTYP = 1 Then
                 IntAuxRange = 0
                 IntAuxRef = 1
-            ElseIf CInt(intTRTYP) = 2 Then
+            ElseIf intTRTYP = 2 Then
                 IntAuxRange = 1
                 IntAuxRef = 0
-            ElseIf CInt(intTRTYP) = 3 Then
+            ElseIf intTRTYP = 3 Then
                 IntAuxRange = 1
                 IntAuxRef = 1
             End If

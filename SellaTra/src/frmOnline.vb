@@ -296,7 +296,7 @@ Public Class frmOnline
                 End If
 
                 ' Index to port number, e.g. "Com3" is index 2, giving "3".
-                gstrNumPortaCom = (CInt(cmbPort.SelectedIndex + 1)).ToString
+                gstrNumPortaCom = (cmbPort.SelectedIndex + 1).ToString
                 gstrBaudRate = cmbBaudRate.SelectedItem.ToString
                 blnResp = False
                 strPortaSerial = Nothing
@@ -786,7 +786,7 @@ Public Class frmOnline
                                     intIDvers = Asc(Mid(strRXBuffer, 10, 1)) * 256 + Asc(Mid(strRXBuffer, 11, 1))
                                     ' A True blnResp from SubReadComd51 skips the row for this
                                     ' address.
-                                    SubReadComd51(CInt(intInter), strDevice, strNumSerie, intID, blnResp, strFirmwareVersion, CShort(bytByte))
+                                    SubReadComd51(intInter, strDevice, strNumSerie, intID, blnResp, strFirmwareVersion, CShort(bytByte))
 
                                     If blnResp Then Exit For
 
@@ -1424,7 +1424,7 @@ Public Class frmOnline
     End Sub
     Private Sub cmbPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPort.SelectedIndexChanged
         ' Keeps gstrNumPortaCom in step with the list, index + 1.
-        gstrNumPortaCom = (CInt(cmbPort.SelectedIndex + 1)).ToString
+        gstrNumPortaCom = (cmbPort.SelectedIndex + 1).ToString
     End Sub
     Private Sub cmbBaudRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBaudRate.SelectedIndexChanged
         gstrBaudRate = cmbBaudRate.SelectedItem.ToString

@@ -255,7 +255,7 @@ Partial Public Class frmPSM750
             ' bytes, then the value high and low bytes. For example, offset 300 and value 1000
             ' give bytes 1, 44 and 3, 232. Both halves stay within 0-255 only while the offset and
             ' the value lie in 0-65535.
-            StrAux = Chr(gbytID) & Chr(&H6) & Chr(CInt(Offset) \ 256) & Chr(CInt(Offset) Mod 256) & _
+            StrAux = Chr(gbytID) & Chr(&H6) & Chr(Offset \ 256) & Chr(Offset Mod 256) & _
                 Chr(CLng(nUDZerosAna.Value) \ 256) & Chr(CInt(nUDZerosAna.Value Mod 256))
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
@@ -338,7 +338,7 @@ Partial Public Class frmPSM750
 
             ' This uses the same six-byte layout as the zero write. Only the mnemonic and the
             ' command index differ, so keep the two handlers in step.
-            StrAux = Chr(gbytID) & Chr(&H6) & Chr(CInt(Offset) \ 256) & Chr(CInt(Offset) Mod 256) & _
+            StrAux = Chr(gbytID) & Chr(&H6) & Chr(Offset \ 256) & Chr(Offset Mod 256) & _
                 Chr(CLng(nUDSpansAna.Value) \ 256) & Chr(CInt(nUDSpansAna.Value Mod 256))
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000

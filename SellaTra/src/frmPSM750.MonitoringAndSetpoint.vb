@@ -172,11 +172,11 @@ Partial Public Class frmPSM750
                             ' 131 is function 3 with its high bit set, which is the Modbus
                             ' exception reply. Byte 3 then holds the exception code shown to the
                             ' user.
-                            If CInt(Asc(Mid(strRecMSGModbus, 2, 1))) <> 131 Then
+                            If Asc(Mid(strRecMSGModbus, 2, 1)) <> 131 Then
                                 lngReadValue = (lngK - 1) * 100
                                 ' Byte 3 is the byte count. Only that many data bytes after the
                                 ' header are kept, which drops the trailing CRC.
-                                lngContCol = CInt(Asc(Mid(strRecMSGModbus, 3, 1)))
+                                lngContCol = Asc(Mid(strRecMSGModbus, 3, 1))
                                 strRecMSGModbus = Mid(strRecMSGModbus, 4, lngContCol)
                                 ' This is the offset of the last register in this reply. Packet 2
                                 ' with a byte count of 200 covers offsets 100 through 199.
@@ -196,7 +196,7 @@ Partial Public Class frmPSM750
                                         If Len(strRecMSGModbus) >= 2 Then
                                             ' Registers arrive high byte first, so bytes 0x01 0x2C
                                             ' give 1 * 256 + 44 = 300.
-                                            lngAdTab = (CInt((Asc(Mid(strRecMSGModbus, lngContRecByte, 1)))) * 256) + ((CInt(Asc(Mid(strRecMSGModbus, lngContRecByte + 1, 1)))))
+                                            lngAdTab = ((Asc(Mid(strRecMSGModbus, lngContRecByte, 1))) * 256) + ((Asc(Mid(strRecMSGModbus, lngContRecByte + 1, 1))))
                                             ' A set top bit means a negative 16-bit value: 0xFF38
                                             ' = 65336 becomes -(65536 - 65336) = -200.
                                             If ((lngAdTab And 32768) <> 0) Then

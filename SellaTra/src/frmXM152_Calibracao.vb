@@ -538,10 +538,10 @@ ErroHandler:
                     If Asc(Mid$(strBufferIn, 2, 1)) <> &HC0 Then
                         ' Bytes 6 and 7 form an unsigned big-endian 16-bit value from 0 to 65535.
                         ' For example, bytes &H01 and &H2C give 1*256 + 44 = 300.
-                        pintBufferIn = CInt(Asc(Mid$(strBufferIn, 6, 1)) * 256) + CInt(Asc(Mid$(strBufferIn, 7, 1)))
+                        pintBufferIn = Asc(Mid$(strBufferIn, 6, 1)) * 256 + Asc(Mid$(strBufferIn, 7, 1))
                         ' Bytes 8 and 9 form the AD reading, with the same high-byte-first order
                         ' as the value above.
-                        pintBufferInAD = CInt(Asc(Mid$(strBufferIn, 8, 1)) * 256) + CInt(Asc(Mid$(strBufferIn, 9, 1)))
+                        pintBufferInAD = Asc(Mid$(strBufferIn, 8, 1)) * 256 + Asc(Mid$(strBufferIn, 9, 1))
                         Exit For
                     ElseIf Asc(Mid$(strBufferIn, 2, 1)) = &HC0 Then
                         Application.UseWaitCursor = False

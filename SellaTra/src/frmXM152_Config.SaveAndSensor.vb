@@ -60,7 +60,7 @@ Partial Public Class frmXM152_Config
             ' Rounds to as many decimals as the channel's decimal-point index, so that combo must
             ' have a selection; a SelectedIndex of -1 makes Math.Round throw. The value itself is
             ' not scaled: 12.34 with index 1 is stored as 12.3.
-            sngdiv = System.Math.Round(fnUpDowOffSet(intCont3).Value, CType(fcmbPontoDecimal(intCont3).SelectedIndex, Integer))
+            sngdiv = System.Math.Round(fnUpDowOffSet(intCont3).Value, fcmbPontoDecimal(intCont3).SelectedIndex)
             ' Negative values are stored as 16-bit two's complement: -5 becomes 65536 - 5 = 65531.
             ' The same conversion is repeated for limits, burn-out values, hysteresis, delay and
             ' setpoint.
@@ -70,14 +70,14 @@ Partial Public Class frmXM152_Config
         Next
 
         For intCont4 = 0 To fnUpDowIndMax.GetUpperBound(0)
-            sngdiv = System.Math.Round(fnUpDowIndMax(intCont4).Value, CType(fcmbPontoDecimal(intCont4).SelectedIndex, Integer))
+            sngdiv = System.Math.Round(fnUpDowIndMax(intCont4).Value, fcmbPontoDecimal(intCont4).SelectedIndex)
             If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
             i = MDBFunInt_UpdateConfigXM152("ENH" & intCont4, sngdiv)
             If i <= 0 Then FunBlnSalvarConfigDB_XM152 = False
         Next
 
         For intCont5 = 0 To fnUpDowIndMin.GetUpperBound(0)
-            sngdiv = System.Math.Round(fnUpDowIndMin(intCont5).Value, CType(fcmbPontoDecimal(intCont5).SelectedIndex, Integer))
+            sngdiv = System.Math.Round(fnUpDowIndMin(intCont5).Value, fcmbPontoDecimal(intCont5).SelectedIndex)
             If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
             i = MDBFunInt_UpdateConfigXM152("ENL" & intCont5, sngdiv)
             If i <= 0 Then FunBlnSalvarConfigDB_XM152 = False
@@ -91,14 +91,14 @@ Partial Public Class frmXM152_Config
         Next
 
         For intCont2 = 0 To fnUpDowBOLow.GetUpperBound(0)
-            sngdiv = System.Math.Round(fnUpDowBOLow(intCont2).Value, CType(fcmbPontoDecimal(intCont2).SelectedIndex, Integer))
+            sngdiv = System.Math.Round(fnUpDowBOLow(intCont2).Value, fcmbPontoDecimal(intCont2).SelectedIndex)
             If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
             i = MDBFunInt_UpdateConfigXM152("BOLW" & intCont2, sngdiv)
             If i <= 0 Then FunBlnSalvarConfigDB_XM152 = False
         Next
 
         For intCont3 = 0 To fnUpDowBOHigh.GetUpperBound(0)
-            sngdiv = System.Math.Round(fnUpDowBOHigh(intCont3).Value, CType(fcmbPontoDecimal(intCont3).SelectedIndex, Integer))
+            sngdiv = System.Math.Round(fnUpDowBOHigh(intCont3).Value, fcmbPontoDecimal(intCont3).SelectedIndex)
             If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
             i = MDBFunInt_UpdateConfigXM152("BOHI" & intCont3, sngdiv)
             If i <= 0 Then FunBlnSalvarConfigDB_XM152 = False
@@ -119,7 +119,7 @@ Partial Public Class frmXM152_Config
 
         For intCont3 = 0 To fUpDowHisterese.GetUpperBound(1)
             For intCont4 = 1 To fUpDowHisterese.GetUpperBound(0)
-                sngdiv = System.Math.Round(fUpDowHisterese(intCont4, intCont3).Value, CType(fcmbPontoDecimal(intCont3).SelectedIndex, Integer))
+                sngdiv = System.Math.Round(fUpDowHisterese(intCont4, intCont3).Value, fcmbPontoDecimal(intCont3).SelectedIndex)
                 If intCont4 = 1 And intCont3 = 4 Then intCont4 = 1
                 If sngdiv < 0 Then
                     sngdiv = 65536 - sngdiv * -1
@@ -132,7 +132,7 @@ Partial Public Class frmXM152_Config
 
         For intCont5 = 0 To fUpDowTEspera1.GetUpperBound(1)
             For intCont6 = 1 To fUpDowTEspera1.GetUpperBound(0)
-                sngdiv = System.Math.Round(fUpDowTEspera1(intCont6, intCont5).Value, CType(fcmbPontoDecimal(intCont5).SelectedIndex, Integer))
+                sngdiv = System.Math.Round(fUpDowTEspera1(intCont6, intCont5).Value, fcmbPontoDecimal(intCont5).SelectedIndex)
                 If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
                 i = MDBFunInt_UpdateConfigXM152("TAL" & intCont6 & "C" & intCont5, sngdiv)
                 If i <= 0 Then FunBlnSalvarConfigDB_XM152 = False
@@ -142,7 +142,7 @@ Partial Public Class frmXM152_Config
 
         For intCont1 = 0 To fUpDowSetPoint.GetUpperBound(1)
             For intCont2 = 1 To fUpDowSetPoint.GetUpperBound(0)
-                sngdiv = System.Math.Round(fUpDowSetPoint(intCont2, intCont1).Value, CType(fcmbPontoDecimal(intCont1).SelectedIndex, Integer))
+                sngdiv = System.Math.Round(fUpDowSetPoint(intCont2, intCont1).Value, fcmbPontoDecimal(intCont1).SelectedIndex)
                 If intCont2 = 1 And intCont1 = 4 Then intCont2 = 1
                 If sngdiv < 0 Then sngdiv = 65536 - sngdiv * -1
                 i = MDBFunInt_UpdateConfigXM152("SPAL" & intCont2 & "C" & intCont1, sngdiv)

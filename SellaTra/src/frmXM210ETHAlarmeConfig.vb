@@ -759,7 +759,7 @@ FailingForAlarmReport:
                 intAlarme_1 = 0
             End If
 
-            If CInt(Alarme_1) <> intAlarme_1 Then
+            If Alarme_1 <> intAlarme_1 Then
                 ' The modified mark is set only while a configuration file is open or has been
                 ' saved.
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
@@ -777,7 +777,7 @@ FailingForAlarmReport:
                 intAlarme_2 = 0
             End If
 
-            If CInt(Alarme_2) <> intAlarme_2 Then
+            If Alarme_2 <> intAlarme_2 Then
                 If gobjFileStatus.FileOpened Or gobjFileStatus.FileSaved Then
                     frmMain.Sub_IndicarMudanca(True)
                 End If

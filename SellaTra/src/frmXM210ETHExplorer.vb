@@ -457,7 +457,7 @@ Public Class frmXM210ETHExplorer
                         End If
 
 
-                        MnuCopiar.Text = GetStrings(227 + gintLanguage) & ": " & CInt(sintIndexSelectedNode)
+                        MnuCopiar.Text = GetStrings(227 + gintLanguage) & ": " & sintIndexSelectedNode
 
                         ' Paste is enabled only after a copy, because 0 means nothing has been
                         ' copied.
@@ -757,7 +757,7 @@ Public Class frmXM210ETHExplorer
 
         Else
             MnuColar.Enabled = True
-            MnuCopiar.Text = GetStrings(227 + gintLanguage) & ": " & CInt(intCanal)
+            MnuCopiar.Text = GetStrings(227 + gintLanguage) & ": " & intCanal
             fintCanalCopiadoXM210ETH = intCanal
         End If
 
