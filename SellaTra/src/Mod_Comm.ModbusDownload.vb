@@ -231,7 +231,7 @@ Partial Module Mod_Comm
         ' 8, or exactly 2.8 with beta 8 or more. For example, 2.08.07 fails, while 2.08.08 and
         ' 2.09.00 pass. The same test is repeated before the MODR lookup and before the step
         ' count, and all three need to stay alike.
-        If CBool(firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8) Then
+        If firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8 Then
             'Caso firmware seja maior ou igual a '2.08.08'
         Else
             'Deleta Modr caso firmware seja menor que '2.08.08'
@@ -606,7 +606,7 @@ Partial Module Mod_Comm
                                 Call FunGetFirmwareVersion(firmvercor, firmverbra, firmverbet)
                                 ' MODR is looked up only for newer firmware; older firmware had
                                 ' those rows deleted at the start.
-                                If CBool(firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8) Then
+                                If firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8 Then
                                     tmpStrSqlKey = "SELECT * FROM [" & NomeEqui & "_Modbus] WHERE Mnemonico = 'MODR' ;"
                                     Valor = 0
                                     rs = gdbTrab.OpenRecordset(tmpStrSqlKey, DAO.RecordsetTypeEnum.dbOpenDynaset)
@@ -951,7 +951,7 @@ Partial Module Mod_Comm
                                                                     Dim TotInstrucoes As Integer = 0
 
                                                                     Call FunGetFirmwareVersion(firmvercor, firmverbra, firmverbet)
-                                                                    If CBool(firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8) Then
+                                                                    If firmvercor > 2 Or firmvercor = 2 And firmverbra > 8 Or firmvercor = 2 And firmverbra = 8 And firmverbet >= 8 Then
                                                                         ' Older firmware runs 21 steps and never reaches
                                                                         ' step 22, which matches StrBin_RRLO not being built
                                                                         ' for it.
@@ -1007,7 +1007,7 @@ Partial Module Mod_Comm
                                                                             Case 20
                                                                                 strBin_Dado = Chr(gbytID) & CStr(Chr(16)) & strBin_INI
                                                                             Case 21
-                                                                                If CBool(firmvercor > 2 Or firmvercor = 2 And firmverbra >= 7) Then
+                                                                                If firmvercor > 2 Or firmvercor = 2 And firmverbra >= 7 Then
                                                                                     cmdConfig = 16
                                                                                     ' The fixed register address bytes 170, 170 are
                                                                                     ' followed by a register count of Len/2, split high

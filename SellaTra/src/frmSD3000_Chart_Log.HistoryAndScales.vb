@@ -167,7 +167,7 @@ Partial Public Class frmSD3000_Chart_Log
             End If
 
             ' A span under one minute gets a disabled paging view and no scrollbar.
-            m_Chart.Axis(StandardAxis.PrimaryX).PagingView = CType(pagingView, NDateTimeAxisPagingView)
+            m_Chart.Axis(StandardAxis.PrimaryX).PagingView = pagingView
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = pagingView.Enabled
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)

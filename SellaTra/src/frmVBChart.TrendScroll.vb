@@ -487,8 +487,8 @@ Partial Public Class frmVBChart
 				.Grid.AxisY.MaxAxisValueUser = gstrucChart.EsUsVMaxY
 				.Grid.AxisY.MinAxisValueUser = gstrucChart.EsUsVMinY
 				.Grid.AxisY.MajorTickCount = gstrucChart.EsUsDivY
-				.Grid.AxisX.GridLinesOn = CBool(gstrucChart.VerGridX)
-				.Grid.AxisY.GridLinesOn = CBool(gstrucChart.VerGridY)
+				.Grid.AxisX.GridLinesOn = gstrucChart.VerGridX
+				.Grid.AxisY.GridLinesOn = gstrucChart.VerGridY
 				If gstrucChart.PontosJanela > 20 Then
 					.Grid.AxisX.MajorTickCount = 20
 				End If

@@ -348,7 +348,7 @@ Public Class frmXM101_Chart
 
             Dim PagView As NDateTimeAxisPagingView
 
-            If CBool(chkScroll.Checked) Then
+            If chkScroll.Checked Then
 
                 Dim Index As Integer
 

@@ -174,15 +174,15 @@ Partial Public Class frmXM112_Chart
             ' Assigning these pickers can raise their ValueChanged handlers, which call
             ' SubUpdateScalaTempoXFromDateTimePicker and overwrite the dtDataInicial and
             ' dtTimeInicial fields.
-            Me.dtpTimeInicial.Value = CDate(dtpMostraChartPrimeiraDateTime)
-            Me.dtpDataInicial.Value = CDate(dtpMostraChartPrimeiraDateTime)
+            Me.dtpTimeInicial.Value = dtpMostraChartPrimeiraDateTime
+            Me.dtpDataInicial.Value = dtpMostraChartPrimeiraDateTime
 
             ' Last minus the span is the first sample again, so the text box shows the span. Only
             ' its Hours, Minutes and Seconds are used, so 1 day 02:03:04 is shown as 02:03:04.
-            primeiraDataHora = CDate(dtpMostraChartUltimaDateTime) - difHoraMin
+            primeiraDataHora = dtpMostraChartUltimaDateTime - difHoraMin
             lblTimeFinal.Text = Format(dtpMostraChartUltimaDateTime, "HH:mm:ss")
-            Me.dtpTimeFinal.Value = CDate(dtpMostraChartUltimaDateTime)
-            Me.dtpDataFinal.Value = CDate(dtpMostraChartUltimaDateTime)
+            Me.dtpTimeFinal.Value = dtpMostraChartUltimaDateTime
+            Me.dtpDataFinal.Value = dtpMostraChartUltimaDateTime
             Me.MaskedTextBox1.Text = TimeSerial((dtpMostraChartUltimaDateTime - primeiraDataHora).Hours, (dtpMostraChartUltimaDateTime - primeiraDataHora).Minutes, (dtpMostraChartUltimaDateTime - primeiraDataHora).Seconds)
 
             ShowSeriesChart()
