@@ -84,8 +84,8 @@ Partial Public Class frmCommPrm
         ' Começa tentando trocar todos os parâmetros de uma vez
         Mod_Comm.gbytID = CInt(txtAtualIDP1.Text)
         pintNewID = cmbNovoIDP1.SelectedIndex + 1
-        pintNewBaudRate = CInt(cmbNovoBaudRateP1.SelectedIndex)
-        pintNewParidade = CInt(cmbNovoParidadeP1.SelectedIndex)
+        pintNewBaudRate = cmbNovoBaudRateP1.SelectedIndex
+        pintNewParidade = cmbNovoParidadeP1.SelectedIndex
 
         'Analisa cada o equipamento especificado em intID
         Select Case pintID

@@ -54,7 +54,7 @@ Public Class frmLME200_Interfaces
         ' keeps its designer text.
         If Not gstrIP_InterfaceSel = "" Then
             For intRows As Integer = 0 To dgViewInterfaces.Rows.Count - 1
-                If gstrIP_InterfaceSel = CStr(dgViewInterfaces.Rows(intRows).Cells(0).Value.ToString) Then
+                If gstrIP_InterfaceSel = dgViewInterfaces.Rows(intRows).Cells(0).Value.ToString Then
                     fintIndexRow = intRows
                     dgViewInterfaces.Rows(fintIndexRow).Selected = True
                     dgViewInterfaces.CurrentCell = dgViewInterfaces.Rows(fintIndexRow).Cells(0)
