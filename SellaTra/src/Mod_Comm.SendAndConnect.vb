@@ -434,7 +434,6 @@ ErrHandlerTCP:
         Dim pshrSum As Short
         Dim pshrCrcReg3_C001 As Short
         Dim pshrRem As Short
-        Dim pstrNewCRC As String
 
         pshrCrcReg3_C001 = &HFFS 'initialize
         pshrSum = &HFFS       'initialize
@@ -468,9 +467,7 @@ ErrHandlerTCP:
 
         ' The low byte comes first, so the result is always two characters and is appended after
         ' the payload.
-        pstrNewCRC = Chr(pshrSum) & Chr(pshrCrcReg3_C001)
-
-        MCO_Fun0GeraCRC = pstrNewCRC
+        MCO_Fun0GeraCRC = Chr(pshrSum) & Chr(pshrCrcReg3_C001)
     End Function
 
     ''' <summary>
