@@ -102,22 +102,14 @@ Partial Public Class frmMain
                                 ' "Termo_2".
                                 If (Rs_Ctrl.Fields("Tipo").Value = 1) Then
                                     StrCtrlGauName = "Meter_S_"
-                                    ' pDevice is still Nothing after these casts. Only the search
-                                    ' below assigns it, so a name with no matching device leaves
-                                    ' it Nothing.
-                                    pDevice = DirectCast(pDevice, GraphicsServer.GSNet.Widgets.Meter)
                                 ElseIf (Rs_Ctrl.Fields("Tipo").Value = 2) Then
                                     StrCtrlGauName = "Meter_I_"
-                                    pDevice = DirectCast(pDevice, GraphicsServer.GSNet.Widgets.Meter)
                                 ElseIf (Rs_Ctrl.Fields("Tipo").Value = 3) Then
                                     StrCtrlGauName = "Termo_"
-                                    pDevice = DirectCast(pDevice, GraphicsServer.GSNet.Widgets.Thermometer)
                                 ElseIf (Rs_Ctrl.Fields("Tipo").Value = 4) Then
                                     StrCtrlGauName = "Gauge_V_"
-                                    pDevice = DirectCast(pDevice, GraphicsServer.GSNet.Widgets.Gauge)
                                 ElseIf (Rs_Ctrl.Fields("Tipo").Value = 5) Then
                                     StrCtrlGauName = "Stop_"
-                                    pDevice = DirectCast(pDevice, GraphicsServer.GSNet.Widgets.StopLight)
                                 End If
 
                                 Try
