@@ -120,7 +120,7 @@ Public Class ConnectionTests
 
     ' Goes offline (Tools › Online, answered Yes) and closes the configuration windows without saving.
     Public Sub Offline()
-        If gintOnLineStatus And 1 Then Ui.WithDialogs(Sub() P.Main.Sub_GoOnOffLine(), DialogResult.Yes)
+        If gintOnLineStatus And gcstOnlineState Then Ui.WithDialogs(Sub() P.Main.Sub_GoOnOffLine(), DialogResult.Yes)
         Ui.WithDialogs(Sub() P.Main.CloseAllToolStripMenuItem.PerformClick(), DialogResult.No)
         Ui.Pump(300)
     End Sub
@@ -139,7 +139,7 @@ Public Class ConnectionTests
             Msgs.Clear()
             Scan(3, 3, Sub(o) Ui.WithDialogs(Sub() o.cmdUpl.PerformClick(), answer:=AddressOf Note))
             Try
-                Assert.Equal(1, gintOnLineStatus And 1)
+                Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
                 Assert.Equal(1234, Valor("XM101_Modbus", 0))
                 Assert.Equal(7, Valor("XM101_Modbus", 2))
                 Assert.True(MGE_CheckIsFormOpened("frmXM101_Explorer"), String.Join(";", Msgs))
@@ -225,7 +225,7 @@ Public Class ConnectionTests
                 Assert.Equal(CStr(v), m.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "FLTIN").Cells(1).Value.ToString())
             Next
             m.cmdCyclic.PerformClick()
-            Assert.Equal(0, gintOnLineStatus And 2)
+            Assert.Equal(0, gintOnLineStatus And gcstOLMonitoringState)
             ModelJobs.Regs(99, v:=63) ' Ler reads the 100 rows in one block of 100 registers
             m.cmdRead.PerformClick()
             ModelJobs.RunQueue(AddressOf Note)

@@ -67,7 +67,7 @@ Public Class DL200Tests
         Said.Clear()
         Online(Sub(c)
                    Assert.Empty(Said)
-                   Assert.Equal(1, gintOnLineStatus And 1)
+                   Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
                    Assert.StartsWith("DL200 UPLOAD1,1,001,003,005,001", Ask("DL200 UPLOAD1"))
                    Dim r As frmDL200_Config = MyProject.Forms.frmDL200_Config
                    r.nUDREndIni.Value = 4 : r.Close()

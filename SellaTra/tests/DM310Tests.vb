@@ -43,7 +43,7 @@ Public Class DM310Tests
     Public Sub UploadAndOkDownloadWithInstrument()
         Dim of02 = XM210Tests.Addr("DM310_Modbus", "OF02"), s = WorkingFiles("dm310up.lannetor")(0)
         Uploaded(1, "DM310/V1", Sub()
-            Assert.Equal(1, gintOnLineStatus And 1)
+            Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
             Assert.Equal(12.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2")))
             Dim f As frmConfigDM310 = MyProject.Forms.frmConfigDM310
             Assert.Equal(0, f.cmbTipoSensor.SelectedIndex)

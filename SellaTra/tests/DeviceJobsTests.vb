@@ -62,7 +62,7 @@ Public Class DeviceJobsTests
             Assert.Equal(1, o.dgViewScan.Rows.Count)
             Ui.WithDialogs(Sub() o.cmdDwl.PerformClick(), DialogResult.No)
             Ui.Pump(2000)
-            Assert.Equal(1, gintOnLineStatus And 1)
+            Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
             P.Main.sub_GoOffline() : o.Close()
             NewFile(22)
             Assert.Equal(0.0, Cfg("ENGHI"))

@@ -122,7 +122,7 @@ Public Class FileMenuTests
         Assert.Single(Ui.Shown) ' "Função não disponível"
         Click(P.Main.mnuFileOpen, Nothing)
         Assert.Equal("KEEP", ModelJobs.Trab("SELECT TagEquip FROM Equipamento"))
-        gintOnLineStatus = 1
+        gintOnLineStatus = gcstOnlineState
         Try
             Click(P.Main.mnuFileNew)
         Finally

@@ -202,7 +202,7 @@ Public Class I200Tests
             SelectNode("nGrafico")
             Dim ch = MyProject.Forms.frmI200_Chart
             Dlg(Sub() ch.cmdIniciar.PerformClick())
-            Assert.Equal(0, gintOnLineStatus And 4)
+            Assert.Equal(0, gintOnLineStatus And gcstOLTrendState)
             Online(download:=True)
             Regs(0, v:=1234)
             SelectNode("nMonitoringModbus")
@@ -211,7 +211,7 @@ Public Class I200Tests
             Assert.True(t(0) > 0)
             Assert.Equal(1234.0, t(1))
             Assert.DoesNotContain("Error internal!", Said)
-            Assert.Equal(0, gintOnLineStatus And 4)
+            Assert.Equal(0, gintOnLineStatus And gcstOLTrendState)
             Chart(MyProject.Forms.frmI200_Chart, 1234.0)
             CloseFile()
         End Using

@@ -147,7 +147,7 @@ Public Class IM111Tests
             Regs(CInt(Cfg(m & "_Modbus", mn, "Offset")), v:=v)
             Dim k = Said.Count
             Online()
-            Assert.True((gintOnLineStatus And 1) = 1, String.Join(" | ", Said.Skip(k)))
+            Assert.True((gintOnLineStatus And gcstOnlineState) = 1, String.Join(" | ", Said.Skip(k)))
             Assert.Equal(CDbl(v), Cfg(m & "_Config", mn))
         End Sub)
     End Sub

@@ -95,7 +95,7 @@ Public Class LME200Tests
                 Assert.Equal(20, CInt(Trab("SELECT EndInicial FROM DL200_Config WHERE Regra = 2")))
                 Assert.Equal(#5/6/2030#, CDate(Trab("SELECT Data_Inicial FROM DL200_Config WHERE Regra = 1")))
                 Assert.True(ModelJobs.IsOpen("frmDL200_Explorer") And ModelJobs.IsOpen("frmDL200_Comm"))
-                Assert.Equal(1, gintOnLineStatus And 1)
+                Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
             Finally
                 g.Close()
                 ModelJobs.CloseFile()

@@ -414,7 +414,7 @@ Friend NotInheritable Class ModelJobs
     ''' <summary>Offline (Tools › Online answered Yes; forced where that is refused), the windows closed (a frmOnline left open too), File › Close without saving.</summary>
     Public Shared Sub CloseFile()
         GoOffline()
-        If (gintOnLineStatus And 1) <> 0 Then F.frmMain.sub_GoOffline()
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then F.frmMain.sub_GoOffline()
         For Each o In Application.OpenForms.OfType(Of frmOnline).ToList() : o.Close() : Next
         Ui.WithDialogs(Sub() F.frmMain.CloseAllToolStripMenuItem.PerformClick(), DialogResult.No)
         Ui.WithDialogs(Sub() F.frmMain.mnuFileClose.PerformClick(), DialogResult.No)

@@ -36,12 +36,12 @@ Public Class OnlineTests
     <Fact>
     Public Sub OnlineToggleIsQueuedAndGoesOfflineOnlyWhenConfirmed()
         Connected(27, "I210/V1", Sub()
-            Assert.Equal(1, gintOnLineStatus And 1)
+            Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
             ' Answered No: stays online.
             P.Main.MnuGoOnline.PerformClick()
             Assert.Equal(902, Queued())
             RunQueue(Sub(f) f.DialogResult = DialogResult.No)
-            Assert.Equal(1, gintOnLineStatus And 1)
+            Assert.Equal(1, gintOnLineStatus And gcstOnlineState)
             P.Main.MnuGoOnline.PerformClick()
             RunQueue(Sub(f) f.DialogResult = DialogResult.Yes)
             Assert.Equal(0, gintOnLineStatus)

@@ -85,7 +85,7 @@ Public Class PSM750Tests
             Dim t = Trend(MyProject.Forms.frmVBChartPSM750A, Path.GetFullPath("psm750a.his"), "PSM750A_Grafico", "PV", "cmdStart", "cmdStop")
             Assert.True(t(0) > 0)
             Assert.Equal(77.0, t(1))
-            Assert.Equal(0, gintOnLineStatus And 4)
+            Assert.Equal(0, gintOnLineStatus And gcstOLTrendState)
             ' "Prm" with 30 points, then a second run into a new file: the window is reloaded from a run with no rows yet, and rows are still stored.
             Dim ch = MyProject.Forms.frmVBChartPSM750A
             Click(ch.cmdEscUser)

@@ -129,7 +129,7 @@ Public Class ToolsTests
         Assert.False(File.Exists(Path.Combine(Dir, "b.xls")))
         f.cmdSair.PerformClick()
         ' Online the menu is refused.
-        gintOnLineStatus = 1
+        gintOnLineStatus = gcstOnlineState
         Ui.Shown.Clear()
         Ui.WithDialogs(Sub() P.Main.mnuExport.PerformClick())
         gintOnLineStatus = 0
@@ -200,7 +200,7 @@ Public Class ToolsTests
             Assert.Contains(m(1), names) : Assert.Contains(m(2), names)
             CloseAll()
         Next
-        gintOnLineStatus = 1
+        gintOnLineStatus = gcstOnlineState
         P.Main.mnuConfiguracao.PerformClick()
         P.Main.mnuGrafico.PerformClick()
         gintOnLineStatus = 0

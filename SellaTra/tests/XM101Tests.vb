@@ -156,14 +156,14 @@ Public Class XM101Tests
             Dim g = c.dgCalibSaidas
             For Each b In {c.cmdSpanS1AnaTensao, c.cmdSpanS2AnaCorrente}
                 Tap(b)
-                Assert.Equal(64, gintOnLineStatus And 64)
+                Assert.Equal(64, gintOnLineStatus And gcstOLMonitoringCalibration)
                 Ui.Pump(2000)
                 Dim s = If(b Is c.cmdSpanS1AnaTensao, "S1_Tensão", "S2_Corrente")
                 Assert.True(Run(Function() g.Rows.Count > 0 AndAlso CStr(g.Rows(0).Cells(2).Value) = s), s)
             Next
             c.Close()
             GC.Collect() : GC.WaitForPendingFinalizers()
-            Assert.Equal(0, gintOnLineStatus And 64)
+            Assert.Equal(0, gintOnLineStatus And gcstOLMonitoringCalibration)
         End Sub, download:=False)
     End Sub
 
@@ -191,11 +191,11 @@ Public Class XM101Tests
             Regs(MDBFunInt_GetOffsetXM101("MSA1"), v:=2)
             Regs(MDBFunInt_GetOffsetXM101("SR01"), v:=1)
             Tap(st.cmdLeitura)
-            Assert.Equal(32, gintOnLineStatus And 32)
+            Assert.Equal(32, gintOnLineStatus And gcstOLUpdateStatusAlarm)
             Assert.True(Run(Function() st.lblStatusAlarme2.Text = "Ativado" AndAlso st.lblSetReset.Text = "Set"), st.lblStatusAlarme2.Text & st.lblSetReset.Text)
             Assert.Equal("Desativado", st.lblStatusAlarme1.Text)
             Tap(st.cmdLeitura)
-            Assert.Equal(0, gintOnLineStatus And 32)
+            Assert.Equal(0, gintOnLineStatus And gcstOLUpdateStatusAlarm)
         End Sub, download:=False)
     End Sub
 
