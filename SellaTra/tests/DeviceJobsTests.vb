@@ -43,7 +43,7 @@ Public Class DeviceJobsTests
     End Sub
 
     Private Shared Function Scan() As frmOnline
-        gbytTipoConexao = 2 : gstrENIP = "127.0.0.1"
+        gbytTipoConexao = tipoCONEXAO_ETHERNET : gstrENIP = "127.0.0.1"
         Dim o As New frmOnline
         o.Show()
         o.optEndereco.Checked = True : o.nUpDownEndereco.Value = 1

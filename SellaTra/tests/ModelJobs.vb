@@ -63,7 +63,7 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Tools › Online over Ethernet to the instrument on 127.0.0.1:502: scan address 1, then Upload (or Download).</summary>
     Public Shared Sub Online(Optional ByVal download As Boolean = False)
-        gbytTipoConexao = 2 : gstrENIP = "127.0.0.1" : gintENPort = 502
+        gbytTipoConexao = tipoCONEXAO_ETHERNET : gstrENIP = "127.0.0.1" : gintENPort = 502
         Dim o As frmOnline = F.frmOnline
         Ui.WithDialogs(Sub()
                            o.Show()
@@ -339,7 +339,7 @@ Friend NotInheritable Class ModelJobs
 
     ''' <summary>Tools › Online over Ethernet 127.0.0.1:502, answered as a user does: Procurar, then Upload (or Download) of the device found.</summary>
     Public Shared Sub Upload(Optional ByVal download As Boolean = False)
-        gbytTipoConexao = 2
+        gbytTipoConexao = tipoCONEXAO_ETHERNET
         gstrENIP = "127.0.0.1"
         ' A frmOnline an earlier suite showed modeless is left hidden in OpenForms, so WithDialogs would not answer it.
         F.frmOnline = Nothing
