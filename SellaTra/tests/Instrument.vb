@@ -54,7 +54,7 @@ Public Class Instrument
                 If k <= 0 Then Exit Do
                 n += k
             Loop
-            Return r.Skip(6).Take(n - 6).ToArray()
+            Return r.Skip(gcstModbusTCPHeaderSize).Take(n - gcstModbusTCPHeaderSize).ToArray()
         End Using
     End Function
 
