@@ -53,7 +53,7 @@ Public Class DeviceJobsTests
 
     <Fact>
     Public Sub IM111DownloadThenUploadCarriesTheConfigThroughTheInstrument()
-        Using dev As New Instrument(22)
+        Using New Instrument(22)
             NewFile(22)
             Dim c As frmIM111_Config = MyProject.Forms.frmIM111_Config
             c.nUpDowIndMax.Value = 250 : c.nUpDowIndMin.Value = -50
@@ -135,7 +135,7 @@ Public Class DeviceJobsTests
         Assert.Equal("127.0.0.1", gstrENIP)
         Said.Clear()
         Dlg(Sub() c.cmdTesteConexao.PerformClick())
-        Using dev As New Instrument(21, args:="--dl200 6342")
+        Using New Instrument(21, args:="--dl200 6342")
             Dlg(Sub() c.cmdTesteConexao.PerformClick())
         End Using
         Assert.Equal({"Erro comunicação!", "Não foi possível estabelecer conexão.", "Conexão OK!"}, Said)
@@ -144,7 +144,7 @@ Public Class DeviceJobsTests
 
     <Fact>
     Public Sub LME200FindOnLoopbackThenSendChangesTheGatewaySettings()
-        Using dev As New Instrument(16, args:="--udp 4048 --sn 4321")
+        Using New Instrument(16, args:="--udp 4048 --sn 4321")
             P.Main.MnuGateway.PerformClick()
             Dim g As frmLME200 = MyProject.Forms.frmLME200
             Dim i As New frmLME200_Interfaces

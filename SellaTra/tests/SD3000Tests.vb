@@ -27,7 +27,7 @@ Public Class SD3000Tests
     ''' <summary>Online to the instrument playing model (registers a=v of regs set first, then Upload, or File › New of the model and Download or Upload); job runs; offline and File › Close after.</summary>
     Private Shared Sub Online(ByVal model As Integer, ByVal regs As Integer(), ByVal job As Action, Optional ByVal opened As Boolean = False, Optional ByVal download As Boolean = False)
         OnUiThread()
-        Using d As New Instrument(model)
+        Using New Instrument(model)
             Try
                 For i = 0 To regs.Length - 1 Step 2 : ModelJobs.Regs(regs(i), v:=regs(i + 1)) : Next
                 If opened Then ModelJobs.NewFile(model)
@@ -313,7 +313,7 @@ Public Class SD3000Tests
     <Fact>
     Public Sub HabilitaAjustesPasswordThenDACommandsWriteTheInstrument()
         OnUiThread()
-        Using d As New Instrument(19)
+        Using New Instrument(19)
             Try
                 Upload()
                 Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config, n = ModelJobs.Said.Count

@@ -205,7 +205,7 @@ Public Class XM210Tests
     Public Sub EthTrendStartStopAndSaveFigure()
         Dim his = WorkingFiles("XM210ETH.his")(0), jpg = Path.GetFullPath("xm210eth.jpg")
         File.Delete(jpg)
-        Using d As New Instrument(26)
+        Using New Instrument(26)
             NewFile("XM210ETH/V1")
             Try
                 Dim ex As frmXM210ETHExplorer = MyProject.Forms.frmXM210ETHExplorer
@@ -238,7 +238,7 @@ Public Class XM210Tests
     <Fact>
     Public Sub WorkspaceScreensUploadAndDownloadWithInstrument()
         Dim forms = {"frmMonit_Alarmes", "frmmonitoracao", "frmXM210_Chart"}
-        Using d As New Instrument(2)
+        Using New Instrument(2)
             Regs(Addr("XM210_Modbus", "TS04"), v:=7)
             NewFile("XM210/V1")
             Try
