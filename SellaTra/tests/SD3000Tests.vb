@@ -271,7 +271,7 @@ Public Class SD3000Tests
                                                                                              If g Is Nothing Then ModelJobs.Answer(f) : Return
                                                                                              g.BeginInvoke(Sub()
                                                                                                                edit(g)
-                                                                                                               CType(If(validar, g.cmdValidar, g.cmdCancelar), Button).PerformClick()
+                                                                                                               Call If(validar, g.cmdValidar, g.cmdCancelar).PerformClick()
                                                                                                            End Sub)
                                                                                          End Sub)
     End Sub

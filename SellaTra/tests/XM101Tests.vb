@@ -88,7 +88,7 @@ Public Class XM101Tests
             Dim m As frmXM101_MonitPot = MyProject.Forms.frmXM101_MonitPot
             Tap(m.cmdLiga)
             Dim meter = Function() DirectCast(m.VbWidgetIac.Widget.DeviceList.GetDevice(0), GraphicsServer.GSNet.Widgets.Meter)
-            Dim needle = DirectCast(meter().NeedleList.Item(0), GraphicsServer.GSNet.Widgets.NeedleBase)
+            Dim needle = meter().NeedleList.Item(0)
             Assert.True(Run(Function() needle.Value = 123))
             Tap(m.cmdLiga)
             Tap(m.cmdConfigEscala)
