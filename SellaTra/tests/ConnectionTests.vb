@@ -289,7 +289,7 @@ Public Class ConnectionTests
     ' cancel mark, and the next file is not fetched.
     <Fact>
     Public Sub PrgBarCancelarAbortsTheLoggerDownload()
-        Dim dir = Path.Combine(Path.GetTempPath(), "p2dl" & Process.GetCurrentProcess().Id)
+        Dim dir = Path.Combine(Path.GetTempPath(), "sellatra_dl200cancel" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(dir)
         Using New Instrument(21, args:="--dl200 6342 --tcp 502")
             Try

@@ -121,7 +121,7 @@ Public Class DL200Tests
 
     <Fact>
     Public Sub DL200FilesAreListedDownloadedDeletedAndTheCardFormatted()
-        Dim dir = Path.Combine(Path.GetTempPath(), "w6dl200" & Process.GetCurrentProcess().Id)
+        Dim dir = Path.Combine(Path.GetTempPath(), "sellatra_dl200files" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(dir)
         Online(Sub(c)
                    Regs(3, v:=7) : Regs(5, v:=9)

@@ -4,7 +4,7 @@ Imports SellaTra.My
 <Collection("Program")>
 Public Class ToolsTests
     Private ReadOnly P As ProgramFixture
-    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "w3tools")
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "sellatra_tools")
 
     Public Sub New(ByVal p As ProgramFixture)
         Me.P = p
