@@ -153,7 +153,7 @@ Public Class ToolsTests
         f.btnConfirmar.PerformClick()
         Assert.True(f.gbBancoADLog.Visible)
         ' Users of its own (others may have registered theirs in Users.mdb).
-        Dim a As String = "w14ana", b As String = "w14rui", ra As String = a & " S (" & a & ")", rb As String = b & " S (" & b & ")"
+        Dim a As String = "adlana", b As String = "adlrui", ra As String = a & " S (" & a & ")", rb As String = b & " S (" & b & ")"
         For Each u As String In {a, b}
             f.txtNome.Text = u : f.txtSobrenome.Text = "S" : f.txtUser.Text = u : f.txtSenha.Text = u & "1"
             Ui.WithDialogs(Sub() f.btnCadastrar.PerformClick())
