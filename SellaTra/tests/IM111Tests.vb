@@ -91,11 +91,11 @@ Public Class IM111Tests
 
     ''' <summary>Trend job: EAI1 set in the instrument, Gráfico node online, Histórico › Novo, Iniciar, polling, Parar; Histórico › Existente lists the sequence and Ok loads it; Reset axes shows the logged range; Save figure writes the JPEG (print preview needs an installed printer: none here).</summary>
     Friend Shared Sub Chart(ByVal model As Integer, ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView))
-        Dim w = WorkingFiles(m & "w7.his", m & "w7.jpg"), his = w(0), jpg = w(1)
+        Dim w = WorkingFiles(m & "chart.his", m & "chart.jpg"), his = w(0), jpg = w(1)
         Connected(model, item, Sub()
             Dim c = ChartOf(tv, m)
             Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
-            NewHistory(c, m & "w7.his")
+            NewHistory(c, m & "chart.his")
             Press(b("cmdIniciar"))
             Ui.WithDialogs(Sub() Ui.Pump(3000), answer:=AddressOf Answer)
             Press(b("cmdParar"))
@@ -105,7 +105,7 @@ Public Class IM111Tests
             Assert.True(v(0) > 0 And v(2) > 0, String.Join(",", v))
             b("cmdHistorico").PerformClick()
             Dim h = F.frmHistorico
-            Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=FileAnswer(m & "w7.his"))
+            Ui.WithDialogs(Sub() h.cmdExistente.PerformClick(), answer:=FileAnswer(m & "chart.his"))
             Assert.Equal({"1", CStr(v(0))}, {h.dgridHistorico.Rows(0).Cells(0).Value, h.dgridHistorico.Rows(0).Cells(3).Value})
             h.dgridHistorico.CurrentCell = h.dgridHistorico.Rows(0).Cells(0)
             Press(h.cmdOk)
@@ -168,7 +168,7 @@ Public Class IM111Tests
             Ui.WithDialogs(Sub() novo().PerformClick(), answer:=Sub(f)
                                                                                      Dim sp = TryCast(f, frmScreenPropriedade)
                                                                                      If sp Is Nothing Then Answer(f) : Return
-                                                                                     sp.txtName.Text = m & " sala" : sp.txtComentario.Text = "w7"
+                                                                                     sp.txtName.Text = m & " sala" : sp.txtComentario.Text = m & " sala c"
                                                                                      sp.cmdOk.PerformClick()
                                                                                  End Sub)
             Assert.Equal(m & " sala", Node(tv(), "nAnimation").Nodes(0).Text)
@@ -185,7 +185,7 @@ Public Class IM111Tests
 
     ''' <summary>Configuration job: range top, alarm 1 set point and retransmission top typed; leaving the node writes them into Trab; File › Save As keeps them in the file.</summary>
     Friend Shared Sub Config(ByVal item As String, ByVal m As String, ByVal tv As Func(Of TreeView), ByVal rtHigh As String, ByVal rtMn As String)
-        Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & "w7.lannetor"), mns = {"ENGHI", "SPAL1", rtMn}
+        Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(gstrAppPath & "Working").FullName, m & "config.lannetor"), mns = {"ENGHI", "SPAL1", rtMn}
         IO.File.Delete(file)
         NewFile(item)
         SelectNode(tv(), "nCConfig")
