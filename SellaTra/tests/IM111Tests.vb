@@ -52,16 +52,15 @@ Public Class IM111Tests
         Dim c = form(), cg = CType(c.Controls.Find("dgViewLin", True)(0), DataGridView), n = 0, k = Said.Count
         cg.Rows(0).Cells(2).Value = 100 : cg.Rows(1).Cells(2).Value = 200
         For Each v In {"abc", "999"}
-            Dim val = v
             Press(CType(c.Controls.Find("cmdLinAnaGrafico", True)(0), Button), answer:=Sub(f) f.BeginInvoke(New Action(Sub()
                     Dim g = CType(f.Controls.Find("dgViewLin", True)(0), DataGridView)
                     For i = 9 To 5 Step -1 ' one step per arrow click
                         CType(f.Controls.Find("nUDNumFinalReg", True)(0), NumericUpDown).Value = i
                     Next
                     n = g.Rows.Count
-                    Ui.WithDialogs(Sub() g.Rows(0).Cells(2).Value = val, answer:=AddressOf Answer)
+                    Ui.WithDialogs(Sub() g.Rows(0).Cells(2).Value = v, answer:=AddressOf Answer)
                     g.Rows(1).Cells(2).Value = 250
-                    CType(f.Controls.Find(If(val = "abc", "cmdValidar", "cmdCancelar"), True)(0), Button).PerformClick()
+                    CType(f.Controls.Find(If(v = "abc", "cmdValidar", "cmdCancelar"), True)(0), Button).PerformClick()
                                                                                                     End Sub)))
             Assert.Equal(5, n)
         Next
