@@ -147,11 +147,11 @@ Public Class DeviceJobsTests
         Using New Instrument(16, args:="--udp 4048 --sn 4321")
             P.Main.MnuGateway.PerformClick()
             Dim g As frmLME200 = MyProject.Forms.frmLME200
-            Dim i As New frmLME200_Interfaces
-            i.Show()
-            i.cmdLocalizar.PerformClick()
-            Assert.Equal("127.0.0.1", i.dgViewInterfaces.Rows(0).Cells(0).Value)
-            i.cmdCancel.PerformClick()
+            Dim interfaces As New frmLME200_Interfaces
+            interfaces.Show()
+            interfaces.cmdLocalizar.PerformClick()
+            Assert.Equal("127.0.0.1", interfaces.dgViewInterfaces.Rows(0).Cells(0).Value)
+            interfaces.cmdCancel.PerformClick()
             Assert.Equal("127.0.0.1", gstrIP_InterfaceSel)
             LME200Tests.FindAndPick(g)
             Assert.Equal("4321", g.txtSerialShow.Text)

@@ -24,8 +24,8 @@ Public Class LME200Tests
     ''' <summary>Tools › Gateway on the loopback interface (frmLME200_Interfaces), Find, then the first device picked in the tree.</summary>
     Private Function Gateway(Optional ByVal busy As Net.Sockets.Socket = Nothing) As frmLME200
         P.Main.MnuGateway.PerformClick()
-        Dim i As New frmLME200_Interfaces
-        i.Show() : i.cmdLocalizar.PerformClick() : i.cmdCancel.PerformClick()
+        Dim interfaces As New frmLME200_Interfaces
+        interfaces.Show() : interfaces.cmdLocalizar.PerformClick() : interfaces.cmdCancel.PerformClick()
         Dim g As frmLME200 = MyProject.Forms.frmLME200
         If busy IsNot Nothing Then g.GetType().GetField("DiscoveryPort", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(g, CType(busy.LocalEndPoint, Net.IPEndPoint).Port) ' another program holds Find's local port
         FindAndPick(g)
