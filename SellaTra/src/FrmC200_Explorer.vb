@@ -129,7 +129,7 @@ Public Class frmC200_Explorer
                 If Not MGE_CheckIsFormOpened("frmC200_MonitoraStatus") Then
                     ' Only bit 0 of gintOnLineStatus is tested. When it is set, the form is not
                     ' shown here and only the flag is raised.
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmMonitoraAlarmeC200 = True
                     Else
                         frmC200_MonitoraStatus.Show()
@@ -142,7 +142,7 @@ Public Class frmC200_Explorer
             ElseIf e.Node.Name = "nMonitoringModbus" Then
 
                 If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -157,7 +157,7 @@ Public Class frmC200_Explorer
                 'Checking if the form is already opened or not
                 If Not MGE_CheckIsFormOpened("frmC200_Dwl_Up") Then
 
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmC200_Dwl_Up = True
                     Else
                         frmOnline.ShowDialog()
@@ -166,7 +166,7 @@ Public Class frmC200_Explorer
 
                     'Each child node click, its forms will be focused
                 Else
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         frmC200_Dwl_Up.Focus()
                     Else
                         ' When offline, an open frmC200_Dwl_Up is closed and the online dialog is
@@ -338,7 +338,7 @@ Public Class frmC200_Explorer
                         ElseIf e.Node.Name = "nVizualizarStatus" Then
 
                             If Not MGE_CheckIsFormOpened("frmC200_MonitoraStatus") Then
-                                If gintOnLineStatus And 1 Then
+                                If gintOnLineStatus And gcstOnlineState Then
                                     gblnShowfrmMonitoraAlarmeC200 = True
                                 Else
                                     frmC200_MonitoraStatus.Show()
@@ -351,7 +351,7 @@ Public Class frmC200_Explorer
                         ElseIf tNode.Name = "nMonitoringModbus" Then
 
                             If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                                If gintOnLineStatus And 1 Then
+                                If gintOnLineStatus And gcstOnlineState Then
                                     gblnShowFormMonitoracao = True
                                 Else
                                     frmmonitoracao.Show()

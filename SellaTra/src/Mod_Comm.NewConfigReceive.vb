@@ -620,7 +620,7 @@ Partial Module Mod_Comm
 
 
                     ' Cria contador para apresentar no status
-                    If (gintOnLineStatus And 8) = 8 Then
+                    If (gintOnLineStatus And gcstOLCalibration) = gcstOLCalibration Then
                         'tira a msgbox para agilizar
                         If frmPrgBar.Visible Then
                             'evita mensagem de erro quando se para a aquisição

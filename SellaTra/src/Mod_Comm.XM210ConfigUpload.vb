@@ -13,7 +13,7 @@ Partial Module Mod_Comm
             MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
         Else
             ' Queues only when bit 0 of gintOnLineStatus is set.
-            If (gintOnLineStatus And 1) <> 0 Then 'verifica se opcao reset esta ativa
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then 'verifica se opcao reset esta ativa
                 ' Appends one entry at the end of the queue, keeping earlier commands.
                 bytBuffer = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(bytBuffer)

@@ -617,13 +617,13 @@ Module Mod_General
     ''' (value 512) is then set or cleared, and all other bits are kept.
     ''' </summary>
     Public Sub Sub_RunAnimation(ByVal pblnActive As Boolean)
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
         If pblnActive Then
-            gintOnLineStatus = gintOnLineStatus Or 512
+            gintOnLineStatus = gintOnLineStatus Or gcstOLAnimation
         Else
-            gintOnLineStatus = gintOnLineStatus And Not 512
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLAnimation
         End If
     End Sub
 

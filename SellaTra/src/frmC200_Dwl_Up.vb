@@ -43,7 +43,7 @@ Public Class frmC200_Dwl_Up
     Private Sub cmdDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDownload.Click
         Dim index As Long = 0
 
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
             Dim boolRespostaDaFuncao As Boolean
             If MGE_CheckIsFormOpened("frmc200_Config") Then
                 frmC200_Config.Focus()
@@ -73,7 +73,7 @@ Public Class frmC200_Dwl_Up
         Dim index As Long = 0
         Dim strResp As String = ""
 
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
 
             Dim lngTimeOut As Integer = 0
             Dim strResp1 As String = ""

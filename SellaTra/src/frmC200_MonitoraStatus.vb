@@ -160,20 +160,20 @@ Public Class frmC200_MonitoraStatus
 
         ' Bit &H1 means the device is online, and bit &H20 requests continuous reading. &HFFFFFFDF
         ' clears only &H20. When offline, &H20 is always cleared.
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             ' The button caption holds the state: caption 77 means reading is stopped, so this
             ' click starts it. Close stays disabled while reading runs.
             If cmdLeitura.Text = GetStrings(77 + gintLanguage) Then
-                gintOnLineStatus = gintOnLineStatus Or &H20
+                gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateStatusAlarm
                 cmdLeitura.Text = GetStrings(127 + gintLanguage)
                 cmdClose.Enabled = False
             Else
-                gintOnLineStatus = gintOnLineStatus And &HFFFFFFDF
+                gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateStatusAlarm
                 cmdLeitura.Text = GetStrings(77 + gintLanguage)
                 cmdClose.Enabled = True
             End If
         Else
-            gintOnLineStatus = gintOnLineStatus And &HFFFFFFDF
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateStatusAlarm
             cmdLeitura.Text = GetStrings(77 + gintLanguage)
             cmdClose.Enabled = True
         End If
@@ -185,7 +185,7 @@ Public Class frmC200_MonitoraStatus
         Dim lngQrySQL As String = ""
 
         ' When offline the click does nothing and shows no message.
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             ' Appends one entry to the global queue. gAsyncCmmdSend must already be dimensioned,
             ' or UBound throws.
             lngCMDQueueStruIndex = UBound(gAsyncCmmdSend) + 1
@@ -234,7 +234,7 @@ Public Class frmC200_MonitoraStatus
         Dim lngCMDQueueStruIndex As Long = 0
         Dim lngQrySQL As String = ""
 
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngCMDQueueStruIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex)
 
@@ -276,7 +276,7 @@ Public Class frmC200_MonitoraStatus
         Dim lngCMDQueueStruIndex As Long = 0
         Dim lngQrySQL As String = ""
 
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngCMDQueueStruIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex)
 
@@ -318,7 +318,7 @@ Public Class frmC200_MonitoraStatus
         Dim lngCMDQueueStruIndex As Long = 0
         Dim lngQrySQL As String = ""
 
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngCMDQueueStruIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngCMDQueueStruIndex)
 

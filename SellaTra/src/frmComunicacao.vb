@@ -136,7 +136,7 @@ Public Class frmComunicacao
 
         Call BuildCheckBoxCollection()
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
 
             gbInterface.Enabled = True
             gbEquipamento.Enabled = True
@@ -443,7 +443,7 @@ lblError:
             Case 2
             Case 3
                 If gobjFileStatus.FileOpened Then
-                    If (gintOnLineStatus And 1) = 0 Then
+                    If (gintOnLineStatus And gcstOnlineState) = 0 Then
                     End If
                 Else
                 End If
@@ -506,7 +506,7 @@ lblError:
             MsgBox(GetStrings(96 + gintLanguage), MsgBoxStyle.Information)
             tabComunicacao.Enabled = False
         ElseIf gobjFileStatus.FileOpened Then
-            If (gintOnLineStatus And 1) = 0 Then
+            If (gintOnLineStatus And gcstOnlineState) = 0 Then
                 'The user can store parameters to communication
                 tabComunicacao.Enabled = True
             End If

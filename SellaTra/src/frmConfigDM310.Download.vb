@@ -52,7 +52,7 @@ Partial Friend Class frmConfigDM310
 
         ' Only bit 0 of gintOnLineStatus is tested; when it is clear the click does nothing and
         ' shows no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' The True arguments set here are reversed with False when the user answers No.
             frmMain.sub_AjustaMenuToolBar(frmMain.MnuDownload, , , True, frmMain._tbToolBar_Download, , , True)

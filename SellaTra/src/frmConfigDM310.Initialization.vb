@@ -153,7 +153,7 @@ Partial Friend Class frmConfigDM310
         strNome = String.Empty
 
         'Ajusta Menus Enable ou Disable
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             cmdUpload.Enabled = True
             cmdDownload.Enabled = True
         Else

@@ -203,7 +203,7 @@ Partial Friend Class frmConfigDM310
 		
 		' Only bit 0 of gintOnLineStatus is tested. When it is clear, nothing is queued and no
 		' message is shown.
-		If gintOnLineStatus And 1 Then
+		If gintOnLineStatus And gcstOnlineState Then
             'Cadastrar a linha de comando para ler a sequência do equipamento
             Dim strEquipamento As String
             Dim intID As Integer

@@ -21,7 +21,7 @@ Partial Public Class frmDL200_Comm
 
         ' Bit 0 of gintOnLineStatus means online. The And result is a nonzero Integer, which
         ' converts to True.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim Data As Date
             Dim Hora As Date
 
@@ -217,7 +217,7 @@ Partial Public Class frmDL200_Comm
 
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim Data As Date
             Dim Hora As Date
 
@@ -247,7 +247,7 @@ Partial Public Class frmDL200_Comm
         End If
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Only No and Cancel stop here. Any other answer queues the format command 615, which
             ' erases every file in the device memory.
             Select Case MsgBox("O comando Formatar irá apagar todos os arquivos contidos na memória. Você deseja continuar?", _
@@ -273,7 +273,7 @@ Partial Public Class frmDL200_Comm
     Private Sub cmdBaixarArquivos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Try
                 If (txtFileOpened.Text.Length > 0 And ListView1.Items(fintIndexArquivo).SubItems(0).Text.Length > 0) Then
@@ -390,7 +390,7 @@ Partial Public Class frmDL200_Comm
     Private Sub cmdDelArquivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Application.UseWaitCursor = True
             Dim j As Integer = 0
             Dim strValor As String = ""
@@ -408,7 +408,7 @@ Partial Public Class frmDL200_Comm
     End Sub
 
     Private Sub cmdTesteConexao_Click(sender As System.Object, e As System.EventArgs) Handles cmdTesteConexao.Click
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             MsgBox("Equipamento ja conectado!", MsgBoxStyle.Information)
         Else
             ' The check runs on the UI thread. The button stays disabled until it returns, so it
@@ -435,7 +435,7 @@ Partial Public Class frmDL200_Comm
 
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Try
                 ' And evaluates both sides, so the row lookup runs even when no folder is chosen.
@@ -523,7 +523,7 @@ Partial Public Class frmDL200_Comm
 
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Application.UseWaitCursor = True
             Dim j As Integer = 0
             Dim strValor As String = ""
@@ -552,7 +552,7 @@ Partial Public Class frmDL200_Comm
 
         Dim i As Long
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Try
                 ' Int16 counter: a list with more than 32767 rows would overflow it.

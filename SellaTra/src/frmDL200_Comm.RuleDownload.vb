@@ -105,7 +105,7 @@ Fim_ValidIP:
 
         '       MODO ON-LINE    MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE
         '       MODO ON-LINE    MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
 
             Application.UseWaitCursor = True
 
@@ -517,8 +517,8 @@ Fim_ValidIP:
         cmdDownload.Enabled = True
 
         ' Bits 1 and 32 are set before going online, whichever rules succeeded.
-        gintOnLineStatus = gintOnLineStatus Or 1
-        gintOnLineStatus = gintOnLineStatus Or 32
+        gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
+        gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateStatusAlarm
 
         frmMain.sbarLbl_Rx.Visible = True
         frmMain.sbarLbl_Tx.Visible = True
@@ -556,7 +556,7 @@ Fim_ValidIP:
 
         '       MODO ON-LINE    MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE
         '       MODO ON-LINE    MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE   MODO ON-LINE
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
 
             Application.UseWaitCursor = True
 

@@ -254,8 +254,8 @@ Partial Public Class frmDL200_Comm
             cmdUploadRegras.Enabled = True
 
             ' Bit 1 is the flag that every command handler below checks before it queues anything.
-            gintOnLineStatus = gintOnLineStatus Or 1
-            gintOnLineStatus = gintOnLineStatus Or 32
+            gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
+            gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateStatusAlarm
 
             frmMain.sbarLbl_Rx.Visible = True
             frmMain.sbarLbl_Tx.Visible = True
@@ -312,7 +312,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             ' The wait cursor is set here and not cleared in this handler.
             Application.UseWaitCursor = True
@@ -342,7 +342,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -371,7 +371,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -398,7 +398,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -425,7 +425,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -452,7 +452,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -476,7 +476,7 @@ Partial Public Class frmDL200_Comm
 
         ' This queues the same command as the rule 2 stop button, but it does not check for a
         ' running download.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim varaCounter As Integer = 0
             Dim strCmmd As String = ""
@@ -499,7 +499,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -526,7 +526,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 
@@ -553,7 +553,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim varaCounter As Integer = 0
             Dim strCmmd As String = ""
@@ -583,7 +583,7 @@ Partial Public Class frmDL200_Comm
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Application.UseWaitCursor = True
 

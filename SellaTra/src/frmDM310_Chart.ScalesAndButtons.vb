@@ -419,7 +419,7 @@ Partial Public Class frmDM310_Chart
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
         'desde que nao esteja coleta com historico, podemos bloquear neste momento os comandos
         '12/03/2008 o botao visualização agora REMOVIDO completemente
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
 
             ' The message index is offset by gintLanguage, so the text follows the chosen
             ' language.
@@ -444,7 +444,7 @@ Partial Public Class frmDM310_Chart
             cmdParar.Enabled = True
 
             ' Or sets bit 4 and leaves the other bits alone: a status of 1 becomes 5.
-            gintOnLineStatus = (gintOnLineStatus Or 4)
+            gintOnLineStatus = (gintOnLineStatus Or gcstOLTrendState)
         End If
     End Sub
 
@@ -460,7 +460,7 @@ Partial Public Class frmDM310_Chart
         cmdParar.Enabled = False
 
         ' And Not clears bit 4 only: a status of 5 goes back to 1.
-        gintOnLineStatus = (gintOnLineStatus And Not 4)
+        gintOnLineStatus = (gintOnLineStatus And Not gcstOLTrendState)
     End Sub
 
     Private Sub cmdHistorico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHistorico.Click

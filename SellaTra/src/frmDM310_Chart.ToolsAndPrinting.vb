@@ -56,7 +56,7 @@ Partial Public Class frmDM310_Chart
 
                     ' When bit &H4 of gintOnLineStatus is set, the user is warned, but paging is
                     ' still set up afterwards.
-                    If (gintOnLineStatus And &H4) = &H4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
 
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
 

@@ -7,7 +7,7 @@ Public Class frmEscalaUsuarioTrend
     ''' </summary>
     Private Sub frmEscalaUsuarioTrend_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         'verificar se esta em modo on o off
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             gbPlotSequencia.Enabled = False
         Else
             gbPlotSequencia.Enabled = True
@@ -51,7 +51,7 @@ Public Class frmEscalaUsuarioTrend
         txtPontoFinal.Text = gstrucChart.PlotPontoFinal
 
         'verificar se esta em modo on o off
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             gbPlotSequencia.Enabled = False
         Else
             gbPlotSequencia.Enabled = True
@@ -288,7 +288,7 @@ Public Class frmEscalaUsuarioTrend
             Exit Sub
         End If
         'verificar se esta em modo on o off
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             gbPlotSequencia.Enabled = False
             Exit Sub
         Else

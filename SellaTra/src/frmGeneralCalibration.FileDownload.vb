@@ -21,7 +21,7 @@ Partial Public Class frmGeneralCalibration
 		End If
 		' A command is queued only when bit 0 of gintOnLineStatus is set. Otherwise the click does
 		' nothing.
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			' Appends one slot at the end of gAsyncCmmdSend, and ReDim Preserve keeps the commands
 			' already queued. The array must already be allocated, since UBound fails on Nothing.
 			NumElmts = UBound(gAsyncCmmdSend) + 1
@@ -56,7 +56,7 @@ Partial Public Class frmGeneralCalibration
 			Call MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
 			Exit Sub
 		End If
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
 			'UPGRADE_WARNING: Limite da matriz 'gAsyncCmmdSend' foi alterado desde a última vez que foi chamado 'LBound/UBound'. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
@@ -85,7 +85,7 @@ Partial Public Class frmGeneralCalibration
 			Call MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
 			Exit Sub
 		End If
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
 			'UPGRADE_WARNING: Limite da matriz 'gAsyncCmmdSend' foi alterado desde a última vez que foi chamado 'LBound/UBound'. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
@@ -114,7 +114,7 @@ Partial Public Class frmGeneralCalibration
 			Call MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
 			Exit Sub
 		End If
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
 			'UPGRADE_WARNING: Limite da matriz 'gAsyncCmmdSend' foi alterado desde a última vez que foi chamado 'LBound/UBound'. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
@@ -142,7 +142,7 @@ Partial Public Class frmGeneralCalibration
 			Exit Sub
 		End If
 		
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			' monta msg
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
@@ -180,7 +180,7 @@ Partial Public Class frmGeneralCalibration
 			Exit Sub
 		End If
 		
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			' monta msg
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
@@ -476,7 +476,7 @@ ErrorHandler:
 			Exit Sub
 		End If
 		
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			' monta msg
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
@@ -529,7 +529,7 @@ ErrorHandler:
 			Exit Sub
 		End If
 		
-		If gintOnLineStatus And &H1 Then
+		If gintOnLineStatus And gcstOnlineState Then
 			' monta msg
 			NumElmts = UBound(gAsyncCmmdSend) + 1
 			' incrementa cmmd q sera enviado
@@ -563,7 +563,7 @@ ErrorHandler:
 			Call MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
 			Exit Sub
 		End If
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lTipoCanal = 0
             NumElmts = UBound(gAsyncCmmdSend) + 1
             ' incrementa cmmd q sera enviado

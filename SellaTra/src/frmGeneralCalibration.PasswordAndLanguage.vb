@@ -27,7 +27,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             'ONLINE
             Dim zzz As Integer
             Dim passw As Integer
@@ -91,7 +91,7 @@ Partial Public Class frmGeneralCalibration
         Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' This clears only the bit with value 8 and keeps the other status bits. For example, 9
         ' becomes 1.
-        gintOnLineStatus = gintOnLineStatus And (Not 8)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLCalibration)
     End Sub
 
     ''' <summary>

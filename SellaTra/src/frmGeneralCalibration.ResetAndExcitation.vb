@@ -21,7 +21,7 @@ Partial Public Class frmGeneralCalibration
 
         ' Only bit 0 of gintOnLineStatus is tested. When it is clear, the click does nothing and
         ' shows no message.
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Appends one slot at the end. ReDim Preserve keeps the entries already queued, so
             ' earlier commands are not lost. This handler only queues the command; nothing is
             ' written to the device here.
@@ -52,7 +52,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 
@@ -84,7 +84,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim IntegerAux As Integer
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
@@ -340,7 +340,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 
@@ -368,7 +368,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 
@@ -396,7 +396,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 
@@ -424,7 +424,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 
@@ -452,7 +452,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And &H1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim SingleAux As Single = 0
             Dim strAux As String = ""
 

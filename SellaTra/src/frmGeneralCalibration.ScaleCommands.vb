@@ -143,7 +143,7 @@ Partial Public Class frmGeneralCalibration
                 ' each one is sent in turn.
                 FunBln_DM310_SendSenhaCalibrar = True
                 ' The Or sets the bit of value 8 and keeps every other status bit.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 liberarCalibração()
                 Application.UseWaitCursor = False
             End If
@@ -165,7 +165,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
         ' "Ler" and clears the &H40 status bit.
         If StrComp(Me.cmdLerCu10.Text, "Parar", CompareMethod.Text) = 0 Then
             Me.cmdLerCu10.Text = "Ler"
-            gintOnLineStatus = gintOnLineStatus And Not &H40
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitoringCalibration
         End If
 
         ' This overrides the assignment above, so the form always closes with fillDataGrid set to
@@ -173,7 +173,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
         fillDataGrid = eTypeColumns.dtColumnConf
         If StrComp(Me.cmdLerPT100_1.Text, "Parar", CompareMethod.Text) = 0 Then
             Me.cmdLerPT100_1.Text = "Ler"
-            gintOnLineStatus = gintOnLineStatus And Not &H40
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitoringCalibration
         End If
 
         Me.Close()
@@ -193,7 +193,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
 
         ' Commands are only queued while bit 1 of gintOnLineStatus is set. Otherwise the click
         ' does nothing and shows no message.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ' ReDim Preserve grows the queue by one and keeps earlier entries, so commands are
             ' sent in click order.
@@ -227,7 +227,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -256,7 +256,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -282,7 +282,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -308,7 +308,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -333,7 +333,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -358,7 +358,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -383,7 +383,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -410,7 +410,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -436,7 +436,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 
@@ -462,7 +462,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim fValor As Single = 0
             Dim strValor As String = ""
@@ -515,7 +515,7 @@ Not_FunBln_DM310_SendSenhaCalibrar:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             LngIndice = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(LngIndice)
 

@@ -12,7 +12,7 @@ Partial Public Class frmGeneralCalibration
         End If
         ' A command is queued only when bit 1 of gintOnLineStatus is set. Otherwise the click does
         ' nothing and shows no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim Serial As Single
             Dim StrInfo As String
@@ -42,7 +42,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             intIndex = UBound(gAsyncCmmdSend) + 1
 
             ReDim Preserve gAsyncCmmdSend(intIndex)
@@ -76,7 +76,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Zero queues two frames, &H19 then &H1B, so the &H19 entry always sits before the
             ' &H1B entry.
@@ -113,7 +113,7 @@ Partial Public Class frmGeneralCalibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             intIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(intIndex)
 
@@ -134,12 +134,12 @@ Partial Public Class frmGeneralCalibration
         If (StrComp(cmdLerCu10.Text, "Ler", CompareMethod.Text) = 0) Then
             ' Bit 64 of gintOnLineStatus switches live readings on. Other bits are left as they
             ' are.
-            gintOnLineStatus = gintOnLineStatus Or 64
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             cmdLerCu10.Text = "Parar"
         Else
             cmdLerCu10.Text = "Ler"
             ' Clears only bit 64, so bit 1 (online) stays set.
-            gintOnLineStatus = gintOnLineStatus And (Not (64))
+            gintOnLineStatus = gintOnLineStatus And (Not (gcstOLMonitoringCalibration))
         End If
     End Sub
 

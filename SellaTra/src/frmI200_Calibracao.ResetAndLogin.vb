@@ -89,7 +89,7 @@ Partial Public Class frmI200_Calibracao
 
         ' Only bit 0 of the online status is tested. If that bit is clear, nothing is queued and
         ' the click does nothing.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim intIndex As Integer
             Dim tempVal As Single = 0
             Dim MPCode As String = ""

@@ -11,7 +11,7 @@ Partial Public Class frmI200_Calibracao
 
         ' Bit 0 of gintOnLineStatus gates every command. When it is clear the click does nothing
         ' and shows no message.
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         Dim vComponent As Integer
         Dim vValue As Single
@@ -50,7 +50,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -76,7 +76,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -100,7 +100,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -124,7 +124,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -148,7 +148,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -172,7 +172,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -196,7 +196,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         ' ZERO C1
         Dim iX As Integer
@@ -254,7 +254,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         Dim vValue As Single
         Dim vHexStr As String = ""
@@ -276,7 +276,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         Dim vValue As Single
         Dim vHexStr As String = ""
@@ -323,7 +323,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 
@@ -381,7 +381,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)
@@ -411,7 +411,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         Dim vValue As Single
         Dim vHexStr As String = ""
@@ -457,7 +457,7 @@ Partial Public Class frmI200_Calibracao
         Dim i As Long
         Dim sTMP As String = ""
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         i = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(i)

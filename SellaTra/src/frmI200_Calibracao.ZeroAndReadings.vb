@@ -360,7 +360,7 @@ ErrorHandler:
 
 
         ' This only acts when bit 0 of gintOnLineStatus is set. Otherwise nothing is queued.
-        If (gintOnLineStatus And &H1) = False Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = False Then Exit Sub
 
         Dim pswd As String
         Dim pswdDigitado As String
@@ -424,7 +424,7 @@ ErrorHandler:
         Dim indx As Long = 0    'geral index
         Dim sendstr As String = ""
 
-        If (gintOnLineStatus And &H1) = False Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = False Then Exit Sub
 
         indx = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(indx)
@@ -445,7 +445,7 @@ ErrorHandler:
         Dim indx As Long = 0    'geral index
         Dim sendstr As String = ""
 
-        If (gintOnLineStatus And &H1) = False Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = False Then Exit Sub
 
         indx = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(indx)

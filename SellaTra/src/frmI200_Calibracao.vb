@@ -7,7 +7,7 @@ Partial Public Class frmI200_Calibracao
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears bit 8 of the online status, which is set only after the device accepts the
         ' calibration password. A new session must unlock again.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
     End Sub
 
 
@@ -262,7 +262,7 @@ Sai_Function:
                 bolFrameOK = True
                 FunBln_I200_SendSenhaCalibrar = bolFrameOK
                 ' Bit 8 marks the unlocked calibration state; FormClosed clears it.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 ' Runs only after the device returned a valid reply that was not a refusal.
                 liberarCalibração()
                 Application.UseWaitCursor = False

@@ -1205,7 +1205,7 @@ Public Class frmI200_Chart
   Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
     ' Logging can start only when bit &H1 of gintOnLineStatus is set. Bit &H4 is the logging flag
     ' that Iniciar sets and Parar clears.
-    If (gintOnLineStatus And 1) = 0 Then
+    If (gintOnLineStatus And gcstOnlineState) = 0 Then
       MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
       Exit Sub
     End If
@@ -1226,7 +1226,7 @@ Public Class frmI200_Chart
     cmdParar.Enabled = True
     ' Only bit &H4 changes and the other bits are kept. Example: 1 becomes 5 here, and Parar turns
     ' 5 back into 1.
-    gintOnLineStatus = gintOnLineStatus Or &H4
+    gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
   End Sub
 
   Private Sub cmdParar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdParar.Click
@@ -1236,7 +1236,7 @@ Public Class frmI200_Chart
     cmdIniciar.Enabled = True
     cmdHistorico.Enabled = True
     cmdParar.Enabled = False
-    gintOnLineStatus = gintOnLineStatus And Not &H4
+    gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
   End Sub
 
   Private Sub cmdHistorico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHistorico.Click
@@ -1592,7 +1592,7 @@ Public Class frmI200_Chart
           primaryYAxis.Cursors.Add(m_VerticalAxisCursor)
         Case 3
           ' Bit &H4 set means logging is running.
-          If (gintOnLineStatus And &H4) = &H4 Then
+          If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
           End If
           tool = New NAxisScrollTool()

@@ -503,7 +503,7 @@ Public Class frmI200_Chart_Teste
 
         ' Bit 0 of gintOnLineStatus means online. It is only sampled here, so cmdIniciar_Click
         ' checks it again.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             cmdIniciar.Enabled = False
         Else
             cmdIniciar.Enabled = True
@@ -619,7 +619,7 @@ TrataErro:
 
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -643,7 +643,7 @@ TrataErro:
         cmdParar.Enabled = True
 
         'Buscar o status na variável de configuração sistema do banco de dados gintOnLineStatus.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
     End Sub
 

@@ -197,7 +197,7 @@ Partial Public Class frmI200_Config
         Dim intDato As Integer
 
         ' Nothing is saved or queued unless bit 0 of gintOnLineStatus is set.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lint = 0
             If optLigaTot.Checked Then
                 lint = 1

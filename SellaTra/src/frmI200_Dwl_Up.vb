@@ -27,7 +27,7 @@ Public Class frmI200_Dwl_Up
     Private Sub cmdDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDownload.Click
         Dim lngAsyncCounter As Long = 0
         ' Only bit 0 of gintOnLineStatus is tested; when it is clear, the click queues nothing.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             If MGE_CheckIsFormOpened("frmI200_Config") Then
                 Call frmI200_Config.Focus()
                 Dim blnOk As Boolean
@@ -57,7 +57,7 @@ Public Class frmI200_Dwl_Up
     Private Sub cmdUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
         Dim lngAsyncCounter As Long = 0
         Dim strCmd As String = ""
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intID As Integer = 0
             Dim strNome As String = ""
             Call Sub_GetIDandNomeEqui(intID, strNome)

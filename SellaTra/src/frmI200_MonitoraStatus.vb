@@ -161,21 +161,21 @@ Public Class frmI200_MonitoraStatus
         pstrEquipID = ""
         Sub_GetIDandNomeEqui(pintID, pstrEquipID)
         ' Testa se está off-line
-        If (gintOnLineStatus And &H1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             ' The button caption holds the toggle state, so it must match GetStrings(77 +
             ' gintLanguage) for a click to start reading. Close stays disabled while reading is
             ' on.
             If cmdLeitura.Text = GetStrings(77 + gintLanguage) Then
-                gintOnLineStatus = (gintOnLineStatus Or &H20)
+                gintOnLineStatus = (gintOnLineStatus Or gcstOLUpdateStatusAlarm)
                 cmdLeitura.Text = GetStrings(127 + gintLanguage)
                 cmdClose.Enabled = False
             Else
-                gintOnLineStatus = (gintOnLineStatus And Not &H20)
+                gintOnLineStatus = (gintOnLineStatus And Not gcstOLUpdateStatusAlarm)
                 cmdLeitura.Text = GetStrings(77 + gintLanguage)
                 cmdClose.Enabled = True
             End If
         Else
-            gintOnLineStatus = (gintOnLineStatus And Not &H20)
+            gintOnLineStatus = (gintOnLineStatus And Not gcstOLUpdateStatusAlarm)
             cmdLeitura.Text = GetStrings(77 + gintLanguage)
             cmdClose.Enabled = True
         End If
@@ -191,7 +191,7 @@ Public Class frmI200_MonitoraStatus
 
         ' Only bit 0 of gintOnLineStatus is tested. When it is clear the click does nothing and
         ' shows no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Appends one slot to the shared command queue. gAsyncCmmdSend must already be
             ' dimensioned, because UBound fails on an unallocated array.
             lngIndex = UBound(gAsyncCmmdSend) + 1
@@ -242,7 +242,7 @@ Public Class frmI200_MonitoraStatus
         lngIndex = 0
         strBuffer = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
 
@@ -285,7 +285,7 @@ Public Class frmI200_MonitoraStatus
         lngIndex = 0
         strBuffer = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
 
@@ -327,7 +327,7 @@ Public Class frmI200_MonitoraStatus
         lngIndex = 0
         strBuffer = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
 

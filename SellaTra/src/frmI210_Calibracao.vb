@@ -10,7 +10,7 @@ Public Class frmI210_Calibracao
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears bit 8, which FunBln_I210_SendSenhaCalibrar sets on unlock. Other bits, including
         ' bit 1, are kept.
-        gintOnLineStatus = gintOnLineStatus And (Not 8)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLCalibration)
 
     End Sub
 
@@ -321,7 +321,7 @@ L0:
                 ' On success, bit 8 of gintOnLineStatus marks calibration as unlocked until the
                 ' form closes. liberarCalibração then opens the panel for the logged-in level.
                 FunBln_I210_SendSenhaCalibrar = True
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 liberarCalibração()
 
 
@@ -803,7 +803,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Click handlers only append to gAsyncCmmdSend; nothing is sent here. They do nothing
             ' unless bit 1 of gintOnLineStatus is set. The CommandIndex tag, not the buffer,
@@ -828,7 +828,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -944,7 +944,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -965,7 +965,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -990,7 +990,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1011,7 +1011,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1033,7 +1033,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1055,7 +1055,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1087,7 +1087,7 @@ L0:
         Dim lstrValorEnviado As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1182,7 +1182,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim lintIndexCanal As Integer = 0
             Dim lsngValorEnviado As Single = 0
             Dim lstrValorEnviado As String = ""
@@ -1211,7 +1211,7 @@ L0:
         Dim lstrBuffer As String = ""
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1237,7 +1237,7 @@ L0:
             Dim lstrBuffer As String = ""
 
             'Libera armazenagem apenas se estiver comunicando
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
 
                 lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1266,7 +1266,7 @@ L0:
             Dim lstrBuffer As String = ""
 
             'Libera armazenagem apenas se estiver comunicando
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
 
                 lintCounter = UBound(gAsyncCmmdSend) + 1
 
@@ -1299,7 +1299,7 @@ L0:
         Dim password As String
 
         'Libera armazenagem apenas se estiver comunicando
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim lintSenha As Integer = 0
             Dim lstrSenha As String = ""
 

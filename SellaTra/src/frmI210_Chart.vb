@@ -1232,7 +1232,7 @@ Errhandle:
 
         ' Logging requires bit value 1 of gintOnLineStatus. Running logging is marked by bit value
         ' 4, set below and cleared by cmdParar.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -1253,7 +1253,7 @@ Errhandle:
         cmdIniciar.Enabled = False
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
     End Sub
     '
     Private Sub cmdParar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdParar.Click
@@ -1261,7 +1261,7 @@ Errhandle:
             cmdIniciar.Enabled = True
             cmdHistorico.Enabled = True
             cmdParar.Enabled = False
-            gintOnLineStatus = gintOnLineStatus And Not 4
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
         End If
     End Sub
 
@@ -1611,7 +1611,7 @@ Errhandle:
                     Case 3
                         ' Bit value 4 marks running logging. The chart stops following new rows
                         ' while logging continues.
-                        If (gintOnLineStatus And 4) = 4 Then
+                        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                             MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                         End If
 

@@ -415,7 +415,7 @@ ErrorHandler:
 
             ' Only bit 0 of gintOnLineStatus decides whether the device firmware is queried and
             ' the options are trimmed. Offline, the full alarm list stays.
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
                 intVerMajor = 0
                 intVerMinor = 0
                 intVerBuild = 0

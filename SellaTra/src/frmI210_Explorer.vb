@@ -43,9 +43,9 @@ Public Class frmI210_Explorer
         If (gintOnLineStatus > 0) Then
             ' Bit 8192 is set whenever any other status bit is set and cleared otherwise. When the
             ' status is 0, it stays 0.
-            gintOnLineStatus = gintOnLineStatus Or 8192
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitAllI210
         Else
-            gintOnLineStatus = gintOnLineStatus And Not 8192
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitAllI210
         End If
 
         pobjItens = trwI210Config.Nodes.Find("nAnimation", True)
@@ -135,7 +135,7 @@ Public Class frmI210_Explorer
                 If Not MGE_CheckIsFormOpened("frmI210_MonitoraStatus") Then
                     ' When bit 1 of gintOnLineStatus is set, the window is not opened here and
                     ' only its flag is raised.
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowfrmMonitoraAlarmeI210 = True
                     Else
                         frmI210_MonitoraStatus.Show()
@@ -145,7 +145,7 @@ Public Class frmI210_Explorer
                 End If
             ElseIf e.Node.Name = "nMonitoringModbus" Then
                 If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -155,7 +155,7 @@ Public Class frmI210_Explorer
                 End If
             ElseIf e.Node.Name = "nGrafico" Then
                 If Not MGE_CheckIsFormOpened("frmI210_Chart") Then
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowFormGrafico = True
                     Else
                         frmI210_Chart.Show()
@@ -165,7 +165,7 @@ Public Class frmI210_Explorer
                 End If
             ElseIf e.Node.Name = "nCommunication" Then
                 If Not MGE_CheckIsFormOpened("frmI210_Dwl_Up") Then
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowfrmI210_Dwl_Up = True
                     Else
                         ' While offline, any open transfer window is closed and the online dialog
@@ -174,7 +174,7 @@ Public Class frmI210_Explorer
                         frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                     End If
                 Else
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         frmI210_Dwl_Up.Focus()
                     Else
                         frmI210_Dwl_Up.Close()
@@ -331,7 +331,7 @@ Public Class frmI210_Explorer
                             End If
                         ElseIf e.Node.Name = "nVizualizarStatus" Then
                             If Not MGE_CheckIsFormOpened("frmI210_MonitoraStatus") Then
-                                If (gintOnLineStatus And 1) Then
+                                If (gintOnLineStatus And gcstOnlineState) Then
                                     gblnShowfrmMonitoraAlarmeI210 = True
                                 Else
                                     frmI210_MonitoraStatus.Show()
@@ -341,7 +341,7 @@ Public Class frmI210_Explorer
                             End If
                         ElseIf pobjNodeAtual.Name = "nMonitoringModbus" Then
                             If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                                If (gintOnLineStatus And 1) Then
+                                If (gintOnLineStatus And gcstOnlineState) Then
                                     gblnShowFormMonitoracao = True
                                 Else
                                     frmmonitoracao.Show()
@@ -351,7 +351,7 @@ Public Class frmI210_Explorer
                             End If
                         ElseIf pobjNodeAtual.Name = "nGrafico" Then
                             If Not MGE_CheckIsFormOpened("frmI210_Chart") Then
-                                If (gintOnLineStatus And 1) Then
+                                If (gintOnLineStatus And gcstOnlineState) Then
                                     gblnShowFormGrafico = True
                                 Else
                                     frmI210_Chart.Show()

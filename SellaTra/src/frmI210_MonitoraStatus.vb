@@ -236,7 +236,7 @@ Public Class frmI210_MonitoraStatus
         Dim strCodeCommand As String = ""
         ' Runs only while bit 0 of gintOnLineStatus is set. Otherwise the click does nothing and
         ' shows no message.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             ' Grows the shared command array by one slot and fills the new last slot below, so
             ' this command goes in after any already queued.
@@ -287,7 +287,7 @@ Public Class frmI210_MonitoraStatus
     Private Sub cmdResetRele1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetRele1.Click
         Dim intIndex As Long = 0
         Dim strCodeCommand As String = ""
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             intIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(CInt(intIndex))
@@ -332,7 +332,7 @@ Public Class frmI210_MonitoraStatus
     Private Sub cmdResetRele2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetRele2.Click
         Dim intIndex As Long = 0
         Dim strCodeCommand As String = ""
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             intIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(CInt(intIndex))
@@ -376,7 +376,7 @@ Public Class frmI210_MonitoraStatus
     Private Sub cmdForceRele2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdForceRele2.Click
         Dim intIndex As Long = 0
         Dim strCodeCommand As String = ""
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             intIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(CInt(intIndex))

@@ -12,7 +12,7 @@ Public Class frmIM111_Calibracao
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears only the calibration bit (8) set after the password is accepted, leaving the
         ' other online-status bits as they were.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
     End Sub
 
     Private Sub frmIM111_Calibracao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -262,7 +262,7 @@ Err_sub:
                 FunBln_IM111_SendSenhaCalibrar = True
                 ' Bit 8 marks an accepted calibration password. It is cleared again when the form
                 ' closes.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 liberarCalibração()
                 Windows.Forms.Application.UseWaitCursor = False
             End If
@@ -751,7 +751,7 @@ Err_sub:
 
         ' Requests are queued only while bit 1 of gintOnLineStatus is set; otherwise the click
         ' does nothing. Each request is appended to gAsyncCmmdSend and is not sent from here.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
 
@@ -768,7 +768,7 @@ Err_sub:
         Dim lngIndexCommand As Long = 0
         Dim strBuff As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
 
@@ -967,7 +967,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             ' Span 10 V uses subcode 7 and index 806; the other span handlers follow the same
@@ -985,7 +985,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H8) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
@@ -1000,7 +1000,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HC) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
@@ -1015,7 +1015,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H9) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
@@ -1030,7 +1030,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HB) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
@@ -1046,7 +1046,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             ' The tag is set before the buffer. Both are written before the handler returns, so
@@ -1076,7 +1076,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim sngValor As Single = 0
             Dim strValor As String = ""
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
@@ -1178,7 +1178,7 @@ Err_sub:
         Dim strBuff As String = ""
 
         'Comando de espera de FIM do processo de calibrao
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim lngTemp As Integer
             Dim sngValor As Single = 0
             Dim strValor As String = ""
@@ -1200,7 +1200,7 @@ Err_sub:
         Dim lngIndexCommand As Long = 0
         Dim strBuff As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
 
@@ -1222,7 +1222,7 @@ Err_sub:
             Dim lngIndexCommand As Long = 0
             Dim strBuff As String = ""
 
-            If (gintOnLineStatus And 1) Then
+            If (gintOnLineStatus And gcstOnlineState) Then
                 lngIndexCommand = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
 
@@ -1246,7 +1246,7 @@ Err_sub:
             Dim lngIndexCommand As Long = 0
             Dim strBuff As String = ""
 
-            If (gintOnLineStatus And 1) Then
+            If (gintOnLineStatus And gcstOnlineState) Then
                 lngIndexCommand = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
 
@@ -1271,7 +1271,7 @@ Err_sub:
         Dim strBuff As String = ""
         Dim strTemp As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim lngTemp As Integer
             lngTemp = 0
             Dim strValor As String = ""

@@ -1288,7 +1288,7 @@ ErrorHandler:
 
         ' Bit 1 of gintOnLineStatus must be set before logging can start. Bit 4, set below, marks
         ' logging as running and is what the Scroll Bar warning tests.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
 
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
@@ -1308,7 +1308,7 @@ ErrorHandler:
         cmdIniciar.Enabled = False
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
 
     End Sub
@@ -1319,7 +1319,7 @@ ErrorHandler:
         cmdIniciar.Enabled = True
         cmdHistorico.Enabled = True
         cmdParar.Enabled = False
-        gintOnLineStatus = gintOnLineStatus And Not 4
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
     End Sub
 
 
@@ -1688,7 +1688,7 @@ ErrorHandler:
                 Case 3
                     ' Bit 4 means logging is running. In Scroll Bar mode rows keep being written,
                     ' but FunblnUpdateChartIM111 stops reloading the chart.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
 
                     End If

@@ -416,7 +416,7 @@ Partial Public Class frmIM111_Config
 
             ' The firmware version is read only when bit 0 of gintOnLineStatus is set. Otherwise
             ' every alarm condition and the relay groups stay available.
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
                 'Tem que utilizar para pegar a versão se não está enviando na porta errada
                 Major = 0
                 Minor = 0

@@ -46,7 +46,7 @@ Public Class frmIM111_Dwl_Up
 
         ' Only bit 0 of the status is tested; when it is clear the click does nothing and shows no
         ' message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             If MGE_CheckIsFormOpened("frmIM111_Config") Then
                 frmIM111_Config.Focus() 'garante ao funçao FunBlnSalvarConfigDB_IM111 estar lendo as infos do Form ativo
@@ -82,7 +82,7 @@ Public Class frmIM111_Dwl_Up
         Dim lngComSizeAsync As Long = 0
         Dim StrProvisorio As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim lngQtdObj As Integer = 0
             Dim lngQtdComb As String = ""

@@ -30,9 +30,9 @@ Public Class frmIM111_Explorer
         ' Bit 2048 is set only when some other status bit is already set. When the status is zero
         ' it stays zero.
         If gintOnLineStatus > 0 Then
-            gintOnLineStatus = gintOnLineStatus Or 2048
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitAllIM111
         Else
-            gintOnLineStatus = gintOnLineStatus And (Not 2048)
+            gintOnLineStatus = gintOnLineStatus And (Not gcstOLMonitAllIM111)
         End If
 
         'Load existing screens
@@ -105,7 +105,7 @@ Public Class frmIM111_Explorer
                 If Not MGE_CheckIsFormOpened("frmIM111_MonitoraStatus") Then
                     ' With bit 1 set, only the flag is raised and the form is not shown from here.
                     ' The same pattern repeats for the other screens.
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmMonitoraAlarmeIM111 = True
                     Else
                         frmIM111_MonitoraStatus.Show()
@@ -117,7 +117,7 @@ Public Class frmIM111_Explorer
 
             ElseIf e.Node.Name = "nMonitoringModbus" Then
                 If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -128,7 +128,7 @@ Public Class frmIM111_Explorer
 
             ElseIf e.Node.Name = "nGrafico" Then
                 If Not MGE_CheckIsFormOpened("frmIM111_Chart") Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormGrafico = True
                     Else
                         frmIM111_Chart.Show()
@@ -139,7 +139,7 @@ Public Class frmIM111_Explorer
                 End If
             ElseIf e.Node.Name = "nCommunication" Then
                 If Not MGE_CheckIsFormOpened("frmIM111_Dwl_Up") Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmIM111_Dwl_Up = True
                     Else
                         ' When offline, the online dialog opens instead of the communication form,
@@ -149,7 +149,7 @@ Public Class frmIM111_Explorer
                             True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                     End If
                 Else
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         frmIM111_Dwl_Up.Focus()
                     Else
                         ' An open communication form is closed when offline before going online
@@ -286,7 +286,7 @@ Public Class frmIM111_Explorer
                         End If
                     ElseIf e.Node.Name = "nVizualizarStatus" Then
                         If Not MGE_CheckIsFormOpened("frmIM111_MonitoraStatus") Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowfrmMonitoraAlarmeIM111 = True
                             Else
                                 frmIM111_MonitoraStatus.Show()
@@ -297,7 +297,7 @@ Public Class frmIM111_Explorer
 
                     ElseIf NodoTela.Name = "nMonitoringModbus" Then
                         If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -307,7 +307,7 @@ Public Class frmIM111_Explorer
                         End If
                     ElseIf NodoTela.Name = "nGrafico" Then
                         If Not MGE_CheckIsFormOpened("frmIM111_Chart") Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormGrafico = True
                             Else
                                 frmIM111_Chart.Show()

@@ -238,7 +238,7 @@ Public Class frmIM111_MonitoraStatus
         Dim pstrcomando As String = ""
 
         ' Only bit 0 of the online status is tested. When offline, the click does nothing.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             'Prepara leitura para colocar um comando na fila VT->IOC
             pCountFila = UBound(gAsyncCmmdSend) + 1
@@ -307,7 +307,7 @@ Public Class frmIM111_MonitoraStatus
         Dim pCountFila As Long = 0
         Dim pstrcomando As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             'Prepara leitura para colocar um comando na fila VT->IOC
             pCountFila = UBound(gAsyncCmmdSend) + 1
@@ -367,7 +367,7 @@ Public Class frmIM111_MonitoraStatus
         Dim pCountFila As Long = 0
         Dim pstrcomando As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             'Prepara leitura para colocar um comando na fila VT->IOC
             pCountFila = UBound(gAsyncCmmdSend) + 1
@@ -429,7 +429,7 @@ Public Class frmIM111_MonitoraStatus
         Dim pCountFila As Long = 0
         Dim pstrcomando As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             'Prepara leitura para colocar um comando na fila VT->IOC
             pCountFila = UBound(gAsyncCmmdSend) + 1

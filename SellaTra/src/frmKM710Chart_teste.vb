@@ -666,7 +666,7 @@ L0:
 
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
         ' Acquisition may start only while bit 1 of gintOnLineStatus is set.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -691,7 +691,7 @@ L0:
         cmdParar.Enabled = True
 
         ' OR sets only the bit of value 4 and leaves the online bit (value 1) untouched.
-        gintOnLineStatus = gintOnLineStatus Or 4 'Scan Semaphore ON
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState 'Scan Semaphore ON
         fblnInitialize = True
         fInitDateTime = Date.Now()
     End Sub
@@ -703,7 +703,7 @@ L0:
 
         ' &HFFFFFFFB is -5 as an Integer. ANDing with it clears only the bit of value 4 and keeps
         ' the online bit and every other flag.
-        gintOnLineStatus = gintOnLineStatus And &HFFFFFFFB 'Scan Semaphore OFF
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState 'Scan Semaphore OFF
     End Sub
 
     Private Sub chartControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chartControl.Click

@@ -3,7 +3,7 @@ Public Class frmKM710_Calibracao
     Private Sub frmKM710_Calibracao_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears the calibration-unlocked bit set by FunBln_KM710_SendSenhaCalibrar.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
     End Sub
 
     Private Sub frmKM710_Calibracao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -152,7 +152,7 @@ Public Class frmKM710_Calibracao
 
                 FunBln_KM710_SendSenhaCalibrar = True
                 ' Bit 8 marks calibration as unlocked; FormClosed clears it again.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 ' Buttons and the calibration group stay disabled or hidden until this runs. It
                 ' only shows them for loggedLevel 0 or 1.
                 Call liberarCalibração()
@@ -176,7 +176,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -380,7 +380,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -397,7 +397,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -550,7 +550,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -565,7 +565,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -580,7 +580,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -595,7 +595,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -610,7 +610,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -625,7 +625,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngAuxIndexCounter = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngAuxIndexCounter)
 
@@ -647,7 +647,7 @@ L0:
         ' Commands are only queued while bit 1 of gintOnLineStatus is set; otherwise the click
         ' does nothing. Each click appends one more entry, so repeated clicks send repeated
         ' commands.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim sngAuxSerial As Single = 0
             Dim strAuxString As String = ""
 
@@ -717,7 +717,7 @@ L0:
 
             Dim lngAuxIndexCounter As Long = 0
             Dim strAuxBuffer As String = ""
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
                 If MsgBox("Este comando irá alterar os parâmetros de configuração existentes para os parâmetros Default! Após concluir esta etapa é recomendado fazer o upload de configuração para manter iguais as configurações do equipamento e do SellaTra. Selecione 'SIM' para continuar ou 'NÃO' para sair.", vbYesNo + vbInformation) = vbNo Then
                     Exit Sub
                 End If
@@ -759,7 +759,7 @@ L0:
         Dim lngAuxIndexCounter As Long = 0
         Dim strAuxBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim shoAuxPasswordReadFromDbg As Integer = 0
             Dim intAuxPassword As Integer = 0
             Dim strAuxBufferPass As String = ""

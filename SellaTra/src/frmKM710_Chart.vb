@@ -1091,7 +1091,7 @@ LiberaRecursos:
     Private Sub cmdIniciar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdIniciar.Click
         ' Logging needs bit 1 of gintOnLineStatus to be set. The message text comes from
         ' GetStrings, offset by gintLanguage.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -1117,7 +1117,7 @@ LiberaRecursos:
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
         ' Sets bit 4, the logging flag, and leaves the other bits alone; for example, 1 becomes 5.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
     End Sub
     Private Sub cmdParar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdParar.Click
         ' Stop does nothing when logging is not running.
@@ -1126,7 +1126,7 @@ LiberaRecursos:
         cmdHistorico.Enabled = True
         cmdParar.Enabled = False
         ' Clears only bit 4; for example, 5 becomes 1.
-        gintOnLineStatus = gintOnLineStatus And Not 4
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
     End Sub
     Private Sub cmdHistorico_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdHistorico.Click
         Dim intId_Equip As Integer = 0
@@ -1475,7 +1475,7 @@ LiberaRecursos:
                     Me.primaryYAxis.Cursors.Add(Me.m_VerticalAxisCursor)
                 Case 3
                     ' Bit 4 of gintOnLineStatus is set while logging runs; see cmdIniciar_Click.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                     End If
 

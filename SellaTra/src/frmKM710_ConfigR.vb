@@ -1111,7 +1111,7 @@ Public Class frmKM710_ConfigR
         Dim intValor, i As Integer
         Dim bytMaxIndex As Long = 0
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intHwId, intAddr As Integer 'intHwId: Device (Hardware ID)
             Dim strLogin, strPasswd As String
             Dim strNomeEqui, strStrFunct As String
@@ -1358,7 +1358,7 @@ Public Class frmKM710_ConfigR
     End Sub
     Private Sub cmdEnviarVSaiAna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnviarVSaiAna.Click
         Dim bytMaxIndex As Long = 0
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intHwId, intAddr As Integer 'intHwId: Device (Hardware ID)
             Dim strLogin, strPasswd As String
             Dim strNomeEqui, strStrFunct As String
@@ -1382,7 +1382,7 @@ Public Class frmKM710_ConfigR
     Private Sub cmdAtualizaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAtualizaConfig.Click
         Dim bytMaxIndex As Long = 0
         Dim strCmd As String = ""
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intHwId, intAddr As Integer 'intHwId: Device (Hardware ID)
             Dim strLogin, strPasswd As String
             Dim strNomeEqui As String = ""

@@ -4,7 +4,7 @@ Public Class frmKM710_Dwl_Up
         Dim i As Long = 0
 
         'comando para DOWNLOAD
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             If MGE_CheckIsFormOpened("frmKM710_ConfigR") Then
                 Dim ub As Boolean = frmKM710_ConfigR.FunBlnSalvarConfigDB_KM710()
                 ub = frmKM710_ConfigR.FunBlnUpdateControlsKM710() And ub
@@ -66,7 +66,7 @@ Public Class frmKM710_Dwl_Up
 
         'comando para UPLOAD
         Dim cComando As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim intNumeroEformatado As Integer = 0
             Dim strComando As String = ""

@@ -49,9 +49,9 @@ Public Class frmKM710_Explorer
         ' Bit &H80 follows the online state: it is set when any other status bit is set and
         ' cleared when the value is zero.
         If gintOnLineStatus > 0 Then
-            gintOnLineStatus = gintOnLineStatus Or &H80
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitAllKM710
         Else
-            gintOnLineStatus = gintOnLineStatus And Not &H80
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitAllKM710
         End If
 
         ' Disables the configuration menu and toolbar entry while this window is open. FormClosed
@@ -210,7 +210,7 @@ Public Class frmKM710_Explorer
                 If Not (MGE_CheckIsFormOpened("frmKM710_MonitoraStatus")) Then
                     ' Bit &H1 means online. When it is set, only a flag is set and the form is not
                     ' opened here.
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
 
                         gblnShowfrmMonitoraAlarmeKM710 = True
 
@@ -226,7 +226,7 @@ Public Class frmKM710_Explorer
 
             ElseIf (e.Node.Name = "nMonitoringModbus") Then
                 If Not (MGE_CheckIsFormOpened("frmmonitoracao")) Then
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -239,7 +239,7 @@ Public Class frmKM710_Explorer
             ElseIf (e.Node.Name = "nKMVirtual") Then
 
                 If Not (MGE_CheckIsFormOpened("frmKM710_Config")) Then
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
 
                         gblnShowfrmKMVirtual = True
 
@@ -255,7 +255,7 @@ Public Class frmKM710_Explorer
             ElseIf (e.Node.Name = "nGrafico") Then
 
                 If Not (MGE_CheckIsFormOpened("frmKM710_Chart")) Then
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
 
                         gblnShowFormGrafico = True
 
@@ -276,7 +276,7 @@ Public Class frmKM710_Explorer
                 If Not (MGE_CheckIsFormOpened("frmKM710_Dwl_Up")) Then
                     ' When offline, the connection dialog is shown modally instead, and the online
                     ' menu and toolbar are adjusted after it closes.
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
 
                         gblnShowfrmKM710_Dwl_Up = True
 
@@ -288,7 +288,7 @@ Public Class frmKM710_Explorer
                     End If
                 Else
 
-                    If (gintOnLineStatus And &H1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
 
                         frmKM710_Dwl_Up.Focus()
 
@@ -424,7 +424,7 @@ Public Class frmKM710_Explorer
                     ElseIf (e.Node.Name = "nVizualizarStatus") Then
 
                         If Not (MGE_CheckIsFormOpened("frmKM710_MonitoraStatus")) Then
-                            If (gintOnLineStatus And &H1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
 
                                 gblnShowfrmMonitoraAlarmeKM710 = True
 
@@ -440,7 +440,7 @@ Public Class frmKM710_Explorer
 
                     ElseIf (SelectNodoClicked.Name = "nMonitoringModbus") Then
                         If Not (MGE_CheckIsFormOpened("frmmonitoracao")) Then
-                            If (gintOnLineStatus And &H1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -454,7 +454,7 @@ Public Class frmKM710_Explorer
 
 
                         If Not (MGE_CheckIsFormOpened("frmKM710_Chart")) Then
-                            If (gintOnLineStatus And &H1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
 
                                 gblnShowFormGrafico = True
 
@@ -472,7 +472,7 @@ Public Class frmKM710_Explorer
 
                     ElseIf (SelectNodoClicked.Name = "nCommunication") Then
                         If Not (MGE_CheckIsFormOpened("frmKM710_Dwl_Up")) Then
-                            If (gintOnLineStatus And &H1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
 
                                 gblnShowfrmKM710_Dwl_Up = True
 
@@ -484,7 +484,7 @@ Public Class frmKM710_Explorer
                             End If
                         Else
 
-                            If (gintOnLineStatus And &H1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
 
                                 frmKM710_Dwl_Up.Focus()
 

@@ -121,7 +121,7 @@ Public Class frmKM710_MonitoraStatus
         lngAsyncCmmdSend = 0
 
         ' Verifica se o CMM esta respondendo
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
 
             'Processa o valor a ser enviado ao processador
             lintValue = 1
@@ -172,7 +172,7 @@ Public Class frmKM710_MonitoraStatus
         lngAsyncCmmdSend = 0
 
         ' Verifica se o CMM esta respondendo
-        If ((gintOnLineStatus And 1) <> 0) Then
+        If ((gintOnLineStatus And gcstOnlineState) <> 0) Then
 
             'Processa o valor a ser enviado ao processador
             lintValue = 0

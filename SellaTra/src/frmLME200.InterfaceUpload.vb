@@ -67,7 +67,7 @@ Partial Friend Class frmLME200
             Call frmMain.Sub_IndicarMudanca(True)
             frmMain.Sub_GoOnline()
             ' Sets bit 0 of the online status and keeps any other bits already set.
-            gintOnLineStatus = gintOnLineStatus Or 1
+            gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
             frmXM210ETHExplorer.Show()
             'Habilita a opção de menu Save as...
             With frmMain

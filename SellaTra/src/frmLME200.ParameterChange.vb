@@ -248,7 +248,7 @@ Partial Friend Class frmLME200
         Dim blnError As Boolean
 
         ' Bit 0 of gintOnLineStatus marks online mode. Upload is refused while it is set.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             MsgBox("É necessário estar em modo OFFLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If

@@ -39,7 +39,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        If CBool(gintOnLineStatus And 1) Then
+        If CBool(gintOnLineStatus And gcstOnlineState) Then
             Sub_AjustaMenuToolBar(MnuDownload, Nothing, Nothing, True, _tbToolBar_Download, Nothing, Nothing, True)
             Dim msgboxResultado As MsgBoxResult = MsgBox(GetStrings(375 + gintLanguage), MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If msgboxResultado = MsgBoxResult.No Then
@@ -198,7 +198,7 @@ Partial Public Class frmMain
         '05/02/2010    Calibração do KM710
 
 
-        If CBool(gintOnLineStatus And &H1) Then
+        If CBool(gintOnLineStatus And gcstOnlineState) Then
             Call Sub_GetIDandNomeEqui(intEquip, strEquip)
 
             Select Case intEquip
@@ -291,7 +291,7 @@ Partial Public Class frmMain
         gobjFileStatus.SetFileFromRecentFileList(True, 0)
 
         If gobjFileStatus.FilePath <> gstrFileHistoryPath(0) & gstrFileHistoryName(0) Then
-            If CBool(gintOnLineStatus And &H1) Then
+            If CBool(gintOnLineStatus And gcstOnlineState) Then
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information)
                 Application.UseWaitCursor = False
                 Exit Sub

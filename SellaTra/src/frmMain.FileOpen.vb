@@ -98,7 +98,7 @@ Partial Public Class frmMain
 
         'Ver se está comunicando com equipamento
         ' Ou se o arquivo atual está modificado
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             ' Bit 0 of gintOnLineStatus means the tool is talking to equipment. Opening is refused
             ' then because the working database would be replaced.
             MsgBox(GetStrings((366 + gintLanguage)), MsgBoxStyle.Information)

@@ -455,7 +455,7 @@ Partial Public Class frmMain
 
         ' Only the lowest bit is tested. Any odd status counts as online, and any even status,
         ' including 0, takes the branch that opens frmOnline.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Message texts are looked up as a base number plus gintLanguage, so each language's
             ' copy sits at a fixed offset from the base.

@@ -26,7 +26,7 @@ Partial Public Class frmMain
 
     ' Bit 0 of gintOnLineStatus is the online test here. While online, a chart is never opened
     ' directly; only gblnShowFormGrafico is set, and nothing is set while polling is active.
-    If (gintOnLineStatus And 1) Then
+    If (gintOnLineStatus And gcstOnlineState) Then
       If gblnIsCommPolling.IsCommPoll = True Then
         ' The message index is offset by the language. With gintLanguage = 1, this reads entry
         ' 134.
@@ -99,7 +99,7 @@ Partial Public Class frmMain
 
     ' Offline, the model's setup window is opened at once. Online, only its gblnShow flag is set
     ' and the window is not opened from here.
-    If (gintOnLineStatus And 1) = 0 Then
+    If (gintOnLineStatus And gcstOnlineState) = 0 Then
       Select Case intIdEquipModelId
         Case 1, 5, 6
           frmToLoad = frmConfigDM310
@@ -179,7 +179,7 @@ Partial Public Class frmMain
 
   Private Sub mnuTestComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestComm.Click
 
-    If (gintOnLineStatus And 1) = 0 Then
+    If (gintOnLineStatus And gcstOnlineState) = 0 Then
       frmTestComm.Visible = False
       frmTestComm.Show()
       sub_AjustaMenuToolBar(mnuTestComm, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -250,7 +250,7 @@ Partial Public Class frmMain
 
   Private Sub mnuExportToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExport.Click, _tbToolBar_Exportar.Click
     ' Export opens only offline; online it shows message 366 and the menu state is unchanged.
-    If (gintOnLineStatus And 1) = 0 Then
+    If (gintOnLineStatus And gcstOnlineState) = 0 Then
       frmExportToExcel.Show()
       sub_AjustaMenuToolBar(mnuExport, Nothing, False, Nothing, _tbToolBar_Exportar, Nothing, False, Nothing)
 
@@ -292,7 +292,7 @@ Partial Public Class frmMain
 
     ' Offline opens the model's alarm window; online only sets its flag. The two Select blocks are
     ' separate lists, so a model added to one must also be added to the other.
-    If (gintOnLineStatus And 1) = 0 Then
+    If (gintOnLineStatus And gcstOnlineState) = 0 Then
 
       Select Case intIdEquipModelId
         Case 1, 2, 5, 6, 26

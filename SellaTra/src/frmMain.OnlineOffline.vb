@@ -127,7 +127,7 @@ Partial Public Class frmMain
         Next frmInstance
 
         ' This sets bit 0 and keeps any other bits already set.
-        gintOnLineStatus = gintOnLineStatus Or 1
+        gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
 
         ' ReDim without Preserve drops every queued entry and leaves a single element at index 0.
         ReDim gAsyncCmmdSend(0)

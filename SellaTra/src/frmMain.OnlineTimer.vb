@@ -183,7 +183,7 @@ Partial Public Class frmMain
 
       ' Bit 1 of gintOnLineStatus marks the link as online, and gblnStopLooking forces offline.
       ' Going offline drops every queued command, so nothing queued is sent after a reconnect.
-      If (gintOnLineStatus And 1) = 0 Or gblnStopLooking Then
+      If (gintOnLineStatus And gcstOnlineState) = 0 Or gblnStopLooking Then
          Funbln_CheckIsOnLine = False
          stBarLblOnOff.Text = "Offline"
          stBarLblOnOff.BackColor = Color.Red
@@ -256,20 +256,20 @@ Partial Public Class frmMain
             End If
 
             ' enquanto as variaveis de global status estiverem
-         ElseIf (gintOnLineStatus And 2) = 2 Or _
-            (gintOnLineStatus And 32) = 32 Or _
-            (gintOnLineStatus And 4) = 4 Or _
-            (gintOnLineStatus And 16) = 16 Or _
-            (gintOnLineStatus And 64) = 64 Or _
-            (gintOnLineStatus And 128) = 128 Or _
-            (gintOnLineStatus And 256) = 256 Or _
-            (gintOnLineStatus And 512) = 512 Or _
-            (gintOnLineStatus And 1024) = 1024 Or _
-            (gintOnLineStatus And 2048) = 2048 Or _
-            (gintOnLineStatus And 4096) = 4096 Or _
-            (gintOnLineStatus And 8192) = 8192 Or _
-            (gintOnLineStatus And 16384) = 16384 Or _
-            (gintOnLineStatus And 32768) = 32768 _
+         ElseIf (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Or _
+            (gintOnLineStatus And gcstOLUpdateStatusAlarm) = gcstOLUpdateStatusAlarm Or _
+            (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Or _
+            (gintOnLineStatus And gcstOLUpdateFormConfig) = gcstOLUpdateFormConfig Or _
+            (gintOnLineStatus And gcstOLMonitoringCalibration) = gcstOLMonitoringCalibration Or _
+            (gintOnLineStatus And gcstOLMonitAllKM710) = gcstOLMonitAllKM710 Or _
+            (gintOnLineStatus And gcstOLXM101_Meter) = gcstOLXM101_Meter Or _
+            (gintOnLineStatus And gcstOLAnimation) = gcstOLAnimation Or _
+            (gintOnLineStatus And gcstOLMonitAllSD3000) = gcstOLMonitAllSD3000 Or _
+            (gintOnLineStatus And gcstOLMonitAllIM111) = gcstOLMonitAllIM111 Or _
+            (gintOnLineStatus And gcstOLMonitAllXM112) = gcstOLMonitAllXM112 Or _
+            (gintOnLineStatus And gcstOLMonitAllI210) = gcstOLMonitAllI210 Or _
+            (gintOnLineStatus And gcstOLMonitAllXJ102) = gcstOLMonitAllXJ102 Or _
+            (gintOnLineStatus And gcstOLMonitAllXM152) = gcstOLMonitAllXM152 _
             Then
 
             'dim ok para definicao de qual protocolo vai executar 1B ou 11.

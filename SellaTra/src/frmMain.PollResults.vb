@@ -33,9 +33,9 @@ Partial Public Class frmMain
             ' counters, 256 the XM101 meter, 32 alarms, 4 charts, 16 the PSM750 form and 64
             ' calibration. bln_sucess is overwritten by each step that runs, so only the last one
             ' counts.
-            If (gintOnLineStatus And 2) = 2 Then bln_sucess = frmmonitoracao.Funbln_AtualizaCamposDataGrid()   '   Update the screen variables
-            If (gintOnLineStatus And 256) = 256 Then bln_sucess = frmXM101_MonitPot.FunBlnXM101_Meter()   '   Update the screen variables
-            If (gintOnLineStatus And 32) = 32 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then bln_sucess = frmmonitoracao.Funbln_AtualizaCamposDataGrid()   '   Update the screen variables
+            If (gintOnLineStatus And gcstOLXM101_Meter) = gcstOLXM101_Meter Then bln_sucess = frmXM101_MonitPot.FunBlnXM101_Meter()   '   Update the screen variables
+            If (gintOnLineStatus And gcstOLUpdateStatusAlarm) = gcstOLUpdateStatusAlarm Then
                 ' IDs 12 to 15 share one screen set; the calibration branch further down tests the
                 ' same range as 12 <= ID <= 15.
                 If (int_ReturnModbus = 12) Or (int_ReturnModbus = 13) Or (int_ReturnModbus = 14) Or (int_ReturnModbus = 15) Then
@@ -59,7 +59,7 @@ Partial Public Class frmMain
                 End If
 
             End If
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                 If (int_ReturnModbus = 1) Or (int_ReturnModbus = 5) Or (int_ReturnModbus = 6) Then
                     ' The chart gets Not bln_sucess, taken from whichever update ran last. With
                     ' only bit 4 set it receives False here; in the failure branch bln_sucess is
@@ -91,12 +91,12 @@ Partial Public Class frmMain
                     bln_sucess = frmXM112_Chart.FunblnUpdateChartXM112(Not bln_sucess)
                 End If
             End If
-            If (gintOnLineStatus And 16) = 16 Then
+            If (gintOnLineStatus And gcstOLUpdateFormConfig) = gcstOLUpdateFormConfig Then
                 If (int_ReturnModbus = 4) Then
                     bln_sucess = frmPSM750.funBlnUpdateFormPSM750A()
                 End If
             End If
-            If (gintOnLineStatus And 64) = 64 Then
+            If (gintOnLineStatus And gcstOLMonitoringCalibration) = gcstOLMonitoringCalibration Then
                 If (int_ReturnModbus = 2) Or (int_ReturnModbus = 26) Then
                     bln_sucess = frmXM210Calibration.funBlnUpdateCanais()
                 ElseIf (int_ReturnModbus >= 12) And (int_ReturnModbus <= 15) Then
@@ -237,7 +237,7 @@ Partial Public Class frmMain
             ' The transmit count grows on every completed read. The error count grows only in the
             ' failure branch, so Tx minus errors gives the successful reads. Both are kept only
             ' while bit 2 is set.
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
                 gtypMonitTxError.intTotalTx = gtypMonitTxError.intTotalTx + 1
                 frmmonitoracao.txtTx.Text = gtypMonitTxError.intTotalTx
             End If
@@ -255,7 +255,7 @@ Partial Public Class frmMain
                 Case 2
                 Case Else
             End Select
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                 If (int_ReturnModbus = 1) Or (int_ReturnModbus = 5) Or (int_ReturnModbus = 6) Then
                     ' On failure, each ID goes to the same chart form as in the success branch.
                     bln_sucess = frmDM310_Chart.FunblnUpdateChartDM310(Not bln_sucess)  '   Update the Chart
@@ -287,7 +287,7 @@ Partial Public Class frmMain
             End If
             ' A failed read counts once as an error and once as a transmission. For example, after
             ' 10 reads with 3 failures, Tx shows 10 and errors shows 3.
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
                 gtypMonitTxError.intTotalError = gtypMonitTxError.intTotalError + 1
                 frmmonitoracao.txtErros.Text = gtypMonitTxError.intTotalError       '   total de erros
                 gtypMonitTxError.intTotalTx = gtypMonitTxError.intTotalTx + 1
@@ -353,11 +353,11 @@ Partial Public Class frmMain
         ' Same success test as the other worker: an unset result is Nothing, which equals 0.
         If (e.Result = 0) Then
             bln_sucess = True
-            If (gintOnLineStatus And 2) = 2 Then bln_sucess = frmmonitoracao.Funbln_AtualizaCamposDataGrid()   '   Update the screen variables
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then bln_sucess = frmmonitoracao.Funbln_AtualizaCamposDataGrid()   '   Update the screen variables
             ' This handler covers fewer models than the bgwThread_Comm_03 one. Any ID other than
             ' 12 to 15 goes to the general alarm screen, and the SD3000 and per-model form
             ' refreshes are not done here.
-            If (gintOnLineStatus And 32) = 32 Then
+            If (gintOnLineStatus And gcstOLUpdateStatusAlarm) = gcstOLUpdateStatusAlarm Then
                 If (int_ReturnModbus = 12) Or (int_ReturnModbus = 13) Or (int_ReturnModbus = 14) Or (int_ReturnModbus = 15) Then
                     bln_sucess = frmXM101_MonitoraStatus.funblnXM101_UpdateStatusALarm()
                 Else
@@ -365,7 +365,7 @@ Partial Public Class frmMain
                 End If
 
             End If
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                 If (int_ReturnModbus = 1) Or (int_ReturnModbus = 5) Or (int_ReturnModbus = 6) Then
                     ' The chart receives Not bln_sucess from the last step that ran. In the
                     ' failure branch that is always True.
@@ -380,12 +380,12 @@ Partial Public Class frmMain
                     bln_sucess = frmXM101_Chart.FunblnUpdateChartXM101(Not bln_sucess)
                 End If
             End If
-            If (gintOnLineStatus And 16) = 16 Then
+            If (gintOnLineStatus And gcstOLUpdateFormConfig) = gcstOLUpdateFormConfig Then
                 If (int_ReturnModbus = 4) Then
                     bln_sucess = frmPSM750.funBlnUpdateFormPSM750A()
                 End If
             End If
-            If (gintOnLineStatus And 64) = 64 Then
+            If (gintOnLineStatus And gcstOLMonitoringCalibration) = gcstOLMonitoringCalibration Then
                 If (int_ReturnModbus = 2) Or (int_ReturnModbus = 26) Then
                     bln_sucess = frmXM210Calibration.funBlnUpdateCanais()
                 ElseIf (int_ReturnModbus >= 12) And (int_ReturnModbus <= 15) Then
@@ -415,7 +415,7 @@ Partial Public Class frmMain
                 Case 2
                 Case Else
             End Select
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                 If (int_ReturnModbus = 1) Or (int_ReturnModbus = 5) Or (int_ReturnModbus = 6) Then
                     bln_sucess = frmVBChart.FunblnUpdateChartDM310(Not bln_sucess)  '   Update the Chart
                 ElseIf (int_ReturnModbus = 4) Then
@@ -430,7 +430,7 @@ Partial Public Class frmMain
             End If
             ' Same accounting as the other worker: one error and one transmission per failed read,
             ' counted only while bit 2 is set.
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
                 gtypMonitTxError.intTotalError = gtypMonitTxError.intTotalError + 1
                 frmmonitoracao.txtErros.Text = gtypMonitTxError.intTotalError       '   total de erros
                 gtypMonitTxError.intTotalTx = gtypMonitTxError.intTotalTx + 1

@@ -44,7 +44,7 @@ Partial Public Class frmMain
         If gobjFileStatus.FilePath <> gstrFileHistoryPath(1) & gstrFileHistoryName(1) Then
 
             'check on line status
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
                 ' Bit 1 of gintOnLineStatus means devices are being polled, and the file cannot be
                 ' switched until communication is stopped.
@@ -150,7 +150,7 @@ err_mnuHistoryFilePath1_Click:
         If gobjFileStatus.FilePath <> gstrFileHistoryPath(2) & gstrFileHistoryName(2) Then
 
             'check on line status
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
                 MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information) 'Stop communicating before closing file!
                 Application.UseWaitCursor = False
@@ -256,7 +256,7 @@ err_mnuHistoryFilePath2_Click:
         If gobjFileStatus.FilePath <> gstrFileHistoryPath(3) & gstrFileHistoryName(3) Then
 
             'check on line status
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
 
                 ' A non-zero And result converts to True, which is the same test as
                 ' (gintOnLineStatus And 1) <> 0 in the other handlers.
@@ -416,7 +416,7 @@ err_mnuHistoryFilePath3_Click:
             blnUpDatingSymbol = True
 
             'if monitor screen is running, process returned data
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
 
                 ' gintOnLineStatus is a set of bit flags, and several can be on at once: 2
                 ' monitor, 4 chart, 16 PSM750A form, 32 alarm list, 64 calibration. Each open
@@ -427,14 +427,14 @@ err_mnuHistoryFilePath3_Click:
             End If
 
             'if alarm list screen is running
-            If (gintOnLineStatus And 32) = 32 Then
+            If (gintOnLineStatus And gcstOLUpdateStatusAlarm) = gcstOLUpdateStatusAlarm Then
 
                 blnUpDatingSymbol = frmMonit_Alarmes.funblnUpdateStatusALarm()
 
             End If
 
             'if chart screen is running
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
 
                 If intSystem = 1 Or intSystem = 5 Or intSystem = 6 Then
 
@@ -460,7 +460,7 @@ err_mnuHistoryFilePath3_Click:
 
             '07.07.2008 - PSM750A form
             'if screen is running
-            If (gintOnLineStatus And 16) = 16 Then
+            If (gintOnLineStatus And gcstOLUpdateFormConfig) = gcstOLUpdateFormConfig Then
 
                 If intSystem = 4 Then
 
@@ -471,7 +471,7 @@ err_mnuHistoryFilePath3_Click:
             End If
 
             'if calibration screen is running
-            If (gintOnLineStatus And 64) = 64 Then
+            If (gintOnLineStatus And gcstOLMonitoringCalibration) = gcstOLMonitoringCalibration Then
 
                 ' Codes 2 and 26 share the XM210 calibration screen and 12 to 15 use XM101. Every
                 ' other code falls back to the general calibration screen.
@@ -492,7 +492,7 @@ err_mnuHistoryFilePath3_Click:
             End If
 
             'update summary write / read MODBUS:general Tx/Rx error monitor
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
 
                 With gtypMonitTxError
 
@@ -522,7 +522,7 @@ err_mnuHistoryFilePath3_Click:
             End Select
 
             'if chart screen is running
-            If (gintOnLineStatus And 4) = 4 Then
+            If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
 
                 'update / clean  screen
                 If intSystem = 1 Or intSystem = 5 Or intSystem = 6 Then
@@ -547,7 +547,7 @@ err_mnuHistoryFilePath3_Click:
 
             'update summary write / read MODBUS:general Tx/Rx error monitor
             'if doing monitoring
-            If (gintOnLineStatus And 2) = 2 Then
+            If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
 
                 With gtypMonitTxError
 

@@ -292,7 +292,7 @@ FindedDevice:
             blnError = True
             ' The LED panels are refreshed only while bit value 32 is set in gintOnLineStatus, and
             ' only on forms that are currently open.
-            If (gintOnLineStatus And 32) = 32 Then
+            If (gintOnLineStatus And gcstOLUpdateStatusAlarm) = gcstOLUpdateStatusAlarm Then
                 If (MGE_CheckIsFormOpened("frmDL200_MonitoraStatus")) Then frmDL200_MonitoraStatus.DL200_AtualizaLeds()
                 If (MGE_CheckIsFormOpened("frmDL200_Comm")) Then frmDL200_Comm.DL200_AtualizaLeds()
             End If

@@ -348,17 +348,17 @@ ExitFunc:
         ' Bit 1 of gintOnLineStatus must be set before reading can start, and bit 32 marks that
         ' this screen is reading. The button caption decides which way the toggle goes, so it must
         ' match GetStrings(77 + gintLanguage) exactly. Close stays disabled while reading.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             If cmdLeitura.Text = GetStrings(77 + gintLanguage) Then
-                gintOnLineStatus = gintOnLineStatus Or 32
+                gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateStatusAlarm
                 cmdLeitura.Text = GetStrings(127 + gintLanguage)
 
                 fblnStop = False
                 cmdClose.Enabled = False
 
             Else
-                gintOnLineStatus = gintOnLineStatus And (Not 32)
+                gintOnLineStatus = gintOnLineStatus And (Not gcstOLUpdateStatusAlarm)
                 cmdLeitura.Text = GetStrings(77 + gintLanguage)
                 fblnStop = True
 
@@ -367,7 +367,7 @@ ExitFunc:
         Else
             ' Without the online bit the screen is always forced into the stopped state, whatever
             ' the caption says.
-            gintOnLineStatus = gintOnLineStatus And (Not 32)
+            gintOnLineStatus = gintOnLineStatus And (Not gcstOLUpdateStatusAlarm)
             cmdLeitura.Text = GetStrings(77 + gintLanguage)
             fblnStop = True
 
@@ -417,7 +417,7 @@ ExitFunc:
 
         strBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             ' Appends one slot at the end of gAsyncCmmdSend.
             lngPtrAsync = UBound(gAsyncCmmdSend) + 1
@@ -487,7 +487,7 @@ ExitFunc:
 
         strBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngPtrAsync = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngPtrAsync)
@@ -562,7 +562,7 @@ ExitFunc:
 
         strBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngPtrAsync = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngPtrAsync)
@@ -624,7 +624,7 @@ ExitFunc:
 
         strBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngPtrAsync = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngPtrAsync)

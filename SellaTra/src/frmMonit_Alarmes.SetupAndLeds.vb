@@ -72,7 +72,7 @@ Partial Public Class frmMonit_Alarmes
 
                 ' The firmware is queried only when bit 0 of gintOnLineStatus is set. Otherwise
                 ' the force buttons stay hidden and the form is sized to the relay group.
-                If (gintOnLineStatus And 1) <> 0 Then
+                If (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     Dim intMaj As Integer = 0, intMin As Integer = 0, intRev As Integer = 0
                     Call MDC_SubGetFirmwareMajorMinorRevision(intMaj, intMin, intRev)
                     ' Only the minor number is compared, so major and revision have no effect on
@@ -147,7 +147,7 @@ Partial Public Class frmMonit_Alarmes
                 Me.gbAlarme2Canal11.Visible = True : Me.gbAlarme2Canal12.Visible = True : Me.gbAlarme2Canal13.Visible = True
                 Me.gbAlarme2Canal14.Visible = True : Me.gbAlarme2Canal15.Visible = True : Me.gbAlarme2Canal16.Visible = True
 
-                If (gintOnLineStatus And 1) <> 0 Then
+                If (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     Dim pintMaj As Integer = 0, pintMin As Integer = 0, pintRev As Integer = 0
                     Call MDC_SubGetFirmwareMajorMinorRevision(pintMaj, pintMin, pintRev)
                     ' The minimum minor version for the force buttons is 5 for ID 5 and 1 for IDs

@@ -29,7 +29,7 @@ Public Class frmOnline
         ' Bit 0 of gintOnLineStatus is set after a successful upload or download. While it is set,
         ' the combos are not filled and the button states are not reset. cmdSair_Click and the
         ' failure paths put it back to 0.
-        If (gintOnLineStatus And 1) = 0 Then Sub_InicializeFrmOnline()
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Sub_InicializeFrmOnline()
 
         ' Add any initialization after the InitializeComponent() call.
         Sub_UpdateLanguage_frmOnline()
@@ -981,7 +981,7 @@ Public Class frmOnline
                     frmMain.Sub_IndicarMudanca(True)
                     frmMain.Sub_GoOnline()
                     ' Setting bit 0 makes a newly built frmOnline skip Sub_InicializeFrmOnline.
-                    gintOnLineStatus = gintOnLineStatus Or 1
+                    gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
 
                     Select Case intApteID
                         Case 1, 5, 6   ' Parte do arquivo de config um conjunto de registros que serão utilizados para popular o DBtrab
@@ -1335,7 +1335,7 @@ Public Class frmOnline
         If blnCorrectData Then
             Application.DoEvents()
 
-            gintOnLineStatus = gintOnLineStatus Or 1
+            gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
             Select Case intSelEqType
                 Case 1, 5, 6   ' Parte do arquivo de config um conjunto de registros que serão utilizados para popular o DBtrab
                     frmConfigDM310.Show()
@@ -1368,7 +1368,7 @@ Public Class frmOnline
             End Select
             frmMain.Enabled = True
             If Me.Modal Then Me.DialogResult = DialogResult.OK Else Me.Hide()
-            gintOnLineStatus = gintOnLineStatus Or 1
+            gintOnLineStatus = gintOnLineStatus Or gcstOnlineState
 
             ' gAsyncCmmdSend is cut back to a single element before going online.
             ReDim gAsyncCmmdSend(0)

@@ -246,11 +246,11 @@ Partial Public Class frmPSM750
             Me.cmdEnviar.Enabled = False
             ' Bit 16 of gintOnLineStatus is set only while reading is on, and sending stays
             ' disabled until it is turned off.
-            gintOnLineStatus = gintOnLineStatus Or 16
+            gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateFormConfig
         Else
             cmdLeitura.Text = GetStrings(77 + gintLanguage)
             Me.cmdEnviar.Enabled = True
-            gintOnLineStatus = gintOnLineStatus And Not 16
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateFormConfig
         End If
         Me.Refresh()
     End Sub
@@ -260,7 +260,7 @@ Partial Public Class frmPSM750
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, True, False, frmMain._tbToolBar_Configuracao, Nothing, True, False)
         ' Bit 16 is cleared before the final save, so online reading is off when the form's values
         ' are stored.
-        gintOnLineStatus = gintOnLineStatus And Not 16
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateFormConfig
         Sub_UpdTablePSM750A()
     End Sub
 
@@ -413,7 +413,7 @@ Partial Public Class frmPSM750
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, True, frmMain._tbToolBar_Configuracao, Nothing, False, True)
         Call AtualizaCampos()
         ' Reading can start only when bit 0 of gintOnLineStatus is set.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Me.cmdLeitura.Enabled = True
         Else
             Me.cmdLeitura.Enabled = False

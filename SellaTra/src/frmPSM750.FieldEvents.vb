@@ -114,7 +114,7 @@ Partial Public Class frmPSM750
         ' Only bit 0 of the online status is tested, and with Option Strict Off any nonzero result
         ' counts as True. When the bit is clear, the click queues nothing and the table is not
         ' updated.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1
@@ -148,7 +148,7 @@ Partial Public Class frmPSM750
         Índice = 0
         StrAux = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1
@@ -232,7 +232,7 @@ Partial Public Class frmPSM750
         Índice = 0
         StrAux = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1
@@ -320,7 +320,7 @@ Partial Public Class frmPSM750
         Índice = 0
         StrAux = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1
@@ -367,7 +367,7 @@ Partial Public Class frmPSM750
         Índice = 0
         StrAux = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1
@@ -401,7 +401,7 @@ Partial Public Class frmPSM750
         Índice = 0
         StrAux = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Verifica o índice disponível para o comando
             Índice = UBound(gAsyncCmmdSend) + 1

@@ -197,7 +197,7 @@ PROC_ERR:
         End If
 
         ' gCMD 5 = Request registers from Add 0 until 29
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Appends one slot. UBound requires gAsyncCmmdSend to be already dimensioned, and
             ' ReDim Preserve copies the whole array on every click.
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
@@ -217,7 +217,7 @@ PROC_ERR:
         Dim lngBufferIDX As Long = 0
         Dim gCMD As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             ' This buffer is byte-for-byte the same as in the open/close, auto/manual and
@@ -282,7 +282,7 @@ PROC_ERR:
 
 
         ' gCMD 6 = Escreve em Registers no PSM750A
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim lintPSM750_OffSet As Integer   '(Offset )
             Dim lstrSQL As String = ""
             Dim rs As DAO.Recordset
@@ -375,7 +375,7 @@ PROC_ERR:
         If (FunIntGetValue(3) And &H20) = &H20 And sender.Equals(optDown) = True Then Exit Sub 'Ja Esta Fechado Não Fechar Novamente
         If (FunIntGetValue(3) And &H10) = 0 And (FunIntGetValue(3) And &H20) = 0 And sender.Equals(optParar) = True Then Exit Sub 'Não clicar em Parar se não estiver sendo operado
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
@@ -402,7 +402,7 @@ PROC_ERR:
         Dim lngBufferIDX As Long = 0
         Dim gCMD As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
@@ -435,7 +435,7 @@ PROC_ERR:
         Dim gCMD As String = ""
 
         ' gCMD 12= Calibração de Zero
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
@@ -455,7 +455,7 @@ PROC_ERR:
         Dim gCMD As String = ""
 
         ' gCMD 13 = Calibração de Span
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
@@ -477,7 +477,7 @@ PROC_ERR:
         Dim gCMD As String = ""
 
         ' gCMD 14= Calibração de Zero
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
@@ -499,7 +499,7 @@ PROC_ERR:
         Dim gCMD As String = ""
 
         ' gCMD 15 = Calibração de Span
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngBufferIDX = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngBufferIDX)
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)

@@ -20,7 +20,7 @@ Partial Public Class frmSD3000_Calibracao
 
             ' The online flag is bit 0 of gintOnLineStatus. Without it, nothing is queued and the
             ' click does nothing.
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
                 'Verifica se está com ON LINE acionado
                 Dim strOnLineCmndAriant As String = ""
 
@@ -58,7 +58,7 @@ Partial Public Class frmSD3000_Calibracao
             Dim strBuffer As String = ""
 
 
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
                 bytNumRegis = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(bytNumRegis)
 
@@ -98,7 +98,7 @@ Partial Public Class frmSD3000_Calibracao
             bytNumRegis = 0
             strBuffer = ""
 
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
 
 
                 Dim fslConstante As Single = 0
@@ -141,7 +141,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytIDEqui As Integer
         Dim strNomeEqui As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Call Sub_GetIDandNomeEqui(bytIDEqui, strNomeEqui)
 
@@ -231,7 +231,7 @@ Partial Public Class frmSD3000_Calibracao
     ''' </summary>
     Private Sub cmdSendCmdDAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendCmdDAs.Click
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim fsnlValueDA1 As Single
             Dim fsnlValueDA2 As Single
@@ -297,7 +297,7 @@ Partial Public Class frmSD3000_Calibracao
             Dim bytNumRegis As Long = 0
             Dim strBuffer As String = ""
 
-            If gintOnLineStatus And 1 Then
+            If gintOnLineStatus And gcstOnlineState Then
 
                 bytNumRegis = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(bytNumRegis)
@@ -323,7 +323,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytNumRegis As Long = 0
         Dim strBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             bytNumRegis = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(bytNumRegis)
 
@@ -376,7 +376,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytNumRegis As Long = 0
         Dim strBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim bytIDEqui As Integer
             Dim rst As Recordset
@@ -415,7 +415,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytNumRegis As Long = 0
         Dim strBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             bytNumRegis = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(bytNumRegis)
 
@@ -461,7 +461,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytNumRegis As Long = 0
         Dim strBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim bytIDEqui As Integer = 0
             Dim rst As Recordset
@@ -501,7 +501,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim bytNumRegis As Long = 0
         Dim strBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             bytNumRegis = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(bytNumRegis)
 

@@ -13,7 +13,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -69,7 +69,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -143,7 +143,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -195,7 +195,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -262,7 +262,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -310,7 +310,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -378,7 +378,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strOutPut As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If
@@ -435,7 +435,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim strVariavelCmmd As String = ""
 
         'Verifica se o Equipamento está On-Line e se o Canal está livre
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             'Sai do Procedimento
             Exit Sub
         End If

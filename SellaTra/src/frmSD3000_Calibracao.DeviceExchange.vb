@@ -74,7 +74,7 @@ Partial Public Class frmSD3000_Calibracao
             If MGE_CheckIsFormOpened("frmmonitoracao") Then
                 frmmonitoracao.Close()
                 frmmonitoracao.Show()
-                If (gintOnLineStatus And 2) = 2 Then
+                If (gintOnLineStatus And gcstOLMonitoringState) = gcstOLMonitoringState Then
                     frmmonitoracao.cmdCyclic_Click(frmmonitoracao.cmdCyclic, New System.EventArgs)
                 End If
             End If
@@ -543,7 +543,7 @@ L0:
 
                 ' Bit 8 marks the password as accepted. Bit 2 is tested separately for cyclic
                 ' polling.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
 
                 liberarCalibração()
 

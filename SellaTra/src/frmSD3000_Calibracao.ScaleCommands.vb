@@ -11,7 +11,7 @@ Partial Public Class frmSD3000_Calibracao
 
         ' Only bit 0 of the status is tested. When it is clear the click does nothing and shows no
         ' message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' This appends after the last queued entry, and Preserve keeps the commands already
             ' waiting. gAsyncCmmdSend must already be dimensioned, because UBound throws on an
@@ -41,7 +41,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -211,7 +211,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim psngValor As Single = 0
         Dim strValor As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = 0
 
@@ -237,7 +237,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -259,7 +259,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -280,7 +280,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -301,7 +301,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -322,7 +322,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -376,7 +376,7 @@ Partial Public Class frmSD3000_Calibracao
 
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -422,7 +422,7 @@ Partial Public Class frmSD3000_Calibracao
         If sender Is Nothing Then Exit Sub
         If e Is Nothing Then Exit Sub
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             psngValor = Me.nUDZeroEscalaXS.Value
             Call FunBln_Convert_FloatTo4Bytes(psngValor, bytBuffer)
 
@@ -464,7 +464,7 @@ Partial Public Class frmSD3000_Calibracao
         If sender Is Nothing Then Exit Sub
         If e Is Nothing Then Exit Sub
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' This command always sends the value 0; no control on the form feeds it.
             psngValor = 0
             Call FunBln_Convert_FloatTo4Bytes(psngValor, bytBuffer)
@@ -507,7 +507,7 @@ Partial Public Class frmSD3000_Calibracao
         If sender Is Nothing Then Exit Sub
         If e Is Nothing Then Exit Sub
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             psngValor = Me.nUDSpanEscalaXS.Value
             Call FunBln_Convert_FloatTo4Bytes(psngValor, bytBuffer)
 
@@ -545,7 +545,7 @@ Partial Public Class frmSD3000_Calibracao
         Dim lngIndex As Long = 0
         Dim strAux As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)

@@ -22,7 +22,7 @@ Partial Public Class frmSD3000_Calibracao
         Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
 
         ' Clears only the bit with value 8 and keeps the other status bits, e.g. 13 becomes 5.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
 
     End Sub
 

@@ -121,7 +121,7 @@ Partial Public Class frmSD3000_Chart
         Dim blnStatusAlive As Boolean
 
         ' Clears only the bit with value 4 and keeps the others, so a status of 7 becomes 3.
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
 
         fblnIsFinishingTrendSD3000 = True
         blnStatusAlive = FunblnUpdateChartSD3000(True)

@@ -483,7 +483,7 @@ Partial Public Class frmSD3000_Chart
     Private Sub cmdIniciar_Click(sender As System.Object, e As System.EventArgs) Handles cmdIniciar.Click
 
         ' Recording starts only while bit value 1 of gintOnLineStatus is set.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Return
         End If
@@ -510,7 +510,7 @@ Partial Public Class frmSD3000_Chart
         cmdParar.Enabled = True
 
         ' Bit value 4 marks recording as running; the other bits are kept.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
         fblnIsStartingTrendSD3000 = True
 
@@ -531,7 +531,7 @@ Partial Public Class frmSD3000_Chart
         cmdParar.Enabled = False
 
         ' Clears only bit value 4, so a status of 5 becomes 1 and the online bit stays.
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
 
         fblnIsFinishingTrendSD3000 = True
 

@@ -40,7 +40,7 @@ Partial Public Class frmSD3000_Chart
                 Case 3
                     ' The warning appears only when the value 4 bit is set in gintOnLineStatus.
                     ' The paging tool is still selected either way.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox(GetStrings(604 + gintLanguage), vbExclamation)
                     End If
                     selectedTool = New NAxisScrollTool()
@@ -325,7 +325,7 @@ Partial Public Class frmSD3000_Chart
     Private Sub cmdPausarTrend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPausarTrend.Click
         ' Pausing is toggled only when the value 4 bit is set in gintOnLineStatus. Otherwise the
         ' click does nothing.
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             ' Tag and Text are always set together. A Tag other than "Pausar", including an unset
             ' one, takes the Else branch and leaves the trend running.
             If cmdPausarTrend.Tag = "Pausar" Then

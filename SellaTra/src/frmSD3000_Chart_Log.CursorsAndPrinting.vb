@@ -354,7 +354,7 @@ Partial Public Class frmSD3000_Chart_Log
                 Case 3
                     ' A set bit value 4 in gintOnLineStatus only triggers a warning; the scroll
                     ' tool is still installed afterwards.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox(GetStrings(604 + gintLanguage), MsgBoxStyle.Exclamation)
                     End If
 

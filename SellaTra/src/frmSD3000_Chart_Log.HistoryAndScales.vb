@@ -372,7 +372,7 @@ Partial Public Class frmSD3000_Chart_Log
 
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
         ' Bit 1 of gintOnLineStatus must be set before live updating may start.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -394,7 +394,7 @@ Partial Public Class frmSD3000_Chart_Log
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
         ' Bit 4 marks live updating. The Or leaves the other bits unchanged.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
     End Sub
 
     Private Sub cmdParar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdParar.Click
@@ -406,7 +406,7 @@ Partial Public Class frmSD3000_Chart_Log
 
         cmdParar.Enabled = False
         ' Clears only bit 4 and keeps the other status bits.
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
     End Sub
 
     Private Sub cmdHistorico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHistorico.Click

@@ -355,7 +355,7 @@ Partial Public Class frmSD3000_Config
     End Sub
     Private Sub cmdPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPassword.Click
         ' Bit 0 of the online status must be set; otherwise the button does nothing.
-        If (gintOnLineStatus And 1) = 0 Then Return
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Return
         Dim lngIndex As Long
         Dim strTermino As String
         Dim strComando As String

@@ -224,7 +224,7 @@ Partial Public Class frmSD3000_Config
                 lbRele1.Visible = True
                 lbRele2.Visible = True
                 ' Only bit 0 of gintOnLineStatus is tested. Any nonzero result counts as True.
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
                     'Recupera versão do Software do equipamento conectado para tratar limitação de funções de saída retransmitida. 
                     vintVersao1 = 0
                     vintVersao2 = 0
@@ -257,7 +257,7 @@ Partial Public Class frmSD3000_Config
                 lblAl1Rele.Visible = True
                 lbRele1.Visible = False
                 lbRele2.Visible = False
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
                     'Recupera versão do Software do equipamento conectado para tratar limitação de funções de saída retransmitida. 
                     vintVersao1 = 0
                     vintVersao2 = 0

@@ -602,7 +602,7 @@ Partial Public Class frmSD3000_Config
     ''' </summary>
     Private Sub cmdSendCmdDAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendCmdDAs.Click
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim bLRetorno As Boolean
             Dim intOffset As Integer

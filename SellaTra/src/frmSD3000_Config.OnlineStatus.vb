@@ -13,7 +13,7 @@ Partial Public Class frmSD3000_Config
 
         ' Commands are queued only while bit 0 of gintOnLineStatus is set; otherwise the click
         ' does nothing.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' The queue grows by one slot at the end, and the new command goes at the new upper
             ' bound.
             lvntAsyncCount = UBound(gAsyncCmmdSend) + 1
@@ -60,7 +60,7 @@ Partial Public Class frmSD3000_Config
         Dim lvntAsyncCount As Long
         Dim lstrModBus_FC06 As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lvntAsyncCount = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lvntAsyncCount)
 
@@ -232,7 +232,7 @@ Partial Public Class frmSD3000_Config
         Dim lvntAsyncCount As Long
         Dim lstrModBus_FC06 As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lvntAsyncCount = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lvntAsyncCount)
 

@@ -5,7 +5,7 @@ Public Class frmSD3000_Dwl_Up
 
         ' Commands are queued only while bit 0 of gintOnLineStatus is set. Otherwise the click
         ' does nothing.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Deve enviar um comando de leitura dos dados atuais da PGQ_Principal, porém, apenas deve exibi-los na tela
             'em unidade de engenharia ou não?
             ' gbytTipoUnidadeAquisicao = 1 (Unidade de engenharia)
@@ -66,7 +66,7 @@ Public Class frmSD3000_Dwl_Up
         Dim ItensID As Integer = 0
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' Deve enviar um comando de leitura dos dados atuais da PGQ_Principal, porém, apenas deve exibi-los na tela
             'em unidade de engenharia ou não?
             ' gbytTipoUnidadeAquisicao = 1 (Unidade de engenharia)
@@ -119,7 +119,7 @@ Public Class frmSD3000_Dwl_Up
         Dim lngpos As Long = 0
         Dim strHexBuffer As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngpos = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngpos)

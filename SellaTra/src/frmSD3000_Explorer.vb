@@ -89,7 +89,7 @@ Public Class frmSD3000_Explorer
         If IsNothing(e.Node.Parent) Then Exit Sub
 
         If e.Node.Name = "nCommunication" Then
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
                 If MGE_CheckIsFormOpened("frmSD3000_Dwl_Up") Then
                     frmSD3000_Dwl_Up.Focus()
                 Else
@@ -144,7 +144,7 @@ Public Class frmSD3000_Explorer
             Case "nVizualizarStatus"
                 If MGE_CheckIsFormOpened("frmSD3000_MonitoraStatus") Then
                     frmSD3000_MonitoraStatus.Focus()
-                ElseIf (gintOnLineStatus And 1) <> 0 Then
+                ElseIf (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     gblnShowfrmMonitoraAlarmeSD3000 = True
                 Else
                     frmSD3000_MonitoraStatus.Show()
@@ -152,7 +152,7 @@ Public Class frmSD3000_Explorer
             Case "nMonitoringModbus"
                 If MGE_CheckIsFormOpened("frmmonitoracao") Then
                     frmmonitoracao.Focus()
-                ElseIf (gintOnLineStatus And 1) <> 0 Then
+                ElseIf (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     gblnShowFormMonitoracao = True
                 Else
                     frmmonitoracao.Show()
@@ -160,7 +160,7 @@ Public Class frmSD3000_Explorer
             Case "nGrafico"
                 If MGE_CheckIsFormOpened("frmSD3000_Chart") Then
                     frmSD3000_Chart.Focus()
-                ElseIf (gintOnLineStatus And 1) <> 0 Then
+                ElseIf (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     gblnShowFormGrafico = True
                 Else
                     frmSD3000_Chart.Show()
@@ -169,7 +169,7 @@ Public Class frmSD3000_Explorer
                 ' Online the data log opens through tmrFormShow case 30.
                 If MGE_CheckIsFormOpened("frmSD3000_DataLog") Then
                     frmSD3000_DataLog.Focus()
-                ElseIf (gintOnLineStatus And 1) <> 0 Then
+                ElseIf (gintOnLineStatus And gcstOnlineState) <> 0 Then
                     gblnShowfrmSD3000_DataLog = True
                 Else
                     frmSD3000_DataLog.Show()

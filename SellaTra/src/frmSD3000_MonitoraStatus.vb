@@ -232,7 +232,7 @@ trata_erro:
 
         ' A command is queued only while bit 0 of the online status is set. When that bit is
         ' clear, the click does nothing and shows no message.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -275,7 +275,7 @@ trata_erro:
         Dim lngAddr As Integer
         Dim lstrBuf As String = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -311,7 +311,7 @@ trata_erro:
         Dim lngAddr As Integer
         Dim lstrBuf As String = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""
@@ -346,7 +346,7 @@ trata_erro:
         Dim lngAddr As Integer
         Dim lstrBuf As String = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim lintIdEqui As Integer = 0
             Dim lstrIdxTable As String = ""

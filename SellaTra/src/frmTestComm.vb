@@ -37,7 +37,7 @@ Friend Class frmTestComm
         End If
 
         'Check if PUTOOLS is online... if so, add the request to the queue
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             'PUTOOLS is online
             'If the Com port is used by PUTools add the current request to the queue
 
@@ -702,7 +702,7 @@ ErrHandler:
                     ' Leaving here returns Nothing instead of a buffer.
                     If gblnStopLooking Then Exit Function
 
-                    If (gintOnLineStatus And 8) = 8 Then
+                    If (gintOnLineStatus And gcstOLCalibration) = gcstOLCalibration Then
                         If frmPrgBar.Visible Then
                             If Second(System.DateTime.Now) - intSeconds > -1 Then
                                 frmPrgBar.lblTimer.Text = "Tempo: " & Second(System.DateTime.Now) - intSeconds & " s"

@@ -231,7 +231,7 @@ Partial Public Class frmVBChart
 
         ' Bit value 4 of gintOnLineStatus blocks closing; the user gets a message and the form
         ' stays open.
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             MsgBox(GetStrings(275 + gintLanguage))
             e.Cancel = True
         End If
@@ -526,7 +526,7 @@ Partial Public Class frmVBChart
         gstrucChart.TipoChart = "Line2D"
 
         ' Start is enabled only when bit value 1 of gintOnLineStatus is set.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             cmdStart.Enabled = False
         Else
             cmdStart.Enabled = True

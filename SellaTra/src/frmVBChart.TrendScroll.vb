@@ -92,7 +92,7 @@ Partial Public Class frmVBChart
 
 			' When bit 4 of gintOnLineStatus is set, fintQtdPontos keeps its current value instead
 			' of being reset from the configured window size.
-			If (gintOnLineStatus And 4) <> 4 Then
+			If (gintOnLineStatus And gcstOLTrendState) <> gcstOLTrendState Then
 				fintQtdPontos = gstrucChart.PontosJanela
 			End If
 
@@ -166,7 +166,7 @@ Partial Public Class frmVBChart
 		' back to PontosJanela only when bit 4 of gintOnLineStatus is clear.
 		If intIndexMax < fintQtdPontos Then
 			fintQtdPontos = intIndexMax
-			If (gintOnLineStatus And 4) <> 4 Then
+			If (gintOnLineStatus And gcstOLTrendState) <> gcstOLTrendState Then
 				gstrucChart.PontosJanela = fintQtdPontos.ToString
 			End If
 		End If

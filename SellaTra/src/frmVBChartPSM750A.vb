@@ -360,7 +360,7 @@ Public Class frmVBChartPSM750A
     Private Sub frmVBChartPSM750A_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Bit 4 is set by cmdStart and cleared by cmdStop. The form cannot close while a recording
         ' runs.
-        If (gintOnLineStatus And 4) = 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
             MsgBox(GetStrings(275 + gintLanguage))
             e.Cancel = True
         End If
@@ -425,7 +425,7 @@ Public Class frmVBChartPSM750A
         GeneralRecordset.Close()
 
         ' Bit 1 of gintOnLineStatus is needed before a recording can start.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Me.cmdStart.Enabled = False
         Else
             Me.cmdStart.Enabled = True
@@ -702,7 +702,7 @@ Public Class frmVBChartPSM750A
         Dim i As Integer
         i = 0
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -738,7 +738,7 @@ Public Class frmVBChartPSM750A
         Me.cmdStop.Enabled = True
 
         ' This sets bit 4, which FormClosing checks. cmdStop clears it.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
         gblnIsCyclic = True
         Me.HScrollBar1.Enabled = True
         Me.fblnIsParar = True
@@ -1682,7 +1682,7 @@ LiberaRecursos:
 
         frmMain.tmrOnLineComm.Enabled = True
 
-        gintOnLineStatus = gintOnLineStatus And Not 4
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
         Me.fblnIsParar = True
         Me.HScrollBar1.Enabled = True
 

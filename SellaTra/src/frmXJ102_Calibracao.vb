@@ -15,7 +15,7 @@ Public Class frmXJ102_Calibracao
         Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears bit 8, set by FunBln_XJ102_SendSenhaCalibrar, so the flag does not outlive this
         ' window.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
     End Sub
 
 
@@ -376,7 +376,7 @@ LocalError:
                 frmMain.sbStatusBar_Panel3.Visible = False
                 FunBln_XJ102_SendSenhaCalibrar = True
                 ' Bit 8 marks calibration access as granted; FormClosed clears it again.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 liberarCalibração()
                 System.Windows.Forms.Application.UseWaitCursor = False
             End If
@@ -503,7 +503,7 @@ LocalError:
         Dim l_strBuffer As String = ""
         ' Commands are queued only while bit 1 of gintOnLineStatus is set. Otherwise the click
         ' does nothing and shows no message.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             ' The queue grows by one slot per click, and ReDim Preserve keeps the earlier entries.
             ' Clicking twice therefore queues the command twice.
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
@@ -521,7 +521,7 @@ LocalError:
     Private Sub cmdZero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0) & Chr(0)
@@ -534,7 +534,7 @@ LocalError:
     Private Sub cmdSpan10V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(7) & Chr(0) & Chr(0)
@@ -547,7 +547,7 @@ LocalError:
     Private Sub cmdSpan5V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(8) & Chr(0) & Chr(0)
@@ -560,7 +560,7 @@ LocalError:
     Private Sub cmdSpan88mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(12) & Chr(0) & Chr(0)
@@ -573,7 +573,7 @@ LocalError:
     Private Sub cmdSpan44mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(9) & Chr(0) & Chr(0)
@@ -586,7 +586,7 @@ LocalError:
     Private Sub cmdSpanPT100_620mV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(11) & Chr(0) & Chr(0)
@@ -600,7 +600,7 @@ LocalError:
     Private Sub cmdZeroPT100_C1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             gAsyncCmmdSend(l_lngIndex).CommandIndex = 1513
@@ -621,7 +621,7 @@ LocalError:
     Private Sub cmdEnviarSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnviarSerial.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim l_sngTempADCTemp As Single = 0
             Dim l_strTempADC As String = ""
 
@@ -665,7 +665,7 @@ LocalError:
     Private Sub cmdSpanCorrente_20mA_C1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim l_intTempADCTemp As Integer = 0
             Dim l_sngTempADCTemp As Single = 0
             Dim l_strTempADC As String = ""
@@ -685,7 +685,7 @@ LocalError:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0) & Chr(0)
@@ -698,7 +698,7 @@ LocalError:
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(11) & Chr(0) & Chr(0)
@@ -711,7 +711,7 @@ LocalError:
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(18) & Chr(0) & Chr(0)
@@ -724,7 +724,7 @@ LocalError:
     Private Sub cmdZeroSensor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZeroSensor.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0)
@@ -813,7 +813,7 @@ LocalError:
     Private Sub cmdSpamCelula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpamCelula.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             ' The span value goes out high byte first: 30000 gives 117 and 48 (117 * 256 + 48).
@@ -828,7 +828,7 @@ LocalError:
     Private Sub cmdPesoPadrao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPesoPadrao.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             ' The test weight uses the same engineering units and the same 0 to 30000 range as the
@@ -843,7 +843,7 @@ LocalError:
     Private Sub cmdSpamScalaPesoPadrao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpamScalaPesoPadrao.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(5) & Chr(0) & Chr(0)
@@ -856,7 +856,7 @@ LocalError:
     Private Sub cmdPontoDecimal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPontoDecimal.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             ' A decimal point from 0 to 3 always goes out as a high byte of 0 followed by the
@@ -871,7 +871,7 @@ LocalError:
     Private Sub cmdCalZeroSaidaAnalog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalZeroSaidaAnalog.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             Dim l_intCalValue As Single = 0
@@ -892,7 +892,7 @@ LocalError:
     Private Sub cmdSpamSaidaAnalog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpamSaidaAnalog.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             ' The analog span ranges from 25000 to 28000; for example, 25000 gives bytes 97 and
@@ -913,7 +913,7 @@ LocalError:
             Dim l_lngIndex As Long = 0
             Dim l_strBuffer As String = ""
 
-            If (gintOnLineStatus And 1) Then
+            If (gintOnLineStatus And gcstOnlineState) Then
                 l_lngIndex = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(l_lngIndex)
                 ' This frame carries four zero data bytes instead of two, which makes it nine
@@ -937,7 +937,7 @@ LocalError:
 
             Dim l_lngIndex As Long = 0
             Dim l_strBuffer As String = ""
-            If (gintOnLineStatus And 1) Then
+            If (gintOnLineStatus And gcstOnlineState) Then
 
                 l_lngIndex = UBound(gAsyncCmmdSend) + 1
                 ReDim Preserve gAsyncCmmdSend(l_lngIndex)
@@ -956,7 +956,7 @@ LocalError:
     Private Sub cmdvalordetensaocel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdvalordetensaocel.Click
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(12) & Chr(0) & Chr(0)
@@ -1006,7 +1006,7 @@ LocalError:
     Private Sub cmdSendPasswordCal()
         Dim l_lngIndex As Long = 0
         Dim l_strBuffer As String = ""
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim intSenhaCalibXJ102 As Integer = 0
             Dim l_intPasswordConfig As Integer = 0
             Dim l_strPasswordLogin As String = ""

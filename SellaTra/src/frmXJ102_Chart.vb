@@ -1348,7 +1348,7 @@ LiberaRecursos:
 
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
         ' Bit 0 of gintOnLineStatus must be set before logging can start.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
         ElseIf (IsNothing(gstructDadosTrend.strPathFileHistoricoTrend)) Then
             MsgBox("É necessário selecionar um arquivo para armazenar os dados do TREND." & vbLf & vbCr & _
@@ -1361,7 +1361,7 @@ LiberaRecursos:
             Me.cmdHistorico.Enabled = False
             Me.cmdParar.Enabled = True
             ' Bit 2 marks logging as running; cmdParar clears only that bit.
-            gintOnLineStatus = gintOnLineStatus Or 4 'bit 2
+            gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState 'bit 2
         End If
 
     End Sub
@@ -1373,7 +1373,7 @@ LiberaRecursos:
             Me.cmdHistorico.Enabled = True
             Me.cmdParar.Enabled = False
             ' And-ing with this mask clears bit 2 and keeps every other bit, so 5 becomes 1.
-            gintOnLineStatus = gintOnLineStatus And &HFFFFFFFB  'Zera o bit 2
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState  'Zera o bit 2
         End If
     End Sub
 
@@ -1774,7 +1774,7 @@ LiberaRecursos:
                 Case 3
                     ' Warns while logging (bit 2) is on. Samples keep being stored, but
                     ' FunblnUpdateChartXJ102 stops reloading the chart in this mode.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                     End If
                     tool = New NAxisScrollTool()

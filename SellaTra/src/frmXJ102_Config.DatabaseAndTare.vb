@@ -228,7 +228,7 @@ Partial Public Class frmXJ102_Config
         Dim lngVetorSend As Long
         Dim intOffset As Integer
 
-        If (gintOnLineStatus And 1) = 0 Or pintValor <= 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Or pintValor <= 0 Then Exit Sub
 
         intOffset = MDBFunInt_GetOffsetXJ102(pstrMnemonico)
         If intOffset < 0 Then

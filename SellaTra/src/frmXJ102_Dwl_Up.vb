@@ -51,7 +51,7 @@ Public Class frmXJ102_Dwl_Up
 
     Private Sub cmdDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDownload.Click
         'check if equipment connected
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' The open configuration is saved first; a failed save only warns.
             If MGE_CheckIsFormOpened("frmXJ102_Config") Then
                 frmXJ102_Config.Focus()
@@ -65,7 +65,7 @@ Public Class frmXJ102_Dwl_Up
 
     Private Sub cmdUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
         'check if equipment connected
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Sub_EnfileiraComando(gcstAsyncOLSendUploadXJ102)
         End If
     End Sub

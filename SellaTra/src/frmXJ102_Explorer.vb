@@ -51,9 +51,9 @@ Public Class frmXJ102_Explorer
         If gintOnLineStatus > 0 Then
             ' Bit &H4000 is raised only when some other status bit is already set; with status 0
             ' the clear leaves it 0.
-            gintOnLineStatus = (gintOnLineStatus Or &H4000)
+            gintOnLineStatus = (gintOnLineStatus Or gcstOLMonitAllXJ102)
         Else
-            gintOnLineStatus = (gintOnLineStatus And Not &H4000)
+            gintOnLineStatus = (gintOnLineStatus And Not gcstOLMonitAllXJ102)
         End If
         'carregando as telas
 
@@ -151,7 +151,7 @@ Public Class frmXJ102_Explorer
                 If MGE_CheckIsFormOpened("frmXJ102_MonitoraStatus") = False Then
                     ' While bit 0 of gintOnLineStatus is set the window is not shown here; only
                     ' its flag is raised.
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmMonitoraAlarmeXJ102 = True
                     Else
                         frmXJ102_MonitoraStatus.Show()
@@ -161,7 +161,7 @@ Public Class frmXJ102_Explorer
                 End If
             ElseIf e.Node.Name = "nMonitoringModbus" Then
                 If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -171,7 +171,7 @@ Public Class frmXJ102_Explorer
                 End If
             ElseIf e.Node.Name = "nGrafico" Then
                 If MGE_CheckIsFormOpened("frmXJ102_Chart") = False Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormGrafico = True
                     Else
                         frmXJ102_Chart.Show()
@@ -183,14 +183,14 @@ Public Class frmXJ102_Explorer
                 ' When offline, this node opens the modal frmOnline dialog; an open transfer
                 ' window is closed first.
                 If MGE_CheckIsFormOpened("frmXJ102_Dwl_Up") = False Then
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmXJ102_Dwl_Up = True
                     Else
                         frmOnline.ShowDialog()
                         frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                     End If
                 Else
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         frmXJ102_Dwl_Up.Focus()
                     Else
                         frmXJ102_Dwl_Up.Close()
@@ -340,7 +340,7 @@ Public Class frmXJ102_Explorer
                         End If
                     ElseIf e.Node.Name = "nVizualizarStatus" Then
                         If MGE_CheckIsFormOpened("frmXJ102_MonitoraStatus") = False Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowfrmMonitoraAlarmeXJ102 = True
                             Else
                                 frmXJ102_MonitoraStatus.Show()
@@ -350,7 +350,7 @@ Public Class frmXJ102_Explorer
                         End If
                     ElseIf e.Node.Name = "nMonitoringModbus" Then
                         If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -360,7 +360,7 @@ Public Class frmXJ102_Explorer
                         End If
                     ElseIf e.Node.Name = "nGrafico" Then
                         If MGE_CheckIsFormOpened("frmXJ102_Chart") = False Then
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormGrafico = True
                             Else
                                 frmXJ102_Chart.Show()

@@ -114,7 +114,7 @@ Public Class frmXJ102_MonitoraStatus
         Dim lintOffset As Integer
         Dim lrstModbus As DAO.Recordset
 
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         Sub_GetIDandNomeEqui(lintIDEquip, lstrNomeEquip)
         lrstModbus = gdbTrab.OpenRecordset("SELECT * FROM [" & Replace(lstrNomeEquip, "]", "") & "_Modbus] " & _

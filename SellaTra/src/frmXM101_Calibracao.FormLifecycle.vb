@@ -23,7 +23,7 @@ Partial Public Class frmXM101_Calibracao
         ' toolbar.
         Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' Clears only bit 64 of the online status flags and leaves every other bit as it was.
-        gintOnLineStatus = gintOnLineStatus And (Not 64)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLMonitoringCalibration)
     End Sub
 
 

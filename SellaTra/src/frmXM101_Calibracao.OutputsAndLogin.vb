@@ -18,7 +18,7 @@ Partial Public Class frmXM101_Calibracao
 
         ' Bit 0 of gintOnLineStatus gates every queued command. When it is clear, the click does
         ' nothing and shows no message.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             ' Appends one slot to the shared send queue; ReDim Preserve keeps the commands already
             ' waiting. gAsyncCmmdSend must already be allocated, since UBound fails on Nothing.
@@ -46,7 +46,7 @@ Partial Public Class frmXM101_Calibracao
         lngIndex = 0
         strCommand = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -58,7 +58,7 @@ Partial Public Class frmXM101_Calibracao
             gAsyncCmmdSend(lngIndex).CommandIndex = 328
             ' Only the four analog output span handlers set bit 64 and fstrNumSaida. The handler
             ' with the space subcommand sets neither.
-            gintOnLineStatus = gintOnLineStatus Or 64
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S1_Tensão"
         End If
 
@@ -138,7 +138,7 @@ Partial Public Class frmXM101_Calibracao
         lngIndex = 0
         strCommand = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -148,7 +148,7 @@ Partial Public Class frmXM101_Calibracao
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
             gAsyncCmmdSend(lngIndex).CommandIndex = 329
-            gintOnLineStatus = gintOnLineStatus Or 64
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S1_Corrente"
 
         End If
@@ -163,7 +163,7 @@ Partial Public Class frmXM101_Calibracao
         lngIndex = 0
         strCommand = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -173,7 +173,7 @@ Partial Public Class frmXM101_Calibracao
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
             gAsyncCmmdSend(lngIndex).CommandIndex = 330
-            gintOnLineStatus = gintOnLineStatus Or 64
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S2_Tensão"
         End If
 
@@ -186,7 +186,7 @@ Partial Public Class frmXM101_Calibracao
         lngIndex = 0
         strCommand = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim Temp_in As Single = 0
             Dim temp_in_10vezes As Integer = 0
@@ -389,7 +389,7 @@ TrataErro:
         lngIndex = 0
         strCommand = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
@@ -399,7 +399,7 @@ TrataErro:
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
             gAsyncCmmdSend(lngIndex).CommandIndex = 331
-            gintOnLineStatus = gintOnLineStatus Or 64
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S2_Corrente"
         End If
 
@@ -424,7 +424,7 @@ TrataErro:
         strCommand = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndex)
 

@@ -149,7 +149,7 @@ Partial Public Class frmXM101_Calibracao
 
                 ' Bit &H8 is set only after a reply with a matching CRC and no &HC0. Bit &H1 is
                 ' the one cmdSendPasswordCal requires before queuing.
-                gintOnLineStatus = gintOnLineStatus Or &H8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
 
                 Call liberarCalibração()
                 Application.UseWaitCursor = False
@@ -178,7 +178,7 @@ ErrorHandlerExit:
         Dim lngTmp As Long = 0
         Dim strTxString As String = ""
 
-        If (gintOnLineStatus And &H1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim intPass As Integer = 0
 
             Dim intSubCmm As Integer = 0

@@ -542,7 +542,7 @@ Partial Public Class frmXM101_Calibracao
 
         ' Bit 0 of gintOnLineStatus marks the device as online. When it is clear, the click queues
         ' nothing and shows no message.
-        If (gintOnLineStatus And 1) <> 0 Then '1 = CLP online e conectado
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then '1 = CLP online e conectado
             'dimensiona a matriz de valores de resposta
             llngQtdeDados = UBound(gAsyncCmmdSend) + 1
             ' Grows the shared command array by one and keeps its contents. The new command goes
@@ -571,7 +571,7 @@ Partial Public Class frmXM101_Calibracao
         llngQtdeDados = 0
         strtempBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then '1 = CLP online e conectado
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then '1 = CLP online e conectado
             'dimensiona a matriz de valores de resposta
             llngQtdeDados = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(llngQtdeDados)
@@ -592,7 +592,7 @@ Partial Public Class frmXM101_Calibracao
         llngQtdeDados = 0
         strtempBuffer = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then '1 = CLP online e conectado
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then '1 = CLP online e conectado
             'dimensiona a matriz de valores de resposta
             llngQtdeDados = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(llngQtdeDados)

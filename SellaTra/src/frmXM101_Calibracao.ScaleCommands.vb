@@ -14,7 +14,7 @@ Partial Public Class frmXM101_Calibracao
 
         ' Only bit 0 of gintOnLineStatus is tested. When it is clear, the click does nothing and
         ' the user gets no message.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             ' Growing the array one past UBound with ReDim Preserve keeps every frame already
             ' queued. Several clicks in a row therefore stay queued in click order.
@@ -39,7 +39,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -58,7 +58,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -98,7 +98,7 @@ Partial Public Class frmXM101_Calibracao
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
             gAsyncCmmdSend(lngUbound).CommandIndex = 312
@@ -117,7 +117,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -136,7 +136,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -156,7 +156,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""
@@ -182,7 +182,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -213,7 +213,7 @@ Partial Public Class frmXM101_Calibracao
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""
 
@@ -237,7 +237,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""
@@ -260,7 +260,7 @@ Partial Public Class frmXM101_Calibracao
         Dim lngUbound As Long = 0
         Dim strTemp As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -280,7 +280,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""
@@ -304,7 +304,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -323,7 +323,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
 
@@ -354,7 +354,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
@@ -373,7 +373,7 @@ Partial Public Class frmXM101_Calibracao
         Dim lngUbound As Long = 0
         Dim strTemp As String = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""
 
@@ -396,7 +396,7 @@ Partial Public Class frmXM101_Calibracao
         Dim strTemp As String = ""
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim sglTemp As Single = 0
             Dim strTemp2 As String = ""

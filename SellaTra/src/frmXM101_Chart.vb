@@ -828,7 +828,7 @@ LiberaRecursos:
 
         If MGE_CheckIsFormOpened("frmHistorico") Then frmHistorico.Close()
 
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
 
     End Sub
 
@@ -1294,7 +1294,7 @@ LiberaRecursos:
         '#################################################
         'Botão Trend Iniciar
         '#################################################
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         ElseIf IsNothing(gstructDadosTrend.strPathFileHistoricoTrend) Then
@@ -1315,7 +1315,7 @@ LiberaRecursos:
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
 
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
     End Sub
 #End Region
@@ -1337,7 +1337,7 @@ LiberaRecursos:
         cmdIniciar.Enabled = True
         cmdHistorico.Enabled = True
         cmdParar.Enabled = False
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
 
     End Sub
 
@@ -1501,7 +1501,7 @@ LiberaRecursos:
             m_Chart.Axis(StandardAxis.PrimaryX).ScrollBar.Visible = chkScroll.Checked
             ChartControl.Refresh()
         End If
-        If (gintOnLineStatus And 4) <> 4 Then
+        If (gintOnLineStatus And gcstOLTrendState) <> gcstOLTrendState Then
             SubUpdateXM101Chart()
         End If
 

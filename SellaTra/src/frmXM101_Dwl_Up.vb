@@ -36,7 +36,7 @@ Public Class frmXM101_Dwl_Up
         lngNumCmdBytes = 0
 
         ' Only bit 0 of the online status is tested. When it is clear, nothing is queued.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             If MGE_CheckIsFormOpened("frmXM101_Config") Then
                 Dim Blnresult As Boolean
@@ -79,7 +79,7 @@ Public Class frmXM101_Dwl_Up
 
         lngNumCmdBytes = 0 : strBuffer = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
 
             Dim strIDParametro As Integer

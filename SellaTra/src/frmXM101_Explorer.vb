@@ -274,7 +274,7 @@ Public Class frmXM101_Explorer
             If MGE_CheckIsFormOpened("frmXM101_MonitoraStatus") = False Then
 
                 'caso esteja OnLine, 
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
 
                     'apresentar tela
                     gblnShowfrmMonitoraAlarmeXM101 = True
@@ -302,7 +302,7 @@ Public Class frmXM101_Explorer
             If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
 
                 'caso esteja OnLine, 
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
 
                     'apresentar tela
                     gblnShowFormMonitoracao = True
@@ -328,7 +328,7 @@ Public Class frmXM101_Explorer
             If MGE_CheckIsFormOpened("frmXM101_Chart") = False Then
 
                 'caso esteja OnLine, 
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
 
                     'apresentar tela
                     gblnShowFormGrafico = True
@@ -356,7 +356,7 @@ Public Class frmXM101_Explorer
             If MGE_CheckIsFormOpened("frmXM101_Dwl_Up") = False Then
 
                 'caso esteja OnLine, 
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
 
 
                     'apresentar tela
@@ -377,7 +377,7 @@ Public Class frmXM101_Explorer
 
                 ' When the device is not online, an open communication window is closed and the
                 ' online dialog is shown instead. This window stays open only while online.
-                If gintOnLineStatus And 1 Then
+                If gintOnLineStatus And gcstOnlineState Then
 
                     'janela ja esta aberta
                     frmXM101_Dwl_Up.Focus()
@@ -539,7 +539,7 @@ Public Class frmXM101_Explorer
                         If MGE_CheckIsFormOpened("frmXM101_MonitoraStatus") = False Then
 
                             'caso esteja OnLine, 
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
 
                                 'apresentar tela
                                 gblnShowfrmMonitoraAlarmeXM101 = True
@@ -567,7 +567,7 @@ Public Class frmXM101_Explorer
                         If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
 
                             'caso esteja OnLine, 
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
 
                                 'apresentar tela
                                 gblnShowFormMonitoracao = True
@@ -593,7 +593,7 @@ Public Class frmXM101_Explorer
                         If MGE_CheckIsFormOpened("frmXM101_Chart") = False Then
 
                             'caso esteja OnLine, 
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
 
                                 'apresentar tela
                                 gblnShowFormGrafico = True
@@ -621,7 +621,7 @@ Public Class frmXM101_Explorer
                         If MGE_CheckIsFormOpened("frmXM101_Dwl_Up") = False Then
 
                             'caso esteja OnLine, 
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
 
 
                                 'apresentar tela
@@ -640,7 +640,7 @@ Public Class frmXM101_Explorer
 
                         Else
 
-                            If gintOnLineStatus And 1 Then
+                            If gintOnLineStatus And gcstOnlineState Then
 
                                 'janela ja esta aberta
                                 frmXM101_Dwl_Up.Focus()

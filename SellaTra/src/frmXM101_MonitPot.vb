@@ -90,12 +90,12 @@ Public Class frmXM101_MonitPot
             cmdClose.Enabled = False
             ' Only bit 256 is set or cleared, so other status bits survive. Close stays disabled
             ' while sending is on.
-            gintOnLineStatus = (gintOnLineStatus Or 256)
+            gintOnLineStatus = (gintOnLineStatus Or gcstOLXM101_Meter)
         Else
             cmdLiga.Text = GetStrings(152 + gintLanguage)
             frmMain.stBarLblOnOff.Text = (GetStrings(158 + gintLanguage))
             cmdClose.Enabled = True
-            gintOnLineStatus = (gintOnLineStatus And Not 256)
+            gintOnLineStatus = (gintOnLineStatus And Not gcstOLXM101_Meter)
         End If
     End Sub
 

@@ -29,23 +29,23 @@ Public Class frmXM101_MonitoraStatus
 
         ' Bit 32 is toggled only while bit 1 is set. Otherwise it is always cleared and the button
         ' caption restored.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' The caption is compared with string 77 offset by gintLanguage, so the two captions
             ' must stay distinct.
             If cmdLeitura.Text = GetStrings(77 + gintLanguage) Then
-                gintOnLineStatus = gintOnLineStatus Or 32
+                gintOnLineStatus = gintOnLineStatus Or gcstOLUpdateStatusAlarm
                 cmdLeitura.Text = GetStrings(127 + gintLanguage)
 
                 ' Close stays disabled while bit 32 is set.
                 cmdClose.Enabled = False
             Else
-                gintOnLineStatus = gintOnLineStatus And Not 32
+                gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateStatusAlarm
                 cmdLeitura.Text = GetStrings(77 + gintLanguage)
 
                 cmdClose.Enabled = True
             End If
         Else
-            gintOnLineStatus = gintOnLineStatus And Not 32
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLUpdateStatusAlarm
             cmdLeitura.Text = GetStrings(77 + gintLanguage)
 
             cmdClose.Enabled = True
@@ -255,7 +255,7 @@ Public Class frmXM101_MonitoraStatus
         Dim intReturn As Integer
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim lngTemp As Integer
             Dim strValor As String
@@ -310,7 +310,7 @@ Public Class frmXM101_MonitoraStatus
         Dim intReturn As Integer
 
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
 
             Dim lngTemp As Integer
             Dim strValor As String

@@ -10,7 +10,7 @@ Partial Public Class frmXM112_Calibracao
         Dim strCmd As String = ""
 
         ' Nothing is queued unless bit 0 of gintOnLineStatus is set.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             lngReturn = UBound(gAsyncCmmdSend) + 1
 
             ' Preserve keeps the commands already queued. The new request goes in the slot just
@@ -42,7 +42,7 @@ Partial Public Class frmXM112_Calibracao
         Dim senha As String = String.Empty
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             getPassword(senha)
 
             ' Define senha

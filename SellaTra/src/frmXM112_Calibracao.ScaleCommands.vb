@@ -228,7 +228,7 @@ Partial Public Class frmXM112_Calibracao
 
         ' Bit 0 of gintOnLineStatus gates every send. When it is clear, the click returns without
         ' queuing anything and without telling the user.
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         ' Appends one entry to the shared send queue. The new index is one past the current upper
         ' bound, and ReDim Preserve keeps the entries already queued. gAsyncCmmdSend must already
@@ -249,7 +249,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -271,7 +271,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -291,7 +291,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -309,7 +309,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -326,7 +326,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -354,7 +354,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         'Calibração Escala dos Módulos de Conversores Paralelos A/D e D/A - Serial
         Dim NewValue As Single = 0
@@ -474,7 +474,7 @@ Partial Public Class frmXM112_Calibracao
         Dim strxamericacommand As String = ""
         Dim intDigitalValue As Integer = 0
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -499,7 +499,7 @@ Partial Public Class frmXM112_Calibracao
         Dim lngNumCmmd As Long = 0
         Dim strCommand As String = ""
 
-        If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+        If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -535,7 +535,7 @@ Partial Public Class frmXM112_Calibracao
 
             ' The online check comes after the confirmation, so a user who answers Yes while
             ' offline gets no command queued and no message.
-            If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+            If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
             lngNumCmmd = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
@@ -570,7 +570,7 @@ Partial Public Class frmXM112_Calibracao
 
             ' As in cmdDefaultCal_Click, confirmation comes first and the online check second, so
             ' answering Yes while offline queues nothing and shows nothing.
-            If ((gintOnLineStatus And 1) = 0) Then Exit Sub
+            If ((gintOnLineStatus And gcstOnlineState) = 0) Then Exit Sub
 
             lngNumCmmd = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngNumCmmd)

@@ -574,7 +574,7 @@ L0:
         lngItem = 0
         strL = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             ' Appends one entry after the current last element. gAsyncCmmdSend must already be
             ' dimensioned, because UBound fails on an unallocated array.
@@ -607,7 +607,7 @@ L0:
         lngItem = 0
         strL = ""
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngItem = UBound(gAsyncCmmdSend) + 1
             ' Preserve keeps the commands already queued, and only the new last slot is filled.

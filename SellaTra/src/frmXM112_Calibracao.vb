@@ -8,7 +8,7 @@ Partial Public Class frmXM112_Calibracao
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
         ' This clears only bit &H8, the bit set after a successful password exchange, and leaves
         ' the other online status bits as they are.
-        gintOnLineStatus = gintOnLineStatus And Not &H8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
     End Sub
     Private Sub frmXM112_Calibracao_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim intEquiID As Integer
@@ -253,7 +253,7 @@ Err_Whatever:
                 frmMain.sbStatusBar_Panel3.Visible = False
                 FunBln_XM112_SendSenhaCalibrar = True
                 ' Bit &H8 is set only after a successful exchange. FormClosed clears it again.
-                gintOnLineStatus = gintOnLineStatus Or &H8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 Call liberarCalibração()
                 Application.UseWaitCursor = False
             End If

@@ -429,7 +429,7 @@ Partial Public Class frmXM112_Chart
 
                     ' The bit with value 4 in gintOnLineStatus triggers a warning. Scrolling stops
                     ' the chart updating while logging carries on.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                     End If
 

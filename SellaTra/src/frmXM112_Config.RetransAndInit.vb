@@ -513,7 +513,7 @@ Partial Public Class frmXM112_Config
 
             ' The firmware check runs only when bit 0 of the online status is set. When offline,
             ' all alarm conditions stay listed.
-            If (gintOnLineStatus And 1) Then
+            If (gintOnLineStatus And gcstOnlineState) Then
                 Dim firmwareVersion As Integer = 0
                 Dim firmwareRevision As Integer = 0
                 Dim firmwareBuild As Integer = 0

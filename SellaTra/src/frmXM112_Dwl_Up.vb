@@ -42,7 +42,7 @@ Public Class frmXM112_Dwl_Up
         lngIndex = 0
 
         'check if equipment connected
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             If MGE_CheckIsFormOpened("frmXM112_Config") Then
                 frmXM112_Config.Focus()
@@ -83,7 +83,7 @@ Public Class frmXM112_Dwl_Up
 
 
         'check if equipment connected
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim intID As Integer = 0
             Dim strName As String = ""

@@ -54,9 +54,9 @@ Public Class frmXM112_Explorer
         If gintOnLineStatus > 0 Then
             ' Bit 4096 is set only while some other status bit is set and cleared otherwise; the
             ' other bits are left unchanged.
-            gintOnLineStatus = gintOnLineStatus Or 4096
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitAllXM112
         Else
-            gintOnLineStatus = gintOnLineStatus And Not 4096
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitAllXM112
         End If
 
 
@@ -150,7 +150,7 @@ Public Class frmXM112_Explorer
                 If Not MGE_CheckIsFormOpened("frmXM112_MonitoraStatus") Then
                     ' a fomularío não está carregada
                     ' vamos carrega-la e mostra-la
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         ' While bit 1 of gintOnLineStatus is set, only a flag is raised and the
                         ' form is not shown here.
                         gblnShowfrmMonitoraAlarmeXM112 = True
@@ -166,7 +166,7 @@ Public Class frmXM112_Explorer
                 If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
                     ' a fomularío não está carregada
                     ' vamos carrega-la e mostra-la
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -180,7 +180,7 @@ Public Class frmXM112_Explorer
                 If Not MGE_CheckIsFormOpened("frmXM112_Chart") Then
                     ' a fomularío não está carregada
                     ' vamos carrega-la e mostra-la
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowFormGrafico = True
                     Else
                         frmXM112_Chart.Show()
@@ -194,7 +194,7 @@ Public Class frmXM112_Explorer
                 If Not MGE_CheckIsFormOpened("frmXM112_Dwl_Up") Then
                     ' a fomularío não está carregada
                     ' vamos carrega-la e mostra-la
-                    If (gintOnLineStatus And 1) Then
+                    If (gintOnLineStatus And gcstOnlineState) Then
                         gblnShowfrmXM112_Dwl_Up = True
                     Else
                         ' This dialog is modal, so the menu update below runs after it closes.
@@ -204,7 +204,7 @@ Public Class frmXM112_Explorer
                     End If
                 Else
                     ' o formulário já está carregado
-                    If gintOnLineStatus And 1 Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         frmXM112_Dwl_Up.Focus()
                     Else
                         ' vamos descarregar se estiver esperando por algo
@@ -355,7 +355,7 @@ Public Class frmXM112_Explorer
                         If Not MGE_CheckIsFormOpened("frmXM112_MonitoraStatus") Then
                             ' a fomularío não está carregada
                             ' vamos carrega-la e mostra-la
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowfrmMonitoraAlarmeXM112 = True
                             Else
                                 frmXM112_MonitoraStatus.Show()
@@ -369,7 +369,7 @@ Public Class frmXM112_Explorer
                         If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
                             ' a fomularío não está carregada
                             ' vamos carrega-la e mostra-la
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -383,7 +383,7 @@ Public Class frmXM112_Explorer
                         If Not MGE_CheckIsFormOpened("frmXM112_Chart") Then
                             ' a fomularío não está carregada
                             ' vamos carrega-la e mostra-la
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowFormGrafico = True
                             Else
                                 frmXM112_Chart.Show()

@@ -176,7 +176,7 @@ Public Class frmXM112_MonitoraStatus
 
         ' Only bit 0 of gintOnLineStatus is tested. When the device is offline, the click does
         ' nothing and shows no message.
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngVetorSend = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngVetorSend)
             'SD00SR0003
@@ -225,7 +225,7 @@ Public Class frmXM112_MonitoraStatus
         lngVetorSend = 0
         lstrBufferSend = ""
 
-        If (gintOnLineStatus And 1) Then
+        If (gintOnLineStatus And gcstOnlineState) Then
             lngVetorSend = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngVetorSend)
             'SD00SR0003

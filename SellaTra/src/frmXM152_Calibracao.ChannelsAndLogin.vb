@@ -11,7 +11,7 @@ Partial Class frmXM152_Calibracao
 
         ' Only bit 0 of gintOnLineStatus is tested. When it is clear the click does nothing, with
         ' no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Appends one entry to the end of the shared queue, so each click adds another copy.
             ' gAsyncCmmdSend must already be dimensioned, because UBound raises an error on an
@@ -33,7 +33,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -48,7 +48,7 @@ Partial Class frmXM152_Calibracao
     Private Sub cmdZeromVC4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZeromVC4.Click
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -72,7 +72,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -87,7 +87,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -102,7 +102,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -117,7 +117,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -132,7 +132,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -151,7 +151,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -166,7 +166,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -181,7 +181,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -196,7 +196,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -211,7 +211,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -226,7 +226,7 @@ Partial Class frmXM152_Calibracao
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngTmp = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngTmp)
@@ -247,7 +247,7 @@ Partial Class frmXM152_Calibracao
     Private Sub cmdSendPasswordCal()
         Dim lngTmp As Long = 0, strCmmd As String = ""
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intPassword As Integer = 0
             Dim intIdxChar As Integer = 0
             Dim strTmpPassword As String = ""

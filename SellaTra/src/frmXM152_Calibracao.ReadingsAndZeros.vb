@@ -11,7 +11,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             ' Appends one slot at the end of the shared send queue. gAsyncCmmdSend must already be
             ' dimensioned, because UBound fails on an unallocated array. ReDim Preserve keeps the
@@ -45,7 +45,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -282,7 +282,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -315,7 +315,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strValue As String = ""
 
         ' Demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngNumErr)
@@ -417,7 +417,7 @@ Partial Public Class frmXM152_Calibracao
             Dim strCommand1 As String = ""
 
             'demonstra que o comando esta sendo rodado
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
                 lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -458,7 +458,7 @@ Partial Public Class frmXM152_Calibracao
             Dim strCommand1 As String = ""
 
             'demonstra que o comando esta sendo rodado
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
                 lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -485,7 +485,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -510,7 +510,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -532,7 +532,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -554,7 +554,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -580,7 +580,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 
@@ -602,7 +602,7 @@ Partial Public Class frmXM152_Calibracao
         Dim strCommand1 As String = ""
 
         'demonstra que o comando esta sendo rodado
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             lngNumErr = UBound(gAsyncCmmdSend) + 1
 

@@ -12,7 +12,7 @@ Partial Public Class frmXM152_Calibracao
 
         ' Clears bit 8, which was set when the calibration password was accepted. The other status
         ' bits are left as they are.
-        gintOnLineStatus = gintOnLineStatus And Not 8
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLCalibration
 
     End Sub
 
@@ -447,7 +447,7 @@ ErroHandler:
 
                     ' Bit 8 is set only after the password reply passes its CRC and is not an
                     ' error reply. It is cleared again when the form closes.
-                    gintOnLineStatus = gintOnLineStatus Or 8
+                    gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                     Call liberarCalibração()
 
                     Application.UseWaitCursor = False

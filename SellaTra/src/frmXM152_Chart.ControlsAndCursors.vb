@@ -47,7 +47,7 @@ Partial Public Class frmXM152_Chart
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
         ' Bit value 1 of gintOnLineStatus must be set before logging can start; with it clear, the
         ' user gets a message and nothing changes.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -71,7 +71,7 @@ Partial Public Class frmXM152_Chart
         cmdHistorico.Enabled = False
         cmdParar.Enabled = True
         ' Bit 4 marks logging as active. Or sets only that bit and keeps the others.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
     End Sub
 
@@ -84,7 +84,7 @@ Partial Public Class frmXM152_Chart
         cmdHistorico.Enabled = True
         cmdParar.Enabled = False
         ' And Not 4 clears only the logging bit and leaves the online bit 1 as it was.
-        gintOnLineStatus = gintOnLineStatus And Not (4)
+        gintOnLineStatus = gintOnLineStatus And Not (gcstOLTrendState)
 
     End Sub
 
@@ -463,7 +463,7 @@ Partial Public Class frmXM152_Chart
 
                 Case 3          'Scroll Bar
                     ' Display the scrollbar
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
 
                     End If

@@ -41,7 +41,7 @@ Public Class frmXM152_Dwl_Up
         lngLastElem = 0
 
         ''check online
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 
@@ -82,7 +82,7 @@ Public Class frmXM152_Dwl_Up
         strMsgStatus = ""
 
         '-- check if online
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 

@@ -23,9 +23,9 @@ Public Class frmXM152_Explorer
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, True, frmMain._tbToolBar_Configuracao, Nothing, False, True)
         If gintOnLineStatus > 0 Then
             ' Bit &H8000 follows whether gintOnLineStatus was non-zero when this form loaded.
-            gintOnLineStatus = gintOnLineStatus Or &H8000
+            gintOnLineStatus = gintOnLineStatus Or gcstOLMonitAllXM152
         Else
-            gintOnLineStatus = gintOnLineStatus And Not &H8000
+            gintOnLineStatus = gintOnLineStatus And Not gcstOLMonitAllXM152
         End If
 
         'Prenchendo no "Animação" as telas
@@ -118,7 +118,7 @@ Public Class frmXM152_Explorer
                 If Not MGE_CheckIsFormOpened("frmXM152_MonitoraStatus") Then
                     ' When bit &H1 of gintOnLineStatus is set, this handler does not show the
                     ' form; it only raises the request flag.
-                    If gintOnLineStatus And &H1S Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmMonitoraAlarmeXM152 = True
                     Else
                         frmXM152_MonitoraStatus.Show()
@@ -128,7 +128,7 @@ Public Class frmXM152_Explorer
                 End If
             ElseIf e.Node.Name = "nMonitoringModbus" Then
                 If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                    If gintOnLineStatus And &H1S Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormMonitoracao = True
                     Else
                         frmmonitoracao.Show()
@@ -138,7 +138,7 @@ Public Class frmXM152_Explorer
                 End If
             ElseIf e.Node.Name = "nGrafico" Then
                 If Not MGE_CheckIsFormOpened("frmXM152_Chart") Then
-                    If gintOnLineStatus And &H1S Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowFormGrafico = True
                     Else
                         frmXM152_Chart.Show()
@@ -149,14 +149,14 @@ Public Class frmXM152_Explorer
             ElseIf e.Node.Name = "nCommunication" Then
                 If Not MGE_CheckIsFormOpened("frmXM152_Dwl_Up") Then
                     'comunicação
-                    If gintOnLineStatus And &H1S Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         gblnShowfrmXM152_Dwl_Up = True
                     Else
                         frmOnline.ShowDialog()
                         frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                     End If
                 Else
-                    If gintOnLineStatus And &H1S Then
+                    If gintOnLineStatus And gcstOnlineState Then
                         frmXM152_Dwl_Up.Focus()
                     Else
                         frmXM152_Dwl_Up.Close()
@@ -286,7 +286,7 @@ Public Class frmXM152_Explorer
 
                     ElseIf e.Node.Name = "nVizualizarStatus" Then
                         If Not MGE_CheckIsFormOpened("frmXM152_MonitoraStatus") Then
-                            If gintOnLineStatus And &H1S Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowfrmMonitoraAlarmeXM152 = True
                             Else
                                 frmXM152_MonitoraStatus.Show()
@@ -296,7 +296,7 @@ Public Class frmXM152_Explorer
                         End If
                     ElseIf nodNodeClick.Name = "nMonitoringModbus" Then
                         If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                            If gintOnLineStatus And &H1S Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -306,7 +306,7 @@ Public Class frmXM152_Explorer
                         End If
                     ElseIf nodNodeClick.Name = "nGrafico" Then
                         If Not MGE_CheckIsFormOpened("frmXM152_Chart") Then
-                            If gintOnLineStatus And &H1S Then
+                            If gintOnLineStatus And gcstOnlineState Then
                                 gblnShowFormGrafico = True
                             Else
                                 frmXM152_Chart.Show()

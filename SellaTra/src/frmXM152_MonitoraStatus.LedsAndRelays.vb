@@ -277,7 +277,7 @@ Partial Public Class frmXM152_MonitoraStatus
         strBuffer = ""
         ' A command is only queued while bit 0 of gintOnLineStatus is set. When it is clear the
         ' click does nothing.
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         ' Defines a preliminar part of the command
         llngCommIndex = UBound(gAsyncCmmdSend) + 1
@@ -336,7 +336,7 @@ Partial Public Class frmXM152_MonitoraStatus
         llngCommIndex = 0
 
         strBuffer = ""
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         ' Defines a preliminar part of the command
         llngCommIndex = UBound(gAsyncCmmdSend) + 1
@@ -384,7 +384,7 @@ Partial Public Class frmXM152_MonitoraStatus
         llngCommIndex = 0
 
         strBuffer = ""
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         ' Defines a preliminar part of the command
         llngCommIndex = UBound(gAsyncCmmdSend) + 1
@@ -433,7 +433,7 @@ Partial Public Class frmXM152_MonitoraStatus
         llngCommIndex = 0
 
         strBuffer = ""
-        If (gintOnLineStatus And 1) = 0 Then Exit Sub
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then Exit Sub
 
         ' Defines a preliminar part of the command
         llngCommIndex = UBound(gAsyncCmmdSend) + 1

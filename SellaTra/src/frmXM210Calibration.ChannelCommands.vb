@@ -23,7 +23,7 @@ Partial Public Class frmXM210Calibration
 
 		' Bit 0 of gintOnLineStatus marks the device as online. When it is clear, the click does
 		' nothing and shows no message.
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 			' Appends one slot to the end of the command queue; Preserve keeps the commands
 			' already waiting.
 			llngIndex = UBound(gAsyncCmmdSend) + 1
@@ -107,7 +107,7 @@ Partial Public Class frmXM210Calibration
 				Exit Sub
 		End Select
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 
 			Dim lfltSpan_Corrente_P1 As Single = 0, lstrSpan_Corrente_P1 As String = ""
 			Dim lint_Ch As Integer
@@ -223,7 +223,7 @@ Partial Public Class frmXM210Calibration
 				Exit Sub
 		End Select
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 
 			' j_Count 1 selects the plain zero command and j_Count 2 the function variant; the
 			' loop body runs exactly twice.
@@ -381,7 +381,7 @@ Partial Public Class frmXM210Calibration
 			Exit Sub
 		End If
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 			llngIndex = UBound(gAsyncCmmdSend) + 1
 			ReDim Preserve gAsyncCmmdSend(llngIndex)
 
@@ -407,7 +407,7 @@ Partial Public Class frmXM210Calibration
 			Exit Sub
 		End If
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 			llngIndex = UBound(gAsyncCmmdSend) + 1
 			ReDim Preserve gAsyncCmmdSend(llngIndex)
 
@@ -438,7 +438,7 @@ Partial Public Class frmXM210Calibration
 			Exit Sub
 		End If
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 
 			Dim lfltPt100_Temp_P1 As Single = 0, lstrPt100_Temp_P1 As String = "", lint_Ch As Integer
 			lint_Ch = 0
@@ -500,7 +500,7 @@ Partial Public Class frmXM210Calibration
 			Exit Sub
 		End If
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 			Dim lfltSpan_P1 As Single = 0, lstrSpan_P1 As String = ""
 
 			llngIndex = UBound(gAsyncCmmdSend) + 1
@@ -532,7 +532,7 @@ Partial Public Class frmXM210Calibration
 			Exit Sub
 		End If
 
-		If (gintOnLineStatus And 1) Then 'Se o terminal está on-line
+		If (gintOnLineStatus And gcstOnlineState) Then 'Se o terminal está on-line
 			Dim lfltSpan_P1 As Single = 0, lstrSpan_P1 As String = ""
 
 			llngIndex = UBound(gAsyncCmmdSend) + 1

@@ -23,7 +23,7 @@ Partial Public Class frmXM210Calibration
 
         ' Bit 0 of gintOnLineStatus must be set. If it is clear, the click does nothing and shows
         ' no message.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -66,7 +66,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -104,7 +104,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -140,7 +140,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -176,7 +176,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -212,7 +212,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -248,7 +248,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -284,7 +284,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             Dim varZeroPreAd As Single
             Dim varZeroPre As String
@@ -320,7 +320,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             'Enfiula um comando para o sistema.
             lngIndex = UBound(gAsyncCmmdSend) + 1
@@ -688,7 +688,7 @@ ComError:
             Exit Sub
         End If
 
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
 
             'Enfiula um comando para o sistema.
             lngIndex = UBound(gAsyncCmmdSend) + 1

@@ -42,7 +42,7 @@ Partial Public Class frmXM210Calibration
             MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             intIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(intIndex)
             ' Device ID, "@", password high and low byte, command &H18, &H0, serial high and low byte.
@@ -67,7 +67,7 @@ Partial Public Class frmXM210Calibration
             MsgBox(GetStrings(133 + gintLanguage), MsgBoxStyle.Information)
             Exit Sub
         End If
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             llngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(llngIndex)
             gAsyncCmmdSend(llngIndex).Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & _

@@ -11,7 +11,7 @@ Partial Public Class frmXM210Calibration
         End If
 
         ' When bit 0 is clear, nothing is queued and no message is shown.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             ' Appends after the last entry; ReDim Preserve keeps the commands already queued.
             lngCount = UBound(gAsyncCmmdSend) + 1
@@ -38,7 +38,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             lngCount = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(0 To lngCount)
@@ -65,7 +65,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             intValVolume = 0
             If txtTensaoRefAD.Text.Length > 0 AndAlso IsNumeric(txtTensaoRefAD.Text) Then

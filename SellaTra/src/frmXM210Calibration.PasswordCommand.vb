@@ -18,7 +18,7 @@ Partial Public Class frmXM210Calibration
             Exit Sub
         End If
         ' Nothing is queued, and no message is shown, unless bit 1 of the online status is set.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             Dim intTmp1 As Integer = 0, intTmp2 As Integer = 0, strNewPass As String = ""
             Dim strValor As String
             Call getPassword(strValor)
@@ -68,8 +68,8 @@ Partial Public Class frmXM210Calibration
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuCalibracao, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
 
         ' Clears only the 8 and 64 status bits and leaves the other bits as they were.
-        gintOnLineStatus = gintOnLineStatus And (Not 8)
-        gintOnLineStatus = gintOnLineStatus And (Not 64)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLCalibration)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLMonitoringCalibration)
 
         ' Drops the global reference so the next opening builds a new form.
         frmGeneralCalibration = Nothing

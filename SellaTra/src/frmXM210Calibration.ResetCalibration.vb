@@ -481,7 +481,7 @@ Partial Public Class frmXM210Calibration
 
         ' Only bit 0 of gintOnLineStatus is tested, and any other bits are ignored. When the bit
         ' is clear the handler ends silently, with no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             Dim Value As Single = 0
             Dim Buffer As String = ""

@@ -130,7 +130,7 @@ Partial Public Class frmXM210Calibration
                 frmMain.sbStatusBar_Panel3.Visible = False
                 FunBln_DM310_SendSenhaCalibrar = True
                 ' OR keeps the other status bits and adds bit 8 once the password is accepted.
-                gintOnLineStatus = gintOnLineStatus Or 8
+                gintOnLineStatus = gintOnLineStatus Or gcstOLCalibration
                 'Manda senha
                 liberarCalibração()
                 System.Windows.Forms.Application.UseWaitCursor = False
@@ -166,7 +166,7 @@ L0:
 
         ' Only bit 1 of gintOnLineStatus is tested. When it is clear, the click does nothing and
         ' shows no message.
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -194,7 +194,7 @@ L0:
             Exit Sub
         End If
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -221,7 +221,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -247,7 +247,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -272,7 +272,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -297,7 +297,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -322,7 +322,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -347,7 +347,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -372,7 +372,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -397,7 +397,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 
@@ -424,7 +424,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
 
             If txtZeroSaidaAna.Text.Length > 0 Then
                 If IsNumeric(txtZeroSaidaAna.Text) = True Then
@@ -473,7 +473,7 @@ L0:
         End If
 
 
-        If gintOnLineStatus And 1 Then
+        If gintOnLineStatus And gcstOnlineState Then
             ' mensagem de ready ok
             lngAsyncSendCmmdIndex = UBound(gAsyncCmmdSend) + 1
 

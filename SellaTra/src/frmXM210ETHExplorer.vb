@@ -154,7 +154,7 @@ Public Class frmXM210ETHExplorer
                     If Not MGE_CheckIsFormOpened("frmMonit_Alarmes") Then
                         ' When bit 0 of gintOnLineStatus is set, the form is not shown here; only
                         ' the global flag is raised.
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowfrmMonitoraAlarme = True
                         Else
                             Call frmMonit_Alarmes.Show()
@@ -164,7 +164,7 @@ Public Class frmXM210ETHExplorer
                     End If
                 ElseIf e.Node.Name = "nMonitoringModbus" Then
                     If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowFormMonitoracao = True
                         Else
                             Call frmmonitoracao.Show()
@@ -174,7 +174,7 @@ Public Class frmXM210ETHExplorer
                     End If
                 ElseIf e.Node.Name = "nGrafico" Then
                     If Not MGE_CheckIsFormOpened("frmXM210ETH_Chart") Then
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowFormGrafico = True
                         Else
                             Call frmXM210ETH_Chart.Show()
@@ -185,7 +185,7 @@ Public Class frmXM210ETHExplorer
 
                 ElseIf e.Node.Name = "nCommunication" Then
                     If Not MGE_CheckIsFormOpened("frmXM210ETH_Dwl_Up") Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmXM210ETH_Dwl_Up = True
                         Else
                             ' When offline, the communication node opens the online dialog modally
@@ -195,7 +195,7 @@ Public Class frmXM210ETHExplorer
                             frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                         End If
                     Else
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             Call frmXM210ETH_Dwl_Up.Focus()
                         Else
                             frmXM210ETH_Dwl_Up.Close()
@@ -387,7 +387,7 @@ Public Class frmXM210ETHExplorer
                             End If
                         ElseIf trwNodeMouseClicked.Name = "nAlarmeStatus" Then
                             If Not MGE_CheckIsFormOpened("frmMonit_Alarmes") Then
-                                If gintOnLineStatus And 1 Then
+                                If gintOnLineStatus And gcstOnlineState Then
                                     gblnShowfrmMonitoraAlarme = True
                                 Else
                                     Call frmMonit_Alarmes.Show()
@@ -397,7 +397,7 @@ Public Class frmXM210ETHExplorer
                             End If
                         ElseIf trwNodeMouseClicked.Name = "nMonitoringModbus" Then
                             If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                                If gintOnLineStatus And 1 Then
+                                If gintOnLineStatus And gcstOnlineState Then
                                     gblnShowFormMonitoracao = True
                                 Else
                                     Call frmmonitoracao.Show()
@@ -407,7 +407,7 @@ Public Class frmXM210ETHExplorer
                             End If
                         ElseIf trwNodeMouseClicked.Name = "nGrafico" Then
                             If Not MGE_CheckIsFormOpened("frmXM210ETH_Chart") Then
-                                If gintOnLineStatus And 1 Then
+                                If gintOnLineStatus And gcstOnlineState Then
                                     gblnShowFormGrafico = True
                                 Else
                                     Call frmXM210ETH_Chart.Show()
@@ -418,14 +418,14 @@ Public Class frmXM210ETHExplorer
 
                         ElseIf trwNodeMouseClicked.Name = "nCommunication" Then
                             If Not MGE_CheckIsFormOpened("frmXM210ETH_Dwl_Up") Then
-                                If (gintOnLineStatus And 1) Then
+                                If (gintOnLineStatus And gcstOnlineState) Then
                                     gblnShowfrmXM210ETH_Dwl_Up = True
                                 Else
                                     Call frmOnline.ShowDialog()
                                     frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                                 End If
                             Else
-                                If (gintOnLineStatus And 1) Then
+                                If (gintOnLineStatus And gcstOnlineState) Then
                                     Call frmXM210ETH_Dwl_Up.Focus()
                                 Else
                                     frmXM210ETH_Dwl_Up.Close()
@@ -649,7 +649,7 @@ Public Class frmXM210ETHExplorer
                     End If
                 ElseIf trwNode.Name = "nAlarmeStatus" Then
                     If Not MGE_CheckIsFormOpened("frmMonit_Alarmes") Then
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowfrmMonitoraAlarme = True
                         Else
                             Call frmMonit_Alarmes.Show()
@@ -659,7 +659,7 @@ Public Class frmXM210ETHExplorer
                     End If
                 ElseIf trwNode.Name = "nMonitoringModbus" Then
                     If Not MGE_CheckIsFormOpened("frmmonitoracao") Then
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowFormMonitoracao = True
                         Else
                             Call frmmonitoracao.Show()
@@ -669,7 +669,7 @@ Public Class frmXM210ETHExplorer
                     End If
                 ElseIf trwNode.Name = "nGrafico" Then
                     If Not MGE_CheckIsFormOpened("frmXM210ETH_Chart") Then
-                        If gintOnLineStatus And 1 Then
+                        If gintOnLineStatus And gcstOnlineState Then
                             gblnShowFormGrafico = True
                         Else
                             Call frmXM210ETH_Chart.Show()
@@ -680,14 +680,14 @@ Public Class frmXM210ETHExplorer
 
                 ElseIf trwNode.Name = "nCommunication" Then
                     If Not MGE_CheckIsFormOpened("frmXM210ETH_Dwl_Up") Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmXM210ETH_Dwl_Up = True
                         Else
                             Call frmOnline.ShowDialog()
                             frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                         End If
                     Else
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             Call frmXM210ETH_Dwl_Up.Focus()
                         Else
                             frmXM210ETH_Dwl_Up.Close()

@@ -578,7 +578,7 @@ Partial Public Class frmXM210ETH_Chart
                 Case 3
                     ' The warning appears only while the bit with value 4 is set in
                     ' gintOnLineStatus.
-                    If (gintOnLineStatus And 4) = 4 Then
+                    If (gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                     End If
 

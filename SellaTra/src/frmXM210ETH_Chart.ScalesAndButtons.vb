@@ -303,7 +303,7 @@ Partial Public Class frmXM210ETH_Chart
     Private Sub cmdIniciar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
 
         '----- If Comm is not active, don't start
-        If (gintOnLineStatus And &H1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             ' The message index is 359 offset by the current language value.
             MsgBox(GetStrings(359 + gintLanguage), vbInformation)
             Exit Sub
@@ -329,7 +329,7 @@ Partial Public Class frmXM210ETH_Chart
 
         ' Sets only the value-4 bit and leaves the others as they are. For example, a status of 1
         ' becomes 5, and setting it again still gives 5.
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class frmXM210ETH_Chart
 
         ' Clears only the value-4 bit that cmdIniciar sets. For example, 5 becomes 1, and a status
         ' without that bit is unchanged.
-        gintOnLineStatus = gintOnLineStatus And Not 4
+        gintOnLineStatus = gintOnLineStatus And Not gcstOLTrendState
 
     End Sub
 

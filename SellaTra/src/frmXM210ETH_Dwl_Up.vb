@@ -12,7 +12,7 @@ Public Class frmXM210ETH_Dwl_Up
 
         ' Bit 0 of gintOnLineStatus must be set; otherwise nothing is queued and the click does
         ' nothing.
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 
@@ -39,7 +39,7 @@ Public Class frmXM210ETH_Dwl_Up
         Dim lngIndex As Long = 0
         Dim strAccumulator As String = vbNullString
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 
@@ -92,7 +92,7 @@ Public Class frmXM210ETH_Dwl_Up
         Dim lngIndex As Long = 0
         Dim strAccumulator As String = vbNullString
 
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             Exit Sub
         End If
 

@@ -184,7 +184,7 @@ Public Class frmXM210Explorer
                     If MGE_CheckIsFormOpened("frmMonit_Alarmes") = False Then
                         ' When bit 0 of gintOnLineStatus is set, the form is not opened here. Only
                         ' the request flag is raised, for other code to act on.
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmMonitoraAlarme = True
                         Else
                             frmMonit_Alarmes.Show()
@@ -194,7 +194,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf e.Node.Name = "nMonitoringModbus" Then
                     If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowFormMonitoracao = True
                         Else
                             frmmonitoracao.Show()
@@ -204,7 +204,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf e.Node.Name = "nGrafico" Then
                     If MGE_CheckIsFormOpened("frmXM210_Chart") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowFormGrafico = True
                         Else
                             frmXM210_Chart.Show()
@@ -214,7 +214,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf e.Node.Name = "nCommunication" Then
                     If MGE_CheckIsFormOpened("frmXM210_Dwl_Up") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmXM210_Dwl_Up = True
                         Else
                             '------------------------------------------------------------------
@@ -225,7 +225,7 @@ Public Class frmXM210Explorer
 
                         End If
                     Else
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             frmXM210_Dwl_Up.Focus()
                         Else
                             ' When offline with frmXM210_Dwl_Up still open, that form is closed
@@ -447,7 +447,7 @@ Public Class frmXM210Explorer
                     ElseIf NewtreeNode.Name = "nAlarmeStatus" Then
 
                         If MGE_CheckIsFormOpened("frmMonit_Alarmes") = False Then
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowfrmMonitoraAlarme = True
                             Else
                                 frmMonit_Alarmes.Show()
@@ -458,7 +458,7 @@ Public Class frmXM210Explorer
                     ElseIf NewtreeNode.Name = "nMonitoringModbus" Then
 
                         If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowFormMonitoracao = True
                             Else
                                 frmmonitoracao.Show()
@@ -469,7 +469,7 @@ Public Class frmXM210Explorer
                     ElseIf NewtreeNode.Name = "nGrafico" Then
 
                         If MGE_CheckIsFormOpened("frmXM210_Chart") = False Then
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowFormGrafico = True
                             Else
                                 frmXM210_Chart.Show()
@@ -480,7 +480,7 @@ Public Class frmXM210Explorer
 
                     ElseIf NewtreeNode.Name = "nCommunication" Then
                         If MGE_CheckIsFormOpened("frmXM210_Dwl_Up") = False Then
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 gblnShowfrmXM210_Dwl_Up = True
                             Else
                                 '------------------------------------------------------------------
@@ -490,7 +490,7 @@ Public Class frmXM210Explorer
                                 Call frmMain.sub_AjustaMenuToolBar(frmMain.MnuGoOnline, Nothing, Nothing, True, frmMain._tbToolBar_Online, Nothing, Nothing, True)
                             End If
                         Else
-                            If (gintOnLineStatus And 1) Then
+                            If (gintOnLineStatus And gcstOnlineState) Then
                                 frmXM210_Dwl_Up.Focus()
                             Else
                                 frmXM210_Dwl_Up.Close()
@@ -794,7 +794,7 @@ Public Class frmXM210Explorer
                 ElseIf newTreeNode.Name = "nAlarmeStatus" Then
 
                     If MGE_CheckIsFormOpened("frmMonit_Alarmes") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmMonitoraAlarme = True
                         Else
                             frmMonit_Alarmes.Show()
@@ -804,7 +804,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf newTreeNode.Name = "nMonitoringModbus" Then
                     If MGE_CheckIsFormOpened("frmmonitoracao") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowFormMonitoracao = True
                         Else
                             frmmonitoracao.Show()
@@ -814,7 +814,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf newTreeNode.Name = "nGrafico" Then
                     If MGE_CheckIsFormOpened("frmXM210_Chart") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowFormGrafico = True
                         Else
                             frmXM210_Chart.Show()
@@ -824,7 +824,7 @@ Public Class frmXM210Explorer
                     End If
                 ElseIf newTreeNode.Name = "nCommunication" Then
                     If MGE_CheckIsFormOpened("frmXM210_Dwl_Up") = False Then
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             gblnShowfrmXM210_Dwl_Up = True
                         Else
                             '------------------------------------------------------------------
@@ -835,7 +835,7 @@ Public Class frmXM210Explorer
 
                         End If
                     Else
-                        If (gintOnLineStatus And 1) Then
+                        If (gintOnLineStatus And gcstOnlineState) Then
                             frmXM210_Dwl_Up.Focus()
                         Else
                             frmXM210_Dwl_Up.Close()

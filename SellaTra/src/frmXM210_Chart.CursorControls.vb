@@ -494,7 +494,7 @@ Partial Public Class frmXM210_Chart
                 Case 3
                     ' When the status bit with value 4 is set, this warns that scrolling stops
                     ' chart updates while logging goes on.
-                    If ((gintOnLineStatus And 4) = 4) Then
+                    If ((gintOnLineStatus And gcstOLTrendState) = gcstOLTrendState) Then
                         MsgBox("Esta função faz parar a atualização no gráfico, porem ainda continua em estado de logging!", MsgBoxStyle.Exclamation)
                     End If
                     interactivityTool = New NAxisScrollTool

@@ -347,7 +347,7 @@ Partial Public Class frmXM210_Chart
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
 
         'Mensagem caso não esteja no modo OnLine
-        If (gintOnLineStatus And 1) = 0 Then
+        If (gintOnLineStatus And gcstOnlineState) = 0 Then
             ' The language number is added to the base string index, so each language reads its
             ' own copy of the message.
             MsgBox(GetStrings(359 + gintLanguage), MsgBoxStyle.Information)
@@ -373,7 +373,7 @@ Partial Public Class frmXM210_Chart
         cmdParar.Enabled = True
 
         'Ativa gravação no modo OnLine
-        gintOnLineStatus = gintOnLineStatus Or 4
+        gintOnLineStatus = gintOnLineStatus Or gcstOLTrendState
 
     End Sub
 
@@ -392,7 +392,7 @@ Partial Public Class frmXM210_Chart
         cmdParar.Enabled = False
 
         'Desativa gravação no modo OnLine
-        gintOnLineStatus = gintOnLineStatus And (Not 4)
+        gintOnLineStatus = gintOnLineStatus And (Not gcstOLTrendState)
 
     End Sub
 

@@ -14,7 +14,7 @@ Public Class frmXM210_Dwl_Up
 
         ' Bit 0 of gintOnLineStatus means the read process is running; without it the click queues
         ' nothing.
-        If gintOnLineStatus And 1 Then ' Se o Processo de Leitura esta Ativo
+        If gintOnLineStatus And gcstOnlineState Then ' Se o Processo de Leitura esta Ativo
             'AlimentaCommandSend
             Dim j As Integer
             Dim strNome As String
@@ -45,7 +45,7 @@ Public Class frmXM210_Dwl_Up
         i = 0
         strTransmit = ""
 
-        If gintOnLineStatus And 1 Then ' Se o Processo de Leitura esta Ativo
+        If gintOnLineStatus And gcstOnlineState Then ' Se o Processo de Leitura esta Ativo
             'AlimentaCommandSend
             Dim j As Integer
             Dim strNome As String
@@ -102,7 +102,7 @@ Public Class frmXM210_Dwl_Up
         Dim strTransmit As String
 
 
-        If gintOnLineStatus And 1 Then ' Se o Processo de Leitura esta Ativo
+        If gintOnLineStatus And gcstOnlineState Then ' Se o Processo de Leitura esta Ativo
             'AlimentaCommandSend
 
             i = UBound(gAsyncCmmdSend) + 1

@@ -22,7 +22,7 @@ Partial Public Class frmMain
 
             ' Bit 0 of gintOnLineStatus set means equipment is connected. In that case the
             ' database is not replaced.
-            If (gintOnLineStatus And 1) <> 0 Then
+            If (gintOnLineStatus And gcstOnlineState) <> 0 Then
                 Call MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information)
                 'H6/H4: Desconectar Equipamento já conectado"  
                 Exit Sub
@@ -238,7 +238,7 @@ Partial Public Class frmMain
         Dim Count As System.Windows.Forms.Form
 
         ' Closing is refused while equipment is connected, the same as for New.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             Call MsgBox(GetStrings(366 + gintLanguage), MsgBoxStyle.Information)
             'H6/H4: Desconectar Equipamento já conectad
             Exit Sub
@@ -308,7 +308,7 @@ Partial Public Class frmMain
         End If
 
         ' While online, the monitoring screen is only flagged to be shown, not opened here.
-        If (gintOnLineStatus And 1) <> 0 Then
+        If (gintOnLineStatus And gcstOnlineState) <> 0 Then
             gblnShowFormMonitoracao = True
         Else
             frmmonitoracao.Show()
