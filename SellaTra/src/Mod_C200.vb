@@ -704,7 +704,7 @@ lbError:
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf (gbytTipoConexao = 2) Then
+            ElseIf (gbytTipoConexao = tipoCONEXAO_ETHERNET) Then
                 sub_ConnectEneth()
             End If
 

@@ -111,7 +111,7 @@ Partial Module Mod_Comm
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
         End If
@@ -555,7 +555,7 @@ Sub_Erro:
                     System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
         End If

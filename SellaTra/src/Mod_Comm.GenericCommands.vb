@@ -118,7 +118,7 @@ Partial Module Mod_Comm
                 gblnIsCommPolling.IsCommPoll = False
                 Exit Sub
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
         System.Windows.Forms.Application.UseWaitCursor = True

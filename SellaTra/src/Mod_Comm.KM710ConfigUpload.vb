@@ -86,7 +86,7 @@ Partial Module Mod_Comm
 				Exit Function
 			End If
 
-		ElseIf gbytTipoConexao = 2 Then
+		ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
 
 			sub_ConnectEneth()
 

@@ -131,7 +131,7 @@ Partial Module Mod_Comm
                 Call frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
 

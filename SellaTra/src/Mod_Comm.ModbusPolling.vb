@@ -93,7 +93,7 @@ Partial Module Mod_Comm
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 sub_ConnectEneth()
             End If
         End If

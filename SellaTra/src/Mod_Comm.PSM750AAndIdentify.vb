@@ -388,7 +388,7 @@ Error1:
                 Exit Function
             End If
 
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             ' Types above 2 get neither port setup nor connect.
             Call sub_ConnectEneth()
         End If

@@ -268,7 +268,7 @@ ErrHandler:
                 Loop
             End With
             MCO_FunBool_BufferSaida = True
-        ElseIf gbytTipoConexao = 2 Then 'WinSock connection - Acr1000
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then 'WinSock connection - Acr1000
 
             ' The connection is opened, or found already open, before every TCP send.
             If (Not MCO_FunBool_AbrirConexao(True)) Or gblnGetout Then
@@ -489,7 +489,7 @@ ErrHandlerTCP:
                 End With
                 SerialPort.Close()
             End If
-        ElseIf gbytTipoConexao = 2 Then 'WinSock connection - Acr1000
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then 'WinSock connection - Acr1000
         End If
 
         Exit Sub

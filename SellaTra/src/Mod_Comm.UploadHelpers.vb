@@ -46,7 +46,7 @@ Partial Module Mod_Comm
                 gblnIsCommPolling.IsCommPoll = False
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
         'rotina de conexão com ethernet

@@ -229,7 +229,7 @@ Partial Module Mod_Comm
                 Exit Function
             End If
             '=========================================================================================
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
         '=========================================================================================

@@ -55,7 +55,7 @@ Module Mod_I200
                 gblnIsCommPolling.IsCommPoll = False
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then 'Se a conexão for por ethernet
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then 'Se a conexão for por ethernet
             sub_ConnectEneth()
         End If
         'start from here the cycle of data transfer

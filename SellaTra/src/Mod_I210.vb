@@ -889,7 +889,7 @@ PROBLEMA:
                 Exit Function
             End If
 
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
 

@@ -821,7 +821,7 @@ fim:
                 gblnIsCommPolling.IsCommPoll = False
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
 
             sub_ConnectEneth()
         End If

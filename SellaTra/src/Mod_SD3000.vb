@@ -942,7 +942,7 @@ Module Mod_SD3000
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
 

@@ -662,7 +662,7 @@ L0:
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
 

@@ -617,7 +617,7 @@ FunBln_DownConfig_Error:
                     gblnIsCommPolling.IsCommPoll = False
                     Exit Function
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
             Application.UseWaitCursor = True

@@ -694,7 +694,7 @@ TrataErro:
                     ' Every jump to Label1 leaves the return value False, as set above.
                     GoTo Label1
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 Call sub_ConnectEneth()
             End If
 

@@ -753,7 +753,7 @@ OpenExcpHandler:
             End If
 
 
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
 
             Call sub_ConnectEneth()
 

@@ -74,7 +74,7 @@ Partial Public Class frmCommPrm
             If Mod_Comm.gblnErrorPortNumber = True Then ' Caso haja erro na tentativa de configuração da porta então a função é desabilitada
                 Return blnsistema
             End If
-        ElseIf Mod_Comm.gbytTipoConexao = 2 Then
+        ElseIf Mod_Comm.gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Mod_Comm.sub_ConnectEneth()
         End If
 

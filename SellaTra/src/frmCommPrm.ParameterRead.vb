@@ -66,7 +66,7 @@ Partial Public Class frmCommPrm
             If gblnErrorPortNumber Then
                 Return False
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             'CONEXAO TCP
             sub_ConnectEneth()
         End If
@@ -387,7 +387,7 @@ L1:
             If gblnErrorPortNumber Then
                 Return False
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             'CONEXAO TCP
             sub_ConnectEneth()
         End If

@@ -51,7 +51,7 @@ Partial Public Class frmCommPrm
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             ' Returns before the wait cursor is turned on, so the cursor is never left set.
             If gblnErrorPortNumber Then Exit Function
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             sub_ConnectEneth()
         End If
         Application.UseWaitCursor = True

@@ -98,7 +98,7 @@ Partial Public Class frmCommPrm
         If gbytTipoConexao < 2 Then
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber Then Return False
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             sub_ConnectEneth()
         End If
 

@@ -60,7 +60,7 @@ Public Class frmComunicacao
                 gbytTipoConexao = 1
                 frmMain.stBarLblStatusTypeComm.Text = "SERIAL"
             Else
-                gbytTipoConexao = 2
+                gbytTipoConexao = tipoCONEXAO_ETHERNET
                 frmMain.stBarLblStatusTypeComm.Text = "ETHERNET"
             End If
             gstrBaudRate = cmbBaudRate.Text
@@ -71,7 +71,7 @@ Public Class frmComunicacao
             gbytNumRetrans = Me.trbTimesOfRetry.Value
             gsngMonitorPeriod = CSng(Me.nUDVarredura.Value)
 
-            If gbytTipoConexao = 2 Then
+            If gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 If Len(txtENIP(0).Text) > 0 AndAlso Len(txtENIP(1).Text) > 0 AndAlso Len(txtENIP(2).Text) > 0 AndAlso Len(txtENIP(3).Text) > 0 Then
                     gstrENIP = vbNullString
                     For bytCont_1 = 0 To 3
@@ -246,7 +246,7 @@ Public Class frmComunicacao
                 If gblnErrorPortNumber Then
                     Exit Sub
                 End If
-            ElseIf gbytTipoConexao = 2 Then
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 sub_ConnectEneth()
             End If
 
@@ -477,7 +477,7 @@ lblError:
 
     Private Sub optEthernet_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optEthernet.CheckedChanged
         If optEthernet.Checked = True Then
-            gbytTipoConexao = 2
+            gbytTipoConexao = tipoCONEXAO_ETHERNET
 
             gbEthernet.Enabled = True
             If chkPadrao.Checked Then
@@ -592,7 +592,7 @@ lblError:
 
             gblnAjustePadrao = True
         Else
-            If gbytTipoConexao = 2 Then
+            If gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                 cmbID.Enabled = True
                 cmbPort.Enabled = False
                 cmbBaudRate.Enabled = False

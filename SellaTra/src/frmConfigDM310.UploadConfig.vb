@@ -89,7 +89,7 @@ Partial Friend Class frmConfigDM310
                 gblnIsCommPolling.IsCommPoll = False
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
 

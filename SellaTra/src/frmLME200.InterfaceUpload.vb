@@ -28,7 +28,7 @@ Partial Friend Class frmLME200
         ' port.
         gstrENIP = typDataCurrent(0, gintIndexNode).IP
         gintENPort = 502
-        gbytTipoConexao = 2
+        gbytTipoConexao = tipoCONEXAO_ETHERNET
 
         ' The working tables are reset to defaults before the upload fills them, so fields the
         ' device does not send keep their default values.
@@ -414,7 +414,7 @@ Partial Friend Class frmLME200
 
         frmMain.sub_AjustaMenuToolBar(frmMain.mnuFileSaveAs, , True, , , , , )
         gintENPort = 6342
-        gbytTipoConexao = 2
+        gbytTipoConexao = tipoCONEXAO_ETHERNET
         frmMain.sub_AjustaMenuToolBar(frmMain.MnuMonitAlarms, , False, , , , , )
 
         'DL200

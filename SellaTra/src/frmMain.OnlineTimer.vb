@@ -293,7 +293,7 @@ Partial Public Class frmMain
                      Else
                         bgwThread_Comm_1B.CancelAsync()
                      End If
-                  ElseIf gbytTipoConexao = 2 Then
+                  ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
                      If bgwThread_Comm_03.IsBusy = False Then
                         Thread.Sleep(5)
                         bgwThread_Comm_03.RunWorkerAsync()
@@ -361,7 +361,7 @@ Partial Public Class frmMain
 
                      End If
 
-                  ElseIf gbytTipoConexao = 2 Then
+                  ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
 
                      If bgwThread_Comm_11.IsBusy = False Then
                         If bgwThread_Comm_03.IsBusy = False Then

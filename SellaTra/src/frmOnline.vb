@@ -335,7 +335,7 @@ Public Class frmOnline
                     cmdProcurar.Enabled = True
                     Exit Sub
                 End If
-            ElseIf gbytTipoConexao = 2 Then 'ETH
+            ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then 'ETH
                 ' Only connection type 2 opens a network connection here. On failure the old rows
                 ' are cleared, unlike the serial failure paths.
                 If Not MCO_FunBool_AbrirConexao(True, True) Then

@@ -231,7 +231,7 @@ Public Class frmSD3000_Dwl_Up
             If gblnErrorPortNumber = True Then
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then 'Comunicação Ethernet
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then 'Comunicação Ethernet
             Call sub_ConnectEneth()
         End If
 

@@ -381,7 +381,7 @@ Friend Class frmSelecEquip
             Case 21 'DL200 lite
                 ' These globals are assigned before the explorer form is shown.
                 gintENPort = 6342
-                gbytTipoConexao = 2
+                gbytTipoConexao = tipoCONEXAO_ETHERNET
 
 
                 frmMain.sub_AjustaMenuToolBar(frmMain.MnuMonitAlarms, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)

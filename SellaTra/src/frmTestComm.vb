@@ -96,7 +96,7 @@ Friend Class frmTestComm
             If gblnErrorPortNumber Then
                 Exit Sub
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
 
@@ -208,7 +208,7 @@ Friend Class frmTestComm
             If gblnErrorPortNumber Then
                 Exit Sub
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             Call sub_ConnectEneth()
         End If
 
@@ -499,7 +499,7 @@ Friend Class frmTestComm
 
             MCO_FunBool_BufferSaida_Generico = True
 
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             'Open the Ethernet connection
             If Not MCO_FunBool_AbrirConexao(True, False) Or gblnGetout Then
                 MCO_FunBool_BufferSaida_Generico = False

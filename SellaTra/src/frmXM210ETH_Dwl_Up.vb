@@ -73,7 +73,7 @@ Public Class frmXM210ETH_Dwl_Up
 
     Public Sub Sub_UpdateStatusCommETH()
         ' Connection type 2 is Ethernet; any other value shows zero addresses and "SERIAL".
-        If gbytTipoConexao = 2 Then
+        If gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             txtIPAddress.Text = gstrIPAddress
             txtMask.Text = gstrMask
             txtMacAddress.Text = gstrMac
@@ -164,7 +164,7 @@ Public Class frmXM210ETH_Dwl_Up
             If gblnErrorPortNumber Then
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             sub_ConnectEneth()
         End If
         System.Windows.Forms.Application.UseWaitCursor = True

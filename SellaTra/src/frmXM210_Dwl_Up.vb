@@ -195,7 +195,7 @@ Public Class frmXM210_Dwl_Up
             If gblnErrorPortNumber = True Then
                 Exit Function
             End If
-        ElseIf gbytTipoConexao = 2 Then
+        ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
             sub_ConnectEneth()
         End If
 
