@@ -62,7 +62,7 @@ Public Class frmC200_Dwl_Up
 
             gAsyncCmmdSend(index).Buffer = Chr(gbytID) + Chr(3) + Chr(0) + Chr(0) + Chr(0) + Chr(1)
             gAsyncCmmdSend(index).TimeOut = 1000
-            gAsyncCmmdSend(index).CommandIndex = 701   ' COMANDO 701
+            gAsyncCmmdSend(index).CommandIndex = gcstAsyncOLDownloadOnlineC200   ' COMANDO 701
 
         End If
 
@@ -87,7 +87,7 @@ Public Class frmC200_Dwl_Up
 
             gAsyncCmmdSend(index).Buffer = strResp
             gAsyncCmmdSend(index).TimeOut = 1000
-            gAsyncCmmdSend(index).CommandIndex = 702   ' COMANDO 702
+            gAsyncCmmdSend(index).CommandIndex = gcstAsyncOLSendUploadC200   ' COMANDO 702
 
         End If
 

@@ -224,7 +224,7 @@ Public Class frmC200_MonitoraStatus
             ' The command is only queued here; nothing is sent by this method.
             gAsyncCmmdSend(lngCMDQueueStruIndex).Buffer = lngQrySQL
             gAsyncCmmdSend(lngCMDQueueStruIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = 153
+            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = gcstAsyncOLSendCmdForceRele1
 
         End If
 
@@ -266,7 +266,7 @@ Public Class frmC200_MonitoraStatus
 
             gAsyncCmmdSend(lngCMDQueueStruIndex).Buffer = lngQrySQL
             gAsyncCmmdSend(lngCMDQueueStruIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = 703
+            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = gcstAsyncOLSendCmdC200ResetRele1
 
         End If
 
@@ -308,7 +308,7 @@ Public Class frmC200_MonitoraStatus
 
             gAsyncCmmdSend(lngCMDQueueStruIndex).Buffer = lngQrySQL
             gAsyncCmmdSend(lngCMDQueueStruIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = 704
+            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = gcstAsyncOLSendCmdC200ResetRele2
 
         End If
 
@@ -350,7 +350,7 @@ Public Class frmC200_MonitoraStatus
 
             gAsyncCmmdSend(lngCMDQueueStruIndex).Buffer = lngQrySQL
             gAsyncCmmdSend(lngCMDQueueStruIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = 154
+            gAsyncCmmdSend(lngCMDQueueStruIndex).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
         End If
 

@@ -90,7 +90,7 @@ Partial Friend Class frmConfigDM310
             tmpBUffer = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & ChrW(&H1S)
             gAsyncCmmdSend(lActualTicks).Buffer = tmpBUffer
             gAsyncCmmdSend(lActualTicks).TimeOut = 1000
-            gAsyncCmmdSend(lActualTicks).CommandIndex = 3
+            gAsyncCmmdSend(lActualTicks).CommandIndex = gcstAsyncOLDownloadOnline
 
             ' Both cyclic-read flags are cleared once the command is queued, so cyclic reading is
             ' off before the stored configuration is rewritten.

@@ -219,7 +219,7 @@ Partial Friend Class frmConfigDM310
 			strCmmd_Config = Chr(gbytID) & Chr(&H3) & Chr(0) & Chr(0) & Chr(0) & Chr(&H1)
 			gAsyncCmmdSend(lngCurrentSendIndex).Buffer = strCmmd_Config
 			gAsyncCmmdSend(lngCurrentSendIndex).TimeOut = 1000
-			gAsyncCmmdSend(lngCurrentSendIndex).CommandIndex = 11
+			gAsyncCmmdSend(lngCurrentSendIndex).CommandIndex = gcstAsyncOLSendUploadDM310
 			gblnStopCyclicRead = False
 			gblnIsCyclic = False
 		End If

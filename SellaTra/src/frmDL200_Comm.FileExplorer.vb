@@ -94,7 +94,7 @@ Partial Public Class frmDL200_Comm
             gAsyncCmmdSend(i).Buffer = Cmd
             gAsyncCmmdSend(i).TimeOut = 1000
             ' The wait cursor set above is not cleared in this method.
-            gAsyncCmmdSend(i).CommandIndex = 611
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdSyncRelogio
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -233,7 +233,7 @@ Partial Public Class frmDL200_Comm
             ' 614.
             gAsyncCmmdSend(i).Buffer = 1
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 614
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdLerMemoria
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -261,7 +261,7 @@ Partial Public Class frmDL200_Comm
                     ReDim Preserve gAsyncCmmdSend(i)
                     gAsyncCmmdSend(i).Buffer = 1
                     gAsyncCmmdSend(i).TimeOut = 1000
-                    gAsyncCmmdSend(i).CommandIndex = 615
+                    gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdFormatarMem
 
                     Application.UseWaitCursor = True
             End Select
@@ -312,7 +312,7 @@ Partial Public Class frmDL200_Comm
                     ReDim Preserve gAsyncCmmdSend(i)
                     gAsyncCmmdSend(i).Buffer = "DL200 DOWNLOAD " & NomeArquivo
                     gAsyncCmmdSend(i).TimeOut = 1000
-                    gAsyncCmmdSend(i).CommandIndex = 616
+                    gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdBaixarArquivo
 
                 End If
             Catch ex As Exception
@@ -400,7 +400,7 @@ Partial Public Class frmDL200_Comm
             Dim NomeArquivo As String = ListView1.Items(fintIndexArquivo).SubItems(0).Text
             gAsyncCmmdSend(i).Buffer = "DL200 DEL " & NomeArquivo
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 617
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdApagarArquivo
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -533,7 +533,7 @@ Partial Public Class frmDL200_Comm
             Dim NomeArquivo As String = ListView1.Items(fintIndexArquivo).SubItems(0).Text
             gAsyncCmmdSend(i).Buffer = "DL200 DEL " & NomeArquivo
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 617
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdApagarArquivo
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -604,7 +604,7 @@ Partial Public Class frmDL200_Comm
                 ReDim Preserve gAsyncCmmdSend(i)
                 gAsyncCmmdSend(i).Buffer = ""
                 gAsyncCmmdSend(i).TimeOut = 1000
-                gAsyncCmmdSend(i).CommandIndex = 618
+                gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCmdBaixarTodosArquivos
 
             Catch ex As Exception
                 If Err.Number = 5 Then

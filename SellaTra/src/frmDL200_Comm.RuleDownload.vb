@@ -116,7 +116,7 @@ Fim_ValidIP:
             ReDim Preserve gAsyncCmmdSend(intAddArr)
             gAsyncCmmdSend(intAddArr).Buffer = 1
             gAsyncCmmdSend(intAddArr).TimeOut = 1000
-            gAsyncCmmdSend(intAddArr).CommandIndex = 612
+            gAsyncCmmdSend(intAddArr).CommandIndex = gcstAsyncOLSendCmdDwlRegras
             Exit Sub
 
         Else
@@ -565,7 +565,7 @@ Fim_ValidIP:
             ReDim Preserve gAsyncCmmdSend(intAddArr)
             gAsyncCmmdSend(intAddArr).Buffer = 1
             gAsyncCmmdSend(intAddArr).TimeOut = 1000
-            gAsyncCmmdSend(intAddArr).CommandIndex = 613
+            gAsyncCmmdSend(intAddArr).CommandIndex = gcstAsyncOLSendCmdUplRegras
 
 
         Else

@@ -327,7 +327,7 @@ Partial Public Class frmDL200_Comm
             ' Buffer carries the rule number, 1 to 4, and CommandIndex selects the action.
             gAsyncCmmdSend(varaSubIndice).Buffer = 1 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 601
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdIniciarRegra1
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
         End If
@@ -354,7 +354,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 2 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 602
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdIniciarRegra2
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
         End If
@@ -383,7 +383,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 3 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 603
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdIniciarRegra3
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -410,7 +410,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 4 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 601
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdIniciarRegra1
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -437,7 +437,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 1 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 605
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdPararRegra1
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -464,7 +464,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 2 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 606
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdPararRegra2
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -486,7 +486,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 2 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 606
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdPararRegra2
 
         End If
     End Sub
@@ -511,7 +511,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 4 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 608
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdPararRegra4
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -538,7 +538,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 3 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 607
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdPararRegra3
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)
@@ -564,7 +564,7 @@ Partial Public Class frmDL200_Comm
             ' Battery and clock reads do not belong to a rule, and they always pass Buffer 1.
             gAsyncCmmdSend(varaSubIndice).Buffer = 1 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 609
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdLerBat
 
             ' Here the wait cursor is set only after the command has been queued.
             Application.UseWaitCursor = True
@@ -596,7 +596,7 @@ Partial Public Class frmDL200_Comm
 
             gAsyncCmmdSend(varaSubIndice).Buffer = 1 'SEMPRE!
             gAsyncCmmdSend(varaSubIndice).TimeOut = 1000
-            gAsyncCmmdSend(varaSubIndice).CommandIndex = 610
+            gAsyncCmmdSend(varaSubIndice).CommandIndex = gcstAsyncOLSendCmdLerRelogio
 
         Else
             MsgBox("É necessário estar em modo ONLINE para concluir esta operação.", MsgBoxStyle.Exclamation)

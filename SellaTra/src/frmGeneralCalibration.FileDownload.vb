@@ -38,7 +38,7 @@ Partial Public Class frmGeneralCalibration
 			' CommandIndex 50 tells the two requests apart.
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 50
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC7
 			
 		End If
 	End Sub
@@ -67,7 +67,7 @@ Partial Public Class frmGeneralCalibration
 			Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(18) & Chr(7) & StrBuff
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 51
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC8
 			
 		End If
 	End Sub
@@ -96,7 +96,7 @@ Partial Public Class frmGeneralCalibration
 			Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(18) & Chr(8) & StrBuff
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 52
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC9
 			
 		End If
 	End Sub
@@ -125,7 +125,7 @@ Partial Public Class frmGeneralCalibration
 			Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(18) & Chr(9) & StrBuff
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 53
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC10
 			
 		End If
 	End Sub
@@ -153,7 +153,7 @@ Partial Public Class frmGeneralCalibration
 			Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(7) & Chr(0) & Chr(0) & Chr(0)
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 18
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310Span10V
 			
 		End If
 	End Sub
@@ -190,7 +190,7 @@ Partial Public Class frmGeneralCalibration
 			Buffer = Chr(gbytID) & Chr(17) '17 decimal "11" ler parametros DL
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 84
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendcmd11
 		End If
 		
 	End Sub
@@ -487,7 +487,7 @@ ErrorHandler:
 			Buffer = ""
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 60
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendDMFile
 			
 		End If
 	End Sub
@@ -540,7 +540,7 @@ ErrorHandler:
 			Buffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(12) & Chr(0) & Chr(0) & Chr(0)
 			gAsyncCmmdSend(NumElmts).Buffer = Buffer
 			gAsyncCmmdSend(NumElmts).TimeOut = 1000
-			gAsyncCmmdSend(NumElmts).CommandIndex = 77
+			gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310PT100Corrente_1
 			
 		End If
 	End Sub
@@ -572,52 +572,52 @@ ErrorHandler:
             varElemento = 0
             If eventSender.Equals(cmdSpanCorrente_20mA_C1) Then
                 lTipoCanal = 0
-                gAsyncCmmdSend(NumElmts).CommandIndex = 61
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C1
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C2) Then
                 lTipoCanal = 1
-                gAsyncCmmdSend(NumElmts).CommandIndex = 62
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C2
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C3) Then
                 lTipoCanal = 2
-                gAsyncCmmdSend(NumElmts).CommandIndex = 63
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C3
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C4) Then
                 lTipoCanal = 3
-                gAsyncCmmdSend(NumElmts).CommandIndex = 64
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C4
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C5) Then
                 lTipoCanal = 4
-                gAsyncCmmdSend(NumElmts).CommandIndex = 65
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C5
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C6) Then
                 lTipoCanal = 5
-                gAsyncCmmdSend(NumElmts).CommandIndex = 66
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C6
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C7) Then
                 lTipoCanal = 6
-                gAsyncCmmdSend(NumElmts).CommandIndex = 67
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C7
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C8) Then
                 lTipoCanal = 7
-                gAsyncCmmdSend(NumElmts).CommandIndex = 68
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C8
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C9) Then
                 lTipoCanal = 8
-                gAsyncCmmdSend(NumElmts).CommandIndex = 69
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C9
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C10) Then
                 lTipoCanal = 9
-                gAsyncCmmdSend(NumElmts).CommandIndex = 70
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C10
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C11) Then
                 lTipoCanal = 10
-                gAsyncCmmdSend(NumElmts).CommandIndex = 71
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C11
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C12) Then
                 lTipoCanal = 11
-                gAsyncCmmdSend(NumElmts).CommandIndex = 72
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C12
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C13) Then
                 lTipoCanal = 12
-                gAsyncCmmdSend(NumElmts).CommandIndex = 73
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C13
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C14) Then
                 lTipoCanal = 13
-                gAsyncCmmdSend(NumElmts).CommandIndex = 74
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C14
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C15) Then
                 lTipoCanal = 14
-                gAsyncCmmdSend(NumElmts).CommandIndex = 75
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C15
             ElseIf eventSender.Equals(cmdSpanCorrente_20mA_C16) Then
                 lTipoCanal = 15
-                gAsyncCmmdSend(NumElmts).CommandIndex = 76
+                gAsyncCmmdSend(NumElmts).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA_C16
             End If
             StrBuff = CStr(vbNullChar) & CStr(vbNullChar)
             ' The channel goes in the sub-code byte after code 18, so C1 to C16 send 0 to 15.

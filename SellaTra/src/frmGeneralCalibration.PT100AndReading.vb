@@ -53,7 +53,7 @@ Partial Public Class frmGeneralCalibration
             ' Chr(2) and Chr(1).
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 78       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroPT100_620mV       ' Não é importante
             ' The second slot is appended straight after the first with no exit in between, so
             ' either both frames are queued or neither is.
             lngIndex = UBound(gAsyncCmmdSend) + 1
@@ -62,7 +62,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(21) & Chr(0) & Chr(0) + Chr(0) 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 80
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroPT100_620mV_Linha
         End If
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(14) + Chr(0) + Chr(0) + Chr(0) 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 79       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanPT100_620mV       ' Não é importante
         End If
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(22) + Chr(0) + Chr(0) + Chr(0) 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 81           ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanPT100_75mV_Linha           ' Não é importante
 
         End If
     End Sub
@@ -171,7 +171,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(23) & Chr(0) & strTemp 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 82       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310PT100Temp       ' Não é importante
             ' The output box is cleared so that no previous result stays shown after a new command
             ' is queued.
             txtPT100_1Temp_Out.Text = String.Empty
@@ -210,7 +210,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(12) & strAux1 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 56       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC13       ' Não é importante
         End If
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(10) & strAux1 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 54       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC11       ' Não é importante
         End If
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(11) & strAux1  'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 55       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC12       ' Não é importante
         End If
     End Sub
 
@@ -292,7 +292,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(13) & strAux1 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 57       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC14       ' Não é importante
         End If
     End Sub
 
@@ -319,7 +319,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(14) & strAux1 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 58       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC15       ' Não é importante
         End If
     End Sub
 
@@ -346,7 +346,7 @@ Partial Public Class frmGeneralCalibration
             strCmdSend = Chr(gbytID) + "@" + Chr(gintSenhaCalibDM310 \ &H100) + Chr(gintSenhaCalibDM310 Mod &H100) + Chr(18) + Chr(15) & strAux1 'abre calibração
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 59       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC16       ' Não é importante
         End If
     End Sub
     ''' <summary>
@@ -403,7 +403,7 @@ Partial Public Class frmGeneralCalibration
             ' Adiciona Comando
             gAsyncCmmdSend(lngIndex).Buffer = strCmdSend     ' Buffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000        ' Timeout máximo de espera
-            gAsyncCmmdSend(lngIndex).CommandIndex = 83       ' Não é importante
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdModbus03       ' Não é importante
         End If
     End Sub
 

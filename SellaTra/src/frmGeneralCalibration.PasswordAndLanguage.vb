@@ -80,7 +80,7 @@ Partial Public Class frmGeneralCalibration
             strData = Chr(gbytID) + "@" + senha + Chr(0) + Chr(0) + Chr(0)
             gAsyncCmmdSend(lngFileSize).Buffer = strData
             gAsyncCmmdSend(lngFileSize).TimeOut = 1000
-            gAsyncCmmdSend(lngFileSize).CommandIndex = 16
+            gAsyncCmmdSend(lngFileSize).CommandIndex = gcstAsyncOLSendSenhaCalibDM310
         End If
     End Sub
 

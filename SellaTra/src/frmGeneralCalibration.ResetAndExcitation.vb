@@ -35,7 +35,7 @@ Partial Public Class frmGeneralCalibration
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             ' Every command on this form is queued with the same TimeOut of 1000.
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 34 '"AT@DW 11"
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendCalibDM310SpanSAnaTensao '"AT@DW 11"
         End If
     End Sub
 
@@ -67,7 +67,7 @@ Partial Public Class frmGeneralCalibration
             ' For the PT100 current channels, the sub-byte is the channel number minus one and
             ' CommandIndex is 44 plus that sub-byte. C1 uses 0 and 44, C3 uses 2 and 46, C6 uses 5
             ' and 49. Keep both in step when adding channels.
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 44
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC1
         End If
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H13) & Chr(&H0) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 36
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310TensaoRefAD
         End If
     End Sub
 
@@ -352,7 +352,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H2) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 46
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC3
         End If
     End Sub
 
@@ -380,7 +380,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H1) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 45
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC2
         End If
     End Sub
 
@@ -408,7 +408,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H3) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 47
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC4
         End If
     End Sub
 
@@ -436,7 +436,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H4) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 48
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC5
         End If
     End Sub
 
@@ -464,7 +464,7 @@ Partial Public Class frmGeneralCalibration
             strAT_X = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H5) & strAux
             gAsyncCmmdSend(intNumberAsync).Buffer = strAT_X
             gAsyncCmmdSend(intNumberAsync).TimeOut = 1000
-            gAsyncCmmdSend(intNumberAsync).CommandIndex = 49
+            gAsyncCmmdSend(intNumberAsync).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC6
         End If
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class frmGeneralCalibration
 
             gAsyncCmmdSend(intIndex).Buffer = StrBuffer
             gAsyncCmmdSend(intIndex).TimeOut = 1000
-            gAsyncCmmdSend(intIndex).CommandIndex = 85
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendDM310TrocaSerial
         End If
     End Sub
 
@@ -60,7 +60,7 @@ Partial Public Class frmGeneralCalibration
             gAsyncCmmdSend(intIndex).Buffer = StrBuffer
 
             gAsyncCmmdSend(intIndex).TimeOut = 1000 ' Set timeout
-            gAsyncCmmdSend(intIndex).CommandIndex = 401
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendCmdTrocaDM310
 
 
         End If
@@ -87,7 +87,7 @@ Partial Public Class frmGeneralCalibration
 
             gAsyncCmmdSend(intIndex).Buffer = StrBuffer
             gAsyncCmmdSend(intIndex).TimeOut = 1000
-            gAsyncCmmdSend(intIndex).CommandIndex = 155
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroCu10
 
 
             intIndex = UBound(gAsyncCmmdSend) + 1
@@ -98,7 +98,7 @@ Partial Public Class frmGeneralCalibration
 
             gAsyncCmmdSend(intIndex).Buffer = StrBuffer
             gAsyncCmmdSend(intIndex).TimeOut = 1000
-            gAsyncCmmdSend(intIndex).CommandIndex = 156
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroCu10_Linha
 
 
         End If
@@ -122,7 +122,7 @@ Partial Public Class frmGeneralCalibration
 
             gAsyncCmmdSend(intIndex).Buffer = StrBuffer
             gAsyncCmmdSend(intIndex).TimeOut = 1000
-            gAsyncCmmdSend(intIndex).CommandIndex = 157
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanCu10
         End If
 
     End Sub

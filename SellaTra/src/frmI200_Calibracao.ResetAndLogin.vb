@@ -102,7 +102,7 @@ Partial Public Class frmI200_Calibracao
             ReDim Preserve gAsyncCmmdSend(i)
             ' This only queues the command for the asynchronous sender. Nothing is written to the
             ' port here, so the device state is unchanged until that sender runs.
-            gAsyncCmmdSend(i).CommandIndex = 429
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200SpanCorrente_20mA
             MPCode = Chr(0) & Chr(0)
             ' The frame is the device ID byte, "@", the calibration password split into a high and
             ' a low byte, the byte 14, then the two zero bytes of MPCode. For example, a password

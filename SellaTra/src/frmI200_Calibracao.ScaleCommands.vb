@@ -28,7 +28,7 @@ Partial Public Class frmI200_Calibracao
         ' Encapsulation is either the array of bytes or the string    
         ' Send standard command header
 
-        gAsyncCmmdSend(i).CommandIndex = 428
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200ZeroCorrente_20mA
 
         ' Commands with no value still send two zero data bytes, so every frame is seven
         ' characters long.
@@ -67,7 +67,7 @@ Partial Public Class frmI200_Calibracao
 
         ' Command codes and CommandIndex values do not rise together: code 12 uses 433 while code
         ' 11 uses 434. Keep each code paired with its own index.
-        gAsyncCmmdSend(i).CommandIndex = 430
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200Span10V
     End Sub
 
     Private Sub cmdSpan5V_Click(ByVal sender As System.Object, _
@@ -91,7 +91,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 431
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200Span5V
     End Sub
 
     Private Sub cmdSpan88mV_Click(ByVal sender As System.Object, _
@@ -115,7 +115,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 432
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200Span75mV
     End Sub
 
     Private Sub cmdSpan44mV_Click(ByVal sender As System.Object, _
@@ -139,7 +139,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 433
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200Span35mV
     End Sub
 
     Private Sub cmdSpanEscala_75mV_Bipolar_Click(ByVal sender As System.Object, _
@@ -163,7 +163,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 434
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200Span75mV_Bipolar
     End Sub
 
     Private Sub cmdSpanPT100_620mV_Click(ByVal sender As System.Object, _
@@ -187,7 +187,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 437
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200SpanPT100_700C
     End Sub
 
     Private Sub cmdZeroPT100_C1_Click(ByVal sender As System.Object, _
@@ -210,9 +210,9 @@ Partial Public Class frmI200_Calibracao
             ' Send standard command header
 
             If iX = 1 Then
-                gAsyncCmmdSend(i).CommandIndex = 435
+                gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200ZeroPT100_C1
             Else
-                gAsyncCmmdSend(i).CommandIndex = 436
+                gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200ZeroPT100_Linha_C1
             End If
 
 
@@ -267,7 +267,7 @@ Partial Public Class frmI200_Calibracao
         sTMP = Chr(gbytID) & "@" & Chr(gintSenhaCalibI200 \ 256) & Chr(gintSenhaCalibI200 Mod 256) & Chr(25) & Chr(CInt(CType(nUDSerial.Value, Long) \ 256)) & Chr(CInt(nUDSerial.Value Mod 256))
         gAsyncCmmdSend(i).Buffer = sTMP
         gAsyncCmmdSend(i).TimeOut = 1000
-        gAsyncCmmdSend(i).CommandIndex = 438
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendI200TrocaSerial
     End Sub
 
     Private Sub cmdZeroSaidaAnalogica_Click(ByVal sender As System.Object, _
@@ -314,7 +314,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 439
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200ZeroSaidaAnalogica
     End Sub
 
     Private Sub cmdPT100_1Temp_Click(ByVal sender As System.Object, _
@@ -363,7 +363,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 440
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200PT100Temp
 
         ' The output box is emptied once the command is queued; it is not filled here.
         txtPT100_1Temp_Out.Text = String.Empty
@@ -396,7 +396,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 441
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200SpanSAnaCorrente
 
     End Sub
 
@@ -448,7 +448,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 442
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200ZeroSaidaAnatensao
     End Sub
 
     Private Sub cmdSpanSAnalogicaTensao_Click(ByVal sender As System.Object, _
@@ -472,7 +472,7 @@ Partial Public Class frmI200_Calibracao
 
         gAsyncCmmdSend(i).TimeOut = 1000
 
-        gAsyncCmmdSend(i).CommandIndex = 443
+        gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendCalibI200SpanSAnaTensao
     End Sub
 
     Private Sub txtSpanSAnaTensao_TextChanged(ByVal sender As System.Object, _

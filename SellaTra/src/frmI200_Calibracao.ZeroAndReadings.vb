@@ -414,7 +414,7 @@ ErrorHandler:
         ' It is queued as command index 425 with a 1000 ms timeout.
         gAsyncCmmdSend(indx).Buffer = sendstr
         gAsyncCmmdSend(indx).TimeOut = 1000
-        gAsyncCmmdSend(indx).CommandIndex = 425
+        gAsyncCmmdSend(indx).CommandIndex = gcstAsyncOLSendSenhaCalibI200
 
 
     End Sub
@@ -435,7 +435,7 @@ ErrorHandler:
         sendstr = Chr(gbytID) & "@" & Chr(gintSenhaCalibI200 \ 256) & Chr(gintSenhaCalibI200 Mod 256) & Chr(26) + vbNullChar + vbNullChar
         gAsyncCmmdSend(indx).Buffer = sendstr
         gAsyncCmmdSend(indx).TimeOut = 1000
-        gAsyncCmmdSend(indx).CommandIndex = 426
+        gAsyncCmmdSend(indx).CommandIndex = gcstAsyncOLSendCalibI200Salvar
 
 
     End Sub
@@ -455,7 +455,7 @@ ErrorHandler:
         sendstr = Chr(gbytID) & "@" & Chr(gintSenhaCalibI200 \ 256) & Chr(gintSenhaCalibI200 Mod 256) & Chr(1) + vbNullChar + vbNullChar + vbNullChar
         gAsyncCmmdSend(indx).Buffer = sendstr
         gAsyncCmmdSend(indx).TimeOut = 1000
-        gAsyncCmmdSend(indx).CommandIndex = 427
+        gAsyncCmmdSend(indx).CommandIndex = gcstAsyncOLSendCalibI200Zero
 
 
     End Sub

@@ -191,7 +191,7 @@ Sai_Function:
         Dim intCont2 As Integer
         intCont2 = LBound(gAsyncCmmdSend)
         For intCont = intCont2 To UBound(gAsyncCmmdSend)
-            If gAsyncCmmdSend(intCont).CommandIndex = 425 Then
+            If gAsyncCmmdSend(intCont).CommandIndex = gcstAsyncOLSendSenhaCalibI200 Then
 
                 cmdSalvar.Enabled = False
                 cmdResetCalib.Enabled = False

@@ -250,7 +250,7 @@ Partial Public Class frmI200_Config
             gAsyncCmmdSend(NextData).Buffer = Bufftmp
             gAsyncCmmdSend(NextData).Buffer = Bufftmp
             gAsyncCmmdSend(NextData).TimeOut = 1000
-            gAsyncCmmdSend(NextData).CommandIndex = 444
+            gAsyncCmmdSend(NextData).CommandIndex = gcstAsyncOLSendCmdLimpaTot
         End If
     End Sub
 

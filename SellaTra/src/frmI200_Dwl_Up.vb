@@ -50,7 +50,7 @@ Public Class frmI200_Dwl_Up
             ' CommandIndex.
             gAsyncCmmdSend(lngAsyncCounter).Buffer = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngAsyncCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncCounter).CommandIndex = 421 'Programar.
+            gAsyncCmmdSend(lngAsyncCounter).CommandIndex = gcstAsyncOLDownloadOnlineI200 'Programar.
         End If
     End Sub
 
@@ -66,7 +66,7 @@ Public Class frmI200_Dwl_Up
             strCmd = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngAsyncCounter).Buffer = strCmd
             gAsyncCmmdSend(lngAsyncCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncCounter).CommandIndex = 422 'Ler todos os parâmetros da configuração.
+            gAsyncCmmdSend(lngAsyncCounter).CommandIndex = gcstAsyncOLSendUploadI200 'Ler todos os parâmetros da configuração.
         End If
     End Sub
 End Class

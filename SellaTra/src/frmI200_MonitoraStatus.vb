@@ -230,7 +230,7 @@ Public Class frmI200_MonitoraStatus
             gAsyncCmmdSend(lngIndex).Buffer = strBuffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
             ' Each of the four handlers tags its entry with its own CommandIndex.
-            gAsyncCmmdSend(lngIndex).CommandIndex = 153
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdForceRele1
         End If
 
     End Sub
@@ -272,7 +272,7 @@ Public Class frmI200_MonitoraStatus
 
             gAsyncCmmdSend(lngIndex).Buffer = strBuffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 423
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdI200ResetRele1
 
         End If
 
@@ -315,7 +315,7 @@ Public Class frmI200_MonitoraStatus
 
             gAsyncCmmdSend(lngIndex).Buffer = strBuffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 424
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdI200ResetRele2
 
         End If
     End Sub
@@ -357,7 +357,7 @@ Public Class frmI200_MonitoraStatus
 
             gAsyncCmmdSend(lngIndex).Buffer = strBuffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 154
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
         End If
 

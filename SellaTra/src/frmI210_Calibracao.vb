@@ -217,7 +217,7 @@ L0:
         ' such entry, the function returns False without touching the screen.
         For lintAux = 0 To gAsyncCmmdSend.Length - 1
 
-            If gAsyncCmmdSend(lintAux).CommandIndex = 1308 Then
+            If gAsyncCmmdSend(lintAux).CommandIndex = gcstAsyncOLSendSenhaCalibI210 Then
 
                 cmdSalvar.Enabled = False
                 cmdResetCalib.Enabled = False
@@ -816,7 +816,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1309
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Salvar
 
         End If
 
@@ -840,7 +840,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1305
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Zero
 
         End If
 
@@ -954,7 +954,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1306
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Span10V
 
         End If
 
@@ -975,7 +975,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1310
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Span5V
 
         End If
     End Sub
@@ -1000,7 +1000,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1316
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210ZeroSpanSAnaCurr
 
         End If
     End Sub
@@ -1021,7 +1021,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1313
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Span100mV
 
         End If
 
@@ -1043,7 +1043,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1312
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210SpanPT100
 
         End If
 
@@ -1061,7 +1061,7 @@ L0:
 
             ReDim Preserve gAsyncCmmdSend(lintCounter)
 
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1311
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210ZeroPT100
 
             lstrBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibI210 \ 256) & Chr(gintSenhaCalibI210 Mod 256) & Chr(&H6) & Chr(0) & Chr(0)
 
@@ -1098,7 +1098,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1315
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendI210TrocaSerial
 
         End If
     End Sub
@@ -1191,7 +1191,7 @@ L0:
 
             ReDim Preserve gAsyncCmmdSend(lintCounter)
 
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1314
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210SpanCorrente_20mA
 
             lstrValorEnviado = Chr(0) & Chr(0)
 
@@ -1221,7 +1221,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1307
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Zero4mA
 
         End If
     End Sub
@@ -1247,7 +1247,7 @@ L0:
 
                 gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
                 gAsyncCmmdSend(lintCounter).TimeOut = 1000
-                gAsyncCmmdSend(lintCounter).CommandIndex = 1317
+                gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210Default
 
             End If
         ElseIf enviar = DialogResult.No Then
@@ -1278,7 +1278,7 @@ L0:
 
                 gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
                 gAsyncCmmdSend(lintCounter).TimeOut = 1000
-                gAsyncCmmdSend(lintCounter).CommandIndex = 1318
+                gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendCalibI210DefaultModbus
 
             End If
 
@@ -1341,7 +1341,7 @@ L0:
 
             gAsyncCmmdSend(lintCounter).Buffer = lstrBuffer
             gAsyncCmmdSend(lintCounter).TimeOut = 1000
-            gAsyncCmmdSend(lintCounter).CommandIndex = 1308
+            gAsyncCmmdSend(lintCounter).CommandIndex = gcstAsyncOLSendSenhaCalibI210
 
         End If
 

@@ -278,7 +278,7 @@ Public Class frmI210_MonitoraStatus
             gAsyncCmmdSend(CInt(intIndex)).Buffer = strCodeCommand
 
             gAsyncCmmdSend(CInt(intIndex)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = 153
+            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = gcstAsyncOLSendCmdForceRele1
 
         End If
     End Sub
@@ -324,7 +324,7 @@ Public Class frmI210_MonitoraStatus
             gAsyncCmmdSend(CInt(intIndex)).Buffer = strCodeCommand
 
             gAsyncCmmdSend(CInt(intIndex)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = 1303
+            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = gcstAsyncOLSendCmdI210ResetRele1
 
         End If
     End Sub
@@ -368,7 +368,7 @@ Public Class frmI210_MonitoraStatus
             gAsyncCmmdSend(CInt(intIndex)).Buffer = strCodeCommand
 
             gAsyncCmmdSend(CInt(intIndex)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = 1304
+            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = gcstAsyncOLSendCmdI210ResetRele2
 
         End If
     End Sub
@@ -412,7 +412,7 @@ Public Class frmI210_MonitoraStatus
             gAsyncCmmdSend(CInt(intIndex)).Buffer = strCodeCommand
 
             gAsyncCmmdSend(CInt(intIndex)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = 154
+            gAsyncCmmdSend(CInt(intIndex)).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
 
         End If

@@ -172,7 +172,7 @@ Err_sub:
         ' Every queued entry tagged 808 by cmdSendPasswordCal is sent. Bit 8 of gintOnLineStatus
         ' and the calibration panel are released only after the instrument accepts the password.
         For lngArraySendCmd_Index = 0 To gAsyncCmmdSend.Length - 1
-            If gAsyncCmmdSend(lngArraySendCmd_Index).CommandIndex = 808 Then
+            If gAsyncCmmdSend(lngArraySendCmd_Index).CommandIndex = gcstAsyncOLSendSenhaCalibIM111 Then
 
                 cmdSalvar.Enabled = False
                 cmdResetCalib.Enabled = False
@@ -760,7 +760,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HF) & Chr(&H0) & Chr(&H0)
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 809
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Salvar
         End If
     End Sub
 
@@ -777,7 +777,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0)
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 805
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Zero
         End If
     End Sub
 
@@ -975,7 +975,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H7) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 806
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Span10V
         End If
 
     End Sub
@@ -991,7 +991,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H8) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 810
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Span5V
         End If
     End Sub
 
@@ -1006,7 +1006,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HC) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 816
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111ZeroSpanSAnaCurr
         End If
     End Sub
 
@@ -1021,7 +1021,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H9) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 813
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Span100mV
         End If
     End Sub
 
@@ -1036,7 +1036,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HB) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 812
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111SpanPT100
         End If
     End Sub
 
@@ -1051,7 +1051,7 @@ Err_sub:
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
             ' The tag is set before the buffer. Both are written before the handler returns, so
             ' the order does not matter here.
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 811
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111ZeroPT100
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H6) & Chr(&H0) & Chr(&H0) 'req 0 - 0 ms
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
@@ -1086,7 +1086,7 @@ Err_sub:
             strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&HE) & Chr(nUDSerial.Value \ &H100) & Chr(nUDSerial.Value Mod &H100)
             gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 815
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendIM111TrocaSerial
         End If
     End Sub
 
@@ -1185,7 +1185,7 @@ Err_sub:
             lngTemp = 0
             lngIndexCommand = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngIndexCommand)
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 814
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111SpanCorrente_20mA
             ' Span 20 mA carries no value: two zero data bytes after subcode &HA.
             strValor = Chr(&H0) & Chr(&H0)
 
@@ -1209,7 +1209,7 @@ Err_sub:
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
             ' The buffer is identical to cmdZero's, so only CommandIndex 807 versus 805 tells the
             ' two requests apart.
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 807
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Zero4mA
         End If
     End Sub
 
@@ -1231,7 +1231,7 @@ Err_sub:
                 strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H10) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H0)
                 gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
                 gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-                gAsyncCmmdSend(lngIndexCommand).CommandIndex = 817
+                gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111Default
             End If
         ElseIf msgRes = System.Windows.Forms.DialogResult.No Then
             Exit Sub
@@ -1255,7 +1255,7 @@ Err_sub:
                 strBuff = Chr(gbytID) & "@" & Chr(gintSenhaCalibIM111 \ &H100) & Chr(gintSenhaCalibIM111 Mod &H100) & Chr(&H11) & Chr(&H0) & Chr(&H0)
                 gAsyncCmmdSend(lngIndexCommand).Buffer = strBuff
                 gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-                gAsyncCmmdSend(lngIndexCommand).CommandIndex = 818
+                gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendCalibIM111DefaultModbus
             End If
         ElseIf msgRes = System.Windows.Forms.DialogResult.No Then
             Exit Sub
@@ -1312,7 +1312,7 @@ Err_sub:
             strTemp = Chr(gbytID) & "@" & strValor & Chr(&H0) & Chr(&H0) & Chr(&H0)
             gAsyncCmmdSend(lngIndexCommand).Buffer = strTemp
             gAsyncCmmdSend(lngIndexCommand).TimeOut = 2 * 500
-            gAsyncCmmdSend(lngIndexCommand).CommandIndex = 808
+            gAsyncCmmdSend(lngIndexCommand).CommandIndex = gcstAsyncOLSendSenhaCalibIM111
 
         End If
     End Sub

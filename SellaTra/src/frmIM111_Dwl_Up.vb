@@ -71,7 +71,7 @@ Public Class frmIM111_Dwl_Up
             ' upload) tells them apart.
             gAsyncCmmdSend(lngComSizeAsync).Buffer = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngComSizeAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngComSizeAsync).CommandIndex = 801 'Comando Download IM111
+            gAsyncCmmdSend(lngComSizeAsync).CommandIndex = gcstAsyncOLDownloadOnlineIM111 'Comando Download IM111
 
         End If
 
@@ -94,7 +94,7 @@ Public Class frmIM111_Dwl_Up
             StrProvisorio = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngComSizeAsync).Buffer = StrProvisorio
             gAsyncCmmdSend(lngComSizeAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngComSizeAsync).CommandIndex = 802 'Comando Ler Memoria
+            gAsyncCmmdSend(lngComSizeAsync).CommandIndex = gcstAsyncOLSendUploadIM111 'Comando Ler Memoria
 
         End If
 

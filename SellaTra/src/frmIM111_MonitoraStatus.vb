@@ -296,7 +296,7 @@ Public Class frmIM111_MonitoraStatus
             gAsyncCmmdSend(pCountFila).TimeOut = 1000
             ' The command index values differ for each of the four relay actions. Keep each one
             ' paired with its value byte.
-            gAsyncCmmdSend(pCountFila).CommandIndex = 153
+            gAsyncCmmdSend(pCountFila).CommandIndex = gcstAsyncOLSendCmdForceRele1
 
         End If
 
@@ -357,7 +357,7 @@ Public Class frmIM111_MonitoraStatus
             'Colocar na fila para IOC o comando RTU
             gAsyncCmmdSend(pCountFila).Buffer = pstrcomando
             gAsyncCmmdSend(pCountFila).TimeOut = 1000
-            gAsyncCmmdSend(pCountFila).CommandIndex = 803
+            gAsyncCmmdSend(pCountFila).CommandIndex = gcstAsyncOLSendCmdIM111ResetRele1
 
         End If
     End Sub
@@ -417,7 +417,7 @@ Public Class frmIM111_MonitoraStatus
             'Colocar na fila para IOC o comando RTU
             gAsyncCmmdSend(pCountFila).Buffer = pstrcomando
             gAsyncCmmdSend(pCountFila).TimeOut = 1000
-            gAsyncCmmdSend(pCountFila).CommandIndex = 804
+            gAsyncCmmdSend(pCountFila).CommandIndex = gcstAsyncOLSendCmdIM111ResetRele2
 
         End If
 
@@ -479,7 +479,7 @@ Public Class frmIM111_MonitoraStatus
             'Colocar na fila para IOC o comando RTU
             gAsyncCmmdSend(pCountFila).Buffer = pstrcomando
             gAsyncCmmdSend(pCountFila).TimeOut = 1000
-            gAsyncCmmdSend(pCountFila).CommandIndex = 154
+            gAsyncCmmdSend(pCountFila).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
         End If
 

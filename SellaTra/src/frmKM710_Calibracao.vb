@@ -58,7 +58,7 @@ Public Class frmKM710_Calibracao
         ' Every queued entry with CommandIndex 204 is sent, not only the first. The function
         ' returns False when the queue holds none.
         For j = 0 To gAsyncCmmdSend.Length - 1
-            If gAsyncCmmdSend(j).CommandIndex = 204 Then   'Se o array é de desbloqueio da calibração;
+            If gAsyncCmmdSend(j).CommandIndex = gcstAsyncOLSendSenhaCalibKM710 Then   'Se o array é de desbloqueio da calibração;
                 'Desabilita ações
                 Me.cmdSalvar.Enabled = False
                 Me.cmdResetCalib.Enabled = False
@@ -183,7 +183,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(20) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 205   '205 - Sair modo calibração KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710Salvar   '205 - Sair modo calibração KM710
         End If
 
     End Sub
@@ -389,7 +389,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(1) & Chr(1) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 206    '206 - Zero Entrada de Tensão KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710EntZeroV    '206 - Zero Entrada de Tensão KM710
         End If
     End Sub
 
@@ -404,7 +404,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(2) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 207    '207 - Span 5V KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710Span5V    '207 - Span 5V KM710
         End If
     End Sub
 
@@ -557,7 +557,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(3) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 208    '208 - Span 10V KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710Span10V    '208 - Span 10V KM710
         End If
     End Sub
 
@@ -572,7 +572,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(5) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 209    '209 - Span 4mA KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710Span4mA    '209 - Span 4mA KM710
         End If
     End Sub
 
@@ -587,7 +587,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(6) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 210    '210 - Span 20mA KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710Span20mA    '210 - Span 20mA KM710
         End If
     End Sub
 
@@ -602,7 +602,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(4) & Chr(1) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 211    '211 - 1mA KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM7101mAEntCorrente    '211 - 1mA KM710
         End If
     End Sub
 
@@ -617,7 +617,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(7) & Chr(1) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 212    '212 - Saída de Tensão KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710SaidaV    '212 - Saída de Tensão KM710
         End If
     End Sub
 
@@ -632,7 +632,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(8) & Chr(1) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 213    '213 - Saída de Corrente KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710SaidaA    '213 - Saída de Corrente KM710
         End If
     End Sub
 
@@ -659,7 +659,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(24) & Chr(1) & Chr(Me.nUDSerial.Value \ 256) & Chr(Me.nUDSerial.Value Mod 256)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 214   '214 - Serial do KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendKM710TrocaSerial   '214 - Serial do KM710
         End If
     End Sub
 
@@ -727,7 +727,7 @@ L0:
                 strAuxBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibKM710 \ 256) & Chr(gintSenhaCalibKM710 Mod 256) & Chr(15) & Chr(1) & Chr(0) & Chr(0)
                 gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
                 gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-                gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 216
+                gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendCalibKM710PrmDefault
                 txtCmdPrmDefault.BackColor = System.Drawing.SystemColors.Control
                 txtCmdPrmDefault.Text = ""
             End If
@@ -794,7 +794,7 @@ L0:
             strAuxBuffer = Chr(gbytID) & "@" & strAuxBufferPass & Chr(0) & Chr(1) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngAuxIndexCounter).Buffer = strAuxBuffer
             gAsyncCmmdSend(lngAuxIndexCounter).TimeOut = 1000
-            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = 204    '204 - Modo calibração do KM710
+            gAsyncCmmdSend(lngAuxIndexCounter).CommandIndex = gcstAsyncOLSendSenhaCalibKM710    '204 - Modo calibração do KM710
         End If
     End Sub
 

@@ -1135,7 +1135,7 @@ Public Class frmKM710_ConfigR
                 .Buffer = Chr(gbytID) & Chr(&H6) & Chr(intKM710TCtrlVSDOffset \ &H100) & Chr(intKM710TCtrlVSDOffset Mod &H100) & Chr(intSendValue2 \ &H100) & Chr(intSendValue2 Mod &H100)
             End With
             gAsyncCmmdSend(bytMaxIndex).TimeOut = 1000
-            gAsyncCmmdSend(bytMaxIndex).CommandIndex = 202
+            gAsyncCmmdSend(bytMaxIndex).CommandIndex = gcstAsyncOLSendCmdAutoManualKM710
         End If
 
     End Sub
@@ -1375,7 +1375,7 @@ Public Class frmKM710_ConfigR
                 .Buffer = Chr(gbytID) & Chr(&H6) & Chr(intKM710TCtrlVSDOffset \ &H100) & Chr(intKM710TCtrlVSDOffset Mod &H100) & Chr(intSendValue2 \ &H100) & Chr(intSendValue2 Mod &H100)
             End With
             gAsyncCmmdSend(bytMaxIndex).TimeOut = 1000
-            gAsyncCmmdSend(bytMaxIndex).CommandIndex = 215
+            gAsyncCmmdSend(bytMaxIndex).CommandIndex = gcstAsyncOLSendCmdValorSaidaAna
         End If
     End Sub
 
@@ -1395,7 +1395,7 @@ Public Class frmKM710_ConfigR
             strCmd = Chr(gbytID) & Chr(&H3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(bytMaxIndex).Buffer = strCmd
             gAsyncCmmdSend(bytMaxIndex).TimeOut = 1000
-            gAsyncCmmdSend(bytMaxIndex).CommandIndex = 201
+            gAsyncCmmdSend(bytMaxIndex).CommandIndex = gcstAsyncOLSendUploadKM710
         End If
     End Sub
 

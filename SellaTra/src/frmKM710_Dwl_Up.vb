@@ -28,7 +28,7 @@ Public Class frmKM710_Dwl_Up
             ' CommandIndex (200 here, 201 for upload) tells them apart.
             gAsyncCmmdSend(i).Buffer = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 200
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLDownloadOnlineKM710
 
         End If
     End Sub
@@ -80,7 +80,7 @@ Public Class frmKM710_Dwl_Up
             cComando = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(i).Buffer = cComando
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 201
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendUploadKM710
 
         End If
     End Sub

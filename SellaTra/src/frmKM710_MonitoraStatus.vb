@@ -152,7 +152,7 @@ Public Class frmKM710_MonitoraStatus
                 End With
 
                 gAsyncCmmdSend(lngAsyncCmmdSend).TimeOut = 1000
-                gAsyncCmmdSend(lngAsyncCmmdSend).CommandIndex = 203
+                gAsyncCmmdSend(lngAsyncCmmdSend).CommandIndex = gcstAsyncOLSendCmdSetResetKM710
 
             Else
                 MsgBox("Erro ao processar o comando.", MsgBoxStyle.Critical)
@@ -197,7 +197,7 @@ Public Class frmKM710_MonitoraStatus
                 End With
 
                 gAsyncCmmdSend(lngAsyncCmmdSend).TimeOut = 1000
-                gAsyncCmmdSend(lngAsyncCmmdSend).CommandIndex = 203
+                gAsyncCmmdSend(lngAsyncCmmdSend).CommandIndex = gcstAsyncOLSendCmdSetResetKM710
 
             Else
                 MsgBox("Erro ao processar o comando.", MsgBoxStyle.Critical)

@@ -80,17 +80,17 @@ Partial Public Class frmMain
                         End Select
                     Next
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 3
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnline
 
                 Case 2 'XM210
                     Mod_General.Mod_AtualizaDBCanalXM210()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 86
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXM210
 
                 Case 26 'XM210 ETH
                     Mod_General.Mod_AtualizaDBCanalXM210ETH()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 1401
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXM210ETH
 
                 Case 4 'PSM750
                     If gblnReadPSM750 Then
@@ -100,22 +100,22 @@ Partial Public Class frmMain
                         Exit Sub
                     End If
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 5
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLSendDownladPSM750A
 
                 Case 10 'I200
                     Mod_I200.Mod_AtualizaDBCanalI200()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 421
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineI200
 
                 Case 11 'KM710
                     Mod_General.Mod_AtualizaDBCanalKM710()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 200
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineKM710
 
                 Case 12, 13, 14, 15 'XM101 / XM134 / XM132 / XM102
                     Mod_XM101.Mod_AtualizaDBCanalXM101()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 301
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXM101
 
                 Case 19, 34 'SD3000_LinXS e SD3000_LinRS
                     If MGE_CheckIsFormOpened("frmSD3000_Config") Then
@@ -125,32 +125,32 @@ Partial Public Class frmMain
 
                     If MGE_CheckIsFormOpened("frmSD3000_Config") Then frmSD3000_Config.FunBlnSalvarConfigDB_SD3000()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 501
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineSD3000
 
                 Case 22 'IM111
                     Mod_IM111.Mod_AtualizaDBCanalIM111()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 801
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineIM111
 
                 Case 24, 25 'XM112 / XM102
                     Mod_XM112.Mod_AtualizaDBCanalXM112()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 1201
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXM112
 
                 Case 27 'I210
                     Mod_I210.Mod_AtualizaDBCanalI210()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 1301
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineI210
 
                 Case 30 'XJ102
                     Mod_XJ102.Mod_AtualizaDBCanalXJ102()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 1501
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXJ102
 
                 Case 31 'XM152
                     Mod_XM152.Mod_AtualizaDBCanalXM152()
                     gAsyncCmmdSend(lngI).TimeOut = 1000
-                    gAsyncCmmdSend(lngI).CommandIndex = 1728
+                    gAsyncCmmdSend(lngI).CommandIndex = gcstAsyncOLDownloadOnlineXM152
                 Case Else
                     ReDim Preserve gAsyncCmmdSend(lngI - 1)
             End Select

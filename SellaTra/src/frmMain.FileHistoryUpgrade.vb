@@ -762,7 +762,7 @@ Sair:
 
             gAsyncCmmdSend(CType(Cont, Integer)).Buffer = 2
             gAsyncCmmdSend(CType(Cont, Integer)).TimeOut = 1000
-            gAsyncCmmdSend(CType(Cont, Integer)).CommandIndex = 901
+            gAsyncCmmdSend(CType(Cont, Integer)).CommandIndex = gcstAsyncOLExeCmdSave
         Else
             'close the file if it's opened and get its path and filename
             CmdFileSaveAs()

@@ -437,7 +437,7 @@ Partial Public Class frmMain
             ReDim Preserve gAsyncCmmdSend(lngMaxIndex)
             gAsyncCmmdSend(lngMaxIndex).Buffer = CStr(2)
             gAsyncCmmdSend(lngMaxIndex).TimeOut = 1000  'timer check 1 seg
-            gAsyncCmmdSend(lngMaxIndex).CommandIndex = 902  'Modo onLine
+            gAsyncCmmdSend(lngMaxIndex).CommandIndex = gcstAsyncOLExeCmdOnOffLine  'Modo onLine
 
         Else
 

@@ -202,7 +202,7 @@ Partial Public Class frmMain
       ReDim Preserve gAsyncCmmdSend(lngGCmmdSendNum)
       gAsyncCmmdSend(lngGCmmdSendNum).Buffer = 1
       gAsyncCmmdSend(lngGCmmdSendNum).TimeOut = 1000
-      gAsyncCmmdSend(lngGCmmdSendNum).CommandIndex = 901
+      gAsyncCmmdSend(lngGCmmdSendNum).CommandIndex = gcstAsyncOLExeCmdSave
     Else
       cmdFileSave()
     End If

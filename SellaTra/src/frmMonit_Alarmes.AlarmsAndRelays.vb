@@ -462,7 +462,7 @@ ExitFunc:
             ' low byte, then the value high and low byte. Here it writes 1 into R101.
             gAsyncCmmdSend(lngPtrAsync).Buffer = strBuffer
             gAsyncCmmdSend(lngPtrAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngPtrAsync).CommandIndex = 38
+            gAsyncCmmdSend(lngPtrAsync).CommandIndex = gcstAsyncOLSendCmdDM310ResetRele1
 
             ' While this screen is polling, its timer is stopped and frmMain.tmrOnLineComm is
             ' turned back on.
@@ -528,7 +528,7 @@ ExitFunc:
             ' Same frame as Reset relay 1, but writes 2 into R101.
             gAsyncCmmdSend(lngPtrAsync).Buffer = strBuffer
             gAsyncCmmdSend(lngPtrAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngPtrAsync).CommandIndex = 39
+            gAsyncCmmdSend(lngPtrAsync).CommandIndex = gcstAsyncOLSendCmdDM310ResetRele2
 
             If gblnReadDM310AL Then
 
@@ -603,7 +603,7 @@ ExitFunc:
             ' Same frame, writing 4 into R101.
             gAsyncCmmdSend(lngPtrAsync).Buffer = strBuffer
             gAsyncCmmdSend(lngPtrAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngPtrAsync).CommandIndex = 153
+            gAsyncCmmdSend(lngPtrAsync).CommandIndex = gcstAsyncOLSendCmdForceRele1
 
             If gblnReadDM310AL Then
 
@@ -665,7 +665,7 @@ ExitFunc:
             ' Same frame, writing 8 into R101.
             gAsyncCmmdSend(lngPtrAsync).Buffer = strBuffer
             gAsyncCmmdSend(lngPtrAsync).TimeOut = 1000
-            gAsyncCmmdSend(lngPtrAsync).CommandIndex = 154
+            gAsyncCmmdSend(lngPtrAsync).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
             If gblnReadDM310AL Then
 

@@ -129,7 +129,7 @@ Partial Public Class frmPSM750
             gAsyncCmmdSend(Índice).TimeOut = 1000
             ' Command indexes 6, 40, 41, 42 and 43 tag each queued entry with its kind. Reuse an
             ' index only for the same kind of frame.
-            gAsyncCmmdSend(Índice).CommandIndex = 6
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendAlterarSpPSM750A
             ' Indica que precisa atualizar o banco de dados
             Call Sub_UpdTablePSM750A()
             ' Manual setpoint entry and its send button are available only in local mode.
@@ -159,7 +159,7 @@ Partial Public Class frmPSM750
             StrAux = Chr(gbytID) & Chr(&H6) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H0)
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
-            gAsyncCmmdSend(Índice).CommandIndex = 6
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendAlterarSpPSM750A
             ' Remote mode locks the local setpoint entry and its send button, and the local
             ' handler reopens both.
             txtAterarParaSPLocal.ReadOnly = True
@@ -259,7 +259,7 @@ Partial Public Class frmPSM750
                 Chr(CLng(nUDZerosAna.Value) \ 256) & Chr(CInt(nUDZerosAna.Value Mod 256))
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
-            gAsyncCmmdSend(Índice).CommandIndex = 40
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendCmdCalibrarZeroSAna
 
             ' Verifica se precisa ativar o timer para fazer a leitura
             If gblnReadPSM750 Then
@@ -342,7 +342,7 @@ Partial Public Class frmPSM750
                 Chr(CLng(nUDSpansAna.Value) \ 256) & Chr(CInt(nUDSpansAna.Value Mod 256))
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
-            gAsyncCmmdSend(Índice).CommandIndex = 41
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendCmdCalibrarSpanSAna
 
             ' Verifica se precisa ativar o timer para fazer a leitura
             If gblnReadPSM750 Then
@@ -378,7 +378,7 @@ Partial Public Class frmPSM750
             StrAux = Chr(gbytID) & Chr(&H3) & Chr(&H56) & Chr(&HCE) & Chr(&H0) & Chr(&H1)
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
-            gAsyncCmmdSend(Índice).CommandIndex = 42
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendCmdCalibrarLerSerial
 
             ' Verifica se precisa ativar o timer para fazer a leitura
             If gblnReadPSM750 Then
@@ -412,7 +412,7 @@ Partial Public Class frmPSM750
             StrAux = Chr(gbytID) & Chr(&H6) & Chr(&H56) & Chr(&HCE) & Chr(CLng(nUDSerial.Value) \ 256) & Chr(CInt(nUDSerial.Value Mod 256))
             gAsyncCmmdSend(Índice).Buffer = StrAux
             gAsyncCmmdSend(Índice).TimeOut = 1000
-            gAsyncCmmdSend(Índice).CommandIndex = 43
+            gAsyncCmmdSend(Índice).CommandIndex = gcstAsyncOLSendCmdCalibrarEscreverSerial
 
             ' Verifica se precisa ativar o timer para fazer a leitura
             If gblnReadPSM750 Then

@@ -48,7 +48,7 @@ Partial Public Class frmPSM750
         'loop for the number of commands to give upan error
         For lbytLoopCounter = 0 To gAsyncCmmdSend.Length() - 1
             'recall command no. 7
-            If gAsyncCmmdSend(lbytLoopCounter).CommandIndex = 7 Then
+            If gAsyncCmmdSend(lbytLoopCounter).CommandIndex = gcstAsyncOLSendSenhaCalibPSM750 Then
                 'show frmPrgBar to the user
                 frmPrgBar.Show()
                 'make the image for TXing and RXing UP100 visible
@@ -207,7 +207,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 5
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendDownladPSM750A
         End If
     End Sub
     ''' <summary>
@@ -225,7 +225,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 10
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendSPLocal_PSM750
 
             Sub_UpdTablePSM750A()
         End If
@@ -330,7 +330,7 @@ PROC_ERR:
 
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 7
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendSenhaCalibPSM750
 
         End If
 
@@ -381,7 +381,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 9 'Clique
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendPSM_Reles 'Clique
 
             ' When the form's own read cycle is active, it is stopped and the main online timer
             ' takes over, so the queued command is picked up there.
@@ -408,7 +408,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 8 'Clique Automático
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendChangeAutManual 'Clique Automático
 
             If gblnReadPSM750 Then
                 tmrComm.Enabled = False
@@ -441,7 +441,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 12
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendCmdCalibrarZeroAD
 
             If gblnReadPSM750 Then
                 tmrComm.Enabled = False
@@ -461,7 +461,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 13
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendCmdCalibrarSpanAD
 
             If gblnReadPSM750 Then
                 tmrComm.Enabled = False
@@ -483,7 +483,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 14
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendCmdCalibrarZeroAD1
 
             If gblnReadPSM750 Then
                 tmrComm.Enabled = False
@@ -505,7 +505,7 @@ PROC_ERR:
             gCMD = Chr(gbytID) & Chr(6) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngBufferIDX).Buffer = gCMD
             gAsyncCmmdSend(lngBufferIDX).TimeOut = 1000
-            gAsyncCmmdSend(lngBufferIDX).CommandIndex = 15
+            gAsyncCmmdSend(lngBufferIDX).CommandIndex = gcstAsyncOLSendCmdCalibrarSpanAD1
 
             If gblnReadPSM750 Then
                 tmrComm.Enabled = False

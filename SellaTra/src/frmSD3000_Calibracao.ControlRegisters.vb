@@ -38,7 +38,7 @@ Partial Public Class frmSD3000_Calibracao
 
                 gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
                 gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-                gAsyncCmmdSend(bytNumRegis).CommandIndex = 521
+                gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCalibSD3000SaidaCurr2
 
 
             End If
@@ -73,7 +73,7 @@ Partial Public Class frmSD3000_Calibracao
                 gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
                 gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
                 gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-                gAsyncCmmdSend(bytNumRegis).CommandIndex = 557
+                gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCalibSD3000DA2
             End If
         End If
 
@@ -124,7 +124,7 @@ Partial Public Class frmSD3000_Calibracao
 
                 gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
                 gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-                gAsyncCmmdSend(bytNumRegis).CommandIndex = 516
+                gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCalibSD3000VC3DA
             End If
         End If
     End Sub
@@ -221,7 +221,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(bytNumRegis2).Buffer = strBuffer
             gAsyncCmmdSend(bytNumRegis2).TimeOut = 1000
-            gAsyncCmmdSend(bytNumRegis2).CommandIndex = 558
+            gAsyncCmmdSend(bytNumRegis2).CommandIndex = gcstAsyncOLSendCmdCTRL
         End If
     End Sub
 
@@ -278,7 +278,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndexAdress).Buffer = strBuffer
             gAsyncCmmdSend(lngIndexAdress).TimeOut = 1000
-            gAsyncCmmdSend(lngIndexAdress).CommandIndex = 559
+            gAsyncCmmdSend(lngIndexAdress).CommandIndex = gcstAsyncOLSendCmdDAs
         End If
     End Sub
 
@@ -307,7 +307,7 @@ Partial Public Class frmSD3000_Calibracao
                 gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
 
                 gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-                gAsyncCmmdSend(bytNumRegis).CommandIndex = 560
+                gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCalibSD3000Default
 
             End If
         ElseIf resp = DialogResult.No Then
@@ -364,7 +364,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
             gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-            gAsyncCmmdSend(bytNumRegis).CommandIndex = 561
+            gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCmdSD3000Meta
         End If
     End Sub
 
@@ -450,7 +450,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
             gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-            gAsyncCmmdSend(bytNumRegis).CommandIndex = 562
+            gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCmdSD3000Canal1DA1
         End If
     End Sub
 
@@ -538,7 +538,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(bytNumRegis).Buffer = strBuffer
             gAsyncCmmdSend(bytNumRegis).TimeOut = 1000
-            gAsyncCmmdSend(bytNumRegis).CommandIndex = 563
+            gAsyncCmmdSend(bytNumRegis).CommandIndex = gcstAsyncOLSendCmdSD3000Canal4DA1
         End If
     End Sub
 

@@ -132,7 +132,7 @@ Partial Public Class frmSD3000_Calibracao
         ' The same timeout is used by every command this form queues.
         gAsyncCmmdSend(lngTotCommAsync).TimeOut = 1000
         'Código para gravação do Filtro Padrão nº 1
-        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = 564
+        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = gcstAsyncOLSendCmdSD3000FiltDef
 
     End Sub
 
@@ -251,7 +251,7 @@ Partial Public Class frmSD3000_Calibracao
         gAsyncCmmdSend(lngTotCommAsync).Buffer = strOutPut
         gAsyncCmmdSend(lngTotCommAsync).TimeOut = 1000
         'Código para gravação do Valor em mV do Erro Padrão 
-        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = 565
+        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = gcstAsyncOLSendCmdSD3000ErrDef
 
     End Sub
 
@@ -367,7 +367,7 @@ Partial Public Class frmSD3000_Calibracao
         gAsyncCmmdSend(lngTotCommAsync).Buffer = strOutPut
         gAsyncCmmdSend(lngTotCommAsync).TimeOut = 1000
         'Código para gravação da Corrente Constante 2
-        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = 566
+        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = gcstAsyncOLSendCmdSD3000DA2
 
     End Sub
 
@@ -491,7 +491,7 @@ Partial Public Class frmSD3000_Calibracao
         ' The same timeout value is used for the password command as for the register writes.
         gAsyncCmmdSend(lngTotCommAsync).TimeOut = 1000
         'Código para envio da senha
-        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = 504
+        gAsyncCmmdSend(lngTotCommAsync).CommandIndex = gcstAsyncOLSendSenhaCalibSD3000
     End Sub
 
     ''' <summary>

@@ -435,7 +435,7 @@ L0:
 
         For intCommand = 0 To gAsyncCmmdSend.Length - 1
 
-            If gAsyncCmmdSend(intCommand).CommandIndex = 504 Then
+            If gAsyncCmmdSend(intCommand).CommandIndex = gcstAsyncOLSendSenhaCalibSD3000 Then
 
                 cmdSalvar.Enabled = False
                 cmdResetCalib.Enabled = False

@@ -27,7 +27,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strAux
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 507
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibSD3000Salvar
 
         End If
 
@@ -399,7 +399,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strAux
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 506
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendSD3000TrocaSerial
 
         End If
 
@@ -442,7 +442,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strAux
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 505
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibSD3000ZeroEscalaXS
 
         End If
 
@@ -481,7 +481,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strAux
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 515
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibSD3000VC1DA
 
         End If
 
@@ -525,7 +525,7 @@ Partial Public Class frmSD3000_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strAux
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 508
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibSD3000SpanEscalaXS
 
         End If
 

@@ -387,7 +387,7 @@ Partial Public Class frmSD3000_Config
             strComando = Chr(gbytID) & "@" & Chr(gintSenhaCalibSD3000 \ 256) & Chr(gintSenhaCalibSD3000 Mod 256) & "7" & strTermino
             gAsyncCmmdSend(lngIndex).Buffer = strComando
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 522
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibSD3000SenhaLibReg
         End If
     End Sub
 

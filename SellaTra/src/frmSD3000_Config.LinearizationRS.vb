@@ -682,7 +682,7 @@ Partial Public Class frmSD3000_Config
 
             gAsyncCmmdSend(CmdCount).Buffer = strBuffer
             gAsyncCmmdSend(CmdCount).TimeOut = 1000
-            gAsyncCmmdSend(CmdCount).CommandIndex = 559
+            gAsyncCmmdSend(CmdCount).CommandIndex = gcstAsyncOLSendCmdDAs
 
         End If
 

@@ -50,7 +50,7 @@ Partial Public Class frmSD3000_Config
             lstrModBus_FC06 = Chr(gbytID) & Chr(&H6) & Chr(Temp_Off \ &H100) & Chr(Temp_Off Mod &H100) & Chr(&H0) & Chr(&H8)
             gAsyncCmmdSend(lvntAsyncCount).Buffer = lstrModBus_FC06
             gAsyncCmmdSend(lvntAsyncCount).TimeOut = 1000
-            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = 154
+            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = gcstAsyncOLSendCmdForceRele2
 
         End If
     End Sub
@@ -91,7 +91,7 @@ Partial Public Class frmSD3000_Config
             lstrModBus_FC06 = Chr(gbytID) & Chr(&H6) & Chr(Temp_Off \ &H100) & Chr(Temp_Off Mod &H100) & Chr(&H0) & Chr(&H2)
             gAsyncCmmdSend(lvntAsyncCount).Buffer = lstrModBus_FC06
             gAsyncCmmdSend(lvntAsyncCount).TimeOut = 1000
-            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = 424
+            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = gcstAsyncOLSendCmdI200ResetRele2
 
         End If
 
@@ -270,7 +270,7 @@ Partial Public Class frmSD3000_Config
             lstrModBus_FC06 = Chr(gbytID) & Chr(&H6) & Chr(lstrModBus_Off \ &H100) & Chr(lstrModBus_Off Mod &H100) & Chr(RetVal \ &H100) & Chr(RetVal Mod &H100)
             gAsyncCmmdSend(lvntAsyncCount).Buffer = lstrModBus_FC06
             gAsyncCmmdSend(lvntAsyncCount).TimeOut = 1000
-            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = 424
+            gAsyncCmmdSend(lvntAsyncCount).CommandIndex = gcstAsyncOLSendCmdI200ResetRele2
 
         End If
 

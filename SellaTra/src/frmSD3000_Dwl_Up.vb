@@ -50,7 +50,7 @@ Public Class frmSD3000_Dwl_Up
             ' apart.
             gAsyncCmmdSend(i).Buffer = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(i).TimeOut = 1000
-            gAsyncCmmdSend(i).CommandIndex = 501
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLDownloadOnlineSD3000
 
 
         End If
@@ -80,7 +80,7 @@ Public Class frmSD3000_Dwl_Up
             blnTemp = Chr(gbytID) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
             gAsyncCmmdSend(lngArrayElement).Buffer = blnTemp
             gAsyncCmmdSend(lngArrayElement).TimeOut = 1000
-            gAsyncCmmdSend(lngArrayElement).CommandIndex = 502
+            gAsyncCmmdSend(lngArrayElement).CommandIndex = gcstAsyncOLSendUploadSD3000
 
             ' Only the upload clears these cyclic-read flags. The download leaves them unchanged.
             gblnStopCyclicRead = False
@@ -129,7 +129,7 @@ Public Class frmSD3000_Dwl_Up
             gAsyncCmmdSend(lngpos).Buffer = strHexBuffer
             gAsyncCmmdSend(lngpos).TimeOut = 1000
             ' Queued with an empty buffer. Only CommandIndex 503 identifies it.
-            gAsyncCmmdSend(lngpos).CommandIndex = 503
+            gAsyncCmmdSend(lngpos).CommandIndex = gcstAsyncOLSendSD3000LeituraPrmComm
 
 
         End If

@@ -264,7 +264,7 @@ trata_erro:
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H4)
             gAsyncCmmdSend(lngNrCmd).Buffer = lstrBuf
             gAsyncCmmdSend(lngNrCmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNrCmd).CommandIndex = 555 'Force Rele 1
+            gAsyncCmmdSend(lngNrCmd).CommandIndex = gcstAsyncOLSendCmdSD3000ForceRele1 'Force Rele 1
 
         End If
 
@@ -301,7 +301,7 @@ trata_erro:
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H1)
             gAsyncCmmdSend(lngNrCmd).Buffer = lstrBuf
             gAsyncCmmdSend(lngNrCmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNrCmd).CommandIndex = 553 'Reset Rele 1
+            gAsyncCmmdSend(lngNrCmd).CommandIndex = gcstAsyncOLSendCmdSD3000ResetRele1 'Reset Rele 1
 
         End If
     End Sub
@@ -336,7 +336,7 @@ trata_erro:
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H2)
             gAsyncCmmdSend(lngNrCmd).Buffer = lstrBuf
             gAsyncCmmdSend(lngNrCmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNrCmd).CommandIndex = 424 'Reset Rele 2
+            gAsyncCmmdSend(lngNrCmd).CommandIndex = gcstAsyncOLSendCmdI200ResetRele2 'Reset Rele 2
 
         End If
     End Sub
@@ -371,7 +371,7 @@ trata_erro:
             lstrBuf = Chr(gbytID) & Chr(&H6) & Chr(lngAddr \ 256) & Chr(lngAddr Mod 256) & Chr(&H0) & Chr(&H8)
             gAsyncCmmdSend(lngNrCmd).Buffer = lstrBuf
             gAsyncCmmdSend(lngNrCmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNrCmd).CommandIndex = 154 'Force Rele 2
+            gAsyncCmmdSend(lngNrCmd).CommandIndex = gcstAsyncOLSendCmdForceRele2 'Force Rele 2
 
         End If
     End Sub

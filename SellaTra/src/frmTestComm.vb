@@ -53,7 +53,7 @@ Friend Class frmTestComm
             'Time out
             gAsyncCmmdSend(lngSizeCmmdSend).TimeOut = 1000
             'Command Index
-            gAsyncCmmdSend(lngSizeCmmdSend).CommandIndex = 4
+            gAsyncCmmdSend(lngSizeCmmdSend).CommandIndex = gcstAsyncOLSendCmdTestComm
 
             'Then redirect cyclic response
             gblnStopCyclicRead = False

@@ -299,7 +299,7 @@ LocalError:
         On Error GoTo LocalError
 
         For intRequest = LBound(gAsyncCmmdSend) To UBound(gAsyncCmmdSend)
-            If gAsyncCmmdSend(intRequest).CommandIndex = 1505 Then
+            If gAsyncCmmdSend(intRequest).CommandIndex = gcstAsyncOLSendSenhaCalibXJ102 Then
                 cmdSalvar.Enabled = False
                 System.Windows.Forms.Application.UseWaitCursor = True
                 ' The calibration group is hidden before the exchange. It becomes visible again
@@ -514,7 +514,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(9) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1506
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Salvar
         End If
     End Sub
 
@@ -527,7 +527,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1507
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Zero
         End If
     End Sub
 
@@ -540,7 +540,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(7) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1508
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Span10V
         End If
     End Sub
 
@@ -553,7 +553,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(8) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1509
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Span5V
         End If
     End Sub
 
@@ -566,7 +566,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(12) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1510
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102ZeroSpanSAnaCurr1
         End If
     End Sub
 
@@ -579,7 +579,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(9) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1511
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Span100mV
         End If
     End Sub
 
@@ -592,7 +592,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(11) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1512
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102SpanPT100
 
         End If
     End Sub
@@ -603,7 +603,7 @@ LocalError:
         If (gintOnLineStatus And gcstOnlineState) Then
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1513
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102ZeroPT100
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(6) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
@@ -632,7 +632,7 @@ LocalError:
 
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1514
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendXJ102TrocaSerial
         End If
 
     End Sub
@@ -672,7 +672,7 @@ LocalError:
 
             l_lngIndex = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(l_lngIndex)
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1515
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102SpanCorrente_20mA
             l_strTempADC = Chr(0) & Chr(0)
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(10) & l_strTempADC
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
@@ -691,7 +691,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(1) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1516
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Zero4mA
         End If
     End Sub
 
@@ -704,7 +704,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(11) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1518
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102DefaultModbus
         End If
     End Sub
 
@@ -717,7 +717,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(18) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1519
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102ZeroSpanSAnaCurr2
         End If
     End Sub
 
@@ -732,7 +732,7 @@ LocalError:
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
             ' Uses CommandIndex 1507, the same as cmdZero_Click, but its frame has two data bytes
             ' where cmdZero_Click sends three.
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1507
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Zero
         End If
     End Sub
 
@@ -821,7 +821,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(2) & Chr(nUDSpamCelula.Value \ 256) & Chr(nUDSpamCelula.Value Mod 256)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1520
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102SpamCelula
         End If
     End Sub
 
@@ -836,7 +836,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(3) & Chr(nUDCalPesoPadrao.Value \ 256) & Chr(nUDCalPesoPadrao.Value Mod 256)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1521
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ10PesoPadrao
         End If
     End Sub
 
@@ -849,7 +849,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(5) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1522
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102SpamEscalaPesoPadrao
         End If
     End Sub
 
@@ -864,7 +864,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(4) & Chr(nUDPontoDecimal.Value \ 256) & Chr(nUDPontoDecimal.Value Mod 256)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1523
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102PontoDecimal
         End If
     End Sub
 
@@ -885,7 +885,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(6) & Chr(l_intCalValue \ 256) & Chr(l_intCalValue Mod 256)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1524
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102ZeroSaidaAnalog
         End If
     End Sub
 
@@ -900,7 +900,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(7) & Chr(nUDCalSaidaAnalog.Value \ 256) & Chr(nUDCalSaidaAnalog.Value Mod 256)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1525
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102SpamSaidaAnalog
         End If
     End Sub
 
@@ -921,7 +921,7 @@ LocalError:
                 l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(10) & Chr(0) & Chr(0) & Chr(0) & Chr(0)
                 gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
                 gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-                gAsyncCmmdSend(l_lngIndex).CommandIndex = 1517
+                gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102Default
             End If
 
         ElseIf response = DialogResult.No Then
@@ -945,7 +945,7 @@ LocalError:
                 gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
                 gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
                 ' Shares CommandIndex 1518 and the same code 11 frame with Button1_Click_1.
-                gAsyncCmmdSend(l_lngIndex).CommandIndex = 1518
+                gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102DefaultModbus
             End If
 
         ElseIf response = DialogResult.No Then
@@ -962,7 +962,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibXJ102 \ 256) & Chr(gintSenhaCalibXJ102 Mod 256) & Chr(12) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1528
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendCalibXJ102ValorTensaoCel
         End If
     End Sub
 
@@ -1046,7 +1046,7 @@ LocalError:
             l_strBuffer = Chr(gbytID) & "@" & l_strPasswordLogin & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(l_lngIndex).Buffer = l_strBuffer
             gAsyncCmmdSend(l_lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(l_lngIndex).CommandIndex = 1505
+            gAsyncCmmdSend(l_lngIndex).CommandIndex = gcstAsyncOLSendSenhaCalibXJ102
         End If
     End Sub
     Private Sub ajustaTabsInterno()

@@ -32,7 +32,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 327
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101Span5IAc
 
         End If
 
@@ -55,7 +55,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 328
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101SpanS1AnaTensao
             ' Only the four analog output span handlers set bit 64 and fstrNumSaida. The handler
             ' with the space subcommand sets neither.
             gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
@@ -147,7 +147,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 329
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101SpanS1AnaCorrente
             gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S1_Corrente"
 
@@ -172,7 +172,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 330
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101SpanS2AnaTensao
             gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S2_Tensão"
         End If
@@ -222,7 +222,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 332
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101PT100Temp
             ' Clears the previous reading; this handler does not refill it.
             txtPT100_1Temp_Out.Text = String.Empty
 
@@ -398,7 +398,7 @@ TrataErro:
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 331
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibXM101SpanS2AnaCorrente
             gintOnLineStatus = gintOnLineStatus Or gcstOLMonitoringCalibration
             fstrNumSaida = "S2_Corrente"
         End If
@@ -446,7 +446,7 @@ TrataErro:
 
             gAsyncCmmdSend(lngIndex).Buffer = strCommand
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 333
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCmdTrocaXM101
         End If
 
     End Sub

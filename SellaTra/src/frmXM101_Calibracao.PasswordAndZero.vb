@@ -46,7 +46,7 @@ Partial Public Class frmXM101_Calibracao
 
         For intJ = 0 To UBound(gAsyncCmmdSend)
 
-            If (gAsyncCmmdSend(intJ).CommandIndex = 304) Then
+            If (gAsyncCmmdSend(intJ).CommandIndex = gcstAsyncOLSendSenhaCalibXM101) Then
                 FunBln_XM101_SendSenhaCalibrar = False
                 cmdSalvar.Enabled = False
                 Application.UseWaitCursor = True
@@ -224,7 +224,7 @@ ErrorHandlerExit:
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
             ' &H130 equals 304, the CommandIndex that FunBln_XM101_SendSenhaCalibrar looks for, so
             ' the two must change together.
-            gAsyncCmmdSend(lngTmp).CommandIndex = &H130
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendSenhaCalibXM101
 
         End If
 

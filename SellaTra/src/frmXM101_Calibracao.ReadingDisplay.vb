@@ -559,7 +559,7 @@ Partial Public Class frmXM101_Calibracao
             gAsyncCmmdSend(llngQtdeDados).TimeOut = 1000
             ' Each button queues its own command code and CommandIndex (1/305, 7/306, 8/307). A
             ' reply is matched to its button by this pair, so a new button needs an unused pair.
-            gAsyncCmmdSend(llngQtdeDados).CommandIndex = 305
+            gAsyncCmmdSend(llngQtdeDados).CommandIndex = gcstAsyncOLSendCalibXM101Zero
         End If
     End Sub
 
@@ -582,7 +582,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(llngQtdeDados).Buffer = strtempBuffer
             gAsyncCmmdSend(llngQtdeDados).TimeOut = 1000
-            gAsyncCmmdSend(llngQtdeDados).CommandIndex = 306
+            gAsyncCmmdSend(llngQtdeDados).CommandIndex = gcstAsyncOLSendCalibXM101Span10V
         End If
     End Sub
 
@@ -603,7 +603,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(llngQtdeDados).Buffer = strtempBuffer
             gAsyncCmmdSend(llngQtdeDados).TimeOut = 1000
-            gAsyncCmmdSend(llngQtdeDados).CommandIndex = 307
+            gAsyncCmmdSend(llngQtdeDados).CommandIndex = gcstAsyncOLSendCalibXM101Span5V
         End If
     End Sub
 

@@ -29,7 +29,7 @@ Partial Public Class frmXM101_Calibracao
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
             ' Each button uses its own CommandIndex, so the queued entries can be told apart.
-            gAsyncCmmdSend(lngUbound).CommandIndex = 308
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Span150mV
         End If
 
     End Sub
@@ -48,7 +48,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(10) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 309
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Span75mV
         End If
 
     End Sub
@@ -67,7 +67,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(11) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 310
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Span35mV
         End If
 
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class frmXM101_Calibracao
         If (gintOnLineStatus And gcstOnlineState) Then
             lngUbound = UBound(gAsyncCmmdSend) + 1
             ReDim Preserve gAsyncCmmdSend(lngUbound)
-            gAsyncCmmdSend(lngUbound).CommandIndex = 312
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroPT100_C1
             strTemp = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM101 \ 256) & Chr(gintSenhaCalibXM101 Mod 256)
             ' Point code 13, same layout.
             strTemp = strTemp & Chr(13) & vbNullChar & vbNullChar & vbNullChar
@@ -126,7 +126,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(14) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 313
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101SpanPT100_75mV
         End If
 
     End Sub
@@ -145,7 +145,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(22) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 314
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101SpanPT100_35mV_Linha
         End If
 
     End Sub
@@ -172,7 +172,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 315
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendXM101CorrPT100mAC1
         End If
 
     End Sub
@@ -191,7 +191,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(20) & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 316
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Salvar
 
         End If
     End Sub
@@ -227,7 +227,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 317
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendXM101TrocaSerial
         End If
     End Sub
 
@@ -251,7 +251,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 318
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroCurr20mA
 
         End If
     End Sub
@@ -269,7 +269,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(&H1) & ChrW(&H0) & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 319
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroVcc
 
         End If
 
@@ -294,7 +294,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 320
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroCurr5Ac
 
         End If
     End Sub
@@ -313,7 +313,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(28) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 321
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Span250Vcc
         End If
 
     End Sub
@@ -332,7 +332,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(30) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 322
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101Span250Vca
         End If
 
 
@@ -363,7 +363,7 @@ Partial Public Class frmXM101_Calibracao
             strTemp = strTemp & Chr(&H15) & vbNullChar & vbNullChar & vbNullChar
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 324
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroPT100_35mV_Linha
         End If
 
 
@@ -387,7 +387,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 326
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendXM101CorrPT100_800C
         End If
     End Sub
 
@@ -411,7 +411,7 @@ Partial Public Class frmXM101_Calibracao
 
             gAsyncCmmdSend(lngUbound).Buffer = strTemp
             gAsyncCmmdSend(lngUbound).TimeOut = 1000
-            gAsyncCmmdSend(lngUbound).CommandIndex = 325
+            gAsyncCmmdSend(lngUbound).CommandIndex = gcstAsyncOLSendCalibXM101ZeroVca
         End If
     End Sub
 End Class

@@ -66,7 +66,7 @@ Public Class frmXM101_Dwl_Up
             gAsyncCmmdSend(lngIndexCmd).TimeOut = 1000
             ' Download and upload queue the same six bytes, so this index (301 here, 302 for
             ' upload) is the only thing that tells them apart.
-            gAsyncCmmdSend(lngIndexCmd).CommandIndex = 301
+            gAsyncCmmdSend(lngIndexCmd).CommandIndex = gcstAsyncOLDownloadOnlineXM101
 
 
         End If
@@ -98,7 +98,7 @@ Public Class frmXM101_Dwl_Up
 
             gAsyncCmmdSend(lngIndexCmd).Buffer = strBuffer
             gAsyncCmmdSend(lngIndexCmd).TimeOut = 1000
-            gAsyncCmmdSend(lngIndexCmd).CommandIndex = 302
+            gAsyncCmmdSend(lngIndexCmd).CommandIndex = gcstAsyncOLSendUploadXM101
 
         End If
     End Sub

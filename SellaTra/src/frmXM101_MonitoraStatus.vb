@@ -295,7 +295,7 @@ Public Class frmXM101_MonitoraStatus
                 gAsyncCmmdSend(lngId).Buffer = Chr(gbytID) & "" & Chr(6) & "" & Chr(intMemAddr \ 256) & "" & Chr(intMemAddr Mod 256) & "" & Chr(pintVlrSR01 \ 256) & "" & Chr(pintVlrSR01 Mod 256)
                 ' 100 * 10 = 1000.
                 gAsyncCmmdSend(lngId).TimeOut = 100 * 10
-                gAsyncCmmdSend(lngId).CommandIndex = 303
+                gAsyncCmmdSend(lngId).CommandIndex = gcstAsyncOLSendCmdSetResetXM101
 
             Else
                 MsgBox("Erro ao processar o comando.", MsgBoxStyle.Critical)
@@ -342,7 +342,7 @@ Public Class frmXM101_MonitoraStatus
 
                 gAsyncCmmdSend(lngId).Buffer = Chr(gbytID) & "" & Chr(6) & "" & Chr(intMemAddr \ 256) & "" & Chr(intMemAddr Mod 256) & "" & Chr(pintVlrSR01 \ 256) & "" & Chr(pintVlrSR01 Mod 256)
                 gAsyncCmmdSend(lngId).TimeOut = 100 * 10
-                gAsyncCmmdSend(lngId).CommandIndex = 303
+                gAsyncCmmdSend(lngId).CommandIndex = gcstAsyncOLSendCmdSetResetXM101
 
             Else
                 MsgBox("Erro ao processar o comando.", MsgBoxStyle.Critical)

@@ -26,7 +26,7 @@ Partial Public Class frmXM112_Calibracao
                 .Buffer = strCmd
                 .TimeOut = 1000
 
-                .CommandIndex = 1219
+                .CommandIndex = gcstAsyncOLSendCalibXM112ZeroSpanSAnaCurr2
             End With
 
         End If
@@ -81,7 +81,7 @@ Partial Public Class frmXM112_Calibracao
             With gAsyncCmmdSend(lngReturn)
                 .Buffer = strCmd
                 .TimeOut = 1000
-                .CommandIndex = 1205
+                .CommandIndex = gcstAsyncOLSendSenhaCalibXM112
 
             End With
 

@@ -240,7 +240,7 @@ Partial Public Class frmXM112_Calibracao
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(7) & Chr(0) & Chr(0)
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1208
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112Span10V
 
     End Sub
 
@@ -258,7 +258,7 @@ Partial Public Class frmXM112_Calibracao
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(8) & Chr(0) & Chr(0)
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1209
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112Span5V
 
     End Sub
 
@@ -280,7 +280,7 @@ Partial Public Class frmXM112_Calibracao
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(12) & Chr(0) & Chr(0)
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1210
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112ZeroSpanSAnaCurr1
 
 
     End Sub
@@ -300,7 +300,7 @@ Partial Public Class frmXM112_Calibracao
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(9) & Chr(0) & Chr(0)
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1211
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112Span100mV
 
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class frmXM112_Calibracao
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(11) & Chr(0) & Chr(0)
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1212
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112SpanPT100
     End Sub
 
     Private Sub cmdZeroPT100_C1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZeroPT100_C1.Click
@@ -331,7 +331,7 @@ Partial Public Class frmXM112_Calibracao
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
 
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1213
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112ZeroPT100
 
         'Zero PT100 - AD - Ponte 100R - Canal Analoógico
         strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(6) & Chr(0) & Chr(0)
@@ -372,7 +372,7 @@ Partial Public Class frmXM112_Calibracao
         '1-Linha Ú, 1-Endereço, 1-Código da Função, 2-Numero Serial XM112
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1214
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendXM112TrocaSerial
 
     End Sub
 
@@ -479,7 +479,7 @@ Partial Public Class frmXM112_Calibracao
         lngNumCmmd = UBound(gAsyncCmmdSend) + 1
         ReDim Preserve gAsyncCmmdSend(lngNumCmmd)
 
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1215
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112SpanCorrente_20mA
 
         'Span 20mA - Canal 1
         strxamericacommand = Chr(0) & Chr(0)
@@ -511,7 +511,7 @@ Partial Public Class frmXM112_Calibracao
         '1-Linha Ú, 1-Endereço, 1-Código da Função, 2-Numero Serial XM112
         gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
         gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-        gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1216
+        gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112Zero4mA
 
     End Sub
 
@@ -544,7 +544,7 @@ Partial Public Class frmXM112_Calibracao
             strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(16) & Chr(0) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
             gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1217
+            gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112Default
         ElseIf (Res = Windows.Forms.DialogResult.No) Then
             Exit Sub
         End If
@@ -579,7 +579,7 @@ Partial Public Class frmXM112_Calibracao
             strCommand = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM112 \ 256) & Chr(gintSenhaCalibXM112 Mod 256) & Chr(17) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngNumCmmd).Buffer = strCommand
             gAsyncCmmdSend(lngNumCmmd).TimeOut = 1000
-            gAsyncCmmdSend(lngNumCmmd).CommandIndex = 1218
+            gAsyncCmmdSend(lngNumCmmd).CommandIndex = gcstAsyncOLSendCalibXM112DefaultModbus
         ElseIf (Res = Windows.Forms.DialogResult.No) Then
             Exit Sub
         End If

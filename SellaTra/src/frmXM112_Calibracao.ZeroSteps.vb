@@ -588,7 +588,7 @@ L0:
             gAsyncCmmdSend(CInt(lngItem)).Buffer = strL
             ' Gives the queued command 1000 ms to complete.
             gAsyncCmmdSend(CInt(lngItem)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(lngItem)).CommandIndex = 1206
+            gAsyncCmmdSend(CInt(lngItem)).CommandIndex = gcstAsyncOLSendCalibXM112Salvar
 
         End If
 
@@ -619,7 +619,7 @@ L0:
             'armazena comando
             gAsyncCmmdSend(CInt(lngItem)).Buffer = strL
             gAsyncCmmdSend(CInt(lngItem)).TimeOut = 1000
-            gAsyncCmmdSend(CInt(lngItem)).CommandIndex = 1207
+            gAsyncCmmdSend(CInt(lngItem)).CommandIndex = gcstAsyncOLSendCalibXM112Zero
 
         End If
 

@@ -184,7 +184,7 @@ Err_Whatever:
         ' Every entry with CommandIndex &H4B5 is sent, not only the first. If there is no such
         ' entry, this returns False without touching the UI.
         For bytindex1 = 0 To gAsyncCmmdSend.Length - 1
-            If (gAsyncCmmdSend(bytindex1).CommandIndex = &H4B5) Then
+            If (gAsyncCmmdSend(bytindex1).CommandIndex = gcstAsyncOLSendSenhaCalibXM112) Then
                 cmdSalvar.Enabled = False
                 cmdResetCalib.Enabled = False
                 Application.UseWaitCursor = True

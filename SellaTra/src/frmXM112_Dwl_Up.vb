@@ -68,7 +68,7 @@ Public Class frmXM112_Dwl_Up
             ' 1202 tells them apart.
             gAsyncCmmdSend(lngIndex).Buffer = Chr(gbytID) + Chr(3) + Chr(0) + Chr(0) + Chr(0) + Chr(1)
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 1201
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLDownloadOnlineXM112
 
         End If
     End Sub
@@ -98,7 +98,7 @@ Public Class frmXM112_Dwl_Up
 
             gAsyncCmmdSend(lngIndex).Buffer = strTemp
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 1202
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendUploadXM112
         End If
     End Sub
 End Class

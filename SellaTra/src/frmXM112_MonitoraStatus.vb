@@ -215,7 +215,7 @@ Public Class frmXM112_MonitoraStatus
             gAsyncCmmdSend(lngVetorSend).Buffer = lstrBufferSend
             gAsyncCmmdSend(lngVetorSend).TimeOut = 1000
             'FEOW
-            gAsyncCmmdSend(lngVetorSend).CommandIndex = 1204
+            gAsyncCmmdSend(lngVetorSend).CommandIndex = gcstAsyncOLSendCmdXM112ForceRele1
         End If
     End Sub
 
@@ -263,7 +263,7 @@ Public Class frmXM112_MonitoraStatus
             gAsyncCmmdSend(lngVetorSend).Buffer = lstrBufferSend
             gAsyncCmmdSend(lngVetorSend).TimeOut = 1000
             'FEOW
-            gAsyncCmmdSend(lngVetorSend).CommandIndex = 1203
+            gAsyncCmmdSend(lngVetorSend).CommandIndex = gcstAsyncOLSendCmdXM112ResetRele1
         End If
     End Sub
 

@@ -25,7 +25,7 @@ Partial Class frmXM152_Calibracao
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
             ' CommandIndex values in this region run from 1714 to 1727 alongside command codes 8
             ' to 20 and 25. Keep both in step when adding a channel.
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1714
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100_C2
         End If 'Acesso On Line  
     End Sub
 
@@ -41,7 +41,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(9) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1715
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100_C3
         End If 'Acesso On Line  
     End Sub
 
@@ -56,7 +56,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(10) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1716
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100_C4
         End If 'Acesso On Line
     End Sub
 
@@ -79,7 +79,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(11) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1717
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152ZeroMV_C0
         End If 'Acesso On Line
     End Sub
 
@@ -94,7 +94,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(12) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1718
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152ZeroMV_C1
         End If 'Acesso On Line
     End Sub
 
@@ -109,7 +109,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(13) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1719
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152ZeroMV_C2
         End If 'Acesso On Line
     End Sub
 
@@ -124,7 +124,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(14) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1720
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152ZeroMV_C3
         End If 'Acesso On Line
     End Sub
 
@@ -139,7 +139,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(15) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1721
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152ZeroMV_C4
         End If 'Acesso On Line
     End Sub
 
@@ -158,7 +158,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(16) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1722
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanMV_C0
         End If 'Acesso On Line
     End Sub
 
@@ -173,7 +173,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(17) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1723
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanMV_C1
         End If 'Acesso On Line
     End Sub
 
@@ -188,7 +188,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(18) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1724
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanMV_C2
         End If 'Acesso On Line
     End Sub
 
@@ -203,7 +203,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(19) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1725
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanMV_C3
         End If 'Acesso On Line
     End Sub
 
@@ -218,7 +218,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(20) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1726
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152SpanMV_C4
         End If 'Acesso On Line
     End Sub
 
@@ -235,7 +235,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & Chr(gintSenhaCalibXM152 \ 256) & Chr(gintSenhaCalibXM152 Mod 256) & Chr(25) & Chr(0) & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1727
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendCalibXM152TesteLedFrontal
         End If 'Acesso On Line
     End Sub
 
@@ -285,7 +285,7 @@ Partial Class frmXM152_Calibracao
             strCmmd = Chr(gbytID) & "@" & strTmpPassword & Chr(0) & Chr(0) & Chr(0)
             gAsyncCmmdSend(lngTmp).Buffer = strCmmd
             gAsyncCmmdSend(lngTmp).TimeOut = 1000
-            gAsyncCmmdSend(lngTmp).CommandIndex = 1701
+            gAsyncCmmdSend(lngTmp).CommandIndex = gcstAsyncOLSendSenhaCalibXM152
         End If 'Acesso On Line
     End Sub
 

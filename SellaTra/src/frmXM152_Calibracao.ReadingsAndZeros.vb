@@ -30,7 +30,7 @@ Partial Public Class frmXM152_Calibracao
 
             ' The CommandIndex here differs from that of every other command on this screen (1702
             ' to 1713). A new command should take a value not already used.
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1704
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Salvar
 
         End If
     End Sub
@@ -56,7 +56,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1707
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Zero_C0
 
         End If
     End Sub
@@ -294,7 +294,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1702
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100
 
         End If
     End Sub
@@ -327,7 +327,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).Buffer = strCommand
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1705
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendXM152TrocaSerial
 
 
         End If
@@ -430,7 +430,7 @@ Partial Public Class frmXM152_Calibracao
 
                 gAsyncCmmdSend(lngNumErr).Buffer = strCommand1
                 gAsyncCmmdSend(lngNumErr).TimeOut = 1000
-                gAsyncCmmdSend(lngNumErr).CommandIndex = 1703
+                gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Default
 
             End If
 
@@ -470,7 +470,7 @@ Partial Public Class frmXM152_Calibracao
 
                 gAsyncCmmdSend(lngNumErr).Buffer = strCommand1
                 gAsyncCmmdSend(lngNumErr).TimeOut = 1000
-                gAsyncCmmdSend(lngNumErr).CommandIndex = 1706
+                gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152DefaultModbus
 
             End If
 
@@ -499,7 +499,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1708
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Zero_C1
 
         End If
     End Sub
@@ -521,7 +521,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1709
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Zero_C2
 
         End If
     End Sub
@@ -543,7 +543,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1710
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Zero_C3
 
         End If
     End Sub
@@ -565,7 +565,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1711
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152Zero_C4
 
         End If
     End Sub
@@ -591,7 +591,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1712
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100_C0
 
         End If
     End Sub
@@ -613,7 +613,7 @@ Partial Public Class frmXM152_Calibracao
 
             gAsyncCmmdSend(lngNumErr).TimeOut = 1000
 
-            gAsyncCmmdSend(lngNumErr).CommandIndex = 1713
+            gAsyncCmmdSend(lngNumErr).CommandIndex = gcstAsyncOLSendCalibXM152SpanPT100_C1
 
         End If
     End Sub

@@ -68,7 +68,7 @@ Public Class frmXM152_Dwl_Up
         ' tells them apart.
         gAsyncCmmdSend(lngInd).Buffer = CStr(Chr(gbytID)) & Chr(3) & Chr(0) & Chr(0) & Chr(0) & Chr(1)
         gAsyncCmmdSend(lngInd).TimeOut = 1000
-        gAsyncCmmdSend(lngInd).CommandIndex = 1728
+        gAsyncCmmdSend(lngInd).CommandIndex = gcstAsyncOLDownloadOnlineXM152
 
     End Sub
 
@@ -102,7 +102,7 @@ Public Class frmXM152_Dwl_Up
 
         gAsyncCmmdSend(lngInd).Buffer = strMsgStatus
         gAsyncCmmdSend(lngInd).TimeOut = 1000
-        gAsyncCmmdSend(lngInd).CommandIndex = 1729
+        gAsyncCmmdSend(lngInd).CommandIndex = gcstAsyncOLSendUploadXM152
 
     End Sub
 

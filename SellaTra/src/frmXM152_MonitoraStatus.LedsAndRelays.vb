@@ -320,7 +320,7 @@ Partial Public Class frmXM152_MonitoraStatus
         gAsyncCmmdSend(llngCommIndex).TimeOut = 1000
         ' Each button sets its own index: 1730 reset relay 1, 1731 reset relay 2, 1732 force relay
         ' 1, 1733 force relay 2.
-        gAsyncCmmdSend(llngCommIndex).CommandIndex = 1732
+        gAsyncCmmdSend(llngCommIndex).CommandIndex = gcstAsyncOLSendCmdForceRele1XM152
 
     End Sub
 
@@ -369,7 +369,7 @@ Partial Public Class frmXM152_MonitoraStatus
         ' Uses that
         gAsyncCmmdSend(llngCommIndex).Buffer = strBuffer
         gAsyncCmmdSend(llngCommIndex).TimeOut = 1000
-        gAsyncCmmdSend(llngCommIndex).CommandIndex = 1730
+        gAsyncCmmdSend(llngCommIndex).CommandIndex = gcstAsyncOLSendCmdXM152ResetRele1
     End Sub
 
     Private Sub cmdResetRele2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdResetRele2.Click
@@ -417,7 +417,7 @@ Partial Public Class frmXM152_MonitoraStatus
         ' Uses that
         gAsyncCmmdSend(llngCommIndex).Buffer = strBuffer
         gAsyncCmmdSend(llngCommIndex).TimeOut = 1000
-        gAsyncCmmdSend(llngCommIndex).CommandIndex = 1731
+        gAsyncCmmdSend(llngCommIndex).CommandIndex = gcstAsyncOLSendCmdXM152ResetRele2
 
     End Sub
 
@@ -466,7 +466,7 @@ Partial Public Class frmXM152_MonitoraStatus
         ' Uses that
         gAsyncCmmdSend(llngCommIndex).Buffer = strBuffer
         gAsyncCmmdSend(llngCommIndex).TimeOut = 1000
-        gAsyncCmmdSend(llngCommIndex).CommandIndex = 1733
+        gAsyncCmmdSend(llngCommIndex).CommandIndex = gcstAsyncOLSendCmdForceRele2XM152
 
     End Sub
 

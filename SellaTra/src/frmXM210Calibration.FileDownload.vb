@@ -47,7 +47,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 45
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC2
 
         End If
 
@@ -86,7 +86,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 47
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC4
 
         End If
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 48
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC5
 
         End If
     End Sub
@@ -158,7 +158,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 49
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC6
 
         End If
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 50
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC7
 
         End If
     End Sub
@@ -230,7 +230,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 51
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC8
 
         End If
     End Sub
@@ -266,7 +266,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 52
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC9
 
         End If
     End Sub
@@ -302,7 +302,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 53
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC10
 
         End If
     End Sub
@@ -332,7 +332,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 18
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span10V
 
         End If
     End Sub
@@ -700,7 +700,7 @@ ComError:
             gAsyncCmmdSend(lngIndex).Buffer = strCmmd
 
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 60
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendDMFile
 
         End If
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class frmXM210Calibration
             strDataBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H11) & Chr(&H0) & Chr(&H0) & Chr(&H0)
             gAsyncCmmdSend(lngCount).Buffer = strDataBuffer
             gAsyncCmmdSend(lngCount).TimeOut = 1000
-            gAsyncCmmdSend(lngCount).CommandIndex = 34
+            gAsyncCmmdSend(lngCount).CommandIndex = gcstAsyncOLSendCalibDM310SpanSAnaTensao
         End If
 
     End Sub
@@ -48,7 +48,7 @@ Partial Public Class frmXM210Calibration
             strDataBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H12) & Chr(&H0) & strCorrPT100mA
             gAsyncCmmdSend(lngCount).Buffer = strDataBuffer
             gAsyncCmmdSend(lngCount).TimeOut = 1000
-            gAsyncCmmdSend(lngCount).CommandIndex = 44
+            gAsyncCmmdSend(lngCount).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC1
         End If
 
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class frmXM210Calibration
             strDataBuffer = Chr(gbytID) & "@" & Chr(gintSenhaCalibDM310 \ 256) & Chr(gintSenhaCalibDM310 Mod 256) & Chr(&H13) & Chr(&H0) & strCondVolume
             gAsyncCmmdSend(lngCount).Buffer = strDataBuffer
             gAsyncCmmdSend(lngCount).TimeOut = 1000
-            gAsyncCmmdSend(lngCount).CommandIndex = 36
+            gAsyncCmmdSend(lngCount).CommandIndex = gcstAsyncOLSendDM310TensaoRefAD
 
         End If
 

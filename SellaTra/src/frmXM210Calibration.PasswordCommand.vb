@@ -59,7 +59,7 @@ Partial Public Class frmXM210Calibration
             'Comando do polling
             gAsyncCmmdSend(lngIndex).Buffer = strBuffer
             gAsyncCmmdSend(lngIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngIndex).CommandIndex = 16
+            gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendSenhaCalibDM310
         End If
     End Sub
 

@@ -511,7 +511,7 @@ Partial Public Class frmXM210Calibration
             gAsyncCmmdSend(intIndex).TimeOut = 1000
             ' CommandIndex goes with this entry, alongside Buffer and TimeOut, so all three should
             ' be changed together if the command changes.
-            gAsyncCmmdSend(intIndex).CommandIndex = &H2E
+            gAsyncCmmdSend(intIndex).CommandIndex = gcstAsyncOLSendDM310CorrPT100mAC3
 
         End If
 

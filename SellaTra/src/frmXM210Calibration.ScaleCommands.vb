@@ -37,7 +37,7 @@ Partial Public Class frmXM210Calibration
         ' Every matching entry is sent, not just the first. The return value reflects the last one
         ' processed.
         For snCnt = 0 To gAsyncCmmdSend.Length - 1
-            If gAsyncCmmdSend(snCnt).CommandIndex = 16 Then
+            If gAsyncCmmdSend(snCnt).CommandIndex = gcstAsyncOLSendSenhaCalibDM310 Then
                 FunBln_DM310_SendSenhaCalibrar = False
                 ' The early exits and L0 restore only the progress bar, status panel and wait
                 ' cursor. These buttons and the group box keep the state set here.
@@ -180,7 +180,7 @@ L0:
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
             ' CommandIndex tags the queued entry and differs from the command code inside the
             ' frame.
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 37
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Salvar
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -206,7 +206,7 @@ L0:
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
             ' The frame carries command code 1, while the queue tag is 17.
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 17
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Zero
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -232,7 +232,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 18
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span10V
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -257,7 +257,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 20
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span176mV
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -282,7 +282,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 22
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span88mV
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -307,7 +307,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 24
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span44mV
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -332,7 +332,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 26
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310Span5V
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -357,7 +357,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 27
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroPT100_350mV
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -382,7 +382,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 29
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanPT100_350mV
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -408,7 +408,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 31
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanCorrente_20mA
         End If ' If gintOnLineStatus And 1 Then
     End Sub
 
@@ -458,7 +458,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 32
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310ZeroSaidaAnalogica
         End If ' If gintOnLineStatus And 1 Then
 
     End Sub
@@ -483,7 +483,7 @@ L0:
 
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).Buffer = buf
             gAsyncCmmdSend(lngAsyncSendCmmdIndex).TimeOut = 1000
-            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = 33
+            gAsyncCmmdSend(lngAsyncSendCmmdIndex).CommandIndex = gcstAsyncOLSendCalibDM310SpanSAnaCorrente
         End If ' If gintOnLineStatus And 1 Then
     End Sub
 

@@ -31,7 +31,7 @@ Public Class frmXM210ETH_Dwl_Up
         gAsyncCmmdSend(lngIndex).TimeOut = 1000
         ' CommandIndex tells the three requests queued by this form apart: 1401 download, 1402
         ' upload, 1403 read settings.
-        gAsyncCmmdSend(lngIndex).CommandIndex = 1401
+        gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLDownloadOnlineXM210ETH
     End Sub
 
     Private Sub cmdUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
@@ -56,7 +56,7 @@ Public Class frmXM210ETH_Dwl_Up
 
         gAsyncCmmdSend(lngIndex).Buffer = strAccumulator
         gAsyncCmmdSend(lngIndex).TimeOut = 1000
-        gAsyncCmmdSend(lngIndex).CommandIndex = 1402
+        gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendUploadXM210ETH
 
         ' Upload also clears both cyclic read flags.
         gblnStopCyclicRead = False
@@ -105,7 +105,7 @@ Public Class frmXM210ETH_Dwl_Up
         ' The read request for 1403 is queued with an empty buffer.
         gAsyncCmmdSend(lngIndex).Buffer = strAccumulator
         gAsyncCmmdSend(lngIndex).TimeOut = 1000
-        gAsyncCmmdSend(lngIndex).CommandIndex = 1403
+        gAsyncCmmdSend(lngIndex).CommandIndex = gcstAsyncOLSendXM210ETHLeituraPrmComm
     End Sub
     Public Sub sub_UpdateLanguage_frmXM210ETH_Dwl_Up()
         ' Text index is a base number plus gintLanguage.

@@ -33,7 +33,7 @@ Public Class frmXM210_Dwl_Up
             gAsyncCmmdSend(i).TimeOut = 1000
             ' Index 86 is the only thing that tells this entry apart from the upload entry, which
             ' carries the same frame.
-            gAsyncCmmdSend(i).CommandIndex = 86
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLDownloadOnlineXM210
         End If
 
     End Sub
@@ -61,7 +61,7 @@ Public Class frmXM210_Dwl_Up
 
             gAsyncCmmdSend(i).TimeOut = 1000
             ' Same frame as download; only index 87 and the two cyclic flags below differ.
-            gAsyncCmmdSend(i).CommandIndex = 87
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendUploadXM210
             '
             gblnStopCyclicRead = False
             gblnIsCyclic = False
@@ -113,7 +113,7 @@ Public Class frmXM210_Dwl_Up
             gAsyncCmmdSend(i).TimeOut = 1000
 
 
-            gAsyncCmmdSend(i).CommandIndex = 152
+            gAsyncCmmdSend(i).CommandIndex = gcstAsyncOLSendXM210LeituraPrmComm
 
 
             '

@@ -452,7 +452,7 @@ labError:
             gAsyncCmmdSend(lngCount).Buffer = (command03Buffer)
 
             gAsyncCmmdSend(lngCount).TimeOut = 1000
-            gAsyncCmmdSend(lngCount).CommandIndex = 1
+            gAsyncCmmdSend(lngCount).CommandIndex = gcstAsyncOLSendMonitoring
 
         End If
 
