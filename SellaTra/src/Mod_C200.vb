@@ -399,7 +399,7 @@ Module Mod_C200
                 Else
                     ' Connection types below 2 are the serial path, the same ones the upload opens
                     ' a COM port for. Only those pump the message loop here.
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
 
@@ -517,7 +517,7 @@ Module Mod_C200
                 Exit Function
             Else
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     System.Windows.Forms.Application.DoEvents()
                 End If
 
@@ -697,7 +697,7 @@ lbError:
         Else
 
             ' Types below 2 use a COM port, and type 2 connects over Ethernet.
-            If (gbytTipoConexao < 2) Then
+            If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
 
                 If gblnErrorPortNumber = True Then

@@ -103,7 +103,7 @@ Partial Module Mod_Comm
             gblnIsCommPolling.IsCommPoll = False
             Exit Function
         Else
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 ' Val of a non-numeric port string yields 0.
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
                 If gblnErrorPortNumber Then
@@ -440,7 +440,7 @@ Sub_Erro:
             End If
 
             'Se interface ethernete e LANNETORAccess não usar achar sleep
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call Application.DoEvents()
             End If
 
@@ -548,7 +548,7 @@ Sub_Erro:
             gblnIsCommPolling.IsCommPoll = False
             Exit Function
         Else
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
                 If gblnErrorPortNumber Then
                     gblnIsCommPolling.IsCommPoll = False

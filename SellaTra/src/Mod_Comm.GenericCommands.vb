@@ -110,7 +110,7 @@ Partial Module Mod_Comm
             Exit Sub
         End If
         ' Below 2 is serial and 2 is Ethernet. Any higher value skips both connection steps.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             ' Val reads only leading digits, so gstrNumPortaCom must hold the bare number: "3"
             ' gives 3, "COM3" gives 0.
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
@@ -395,7 +395,7 @@ Partial Module Mod_Comm
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 ' Messages are pumped only on serial links, between receiving the reply and
                 ' checking it.
                 Application.DoEvents()
@@ -506,7 +506,7 @@ lab_Err:
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(pstrAuxRX)
@@ -621,7 +621,7 @@ lab_Err:
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(pstrAuxRX)

@@ -79,7 +79,7 @@ Partial Module Mod_Comm
 		End If
 
 		' Types below 2 use the serial port settings; type 2 opens the network link instead.
-		If gbytTipoConexao < 2 Then
+		If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 			MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
 			If gblnErrorPortNumber Then
 				gblnIsCommPolling.IsCommPoll = False

@@ -118,7 +118,7 @@ Partial Module Mod_Comm
 
         ' Values below 2 open the serial port, 2 connects over Ethernet, and any other value opens
         ' neither before sending.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber Then

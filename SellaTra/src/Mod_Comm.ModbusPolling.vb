@@ -86,7 +86,7 @@ Partial Module Mod_Comm
         Else
             ' Types below 2 open the serial port with the settings built above, and type 2
             ' connects over Ethernet instead.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
                 If gblnErrorPortNumber = True Then
                     pintTipoErro = 1

@@ -111,7 +111,7 @@ Partial Module Mod_Comm
 
         ' Below 2 the serial port is set up with the settings built above. A value of 2 calls
         ' sub_ConnectEneth, and any other value opens no connection here.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, (CShort(Val(gstrNumPortaCom))))
             If gblnErrorPortNumber = True Then
                 gblnIsCommPolling.IsCommPoll = False
@@ -363,7 +363,7 @@ Partial Module Mod_Comm
                     frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
                 End If

@@ -156,7 +156,7 @@ Partial Module Mod_Comm
                         Exit Function
                     Else
                         ' Only connection types below 2 pump messages here; type 2 skips it.
-                        If gbytTipoConexao < 2 Then Call System.Windows.Forms.Application.DoEvents() 'Não pode ser retirado - - Sua presença no loop evitará travamentos
+                        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Call System.Windows.Forms.Application.DoEvents() 'Não pode ser retirado - - Sua presença no loop evitará travamentos
                         Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
                         'Verificando os dados recebidos.
                         If Len(strBufferIn) > 2 Then
@@ -262,7 +262,7 @@ Partial Module Mod_Comm
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then Call System.Windows.Forms.Application.DoEvents() 'Não pode ser retirado - - Sua presença no loop evitará travamentos
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Call System.Windows.Forms.Application.DoEvents() 'Não pode ser retirado - - Sua presença no loop evitará travamentos
                     Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
                     'Verificando os dados recebidos.
                     If Len(strBufferIn) > 2 Then
@@ -357,7 +357,7 @@ Error1:
         tmrAux = DateAndTime.Timer()
 
         'configuração para o SPC 027 USB
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             ' Parity is matched case-insensitively; anything other than EVEN or ODD means no
             ' parity. Data bits and stop bits are always 8 and 1.
             If StrComp(gstrParidade, gcstPar, CompareMethod.Text) = 0 Then

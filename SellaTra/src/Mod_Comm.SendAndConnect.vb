@@ -196,7 +196,7 @@ ErrHandler:
         ' Types 0 and 1 go out through SerialPort with the CRC appended. Type 2 goes over TCP
         ' without a CRC but with five gscNULL bytes and a length byte in front. That length counts
         ' only the payload, not the six header bytes.
-        If gbytTipoConexao < 2 Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
             Dim pstrCRC As String
             pstrCRC = MCO_Fun0GeraCRC(pstrBufferOut)
             pstrBufferOut = pstrBufferOut & pstrCRC
@@ -241,7 +241,7 @@ ErrHandler:
         Dim pbytDadoEnviaIP() As Byte
         Dim pi As Integer
 
-        If gbytTipoConexao < 2 Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
             pintTamanho = Len(pstrOutput) - 1
             ReDim pbytDadoEnvia(pintTamanho)
             For i = 0 To Len(pstrOutput) - 1 Step 1
@@ -319,7 +319,7 @@ ErrHandler:
         ' The result is True only when that matches the request.
         pblnConnOpenOK = pblnOpenConnect
 
-        If gbytTipoConexao < 2 Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
             With SerialPort
                 If pblnOpenConnect Then
                     If Not .IsOpen Then
@@ -410,7 +410,7 @@ ErrHandler:
 
         Exit Function
 ErrHandler:
-        If gbytTipoConexao < 2 Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
             SerialPort.Close()
         Else
             ' A separate handler keeps an exception from Close from jumping back into ErrHandler.
@@ -479,7 +479,7 @@ ErrHandlerTCP:
         On Error GoTo ErrHandler
 
         'Verifica se pode abrir porta COM com tipo de conexao 0
-        If gbytTipoConexao < 2 Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Basic Configuration - WinSock connection - CX-72MA-E1 on ENC-1114M
             If Len(gstrNumPortaCom) Then
                 With SerialPort
                     If .IsOpen Then .Close()

@@ -115,7 +115,7 @@ Partial Module Mod_Comm
                 Exit Function
             Else
                 ' Events are pumped only for serial and modem links.
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     System.Windows.Forms.Application.DoEvents()
                 End If
             End If

@@ -90,7 +90,7 @@ Partial Module Mod_Comm
         Else
             ' Values below 2 set up the serial port and 2 opens the Ethernet link. Any other value
             ' does neither.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
                 If gblnErrorPortNumber = True Then
                     gblnIsCommPolling.IsCommPoll = False

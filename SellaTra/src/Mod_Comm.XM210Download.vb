@@ -213,7 +213,7 @@ Partial Module Mod_Comm
         '=========================================================================================
         '               Define Porta de Com. e Estabelece Link
         '=========================================================================================
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             ' Connection types below 2 use the serial port and 2 uses Ethernet. Other values open
             ' neither.
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
@@ -1224,7 +1224,7 @@ Partial Module Mod_Comm
                                                                         Exit Function
                                                                     End If
 
-                                                                    If gbytTipoConexao < 2 Then 'Se tipo de conexao diferente de Ethernet
+                                                                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Se tipo de conexao diferente de Ethernet
                                                                         ' Messages are pumped between attempts only on
                                                                         ' serial links.
                                                                         Application.DoEvents()

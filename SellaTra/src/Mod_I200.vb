@@ -49,7 +49,7 @@ Module Mod_I200
         End If
 
         'business of initializing the port
-        If gbytTipoConexao < 2 Then 'Se a conexão for serial
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'Se a conexão for serial
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
             If gblnErrorPortNumber Then
                 gblnIsCommPolling.IsCommPoll = False
@@ -758,7 +758,7 @@ Module Mod_I200
 
                 End If
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     System.Windows.Forms.Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
@@ -840,7 +840,7 @@ Module Mod_I200
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 System.Windows.Forms.Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strBufferFim)

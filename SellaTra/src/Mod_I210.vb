@@ -581,7 +581,7 @@ Module Mod_I210
                 End If
 
                 ' Only connection types 0 and 1 yield to the UI here.
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     'Libera processamento # n√£o trava o programa 
                     Application.DoEvents()
                 End If
@@ -672,7 +672,7 @@ Module Mod_I210
                 Return False
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 'Libera processamento # n√£o trava o programa
                 Application.DoEvents()
             End If
@@ -879,7 +879,7 @@ PROBLEMA:
         End If
 
         'Ajustando as configuracoes da porta
-        If (gbytTipoConexao < 2) Then
+        If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
             ' Port settings apply only to serial connection types 0 and 1; type 2 connects over
             ' Ethernet instead.
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))

@@ -589,7 +589,7 @@ Module Mod_IM111
 
                     ' Values below 2 are serial links and 2 is Ethernet, as in the upload's
                     ' connection setup.
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents() 'Processa eventos na fila para aguardar o Release do semáforo.
                     End If
 
@@ -666,7 +666,7 @@ Module Mod_IM111
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
             Else
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     System.Windows.Forms.Application.DoEvents() 'Processa eventos na fila para aguardar o Release do semáforo.
                 End If
 
@@ -812,7 +812,7 @@ fim:
             Exit Function
         End If
         ' Values below 2 use the serial port. 2 connects over Ethernet.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
             '08/09/09 - Porta RTS
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))

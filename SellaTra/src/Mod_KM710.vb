@@ -637,7 +637,7 @@ Module Mod_KM710
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
                     MCO_Sub_GeraCRC_TCP_Com(strResp_Ri)

@@ -18,7 +18,7 @@ Module Mod_Ofline_OnLine
             Call Sub_GetIDandNomeEqui(intEquip, strNome)
 
             ' The queued frames go out on the serial port the cyclic reads left open; open it if closed.
-            If gbytTipoConexao < 2 AndAlso Not SerialPort.IsOpen Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET AndAlso Not SerialPort.IsOpen Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
             End If
 

@@ -580,7 +580,7 @@ Module Mod_SD3000
 
                         ' Connection types below 2 are serial, and type 2 is Ethernet, as the port
                         ' setup in FunBlnUploadConfigSD3000 shows.
-                        If gbytTipoConexao < 2 Then
+                        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                             Application.DoEvents()
                         End If
 
@@ -674,7 +674,7 @@ Module Mod_SD3000
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
 
@@ -936,7 +936,7 @@ Module Mod_SD3000
             gblnIsCommPolling.IsCommPoll = False
             Exit Function
         Else
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
                 If gblnErrorPortNumber = True Then
                     gblnIsCommPolling.IsCommPoll = False

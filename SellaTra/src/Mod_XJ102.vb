@@ -424,7 +424,7 @@ Module Mod_XJ102
                     Exit Function
                 Else
 
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
 
@@ -511,7 +511,7 @@ Module Mod_XJ102
                 Exit Function
             Else
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
 
@@ -656,7 +656,7 @@ L0:
             Exit Function
         Else
             ' Connection types below 2 use the serial port. Type 2 connects over Ethernet instead.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call Mod_Comm.MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
                 If gblnErrorPortNumber = True Then
                     gblnIsCommPolling.IsCommPoll = False

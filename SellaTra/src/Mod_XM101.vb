@@ -353,7 +353,7 @@ Module Mod_XM101
 
                 ' DoEvents runs only for connection types below 2. Type 2 connects through
                 ' sub_ConnectEneth.
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(strValue)
@@ -450,7 +450,7 @@ Module Mod_XM101
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strValueModbus)
@@ -610,7 +610,7 @@ FunBln_DownConfig_Error:
             Exit Function
         Else
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
 
                 If gblnErrorPortNumber = True Then

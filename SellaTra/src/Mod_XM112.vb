@@ -445,7 +445,7 @@ Module Mod_XM112
                 Else
 
                     'updata led de RX
-                    If gbytTipoConexao < 2 Then System.Windows.Forms.Application.DoEvents()
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then System.Windows.Forms.Application.DoEvents()
                     'Converter para String e Gerar o CRC
                     MCO_Sub_GeraCRC_TCP_Com(lstrResposta)
 
@@ -537,7 +537,7 @@ Module Mod_XM112
                 Exit Function
             Else
 
-                If gbytTipoConexao < 2 Then System.Windows.Forms.Application.DoEvents()
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then System.Windows.Forms.Application.DoEvents()
 
                 'Converter para String e Gerar o CRC
                 MCO_Sub_GeraCRC_TCP_Com(lstrResposta)
@@ -687,7 +687,7 @@ TrataErro:
         Else
 
             ' 0 and 1 are serial connections and 2 is Ethernet; other values open neither.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
                 If gblnErrorPortNumber Then
                     gblnIsCommPolling.IsCommPoll = False

@@ -513,7 +513,7 @@ Module Mod_XM152
 
                 Else
 
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
                     MCO_Sub_GeraCRC_TCP_Com(strBufferOut)
@@ -614,7 +614,7 @@ Module Mod_XM152
                 Exit Function
             Else
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
                 MCO_Sub_GeraCRC_TCP_Com(strBufferOut)
@@ -742,7 +742,7 @@ OpenExcpHandler:
 
 
         ' Types below 2 use the serial port and type 2 uses Ethernet.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CType(Val(gstrNumPortaCom), Short))
 

@@ -68,7 +68,7 @@ Partial Public Class frmCommPrm
         End If
 
         ' ----------- A partir daqui a porta estará configurada e aberta
-        If Mod_Comm.gbytTipoConexao < 2 Then
+        If Mod_Comm.gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             ' ----------- Separa a string em bits de dado,bit de paridade e stop ,cria a configuração inicial da porta
             Mod_Comm.MCO_AjustaPorta(Mod_Comm.gstrBaudRate, Mod_Comm.gstrConfigPorta, Val(Mod_Comm.gstrNumPortaCom))
             If Mod_Comm.gblnErrorPortNumber = True Then ' Caso haja erro na tentativa de configuração da porta então a função é desabilitada
@@ -245,7 +245,7 @@ Partial Public Class frmCommPrm
                     Return blnsistema
                 End If
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
 

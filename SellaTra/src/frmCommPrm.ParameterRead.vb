@@ -59,7 +59,7 @@ Partial Public Class frmCommPrm
 
         ' Values below 2 select serial and 2 selects TCP; any other value opens nothing before
         ' sending.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             '---------------------COMUNICACAO SERIAL--------------------
             'Abre porta 
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
@@ -180,7 +180,7 @@ Partial Public Class frmCommPrm
                     Return False
                 End If
                 ' Pending window messages are processed between serial exchanges; TCP skips this.
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     'poll
                     Application.DoEvents()
                 End If
@@ -380,7 +380,7 @@ L1:
             Return False
         End If
 
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             '---------------------COMUNICACAO SERIAL--------------------
             'Abre porta 
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
@@ -413,7 +413,7 @@ L1:
                     Application.UseWaitCursor = False
                     Return False
                 End If
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     'poll
                     Application.DoEvents()
                 End If

@@ -47,7 +47,7 @@ Partial Public Class frmCommPrm
             Exit Function
         End If
         ' Values below 2 use the serial port and 2 uses Ethernet. Higher values open nothing here.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             ' Returns before the wait cursor is turned on, so the cursor is never left set.
             If gblnErrorPortNumber Then Exit Function
@@ -77,7 +77,7 @@ Partial Public Class frmCommPrm
                 Application.UseWaitCursor = False
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
             MCO_Sub_GeraCRC_TCP_Com(lstrReply)
 
             ' Replies of two bytes or fewer are not parsed and are retried, ending at the message
@@ -350,7 +350,7 @@ L1:
                 MsgBox("Ocorreu erro interno", vbCritical)
             End Try
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 frmOnline.cmbParity.SelectedIndex = MDB_FunIntParidade(gstrParidade)
                 frmOnline.cmbBaudRate.SelectedIndex = MDB_FunIntBaudRate(gstrBaudRate)
             End If

@@ -95,7 +95,7 @@ Partial Public Class frmCommPrm
             MsgBox(lstrMsg, MsgBoxStyle.Critical, gcstPrgExcp)
             Return False
         End If
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber Then Return False
         ElseIf gbytTipoConexao = tipoCONEXAO_ETHERNET Then
@@ -128,7 +128,7 @@ Partial Public Class frmCommPrm
             Application.UseWaitCursor = False
             Return False
         End If
-        If gbytTipoConexao < 2 Then Application.DoEvents()
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
         MCO_Sub_GeraCRC_TCP_Com(lstrReply)
         If Len(lstrReply) <= 2 OrElse Not MCO_funbool_ComparaCRC(lstrReply) Then

@@ -241,7 +241,7 @@ Public Class frmComunicacao
                 Exit Sub
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
                 If gblnErrorPortNumber Then
                     Exit Sub
@@ -360,7 +360,7 @@ Public Class frmComunicacao
                         MsgBox(GetStrings(102 + gintLanguage), MsgBoxStyle.Critical, GetStrings(103 + gintLanguage))
                         Exit Sub
                     End If
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
 

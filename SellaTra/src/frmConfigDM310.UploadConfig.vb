@@ -83,7 +83,7 @@ Partial Friend Class frmConfigDM310
 
 
         'verifica se a porta está livre ou nao
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber = True Then
                 gblnIsCommPolling.IsCommPoll = False

@@ -414,7 +414,7 @@ Partial Public Class frmGeneralCalibration
                 Application.UseWaitCursor = False
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
-            ElseIf gbytTipoConexao < 2 Then
+            ElseIf gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(lstrRecDado)
@@ -526,7 +526,7 @@ LbErro_FunBln_DM310_CalibrarFloat:
                 Application.UseWaitCursor = False
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
-            ElseIf gbytTipoConexao < 2 Then
+            ElseIf gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
 

@@ -400,7 +400,7 @@ Partial Public Class frmGeneralCalibration
 				
 				' Messages are pumped only when gbytTipoConexao is below 2. For other values the
 				' loop runs without DoEvents.
-				If gbytTipoConexao < 2 Then
+				If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 					Application.DoEvents()
 				End If
 				

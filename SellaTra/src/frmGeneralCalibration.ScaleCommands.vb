@@ -86,7 +86,7 @@ Partial Public Class frmGeneralCalibration
                         Exit Function
                     End If
                     ' The message pump is only run for connection types below 2.
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
                     ' ----------------------------------------------------------------------------------

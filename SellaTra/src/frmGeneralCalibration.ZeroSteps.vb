@@ -176,7 +176,7 @@ Partial Public Class frmGeneralCalibration
                 End If
 
                 'Condicionar o DoEvents para nao QUEBRAR no RS232
-                If gbytTipoConexao < 2 Then Application.DoEvents()
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
                 'Verificar o CRC dos dados recebidos
                 MCO_Sub_GeraCRC_TCP_Com(strTXData)

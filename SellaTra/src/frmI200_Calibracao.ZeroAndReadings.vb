@@ -126,7 +126,7 @@ Partial Public Class frmI200_Calibracao
                     Exit Function
                 Else
                     'recebe resposta
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
 

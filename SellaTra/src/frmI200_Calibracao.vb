@@ -73,7 +73,7 @@ Partial Public Class frmI200_Calibracao
             End If
             ' DoEvents runs only for connection types below 2, so the progress window can repaint
             ' during those exchanges.
-            If gbytTipoConexao < 2 Then Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
             MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
 
             ' A reply of two characters or fewer skips decoding and ends at the message below. A
@@ -231,7 +231,7 @@ Sai_Function:
                         frmMain.sbStatusBar_Panel3.Visible = False
                         Exit Function
                     End If
-                    If gbytTipoConexao < 2 Then Application.DoEvents()
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
                     MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
 
                     If Len(strBufferIn) > 2 Then

@@ -92,7 +92,7 @@ Public Class frmI210_Calibracao
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
             Call MCO_Sub_GeraCRC_TCP_Com(lstrBuffer)
 
@@ -275,7 +275,7 @@ L0:
                         Exit Function
                     End If
 
-                    If gbytTipoConexao < 2 Then Application.DoEvents()
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
                     MCO_Sub_GeraCRC_TCP_Com(lstrBuffer)
 

@@ -86,7 +86,7 @@ Public Class frmIM111_Calibracao
                 Exit Function
             Else
                 'Atualiza indicao de pacote recebido
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
                 MCO_Sub_GeraCRC_TCP_Com(strBufferSTR) 'Gera CRC
@@ -228,7 +228,7 @@ Err_sub:
                         Exit Function
                     Else
                         'Atualiza indicao de pacote recebido
-                        If gbytTipoConexao < 2 Then
+                        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                             Application.DoEvents()
                         End If
                         MCO_Sub_GeraCRC_TCP_Com(strBufferSTR) 'Gera CRC

@@ -103,7 +103,7 @@ Public Class frmKM710_Calibracao
                     End If
 
                     'Inserido para Função FreezeWindows
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         ' Pending window messages are processed only when gbytTipoConexao is below
                         ' 2. For other link types the UI is not pumped between sends.
                         System.Windows.Forms.Application.DoEvents()

@@ -281,7 +281,7 @@ Partial Public Class frmMain
 
                   ' Only connection types 0 and 1 (below 2) and 2 are handled. Any larger value
                   ' starts no read for this device type.
-                  If gbytTipoConexao < 2 Then
+                  If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
                      ' RunWorkerAsync throws InvalidOperationException on a busy worker, so every
                      ' start is guarded by IsBusy. A busy worker only gets a cancel request and is
@@ -313,7 +313,7 @@ Partial Public Class frmMain
 
                   MDC_SubGetFirmwareMajorMinorRevision(mintNumStatus_0, mintNumStatus_1, mintNumStatus_2)
 
-                  If gbytTipoConexao < 2 Then
+                  If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
                      If mintNumCmd = 1 Or mintNumCmd = 5 Or mintNumCmd = 6 Then
                         ' Major is compared first, then minor. For example, 2.4, 2.7 and 3.0

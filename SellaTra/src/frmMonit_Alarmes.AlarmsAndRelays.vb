@@ -144,7 +144,7 @@ Partial Public Class frmMonit_Alarmes
             frmMain.sbarLbl_Rx.Image = My.Resources.CommLightOn1
             frmMain.sbarLbl_Tx.Image = My.Resources.CommLightOff1
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
 

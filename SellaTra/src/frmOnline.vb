@@ -281,7 +281,7 @@ Public Class frmOnline
             lblInformation.Text = ""
             gblnStopLooking = False
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 ' The parity text maps to a port setting, ignoring case: EVEN gives "E,8,1", ODD
                 ' gives "O,8,1", and anything else gives "N,8,1". With no item selected,
                 ' SelectedItem is Nothing and the Catch below handles it.
@@ -417,7 +417,7 @@ Public Class frmOnline
                     Else
                         ' Only serial connections pump messages here. That pump is what lets a
                         ' Parar click set fblnStopScan before the check below.
-                        If gbytTipoConexao < 2 Then Application.DoEvents()
+                        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
                         ' On Parar, the totals are rebuilt from the devices counted so far, and
                         ' the scan ends without the elapsed-time message.

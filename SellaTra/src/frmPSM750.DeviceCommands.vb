@@ -83,7 +83,7 @@ Partial Public Class frmPSM750
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 End If
-                If (gbytTipoConexao < 2) Then
+                If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                     Call Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(lstrTmp)
@@ -237,7 +237,7 @@ ErrFunBln_ChangeAutManual:
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 End If
-                If (gbytTipoConexao < 2) Then
+                If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                     Call Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(strTmp)
@@ -369,7 +369,7 @@ FunBln_PSM_Reles_Err:
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 End If
-                If (gbytTipoConexao < 2) Then
+                If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                     Call Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(strTmp)

@@ -161,7 +161,7 @@ Partial Public Class frmPSM750
                         .sbarLbl_Tx.Image = My.Resources.CommLightOff1
                     End With
 
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
 
@@ -443,7 +443,7 @@ Trata_Erro:
 
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
 
@@ -631,7 +631,7 @@ Trata_Erro:
                     System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 Else
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
 

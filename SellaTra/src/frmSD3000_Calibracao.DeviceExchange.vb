@@ -157,7 +157,7 @@ Partial Public Class frmSD3000_Calibracao
             End If
 
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
 
@@ -495,7 +495,7 @@ L0:
                         Exit Function
                     End If
 
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         Application.DoEvents()
                     End If
 

@@ -224,7 +224,7 @@ Public Class frmSD3000_Dwl_Up
         End If
 
         ' Values below 2 are serial and 2 is Ethernet. Any other value sets up neither connection.
-        If gbytTipoConexao < 2 Then  'Comunicação serial.
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then  'Comunicação serial.
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, CShort(Val(gstrNumPortaCom)))
 
             ' Exits with the default return value of False.

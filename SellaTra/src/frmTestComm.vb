@@ -91,7 +91,7 @@ Friend Class frmTestComm
         End If
 
         'Test communication types
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber Then
                 Exit Sub
@@ -203,7 +203,7 @@ Friend Class frmTestComm
         End If
 
         'Test communication types
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
             If gblnErrorPortNumber Then
                 Exit Sub
@@ -441,7 +441,7 @@ Friend Class frmTestComm
 
         'When using ethernet we must add six extra bytes in front of the command:
         'five bytes with 0 and one byte with the length of the command
-        If gbytTipoConexao < 2 Then 'RS232
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then 'RS232
             pstrBufferOut = pstrBufferOut
         Else
             ' Over TCP the command is prefixed with five zero bytes and one byte holding its
@@ -468,7 +468,7 @@ Friend Class frmTestComm
         Dim lngVoutCount As Integer
         Dim bytVoutBuffer() As Byte
 
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
 
             ByteBufferOutPut = Len(pstrOutput) - 1
             ReDim Bytes1Send(ByteBufferOutPut)
@@ -580,7 +580,7 @@ ErrHandler:
         plngTimeOut = glngTimeOutUser + plngAddTimeOut
         pblnRes = False
 
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             'Get Serial Port BufferOutput
             pstrBufferIn = MCO_FunStrBufferEntrada_Generico(pintMinlen, plngElapse, plngTimeOut)
             MCO_FunboolRecebeDado_Generico = True

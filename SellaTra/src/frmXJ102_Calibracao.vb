@@ -81,7 +81,7 @@ Public Class frmXJ102_Calibracao
             End If
             ' The Windows message queue is pumped between receiving and the CRC check only when
             ' gbytTipoConexao is below 2; for other values nothing is pumped here.
-            If gbytTipoConexao < 2 Then System.Windows.Forms.Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then System.Windows.Forms.Application.DoEvents()
 
             Call MCO_Sub_GeraCRC_TCP_Com(l_strOutBuffer)
             ' A reply of two characters or fewer skips the CRC check and falls through to the
@@ -200,7 +200,7 @@ LocalError:
                 frmMain.sbStatusBar_Panel3.Visible = False
                 Exit Function
             End If
-            If gbytTipoConexao < 2 Then System.Windows.Forms.Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then System.Windows.Forms.Application.DoEvents()
 
             Call MCO_Sub_GeraCRC_TCP_Com(l_strOutBuffer)
             If Len(l_strOutBuffer) > 2 Then
@@ -340,7 +340,7 @@ LocalError:
                         frmMain.sbStatusBar_Panel3.Visible = False
                         Exit Function
                     End If
-                    If gbytTipoConexao < 2 Then System.Windows.Forms.Application.DoEvents()
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then System.Windows.Forms.Application.DoEvents()
 
                     Call MCO_Sub_GeraCRC_TCP_Com(l_strOutBuffer)
                     If Len(l_strOutBuffer) > 2 Then

@@ -80,7 +80,7 @@ Partial Public Class frmXM101_Calibracao
 
             ' The message queue is pumped only when gbytTipoConexao is below 2. Events handled
             ' here can run while the calibration exchange is still in progress.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
@@ -220,7 +220,7 @@ Exit_Error:
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
@@ -347,7 +347,7 @@ Exit_Error:
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)
@@ -474,7 +474,7 @@ Exit_Error:
                 Exit Function
             End If
 
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 Application.DoEvents()
             End If
             Call MCO_Sub_GeraCRC_TCP_Com(strBufferIn)

@@ -299,7 +299,7 @@ Partial Public Class frmXM101_Calibracao
             End If
 
             ' DoEvents only for connection types below 2.
-            If gbytTipoConexao < 2 Then Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
 
             ' Runs on the reply before the length and CRC checks.
             Call MCO_Sub_GeraCRC_TCP_Com(strBuffer)

@@ -87,7 +87,7 @@ Partial Public Class frmXM101_Calibracao
                     End If
 
                     ' The message queue is pumped here only for connection types below 2.
-                    If (gbytTipoConexao < 2) Then
+                    If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
 
@@ -376,7 +376,7 @@ ErrorHandlerExit:
                     frmMain.sbStatusBar_Panel3.Visible = False
                     Exit Function
                 End If
-                If (gbytTipoConexao < 2) Then
+                If (gbytTipoConexao < tipoCONEXAO_ETHERNET) Then
                     System.Windows.Forms.Application.DoEvents()
                 End If
                 Call MCO_Sub_GeraCRC_TCP_Com(strRecBuffer)

@@ -74,7 +74,7 @@ Partial Public Class frmXM112_Calibracao
                 Exit Function
             End If
             ' UI messages are pumped only for connection types below 2.
-            If gbytTipoConexao < 2 Then Application.DoEvents()
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
             MCO_Sub_GeraCRC_TCP_Com(strSend)
             If Len(strSend) > 2 Then
                 If MCO_funbool_ComparaCRC(strSend) Then
@@ -222,7 +222,7 @@ Err_Whatever:
                         frmMain.sbStatusBar_Panel3.Visible = False
                         Exit Function
                     End If
-                    If gbytTipoConexao < 2 Then Application.DoEvents()
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then Application.DoEvents()
                     MCO_Sub_GeraCRC_TCP_Com(strBufData)
 
                     If (Len(strBufData) > 2) Then

@@ -606,7 +606,7 @@ Partial Public Class frmXM210Calibration
 
                 ' DoEvents runs only when gbytTipoConexao is below 2. With other values the form
                 ' does not repaint during the exchange.
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     Application.DoEvents()
                 End If
 

@@ -86,7 +86,7 @@ Partial Public Class frmXM210Calibration
                         Exit Function
                     End If
                     ' DoEvents runs only when gbytTipoConexao is below 2.
-                    If gbytTipoConexao < 2 Then
+                    If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                         System.Windows.Forms.Application.DoEvents()
                     End If
                     MCO_Sub_GeraCRC_TCP_Com(strCommRx)

@@ -315,7 +315,7 @@ Partial Public Class frmXM210Calibration
 
             Else
 
-                If gbytTipoConexao < 2 Then
+                If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                     System.Windows.Forms.Application.DoEvents()
                 End If
 

@@ -238,7 +238,7 @@ Partial Public Class frmXM210Calibration
           Exit Function
         End If
         'entra caso MSU esteja usando TCP
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
           Application.DoEvents()
         End If
         Call MCO_Sub_GeraCRC_TCP_Com(strResp)

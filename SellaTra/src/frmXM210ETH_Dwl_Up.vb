@@ -158,7 +158,7 @@ Public Class frmXM210ETH_Dwl_Up
         End If
 
         ' Below 2 the serial port is set up; 2 connects over Ethernet; other values open neither.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
 
             If gblnErrorPortNumber Then

@@ -189,7 +189,7 @@ Public Class frmXM210_Dwl_Up
 
         ' Values 0 and 1 use the serial port and 2 the network connection; any other value opens
         ' neither.
-        If gbytTipoConexao < 2 Then
+        If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
             Call MCO_AjustaPorta(gstrBaudRate, gstrConfigPorta, Val(gstrNumPortaCom))
 
             If gblnErrorPortNumber = True Then

@@ -425,7 +425,7 @@ Partial Public Class frmMain
             stBarLblOnOff.Text = "Offline"
             stBarLblStatusFileModify.Text = Nothing
             ' Connection types 0 and 1 show SERIAL, and any other value shows ETHERNET.
-            If gbytTipoConexao < 2 Then
+            If gbytTipoConexao < tipoCONEXAO_ETHERNET Then
                 stBarLblStatusTypeComm.Text = "SERIAL"
             Else
                 stBarLblStatusTypeComm.Text = "ETHERNET"
