@@ -534,6 +534,12 @@ Partial Module Mod_Comm
                                 Valor = rs.RecordCount
                             Else
                                 MsgBox(GetStrings(gcstAsyncOLSendCalibDM310ZeroCorrente_20mA_C13 + gintLanguage), MsgBoxStyle.Critical)
+                                rs.Close()
+                                frmPrgBar.Close()
+                                frmMain.sbStatusBar_Panel3.Visible = False
+                                gblnIsCommPolling.IsCommPoll = False
+                                Application.UseWaitCursor = False
+                                Call frmMain.sub_AjustaMenuToolBar(frmMain.mnuConfiguracao, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing)
                                 Exit Function
                             End If
 

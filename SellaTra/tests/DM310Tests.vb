@@ -38,7 +38,7 @@ Public Class DM310Tests
         End Try
     End Sub
 
-    ''' <summary>Tools › Online › Upload (the new screen shows channel 1's), then the screen's Upload while channel 2 is shown: channel 2 shows the instrument's offset, which a tab change, Download and Save As keep.</summary>
+    ''' <summary>Tools › Online › Upload (the new screen shows channel 1's), then the screen's Upload while channel 2 is shown: channel 2 shows the instrument's offset, which a tab change, Download and Save As keep; a Download of a map without the alarm masks stops and holds nothing.</summary>
     <Fact>
     Public Sub UploadAndOkDownloadWithInstrument()
         Dim of02 = XM210Tests.Addr("DM310_Modbus", "OF02"), s = WorkingFiles("dm310up.lannetor")(0)
@@ -62,6 +62,11 @@ Public Class DM310Tests
             P.Main.mnuFileSaveAs.PerformClick()
             RunQueue(FileAnswer(s))
             Assert.Equal(15.0, CDbl(Trab("SELECT Offset FROM DM310_Config WHERE IndexCanal = 2", s)))
+            ' A map without the alarm mask rows: the download stops with its message and leaves nothing held.
+            gdbTrab.Execute("DELETE FROM DM310_Modbus WHERE Mnemonico IN ('MA11', 'MA12', 'MA21', 'MA22')")
+            Ui.WithDialogs(Sub() f.cmdDownload.PerformClick(), DialogResult.Yes)
+            RunQueue()
+            Assert.Equal({False, False, False}, {gblnIsCommPolling.IsCommPoll, System.Windows.Forms.Application.UseWaitCursor, IsOpen("frmPrgBar")})
         End Sub, Sub() Regs(of02, v:=12))
     End Sub
 
