@@ -246,7 +246,7 @@ Partial Module Mod_Comm
                             '
                             Dim mTempcomandDef As String()
 
-                            mTempcomandDef = (New String() {"SELECT * FROM [", mstrTab, "_Modbus] WHERE Offset >= ", mintPosTempBuffPrincipal, " AND Offset <= ", mintTotaRecordset, " ORDER BY Offset ASC ;"})
+                            mTempcomandDef = (New String() {"SELECT * FROM [", mstrTab, "_Modbus] WHERE Offset >= ", mintPosTempBuffPrincipal, " AND Offset <= ", mintPosTempBuffPrincipal + mintTotaRecordset - 1, " ORDER BY Offset ASC ;"})
                             mteste = String.Concat(mTempcomandDef)
                             rs = gdbTrab.OpenRecordset(mteste, DAO.RecordsetTypeEnum.dbOpenDynaset)
                             mintPosTempBuffBuscaCCO = 0

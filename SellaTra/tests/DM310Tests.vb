@@ -70,6 +70,18 @@ Public Class DM310Tests
         End Sub, Sub() Regs(of02, v:=12))
     End Sub
 
+    ''' <summary>The 0x1B block read of a map that starts at offset 100: every row of the block gets its register.</summary>
+    <Fact>
+    Public Sub BlockReadFillsTheRowsOfAMapStartingAboveZero()
+        Connected(1, Nothing, Sub()
+            gdbTrab.Execute("DELETE FROM DM310_Modbus WHERE Offset < 100")
+            gdbTrab.Execute("UPDATE DM310_Modbus SET Valor = -1")
+            Dim e As Integer
+            Assert.True(Enumerable.Range(0, 3).Any(Function(x) Funbln_UpdateTabelaModbusCmd1B(e))) ' as the poll does, a read that gets no reply is tried again
+            Assert.Equal({CDbl(Regs(100)(0)), CDbl(Regs(XM210Tests.Addr("DM310_Modbus", "TSCA"))(0))}, {CDbl(Trab("SELECT Valor FROM DM310_Modbus WHERE Offset = 100")), Cfg("DM310_Modbus", "TSCA")})
+        End Sub, False)
+    End Sub
+
     <Fact>
     Public Sub CalibrationLoginAndSerialWriteReadWithInstrument()
         Uploaded(1, "DM310/V1", Sub()
