@@ -435,7 +435,7 @@ Partial Public Class frmSD3000_Chart
             Else
                 ' This branch runs when the query returns no rows. The function exits here without
                 ' closing the recordset.
-                funbln_GetStatusTimer = Not funbln_GetStatusTimer
+                funbln_GetStatusTimer = False
                 Exit Function
             End If
             Req_Modbus.Close()

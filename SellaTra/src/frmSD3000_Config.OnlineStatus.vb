@@ -189,7 +189,7 @@ Partial Public Class frmSD3000_Config
                 Loop
 
             Else
-                funbln_GetStatusTimer = Not funbln_GetStatusTimer
+                funbln_GetStatusTimer = False
                 Exit Function
             End If
             lrsTemp.Close()

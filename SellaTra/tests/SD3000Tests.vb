@@ -262,6 +262,16 @@ Public Class SD3000Tests
                 cfg.trbRetVal.Value = 30
                 Ui.WithDialogs(Sub() Tap(cfg.dwlSRET))
                 Assert.True(Run(Function() Regs(46)(0) = 30))
+                ' With no timer rows in the Modbus table, the configuration's and the chart's timer boxes keep their text and the update reports False.
+                Pick("nGrafico")
+                Assert.True(Opens("frmSD3000_Chart"))
+                Dim c As frmSD3000_Chart = MyProject.Forms.frmSD3000_Chart
+                gdbTrab.Execute("DELETE FROM SD3000_Modbus WHERE Mnemonico IN ('CA', 'INJT', 'DESCT')")
+                For Each t In {cfg.txtTempIntervalo, c.txtTempIntervalo}
+                    t.Text = "7"
+                Next
+                Assert.Equal({False, False}, {cfg.funblnUpdateStatusTimer(), c.funblnUpdateStatusTimer()})
+                Assert.Equal({"7", "7"}, {cfg.txtTempIntervalo.Text, c.txtTempIntervalo.Text})
                         End Sub)
     End Sub
     ''' <summary>Opens the linearization graph from the configuration; edit runs on it, then Validar or Cancelar.</summary>
