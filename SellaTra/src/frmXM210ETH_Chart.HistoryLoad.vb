@@ -276,9 +276,9 @@ Partial Public Class frmXM210ETH_Chart
             lblTimeFinal.Text = Format$(dtAux, "HH:mm:ss")
             dtpTimeFinal.Value = dtAux
             dtpDataFinal.Value = dtAux
-            ' The duration text is built only from the hour, minute and second components. For
-            ' example, 2 h 3 min 4 s gives TimeSerial(2, 3, 4).
-            MaskedTextBox1.Text = CStr(TimeSerial((dtAux - dtInicio).Hours, (dtAux - dtInicio).Minutes, (dtAux - dtInicio).Seconds))
+            ' The duration text counts whole days into the hours. For example, 1 day 2 h 3 min
+            ' 4 s gives 26:03:04.
+            MaskedTextBox1.Text = Format(Int((dtAux - dtInicio).TotalHours), "00") & ":" & Format((dtAux - dtInicio).Minutes, "00") & ":" & Format((dtAux - dtInicio).Seconds, "00")
             ShowSeriesChart()
             chartControl.Refresh()
 

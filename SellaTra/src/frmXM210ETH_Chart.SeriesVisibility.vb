@@ -327,10 +327,9 @@ Partial Public Class frmXM210ETH_Chart
             dtpDataFinal.Value = pdataFinal
             ' The flag drops before the masked box is written, so that write is not covered by it.
             fblnControlChart = False
-            ' Only the hours, minutes and seconds of the window are used, so whole days drop out.
-            ' A 2-day window gives midnight, while 90 minutes gives 1:30:00, written in the
-            ' current culture's time format.
-            MaskedTextBox1.Text = TimeSerial((pdataFinal - pdataInicial_Temp).Hours, (pdataFinal - pdataInicial_Temp).Minutes, (pdataFinal - pdataInicial_Temp).Seconds)
+            ' Whole days of the window are counted into the hours, so a 2-day window gives
+            ' 48:00:00, while 90 minutes gives 01:30:00.
+            MaskedTextBox1.Text = Format(Int((pdataFinal - pdataInicial_Temp).TotalHours), "00") & ":" & Format((pdataFinal - pdataInicial_Temp).Minutes, "00") & ":" & Format((pdataFinal - pdataInicial_Temp).Seconds, "00")
             chartControl.Refresh()
         Catch ex As IndexOutOfRangeException
         Catch ex As Exception

@@ -106,9 +106,8 @@ Partial Public Class frmXM210ETH_Chart
             dtpDataFinal.Value = pv.Begin + dblPagingLength
             dtpTimeFinal.Value = pv.Begin + dblPagingLength
 
-            ' Only the hours, minutes and seconds parts are used, so a page of 1 day 2 hours shows
-            ' 02:00:00.
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Whole days are counted into the hours, so a page of 1 day 2 hours shows 26:00:00.
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -188,7 +187,7 @@ Partial Public Class frmXM210ETH_Chart
             dtpDataFinal.Value = pv.Begin + dblPagingLength
             dtpTimeFinal.Value = pv.Begin + dblPagingLength
 
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -250,7 +249,7 @@ Partial Public Class frmXM210ETH_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = pv
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = TimeSerial((dtCheckFinalTime - dtCheckInitialTime).Hours, (dtCheckFinalTime - dtCheckInitialTime).Minutes, (dtCheckFinalTime - dtCheckInitialTime).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtCheckFinalTime - dtCheckInitialTime).TotalHours), "00") & ":" & Format((dtCheckFinalTime - dtCheckInitialTime).Minutes, "00") & ":" & Format((dtCheckFinalTime - dtCheckInitialTime).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 

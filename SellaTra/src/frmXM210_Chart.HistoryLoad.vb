@@ -306,9 +306,9 @@ Partial Public Class frmXM210_Chart
             lblTimeFinal.Text = Format(xinicial, "HH:mm:ss")
             dtpTimeFinal.Value = xinicial
             dtpDataFinal.Value = xinicial
-            ' Only the hours, minutes and seconds of the duration are shown. A session of 1 day
-            ' 2:03:04 shows 02:03:04.
-            MaskedTextBox1.Text = TimeSerial((xinicial - pagingViewFinal).Hours, (xinicial - pagingViewFinal).Minutes, (xinicial - pagingViewFinal).Seconds)
+            ' Whole days of the duration are counted into the hours. A session of 1 day 2:03:04
+            ' shows 26:03:04.
+            MaskedTextBox1.Text = Format(Int((xinicial - pagingViewFinal).TotalHours), "00") & ":" & Format((xinicial - pagingViewFinal).Minutes, "00") & ":" & Format((xinicial - pagingViewFinal).Seconds, "00")
 
             ShowSeriesChart()
             chartControl.Refresh()

@@ -114,9 +114,9 @@ Partial Public Class frmXM210_Chart
             dtpDataFinal.Value = pagingView.Begin + time_Scroll
             dtpTimeFinal.Value = pagingView.Begin + time_Scroll
 
-            ' Only the hours, minutes and seconds of the gap are used, so a window of 1 day 2 h
-            ' shows as 02:00:00.
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Whole days of the gap are counted into the hours, so a window of 1 day 2 h shows
+            ' as 26:00:00.
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -206,7 +206,7 @@ Partial Public Class frmXM210_Chart
             dtpDataFinal.Value = pagingView.Begin + time_Scroll
             dtpTimeFinal.Value = pagingView.Begin + time_Scroll
 
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -271,8 +271,8 @@ Partial Public Class frmXM210_Chart
             AddAxisScrollToolOnce(chartControl)
 
 
-            ' The day part of the gap is dropped here as well.
-            MaskedTextBox1.Text = TimeSerial((varDateFinal - varDateInicial).Hours, (varDateFinal - varDateInicial).Minutes, (varDateFinal - varDateInicial).Seconds)
+            ' The day part of the gap is counted into the hours here as well.
+            MaskedTextBox1.Text = Format(Int((varDateFinal - varDateInicial).TotalHours), "00") & ":" & Format((varDateFinal - varDateInicial).Minutes, "00") & ":" & Format((varDateFinal - varDateInicial).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")

@@ -228,6 +228,16 @@ Public Class XM210Tests
                 Logs(c, his, "XM210ETH_Grafico")
                 Ui.WithDialogs(Sub() Btn(c, "ResetAxesButton").PerformClick(), answer:=AddressOf Answer)
                 Assert.Equal(k + 1, Said.Count)
+                ' The recording's first point moved two days back, then opened through Histórico › Existente: the length shows 48 hours.
+                Dim db = DAODBEngine_definst.OpenDatabase(his), rs = db.OpenRecordset("SELECT * FROM XM210ETH_Grafico ORDER BY IndexTotal", DAO.RecordsetTypeEnum.dbOpenDynaset)
+                rs.Edit() : rs.Fields("Date_Time").Value = CDate(rs.Fields("Date_Time").Value).AddDays(-2) : rs.Update()
+                rs.Close() : db.Close()
+                Tap(c.cmdHistorico)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdExistente.PerformClick(), answer:=FileAnswer(his))
+                MyProject.Forms.frmHistorico.dgridHistorico.CurrentCell = MyProject.Forms.frmHistorico.dgridHistorico.Rows(0).Cells(0)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick(), answer:=AddressOf Answer)
+                MyProject.Forms.frmHistorico.Close()
+                Assert.Equal("48:00", c.MaskedTextBox1.Text)
                 c.Close()
             Finally
                 CloseFile()
@@ -254,9 +264,28 @@ Public Class XM210Tests
                 c.optMinutos.Checked = True : c.optHoras.Checked = True : c.optDias.Checked = True
                 Assert.True(c.nUDDias.Enabled And Not c.nUDHoras.Enabled)
                 Dlg(Sub() c.dtpDataInicial.Value = c.dtpDataFinal.Value.AddDays(-3))
+                Assert.Equal("72:00", c.MaskedTextBox1.Text) ' the length counts the days into the hours
                 Dlg(Sub() c.nUDDias.Value = 5)
                 Assert.Equal(5.0, New TimeSpan(CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks).TotalDays)
                 Assert.Equal(k, Said.Count)
+                ' A history whose recording lasts two days, opened through Histórico › Existente: the length shows 48 hours.
+                Dim his = WorkingFiles("xm210days.his")(0)
+                NewHistory(c, IO.Path.GetFileName(his))
+                Dim db = DAODBEngine_definst.OpenDatabase(his), rs = db.OpenRecordset("XM210_Grafico", DAO.RecordsetTypeEnum.dbOpenDynaset)
+                For i = 1 To 2
+                    rs.AddNew()
+                    For Each fld In {"Sequencia", "Canal_1", "Canal_2", "TAMB", "TempAmbiente"} : rs.Fields(fld).Value = 1 : Next
+                    rs.Fields("Index").Value = i : rs.Fields("IndexTotal").Value = i : rs.Fields("Tipo_Equip").Value = 2
+                    rs.Fields("Date_Time").Value = New Date(2024, 1, 1, 10, 0, 0).AddDays(2 * (i - 1))
+                    rs.Update()
+                Next
+                rs.Close() : db.Close()
+                Tap(c.cmdHistorico)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdExistente.PerformClick(), answer:=FileAnswer(his))
+                MyProject.Forms.frmHistorico.dgridHistorico.CurrentCell = MyProject.Forms.frmHistorico.dgridHistorico.Rows(0).Cells(0)
+                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick(), answer:=AddressOf Answer)
+                MyProject.Forms.frmHistorico.Close()
+                Assert.Equal("48:00", c.MaskedTextBox1.Text)
                 For Each o In Application.OpenForms.Cast(Of Form).Where(Function(x) forms.Contains(x.Name)).ToList()
                     o.Close()
                 Next
