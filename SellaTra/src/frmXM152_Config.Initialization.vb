@@ -37,7 +37,7 @@ Partial Public Class frmXM152_Config
     ''' <summary>
     ''' Every slot of the channel arrays must be assigned before Sub_InicializaXM152 runs. That
     ''' method loops over every element, so a slot left as Nothing throws inside its Try. The
-    ''' exception is swallowed, and every list after that point stays empty.
+    ''' exception is reported in one message, and every list after that point stays empty.
     ''' </summary>
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -227,7 +227,7 @@ ED:
 
     ''' <summary>
     ''' Fills the item lists of every channel combo from Trab.mdb and Constante.mdb. Any exception
-    ''' is caught and dropped with no message. Lists not yet filled stay empty, the Finally block
+    ''' is caught and shown in one message. Lists not yet filled stay empty, the Finally block
     ''' still releases the reader and connection, and the menu calls after the Try still run.
     ''' </summary>
     Public Sub Sub_InicializaXM152()
@@ -364,7 +364,7 @@ ED:
             sqlCmd.Dispose()
 
         Catch ex As Exception
-
+            MsgBox("Error unexpected.", MsgBoxStyle.Critical)
         Finally
             If drXM152 IsNot Nothing Then drXM152.Close()
             If cnnDB IsNot Nothing Then cnnDB.Dispose()
