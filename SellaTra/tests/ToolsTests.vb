@@ -65,7 +65,12 @@ Public Class ToolsTests
         P.Main.mnuExport.PerformClick()
         Dim x As frmExportToExcel = MyProject.Forms.frmExportToExcel
         P.Main.AboutToolStripMenuItem.PerformClick()
+        Dim cal As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
+        cal.Show()
         Ui.WithDialogs(Sub() P.Main.mnuLangEnglish.PerformClick())
+        ' The XM210 calibration screen open at the switch takes the new language too.
+        Assert.Equal(GetStrings(10237), cal.tabGeral.Text)
+        cal.Close()
         ' The About box open at the switch is rebuilt once, in the new language.
         Dim about = Application.OpenForms.OfType(Of frmAboutBox)().ToList()
         Assert.Single(about) : Assert.Equal(GetStrings(10057), about(0).cmdFechar.Text)
