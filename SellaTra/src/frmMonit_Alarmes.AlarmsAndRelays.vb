@@ -119,8 +119,8 @@ Partial Public Class frmMonit_Alarmes
 
         ' Gives gbytNumRetrans + 1 attempts. Only an empty reply moves on to the next attempt. A
         ' send failure, exception reply, bad CRC or short data ends the sub at once. If every
-        ' attempt comes back empty, the loop simply ends with no message and the ByRef outputs
-        ' unchanged.
+        ' attempt comes back empty, the last one shows the no-reply message and ends the sub like
+        ' the other failures.
         For bytTentativas = 1 To gbytNumRetrans + 1 Step 1
 
             ' Lets the form handle clicks during the exchange, including the read button, which
@@ -155,6 +155,15 @@ Partial Public Class frmMonit_Alarmes
             If Len(strRegistroRetorno) <= 2 Then
 
                 'Retorno vazio
+                If bytTentativas > gbytNumRetrans Then
+                    tmrDM310Alarme.Enabled = False
+
+                    MsgBox(GetStrings(99 + gintLanguage), MsgBoxStyle.Information)
+                    frmMain.tmrOnLineComm.Enabled = True
+                    gblnIsCommPolling.IsCommPoll = False
+                    Application.UseWaitCursor = False
+                    Exit Sub
+                End If
             Else
                 If MCO_funbool_ComparaCRC(strRegistroRetorno) = True Then
                     ' Modbus sets the high bit of the function code in an exception reply, so &H83
@@ -230,16 +239,6 @@ Partial Public Class frmMonit_Alarmes
                     tmrDM310Alarme.Enabled = False
 
                     MsgBox(GetStrings(106 + gintLanguage), MsgBoxStyle.Information)
-                    frmMain.tmrOnLineComm.Enabled = True
-                    gblnIsCommPolling.IsCommPoll = False
-                    Application.UseWaitCursor = False
-                    Exit Sub
-                End If
-
-                If bytTentativas > gbytNumRetrans Then
-                    tmrDM310Alarme.Enabled = False
-
-                    MsgBox(GetStrings(99 + gintLanguage), MsgBoxStyle.Information)
                     frmMain.tmrOnLineComm.Enabled = True
                     gblnIsCommPolling.IsCommPoll = False
                     Application.UseWaitCursor = False
