@@ -180,12 +180,13 @@ Partial Public Class frmScreen
             ' The device stays in DeviceList, so Sub_ShowControls can find it by name again when a
             ' matching row is loaded.
             Itemx.IsVisible = False
+
+            gdbTrab.Execute("DELETE * FROM  TelaControleDef WHERE IndiceTela = " & gstrucSelectedControl.Tela & " AND Tipo = " & gstrucSelectedControl.sintTipoControl & " AND Instancia = " & gstrucSelectedControl.sintInstancia & " ; ")
         End If
 
 
 
 
-        gdbTrab.Execute("DELETE * FROM  TelaControleDef WHERE IndiceTela = " & gstrucSelectedControl.Tela & " AND Tipo = " & gstrucSelectedControl.sintTipoControl & " AND Instancia = " & gstrucSelectedControl.sintInstancia & " ; ")
         Me.Refresh()
 
 

@@ -65,6 +65,10 @@ Public Class AnimationTests
         Properties(scr, 80, 60, "5", "x")
         Assert.Equal(5.0, CDbl(ModelJobs.Trab("SELECT Min FROM TelaControleDef WHERE Tipo = 3")))
         Assert.Equal(100.0, CDbl(ModelJobs.Trab("SELECT Max FROM TelaControleDef WHERE Tipo = 3")))
+        ' Delete with no widget under the click removes no row.
+        Down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 600, 500, 0)})
+        scr.MnuDeletar.PerformClick()
+        Assert.Equal(2, Rows("SELECT * FROM TelaControleDef WHERE IndiceTela = 0"))
         ' Delete the gauge.
         Down.Invoke(scr.VbWidgetWin1, {New MouseEventArgs(MouseButtons.Left, 1, 305, 205, 0)})
         scr.MnuDeletar.PerformClick()
