@@ -429,7 +429,7 @@ Partial Public Class frmMain
         Case "frmGeneralCalibration"
           frmGeneralCalibration.Sub_AtualizaLinguafrmGeneralCalibration()
         Case "frmXM210Calibration"
-          frmGeneralCalibration.Sub_AtualizaLinguafrmGeneralCalibration()
+          frmXM210Calibration.Sub_AtualizaLinguafrmGeneralCalibration()
         Case "frmEscalaUsuarioTrend"
           frmEscalaUsuarioTrend.Sub_AtualizaLinguafrmEsUsuaTrend()
         Case "frmExportToExcel"

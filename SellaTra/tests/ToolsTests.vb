@@ -68,9 +68,8 @@ Public Class ToolsTests
         Dim cal As frmXM210Calibration = MyProject.Forms.frmXM210Calibration
         cal.Show()
         Ui.WithDialogs(Sub() P.Main.mnuLangEnglish.PerformClick())
-        ' The XM210 calibration screen open at the switch takes the new language too.
+        ' The XM210 calibration screen open at the switch takes the new language too, and the old one back.
         Assert.Equal(GetStrings(10237), cal.tabGeral.Text)
-        cal.Close()
         ' The About box open at the switch is rebuilt once, in the new language.
         Dim about = Application.OpenForms.OfType(Of frmAboutBox)().ToList()
         Assert.Single(about) : Assert.Equal(GetStrings(10057), about(0).cmdFechar.Text)
@@ -83,6 +82,8 @@ Public Class ToolsTests
         Assert.Equal("&Arquivo", P.Main.FileMenu.Text)
         Assert.Equal(GetStrings(111), x.cmbAbrir.Text)
         Assert.Equal(GetStrings(57), Application.OpenForms.OfType(Of frmAboutBox)().Single().cmdFechar.Text)
+        Assert.Equal(GetStrings(237), cal.tabGeral.Text)
+        cal.Close()
         ' Refused while polling: a message, the language stays.
         gblnIsCommPolling.IsCommPoll = True
         Ui.Shown.Clear()
