@@ -7,6 +7,10 @@ Public Class frmADLogger
     Private managerLevel As Byte
 
 
+    Private Function Sha256Hex(ByVal s As String) As String
+        Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()
+    End Function
+
     Private Sub frmADLogger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.Size = New Size(224, 160)
@@ -21,7 +25,7 @@ Public Class frmADLogger
 
     Private Sub btnConfirmar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirmar.Click
 
-        If txtSenhaADLogger.Text = "1921681254" Then
+        If Sha256Hex(txtSenhaADLogger.Text) = "a76d762cb9fbe20687821d46d6617ec248fb6032b33bd8b1022441d1dcd9d37a" Then
 
             gbBancoADLog.Visible = True
             Me.Size = New Size(650, 470)
@@ -42,7 +46,7 @@ Public Class frmADLogger
 
             RefreshUserList()
 
-        ElseIf txtSenhaADLogger.Text = "9999" Then
+        ElseIf Sha256Hex(txtSenhaADLogger.Text) = "888df25ae35772424a560c7152a1de794440e0ea5cfee62828333a456a506e05" Then
 
             gbBancoADLog.Visible = False
             Me.Size = New Size(650, 350)

@@ -411,14 +411,19 @@ Partial Class frmLME200
 
     End Sub
 
+    Private Function Sha256Hex(ByVal s As String) As String
+        Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()
+    End Function
+
     Private Sub cmdPasswordNet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPasswordNet.Click
         Dim lstrPassword As String
 
         lstrPassword = InputBox("Please entry with a valid password:", "Password")
 
-        ' The comparison ignores case (CompareMethod.Text). On a match, the field becomes editable
-        ' and the button is disabled, so the field stays unlocked while the form is open.
-        If StrComp(lstrPassword, "002eml", CompareMethod.Text) = 0 Then
+        ' The comparison ignores case (the digest of the lower-cased entry is compared). On a
+        ' match, the field becomes editable and the button is disabled, so the field stays
+        ' unlocked while the form is open.
+        If Sha256Hex(LCase(lstrPassword)) = "ccea9a56f175f2a5b3ab23010357831f44926ef4ee463823e91f549f01eb06cb" Then
             Me.txtMacAddress.ReadOnly = False
             Me.cmdPasswordNet.Enabled = False
         Else
@@ -436,7 +441,7 @@ Partial Class frmLME200
         lstrPassword = InputBox("Please entry with a valid password:", "Password")
 
         ' Same unlock rule as cmdPasswordNet_Click, applied to the serial field.
-        If StrComp(lstrPassword, "002eml", CompareMethod.Text) = 0 Then
+        If Sha256Hex(LCase(lstrPassword)) = "ccea9a56f175f2a5b3ab23010357831f44926ef4ee463823e91f549f01eb06cb" Then
             Me.txtSerialShow.ReadOnly = False
             Me.cmdPwSerial.Enabled = False
         Else
