@@ -94,6 +94,7 @@ Partial Public Class frmCommPrm
                 'Verifica se todos os comboboxes têm valores validos
                 If pintNewBaudRate = -1 Or pintNewParidade = -1 Or pintNewID = 0 Then
                     MsgBox(GetStrings(198 + gintLanguage), MsgBoxStyle.Information)
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
                 pintNewBaudRate = cmbNovoBaudRateP1.SelectedIndex
@@ -107,6 +108,7 @@ Partial Public Class frmCommPrm
                 'CBO_PCR
                 If pintNewBaudRate = -1 Or pintNewID = 0 Then
                     MsgBox(GetStrings(198 + gintLanguage), MsgBoxStyle.Information)
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
                 pintNewBaudRate = cmbNovoBaudRateP1.SelectedIndex + 2
@@ -115,6 +117,7 @@ Partial Public Class frmCommPrm
                 ' Verifica se todos os Cmb e texto têm valores validos
                 If pintNewBaudRate = -1 Or pintNewID = 0 Then
                     MsgBox(GetStrings(198 + gintLanguage), MsgBoxStyle.Information)
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
                 pintNewParidade = cmbNovoParidadeP1.SelectedIndex
@@ -122,6 +125,7 @@ Partial Public Class frmCommPrm
                 bytDelayResposta = Convert.ToInt16(nUDDelayRespostaP1.Value)
                 bytDetDelayResposta = FunGetFatorDelayKM710(pintNewBaudRate, bytDelayResposta)
                 If bytDetDelayResposta = -1 Then
+                    System.Windows.Forms.Application.UseWaitCursor = False
                     Exit Function
                 End If
 
@@ -297,7 +301,7 @@ Partial Public Class frmCommPrm
                         Return blnsistema
                     End If
                 End If
-                If j > 1 Then
+                If j > 0 Then
                     MsgBox(GetStrings(202 + gintLanguage))
                     lblInformacao1.Text = GetStrings(202 + gintLanguage)
                     System.Windows.Forms.Application.UseWaitCursor = False

@@ -188,6 +188,21 @@ Public Class ConnectionTests
             Scan(3, 3, Sub(s) Ui.WithDialogs(Sub() s.cmdCommPrm.PerformClick(), answer:=AddressOf Note))
             Dim c As frmCommPrm = MyProject.Forms.frmCommPrm
             Assert.Equal({"3", baud}, {c.txtAtualIDP1.Text, c.txtAtualBaudRateP1.Text})
+            If model = 30 Then
+                ' The generic sender: no new ID picked gives a message and the wait cursor goes back;
+                ' a device that does not answer (ID 4) is a failed change.
+                c.cmbNovoIDP1.SelectedIndex = -1
+                Dim sent As Boolean = True
+                Ui.WithDialogs(Sub() sent = c.Fun_Bln_ChangeCommPrm(3, 30), answer:=AddressOf Note)
+                Assert.False(sent Or Windows.Forms.Application.UseWaitCursor)
+                c.cmbNovoIDP1.SelectedIndex = 4
+                c.txtAtualIDP1.Text = "4"
+                Msgs.Clear()
+                Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
+                Assert.Contains("Problemas na troca de parametros de porta de comunicação.", Msgs)
+                c.txtAtualIDP1.Text = "3"
+                Msgs.Clear()
+            End If
             c.cmbNovoIDP1.SelectedIndex = 4
             Ui.WithDialogs(Sub() c.cmdEnviar.PerformClick(), answer:=AddressOf Note)
             Assert.Equal(5, ModelJobs.Regs(off, id:=5)(0))
