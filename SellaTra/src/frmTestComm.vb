@@ -732,7 +732,7 @@ ErrHandler:
             Try
                 bytesRead = SerialPort.Read(bytBufferEntrada, 0, bytBufferEntrada.Length)
             Catch ex As Exception
-                bytesRead = bytBufferEntrada.Length
+                bytesRead = 0
             End Try
 
             pstrOutput = System.Text.Encoding.Default.GetString((bytBufferEntrada), 0, bytesRead)

@@ -111,6 +111,22 @@ Public Class ConnectionTests
             Assert.Equal("", t.txtRec.Text)
             t.Close()
         End Using
+        ' On the serial line, a cyclic send that no device answers (ID 4) shows the no-reply text.
+        Using New Instrument(30, True, "--id 3")
+            Settings(False)
+            P.Main.mnuTestComm.PerformClick()
+            Dim t As frmTestComm = MyProject.Forms.frmTestComm
+            t.txtSend.Text = "04 03 00 05 00 01"
+            t.chkProfibus.Checked = True
+            Ui.WithDialogs(Sub()
+                               t.cmdCyclic.PerformClick()
+                               Ui.Pump(1000)
+                           End Sub)
+            t.cmdCyclic.PerformClick()
+            t.chkProfibus.Checked = False
+            Assert.Equal(GetStrings(99 + gintLanguage), t.txtRec.Text)
+            t.Close()
+        End Using
     End Sub
     Public Shared Msgs As New List(Of String)
     ' Answers a message box (OK) and keeps its text (Mono's message box draws it, so it is read from its field).
