@@ -743,6 +743,11 @@ Err:
     End Function
 #End Region
 
+    '@ Hex SHA-256 digest of a text, for passwords the code compares without holding them
+    Public Function Sha256Hex(ByVal s As String) As String
+        Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()
+    End Function
+
 #Region "Pega nome da string salvo na memoria do usuario"
     '@ Get the name of the string saved in memory user
     Public Function GetStrings(ByVal pintIndex As Integer) As String

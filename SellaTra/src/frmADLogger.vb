@@ -7,10 +7,6 @@ Public Class frmADLogger
     Private managerLevel As Byte
 
 
-    Private Function Sha256Hex(ByVal s As String) As String
-        Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()
-    End Function
-
     Private Sub frmADLogger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.Size = New Size(224, 160)

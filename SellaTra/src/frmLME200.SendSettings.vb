@@ -411,10 +411,6 @@ Partial Class frmLME200
 
     End Sub
 
-    Private Function Sha256Hex(ByVal s As String) As String
-        Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()
-    End Function
-
     Private Sub cmdPasswordNet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPasswordNet.Click
         Dim lstrPassword As String
 
