@@ -728,7 +728,7 @@ Module Mod_KM710
                 ConnUpdHistK710.Open()
             End If
             CmdUpdHistK710.Connection = ConnUpdHistK710
-            CmdUpdHistK710.CommandText = "INSERT INTO KM710_Grafico (Sequencia, Index, IndexTotal, Date_Time, Saida) VALUES (1,1, '" & Index & "', '" & DateTime.Now & "'; "
+            CmdUpdHistK710.CommandText = "INSERT INTO KM710_Grafico (Sequencia, [Index], IndexTotal, Date_Time) VALUES (1,1, '" & Index & "', '" & DateTime.Now & "'); "
             MDBFunInt_UpdateHistoricoKM710 = CmdUpdHistK710.ExecuteNonQuery()
             CmdUpdHistK710.Dispose()
             ConnUpdHistK710.Dispose()
