@@ -551,7 +551,7 @@ Partial Public Class frmXM210Calibration
                 End If
                 Me.txtZeroPT100AD_C1.Text = pintValorAD
             Case 31 'CAL_Analog_Span_Pt100_ch1
-                inValor = CSng(pintValor)
+                inValor = 620 - pintValor / 100
                 If (inValor > 0.05F) Or (inValor < -0.05F) Then
                     Me.txtSpanPT100_620mV.BackColor = DefColorError
                 Else

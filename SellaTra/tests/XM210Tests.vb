@@ -190,6 +190,8 @@ Public Class XM210Tests
             Click(c.cmdZeroPT100_C1) : RunQueue()
             Click(c.cmdSpanPT100_620mV) : RunQueue()
             Assert.Equal({"-5", CStr(0.62), "17850"}, {c.txtZeroPT100AD_C1.Text, c.txtSpanPT100_620mV.Text, c.txtSpanPT100_AD620mV.Text})
+            Regs(&HCA1C, v:=62000) : Click(c.cmdSpanPT100_620mV) : RunQueue()
+            Assert.Equal({CStr(620), DefColorOK.Name}, {c.txtSpanPT100_620mV.Text, c.txtSpanPT100_620mV.BackColor.Name}) ' 620.00 mV, the nominal, is OK
             c.Close()
         End Sub, Sub()
                      Regs(&HCA22, v:=12) : Regs(&HCA23, v:=170) : Regs(&HCA24, v:=2004) : Regs(&HCA25, v:=31700) : Regs(&HCA1B, v:=65531) : Regs(&HCA1C, v:=62) : Regs(&HCA1D, v:=17850) ' '@' code s reads &HCA00 + 2s, +1
