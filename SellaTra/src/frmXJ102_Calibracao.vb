@@ -798,7 +798,7 @@ LocalError:
         frmPrgBar.Close()
         frmMain.sbStatusBar_Panel3.Visible = False
 
-        FunBln_XJ102_CalibrarZero = True
+        FunBln_XJ102_CalibrarZero = l_flagRetorno
         System.Windows.Forms.Application.UseWaitCursor = False
         Exit Function
 

@@ -65,6 +65,14 @@ Public Class XJ102Tests
         gintSenhaCalibXM112 = 0 ' an XM112 login earlier in the run would leave 9999 there too
         Calibrate(30, "XJ102/V1", "cmdZeroSensor")
         Assert.Contains("tcp < 01 40 27 0F 01 00 00", Instrument.Heard) ' the zero (code 1) carries 9999, the password the login sent
+        Calibration(Of frmXJ102_Calibracao)(30, "XJ102/V1", Sub(c)
+            Login(c, "cal1")
+            Dim id = gbytID, ok = True
+            gbytID = 2 ' the instrument answers only to address 1
+            Ui.WithDialogs(Sub() ok = c.FunBln_XJ102_CalibrarZero(200))
+            gbytID = id
+            Assert.False(ok) ' a zero with no reply is not reported as done
+        End Sub)
     End Sub
 
     ''' <summary>Calibration online: cell span and standard weight send the values typed (the instrument keeps them); Gerenciador opens the user manager.</summary>
