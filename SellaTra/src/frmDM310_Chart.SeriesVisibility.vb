@@ -400,9 +400,9 @@ Partial Public Class frmDM310_Chart
 
             fblnControlChart = False
 
-            ' Only the Hours, Minutes and Seconds of the span are used. A span of 2 days therefore
-            ' gives 0, 0, 0, and 26 hours gives 2, 0, 0.
-            MaskedTextBox1.Text = TimeSerial((objStartTime - pReturn).Hours, (objStartTime - pReturn).Minutes, (objStartTime - pReturn).Seconds)
+            ' Whole days of the span are counted into the hours. A span of 2 days therefore
+            ' gives 48:00:00, and 26 hours gives 26:00:00.
+            MaskedTextBox1.Text = Format(Int((objStartTime - pReturn).TotalHours), "00") & ":" & Format((objStartTime - pReturn).Minutes, "00") & ":" & Format((objStartTime - pReturn).Seconds, "00")
 
             ' Redraw so the new paging view and scroll tool take effect right away.
             chartControl.Refresh()

@@ -247,9 +247,9 @@ Public Class frmI200_Chart
 
       dtpTimeFinal.Value = view.Begin + tempoFinal
 
-      ' TimeSerial uses only the hours, minutes and seconds of the difference and drops whole
-      ' days. Example: 1 day 2 h shows as 02:00.
-      MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+      ' Whole days of the difference are counted into the hours. Example: 1 day 2 h shows as
+      ' 26:00.
+      MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -332,7 +332,7 @@ Public Class frmI200_Chart
 
       dtpTimeFinal.Value = view.Begin + tempoFinal
 
-      MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+      MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -394,7 +394,7 @@ Public Class frmI200_Chart
 
       AddAxisScrollToolOnce(chartControl)
 
-      MaskedTextBox1.Text = TimeSerial((dataFinal - dataInicial).Hours, (dataFinal - dataInicial).Minutes, (dataFinal - dataInicial).Seconds)
+      MaskedTextBox1.Text = Format(Int((dataFinal - dataInicial).TotalHours), "00") & ":" & Format((dataFinal - dataInicial).Minutes, "00") & ":" & Format((dataFinal - dataInicial).Seconds, "00")
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -575,7 +575,7 @@ Public Class frmI200_Chart
       lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
-      MaskedTextBox1.Text = TimeSerial((ValorTempoFinal - dt_Inicial).Hours, (ValorTempoFinal - dt_Inicial).Minutes, (ValorTempoFinal - dt_Inicial).Seconds)
+      MaskedTextBox1.Text = Format(Int((ValorTempoFinal - dt_Inicial).TotalHours), "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Minutes, "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Seconds, "00")
 
       fblnControlChart = False
       chartControl.Refresh()
@@ -1033,15 +1033,15 @@ Public Class frmI200_Chart
       lblTimeInicial.Text = Format(ValorTempoInicial, "HH:mm:ss")
       dtpTimeInicial.Value = ValorTempoInicial
       dtpDataInicial.Value = ValorTempoInicial
-      ' This equals ValorTempoInicial, so the box shows the length of the whole history without
-      ' its whole days.
+      ' This equals ValorTempoInicial, so the box shows the length of the whole history, its
+      ' whole days counted into the hours.
       Dim dt_Inicial As DateTime = ValorTempoFinal - diferenca
 
       lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
-      MaskedTextBox1.Text = TimeSerial((ValorTempoFinal - dt_Inicial).Hours, _
-                                       (ValorTempoFinal - dt_Inicial).Minutes, (ValorTempoFinal - dt_Inicial).Seconds)
+      MaskedTextBox1.Text = Format(Int((ValorTempoFinal - dt_Inicial).TotalHours), "00") & ":" & _
+                                       Format((ValorTempoFinal - dt_Inicial).Minutes, "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Seconds, "00")
 
       ShowSeriesChart()
       ShowScale(chkShowScale.Checked)

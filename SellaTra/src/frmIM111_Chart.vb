@@ -257,9 +257,9 @@ Public Class frmIM111_Chart
         TotalSpan = New TimeSpan(currentAxisPagingView.Length.Ticks)
         dtpDataFinal.Value = currentAxisPagingView.Begin + TotalSpan
         dtpTimeFinal.Value = currentAxisPagingView.Begin + TotalSpan
-        ' Only the hours, minutes and seconds of the span reach the box, so whole days are
-        ' dropped. For example, 1 day 10 minutes shows as a 10-minute duration.
-        MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+        ' Whole days of the span are counted into the hours of the box. For example, 1 day 10
+        ' minutes shows as 24:10.
+        MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
 
         lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -385,7 +385,7 @@ Public Class frmIM111_Chart
             timeSpanPagingView = New TimeSpan(currentAxisPagingView.Length.Ticks)
             dtpDataFinal.Value = currentAxisPagingView.Begin + timeSpanPagingView
             dtpTimeFinal.Value = currentAxisPagingView.Begin + timeSpanPagingView
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -474,7 +474,7 @@ Public Class frmIM111_Chart
             AddAxisScrollToolOnce(chartControl)
 
 
-            MaskedTextBox1.Text = TimeSerial((dtDataTimeFinal - dtDataTimeInicial).Hours, (dtDataTimeFinal - dtDataTimeInicial).Minutes, (dtDataTimeFinal - dtDataTimeInicial).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtDataTimeFinal - dtDataTimeInicial).TotalHours), "00") & ":" & Format((dtDataTimeFinal - dtDataTimeInicial).Minutes, "00") & ":" & Format((dtDataTimeFinal - dtDataTimeInicial).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
@@ -683,7 +683,7 @@ Public Class frmIM111_Chart
             lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
-            MaskedTextBox1.Text = TimeSerial((endDate - dataInicial).Hours, (endDate - dataInicial).Minutes, (endDate - dataInicial).Seconds)
+            MaskedTextBox1.Text = Format(Int((endDate - dataInicial).TotalHours), "00") & ":" & Format((endDate - dataInicial).Minutes, "00") & ":" & Format((endDate - dataInicial).Seconds, "00")
             fblnControlChart = False
 
             chartControl.Refresh()
@@ -1147,7 +1147,7 @@ ErrorHandler:
             lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
-            MaskedTextBox1.Text = TimeSerial((endDate - dataInicial).Hours, (endDate - dataInicial).Minutes, (endDate - dataInicial).Seconds)
+            MaskedTextBox1.Text = Format(Int((endDate - dataInicial).TotalHours), "00") & ":" & Format((endDate - dataInicial).Minutes, "00") & ":" & Format((endDate - dataInicial).Seconds, "00")
             ShowSeriesChart()
             chartControl.Refresh()
 

@@ -217,8 +217,8 @@ Partial Public Class frmSD3000_Chart
             dtpTimeFinal.Value = fecha_f 'Calculo esata time
             dtpDataFinal.Value = fecha_f
             ' fecha_f - fecha_temp is ts again, so the box gets its hours, minutes and seconds;
-            ' whole days are dropped, and 1 day 02:03:04 shows as 02:03:04.
-            MaskedTextBox1.Text = TimeSerial((fecha_f - fecha_temp).Hours, (fecha_f - fecha_temp).Minutes, (fecha_f - fecha_temp).Seconds)
+            ' whole days are counted into the hours, and 1 day 02:03:04 shows as 26:03:04.
+            MaskedTextBox1.Text = Format(Int((fecha_f - fecha_temp).TotalHours), "00") & ":" & Format((fecha_f - fecha_temp).Minutes, "00") & ":" & Format((fecha_f - fecha_temp).Seconds, "00")
 
             ShowSeriesChart()
 

@@ -182,9 +182,9 @@ Partial Public Class frmSD3000_Chart_Log
             lblTimeFinal.Text = Format(dateFinal, "HH:mm:ss")
             Me.dtpTimeFinal.Value = dateFinal
             Me.dtpDataFinal.Value = dateFinal
-            ' dateInicialCenario equals dateInicial, so this is the full span. TimeSerial keeps
-            ' only hours, minutes and seconds, so 1 day 2 h 5 min shows as 02:05:00.
-            Me.MaskedTextBox1.Text = TimeSerial((dateFinal - dateInicialCenario).Hours, (dateFinal - dateInicialCenario).Minutes, (dateFinal - dateInicialCenario).Seconds)
+            ' dateInicialCenario equals dateInicial, so this is the full span. Whole days are
+            ' counted into the hours, so 1 day 2 h 5 min shows as 26:05:00.
+            Me.MaskedTextBox1.Text = Format(Int((dateFinal - dateInicialCenario).TotalHours), "00") & ":" & Format((dateFinal - dateInicialCenario).Minutes, "00") & ":" & Format((dateFinal - dateInicialCenario).Seconds, "00")
 
             ShowSeriesChart()
             chartControl.Refresh()

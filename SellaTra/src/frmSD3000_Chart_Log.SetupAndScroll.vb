@@ -446,9 +446,9 @@ Partial Public Class frmSD3000_Chart_Log
             dtpDataFinal.Value = view.Begin + duration
             dtpTimeFinal.Value = view.Begin + duration
 
-            ' Only the hours, minutes and seconds of the span are used, so a window of 1 day 2 h
-            ' shows as 02:00:00.
-            Me.MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Whole days of the span are counted into the hours, so a window of 1 day 2 h shows
+            ' as 26:00:00.
+            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")

@@ -319,9 +319,9 @@ Public Class frmXJ102_Chart
             Me.dtpDataFinal.Value = pagingView.Begin + lSpanLength
             Me.dtpTimeFinal.Value = pagingView.Begin + lSpanLength
 
-            ' Only the hours, minutes and seconds of the difference are shown and whole days are
-            ' dropped. For example, 1 day 2 h 5 min shows as 02:05:00.
-            Me.MaskedTextBox1.Text = CStr(TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds))
+            ' The difference is shown in hours, minutes and seconds, whole days counted into the
+            ' hours. For example, 1 day 2 h 5 min shows as 26:05:00.
+            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -424,7 +424,7 @@ Public Class frmXJ102_Chart
             Me.dtpDataFinal.Value = pagingView.Begin + lSpanLength
             Me.dtpTimeFinal.Value = pagingView.Begin + lSpanLength
 
-            Me.MaskedTextBox1.Text = CStr(TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds))
+            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -503,9 +503,9 @@ Public Class frmXJ102_Chart
             ' add the axis scroll tool
             AddAxisScrollToolOnce(chartControl)
 
-            ' Shows the full picker difference rather than the truncated window, again without
-            ' whole days.
-            MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicial).Hours, (llngDataFinal - llngDataInicial).Minutes, (llngDataFinal - llngDataInicial).Seconds))
+            ' Shows the full picker difference rather than the truncated window, again with
+            ' whole days counted into the hours.
+            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicial).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicial).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicial).Seconds, "00")
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -685,7 +685,7 @@ Public Class frmXJ102_Chart
             lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
-            MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicial).Hours, (llngDataFinal - llngDataInicial).Minutes, (llngDataFinal - llngDataInicial).Seconds))
+            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicial).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicial).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicial).Seconds, "00")
 
             fblnControlChart = False
 
@@ -1154,12 +1154,12 @@ LiberaRecursos:
             dtpTimeInicial.Value = llngDataInicial
             dtpDataInicial.Value = llngDataInicial
             ' This equals llngDataInicial, so the duration box shows the whole recorded range,
-            ' without whole days.
+            ' whole days counted into the hours.
             llngDataInicioJanela = llngDataFinal - lts
             lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
-            MaskedTextBox1.Text = CStr(TimeSerial((llngDataFinal - llngDataInicioJanela).Hours, (llngDataFinal - llngDataInicioJanela).Minutes, (llngDataFinal - llngDataInicioJanela).Seconds))
+            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicioJanela).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicioJanela).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicioJanela).Seconds, "00")
 
             ShowSeriesChart()
             chartControl.Refresh()

@@ -177,13 +177,13 @@ Partial Public Class frmXM112_Chart
             Me.dtpTimeInicial.Value = dtpMostraChartPrimeiraDateTime
             Me.dtpDataInicial.Value = dtpMostraChartPrimeiraDateTime
 
-            ' Last minus the span is the first sample again, so the text box shows the span. Only
-            ' its Hours, Minutes and Seconds are used, so 1 day 02:03:04 is shown as 02:03:04.
+            ' Last minus the span is the first sample again, so the text box shows the span. Its
+            ' whole days are counted into the hours, so 1 day 02:03:04 is shown as 26:03:04.
             primeiraDataHora = dtpMostraChartUltimaDateTime - difHoraMin
             lblTimeFinal.Text = Format(dtpMostraChartUltimaDateTime, "HH:mm:ss")
             Me.dtpTimeFinal.Value = dtpMostraChartUltimaDateTime
             Me.dtpDataFinal.Value = dtpMostraChartUltimaDateTime
-            Me.MaskedTextBox1.Text = TimeSerial((dtpMostraChartUltimaDateTime - primeiraDataHora).Hours, (dtpMostraChartUltimaDateTime - primeiraDataHora).Minutes, (dtpMostraChartUltimaDateTime - primeiraDataHora).Seconds)
+            Me.MaskedTextBox1.Text = Format(Int((dtpMostraChartUltimaDateTime - primeiraDataHora).TotalHours), "00") & ":" & Format((dtpMostraChartUltimaDateTime - primeiraDataHora).Minutes, "00") & ":" & Format((dtpMostraChartUltimaDateTime - primeiraDataHora).Seconds, "00")
 
             ShowSeriesChart()
             chartControl.Refresh()

@@ -177,9 +177,8 @@ Partial Public Class frmXM112_Chart
             lblTimeFinal.Text = Format(ldtData_Hora_Fim, "HH:mm:ss")
             dtpTimeFinal.Value = ldtData_Hora_Fim
             dtpDataFinal.Value = ldtData_Hora_Fim
-            ' Only the Hours, Minutes and Seconds parts are used, so whole days are dropped. A
-            ' 2-day window shows 00:00:00.
-            MaskedTextBox1.Text = TimeSerial(((ldtData_Hora_Fim) - ldtData_Hora_Ini).Hours, ((ldtData_Hora_Fim) - ldtData_Hora_Ini).Minutes, ((ldtData_Hora_Fim) - ldtData_Hora_Ini).Seconds)
+            ' Whole days are counted into the hours, so a 2-day window shows 48:00:00.
+            MaskedTextBox1.Text = Format(Int(((ldtData_Hora_Fim) - ldtData_Hora_Ini).TotalHours), "00") & ":" & Format(((ldtData_Hora_Fim) - ldtData_Hora_Ini).Minutes, "00") & ":" & Format(((ldtData_Hora_Fim) - ldtData_Hora_Ini).Seconds, "00")
 
             fblnControlChart = False
             chartControl.Refresh()

@@ -211,8 +211,8 @@ Partial Public Class frmXM112_Chart
             dtFinal = New TimeSpan(axisPagingView.Length.Ticks)
             dtpDataFinal.Value = axisPagingView.Begin + dtFinal
             dtpTimeFinal.Value = axisPagingView.Begin + dtFinal
-            ' TimeSerial drops whole days. A window of 1 day 2 hours shows as 02:00:00.
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            ' Whole days are counted into the hours. A window of 1 day 2 hours shows as 26:00:00.
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim ts As New TimeSpan
@@ -284,7 +284,7 @@ Partial Public Class frmXM112_Chart
             tsFinal = New TimeSpan(nspanFinal.Ticks)
             dtpDataFinal.Value = pagingView.Begin + tsFinal
             dtpTimeFinal.Value = pagingView.Begin + tsFinal
-            MaskedTextBox1.Text = TimeSerial((dtpTimeFinal.Value - dtpTimeInicial.Value).Hours, (dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, (dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
@@ -338,7 +338,7 @@ Partial Public Class frmXM112_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = TimeSerial((dtFinal - dtInicial).Hours, (dtFinal - dtInicial).Minutes, (dtFinal - dtInicial).Seconds)
+            MaskedTextBox1.Text = Format(Int((dtFinal - dtInicial).TotalHours), "00") & ":" & Format((dtFinal - dtInicial).Minutes, "00") & ":" & Format((dtFinal - dtInicial).Seconds, "00")
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim tsDiff As TimeSpan

@@ -166,6 +166,7 @@ Public Class DM310Tests
             c.nUDDias.Value = 2
             Assert.Equal({False, True}, {c.nUDHoras.Enabled, c.nUDDias.Enabled})
             Assert.Equal(TimeSpan.FromDays(2), New TimeSpan(CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView).Length.Ticks))
+            Assert.Equal("48:00", c.MaskedTextBox1.Text) ' the length counts the days into the hours
             c.Close()
         End Sub, False)
     End Sub

@@ -61,6 +61,7 @@ Public Class TrendTests
         NewFile("XJ102/V1")
         Dim c = CType(ChartOf(Function() F.frmXJ102_Explorer.trwXJ102Config, "XJ102"), frmXJ102_Chart)
         c.dtpDataInicial.Value = c.dtpDataFinal.Value.AddDays(-1)
+        Assert.Equal("24:00", c.MaskedTextBox1.Text) ' the length counts the day into the hours
         c.nUDMinutos.Value = 90
         Dim v = CType(c.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView)
         Assert.Equal(TimeSpan.FromMinutes(90), New TimeSpan(v.Length.Ticks))

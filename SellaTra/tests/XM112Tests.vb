@@ -36,6 +36,7 @@ Public Class XM112Tests
         Dlg(Sub()
                 pick(t, t.AddDays(1))
                 Assert.True(c.optDias.Checked And c.nUDDias.Value = 1)
+                Assert.Equal("24:00", c.MaskedTextBox1.Text) ' the length counts the day into the hours
                 gstructDadosTrend.strPathFileHistoricoTrend = ""
                 x.ScrollBar.Value = x.ScrollBar.Value
                 pick(t, t.AddSeconds(45))
