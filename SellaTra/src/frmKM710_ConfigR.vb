@@ -702,7 +702,9 @@ Public Class frmKM710_ConfigR
         End If
         If MDBFunInt_UpdateConfigKM710("CAS", intLngValue) <= 0 Then boolRet = False
 
-        intLngValue = Math.Round(Me.fUpDowHisterese(1).Value, intIntegerFormatEN)
+        ' Hysteresis and set point keep the one decimal their controls show, whatever the input's
+        ' decimal count, as the download sends them times 10.
+        intLngValue = Math.Round(Me.fUpDowHisterese(1).Value, Me.fUpDowHisterese(1).DecimalPlaces)
         If intLngValue < 0 Then intLngValue = 65536 - intLngValue * -1
         If MDBFunInt_UpdateConfigKM710("HIS", intLngValue) <= 0 Then boolRet = False
 
@@ -710,7 +712,7 @@ Public Class frmKM710_ConfigR
         intLngValue = (Me.fUpDowTEspera(1).Value)
         If MDBFunInt_UpdateConfigKM710("TEA", intLngValue) <= 0 Then boolRet = False
 
-        intLngValue = Math.Round(Me.fUpDowSetPoint(1).Value, intIntegerFormatEN)
+        intLngValue = Math.Round(Me.fUpDowSetPoint(1).Value, Me.fUpDowSetPoint(1).DecimalPlaces)
         If Me.fUpDowSetPoint(1).Value < 0 Then intLngValue = 65536 - (Me.fUpDowSetPoint(1).Value * -1)
         If MDBFunInt_UpdateConfigKM710("SPA", intLngValue) <= 0 Then boolRet = False
 

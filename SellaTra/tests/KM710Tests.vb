@@ -171,7 +171,7 @@ Public Class KM710Tests
         End Using
     End Sub
 
-    ''' <summary>Workspace "Comunicação" online opens frmKM710_Dwl_Up: "Download" sends the edited config, "Upload" reads a changed register into KM710_Config; offline it opens frmOnline instead.</summary>
+    ''' <summary>Workspace "Comunicação" online opens frmKM710_Dwl_Up: "Download" sends the edited config, "Upload" reads a changed register into KM710_Config, and the set point and hysteresis it shows go back unchanged; offline it opens frmOnline instead.</summary>
     <Fact>
     Public Sub DwlUpDownloadAndUpload()
         Said.Clear()
@@ -191,9 +191,18 @@ Public Class KM710Tests
             RunQueue()
             Assert.Equal(650, Regs(15)(0))
             Regs(15, v:=333)
+            Regs(22, v:=255) : Regs(20, v:=15) ' set point 25.5 and hysteresis 1.5 (tenths), with no input decimals
             Click(d.cmdUpload)
             RunQueue()
             Assert.Equal(333.0, Cfg("KM710_Config", "IHCI"))
+            SelectNode("nMonitoringModbus")
+            SelectNode("nCConfig")
+            Assert.Equal(25.5D, MyProject.Forms.frmKM710_ConfigR.nUpDowSetPoint1.Value)
+            Assert.Equal(1.5D, MyProject.Forms.frmKM710_ConfigR.nUpDowHisterese1.Value)
+            Click(d.cmdDownload)
+            RunQueue()
+            Assert.Equal(255, Regs(22)(0))
+            Assert.Equal(15, Regs(20)(0))
             CloseFile()
         End Using
     End Sub
