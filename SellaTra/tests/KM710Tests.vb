@@ -142,8 +142,6 @@ Public Class KM710Tests
         Said.Clear()
         Using New Instrument(11)
             NewFile(11)
-            Assert.Equal(1, MDBFunInt_UpdateHistoricoKM710()) ' one history row in Trab's KM710_Grafico
-            Assert.True(IsDate(Trab("SELECT Date_Time FROM KM710_Grafico")))
             SelectNode("nGrafico")
             Dlg(Sub() MyProject.Forms.frmKM710_Chart.cmdIniciar.PerformClick())
             Assert.Equal(0, gintOnLineStatus And gcstOLTrendState)
@@ -167,6 +165,8 @@ Public Class KM710Tests
                     ch.nUDDias.Value = 2
                 End Sub)
             Assert.Equal("48:00", ch.MaskedTextBox1.Text)
+            Assert.Equal(1, MDBFunInt_UpdateHistoricoKM710()) ' one history row in Trab's KM710_Grafico
+            Assert.True(IsDate(Trab("SELECT Date_Time FROM KM710_Grafico")))
             CloseFile()
         End Using
     End Sub
