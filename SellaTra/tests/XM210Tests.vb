@@ -198,6 +198,15 @@ Public Class XM210Tests
                  End Sub)
     End Sub
 
+    ''' <summary>Histórico › Existente on the chart's history button: opens the file's first recording.</summary>
+    Private Shared Sub OpenExistingHistory(ByVal historico As Control, ByVal his As String)
+        Tap(historico)
+        Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdExistente.PerformClick(), answer:=FileAnswer(his))
+        MyProject.Forms.frmHistorico.dgridHistorico.CurrentCell = MyProject.Forms.frmHistorico.dgridHistorico.Rows(0).Cells(0)
+        Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick(), answer:=AddressOf Answer)
+        MyProject.Forms.frmHistorico.Close()
+    End Sub
+
     Private Shared Function Btn(ByVal f As Form, ByVal name As String) As Button
         Return CType(f.Controls.Find(name, True)(0), Button)
     End Function
@@ -234,11 +243,7 @@ Public Class XM210Tests
                 Dim db = DAODBEngine_definst.OpenDatabase(his), rs = db.OpenRecordset("SELECT * FROM XM210ETH_Grafico ORDER BY IndexTotal", DAO.RecordsetTypeEnum.dbOpenDynaset)
                 rs.Edit() : rs.Fields("Date_Time").Value = CDate(rs.Fields("Date_Time").Value).AddDays(-2) : rs.Update()
                 rs.Close() : db.Close()
-                Tap(c.cmdHistorico)
-                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdExistente.PerformClick(), answer:=FileAnswer(his))
-                MyProject.Forms.frmHistorico.dgridHistorico.CurrentCell = MyProject.Forms.frmHistorico.dgridHistorico.Rows(0).Cells(0)
-                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick(), answer:=AddressOf Answer)
-                MyProject.Forms.frmHistorico.Close()
+                OpenExistingHistory(c.cmdHistorico, his)
                 Assert.Equal("48:00", c.MaskedTextBox1.Text)
                 c.Close()
             Finally
@@ -282,11 +287,7 @@ Public Class XM210Tests
                     rs.Update()
                 Next
                 rs.Close() : db.Close()
-                Tap(c.cmdHistorico)
-                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdExistente.PerformClick(), answer:=FileAnswer(his))
-                MyProject.Forms.frmHistorico.dgridHistorico.CurrentCell = MyProject.Forms.frmHistorico.dgridHistorico.Rows(0).Cells(0)
-                Ui.WithDialogs(Sub() MyProject.Forms.frmHistorico.cmdOk.PerformClick(), answer:=AddressOf Answer)
-                MyProject.Forms.frmHistorico.Close()
+                OpenExistingHistory(c.cmdHistorico, his)
                 Assert.Equal("48:00", c.MaskedTextBox1.Text)
                 For Each o In Application.OpenForms.Cast(Of Form).Where(Function(x) forms.Contains(x.Name)).ToList()
                     o.Close()
