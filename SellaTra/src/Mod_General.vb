@@ -849,7 +849,7 @@ Err:
         saveFileDialog1 = New SaveFileDialog
 
         ' The equipment ID picks both the source table and the form that owns the dialog. ID 3
-        ' sets neither.
+        ' has no chart table, as an ID with no case.
         Call Sub_GetIDandNomeEqui(intIDEquip, strNomeEquip)
         frm = Nothing
         Select Case intIDEquip
@@ -862,6 +862,8 @@ Err:
                 frm = frmVBChart
 
             Case 3 '@ XM210
+                MsgBox(GetStrings(387 + gintLanguage), MsgBoxStyle.Critical)
+                Exit Sub
 
             Case 4 '@ PSM750A
                 StrTabela = "PSM750A_Grafico"
