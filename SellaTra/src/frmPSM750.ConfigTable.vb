@@ -78,9 +78,9 @@ Partial Public Class frmPSM750
         If Me.txtAlarme1SP.Text.Length > 0 Then
             SubSetValue(21, CInt(Me.txtAlarme1SP.Text))
         End If
-        ' The text box is loaded from offset 22 and then that value is written back to offset 22.
-        Me.txtHistereseAlarme1.Text = CStr(FunIntGetValue(22))
-        SubSetValue(22, CInt(Me.txtHistereseAlarme1.Text))
+        If Me.txtHistereseAlarme1.Text.Length > 0 Then
+            SubSetValue(22, CInt(Me.txtHistereseAlarme1.Text))
+        End If
         If Me.optAlarme2_Off.Checked Then
             SubSetValue(23, 0)      'Desabilitado
         ElseIf Me.optAlarme2_Low.Checked Then

@@ -22,8 +22,10 @@ Public Class PSM750Tests
             NewFile(4)
             Dim f = MyProject.Forms.frmPSM750
             Ui.Pump(200)
+            f.txtHistereseAlarme1.Text = "7" ' kept when the next edit saves the form
             Type(f.txtRotMin, "150")
             Assert.Equal(150.0, Cfg("PSM750A_Config", "ROTMIN"))
+            Assert.Equal(7.0, Reg(22))
             Online(download:=True)
             Assert.Equal(150, Regs(7)(0))
             f = MyProject.Forms.frmPSM750
