@@ -622,9 +622,10 @@ Partial Public Class frmXM210Calibration
                             If intCmd = &H41 Then
                                 lngTimeOut = DateAndTime.Timer
                                 ' This busy-waits just over one second on the UI thread and never
-                                ' calls DoEvents. Control then falls through to the check below.
+                                ' calls DoEvents. Then the next line goes, as for other codes.
                                 Do
                                 Loop Until DateAndTime.Timer - lngTimeOut > 1
+                                Exit Do
                             Else
                                 Exit Do
                             End If

@@ -131,6 +131,24 @@ Public Class XM210Tests
         End Sub)
     End Sub
 
+    ''' <summary>Calibration file download over Ethernet: a name line (code &amp;H41) the instrument accepts lets the next line go, which writes TS03.</summary>
+    <Fact>
+    Public Sub CalibrationFileDownloadGoesOnAfterNameLine()
+        Uploaded(26, "XM210ETH/V1", Sub()
+            Dim c = LoggedIn(Of frmXM210Calibration)()
+            Dim dmc = WorkingFiles("xm210cal.dmc")(0), a = Addr("XM210ETH_Modbus", "TS03")
+            IO.File.WriteAllLines(dmc, {"014141424344", "0110" & a.ToString("X4") & "0001020007"})
+            Ui.WithDialogs(Sub() Tap(c.cmdAbrir), answer:=FileAnswer("xm210cal.dmc"))
+            Ui.Pump(300)
+            Ui.WithDialogs(Sub()
+                               Tap(c.cmdDownload)
+                               RunQueue()
+                           End Sub, answer:=AddressOf Answer)
+            Assert.Equal(7, Regs(a)(0))
+            c.Close()
+        End Sub)
+    End Sub
+
     ''' <summary>Tools › Alarm monitor online: Leitura reads the alarm status mn the instrument holds (v) into m's _Modbus table; Force (4) and Reset (1) of relay 1 write R101.</summary>
     Public Shared Sub Alarms(ByVal m As String, ByVal mn As String, ByVal v As Integer, ParamArray ByVal r101() As Integer)
         Regs(Addr(m & "_Modbus", mn), v:=v)
