@@ -256,6 +256,7 @@ Public Class frmComunicacao
                 Case 1, 5, 6
                     If intInvalidID = -1 Or intInvalidParity = -1 Or intInvalidBaudRate = 0 Then
                         MsgBox(GetStrings(198 + gintLanguage), MsgBoxStyle.Information)
+                        Application.UseWaitCursor = False
                         Exit Sub
                     End If
 
@@ -266,6 +267,7 @@ Public Class frmComunicacao
                 Case 4
                     If intInvalidID = -1 Or intInvalidBaudRate = 0 Then
                         MsgBox(GetStrings(198 + gintLanguage), MsgBoxStyle.Information)
+                        Application.UseWaitCursor = False
                         Exit Sub
                     End If
             End Select
@@ -358,6 +360,7 @@ Public Class frmComunicacao
                     If MCO_FunboolEnvRecDado(CByte(contError), strComm, strMsg, CShort(7), False, 500) Then
                     Else
                         MsgBox(GetStrings(102 + gintLanguage), MsgBoxStyle.Critical, GetStrings(103 + gintLanguage))
+                        Application.UseWaitCursor = False
                         Exit Sub
                     End If
                     If gbytTipoConexao < tipoCONEXAO_ETHERNET Then

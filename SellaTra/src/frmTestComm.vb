@@ -150,7 +150,7 @@ Friend Class frmTestComm
         ' There are gbytNumRetrans+1 attempts in all. A reply longer than two bytes ends the loop.
         ' The no-reply message is shown only after the last attempt.
         For i = 1 To gbytNumRetrans + 1
-            If MCO_FunboolEnvRecDado(CByte(i), strTemp, pstrBufferIn, 600, False, 500) <> True Then Exit Sub
+            If MCO_FunboolEnvRecDado(CByte(i), strTemp, pstrBufferIn, 600, False, 500) <> True Then System.Windows.Forms.Application.UseWaitCursor = False : Exit Sub
             MCO_Sub_GeraCRC_TCP_Com(pstrBufferIn)
             If Len(pstrBufferIn) > 2 Then
                 If MCO_funbool_ComparaCRC(pstrBufferIn) = True Then
@@ -257,7 +257,7 @@ Friend Class frmTestComm
         End While
 
         For i = 1 To gbytNumRetrans + 1
-            If Me.MCO_FunboolEnvRecDado_Generico(CByte(i), strTemp, pstrBufferIn, 2, False, 0) <> True Then Exit Sub
+            If Me.MCO_FunboolEnvRecDado_Generico(CByte(i), strTemp, pstrBufferIn, 2, False, 0) <> True Then System.Windows.Forms.Application.UseWaitCursor = False : Exit Sub
             MCO_Sub_GeraCRC_TCP_Com(pstrBufferIn)
             If Len(pstrBufferIn) > 2 Then
                 Exit For

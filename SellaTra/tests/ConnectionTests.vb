@@ -127,6 +127,16 @@ Public Class ConnectionTests
             Assert.Equal(GetStrings(99 + gintLanguage), t.txtRec.Text)
             t.Close()
         End Using
+        ' With no device on Ethernet both sends fail; the wait cursor goes back.
+        Settings(True)
+        P.Main.mnuTestComm.PerformClick()
+        Dim f As frmTestComm = MyProject.Forms.frmTestComm
+        f.txtSend.Text = "03 03 00 05 00 01"
+        Ui.WithDialogs(Sub() f.cmdSend.PerformClick(), answer:=AddressOf Note)
+        Assert.False(Windows.Forms.Application.UseWaitCursor)
+        Ui.WithDialogs(Sub() f.Sub_SendCmd_Profibus(f.txtSend.Text), answer:=AddressOf Note)
+        Assert.False(Windows.Forms.Application.UseWaitCursor)
+        f.Close()
     End Sub
     Public Shared Msgs As New List(Of String)
     ' Answers a message box (OK) and keeps its text (Mono's message box draws it, so it is read from its field).
