@@ -20,13 +20,14 @@ Public Class frmMessageError
 
                 Me.Close()
 
-            ' Types 3 and 5 leave the dialog open when Close is pressed.
             Case 3 '"TimeOut, pergunta de reconexão e ja ta offline"
+                Me.Close()
     
             Case 4 '"Usuário deve tentar de novo"
                 Me.Close()
 
             Case 5 '"Avisado de que tem alarme"
+                Me.Close()
 
             Case Else
                 Me.Close()

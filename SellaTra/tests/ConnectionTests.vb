@@ -320,6 +320,13 @@ Public Class ConnectionTests
                 Assert.False(e.Visible)
             Next
             Assert.Equal(0, gintOnLineStatus)
+            For Each tipo In {"3", "5"} ' already offline, alarm notice: Fechar closes them too
+                Mod_ShowFormMessageError("x", "y", tipo)
+                e = Application.OpenForms.OfType(Of frmMessageError).First()
+                CType(e.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                Ui.Pump(300)
+                Assert.False(e.Visible)
+            Next
         Finally
             dev.Dispose()
             ModelJobs.CloseFile()
