@@ -638,7 +638,7 @@ ErrHandler:
                 MCO_fun0PegaDadoTCP_Generico = vbNullString
                 Exit Function
             End Try
-            pstrString = System.Text.Encoding.Default.GetString((bytBufferEntrada), 0, IntReadedBytes)
+            pstrString = System.Text.Encoding.GetEncoding(1252).GetString((bytBufferEntrada), 0, IntReadedBytes)
             'FreeUp TCP Wait for other chance
             networkStream.Close()
             tcpClient.Close()
@@ -735,7 +735,7 @@ ErrHandler:
                 bytesRead = 0
             End Try
 
-            pstrOutput = System.Text.Encoding.Default.GetString((bytBufferEntrada), 0, bytesRead)
+            pstrOutput = System.Text.Encoding.GetEncoding(1252).GetString((bytBufferEntrada), 0, bytesRead)
 
             MCO_FunStrBufferEntrada_Generico = pstrOutput
         End With
