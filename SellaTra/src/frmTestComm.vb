@@ -260,6 +260,7 @@ Friend Class frmTestComm
             If Me.MCO_FunboolEnvRecDado_Generico(CByte(i), strTemp, pstrBufferIn, 2, False, 0) <> True Then System.Windows.Forms.Application.UseWaitCursor = False : Exit Sub
             MCO_Sub_GeraCRC_TCP_Com(pstrBufferIn)
             If Len(pstrBufferIn) > 2 Then
+                txtRec.Text = MCO_Fun0MostraResp(pstrBufferIn)
                 Exit For
             ElseIf i > gbytNumRetrans Then
                 txtRec.Text = GetStrings(99 + gintLanguage)

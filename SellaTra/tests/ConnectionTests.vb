@@ -92,12 +92,13 @@ Public Class ConnectionTests
             t.txtSend.Text = "03 03 00 05 00 01"
             t.cmdSend.PerformClick()
             Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
-            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms (clearing txtRec) until pressed again
+            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms until pressed again
             Ui.WithDialogs(Sub()
                                t.cmdCyclic.PerformClick()
                                Ui.Pump(1000)
                            End Sub)
-            Assert.Equal({"Parar", ""}, {t.cmdCyclic.Text, t.txtRec.Text})
+            Assert.Equal("Parar", t.cmdCyclic.Text)
+            Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
             t.cmdCyclic.PerformClick()
             Assert.False(t.tmrProfibus.Enabled)
             t.chkProfibus.Checked = False
