@@ -425,8 +425,8 @@ Friend Class frmTestComm
     Private Sub tmrProfibus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrProfibus.Tick
         ' The interval is read from the text on every tick, so a change applies from the next
         ' tick. The first tick uses the timer's 100 ms default. Text that is not a number, or a
-        ' value below 1, throws here.
-        tmrProfibus.Interval = txtTimer.Text
+        ' value below 1, keeps the interval in use.
+        If Val(txtTimer.Text) >= 1 Then tmrProfibus.Interval = Val(txtTimer.Text)
         Sub_SendCmd_Profibus(txtSend.Text)
 
     End Sub

@@ -92,13 +92,17 @@ Public Class ConnectionTests
             t.txtSend.Text = "03 03 00 05 00 01"
             t.cmdSend.PerformClick()
             Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
-            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms until pressed again
+            t.chkProfibus.Checked = True ' shows Ciclico, which sends every txtTimer ms until pressed again; an empty interval keeps the last
+            Msgs.Clear()
             Ui.WithDialogs(Sub()
                                t.cmdCyclic.PerformClick()
-                               Ui.Pump(1000)
-                           End Sub)
+                               Ui.Pump(500)
+                               t.txtTimer.Text = ""
+                               Ui.Pump(500)
+                           End Sub, answer:=AddressOf Note)
             Assert.Equal("Parar", t.cmdCyclic.Text)
             Assert.StartsWith("03  03  02  DE  AD  ", t.txtRec.Text)
+            Assert.Empty(Msgs)
             t.cmdCyclic.PerformClick()
             Assert.False(t.tmrProfibus.Enabled)
             t.chkProfibus.Checked = False
