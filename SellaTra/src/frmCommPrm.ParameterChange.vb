@@ -138,7 +138,7 @@ Partial Public Class frmCommPrm
         Select Case pintID
 
             Case 1, 5, 6 ' CBO_HMT , CBO_DIB , CBO_DLD
-                strMensagem = Chr(gbytID) & Chr(sngR) & vbNullString & _
+                strMensagem = Chr(gbytID) & Chr(sngR) & Chr(0) & Chr(23) & Chr(0) & Chr(3) & Chr(6) & _
                                  Chr(pintNewID \ 256) & Chr(pintNewID Mod 256) & _
                                  Chr(pintNewBaudRate \ 256) & Chr(pintNewBaudRate Mod 256) & _
                                  Chr(pintNewParidade \ 256) & Chr(pintNewParidade Mod 256)
@@ -166,26 +166,26 @@ Partial Public Class frmCommPrm
 
             Case 12, 13, 14, 15
                 'cboKMD900IR1, cboKMD900IR2, cboKMD900UR1, cboKMD900UR2
-                strMensagem = Chr(gbytID) & Chr(sngR) & vbNullString & _
+                strMensagem = Chr(gbytID) & Chr(sngR) & Chr(0) & Chr(22) & Chr(0) & Chr(4) & Chr(8) & _
                               Chr(pintNewID \ 256) & Chr(pintNewID Mod 256) & _
                               Chr(pintNewBaudRate \ 256) & Chr(pintNewBaudRate Mod 256) & _
                               Chr(pintNewParidade \ 256) & Chr(pintNewParidade Mod 256) & _
                               Chr(bytDetDelayResposta \ 256) & Chr(bytDetDelayResposta Mod 256)
             Case 22 'kmd 300
-                strMensagem = Chr(gbytID) & Chr(sngR) & vbNullString & _
+                strMensagem = Chr(gbytID) & Chr(sngR) & Chr(0) & Chr(7) & Chr(0) & Chr(4) & Chr(8) & _
                               Chr(pintNewID \ 256) & Chr(pintNewID Mod 256) & _
                               Chr(pintNewBaudRate \ 256) & Chr(pintNewBaudRate Mod 256) & _
                               Chr(pintNewParidade \ 256) & Chr(pintNewParidade Mod 256) & _
                               Chr(bytDetDelayResposta \ 256) & Chr(bytDetDelayResposta Mod 256)
 
             Case 24, 25 ' PIM 5 e PISA
-                strMensagem = Chr(pintAddress) & Chr(sngR) & vbNullString & _
+                strMensagem = Chr(pintAddress) & Chr(sngR) & Chr(0) & Chr(7) & Chr(0) & Chr(4) & Chr(8) & _
                               Chr(pintNewID \ 256) & Chr(pintNewID Mod 256) & _
                               Chr(pintNewBaudRate \ 256) & Chr(pintNewBaudRate Mod 256) & _
                               Chr(pintNewParidade \ 256) & Chr(pintNewParidade Mod 256) & _
                               Chr(bytDetDelayResposta \ 256) & Chr(bytDetDelayResposta Mod 256)
             Case 27 'KMD 700R3
-                strMensagem = Chr(gbytID) & Chr(sngR) & vbNullString & _
+                strMensagem = Chr(gbytID) & Chr(sngR) & Chr(0) & Chr(7) & Chr(0) & Chr(4) & Chr(8) & _
                              Chr(pintNewID \ 256) & Chr(pintNewID Mod 256) & _
                              Chr(pintNewBaudRate \ 256) & Chr(pintNewBaudRate Mod 256) & _
                              Chr(pintNewParidade \ 256) & Chr(pintNewParidade Mod 256) & _
