@@ -207,6 +207,7 @@ Public Class ConnectionTests
     ' senders); the device answers at its new address.
     <Theory>
     <InlineData(30, 13, "57600")>
+    <InlineData(12, 22, "57600")>
     <InlineData(2, 0, "9600")>
     <InlineData(19, 0, "9600")>
     Public Sub ComPrmReadsAndSendsTheDevicePortSettings(ByVal model As Integer, ByVal off As Integer, ByVal baud As String)

@@ -2,7 +2,7 @@
 '
 ' mono Device.exe --model N [--id N] [--sn N] [--serial PATH] [--tcp PORT] [--dl200 PORT] [--udp PORT] [--bind ADDR]
 '   --model  Equipamento Id it plays (1,2,4,5,6,10-15,19,21-27,30,31,34): the type in the 0x11 and 0x51 replies.
-'   --id     Modbus address (default 1). Com Prm changes it: the short 0x10, or the ID register of models 2/4/10/11/19/26/30/31/34.
+'   --id     Modbus address (default 1). Com Prm changes it: the ID register of models 1/2/4/5/6/10-15/19/22/24-27/30/31/34.
 '   --sn     serial number reported by 0x11 and LME200 (default 0); the model's '@' serial command changes it.
 '   --serial Modbus RTU on this tty (our end of `socat -d -d pty,raw,echo=0,link=./COM1 pty,raw,echo=0,link=PATH`).
 '   --tcp    Modbus TCP with the program's 6-byte header (502).   --dl200  DL200 text protocol (6342).
@@ -21,7 +21,7 @@ Module Device
     Public ReadOnly Bank(65535) As Integer
     Public ReadOnly Lock As New Object
     Public ReadOnly Latin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
-    Public Model, Id, Sn, BaudIdx, ParIdx, Delay As Integer
+    Public Model, Id, Sn, BaudIdx, ParIdx As Integer
     Const NameBlock As Integer = &HAAAA, CalBase As Integer = &HCA00
 
     Sub Main(ByVal args() As String)
@@ -82,7 +82,10 @@ Module Device
     ' The register that holds the Modbus address on the models whose Com Prm writes it (frmCommPrm.ParameterChange.vb).
     Function IdRegister() As Integer
         Select Case Model
+            Case 1, 5, 6 : Return 23
             Case 4 : Return 26
+            Case 12, 13, 14, 15 : Return 22
+            Case 22, 24, 25, 27 : Return 7
             Case 10 : Return 11
             Case 11 : Return 12
             Case 30 : Return 13
@@ -138,12 +141,6 @@ Module Device
                         PutBytes(W(q, 2), 0, q.Skip(7))
                         Written(W(q, 2), W(q, 4))
                         r.AddRange(q.Skip(2).Take(4))
-                    ElseIf q.Length = 8 OrElse q.Length = 10 Then
-                        ' The short form of Com Prm: new ID, baud rate index, parity index [, reply delay].
-                        BaudIdx = W(q, 4) : ParIdx = W(q, 6)
-                        If q.Length = 10 Then Delay = W(q, 8)
-                        If W(q, 2) >= 1 AndAlso W(q, 2) <= 247 Then Id = W(q, 2)
-                        Return q
                     Else
                         Return Fail(q, 3)
                     End If
