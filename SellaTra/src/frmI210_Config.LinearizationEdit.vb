@@ -257,10 +257,10 @@ Partial Public Class frmI210_Config
             dgvAuxLin = New DataGridView
             For counter = 0 To dgViewLin.Rows.Count - 1
                 ' Copy every row first so the swap below reads the old values of both rows.
-                ' fdgvAuxLin must already hold at least one entry per grid row. CInt keeps whole
-                ' numbers only, so 12.6 is stored as 13.
-                fdgvAuxLin(counter).sintLinIn = CInt(dgViewLin.Rows(counter).Cells(1).Value)
-                fdgvAuxLin(counter).sintLinOut = CInt(dgViewLin.Rows(counter).Cells(2).Value)
+                ' fdgvAuxLin must already hold at least one entry per grid row. CSng keeps the
+                ' decimals of each point, so 12.6 stays 12.6.
+                fdgvAuxLin(counter).sintLinIn = CSng(dgViewLin.Rows(counter).Cells(1).Value)
+                fdgvAuxLin(counter).sintLinOut = CSng(dgViewLin.Rows(counter).Cells(2).Value)
             Next
 
             ' Only columns 1 and 2 are swapped. Column 0, the point label, stays with its row.
@@ -298,8 +298,8 @@ Partial Public Class frmI210_Config
             ' Realiza movimento de valores
             dgvAuxLin = New DataGridView
             For counter = 0 To dgViewLin.Rows.Count - 1
-                fdgvAuxLin(counter).sintLinIn = CInt(dgViewLin.Rows(counter).Cells(1).Value)
-                fdgvAuxLin(counter).sintLinOut = CInt(dgViewLin.Rows(counter).Cells(2).Value)
+                fdgvAuxLin(counter).sintLinIn = CSng(dgViewLin.Rows(counter).Cells(1).Value)
+                fdgvAuxLin(counter).sintLinOut = CSng(dgViewLin.Rows(counter).Cells(2).Value)
             Next
 
             ' Mirror of the move-up swap, with the next row instead of the previous one.
@@ -331,8 +331,8 @@ Partial Public Class frmI210_Config
             Application.UseWaitCursor = True
             dgvAuxLin = New DataGridView
             For counter = 0 To dgViewLin.Rows.Count - 1
-                fdgvAuxLin(counter).sintLinIn = CInt(dgViewLin.Rows(counter).Cells(1).Value)
-                fdgvAuxLin(counter).sintLinOut = CInt(dgViewLin.Rows(counter).Cells(2).Value)
+                fdgvAuxLin(counter).sintLinIn = CSng(dgViewLin.Rows(counter).Cells(1).Value)
+                fdgvAuxLin(counter).sintLinOut = CSng(dgViewLin.Rows(counter).Cells(2).Value)
             Next
 
             For zeroCnt = 0 To dgViewLin.Rows.Count - 1
@@ -371,8 +371,8 @@ Partial Public Class frmI210_Config
             Application.UseWaitCursor = True
             dgvAuxLin = New DataGridView
             For counter = 0 To dgViewLin.Rows.Count - 1
-                fdgvAuxLin(counter).sintLinIn = CInt(dgViewLin.Rows(counter).Cells(1).Value)
-                fdgvAuxLin(counter).sintLinOut = CInt(dgViewLin.Rows(counter).Cells(2).Value)
+                fdgvAuxLin(counter).sintLinIn = CSng(dgViewLin.Rows(counter).Cells(1).Value)
+                fdgvAuxLin(counter).sintLinOut = CSng(dgViewLin.Rows(counter).Cells(2).Value)
             Next
 
 

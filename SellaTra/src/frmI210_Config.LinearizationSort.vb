@@ -4,8 +4,8 @@ Partial Public Class frmI210_Config
     Inherits System.Windows.Forms.Form
 
     Public Structure LinAux
-        Public sintLinIn As Integer
-        Public sintLinOut As Integer
+        Public sintLinIn As Single
+        Public sintLinOut As Single
     End Structure
 
     Private Sub cmdOrdenarCrescenteLINOUT_Click(sender As System.Object, e As System.EventArgs) Handles cmdOrdenarCrescenteLINOUT.Click

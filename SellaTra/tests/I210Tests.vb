@@ -39,6 +39,10 @@ Public Class I210Tests
         Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
         IM111Tests.Press(c.cmdOrdenarCrescenteLINOUT, "2")
         Assert.Equal({2.25, 1.5, 1.75, 2.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
+        ' Moving a row up keeps them too.
+        g.CurrentCell = g.Rows(1).Cells(1)
+        IM111Tests.Press(c.cmd_MoveUPLine)
+        Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
         CloseFile()
     End Sub
 
