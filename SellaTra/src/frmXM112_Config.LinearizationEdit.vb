@@ -319,10 +319,10 @@ Partial Public Class frmXM112_Config
                 ' CellValueChanged. The swap must read the old values, not cells already
                 ' overwritten.
                 For i = 0 To dgViewLin.Rows.Count - 1
-                    ' CInt rounds half to even, so 12.5 becomes 12 and 13.5 becomes 14. Decimal
-                    ' places are lost when rows move.
-                    fdgvAuxLin(i).sintLinIn = CInt(dgViewLin.Rows(i).Cells(1).Value)
-                    fdgvAuxLin(i).sintLinOut = CInt(dgViewLin.Rows(i).Cells(2).Value)
+                    ' CSng keeps the decimals of each point, so 12.5 stays 12.5 when rows
+                    ' move.
+                    fdgvAuxLin(i).sintLinIn = CSng(dgViewLin.Rows(i).Cells(1).Value)
+                    fdgvAuxLin(i).sintLinOut = CSng(dgViewLin.Rows(i).Cells(2).Value)
                 Next
 
                 dgViewLin.Rows(intLin - 1).Cells(1).Value = fdgvAuxLin(intLin).sintLinIn
@@ -367,8 +367,8 @@ Partial Public Class frmXM112_Config
                 dgvAuxline = New DataGridView
 
                 For i = 0 To dgViewLin.Rows.Count - 1
-                    fdgvAuxLin(i).sintLinIn = CInt(dgViewLin.Rows(i).Cells(1).Value)
-                    fdgvAuxLin(i).sintLinOut = CInt(dgViewLin.Rows(i).Cells(2).Value)
+                    fdgvAuxLin(i).sintLinIn = CSng(dgViewLin.Rows(i).Cells(1).Value)
+                    fdgvAuxLin(i).sintLinOut = CSng(dgViewLin.Rows(i).Cells(2).Value)
                 Next
 
                 dgViewLin.Rows(intLin + 1).Cells(1).Value = fdgvAuxLin(intLin).sintLinIn
@@ -413,8 +413,8 @@ Partial Public Class frmXM112_Config
             dgvAuxline = New DataGridView
 
             For i = 0 To dgViewLin.Rows.Count - 1
-                fdgvAuxLin(i).sintLinIn = CInt(dgViewLin.Rows(i).Cells(1).Value)
-                fdgvAuxLin(i).sintLinOut = CInt(dgViewLin.Rows(i).Cells(2).Value)
+                fdgvAuxLin(i).sintLinIn = CSng(dgViewLin.Rows(i).Cells(1).Value)
+                fdgvAuxLin(i).sintLinOut = CSng(dgViewLin.Rows(i).Cells(2).Value)
             Next
 
             For j = 0 To dgViewLin.Rows.Count - 1
@@ -460,8 +460,8 @@ Partial Public Class frmXM112_Config
             dgvAuxline = New DataGridView
 
             For i = 0 To dgViewLin.Rows.Count - 1
-                fdgvAuxLin(i).sintLinIn = CInt(dgViewLin.Rows(i).Cells(1).Value)
-                fdgvAuxLin(i).sintLinOut = CInt(dgViewLin.Rows(i).Cells(2).Value)
+                fdgvAuxLin(i).sintLinIn = CSng(dgViewLin.Rows(i).Cells(1).Value)
+                fdgvAuxLin(i).sintLinOut = CSng(dgViewLin.Rows(i).Cells(2).Value)
             Next
 
             For j = 0 To dgViewLin.Rows.Count - 1

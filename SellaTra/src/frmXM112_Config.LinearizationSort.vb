@@ -4,8 +4,8 @@ Partial Public Class frmXM112_Config
     Inherits System.Windows.Forms.Form
 
     Public Structure LinAux
-        Dim sintLinIn As Integer
-        Dim sintLinOut As Integer
+        Dim sintLinIn As Single
+        Dim sintLinOut As Single
     End Structure
 
 #Region " ORDENAÇÃO POR VALOR (LIN_XS)"
