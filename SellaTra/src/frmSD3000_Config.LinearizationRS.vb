@@ -214,14 +214,14 @@ Partial Public Class frmSD3000_Config
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINI_RS"
 
-        ' dbInteger is a 16-bit field, so each value copied in must fit in -32768 to 32767.
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        ' dbSingle is a 4-byte floating-point field, so the decimals of each point are kept.
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINOUT_RS"
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
 
         gdbTrab.TableDefs.Append(tdfTrab)
@@ -296,13 +296,13 @@ Partial Public Class frmSD3000_Config
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINI_RS"
 
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINOUT_RS"
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
 
         gdbTrab.TableDefs.Append(tdfTrab)
@@ -373,13 +373,13 @@ Partial Public Class frmSD3000_Config
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINI_RS"
 
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINOUT_RS"
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
 
         gdbTrab.TableDefs.Append(tdfTrab)
@@ -448,13 +448,13 @@ Partial Public Class frmSD3000_Config
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINI_RS"
 
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
         fldCampo = New DAO.FieldClass
         fldCampo.Name = "LINOUT_RS"
-        fldCampo.Type = DAO.DataTypeEnum.dbInteger
-        fldCampo.Size = 2
+        fldCampo.Type = DAO.DataTypeEnum.dbSingle
+        fldCampo.Size = 4
         tdfTrab.Fields.Append(fldCampo)
 
         gdbTrab.TableDefs.Append(tdfTrab)

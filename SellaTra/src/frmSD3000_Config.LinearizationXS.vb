@@ -23,10 +23,10 @@ Partial Public Class frmSD3000_Config
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
-            ' A cell holding Nothing converts to 0. Text that is not a number makes CInt throw
+            ' A cell holding Nothing converts to 0. Text that is not a number makes CSng throw
             ' here, before any grid cell has been changed.
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinXS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinXS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinXS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinXS.Rows(intI).Cells(2).Value)
         Next
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
@@ -69,8 +69,8 @@ Fim:
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinRS.Rows.Count - 1
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinRS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinRS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinRS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinRS.Rows(intI).Cells(2).Value)
         Next
 
         For intI = 0 To dgViewLinRS.Rows.Count - 1
@@ -109,8 +109,8 @@ Fim:
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinRS.Rows.Count - 1
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinRS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinRS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinRS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinRS.Rows(intI).Cells(2).Value)
         Next
 
         For intI = 0 To dgViewLinRS.Rows.Count - 1
@@ -200,8 +200,8 @@ Fim:
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinXS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinXS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinXS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinXS.Rows(intI).Cells(2).Value)
         Next
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
@@ -259,15 +259,14 @@ Fim:
         tdfTemp.Name = "XS_Temp"
         fld = New DAO.Field
         fld.Name = "LINI_XS"
-        ' dbInteger is a 16-bit signed field holding -32768..32767. A grid value outside that
-        ' range makes Update fail.
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        ' dbSingle is a 4-byte floating-point field, so the decimals of each point are kept.
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
         fld = New DAO.Field
         fld.Name = "LINOUT_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
 
         ' The definition must be appended to gdbTrab before the table can be opened as a
@@ -352,13 +351,13 @@ Fim:
         tdfTemp.Name = "XS_Temp"
         fld = New DAO.Field
         fld.Name = "LINI_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
         fld = New DAO.Field
         fld.Name = "LINOUT_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
 
         gdbTrab.TableDefs.Append(tdfTemp)
@@ -415,13 +414,13 @@ Fim:
         tdfTemp.Name = "XS_Temp"
         fld = New DAO.Field
         fld.Name = "LINI_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
         fld = New DAO.Field
         fld.Name = "LINOUT_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
 
         gdbTrab.TableDefs.Append(tdfTemp)
@@ -478,13 +477,13 @@ Fim:
         tdfTemp.Name = "XS_Temp"
         fld = New DAO.Field
         fld.Name = "LINI_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
         fld = New DAO.Field
         fld.Name = "LINOUT_XS"
-        fld.Type = DAO.DataTypeEnum.dbInteger
-        fld.Size = 2
+        fld.Type = DAO.DataTypeEnum.dbSingle
+        fld.Size = 4
         tdfTemp.Fields.Append(fld)
 
         gdbTrab.TableDefs.Append(tdfTemp)
@@ -536,8 +535,8 @@ Fim:
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinXS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinXS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinXS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinXS.Rows(intI).Cells(2).Value)
         Next
 
 
@@ -578,8 +577,8 @@ Fim:
         Dim dgv As New DataGridView
 
         For intI = 0 To dgViewLinXS.Rows.Count - 1
-            fdgvAuxLin(intI).sintLinIn = CInt(dgViewLinXS.Rows(intI).Cells(1).Value)
-            fdgvAuxLin(intI).sintLinOut = CInt(dgViewLinXS.Rows(intI).Cells(2).Value)
+            fdgvAuxLin(intI).sintLinIn = CSng(dgViewLinXS.Rows(intI).Cells(1).Value)
+            fdgvAuxLin(intI).sintLinOut = CSng(dgViewLinXS.Rows(intI).Cells(2).Value)
         Next
 
 

@@ -2,8 +2,8 @@ Partial Public Class frmSD3000_Config
     Inherits System.Windows.Forms.Form
 
     Structure LinAux
-        Dim sintLinIn As Integer
-        Dim sintLinOut As Integer
+        Dim sintLinIn As Single
+        Dim sintLinOut As Single
     End Structure
 
     Private Sub btnLiga_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLiga.Click

@@ -134,6 +134,30 @@ Public Class SD3000Tests
         End Try
     End Sub
 
+    ''' <summary>With two decimals, the XS and RS tables sorted ascending and a row moved down keep the decimals of each point.</summary>
+    <Fact>
+    Public Sub LinTablesSortedAndMovedKeepDecimals()
+        OnUiThread()
+        Try
+            NewFile("SD3000/V1")
+            Dim cfg As frmSD3000_Config = MyProject.Forms.frmSD3000_Config
+            cfg.cmbPontoDecimal.SelectedIndex = 2
+            For Each t In {"XS", "RS"}
+                Dim g = CType(cfg.Controls.Find("dgViewLin" & t, True)(0), DataGridView)
+                Dim rows = Function() {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)}
+                Front(g)
+                g.Rows(0).Cells(1).Value = 2.25 : g.Rows(0).Cells(2).Value = 1.5 : g.Rows(1).Cells(1).Value = 1.75 : g.Rows(1).Cells(2).Value = 2.5
+                Ui.WithDialogs(Sub() Tap(cfg.Controls.Find("cmdOrdenarCrescenteLIN_" & t, True)(0)), answer:=Typing("2"))
+                Assert.Equal({1.75, 2.5, 2.25, 1.5}, rows())
+                g.CurrentCell = g.Rows(0).Cells(1)
+                Ui.WithDialogs(Sub() Tap(cfg.Controls.Find("cmd" & t & "_MoveDownLine", True)(0)), answer:=Typing(""))
+                Assert.Equal({2.25, 1.5, 1.75, 2.5}, rows())
+            Next
+        Finally
+            CloseFile()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DownloadAndUploadThroughDwlUp()
         Online(19, {15, 9}, Sub()
