@@ -509,11 +509,17 @@ labError:
             Case 5 '  I-210 10 bit
                 akaRevision = 16
 
+            Case 10, 11, 12, 22, 24, 25, 27, 30
+                akaRevision = 1
+
+            Case 31
+                akaRevision = 5
+
         End Select
 
-        ' The array is sized by akaRevision, which is set only for IDs 1, 2, 5, 6 and 26. Any other ID
-        ' leaves it at 0, which gives a one-element array and passes 0 as the register count
-        ' below.
+        ' The array is sized by akaRevision, the register count read below, as the cyclic poll
+        ' sizes its table. Any ID not listed leaves it at 0, which gives a one-element array and
+        ' passes 0 as the register count.
         Dim ArrayOf10Bytes(akaRevision) As Integer
 
         Dim RxBuffer As String

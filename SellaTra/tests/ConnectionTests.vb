@@ -290,6 +290,23 @@ Public Class ConnectionTests
                          End Sub)
     End Sub
 
+    ' Tools › Monitoring online, Ler on a one-channel model: a row flagged with a decimal point on channel 1 is
+    ' stored scaled by the channel's decimal register (PD01 1: 253 gives 25.3).
+    <Fact>
+    Public Sub MonitorReadScalesOneChannelModel()
+        ModelJobs.Connected(10, "I200/V1", Sub()
+            ModelJobs.Regs(CInt(ModelJobs.Cfg("I200_Modbus", "PD01", "Offset")), v:=1)
+            ModelJobs.Regs(CInt(ModelJobs.Cfg("I200_Modbus", "EAI1", "Offset")), v:=253)
+            P.Main.mnuMonitoracao.PerformClick()
+            Ui.Pump(500)
+            Dim m As frmmonitoracao = MyProject.Forms.frmmonitoracao
+            m.cmdRead.PerformClick()
+            ModelJobs.RunQueue(AddressOf Note)
+            Assert.Equal(25.3, ModelJobs.Cfg("I200_Modbus", "EAI1"), 3)
+            m.Close()
+        End Sub, before:=Sub() gdbTrab.Execute("UPDATE I200_Modbus SET Canal = 1 WHERE Mnemonico = 'EAI1'"))
+    End Sub
+
     ' frmOnline Parar during a scan of ids 1-200: it stops before id 200, where the instrument answers.
     <Fact>
     Public Sub PararStopsTheScan()
