@@ -295,7 +295,7 @@ Module Mod_IM111
             'Bem 2 agora será representado por TPAL1
             strQuery = "SELECT * FROM " & "[" & strNameEquip & "_Config]" & " WHERE Mnemonico = 'TPAL1' ;"
             Rst = gdbTrab.OpenRecordset(strQuery, DAO.RecordsetTypeEnum.dbOpenDynaset)
-            If Not Rst.EOF Then
+            If Not Rst.EOF AndAlso Not IsDBNull(Rst.Fields("Valor").Value) Then
                 CondAlarm1 = CDbl(Rst!Valor)
             End If
             Rst.Close()
@@ -303,7 +303,7 @@ Module Mod_IM111
             'Bem 1 agora será representado por TPAL2
             strQuery = "SELECT * FROM " & "[" & strNameEquip & "_Config]" & " WHERE Mnemonico = 'TPAL2' ;"
             Rst = gdbTrab.OpenRecordset(strQuery, DAO.RecordsetTypeEnum.dbOpenDynaset)
-            If Not Rst.EOF Then
+            If Not Rst.EOF AndAlso Not IsDBNull(Rst.Fields("Valor").Value) Then
                 CondAlarm2 = CDbl(Rst!Valor)
             End If
             Rst.Close()
@@ -321,7 +321,7 @@ Module Mod_IM111
                 frmIM111_Config.fcmbCondAlarme(1).Items.RemoveAt(7)
             End If
             ' CondAlarm1 is an Integer, so the CDbl above is rounded on assignment. A missing
-            ' TPAL1 row leaves it at 0.
+            ' TPAL1 row or a null Valor leaves it at 0.
             frmIM111_Config.fcmbCondAlarme(1).SelectedIndex = CondAlarm1
             bytValor = CondAlarm1
             strCondAlarm1 = Str(CondAlarm1)

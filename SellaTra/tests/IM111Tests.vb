@@ -263,4 +263,16 @@ Public Class IM111Tests
     Public Sub ConfigRangeAlarmRetransmissionSavedInFile()
         Config("IM111/V1", "IM111", Tv, "nUpDwnLHigh", "RTMAX")
     End Sub
+
+    ''' <summary>Online › Download, the configuration screen closed, with a null Valor in the alarm conditions and the range top: they go to the instrument as 0.</summary>
+    <Fact>
+    Public Sub DownloadSendsNullValuesAsZero()
+        Dim off = Function(mn As String) CInt(Cfg("IM111_Config", mn, "Offset")), mns = {"TPAL1", "TPAL2", "ENGHI"}
+        Connected(22, "IM111/V1", Sub() Assert.Equal({0, 0, 0}, mns.Select(Function(mn) Regs(off(mn))(0))),
+                  before:=Sub()
+                              F.frmIM111_Config.Close() ' open, it would save its fields over Valor before the download
+                              For Each mn In mns : Regs(off(mn), v:=3) : Next
+                              gdbTrab.Execute("UPDATE IM111_Config SET Valor = NULL WHERE Mnemonico IN ('TPAL1', 'TPAL2', 'ENGHI')")
+                          End Sub)
+    End Sub
 End Class
