@@ -109,8 +109,7 @@ Partial Public Class frmXM112_Config
     End Sub
 
     ''' <summary>
-    ''' This handler checks every column after 0, with the same ±30000 limit on both branches. That
-    ''' limit fits the 16-bit LININ and LINOUT fields used when sorting.
+    ''' This handler checks every column after 0, with the same ±30000 limit on both branches.
     ''' </summary>
     Private Sub dgViewLin_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgViewLin.CellValueChanged
         If e.RowIndex > -1 And e.ColumnIndex > 0 Then
