@@ -743,6 +743,14 @@ Err:
     End Function
 #End Region
 
+    ''' <summary>
+    ''' The span as hh:mm:ss for the charts' length box, with whole days counted into the hours:
+    ''' 1 day 2 h 15 min gives 26:15:00.
+    ''' </summary>
+    Public Function FunStrDuracao(ByVal pSpan As TimeSpan) As String
+        Return Format(Int(pSpan.TotalHours), "00") & ":" & Format(pSpan.Minutes, "00") & ":" & Format(pSpan.Seconds, "00")
+    End Function
+
     '@ Hex SHA-256 digest of a text, for passwords the code compares without holding them
     Public Function Sha256Hex(ByVal s As String) As String
         Return BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(s))).Replace("-", "").ToLower()

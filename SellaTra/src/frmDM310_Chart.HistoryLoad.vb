@@ -291,7 +291,7 @@ Partial Public Class frmDM310_Chart
                 ' This shows the session length. For a start at 08:00:00 and an end at 10:30:15 it
                 ' is 02:30:15. Whole days of the span are counted into the hours, so 1 day
                 ' 02:30:15 shows 26:30:15.
-                MaskedTextBox1.Text = Format(Int((dataFinal - tsIntervalo).TotalHours), "00") & ":" & Format((dataFinal - tsIntervalo).Minutes, "00") & ":" & Format((dataFinal - tsIntervalo).Seconds, "00")
+                MaskedTextBox1.Text = FunStrDuracao(dataFinal - tsIntervalo)
 
                 Call Me.ShowSeriesChart()
 

@@ -402,7 +402,7 @@ Partial Public Class frmDM310_Chart
 
             ' Whole days of the span are counted into the hours. A span of 2 days therefore
             ' gives 48:00:00, and 26 hours gives 26:00:00.
-            MaskedTextBox1.Text = Format(Int((objStartTime - pReturn).TotalHours), "00") & ":" & Format((objStartTime - pReturn).Minutes, "00") & ":" & Format((objStartTime - pReturn).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(objStartTime - pReturn)
 
             ' Redraw so the new paging view and scroll tool take effect right away.
             chartControl.Refresh()

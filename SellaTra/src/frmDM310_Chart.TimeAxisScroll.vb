@@ -146,9 +146,7 @@ Partial Public Class frmDM310_Chart
             Me.dtpDataFinal.Value = MyDateTime.Begin + t ' data final
             Me.dtpTimeFinal.Value = MyDateTime.Begin + t
 
-            Me.MaskedTextBox1.Text = Format(Int((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).TotalHours), "00") & ":" & _
-                                                Format((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, "00") & ":" & _
-                                                Format((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value)
             ' "HH" is the 24-hour clock, so 14:05:09 shows as 14:05:09.
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -233,9 +231,7 @@ Partial Public Class frmDM310_Chart
             Me.dtpTimeFinal.Value = yearDateTime.Begin + t
 
             'obtendo o intervalo total
-            Me.MaskedTextBox1.Text = Format(Int((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).TotalHours), "00") & ":" & _
-                                                Format((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Minutes, "00") & ":" & _
-                                                Format((Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(Me.dtpTimeFinal.Value - Me.dtpTimeInicial.Value)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -291,9 +287,7 @@ Partial Public Class frmDM310_Chart
             Me.chartControl.Charts(0).Axis(StandardAxis.Bottom).PagingView = tmDateTime
             AddAxisScrollToolOnce(chartControl)
 
-            Me.MaskedTextBox1.Text = Format(Int((dthDataHoraFinal - dthDataHoraInicial).TotalHours), "00") & ":" & _
-                                                Format((dthDataHoraFinal - dthDataHoraInicial).Minutes, "00") & ":" & _
-                                                Format((dthDataHoraFinal - dthDataHoraInicial).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dthDataHoraFinal - dthDataHoraInicial)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 

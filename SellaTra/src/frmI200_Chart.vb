@@ -249,7 +249,7 @@ Public Class frmI200_Chart
 
       ' Whole days of the difference are counted into the hours. Example: 1 day 2 h shows as
       ' 26:00.
-      MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+      MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -332,7 +332,7 @@ Public Class frmI200_Chart
 
       dtpTimeFinal.Value = view.Begin + tempoFinal
 
-      MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+      MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -394,7 +394,7 @@ Public Class frmI200_Chart
 
       AddAxisScrollToolOnce(chartControl)
 
-      MaskedTextBox1.Text = Format(Int((dataFinal - dataInicial).TotalHours), "00") & ":" & Format((dataFinal - dataInicial).Minutes, "00") & ":" & Format((dataFinal - dataInicial).Seconds, "00")
+      MaskedTextBox1.Text = FunStrDuracao(dataFinal - dataInicial)
 
       'time Inicial
       lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -575,7 +575,7 @@ Public Class frmI200_Chart
       lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
-      MaskedTextBox1.Text = Format(Int((ValorTempoFinal - dt_Inicial).TotalHours), "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Minutes, "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Seconds, "00")
+      MaskedTextBox1.Text = FunStrDuracao(ValorTempoFinal - dt_Inicial)
 
       fblnControlChart = False
       chartControl.Refresh()
@@ -1040,8 +1040,7 @@ Public Class frmI200_Chart
       lblTimeFinal.Text = Format(ValorTempoFinal, "HH:mm:ss")
       dtpTimeFinal.Value = ValorTempoFinal
       dtpDataFinal.Value = ValorTempoFinal
-      MaskedTextBox1.Text = Format(Int((ValorTempoFinal - dt_Inicial).TotalHours), "00") & ":" & _
-                                       Format((ValorTempoFinal - dt_Inicial).Minutes, "00") & ":" & Format((ValorTempoFinal - dt_Inicial).Seconds, "00")
+      MaskedTextBox1.Text = FunStrDuracao(ValorTempoFinal - dt_Inicial)
 
       ShowSeriesChart()
       ShowScale(chkShowScale.Checked)

@@ -284,7 +284,7 @@ Public Class frmI210_Chart
             dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
             ' Whole days are counted into the hours of the duration box, so 1 day 2 hours shows
             ' as 26:00.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             ' The whole span is used, so a span of one day or more selects Dias. Checking a radio
@@ -351,7 +351,7 @@ Public Class frmI210_Chart
                 ldtSpanPage = New TimeSpan(pagingView.Length.Ticks)
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
-                MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+                MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
                 lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
                 lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -374,7 +374,7 @@ Public Class frmI210_Chart
                 ldtSpanPage = New TimeSpan(pagingView.Length.Ticks)
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
-                MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+                MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
                 lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
                 lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -398,7 +398,7 @@ Public Class frmI210_Chart
                 ldtSpanPage = New TimeSpan(pagingView.Length.Ticks)
                 dtpDataFinal.Value = pagingView.Begin + ldtSpanPage
                 dtpTimeFinal.Value = pagingView.Begin + ldtSpanPage
-                MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+                MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
                 lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
                 lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -464,7 +464,7 @@ Public Class frmI210_Chart
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView = pagingView
             chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
-            MaskedTextBox1.Text = Format(Int((ldtDataHoraFinal - ldtDataHoraInicial).TotalHours), "00") & ":" & Format((ldtDataHoraFinal - ldtDataHoraInicial).Minutes, "00") & ":" & Format((ldtDataHoraFinal - ldtDataHoraInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(ldtDataHoraFinal - ldtDataHoraInicial)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             'Update preview chart
@@ -633,7 +633,7 @@ Public Class frmI210_Chart
             lblTimeFinal.Text = Format(ldtDateTimeEnd, "HH:mm:ss")
             dtpTimeFinal.Value = ldtDateTimeEnd
             dtpDataFinal.Value = ldtDateTimeEnd
-            MaskedTextBox1.Text = Format(Int((ldtDateTimeEnd - ldtCurrentPageBeginDate).TotalHours), "00") & ":" & Format((ldtDateTimeEnd - ldtCurrentPageBeginDate).Minutes, "00") & ":" & Format((ldtDateTimeEnd - ldtCurrentPageBeginDate).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(ldtDateTimeEnd - ldtCurrentPageBeginDate)
             fblnControlChart = False
 
             chartControl.Refresh()
@@ -1103,7 +1103,7 @@ Errhandle:
             dtpDataFinal.Value = firstDate
             ' tmp equals lastDate again, so the box shows the hours, minutes and seconds of the
             ' whole span. For example, 3 h 12 min 5 s shows 03:12:05.
-            MaskedTextBox1.Text = Format(Int((firstDate - tmp).TotalHours), "00") & ":" & Format((firstDate - tmp).Minutes, "00") & ":" & Format((firstDate - tmp).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(firstDate - tmp)
             'Update preview chart
 
             ShowSeriesChart()

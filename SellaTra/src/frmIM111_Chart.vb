@@ -259,7 +259,7 @@ Public Class frmIM111_Chart
         dtpTimeFinal.Value = currentAxisPagingView.Begin + TotalSpan
         ' Whole days of the span are counted into the hours of the box. For example, 1 day 10
         ' minutes shows as 24:10.
-        MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+        MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
 
         lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -385,7 +385,7 @@ Public Class frmIM111_Chart
             timeSpanPagingView = New TimeSpan(currentAxisPagingView.Length.Ticks)
             dtpDataFinal.Value = currentAxisPagingView.Begin + timeSpanPagingView
             dtpTimeFinal.Value = currentAxisPagingView.Begin + timeSpanPagingView
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
@@ -474,7 +474,7 @@ Public Class frmIM111_Chart
             AddAxisScrollToolOnce(chartControl)
 
 
-            MaskedTextBox1.Text = Format(Int((dtDataTimeFinal - dtDataTimeInicial).TotalHours), "00") & ":" & Format((dtDataTimeFinal - dtDataTimeInicial).Minutes, "00") & ":" & Format((dtDataTimeFinal - dtDataTimeInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtDataTimeFinal - dtDataTimeInicial)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
 
@@ -683,7 +683,7 @@ Public Class frmIM111_Chart
             lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
-            MaskedTextBox1.Text = Format(Int((endDate - dataInicial).TotalHours), "00") & ":" & Format((endDate - dataInicial).Minutes, "00") & ":" & Format((endDate - dataInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(endDate - dataInicial)
             fblnControlChart = False
 
             chartControl.Refresh()
@@ -1147,7 +1147,7 @@ ErrorHandler:
             lblTimeFinal.Text = Format(endDate, "HH:mm:ss")
             dtpTimeFinal.Value = endDate
             dtpDataFinal.Value = endDate
-            MaskedTextBox1.Text = Format(Int((endDate - dataInicial).TotalHours), "00") & ":" & Format((endDate - dataInicial).Minutes, "00") & ":" & Format((endDate - dataInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(endDate - dataInicial)
             ShowSeriesChart()
             chartControl.Refresh()
 

@@ -251,7 +251,7 @@ Public Class frmKM710_Chart
 
             ' The box shows the picker difference, whole days counted into the hours. For example,
             ' 10:24:02 to 11:54:02 gives 01:30:00, which selects Horas with the value 1.
-            MaskedTextBox1.Text = Format(Int(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).TotalHours), "00") & ":" & Format(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, "00") & ":" & Format(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan))
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -337,7 +337,7 @@ Public Class frmKM710_Chart
             dtpTimeFinal.Value = pagingView.Begin + tsTempInterval
             fblnControlChart = False
 
-            MaskedTextBox1.Text = Format(Int(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).TotalHours), "00") & ":" & Format(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Minutes, "00") & ":" & Format(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(CType(dtpTimeFinal.Value - dtpTimeInicial.Value, System.TimeSpan))
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -404,7 +404,7 @@ Public Class frmKM710_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             ' add the axis scroll interactivity tool
             AddAxisScrollToolOnce(chartControl)
-            MaskedTextBox1.Text = Format(Int((dtFinal - dtInicial).TotalHours), "00") & ":" & Format((dtFinal - dtInicial).Minutes, "00") & ":" & Format((dtFinal - dtInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtFinal - dtInicial)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -538,7 +538,7 @@ Public Class frmKM710_Chart
             lblTimeFinal.Text = Format(dtFinalInicial, "HH:mm:ss")
             dtpTimeFinal.Value = dtFinalInicial
             dtpDataFinal.Value = dtFinalInicial
-            MaskedTextBox1.Text = Format(Int((dtFinalInicial - dt).TotalHours), "00") & ":" & Format((dtFinalInicial - dt).Minutes, "00") & ":" & Format((dtFinalInicial - dt).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtFinalInicial - dt)
             fblnControlChart = False
 
             chartControl.Refresh()
@@ -962,7 +962,7 @@ LiberaRecursos:
             lblTimeFinal.Text = Format(dtFinal, "HH:mm:ss")
             dtpTimeFinal.Value = dtFinal
             dtpDataFinal.Value = dtFinal
-            MaskedTextBox1.Text = Format(Int((dtFinal - dt2pInicial).TotalHours), "00") & ":" & Format((dtFinal - dt2pInicial).Minutes, "00") & ":" & Format((dtFinal - dt2pInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtFinal - dt2pInicial)
             ShowSeriesChart()
             chartControl.Refresh()
 

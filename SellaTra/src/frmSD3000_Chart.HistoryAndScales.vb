@@ -218,7 +218,7 @@ Partial Public Class frmSD3000_Chart
             dtpDataFinal.Value = fecha_f
             ' fecha_f - fecha_temp is ts again, so the box gets its hours, minutes and seconds;
             ' whole days are counted into the hours, and 1 day 02:03:04 shows as 26:03:04.
-            MaskedTextBox1.Text = Format(Int((fecha_f - fecha_temp).TotalHours), "00") & ":" & Format((fecha_f - fecha_temp).Minutes, "00") & ":" & Format((fecha_f - fecha_temp).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(fecha_f - fecha_temp)
 
             ShowSeriesChart()
 

@@ -32,7 +32,7 @@ Partial Public Class frmSD3000_Chart
             Me.dtpTimeFinal.Value = m_Axis.Begin + length
             ' The text shows hours, minutes and seconds, whole days counted into the hours. A span
             ' of 1 day 2 hours shows as 26:00:00.
-            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             difTime = dtpTimeFinal.Value - dtpTimeInicial.Value
@@ -103,7 +103,7 @@ Partial Public Class frmSD3000_Chart
             diferencia = New TimeSpan(m_Axis.Length.Ticks)
             Me.dtpDataFinal.Value = m_Axis.Begin + diferencia
             Me.dtpTimeFinal.Value = m_Axis.Begin + diferencia
-            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
@@ -163,7 +163,7 @@ Partial Public Class frmSD3000_Chart
 
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = Format(Int((dataFinal - dataInicial).TotalHours), "00") & ":" & Format((dataFinal - dataInicial).Minutes, "00") & ":" & Format((dataFinal - dataInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dataFinal - dataInicial)
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -496,7 +496,7 @@ L0:
             dtpDataFinal.Value = endDate
             ' endDate minus m_Date equals difTime, so the text repeats the selected window length,
             ' whole days counted into the hours.
-            MaskedTextBox1.Text = Format(Int((endDate - m_Date).TotalHours), "00") & ":" & Format((endDate - m_Date).Minutes, "00") & ":" & Format((endDate - m_Date).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(endDate - m_Date)
             fblnControlChart = False
             chartControl.Refresh()
         Catch ex As IndexOutOfRangeException

@@ -184,7 +184,7 @@ Partial Public Class frmSD3000_Chart_Log
             Me.dtpDataFinal.Value = dateFinal
             ' dateInicialCenario equals dateInicial, so this is the full span. Whole days are
             ' counted into the hours, so 1 day 2 h 5 min shows as 26:05:00.
-            Me.MaskedTextBox1.Text = Format(Int((dateFinal - dateInicialCenario).TotalHours), "00") & ":" & Format((dateFinal - dateInicialCenario).Minutes, "00") & ":" & Format((dateFinal - dateInicialCenario).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dateFinal - dateInicialCenario)
 
             ShowSeriesChart()
             chartControl.Refresh()

@@ -77,7 +77,7 @@ Partial Public Class frmSD3000_Chart_Log
             dtpTimeFinal.Value = pDateTimeAxisPagingView.Begin + pTime_Length
             ' Whole days of the window are counted into the hours of the box, so a window of 1 day
             ' 3 hours gives 27:00:00.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 
@@ -146,7 +146,7 @@ Partial Public Class frmSD3000_Chart_Log
 
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = Format(Int((pDate_Final - pDate_Inicial).TotalHours), "00") & ":" & Format((pDate_Final - pDate_Inicial).Minutes, "00") & ":" & Format((pDate_Final - pDate_Inicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(pDate_Final - pDate_Inicial)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -370,7 +370,7 @@ Partial Public Class frmSD3000_Chart_Log
             lblTimeFinal.Text = Format(pDateLast, "HH:mm:ss")
             dtpTimeFinal.Value = pDateLast
             dtpDataFinal.Value = pDateLast
-            MaskedTextBox1.Text = Format(Int((pDateLast - pDateBase).TotalHours), "00") & ":" & Format((pDateLast - pDateBase).Minutes, "00") & ":" & Format((pDateLast - pDateBase).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(pDateLast - pDateBase)
 
             fblnControlChart = False
 

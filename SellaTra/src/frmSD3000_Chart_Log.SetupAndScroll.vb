@@ -448,7 +448,7 @@ Partial Public Class frmSD3000_Chart_Log
 
             ' Whole days of the span are counted into the hours, so a window of 1 day 2 h shows
             ' as 26:00:00.
-            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             Me.lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             Me.lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")

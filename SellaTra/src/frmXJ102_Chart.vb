@@ -321,7 +321,7 @@ Public Class frmXJ102_Chart
 
             ' The difference is shown in hours, minutes and seconds, whole days counted into the
             ' hours. For example, 1 day 2 h 5 min shows as 26:05:00.
-            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -424,7 +424,7 @@ Public Class frmXJ102_Chart
             Me.dtpDataFinal.Value = pagingView.Begin + lSpanLength
             Me.dtpTimeFinal.Value = pagingView.Begin + lSpanLength
 
-            Me.MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -505,7 +505,7 @@ Public Class frmXJ102_Chart
 
             ' Shows the full picker difference rather than the truncated window, again with
             ' whole days counted into the hours.
-            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicial).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicial).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(llngDataFinal - llngDataInicial)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -685,7 +685,7 @@ Public Class frmXJ102_Chart
             lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
-            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicial).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicial).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(llngDataFinal - llngDataInicial)
 
             fblnControlChart = False
 
@@ -1159,7 +1159,7 @@ LiberaRecursos:
             lblTimeFinal.Text = Format(llngDataFinal, "HH:mm:ss")
             dtpTimeFinal.Value = llngDataFinal
             dtpDataFinal.Value = llngDataFinal
-            MaskedTextBox1.Text = Format(Int((llngDataFinal - llngDataInicioJanela).TotalHours), "00") & ":" & Format((llngDataFinal - llngDataInicioJanela).Minutes, "00") & ":" & Format((llngDataFinal - llngDataInicioJanela).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(llngDataFinal - llngDataInicioJanela)
 
             ShowSeriesChart()
             chartControl.Refresh()

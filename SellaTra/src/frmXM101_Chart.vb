@@ -381,7 +381,7 @@ Public Class frmXM101_Chart
 
                 ' Whole days are counted into the hours, so a page of a day or more keeps the day
                 ' part: 1 day 2 hours shows as 26:00:00.
-                MaskedTextBox1.Text = Format(Int((HF - DI).TotalHours), "00") & ":" & Format((HF - DI).Minutes, "00") & ":" & Format((HF - DI).Seconds, "00")
+                MaskedTextBox1.Text = FunStrDuracao(HF - DI)
 
                 Dim IntTag As Integer = 0
                 Dim StrNameEquipAux As String = ""
@@ -570,7 +570,7 @@ Public Class frmXM101_Chart
             dtpTimeFinal.Value = HF
             dtpDataFinal.Value = HF
 
-            MaskedTextBox1.Text = Format(Int((HF - DataHoraI).TotalHours), "00") & ":" & Format((HF - DataHoraI).Minutes, "00") & ":" & Format((HF - DataHoraI).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(HF - DataHoraI)
 
             ChartControl.Refresh()
 
@@ -1103,7 +1103,7 @@ LiberaRecursos:
             lblTimeFinal.Text = Format(ValueEnd, "HH:mm:ss")
             dtpTimeFinal.Value = ValueEnd
             dtpDataFinal.Value = ValueEnd
-            MaskedTextBox1.Text = Format(Int((ValueEnd - HF).TotalHours), "00") & ":" & Format((ValueEnd - HF).Minutes, "00") & ":" & Format((ValueEnd - HF).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(ValueEnd - HF)
 
             ShowSeriesChart()
 
@@ -1191,7 +1191,7 @@ LiberaRecursos:
             lblTimeFinal.Text = Format(ValueEnd, "HH:mm:ss")
             dtpTimeFinal.Value = ValueEnd
             dtpDataFinal.Value = ValueEnd
-            MaskedTextBox1.Text = Format(Int((ValueEnd - HF).TotalHours), "00") & ":" & Format((ValueEnd - HF).Minutes, "00") & ":" & Format((ValueEnd - HF).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(ValueEnd - HF)
 
             ChartControl.Refresh()
 

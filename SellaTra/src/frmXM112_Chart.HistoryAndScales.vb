@@ -183,7 +183,7 @@ Partial Public Class frmXM112_Chart
             lblTimeFinal.Text = Format(dtpMostraChartUltimaDateTime, "HH:mm:ss")
             Me.dtpTimeFinal.Value = dtpMostraChartUltimaDateTime
             Me.dtpDataFinal.Value = dtpMostraChartUltimaDateTime
-            Me.MaskedTextBox1.Text = Format(Int((dtpMostraChartUltimaDateTime - primeiraDataHora).TotalHours), "00") & ":" & Format((dtpMostraChartUltimaDateTime - primeiraDataHora).Minutes, "00") & ":" & Format((dtpMostraChartUltimaDateTime - primeiraDataHora).Seconds, "00")
+            Me.MaskedTextBox1.Text = FunStrDuracao(dtpMostraChartUltimaDateTime - primeiraDataHora)
 
             ShowSeriesChart()
             chartControl.Refresh()

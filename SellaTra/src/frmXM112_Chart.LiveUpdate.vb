@@ -178,7 +178,7 @@ Partial Public Class frmXM112_Chart
             dtpTimeFinal.Value = ldtData_Hora_Fim
             dtpDataFinal.Value = ldtData_Hora_Fim
             ' Whole days are counted into the hours, so a 2-day window shows 48:00:00.
-            MaskedTextBox1.Text = Format(Int(((ldtData_Hora_Fim) - ldtData_Hora_Ini).TotalHours), "00") & ":" & Format(((ldtData_Hora_Fim) - ldtData_Hora_Ini).Minutes, "00") & ":" & Format(((ldtData_Hora_Fim) - ldtData_Hora_Ini).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao((ldtData_Hora_Fim) - ldtData_Hora_Ini)
 
             fblnControlChart = False
             chartControl.Refresh()

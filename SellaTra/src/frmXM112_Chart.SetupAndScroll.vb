@@ -212,7 +212,7 @@ Partial Public Class frmXM112_Chart
             dtpDataFinal.Value = axisPagingView.Begin + dtFinal
             dtpTimeFinal.Value = axisPagingView.Begin + dtFinal
             ' Whole days are counted into the hours. A window of 1 day 2 hours shows as 26:00:00.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim ts As New TimeSpan
@@ -284,7 +284,7 @@ Partial Public Class frmXM112_Chart
             tsFinal = New TimeSpan(nspanFinal.Ticks)
             dtpDataFinal.Value = pagingView.Begin + tsFinal
             dtpTimeFinal.Value = pagingView.Begin + tsFinal
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             chartControl.Refresh()
@@ -338,7 +338,7 @@ Partial Public Class frmXM112_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).ScrollBar.ResetButton.Visible = True
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = Format(Int((dtFinal - dtInicial).TotalHours), "00") & ":" & Format((dtFinal - dtInicial).Minutes, "00") & ":" & Format((dtFinal - dtInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtFinal - dtInicial)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
             Dim tsDiff As TimeSpan

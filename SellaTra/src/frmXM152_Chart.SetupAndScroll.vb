@@ -423,14 +423,6 @@ Partial Public Class frmXM152_Chart
 
     End Sub
 
-    ''' <summary>
-    ''' The span as hh:mm:ss for the length box, with whole days counted into the hours: 1 day
-    ''' 2 h 15 min gives 26:15:00.
-    ''' </summary>
-    Private Function FunStrDuracao(ByVal pSpan As TimeSpan) As String
-        Return Format(Int(pSpan.TotalHours), "00") & ":" & Format(pSpan.Minutes, "00") & ":" & Format(pSpan.Seconds, "00")
-    End Function
-
 #End Region 'Code privado
 
 End Class

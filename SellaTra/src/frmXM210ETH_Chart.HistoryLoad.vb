@@ -278,7 +278,7 @@ Partial Public Class frmXM210ETH_Chart
             dtpDataFinal.Value = dtAux
             ' The duration text counts whole days into the hours. For example, 1 day 2 h 3 min
             ' 4 s gives 26:03:04.
-            MaskedTextBox1.Text = Format(Int((dtAux - dtInicio).TotalHours), "00") & ":" & Format((dtAux - dtInicio).Minutes, "00") & ":" & Format((dtAux - dtInicio).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtAux - dtInicio)
             ShowSeriesChart()
             chartControl.Refresh()
 

@@ -329,7 +329,7 @@ Partial Public Class frmXM210ETH_Chart
             fblnControlChart = False
             ' Whole days of the window are counted into the hours, so a 2-day window gives
             ' 48:00:00, while 90 minutes gives 01:30:00.
-            MaskedTextBox1.Text = Format(Int((pdataFinal - pdataInicial_Temp).TotalHours), "00") & ":" & Format((pdataFinal - pdataInicial_Temp).Minutes, "00") & ":" & Format((pdataFinal - pdataInicial_Temp).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(pdataFinal - pdataInicial_Temp)
             chartControl.Refresh()
         Catch ex As IndexOutOfRangeException
         Catch ex As Exception

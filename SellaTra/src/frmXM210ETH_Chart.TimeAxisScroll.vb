@@ -107,7 +107,7 @@ Partial Public Class frmXM210ETH_Chart
             dtpTimeFinal.Value = pv.Begin + dblPagingLength
 
             ' Whole days are counted into the hours, so a page of 1 day 2 hours shows 26:00:00.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -187,7 +187,7 @@ Partial Public Class frmXM210ETH_Chart
             dtpDataFinal.Value = pv.Begin + dblPagingLength
             dtpTimeFinal.Value = pv.Begin + dblPagingLength
 
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -249,7 +249,7 @@ Partial Public Class frmXM210ETH_Chart
             chartControl.Charts(0).Axis(StandardAxis.PrimaryX).PagingView = pv
             AddAxisScrollToolOnce(chartControl)
 
-            MaskedTextBox1.Text = Format(Int((dtCheckFinalTime - dtCheckInitialTime).TotalHours), "00") & ":" & Format((dtCheckFinalTime - dtCheckInitialTime).Minutes, "00") & ":" & Format((dtCheckFinalTime - dtCheckInitialTime).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtCheckFinalTime - dtCheckInitialTime)
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
 

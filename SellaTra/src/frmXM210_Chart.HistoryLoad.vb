@@ -308,7 +308,7 @@ Partial Public Class frmXM210_Chart
             dtpDataFinal.Value = xinicial
             ' Whole days of the duration are counted into the hours. A session of 1 day 2:03:04
             ' shows 26:03:04.
-            MaskedTextBox1.Text = Format(Int((xinicial - pagingViewFinal).TotalHours), "00") & ":" & Format((xinicial - pagingViewFinal).Minutes, "00") & ":" & Format((xinicial - pagingViewFinal).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(xinicial - pagingViewFinal)
 
             ShowSeriesChart()
             chartControl.Refresh()

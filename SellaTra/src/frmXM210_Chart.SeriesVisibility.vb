@@ -464,7 +464,7 @@ Partial Public Class frmXM210_Chart
 
 
             'Label indica o valor dos controles
-            MaskedTextBox1.Text = Format(Int((intdataMaior - dtInicial).TotalHours), "00") & ":" & Format((intdataMaior - dtInicial).Minutes, "00") & ":" & Format((intdataMaior - dtInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(intdataMaior - dtInicial)
 
             ' Repaint so the new page and the updated labels appear together.
             chartControl.Refresh()

@@ -116,7 +116,7 @@ Partial Public Class frmXM210_Chart
 
             ' Whole days of the gap are counted into the hours, so a window of 1 day 2 h shows
             ' as 26:00:00.
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -206,7 +206,7 @@ Partial Public Class frmXM210_Chart
             dtpDataFinal.Value = pagingView.Begin + time_Scroll
             dtpTimeFinal.Value = pagingView.Begin + time_Scroll
 
-            MaskedTextBox1.Text = Format(Int((dtpTimeFinal.Value - dtpTimeInicial.Value).TotalHours), "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Minutes, "00") & ":" & Format((dtpTimeFinal.Value - dtpTimeInicial.Value).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(dtpTimeFinal.Value - dtpTimeInicial.Value)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
@@ -272,7 +272,7 @@ Partial Public Class frmXM210_Chart
 
 
             ' The day part of the gap is counted into the hours here as well.
-            MaskedTextBox1.Text = Format(Int((varDateFinal - varDateInicial).TotalHours), "00") & ":" & Format((varDateFinal - varDateInicial).Minutes, "00") & ":" & Format((varDateFinal - varDateInicial).Seconds, "00")
+            MaskedTextBox1.Text = FunStrDuracao(varDateFinal - varDateInicial)
 
             lblTimeInicial.Text = Format(dtpTimeInicial.Value, "HH:mm:ss")
             lblTimeFinal.Text = Format(dtpTimeFinal.Value, "HH:mm:ss")
