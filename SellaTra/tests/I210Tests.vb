@@ -29,21 +29,7 @@ Public Class I210Tests
     <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         IM111Tests.Table("I210/V1", "I210", Tv, Function() F.frmI210_Config)
-        ' Sorting by LIN_IN and by LIN_OUT keeps the decimals of each point.
-        NewFile("I210/V1")
-        SelectNode(Tv(), "nCConfig")
-        Dim c = F.frmI210_Config, g = c.dgViewLin
-        c.cmbPontoDecimal.SelectedIndex = 2
-        g.Rows(0).Cells(1).Value = 2.25 : g.Rows(0).Cells(2).Value = 1.5 : g.Rows(1).Cells(1).Value = 1.75 : g.Rows(1).Cells(2).Value = 2.5
-        IM111Tests.Press(c.cmdOrdenarCrescenteLININ, "2")
-        Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
-        IM111Tests.Press(c.cmdOrdenarCrescenteLINOUT, "2")
-        Assert.Equal({2.25, 1.5, 1.75, 2.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
-        ' Moving a row up keeps them too.
-        g.CurrentCell = g.Rows(1).Cells(1)
-        IM111Tests.Press(c.cmd_MoveUPLine)
-        Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
-        CloseFile()
+        IM111Tests.TableDecimals("I210/V1", Tv, Function() F.frmI210_Config)
     End Sub
 
     <Fact>

@@ -45,6 +45,25 @@ Public Class IM111Tests
         CloseFile()
     End Sub
 
+    ''' <summary>With two decimals, sorting by LIN_IN and by LIN_OUT and moving a row up keep the decimals of each point.</summary>
+    Friend Shared Sub TableDecimals(ByVal item As String, ByVal tv As Func(Of TreeView), ByVal form As Func(Of Form))
+        NewFile(item)
+        SelectNode(tv(), "nCConfig")
+        Dim c = form(), g = CType(c.Controls.Find("dgViewLin", True)(0), DataGridView)
+        Dim b = Function(n As String) CType(c.Controls.Find(n, True)(0), Button)
+        Dim rows = Function() {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)}
+        CType(c.Controls.Find("cmbPontoDecimal", True)(0), ComboBox).SelectedIndex = 2
+        g.Rows(0).Cells(1).Value = 2.25 : g.Rows(0).Cells(2).Value = 1.5 : g.Rows(1).Cells(1).Value = 1.75 : g.Rows(1).Cells(2).Value = 2.5
+        Press(b("cmdOrdenarCrescenteLININ"), "2")
+        Assert.Equal({1.75, 2.5, 2.25, 1.5}, rows())
+        Press(b("cmdOrdenarCrescenteLINOUT"), "2")
+        Assert.Equal({2.25, 1.5, 1.75, 2.5}, rows())
+        g.CurrentCell = g.Rows(1).Cells(1)
+        Press(b("cmd_MoveUPLine"))
+        Assert.Equal({1.75, 2.5, 2.25, 1.5}, rows())
+        CloseFile()
+    End Sub
+
     ''' <summary>Linearization graph job: from the table, the graph (points 1-5 plotted), a wrong entry zeroed, an edit "Validar"-ed back; an edit "Cancelar"-ed is dropped, and a later Yes/No box still answers No.</summary>
     Friend Shared Sub Graph(ByVal item As String, ByVal tv As Func(Of TreeView), ByVal form As Func(Of Form))
         NewFile(item)

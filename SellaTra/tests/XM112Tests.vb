@@ -85,17 +85,7 @@ Public Class XM112Tests
     <Fact>
     Public Sub LinearizationTableSortMultiplyDeleteAddMoveSaved()
         IM111Tests.Table("XM112/V1", "XM112", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
-        ' Moving a row up keeps the decimals of each point.
-        NewFile("XM112/V1")
-        SelectNode(F.frmXM112_Explorer.trwXM112Config, "nCConfig")
-        Dim c = F.frmXM112_Config, g = c.dgViewLin
-        c.cmbPontoDecimal.SelectedIndex = 2
-        g.Rows(0).Cells(1).Value = 2.25 : g.Rows(0).Cells(2).Value = 1.5 : g.Rows(1).Cells(1).Value = 1.75 : g.Rows(1).Cells(2).Value = 2.5
-        Front(g)
-        g.CurrentCell = g.Rows(1).Cells(1)
-        IM111Tests.Press(c.cmd_MoveUPLine)
-        Assert.Equal({1.75, 2.5, 2.25, 1.5}, {CDbl(g.Rows(0).Cells(1).Value), CDbl(g.Rows(0).Cells(2).Value), CDbl(g.Rows(1).Cells(1).Value), CDbl(g.Rows(1).Cells(2).Value)})
-        CloseFile()
+        IM111Tests.TableDecimals("XM112/V1", Function() F.frmXM112_Explorer.trwXM112Config, Function() F.frmXM112_Config)
     End Sub
 
     <Fact>
