@@ -235,6 +235,8 @@ Friend Class frmTestComm
 
             If Val(strByte) > 255 Then
                 'Código hexa inválido na linha de SEND
+                tmrProfibus.Enabled = False
+                cmdCyclic.Text = "Ciclico"
                 MsgBox(GetStrings(185 + gintLanguage), MsgBoxStyle.Information)
                 With txtSend
                     .Focus()

@@ -114,6 +114,15 @@ Public Class ConnectionTests
             Ui.WithDialogs(Sub() t.cmdSend.PerformClick(), answer:=AddressOf Note)
             Assert.Equal(1, Msgs.Count)
             Assert.Equal("", t.txtRec.Text)
+            t.chkProfibus.Checked = True ' cyclic with that byte stops at its one message, so it can be mended
+            Msgs.Clear()
+            Ui.WithDialogs(Sub()
+                               t.cmdCyclic.PerformClick()
+                               Ui.Pump(500)
+                           End Sub, answer:=AddressOf Note)
+            Assert.Equal(1, Msgs.Count)
+            Assert.Equal("Ciclico", t.cmdCyclic.Text)
+            Assert.False(t.tmrProfibus.Enabled)
             t.Close()
         End Using
         ' On the serial line, a cyclic send that no device answers (ID 4) shows the no-reply text.
