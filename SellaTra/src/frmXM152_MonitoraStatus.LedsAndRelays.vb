@@ -6,10 +6,11 @@ Partial Public Class frmXM152_MonitoraStatus
 
     ''' <summary>
     ''' Mask layout: sintVlrSTALR bits 0-4 are alarm 1 for channels 0-4 and bits 5-9 are alarm 2.
+    ''' sintSBRCH bits 0-4 are the low pump lamps and bits 5-9 the high pump lamps of channels 0-4.
     ''' sintSRL bits 0 and 1 are the two forced relays. sintSGER bits 0, 1 and 2 are the memorized,
     ''' reset default and reset relay lamps. Every lamp is set on or off on each call, so a cleared
     ''' bit turns its lamp off. Example: sintVlrSTALR = 33 (1 + 32) lights both alarm lamps of
-    ''' channel 0 and both pump lamps of channel 0.
+    ''' channel 0, and sintSBRCH = 33 both pump lamps of channel 0.
     ''' </summary>
     Private Sub AtualizaLeds(ByVal sintVlrSTALR As Integer, ByVal sintSBRCH As Integer, ByVal sintSRL As Integer, ByVal sintSGER As Integer)
 
@@ -125,9 +126,8 @@ Partial Public Class frmXM152_MonitoraStatus
 
         ' SAIDA DIGITAL BOMBA ALTO E BAIXO
         Dim VbSL25 As StopLight = VbWSBOLowC0.Widget.DeviceList(0)
-        ' The low pump lamps read bits 0-4 and the high pump lamps bits 5-9 of the same mask as
-        ' the alarms. Each low lamp therefore always matches the alarm 1 lamp of its channel, and
-        ' each high lamp the alarm 2 lamp.
+        ' The low pump lamps read bits 0-4 and the high pump lamps bits 5-9 of the pump status
+        ' sintSBRCH.
         VbBulbLowC0 = VbSL25.BulbList.GetBulb(0)
 
         Dim VbSL26 As StopLight = VbWSBOLowC1.Widget.DeviceList(0)
@@ -142,27 +142,27 @@ Partial Public Class frmXM152_MonitoraStatus
         Dim VbSL21 As StopLight = VbWSBOLowC4.Widget.DeviceList(0)
         VbBulbLowC4 = VbSL21.BulbList.GetBulb(0)
 
-        If ((sintVlrSTALR And 1) = 1) Then
+        If ((sintSBRCH And 1) = 1) Then
             VbBulbLowC0.IsActive = True
         Else
             VbBulbLowC0.IsActive = False
         End If
-        If ((sintVlrSTALR And 2) = 2) Then
+        If ((sintSBRCH And 2) = 2) Then
             VbBulbLowC1.IsActive = True
         Else
             VbBulbLowC1.IsActive = False
         End If
-        If ((sintVlrSTALR And 4) = 4) Then
+        If ((sintSBRCH And 4) = 4) Then
             VbBulbLowC2.IsActive = True
         Else
             VbBulbLowC2.IsActive = False
         End If
-        If ((sintVlrSTALR And 8) = 8) Then
+        If ((sintSBRCH And 8) = 8) Then
             VbBulbLowC3.IsActive = True
         Else
             VbBulbLowC3.IsActive = False
         End If
-        If ((sintVlrSTALR And 16) = 16) Then
+        If ((sintSBRCH And 16) = 16) Then
             VbBulbLowC4.IsActive = True
         Else
             VbBulbLowC4.IsActive = False
@@ -183,27 +183,27 @@ Partial Public Class frmXM152_MonitoraStatus
         Dim VbSL12 As StopLight = VbWSBOHighC4.Widget.DeviceList(0)
         VbBulbHighC4 = VbSL12.BulbList.GetBulb(0)
 
-        If ((sintVlrSTALR And 32) = 32) Then
+        If ((sintSBRCH And 32) = 32) Then
             VbBulbHighC0.IsActive = True
         Else
             VbBulbHighC0.IsActive = False
         End If
-        If ((sintVlrSTALR And 64) = 64) Then
+        If ((sintSBRCH And 64) = 64) Then
             VbBulbHighC1.IsActive = True
         Else
             VbBulbHighC1.IsActive = False
         End If
-        If ((sintVlrSTALR And 128) = 128) Then
+        If ((sintSBRCH And 128) = 128) Then
             VbBulbHighC2.IsActive = True
         Else
             VbBulbHighC2.IsActive = False
         End If
-        If ((sintVlrSTALR And 256) = 256) Then
+        If ((sintSBRCH And 256) = 256) Then
             VbBulbHighC3.IsActive = True
         Else
             VbBulbHighC3.IsActive = False
         End If
-        If ((sintVlrSTALR And 512) = 512) Then
+        If ((sintSBRCH And 512) = 512) Then
             VbBulbHighC4.IsActive = True
         Else
             VbBulbHighC4.IsActive = False

@@ -36,6 +36,11 @@ Public Class XM152Tests
         Dim s = Function() F.frmXM152_MonitoraStatus
         Relays(31, "XM152/V1", "XM152", Tv, "SRRL", CType(Function() s().cmdForceRele1, Func(Of Button)), 4, CType(Function() s().cmdResetRele1, Func(Of Button)), 1,
                CType(Function() s().cmdForceRele2, Func(Of Button)), 8, CType(Function() s().cmdResetRele2, Func(Of Button)), 2)
+        NewFile("XM152/V1") : SelectNode(Tv(), "nVizualizarStatus")
+        gdbTrab.Execute("UPDATE XM152_Modbus SET Valor = 0 WHERE Mnemonico = 'STALR'") : gdbTrab.Execute("UPDATE XM152_Modbus SET Valor = 33 WHERE Mnemonico = 'SBRCH'")
+        Dim lit = Function(w As GraphicsServer.GSNet.Widgets.VBWidgetWin) CType(w.Widget.DeviceList(0), GraphicsServer.GSNet.Widgets.StopLight).BulbList.GetBulb(0).IsActive
+        Dim a = {s().funblnUpdateStatusALarm(), lit(s().VbWSBOLowC0), lit(s().VbWSBOHighC0), lit(s().VbWidgetAl1C0)} : CloseFile()
+        Assert.Equal({True, True, True, False}, a) ' SBRCH 33: pump low and high of channel 0 lit, alarm 1 (STALR 0) off
     End Sub
 
     <Fact>
