@@ -197,6 +197,8 @@ Friend Class frmTestComm
         blnAbort = False : strTemp = Nothing
         Call MCO_SubChecaPortaCom(blnAbort, strTemp)
         If blnAbort Then
+            tmrProfibus.Enabled = False
+            cmdCyclic.Text = "Ciclico"
             MsgBox(strTemp, vbCritical, X)
             System.Windows.Forms.Application.UseWaitCursor = False 'mouse pointer from hourglass to default
             Exit Sub

@@ -151,6 +151,18 @@ Public Class ConnectionTests
         Ui.WithDialogs(Sub() f.Sub_SendCmd_Profibus(f.txtSend.Text), answer:=AddressOf Note)
         Assert.False(Windows.Forms.Application.UseWaitCursor)
         f.Close()
+        ' With no serial port, cyclic Profibus stops at the port's one message.
+        Settings(False)
+        P.Main.mnuTestComm.PerformClick()
+        f = MyProject.Forms.frmTestComm
+        f.chkProfibus.Checked = True
+        Msgs.Clear()
+        Ui.WithDialogs(Sub()
+                           f.cmdCyclic.PerformClick()
+                           Ui.Pump(500)
+                       End Sub, answer:=AddressOf Note)
+        Assert.Equal({"1", "Ciclico"}, {Msgs.Count.ToString(), f.cmdCyclic.Text})
+        f.Close()
     End Sub
     Public Shared Msgs As New List(Of String)
     ' Answers a message box (OK) and keeps its text (Mono's message box draws it, so it is read from its field).
