@@ -84,6 +84,16 @@ Public Class ConnectionTests
 
     <Fact>
     Public Sub CommunicationTestShowsTheReply()
+        ' Ciclico on a send that is refused: its one message, and the cyclic send stopped so it can be mended.
+        Dim stopsAtOneMessage = Sub(t As frmTestComm)
+                                    t.chkProfibus.Checked = True
+                                    Msgs.Clear()
+                                    Ui.WithDialogs(Sub()
+                                                       t.cmdCyclic.PerformClick()
+                                                       Ui.Pump(500)
+                                                   End Sub, answer:=AddressOf Note)
+                                    Assert.Equal({"1", "Ciclico", "False"}, {Msgs.Count.ToString(), t.cmdCyclic.Text, t.tmrProfibus.Enabled.ToString()})
+                                End Sub
         Using New Instrument(30, False, "--tcp 502 --id 3")
             ModelJobs.Regs(5, v:=&HDEAD, id:=3)
             Settings(True)
@@ -114,15 +124,7 @@ Public Class ConnectionTests
             Ui.WithDialogs(Sub() t.cmdSend.PerformClick(), answer:=AddressOf Note)
             Assert.Equal(1, Msgs.Count)
             Assert.Equal("", t.txtRec.Text)
-            t.chkProfibus.Checked = True ' cyclic with that byte stops at its one message, so it can be mended
-            Msgs.Clear()
-            Ui.WithDialogs(Sub()
-                               t.cmdCyclic.PerformClick()
-                               Ui.Pump(500)
-                           End Sub, answer:=AddressOf Note)
-            Assert.Equal(1, Msgs.Count)
-            Assert.Equal("Ciclico", t.cmdCyclic.Text)
-            Assert.False(t.tmrProfibus.Enabled)
+            stopsAtOneMessage(t)
             t.Close()
         End Using
         ' On the serial line, a cyclic send that no device answers (ID 4) shows the no-reply text.
@@ -155,13 +157,7 @@ Public Class ConnectionTests
         Settings(False)
         P.Main.mnuTestComm.PerformClick()
         f = MyProject.Forms.frmTestComm
-        f.chkProfibus.Checked = True
-        Msgs.Clear()
-        Ui.WithDialogs(Sub()
-                           f.cmdCyclic.PerformClick()
-                           Ui.Pump(500)
-                       End Sub, answer:=AddressOf Note)
-        Assert.Equal({"1", "Ciclico"}, {Msgs.Count.ToString(), f.cmdCyclic.Text})
+        stopsAtOneMessage(f)
         f.Close()
     End Sub
     Public Shared Msgs As New List(Of String)
