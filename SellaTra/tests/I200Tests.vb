@@ -213,12 +213,7 @@ Public Class I200Tests
             Assert.DoesNotContain("Error internal!", Said)
             Assert.Equal(0, gintOnLineStatus And gcstOLTrendState)
             Chart(MyProject.Forms.frmI200_Chart, 1234.0)
-            ' Dias with 2 in its box: a 2-day window, whose length shows 48 hours.
-            Dlg(Sub()
-                    ch.optDias.Checked = True
-                    ch.nUDDias.Value = 2
-                End Sub)
-            Assert.Equal("48:00", ch.MaskedTextBox1.Text)
+            TwoDaysShowFortyEightHours(ch)
             CloseFile()
         End Using
     End Sub

@@ -135,12 +135,7 @@ Public Class IM111Tests
             Ui.WithDialogs(Sub() b("cmdSaveChart").PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(IO.File.Exists(jpg))
             IO.File.Delete(jpg) ' see FileAnswer
-            ' Dias with 2 in its box: a 2-day window, whose length shows 48 hours.
-            Ui.WithDialogs(Sub()
-                               CType(c.Controls.Find("optDias", True)(0), RadioButton).Checked = True
-                               CType(c.Controls.Find("nUDDias", True)(0), NumericUpDown).Value = 2
-                           End Sub, answer:=AddressOf Answer)
-            Assert.Equal("48:00", c.Controls.Find("MaskedTextBox1", True)(0).Text)
+            TwoDaysShowFortyEightHours(c)
             c.Close()
         End Sub, before:=Sub() Regs(CInt(Cfg(m & "_Modbus", "EAI1", "Offset")), v:=123))
     End Sub

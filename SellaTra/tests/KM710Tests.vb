@@ -158,13 +158,7 @@ Public Class KM710Tests
             Ui.WithDialogs(Sub() CType(MyProject.Forms.frmKM710_Chart.Controls.Find("cmdSaveChart", True)(0), Button).PerformClick(), answer:=FileAnswer(jpg))
             Assert.True(New FileInfo(jpg).Length > 0)
             File.Delete(jpg) ' see FileAnswer
-            ' Dias with 2 in its box: a 2-day window, whose length shows 48 hours.
-            Dim ch = MyProject.Forms.frmKM710_Chart
-            Dlg(Sub()
-                    ch.optDias.Checked = True
-                    ch.nUDDias.Value = 2
-                End Sub)
-            Assert.Equal("48:00", ch.MaskedTextBox1.Text)
+            TwoDaysShowFortyEightHours(MyProject.Forms.frmKM710_Chart)
             Assert.Equal(1, MDBFunInt_UpdateHistoricoKM710()) ' one history row in Trab's KM710_Grafico
             Assert.True(IsDate(Trab("SELECT Date_Time FROM KM710_Grafico")))
             CloseFile()

@@ -57,6 +57,15 @@ Friend NotInheritable Class ModelJobs
         Ui.WithDialogs(action, result, Ui.Answerer(Said, result))
     End Sub
 
+    ''' <summary>Dias with 2 in its box: a 2-day window, whose length box counts the days into the hours (48:00).</summary>
+    Public Shared Sub TwoDaysShowFortyEightHours(ByVal chart As Form)
+        Dlg(Sub()
+                CType(chart.Controls.Find("optDias", True)(0), RadioButton).Checked = True
+                CType(chart.Controls.Find("nUDDias", True)(0), NumericUpDown).Value = 2
+            End Sub)
+        Assert.Equal("48:00", chart.Controls.Find("MaskedTextBox1", True)(0).Text)
+    End Sub
+
     Public Shared Function IsOpen(ByVal name As String) As Boolean
         Return Application.OpenForms.Cast(Of Form).Any(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase) AndAlso x.Visible)
     End Function

@@ -272,12 +272,7 @@ Public Class SD3000Tests
                 Assert.True(New IO.FileInfo(jpg).Length > 0)
                 IO.File.Delete(jpg) ' see FileAnswer
                 Assert.Contains("250", Rows(his, "SELECT CXSV FROM SD3000_Grafico"))
-                ' Dias with 2 in its box: a 2-day window, whose length shows 48 hours.
-                Ui.WithDialogs(Sub()
-                                   c.optDias.Checked = True
-                                   c.nUDDias.Value = 2
-                               End Sub, answer:=AddressOf ModelJobs.Answer)
-                Assert.Equal("48:00", c.MaskedTextBox1.Text)
+                TwoDaysShowFortyEightHours(c)
                         End Sub)
     End Sub
 
@@ -412,11 +407,7 @@ Public Class SD3000Tests
                                End Sub, answer:=AddressOf ModelJobs.Answer)
                 Dim pv = TryCast(cl.chartControl.Charts(0).Axis(Nevron.Chart.StandardAxis.PrimaryX).PagingView, Nevron.Chart.NDateTimeAxisPagingView)
                 Assert.Equal(30 * TimeSpan.TicksPerSecond, If(pv Is Nothing, 0, pv.Length.Ticks)) ' a range under a minute is paged in seconds
-                Ui.WithDialogs(Sub()
-                                   cl.optDias.Checked = True
-                                   cl.nUDDias.Value = 2
-                               End Sub, answer:=AddressOf ModelJobs.Answer)
-                Assert.Equal("48:00", cl.MaskedTextBox1.Text) ' Dias with 2: the length counts the days into the hours
+                TwoDaysShowFortyEightHours(cl)
                 cl.Close()
                         End Sub)
     End Sub
